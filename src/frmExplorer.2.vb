@@ -1,0 +1,4 @@
+Partial Public Class frmExplorer
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tlpPrint As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS6 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme1 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS7 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme2 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnTestPrint1 As Button
+    Friend WithEvents btnTestPrint2 As Button
+    Friend WithEvents btnCloseprintSettings As Button
+    Friend WithEvents BTNrEFRESHsUBWINDOW As Button
+    Friend WithEvents lblPrintSettings As DCSCustomControls.LabelDCS
+    Friend WithEvents batchDisplay As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents DGVBatch As DataGridView
+    Friend WithEvents LabelDCS9 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnPrintbarCode As Button
+    Friend WithEvents panelHold As Panel
+    Friend WithEvents TableLayoutPanelDCS1 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblSearchVchtype As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbVchtype As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents BtnAllShow As RadioButton
+    Friend WithEvents btnOKHold As Button
+    Friend WithEvents BtnCloseHold As Button
+    Friend WithEvents TableLayoutPanelDCS6 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnNotesProcessing As RadioButton
+    Friend WithEvents btnOrder As RadioButton
+    Friend WithEvents btnQuotation As RadioButton
+    Friend WithEvents btntransform As RadioButton
+    Friend WithEvents txtSearchVchNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents dgvAccounts As DataGridView
+    Friend WithEvents btnAccounts As Button
+    Friend WithEvents DESC As DataGridViewTextBoxColumn
+    Friend WithEvents TaxPer As DataGridViewTextBoxColumn
+    Friend WithEvents Amount As DataGridViewTextBoxColumn
+    Friend WithEvents DrLID As DataGridViewTextBoxColumn
+    Friend WithEvents DrLedger As DataGridViewTextBoxColumn
+    Friend WithEvents CrLID As DataGridViewTextBoxColumn
+    Friend WithEvents CrLedger As DataGridViewTextBoxColumn
+    Friend WithEvents btnConvert As Button
+    Friend WithEvents Label2 As Label
+    Friend WithEvents panelAccounts As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnCancelledShow As RadioButton
+    Friend WithEvents btnholdshow As RadioButton
+    Friend WithEvents lblVirtuaSearch As Label
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents lblSelectedVChIDS As DCSCustomControls.LabelDCS
+    Friend WithEvents DGVBillSearch As DataGridView
+    Friend WithEvents dtpFromDate As DateTimePicker
+    Friend WithEvents dtptodate As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents TableLayoutPanelDCS7 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtOrderDetails As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtDeliveryNoteDetails As DCSCustomControls.TextBoxDCS
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents panelProfit As Panel
+    Friend WithEvents tabRates As TabControl
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmInwardtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtCostAllocation As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblEcCharges As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvExtraCharges As System.Windows.Forms.DataGridView
+    Friend WithEvents txtECtaxable As DCSCustomControls.LabelDCS
+    Friend WithEvents txtECtax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtECtotal As DCSCustomControls.LabelDCS
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents chkApplyFloodCess As System.Windows.Forms.CheckBox
+    Friend WithEvents txtItemCostValueWithTax As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS33 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS35 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS37 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS36 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtItemSaleValueWithTax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtprofitAmountWithTax As DCSCustomControls.LabelDCS
+    Friend WithEvents txtprofitPercentageWithtax As DCSCustomControls.LabelDCS
+    Friend WithEvents PanelRateCalc As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS34 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS38 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtPvalueOfbox As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSaleableQty As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtMyRate As DCSCustomControls.LabelDCS
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents btnPrintSettings As System.Windows.Forms.Button
+    Friend WithEvents Particulats As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Values As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnCloseprofitPanel As System.Windows.Forms.Button
+    Friend WithEvents btnJsonExport As System.Windows.Forms.Button
+    Friend WithEvents btnJsonImport As System.Windows.Forms.Button
+    Friend WithEvents tlbgrid As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpItemGRid As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblBalance As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvCalculation As System.Windows.Forms.DataGridView
+    Friend WithEvents Description As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents value As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGVItem As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvItemMaster As System.Windows.Forms.DataGridView
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnHold As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents tlpDiscPer As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents tlpNarration As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblNarration As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNarration As DCSCustomControls.TextBoxDCS
+    Friend WithEvents TableLayoutPanelDCS11 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblDiscountPer As DCSCustomControls.LabelDCS
+    Friend WithEvents txtDiscper As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tlpDiscAmount As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblDiscountAmount As DCSCustomControls.LabelDCS
+End Class

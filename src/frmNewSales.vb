@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls and layout come from the designer partial of this class.
+''' </summary>
+Public Class frmNewSales
+
+End Class

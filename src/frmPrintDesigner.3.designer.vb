@@ -1,0 +1,4 @@
+Partial Class frmPrintDesigner
+    Inherits System.Windows.Forms.Form
+
+End Class

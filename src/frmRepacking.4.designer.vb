@@ -1,0 +1,55 @@
+Partial Class frmRepacking
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panelHold As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS1 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblSearchVchtype As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbVchtype As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents BtnAllShow As System.Windows.Forms.RadioButton
+    Friend WithEvents DGVBillSearch As DataGridView
+    Friend WithEvents btnOKHold As System.Windows.Forms.Button
+    Friend WithEvents BtnCloseHold As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelDCS6 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btntransform As System.Windows.Forms.RadioButton
+    Friend WithEvents txtSearchVchNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents dgvAccounts As System.Windows.Forms.DataGridView
+    Friend WithEvents btnAccounts As System.Windows.Forms.Button
+    Friend WithEvents DESC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaxPer As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Amount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DrLID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DrLedger As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CrLID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CrLedger As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents panelAccounts As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnCancelledShow As System.Windows.Forms.RadioButton
+    Friend WithEvents btnholdshow As System.Windows.Forms.RadioButton
+    Friend WithEvents lblVirtuaSearch As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents tabItems As System.Windows.Forms.TabControl
+    Friend WithEvents tpgFinishedProduct As System.Windows.Forms.TabPage
+    Friend WithEvents tlbgrid As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents DGVItem As DataGridView
+    Friend WithEvents btnHold As Button
+    Friend WithEvents btnClose As Button
+    Friend WithEvents btnRefresh As Button
+    Friend WithEvents btnDelete As Button
+    Friend WithEvents btnCancel As Button
+    Friend WithEvents btnPrint As Button
+    Friend WithEvents btnSave As Button
+    Friend WithEvents txtItemName As DCSCustomControls.LabelDCS
+    Friend WithEvents btnFill As Button
+    Friend WithEvents LabelDCS8 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSearch As TextBox
+    Friend WithEvents lblNarration As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNarration As DCSCustomControls.TextBoxDCS
+    Friend WithEvents dgvItemMaster As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS3 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNetAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents txtrate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS2 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtQty As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblQoh As DCSCustomControls.LabelDCS
+End Class

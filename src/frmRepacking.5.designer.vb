@@ -1,0 +1,51 @@
+Partial Class frmRepacking
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSerialNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtTaxPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tpgRawMaterials As System.Windows.Forms.TabPage
+    Friend WithEvents tpgScrap As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents tlbRawMaterials As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dgvItemRaw As System.Windows.Forms.DataGridView
+    Friend WithEvents txtItemNameRaw As DCSCustomControls.LabelDCS
+    Friend WithEvents btnFillRaw As System.Windows.Forms.Button
+    Friend WithEvents LabelDCS10 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSearchRaw As System.Windows.Forms.TextBox
+    Friend WithEvents dgvItemMasterRaw As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS17 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNetAmountRaw As DCSCustomControls.LabelDCS
+    Friend WithEvents txtRateRaw As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS21 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtQtyRaw As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS22 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblQOHRaw As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSerialNoRaw As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtTaxPerRaw As DCSCustomControls.TextBoxDCS
+    Friend WithEvents TableLayoutPanelDCS8 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlbScrap As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dgvItemScrap As System.Windows.Forms.DataGridView
+    Friend WithEvents txtItemNameScrap As DCSCustomControls.LabelDCS
+    Friend WithEvents btnFillScrap As System.Windows.Forms.Button
+    Friend WithEvents LabelDCS11 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSearchScrap As System.Windows.Forms.TextBox
+    Friend WithEvents dgvItemMasterScrap As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS12 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNetAmountScrap As DCSCustomControls.LabelDCS
+    Friend WithEvents txtRateScrap As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS16 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtQtyScrap As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS18 As DCSCustomControls.LabelDCS
+    Friend WithEvents lblQOHScrap As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSerialNoScrap As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtTaxPerScrap As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cmbTaxMode As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblTaxmode As DCSCustomControls.LabelDCS
+    Friend WithEvents tlpPhysicalStock As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnExportToExcel As System.Windows.Forms.Button
+    Friend WithEvents cmbCategory As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblCategory As DCSCustomControls.LabelDCS
+    Friend WithEvents btnFillItems As System.Windows.Forms.Button
+    Friend WithEvents LabelDCS4 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbFillType As DCSCustomControls.ComboBoxDCS
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmTouchEntry
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblStaff As DCSCustomControls.LabelDCS
+    Friend WithEvents lblPaymentMode As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbMOP As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblInvoiceTime As DCSCustomControls.LabelDCS
+    Friend WithEvents dtpVchTime As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents lblTaxmode As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbTaxMode As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtRefNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblRefNo As DCSCustomControls.LabelDCS
+    Friend WithEvents lblPartyDetails As DCSCustomControls.LabelDCS
+    Friend WithEvents lblMobile As DCSCustomControls.LabelDCS
+    Friend WithEvents txtpartySearch As System.Windows.Forms.TextBox
+    Friend WithEvents txtMobileNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblDiscountPer As DCSCustomControls.LabelDCS
+    Friend WithEvents txtDiscper As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtDiscAmount As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblRoundOff As DCSCustomControls.LabelDCS
+    Friend WithEvents txtRoundOff As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblOtherexpense As DCSCustomControls.LabelDCS
+    Friend WithEvents txtOtherExpense As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblcashDiscount As DCSCustomControls.LabelDCS
+    Friend WithEvents txtCashDiscount As DCSCustomControls.TextBoxDCS
+    Friend WithEvents btnHold As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents dgvCalculation As System.Windows.Forms.DataGridView
+    Friend WithEvents Description As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents value As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SubPanel As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dgvItemMaster As System.Windows.Forms.DataGridView
+    Friend WithEvents TableLayoutPanel4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents panelsearch As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS4 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents Label3 As DCSCustomControls.LabelDCS
+    Friend WithEvents dgvSubMenu As System.Windows.Forms.DataGridView
+    Friend WithEvents btnBatchCreate As System.Windows.Forms.Button
+    Friend WithEvents btnItemEdit As System.Windows.Forms.Button
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Friend WithEvents lblSelected As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNetAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents txtFree As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtRateDiscPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtSerialNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents tbpInvoice As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents cmbStaff As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents DtpEffectiveDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmbagent As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblAgent As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPriceList As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents lblPriceList As DCSCustomControls.LabelDCS
+    Friend WithEvents txtInwords As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbBillType As DCSCustomControls.ComboBoxDCS
+End Class

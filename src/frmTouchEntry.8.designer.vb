@@ -1,0 +1,59 @@
+Partial Class frmTouchEntry
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Three As DCSCustomControls.LabelDCS
+    Friend WithEvents two As DCSCustomControls.LabelDCS
+    Friend WithEvents btnEnter As DCSCustomControls.LabelDCS
+    Friend WithEvents panelpartyprofile As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS7 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtpartyName As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblPartyCaption As DCSCustomControls.LabelDCS
+    Friend WithEvents txtpartyAddress As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cmbStateCode As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents txtEmail As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblPartyName As DCSCustomControls.LabelDCS
+    Friend WithEvents lblPartyAddress As DCSCustomControls.LabelDCS
+    Friend WithEvents lblState As DCSCustomControls.LabelDCS
+    Friend WithEvents lblEmail As DCSCustomControls.LabelDCS
+    Friend WithEvents lblGstNO As DCSCustomControls.LabelDCS
+    Friend WithEvents txtGSTNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents btnFill As Button
+    Friend WithEvents txtItemName As DCSCustomControls.LabelDCS
+    Friend WithEvents txtRate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtItemDiscPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents TXTqTY As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtItemDiscAmount As DCSCustomControls.TextBoxDCS
+
+    Friend WithEvents btnCloseParty As Button
+    Friend WithEvents btnPartyEdit As Button
+    Friend WithEvents batchDisplay As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents DGVBatch As DataGridView
+    Friend WithEvents LabelDCS1 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnOSK As PictureBox
+    Friend WithEvents txtSearchItem As DCSCustomControls.TextBoxDCS
+    Friend WithEvents cboSearchType As ComboBox
+    Friend WithEvents btnRefreshSubWindow As Button
+    Friend WithEvents btnCloseSearchpanel As Button
+    Friend WithEvents lbltax As DCSCustomControls.LabelDCS
+    Friend WithEvents lbltaxable As DCSCustomControls.LabelDCS
+    Friend WithEvents lblGross As DCSCustomControls.LabelDCS
+    Friend WithEvents lblNet As DCSCustomControls.LabelDCS
+    Friend WithEvents TableLayoutPanel2 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents mainPanel As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlbgrid As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tbpcalculation As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents tlpNumericPad As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnprintSettings As Button
+    Friend WithEvents btnMyreport As Button
+    Friend WithEvents panelPrintSettings As Panel
+    Friend WithEvents tlpPrint As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS6 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme1 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS7 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme2 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnTestPrint1 As Button
+    Friend WithEvents btnTestPrint2 As Button
+    Friend WithEvents btnCloseprintSettings As Button
+    Friend WithEvents Label1 As DCSCustomControls.LabelDCS
+    Friend WithEvents Label2 As DCSCustomControls.LabelDCS
+End Class

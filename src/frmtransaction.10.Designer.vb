@@ -1,0 +1,64 @@
+Partial Class frmtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnEmail As System.Windows.Forms.Button
+    Friend WithEvents btnWhatsApp As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents panelAccounts As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnCancelledShow As System.Windows.Forms.RadioButton
+    Friend WithEvents btnholdshow As System.Windows.Forms.RadioButton
+    Friend WithEvents lblVirtuaSearch As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnOffer As System.Windows.Forms.Button
+    Friend WithEvents lblSelectedVChIDS As DCSCustomControls.LabelDCS
+    Friend WithEvents DGVBillSearch As System.Windows.Forms.DataGridView
+    Friend WithEvents dtpFromDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtptodate As DCSCustomControls.DateTimePickerDCS
+    Friend WithEvents TableLayoutPanelDCS7 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtOrderDetails As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtDeliveryNoteDetails As DCSCustomControls.TextBoxDCS
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents DGVItem As System.Windows.Forms.DataGridView
+    Friend WithEvents tlpItemGRid As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents dgvItemMaster As System.Windows.Forms.DataGridView
+    Friend WithEvents lblCustomerPoints As DCSCustomControls.LabelDCS
+    Friend WithEvents panelProfit As System.Windows.Forms.Panel
+    Friend WithEvents tabRates As System.Windows.Forms.TabControl
+    Friend WithEvents Profit As System.Windows.Forms.TabPage
+    Friend WithEvents tlpItemProfit As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtprofitPercentage As DCSCustomControls.LabelDCS
+    Friend WithEvents txtprofitAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents txtItemSaleValue As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS12 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS11 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS10 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS4 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtItemCostValue As DCSCustomControls.LabelDCS
+    Friend WithEvents Rates As System.Windows.Forms.TabPage
+    Friend WithEvents BillProfit As System.Windows.Forms.TabPage
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents SerialPort2 As System.IO.Ports.SerialPort
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents btnExtra As System.Windows.Forms.Button
+    Friend WithEvents PanelExtraDetails As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS8 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents txtDespatchDetail As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS13 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS14 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtDeliveryDetail As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS15 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtTermsofDelivery As DCSCustomControls.TextBoxDCS
+    Friend WithEvents LabelDCS16 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnCloseExtraBillDetails As System.Windows.Forms.Button
+    Friend WithEvents tplRates As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dgvPreviousRates As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS18 As DCSCustomControls.LabelDCS
+    Friend WithEvents TableLayoutPanelDCS2 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents dgvBillProfit As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS17 As DCSCustomControls.LabelDCS
+    Friend WithEvents Particulats As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Values As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TableLayoutPanelDCS9 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblItemratesCaption As DCSCustomControls.LabelDCS
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmtransaction
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtItemName As DCSCustomControls.LabelDCS
+    Friend WithEvents txtNetAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents lblItemDiscAmount As DCSCustomControls.LabelDCS
+    Friend WithEvents lblSelected As DCSCustomControls.LabelDCS
+    Friend WithEvents Label3 As DCSCustomControls.LabelDCS
+    Friend WithEvents btngrid As System.Windows.Forms.Button
+    Friend WithEvents lblGSTNo As DCSCustomControls.LabelDCS
+    Friend WithEvents panelPrintSettings As System.Windows.Forms.Panel
+    Friend WithEvents tlpPrint As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents LabelDCS6 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme1 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelDCS7 As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbPrintScheme2 As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnTestPrint1 As System.Windows.Forms.Button
+    Friend WithEvents btnTestPrint2 As System.Windows.Forms.Button
+    Friend WithEvents btnCloseprintSettings As System.Windows.Forms.Button
+    Friend WithEvents BTNrEFRESHsUBWINDOW As System.Windows.Forms.Button
+    Friend WithEvents lblPrintSettings As DCSCustomControls.LabelDCS
+    Friend WithEvents batchDisplay As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents DGVBatch As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelDCS9 As DCSCustomControls.LabelDCS
+    Friend WithEvents btnPrintbarCode As System.Windows.Forms.Button
+    Friend WithEvents txtrate As DCSCustomControls.TextBoxDCS
+    Friend WithEvents lblQoh As DCSCustomControls.LabelDCS
+    Friend WithEvents panelHold As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanelDCS1 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents lblSearchVchtype As DCSCustomControls.LabelDCS
+    Friend WithEvents cmbVchtype As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents BtnAllShow As System.Windows.Forms.RadioButton
+    Friend WithEvents btnOKHold As System.Windows.Forms.Button
+    Friend WithEvents BtnCloseHold As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelDCS6 As DCSCustomControls.TableLayoutPanelDCS
+    Friend WithEvents btnNotesProcessing As System.Windows.Forms.RadioButton
+    Friend WithEvents btnOrder As System.Windows.Forms.RadioButton
+    Friend WithEvents btnQuotation As System.Windows.Forms.RadioButton
+    Friend WithEvents btntransform As System.Windows.Forms.RadioButton
+    Friend WithEvents txtSearchVchNo As DCSCustomControls.TextBoxDCS
+    Friend WithEvents txtTaxPer As DCSCustomControls.TextBoxDCS
+    Friend WithEvents dgvAccounts As DataGridView
+    Friend WithEvents btnAccounts As Button
+    Friend WithEvents DESC As DataGridViewTextBoxColumn
+    Friend WithEvents TaxPer As DataGridViewTextBoxColumn
+    Friend WithEvents Amount As DataGridViewTextBoxColumn
+    Friend WithEvents DrLID As DataGridViewTextBoxColumn
+    Friend WithEvents DrLedger As DataGridViewTextBoxColumn
+    Friend WithEvents CrLID As DataGridViewTextBoxColumn
+    Friend WithEvents CrLedger As DataGridViewTextBoxColumn
+    Friend WithEvents lblDestCostCentre As DCSCustomControls.LabelDCS
+    Friend WithEvents cboDestCostCentre As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents btnSMS As Button
+End Class
