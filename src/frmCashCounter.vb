@@ -3,12 +3,12 @@ Imports System.Data.SqlClient
 Partial Public Class frmCashCounter
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents cmbWalletsLedger As RALNEZOCustomControls.ComboBoxRALNEZO
-    Friend WithEvents LabelRALNEZO11 As RALNEZOCustomControls.LabelRALNEZO
-    Friend WithEvents LabelRALNEZO12 As RALNEZOCustomControls.LabelRALNEZO
-    Friend WithEvents txtbalance As RALNEZOCustomControls.LabelRALNEZO
-    Friend WithEvents txtReturnTotal As RALNEZOCustomControls.LabelRALNEZO
-    Friend WithEvents txtSalesTotal As RALNEZOCustomControls.LabelRALNEZO
+    Friend WithEvents cmbWalletsLedger As DCSCustomControls.ComboBoxDCS
+    Friend WithEvents LabelRALNEZO11 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelRALNEZO12 As DCSCustomControls.LabelDCS
+    Friend WithEvents txtbalance As DCSCustomControls.LabelDCS
+    Friend WithEvents txtReturnTotal As DCSCustomControls.LabelDCS
+    Friend WithEvents txtSalesTotal As DCSCustomControls.LabelDCS
 
     ''' <summary>
     ''' Reopens a saved settlement when blnedit is True, or starts a new one listing the day's
@@ -56,7 +56,7 @@ Partial Public Class frmCashCounter
                     End If
                 End If
             Else
-                dtpVchDate.Value = Format(RALNEZOApp.AppDate, "dd/MMM/yyyy")
+                dtpVchDate.Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
                 txtBillNo.Text = ""
                 txtBillNo.Tag = 0
                 cboSalesMan.SelectedIndex = 0

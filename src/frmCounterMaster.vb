@@ -4,8 +4,7 @@ Partial Public Class frmCounterMaster
     Inherits System.Windows.Forms.Form
 
     Dim CounterID As Long
-    Dim MstrRecieptDeno As String,
-        MstrIssueDeno As String
+    Dim MstrRecieptDeno As String
     Dim MCounterID As Integer
     Dim StrRevInt As String
     Dim StrSpliInt() As String

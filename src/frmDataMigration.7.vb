@@ -7,7 +7,7 @@ Imports System.Net.Http.Headers
 Partial Public Class frmDataMigration
 
 	Private Async Function AddLog(ByVal strLog As String, Optional ByVal blnError As Boolean = False) As Task
-		Dim strCurDate As String = Format(mdlMain.RALNEZOApp.AppDate, "dd-MMM-yyyy").ToString _
+		Dim strCurDate As String = Format(mdlMain.DCSApp.AppDate, "dd-MMM-yyyy").ToString _
 			& " " & Format(TimeOfDay, "hh:mm:ss").ToString
 		' Every failure is swallowed, so logging never throws to callers.
 		Try

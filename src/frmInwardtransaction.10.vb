@@ -36,15 +36,15 @@ Partial Public Class frmInwardtransaction
             ' FyStartDate. The round trip through "dd/MMM/yyyy" drops the time of day before
             ' the string is converted back to a Date.
             If MVchTypeID = 1005 Then
-                dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, RALNEZOApp.FyStartDate), "dd/MMM/yyyy")
-                dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, RALNEZOApp.FyStartDate), "dd/MMM/yyyy")
-                dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, RALNEZOApp.FyStartDate), "dd/MMM/yyyy")
+                dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
+                dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
+                dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
             Else
-                dtpVchDate.MinDate = RALNEZOApp.FyStartDate
+                dtpVchDate.MinDate = DCSApp.FyStartDate
                 ' MaxDate is one day past FyEndDate, so the day after year end can still be
                 ' picked.
-                dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, 1, RALNEZOApp.FyEndDate), "dd/MMM/yyyy")
-                dtpVchDate.Value = Format(RALNEZOApp.AppDate, "dd/MMM/yyyy")
+                dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, 1, DCSApp.FyEndDate), "dd/MMM/yyyy")
+                dtpVchDate.Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
             End If
             Dim Sc As New sqlControl
             ' The flag is set before and after clearControl, so edit mode is in force both
@@ -112,9 +112,9 @@ Partial Public Class frmInwardtransaction
                     ' sets the stored InvDate. A stored date outside the current Min/Max makes
                     ' DateTimePicker throw, and the Catch ends the load with False.
                     If mytrans.MParentVchTypeID = 1005 Then
-                        dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, RALNEZOApp.FyStartDate), "dd/MMM/yyyy")
-                        dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, RALNEZOApp.FyStartDate), "dd/MMM/yyyy")
-                        dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, RALNEZOApp.FyStartDate), "dd/MMM/yyyy")
+                        dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
+                        dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
+                        dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                     End If
                     dtpVchDate.Value = Format(CDate(Sc("InvDate")), "dd/MMM/yyyy")
 
@@ -281,10 +281,10 @@ Partial Public Class frmInwardtransaction
                             .Item(5, .RowCount - 1).Tag = Sc("UnitId")
                             .Item(5, .RowCount - 1).Value = Sc("Unit")
                             .Item(6, .RowCount - 1).Value = Sc("SerialNos")
-                            .Item(7, .RowCount - 1).Value = Format(Val(Sc("Qty")), RALNEZOApp.GBizQty)
+                            .Item(7, .RowCount - 1).Value = Format(Val(Sc("Qty")), DCSApp.GBizQty)
                             ' The Tag keeps a copy of the loaded quantity next to the
                             ' displayed value. Rate does the same below.
-                            .Item(7, .RowCount - 1).Tag = Format(Val(Sc("Qty")), RALNEZOApp.GBizQty)
+                            .Item(7, .RowCount - 1).Tag = Format(Val(Sc("Qty")), DCSApp.GBizQty)
                             ' For parent types 14 and 15, one line whose Qty differs from
                             ' BalQty locks save, cancel, hold and delete. Later rows never
                             ' turn them back on.
@@ -296,58 +296,58 @@ Partial Public Class frmInwardtransaction
                                     btnDelete.Enabled = False
                                 End If
                             End If
-                            .Item(8, .RowCount - 1).Value = Format(Val(Sc("Free")), RALNEZOApp.GBizQty)
-                            .Item(9, .RowCount - 1).Value = (FormatAmt(Val(Sc("Rate")), RALNEZOApp.Gdecimal))
-                            .Item(9, .RowCount - 1).Tag = FormatAmt(Val(Sc("Rate")), RALNEZOApp.Gdecimal)
-                            .Item(cMRP, .RowCount - 1).Value = (FormatAmt(Val(Sc("MRP")), RALNEZOApp.Gdecimal))
+                            .Item(8, .RowCount - 1).Value = Format(Val(Sc("Free")), DCSApp.GBizQty)
+                            .Item(9, .RowCount - 1).Value = (FormatAmt(Val(Sc("Rate")), DCSApp.Gdecimal))
+                            .Item(9, .RowCount - 1).Tag = FormatAmt(Val(Sc("Rate")), DCSApp.Gdecimal)
+                            .Item(cMRP, .RowCount - 1).Value = (FormatAmt(Val(Sc("MRP")), DCSApp.Gdecimal))
                             ' MRP goes into both the MRP and the stock MRP columns.
-                            .Item(cStockMRP, .RowCount - 1).Value = (FormatAmt(Val(Sc("MRP")), RALNEZOApp.Gdecimal))
+                            .Item(cStockMRP, .RowCount - 1).Value = (FormatAmt(Val(Sc("MRP")), DCSApp.Gdecimal))
                             .Item(cBatchMode, .RowCount - 1).Value = (Sc("BatchMode"))
-                            .Item(10, .RowCount - 1).Value = (FormatAmt(Val(Sc("iRateDiscper")), RALNEZOApp.Gdecimal))
-                            .Item(12, .RowCount - 1).Value = FormatAmt(Val(Sc("ItemDiscountPer")), RALNEZOApp.Gdecimal)
-                            .Item(13, .RowCount - 1).Value = (FormatAmt(Val(Sc("ItemDiscount")), RALNEZOApp.Gdecimal))
-                            .Item(14, .RowCount - 1).Value = (FormatAmt(Val(Sc("Discount")), RALNEZOApp.Gdecimal))
-                            .Item(ctaxable, .RowCount - 1).Value = (FormatAmt(Val(Sc("ITaxableAmount")), RALNEZOApp.Gdecimal))
-                            .Item(cNonTaxable, .RowCount - 1).Value = (FormatAmt(Val(Sc("INonTaxableAmount")), RALNEZOApp.Gdecimal))
-                            .Item(ctaxPer, .RowCount - 1).Value = (FormatAmt(Val(Sc("TaxPer")), RALNEZOApp.Gdecimal))
-                            .Item(ctax, .RowCount - 1).Value = (FormatAmt(Val(Sc("TaxAmount")), RALNEZOApp.Gdecimal))
-                            .Item(cCGST, .RowCount - 1).Value = (FormatAmt(Val(Sc("CGSTTaxAmt")), RALNEZOApp.Gdecimal))
-                            .Item(cSGST, .RowCount - 1).Value = (FormatAmt(Val(Sc("SGSTTaxAmt")), RALNEZOApp.Gdecimal))
-                            .Item(cIGST, .RowCount - 1).Value = (FormatAmt(Val(Sc("IGSTTaxAmt")), RALNEZOApp.Gdecimal))
+                            .Item(10, .RowCount - 1).Value = (FormatAmt(Val(Sc("iRateDiscper")), DCSApp.Gdecimal))
+                            .Item(12, .RowCount - 1).Value = FormatAmt(Val(Sc("ItemDiscountPer")), DCSApp.Gdecimal)
+                            .Item(13, .RowCount - 1).Value = (FormatAmt(Val(Sc("ItemDiscount")), DCSApp.Gdecimal))
+                            .Item(14, .RowCount - 1).Value = (FormatAmt(Val(Sc("Discount")), DCSApp.Gdecimal))
+                            .Item(ctaxable, .RowCount - 1).Value = (FormatAmt(Val(Sc("ITaxableAmount")), DCSApp.Gdecimal))
+                            .Item(cNonTaxable, .RowCount - 1).Value = (FormatAmt(Val(Sc("INonTaxableAmount")), DCSApp.Gdecimal))
+                            .Item(ctaxPer, .RowCount - 1).Value = (FormatAmt(Val(Sc("TaxPer")), DCSApp.Gdecimal))
+                            .Item(ctax, .RowCount - 1).Value = (FormatAmt(Val(Sc("TaxAmount")), DCSApp.Gdecimal))
+                            .Item(cCGST, .RowCount - 1).Value = (FormatAmt(Val(Sc("CGSTTaxAmt")), DCSApp.Gdecimal))
+                            .Item(cSGST, .RowCount - 1).Value = (FormatAmt(Val(Sc("SGSTTaxAmt")), DCSApp.Gdecimal))
+                            .Item(cIGST, .RowCount - 1).Value = (FormatAmt(Val(Sc("IGSTTaxAmt")), DCSApp.Gdecimal))
                             ' Tax percentages are kept in the Tags of the CGST, SGST and IGST
                             ' cells. The cell values hold the amounts.
-                            .Item(cCGST, .RowCount - 1).Tag = (FormatAmt(Val(Sc("CGSTTaxPer")), RALNEZOApp.Gdecimal))
-                            .Item(cSGST, .RowCount - 1).Tag = (FormatAmt(Val(Sc("SGSTTaxPer")), RALNEZOApp.Gdecimal))
-                            .Item(cIGST, .RowCount - 1).Tag = (FormatAmt(Val(Sc("IGSTTaxper")), RALNEZOApp.Gdecimal))
-                            .Item(cNetAmount, .RowCount - 1).Value = (FormatAmt(Val(Sc("INetAmount")), RALNEZOApp.Gdecimal))
+                            .Item(cCGST, .RowCount - 1).Tag = (FormatAmt(Val(Sc("CGSTTaxPer")), DCSApp.Gdecimal))
+                            .Item(cSGST, .RowCount - 1).Tag = (FormatAmt(Val(Sc("SGSTTaxPer")), DCSApp.Gdecimal))
+                            .Item(cIGST, .RowCount - 1).Tag = (FormatAmt(Val(Sc("IGSTTaxper")), DCSApp.Gdecimal))
+                            .Item(cNetAmount, .RowCount - 1).Value = (FormatAmt(Val(Sc("INetAmount")), DCSApp.Gdecimal))
                             .Item(cItemID, .RowCount - 1).Value = (Sc("ItemID"))
                             ' The cItemID cell holds the item ID as its value and the detail
                             ' row ID as its Tag.
                             .Item(cItemID, .RowCount - 1).Tag = (Sc("ID"))
                             .Item(cRateinclusive, .RowCount - 1).Value = (Sc("RateInclusive"))
-                            .Item(15, .RowCount - 1).Value = (Format(Val(Sc("BaseCRate")), RALNEZOApp.GBizAmtClc))
-                            .Item(16, .RowCount - 1).Value = (Format(Val(Sc("CRateTaxInclusive")), RALNEZOApp.GBizAmtClc))
-                            .Item(cPrate, .RowCount - 1).Value = (Format(Val(Sc("Prate")), RALNEZOApp.GBizAmtClc))
-                            .Item(18, .RowCount - 1).Value = (Format(Val(Sc("Srate1")), RALNEZOApp.GBizAmtClc))
-                            .Item(20, .RowCount - 1).Value = (Format(Val(Sc("Srate2")), RALNEZOApp.GBizAmtClc))
-                            .Item(cSRate3, .RowCount - 1).Value = (Format(Val(Sc("Srate3")), RALNEZOApp.GBizAmtClc))
-                            .Item(cSRate4, .RowCount - 1).Value = (Format(Val(Sc("Srate4")), RALNEZOApp.GBizAmtClc))
-                            .Item(cSRate5, .RowCount - 1).Value = (Format(Val(Sc("Srate5")), RALNEZOApp.GBizAmtClc))
+                            .Item(15, .RowCount - 1).Value = (Format(Val(Sc("BaseCRate")), DCSApp.GBizAmtClc))
+                            .Item(16, .RowCount - 1).Value = (Format(Val(Sc("CRateTaxInclusive")), DCSApp.GBizAmtClc))
+                            .Item(cPrate, .RowCount - 1).Value = (Format(Val(Sc("Prate")), DCSApp.GBizAmtClc))
+                            .Item(18, .RowCount - 1).Value = (Format(Val(Sc("Srate1")), DCSApp.GBizAmtClc))
+                            .Item(20, .RowCount - 1).Value = (Format(Val(Sc("Srate2")), DCSApp.GBizAmtClc))
+                            .Item(cSRate3, .RowCount - 1).Value = (Format(Val(Sc("Srate3")), DCSApp.GBizAmtClc))
+                            .Item(cSRate4, .RowCount - 1).Value = (Format(Val(Sc("Srate4")), DCSApp.GBizAmtClc))
+                            .Item(cSRate5, .RowCount - 1).Value = (Format(Val(Sc("Srate5")), DCSApp.GBizAmtClc))
                             ' DiscMode is kept in the Tag of column 17. The value holds
                             ' Srate1Per.
-                            .Item(17, .RowCount - 1).Tag = (Format(Val(Sc("DiscMode")), RALNEZOApp.GBizAmtClc))
-                            .Item(17, .RowCount - 1).Value = (Format(Val(Sc("Srate1Per")), RALNEZOApp.GBizAmtClc))
-                            .Item(19, .RowCount - 1).Value = (Format(Val(Sc("Srate2per")), RALNEZOApp.GBizAmtClc))
-                            .Item(cSRate3Per, .RowCount - 1).Value = (Format(Val(Sc("Srate3per")), RALNEZOApp.GBizAmtClc))
-                            .Item(cSRate4Per, .RowCount - 1).Value = (Format(Val(Sc("Srate4per")), RALNEZOApp.GBizAmtClc))
-                            .Item(cSRate5Per, .RowCount - 1).Value = (Format(Val(Sc("Srate5per")), RALNEZOApp.GBizAmtClc))
+                            .Item(17, .RowCount - 1).Tag = (Format(Val(Sc("DiscMode")), DCSApp.GBizAmtClc))
+                            .Item(17, .RowCount - 1).Value = (Format(Val(Sc("Srate1Per")), DCSApp.GBizAmtClc))
+                            .Item(19, .RowCount - 1).Value = (Format(Val(Sc("Srate2per")), DCSApp.GBizAmtClc))
+                            .Item(cSRate3Per, .RowCount - 1).Value = (Format(Val(Sc("Srate3per")), DCSApp.GBizAmtClc))
+                            .Item(cSRate4Per, .RowCount - 1).Value = (Format(Val(Sc("Srate4per")), DCSApp.GBizAmtClc))
+                            .Item(cSRate5Per, .RowCount - 1).Value = (Format(Val(Sc("Srate5per")), DCSApp.GBizAmtClc))
 
                             .Item(cCCessPer, .RowCount - 1).Value = (Sc("IcessPercent"))
-                            .Item(cCCessPer, .RowCount - 1).Tag = (Format(Val(Sc("IcessAmt")), RALNEZOApp.GBizAmtClc))
+                            .Item(cCCessPer, .RowCount - 1).Tag = (Format(Val(Sc("IcessAmt")), DCSApp.GBizAmtClc))
 
                             .Item(cCCompCessQty, .RowCount - 1).Value = (Sc("IQtyCompCessPer"))
 
-                            .Item(cFloodCessAmt, .RowCount - 1).Value = (Format(Val(Sc("iFloodCessAmt")), RALNEZOApp.GBizAmtClc))
+                            .Item(cFloodCessAmt, .RowCount - 1).Value = (Format(Val(Sc("iFloodCessAmt")), DCSApp.GBizAmtClc))
                             .Item(cFloodCessPer, .RowCount - 1).Value = (Sc("iFloodCessPer"))
                             ' A null agent commission leaves the cell untouched.
                             If Not IsDBNull(Sc("IAgentCommPercent")) Then .Item(cAgentCommPer, .RowCount - 1).Value = Sc("IAgentCommPercent")

@@ -30,18 +30,18 @@ Partial Public Class frmItemMaster
 
     Private Sub txtItemCodeUniCode_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemCodeUniCode.GotFocus
         Try
-            If RALNEZOApp.BLNUnicodeAutoConvert = True Then
-                If RALNEZOApp.Strlanguage <> RALNEZOApp.StrAlternatelanguage Then
+            If DCSApp.BLNUnicodeAutoConvert = True Then
+                If DCSApp.Strlanguage <> DCSApp.StrAlternatelanguage Then
                     ' The field is filled only when empty, so a translation the user has typed or
                     ' corrected is never overwritten on refocus.
                     If txtItemCodeUniCode.Text = "" Then
                         Dim ltranslator As New RALNEZO.GoogleTranslator.Translator
-                        txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", RALNEZOApp.StrAlternatelanguage, True)
+                        txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", DCSApp.StrAlternatelanguage, True)
                     End If
                 Else
                     If txtItemCodeUniCode.Text = "" Then
                         Dim ltranslator As New RALNEZO.GoogleTranslator.Translator
-                        txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", RALNEZOApp.StrAlternatelanguage, True)
+                        txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", DCSApp.StrAlternatelanguage, True)
                     End If
                 End If
                 txtItemCode.Text.Trim()
@@ -71,7 +71,7 @@ Partial Public Class frmItemMaster
 
 
                 ' Mode 1 shows VAT rows and mode 2 shows GST rows; any other mode adds no rows.
-                If RALNEZOApp.IntTaxmodeNONEVATGST = 1 Then
+                If DCSApp.IntTaxmodeNONEVATGST = 1 Then
                     dgvTaxClass.Rows.Add("VAT%", rs("VAT"))
                     MPaxper = Val(rs("VAT"))
                     dgvTaxClass.Rows.Add("RateInclusiveSales", If(rs("Rateinclusive"), "Yes", "No"))
@@ -81,7 +81,7 @@ Partial Public Class frmItemMaster
                     mblnPurchaseInclusive = (Val(rs("RateinclusivePurchase")) = 1)
                     mblnSalesInclusive = (Val(rs("Rateinclusive")) = 1)
 
-                ElseIf RALNEZOApp.IntTaxmodeNONEVATGST = 2 Then
+                ElseIf DCSApp.IntTaxmodeNONEVATGST = 2 Then
                     dgvTaxClass.Rows.Add("CGST %", rs("CGSTTAXPER"))
                     dgvTaxClass.Rows.Add("SGST %", rs("SGSTTAXPER"))
                     dgvTaxClass.Rows.Add("IGST %", rs("IGSTTAXPER"))
@@ -315,7 +315,7 @@ Partial Public Class frmItemMaster
 
             ' The first check uses the application-wide expiry setting and the second uses this
             ' item's expiry toggle.
-            If RALNEZOApp.BlnExpiry = False Then
+            If DCSApp.BlnExpiry = False Then
                 If cmbBatchMode.Text = BatchMode.BatchWithMultiMRPExpiry Then
                     ' Cancelling keeps focus on the combo until a mode that is allowed is chosen.
                     e.Cancel = True

@@ -50,7 +50,7 @@ Partial Public Class frmLedger
                     ' The voucher is dated one day before the financial-year start, so it sorts
                     ' ahead of every entry in the year. For a year starting on the 1st of a month,
                     ' it falls on the last day of the previous month.
-                    If Not VoucherInsert(Val(1), 1005, Format(DateAdd(DateInterval.Day, -1, RALNEZOApp.FyStartDate), "dd/MMM/yyyy"), Now.ToLongTimeString().ToString(),
+                    If Not VoucherInsert(Val(1), 1005, Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy"), Now.ToLongTimeString().ToString(),
                                   Val(drlID.ToString), Val(cRLID.ToString), Val(drlID + cRLID), (drlID + cRLID), "OPENING", Val(VoucherAmount), DrAmount, 1, 1, 0, 0, False, "") Then
                         MsgBox("failed to update accounts ")
                     End If
@@ -174,7 +174,7 @@ Partial Public Class frmLedger
 
                     TGSActive.Checked = IIf(rs.fields("ActiveStatus") = 1, True, False)
                     ' An empty DOB falls back to the application date.
-                    DTPDOB.Value = IIf(rs.fields("DOB").ToString() = "", Format(RALNEZOApp.AppDate, "dd-MMM-yyyy"), rs.fields("DOB"))
+                    DTPDOB.Value = IIf(rs.fields("DOB").ToString() = "", Format(DCSApp.AppDate, "dd-MMM-yyyy"), rs.fields("DOB"))
 
 
                 End If
@@ -326,7 +326,7 @@ Partial Public Class frmLedger
             txtBankNote.Text = ""
             txtWhatsAppNo.Text = ""
             ' A new ledger starts in the application's own state.
-            cmbState.SelectItem(CInt(Val(RALNEZOApp.stateID)))
+            cmbState.SelectItem(CInt(Val(DCSApp.stateID)))
 
             ' The name comes first from the default frmtransaction instance. Values from
             ' formpassed are applied afterwards, so they take precedence.

@@ -23,32 +23,32 @@ Partial Public Class frmMyreports
         ' caption check. Under None, all tax-related lists are hidden. Under GST, the state list
         ' is forced on even if the caller did not ask for it. VAT leaves the caller's flags
         ' unchanged.
-        Select Case RALNEZOApp.IntTaxmodeNONEVATGST
-            Case RALNEZOApp.TaxmodeNONEVATGST.None
+        Select Case DCSApp.IntTaxmodeNONEVATGST
+            Case DCSApp.TaxmodeNONEVATGST.None
                 blnbilltype = False : blnTaxClass = False : blnTaxMode = False : blnGSTType = False : blnstate = False
-            Case RALNEZOApp.TaxmodeNONEVATGST.GST
+            Case DCSApp.TaxmodeNONEVATGST.GST
                 blnbilltype = False
                 blnTaxClass = False
                 blnGSTType = False
                 blnstate = True
-            Case RALNEZOApp.TaxmodeNONEVATGST.VAT
+            Case DCSApp.TaxmodeNONEVATGST.VAT
         End Select
 
         ' Shop settings can only hide these filters, never show them. A caller passing True has no
         ' effect while the feature is off.
-        If RALNEZOApp.blnAgent = False Then
+        If DCSApp.blnAgent = False Then
             blnagent = False
         End If
 
-        If RALNEZOApp.BlnCostCentre = False Then
+        If DCSApp.BlnCostCentre = False Then
             blnCostCentre = False
         End If
 
-        If RALNEZOApp.Blnarea = False Then
+        If DCSApp.Blnarea = False Then
             blnArea = False
         End If
 
-        If RALNEZOApp.BlnPriceList = False Then
+        If DCSApp.BlnPriceList = False Then
             BlnPricelist = False
         End If
 
@@ -225,7 +225,7 @@ Partial Public Class frmMyreports
                 LstBillType.Tag = "Loaded"
             End If
 
-            If RALNEZOApp.blnAgent = True Then
+            If DCSApp.blnAgent = True Then
                 If LstAgent.Tag <> "Loaded" And blnagent = True Then
                     loadcontrol(LstAgent, "Select AgentID,AgentName from tblAgent order by AgentName", False, False, True, False)
                     LstAgent.Tag = "Loaded"
@@ -289,7 +289,7 @@ Partial Public Class frmMyreports
             End If
             If LstState.Tag <> "Loaded" And blnstate = True Then
                 ' Only states of the application's current country are listed.
-                loadcontrol(LstState, "select StateID,State from tblStates where CountryID=" & RALNEZOApp.CountryID & " Order by State", False, False, False, False)
+                loadcontrol(LstState, "select StateID,State from tblStates where CountryID=" & DCSApp.CountryID & " Order by State", False, False, False, False)
                 LstState.Tag = "Loaded"
             End If
 
@@ -299,7 +299,7 @@ Partial Public Class frmMyreports
             End If
 
 
-            If RALNEZOApp.Blnarea = True Then
+            If DCSApp.Blnarea = True Then
                 If LstArea.Tag <> "Loaded" And blnArea = True Then
                     loadcontrol(LstArea, "select areaid,area from tblarea  order by area", False, False, False, False)
                     LstArea.Tag = "Loaded"
@@ -330,18 +330,18 @@ Partial Public Class frmMyreports
                 lstComputer.Tag = "Loaded"
             End If
 
-            If RALNEZOApp.BlnPriceList Then
+            If DCSApp.BlnPriceList Then
                 If lstPriceList.Tag <> "Loaded" And BlnPricelist Then
                     ' The first price list is always added, with value 1. Each further row n is
                     ' added with value n + 1 only when Val of its third column is above zero; text
                     ' that is not numeric gives 0 and is skipped. For example, if rows 1 and 3
                     ' qualify, the values are 1, 2 and 4.
-                    lstPriceList.AddItem(RALNEZOApp.Pricelist(0, 0), 1, "")
-                    If Val(RALNEZOApp.Pricelist(1, 2)) > 0 Then lstPriceList.AddItem(RALNEZOApp.Pricelist(1, 0), 2, "")
-                    If Val(RALNEZOApp.Pricelist(2, 2)) > 0 Then lstPriceList.AddItem(RALNEZOApp.Pricelist(2, 0), 3, "")
-                    If Val(RALNEZOApp.Pricelist(3, 2)) > 0 Then lstPriceList.AddItem(RALNEZOApp.Pricelist(3, 0), 4, "")
-                    If Val(RALNEZOApp.Pricelist(4, 2)) > 0 Then lstPriceList.AddItem(RALNEZOApp.Pricelist(4, 0), 5, "")
-                    If Val(RALNEZOApp.Pricelist(5, 2)) > 0 Then lstPriceList.AddItem(RALNEZOApp.Pricelist(5, 0), 6, "")
+                    lstPriceList.AddItem(DCSApp.Pricelist(0, 0), 1, "")
+                    If Val(DCSApp.Pricelist(1, 2)) > 0 Then lstPriceList.AddItem(DCSApp.Pricelist(1, 0), 2, "")
+                    If Val(DCSApp.Pricelist(2, 2)) > 0 Then lstPriceList.AddItem(DCSApp.Pricelist(2, 0), 3, "")
+                    If Val(DCSApp.Pricelist(3, 2)) > 0 Then lstPriceList.AddItem(DCSApp.Pricelist(3, 0), 4, "")
+                    If Val(DCSApp.Pricelist(4, 2)) > 0 Then lstPriceList.AddItem(DCSApp.Pricelist(4, 0), 5, "")
+                    If Val(DCSApp.Pricelist(5, 2)) > 0 Then lstPriceList.AddItem(DCSApp.Pricelist(5, 0), 6, "")
                     ' Preselects the first price list so the report has one to use without any
                     ' user choice.
                     lstPriceList.SelectedIndex = 0
@@ -350,7 +350,7 @@ Partial Public Class frmMyreports
             Else
                 ' With price lists off in settings, only the first price list is offered. This
                 ' branch does not check or set the Tag.
-                lstPriceList.AddItem(RALNEZOApp.Pricelist(0, 0), 1, "")
+                lstPriceList.AddItem(DCSApp.Pricelist(0, 0), 1, "")
             End If
             If lstOrderStatus.Tag <> "Loaded" And blnorderStatus = True Then
                 With lstOrderStatus

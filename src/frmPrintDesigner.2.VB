@@ -3,7 +3,6 @@ Imports ZensaNo.GeneralFunctions
 Imports PJLControls
 
 Partial Public Class frmPrintDesigner : Inherits System.Windows.Forms.Form
-    Public Const eBoldCharOn As String = Chr(27) + Chr(33) + Chr(16)
 
     Private Sub PrintToPrinter(ByVal blnThermal As Boolean)
         ' Will print complete contents of 'txtPrintPreview' to an actual printer

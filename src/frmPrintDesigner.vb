@@ -3,20 +3,6 @@ Imports System.Data.SqlClient
 Imports System.Data.SqlDbType
 Partial Public Class frmPrintDesigner
     Inherits System.Windows.Forms.Form
-    Public Const eCentre As String = Chr(27) & "a1"
-    Public Const eLeft As String = Chr(27) & "a0"
-    Public Const eRight As String = Chr(27) & "a2"
-    ''' <summary>
-    ''' ESC @ comes before the drawer pulse, so any mode or alignment set earlier is cleared
-    ''' wherever the tag appears.
-    ''' </summary>
-    Public Const eDrawer As String = Chr(27) & "@" & Chr(27) & "p" & Chr(0) & Chr(46) & Chr(125)
-    Public Const eSmlText As String = Chr(27) & "!" & Chr(1)
-    ''' <summary>
-    ''' The trailing space is the mode byte, Chr(32), not padding. Trimming it breaks the command.
-    ''' </summary>
-    Public Const eBigCharOn As String = Chr(27) & "! "
-    Public Const eBoldCharOn As String = Chr(27) & "!" & Chr(16)
 
     Public Function FillItemDetails(ByRef ItemKey As String, ByRef StrDetails As String, Optional ByVal CurrentPageNo As Integer = 1, Optional ByVal FirstRowString As String = "", Optional ByVal SecondRowString As String = "") As Integer
         On Error GoTo VBRigErrorRoutine

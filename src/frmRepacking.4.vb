@@ -46,10 +46,10 @@ Partial Public Class frmRepacking
                 Select Case MParentVchTypeID
 
                     Case Is = 20
-                        dgvItemMaster.Rows.Add("Prate" & FormatAmt(Val(rs("Prate")), RALNEZOApp.Gdecimal), Val(rs("Prate")))
+                        dgvItemMaster.Rows.Add("Prate" & FormatAmt(Val(rs("Prate")), DCSApp.Gdecimal), Val(rs("Prate")))
                     Case Else
                 End Select
-                dgvItemMaster.Rows.Add("MRP" & FormatAmt(Val(dblMrp), RALNEZOApp.Gdecimal), Val(dblMrp))
+                dgvItemMaster.Rows.Add("MRP" & FormatAmt(Val(dblMrp), DCSApp.Gdecimal), Val(dblMrp))
 
                 dgvItemMaster.Rows.Add("Unit " & rs("Unit1"), rs("Unit1"))
 
@@ -61,7 +61,7 @@ Partial Public Class frmRepacking
                     dgvItemMaster.Rows.Add("Tax%NA", 0)
                 Else
                     If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1 Then
-                        dgvItemMaster.Rows.Add("Tax%" & FormatAmt(Val(txtTaxPer.Text), RALNEZOApp.Gdecimal), Val(txtTaxPer.Text))
+                        dgvItemMaster.Rows.Add("Tax%" & FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal), Val(txtTaxPer.Text))
                     ElseIf CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
                         ' An item with more than one tax class gets its rate from dbo.GetTaxPer
                         ' for the voucher date. When that query returns no row, the rate from the
@@ -70,14 +70,14 @@ Partial Public Class frmRepacking
                             Dim mytmpCon1 As New sqlControl
                             mytmpCon1.Open("Select itemID ,dbo.GetTaxPer(" & Val(rs("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as IGSTTaxPer from tblitemmaster where ItemID=" & rs("ItemID"))
                             If mytmpCon1.eof = False Then
-                                GsTTaxPer = FormatAmt(Val(Val(mytmpCon1("IGSTTaxPer"))), RALNEZOApp.Gdecimal)
+                                GsTTaxPer = FormatAmt(Val(Val(mytmpCon1("IGSTTaxPer"))), DCSApp.Gdecimal)
                             Else
-                                GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), RALNEZOApp.Gdecimal)
+                                GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), DCSApp.Gdecimal)
                             End If
                         Else
-                            GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), RALNEZOApp.Gdecimal)
+                            GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), DCSApp.Gdecimal)
                         End If
-                        dgvItemMaster.Rows.Add("Tax%" & FormatAmt(Val(GsTTaxPer), RALNEZOApp.Gdecimal), Val(GsTTaxPer))
+                        dgvItemMaster.Rows.Add("Tax%" & FormatAmt(Val(GsTTaxPer), DCSApp.Gdecimal), Val(GsTTaxPer))
                     Else
                         dgvItemMaster.Rows.Add("Tax%NA", 0)
                         txtTaxPer.Text = 0
@@ -87,25 +87,25 @@ Partial Public Class frmRepacking
 
                 Select Case mytrans.MParentVchTypeID
                     Case Is = 20
-                        dgvItemMaster.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), RALNEZOApp.Gdecimal), rs("RateInclusivePurchase"))
+                        dgvItemMaster.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), DCSApp.Gdecimal), rs("RateInclusivePurchase"))
                     Case Else
-                        dgvItemMaster.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), RALNEZOApp.Gdecimal), rs("RateInclusivePurchase"))
+                        dgvItemMaster.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), DCSApp.Gdecimal), rs("RateInclusivePurchase"))
                 End Select
-                dgvItemMaster.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), RALNEZOApp.Gdecimal), rs("CRate"))
-                dgvItemMaster.Rows.Add("PRATE" & FormatAmt(Val(rs("PRate")), RALNEZOApp.Gdecimal), rs("PRate"))
-                dgvItemMaster.Rows.Add("UnitID" & FormatAmt(Val(rs("UNITID")), RALNEZOApp.Gdecimal), rs("UNITID"))
+                dgvItemMaster.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), DCSApp.Gdecimal), rs("CRate"))
+                dgvItemMaster.Rows.Add("PRATE" & FormatAmt(Val(rs("PRate")), DCSApp.Gdecimal), rs("PRate"))
+                dgvItemMaster.Rows.Add("UnitID" & FormatAmt(Val(rs("UNITID")), DCSApp.Gdecimal), rs("UNITID"))
 
                 ' Cess rows are always added, as zeros outside mode 2, so the row count does not
                 ' depend on the tax mode.
                 If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
-                    dgvItemMaster.Rows.Add("CessPer" & FormatAmt(Val(rs("CessPer")), RALNEZOApp.Gdecimal), rs("CessPer"))
-                    dgvItemMaster.Rows.Add("ComCessQty" & FormatAmt(Val(rs("CompCessQty")), RALNEZOApp.Gdecimal), rs("CompCessQty"))
+                    dgvItemMaster.Rows.Add("CessPer" & FormatAmt(Val(rs("CessPer")), DCSApp.Gdecimal), rs("CessPer"))
+                    dgvItemMaster.Rows.Add("ComCessQty" & FormatAmt(Val(rs("CompCessQty")), DCSApp.Gdecimal), rs("CompCessQty"))
                 Else
                     dgvItemMaster.Rows.Add("CessPer:00", 0)
                     dgvItemMaster.Rows.Add("ComCessQty:00", 0)
                 End If
-                dgvItemMaster.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), RALNEZOApp.Gdecimal), rs("agentCommPer"))
-                dgvItemMaster.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), RALNEZOApp.Gdecimal), rs("Coolie"))
+                dgvItemMaster.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), DCSApp.Gdecimal), rs("agentCommPer"))
+                dgvItemMaster.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), DCSApp.Gdecimal), rs("Coolie"))
                 ' Without the Prate row, rows 9 to 11 are PRATE, UnitID and CessPer. With it
                 ' (voucher type 20), they are CRATE, PRATE and UnitID. Adding or removing a row
                 ' above this point changes which rows are hidden, and a grid with fewer than 12
@@ -155,10 +155,10 @@ Partial Public Class frmRepacking
                 Select Case MParentVchTypeID
 
                     Case Is = 20
-                        dgvItemMasterRaw.Rows.Add("Prate" & FormatAmt(Val(rs("Prate")), RALNEZOApp.Gdecimal), Val(rs("Prate")))
+                        dgvItemMasterRaw.Rows.Add("Prate" & FormatAmt(Val(rs("Prate")), DCSApp.Gdecimal), Val(rs("Prate")))
                     Case Else
                 End Select
-                dgvItemMasterRaw.Rows.Add("MRP" & FormatAmt(Val(dblMrp), RALNEZOApp.Gdecimal), Val(dblMrp))
+                dgvItemMasterRaw.Rows.Add("MRP" & FormatAmt(Val(dblMrp), DCSApp.Gdecimal), Val(dblMrp))
 
                 dgvItemMasterRaw.Rows.Add("Unit " & rs("Unit1"), rs("Unit1"))
 
@@ -167,20 +167,20 @@ Partial Public Class frmRepacking
                     dgvItemMasterRaw.Rows.Add("Tax%NA", 0)
                 Else
                     If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1 Then
-                        dgvItemMasterRaw.Rows.Add("Tax%" & FormatAmt(Val(txtTaxPer.Text), RALNEZOApp.Gdecimal), Val(txtTaxPer.Text))
+                        dgvItemMasterRaw.Rows.Add("Tax%" & FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal), Val(txtTaxPer.Text))
                     ElseIf CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
                         If Val(rs("NoofTaxClass")) > 1 Then
                             Dim mytmpCon1 As New sqlControl
                             mytmpCon1.Open("Select itemID ,dbo.GetTaxPer(" & Val(rs("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as IGSTTaxPer from tblitemmaster where ItemID=" & rs("ItemID"))
                             If mytmpCon1.eof = False Then
-                                GsTTaxPer = FormatAmt(Val(Val(mytmpCon1("IGSTTaxPer"))), RALNEZOApp.Gdecimal)
+                                GsTTaxPer = FormatAmt(Val(Val(mytmpCon1("IGSTTaxPer"))), DCSApp.Gdecimal)
                             Else
-                                GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), RALNEZOApp.Gdecimal)
+                                GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), DCSApp.Gdecimal)
                             End If
                         Else
-                            GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), RALNEZOApp.Gdecimal)
+                            GsTTaxPer = FormatAmt(Val(Val(rs("IGSTTaxPer"))), DCSApp.Gdecimal)
                         End If
-                        dgvItemMasterRaw.Rows.Add("Tax%" & FormatAmt(Val(GsTTaxPer), RALNEZOApp.Gdecimal), Val(GsTTaxPer))
+                        dgvItemMasterRaw.Rows.Add("Tax%" & FormatAmt(Val(GsTTaxPer), DCSApp.Gdecimal), Val(GsTTaxPer))
                     Else
                         dgvItemMasterRaw.Rows.Add("Tax%NA", 0)
                         ' Clearing txtTaxPer here also changes the percentage that mode 1 shows in
@@ -192,23 +192,23 @@ Partial Public Class frmRepacking
 
                 Select Case mytrans.MParentVchTypeID
                     Case Is = 20
-                        dgvItemMasterRaw.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), RALNEZOApp.Gdecimal), rs("RateInclusivePurchase"))
+                        dgvItemMasterRaw.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), DCSApp.Gdecimal), rs("RateInclusivePurchase"))
                     Case Else
-                        dgvItemMasterRaw.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), RALNEZOApp.Gdecimal), rs("RateInclusivePurchase"))
+                        dgvItemMasterRaw.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), DCSApp.Gdecimal), rs("RateInclusivePurchase"))
                 End Select
-                dgvItemMasterRaw.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), RALNEZOApp.Gdecimal), rs("CRate"))
-                dgvItemMasterRaw.Rows.Add("PRATE" & FormatAmt(Val(rs("PRate")), RALNEZOApp.Gdecimal), rs("PRate"))
-                dgvItemMasterRaw.Rows.Add("UnitID" & FormatAmt(Val(rs("UNITID")), RALNEZOApp.Gdecimal), rs("UNITID"))
+                dgvItemMasterRaw.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), DCSApp.Gdecimal), rs("CRate"))
+                dgvItemMasterRaw.Rows.Add("PRATE" & FormatAmt(Val(rs("PRate")), DCSApp.Gdecimal), rs("PRate"))
+                dgvItemMasterRaw.Rows.Add("UnitID" & FormatAmt(Val(rs("UNITID")), DCSApp.Gdecimal), rs("UNITID"))
 
                 If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
-                    dgvItemMasterRaw.Rows.Add("CessPer" & FormatAmt(Val(rs("CessPer")), RALNEZOApp.Gdecimal), rs("CessPer"))
-                    dgvItemMasterRaw.Rows.Add("ComCessQty" & FormatAmt(Val(rs("CompCessQty")), RALNEZOApp.Gdecimal), rs("CompCessQty"))
+                    dgvItemMasterRaw.Rows.Add("CessPer" & FormatAmt(Val(rs("CessPer")), DCSApp.Gdecimal), rs("CessPer"))
+                    dgvItemMasterRaw.Rows.Add("ComCessQty" & FormatAmt(Val(rs("CompCessQty")), DCSApp.Gdecimal), rs("CompCessQty"))
                 Else
                     dgvItemMasterRaw.Rows.Add("CessPer:00", 0)
                     dgvItemMasterRaw.Rows.Add("ComCessQty:00", 0)
                 End If
-                dgvItemMasterRaw.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), RALNEZOApp.Gdecimal), rs("agentCommPer"))
-                dgvItemMasterRaw.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), RALNEZOApp.Gdecimal), rs("Coolie"))
+                dgvItemMasterRaw.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), DCSApp.Gdecimal), rs("agentCommPer"))
+                dgvItemMasterRaw.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), DCSApp.Gdecimal), rs("Coolie"))
                 ' These are the same index rules as the packed grid: the Prate row for voucher
                 ' type 20 shifts which three rows are hidden.
                 dgvItemMasterRaw.Rows(11).Visible = False : dgvItemMasterRaw.Rows(10).Visible = False : dgvItemMasterRaw.Rows(9).Visible = False

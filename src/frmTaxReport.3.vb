@@ -3,7 +3,6 @@ Imports ZensaNo.mdlMain
 Partial Public Class frmTaxReport
     Inherits System.Windows.Forms.Form
 
-    Dim MStrDisplayType$
 
     ''' <summary>
     ''' This fills dgvDetails with company tax details, then sales and purchase VAT sections for

@@ -19,8 +19,6 @@ Partial Public Class frmtransaction
     Private Const cCostRate As Integer = 38
 
 
-    Private Property Hold As String
-
     ''' <summary>
     ''' Returns True only when every check passes. It is not read-only: it may clear the gift
     ''' voucher number, set the party tag, remove offer rows, reset rates, reapply offers and

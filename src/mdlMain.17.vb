@@ -522,11 +522,6 @@ Partial Module mdlMain
         Dim SalesReturnVchNo As String
         Dim SalesReturnAmount As String
     End Structure
-    Public Structure StrucDenomination
-
-        Dim DenominationString As String
-        Dim TotalAmount As String
-    End Structure
     ''' <summary>
     ''' Unit2 and Unit3 fields repeat the batch key and rates for the second and third units,
     ''' alongside the base-unit fields.

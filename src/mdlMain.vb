@@ -42,6 +42,8 @@ Partial Module mdlMain
     Public Structure StrucDenomination
         Dim Reciept As String
         Dim Payment As String
+        Dim DenominationString As String
+        Dim TotalAmount As String
     End Structure
     Public randomuid As New Random()
     Public Denomination As New StrucDenomination
