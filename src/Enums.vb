@@ -51,6 +51,22 @@ Public Enum VchTypes
     purchaseLEO = 240
 End Enum
 
+''' <summary>Parent voucher type ids as frmtransaction (.14/.15) and frmBatchShifting compare them: sales side 1, 3, 5, 14; purchase side 2, 4, 15.</summary>
+Public Enum VchType
+    Sales = 1
+    Purchase = 2
+    CreditNote = 3
+    Debit = 4
+    SalesChallan = 5
+    SalesOrder = 14
+    StockJournal = 1005
+    JobWork_Rejection_Inwards = 241
+    NonAccountingPurchase = 242
+    CREDITNOTEOUTSTANDING = 243
+    SalesInvoiceFC = 244
+    PurchaseInvoiceFC = 245
+End Enum
+
 
 ''' <summary>Voucher types a voucher can be converted from (frmRepacking transform list).</summary>
 Public Enum ConversionVchTypes
@@ -117,6 +133,22 @@ Public Enum Is1Alert2Block3Ignore4AllowMinus5Ignore1stVch
     Alert = 1
     BlockTransaction = 2
     Ignore1stVoucher = 5
+End Enum
+
+''' <summary>tblVchType.intEnterKeyBehavourMode: 9 = Enter on the serial number box fills the line.</summary>
+Public Enum Is6Menu9Fill
+    Fill = 9
+End Enum
+
+''' <summary>tblUnit.NoOfUnit of the item master's unit (cmbUnit item data string): 1 a single stock unit.</summary>
+Public Enum StockUnit
+    Unit = 1
+End Enum
+
+''' <summary>StyleGridRow row styles of the report grids: 1 italic light blue, 2 bold orange (totals).</summary>
+Public Enum StyleType
+    Summary = 1
+    Total = 2
 End Enum
 
 ''' <summary>The item batch modes, as the item master's batch mode list and tblItemMaster.BatchMode hold them.</summary>

@@ -226,7 +226,7 @@ Partial Public Class frmInwardtransaction
                 Me.DGVItem.Item(cUnit, intRowNo).Value = ""
                 Me.DGVItem.Item(cQty, intRowNo).Value = Val(trans.transItems(lngItemstockID).Qty)
                 Me.DGVItem.Item(cFree, intRowNo).Value = Val(trans.transItems(lngItemstockID).Free)
-                DGVItem.Item(cBatch, intRowNo).Value = trans.transItems(lngItemstockID).BatchUnique
+                DGVItem.Item(cBarCode, intRowNo).Value = trans.transItems(lngItemstockID).BatchUnique
 
 
                 Me.DGVItem.Item(cRate, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).Rate), "")
@@ -250,7 +250,7 @@ Partial Public Class frmInwardtransaction
 
                 Me.DGVItem.Item(12, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).ItemDiscountPer), DCSApp.Gdecimal)
                 Me.DGVItem.Item(cDiscAmount, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).ItemDiscount), DCSApp.Gdecimal)
-                Me.DGVItem.Item(cItemDiscEffectOnBill, intRowNo).Value = "BillDisc"
+                Me.DGVItem.Item(cBillDisc, intRowNo).Value = "BillDisc"
                 Me.DGVItem.Item(ctaxable, intRowNo).Value = "dbltaxableValueAfterItemDiscount"
 
                 Me.DGVItem.Item(ctaxPer, intRowNo).Value = Me.FormatAmt(Val(Val(trans.transItems(lngItemstockID).TaxPer)), DCSApp.Gdecimal)

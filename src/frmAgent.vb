@@ -209,7 +209,7 @@ Public Class frmAgent
         End Try
     End Sub
 
-    Private Sub tgsActive_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsActive_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsActive.KeyDown
         KeyDownCode(e)
 
     End Sub

@@ -59,11 +59,11 @@ Partial Public Class frmBatchShifting
 
     End Sub
 
-    Private Sub txtSearch_EnabledChanged(sender As Object, e As EventArgs)
+    Private Sub txtSearch_EnabledChanged(sender As Object, e As EventArgs) Handles txtSearch.EnabledChanged
 
     End Sub
 
-    Private Sub txtSearch_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtSearch_GotFocus(sender As Object, e As EventArgs) Handles txtSearch.GotFocus
 
         Try
             ' The Tags default to 0 so that later Val(Tag) calls read a number.
@@ -77,7 +77,7 @@ Partial Public Class frmBatchShifting
     End Sub
 
 
-    Public Sub txtSearch_KeyDown(sender As Object, e As KeyEventArgs)
+    Public Sub txtSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyDown
         Try
             If e.KeyCode = Keys.F3 Then
 
@@ -232,7 +232,7 @@ Partial Public Class frmBatchShifting
         End Try
 
     End Sub
-    Private Sub DGVBatch_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGVBatch_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DGVBatch.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' This suppresses the key press, so Enter does not move the grid to the next row.
             ' CurrentCell is then still the row the user chose.
@@ -404,7 +404,7 @@ Partial Public Class frmBatchShifting
         End If
         Me.ResumeLayout()
     End Sub
-    Private Sub frmtransaction_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmtransaction_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' The form is disposed only on Yes. Any other answer cancels the close.
             If MsgBox("You Are About To Close The Window.Are You Sure?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
@@ -418,7 +418,7 @@ Partial Public Class frmBatchShifting
 
         End Try
     End Sub
-    Private Sub frmtransaction_HandleCreated(sender As Object, e As EventArgs)
+    Private Sub frmtransaction_HandleCreated(sender As Object, e As EventArgs) Handles Me.HandleCreated
         On Error Resume Next
         Dim wstyle As New mdlMain.WindowStyles
         wstyle.changewindowColor(Me, panelExistingBatch)
@@ -513,7 +513,7 @@ Partial Public Class frmBatchShifting
         End Try
     End Function
 
-    Private Sub txtSearch_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSearch_LostFocus(sender As Object, e As EventArgs) Handles txtSearch.LostFocus
         textboxlostfocus(txtSearch)
 
     End Sub
@@ -571,7 +571,7 @@ Partial Public Class frmBatchShifting
     End Sub
 
 
-    Private Sub txtSearch_ReadOnlyChanged(sender As Object, e As EventArgs)
+    Private Sub txtSearch_ReadOnlyChanged(sender As Object, e As EventArgs) Handles txtSearch.ReadOnlyChanged
 
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class frmBatchShifting
     ''' Every keystroke wipes the loaded batch, unit and both sets of rates, so values from a
     ''' previously chosen item can't stay on screen against a new search.
     ''' </summary>
-    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         lblbatchMode.Text = ""
         txtOldBarcode.Text = ""
         txtSearch.Tag = ""
@@ -56,7 +56,7 @@ Partial Public Class frmBatchShifting
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub btnFill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFill.Click
         Try
             If txtItemName.Text.ToString = "" Then
                 NotifyIcon("ButtonFill", "Please enter Item details.", 5000)
@@ -111,7 +111,7 @@ Partial Public Class frmBatchShifting
         End Try
     End Sub
 
-    Private Sub frmtransaction_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmtransaction_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             ' Escape first closes an open search list; only when none is open does it close the
             ' form.
@@ -145,7 +145,7 @@ Partial Public Class frmBatchShifting
     End Sub
 
 
-    Private Sub frmtransaction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmtransaction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Centres the form in the MDI client area, lifted 30 pixels.
         Dim sngLeft As Single = (frmMDIParent.ClientSize.Width - Me.Width) / 2
         Dim sngTop As Single = ((frmMDIParent.ClientSize.Height - Me.Height) / 2) - 30

@@ -46,11 +46,11 @@ Partial Public Class frmBatchShifting
         End Try
     End Sub
 
-    Private Sub btnsettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnsettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsettings.Click
         LoadForm("VCHTYPE", True, mytrans.MVchTypeID, False, 0, 0, False, False, Nothing, False, Nothing, "")
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Cursor = Cursors.WaitCursor
         ' When the setting is on, the search shows only today's entries from this counter.
         ShowSearch(Me, "", mytrans.MVchType, mytrans.MVchTypeID, "", _
@@ -58,7 +58,7 @@ Partial Public Class frmBatchShifting
         Cursor = Cursors.Default
 
     End Sub
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
 
         UPDOWNINVOICES(False)
 
@@ -105,15 +105,15 @@ Partial Public Class frmBatchShifting
         End Try
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         UPDOWNINVOICES(True)
     End Sub
 
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         LoadForm("EDIT WINDOW", True, 0, False, 0, 0, False, False, Nothing, False, Nothing, "")
     End Sub
 
-    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         Try
             LoadForm("ITEMMASTER", False, 0, False, 0, 0, False, False, Nothing, False, Nothing, "")
         Catch ex As Exception
@@ -121,7 +121,7 @@ Partial Public Class frmBatchShifting
         End Try
     End Sub
 
-    Private Sub btnItemEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnItemEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItemEdit.Click
 
         Try
             If Val(Me.dgvSubMenu.Rows.Count.ToString) < 1 Then Exit Sub
@@ -140,7 +140,7 @@ Partial Public Class frmBatchShifting
         End Try
     End Sub
 
-    Private Sub btnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnView.Click
         Try
             If Val(Me.dgvSubMenu.Rows.Count.ToString) < 1 Then Exit Sub
 
@@ -159,7 +159,7 @@ Partial Public Class frmBatchShifting
     End Sub
 
 
-    Private Sub btnBatchCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBatchCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBatchCreate.Click
         Try
             If Val(Me.dgvSubMenu.Rows.Count.ToString) < 1 Then Exit Sub
 
@@ -178,7 +178,7 @@ Partial Public Class frmBatchShifting
         End Try
     End Sub
 
-    Private Sub frmtransaction_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmtransaction_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Example: at a height of 800 the panel's top is 440 and its height 304. It leaves 10
         ' pixels on the left and 20 on the right.
         panelsearch.Top = (Me.Height * 0.55)
@@ -190,7 +190,7 @@ Partial Public Class frmBatchShifting
     End Sub
 
 
-    Private Sub dgvSubMenu_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvSubMenu_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubMenu.CellDoubleClick
         Try
             ' The value is copied into the search box and focus is set first, so the Enter sent
             ' below reaches txtSearch.
@@ -272,7 +272,7 @@ Partial Public Class frmBatchShifting
                     StrDecVal = (Val(Amount) - Int(Val(Amount))) * 10 ^ DecPlc
                     ' The integer part is cut from the text before the period, so this depends on
                     ' Amount's string form containing one.
-                    IntVal = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                    IntVal = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                     If StrDecVal = 0 Then
                         RoundOffAmount = Amount
                     Else
@@ -340,7 +340,7 @@ Partial Public Class frmBatchShifting
                     ' A tiny fraction is appended so the text always has a period for the integer
                     ' cut on the next line.
                     If StrDecVal = 0 Then Amount = Amount & ".0000000001"
-                    IntVal = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                    IntVal = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
 
                     If MinRndLimit > 1 Then
                         ' Example: 23.40 with limit 5 gives mval 4.68. The remainder is 3.40,
@@ -369,7 +369,7 @@ Partial Public Class frmBatchShifting
                     ' The tiny fraction is appended for the integer cut and taken off again two
                     ' lines down.
                     If StrDecVal = 0 Then Amount = Amount & ".0000000001"
-                    IntVal = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                    IntVal = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                     If StrDecVal = 0 Then Amount = Amount - 0.0000000001
 
                     If MinRndLimit > 1 Then

@@ -38,10 +38,10 @@ Partial Public Class frmBatchShifting
         End If
     End Sub
 #Region "Barcodelist window Control"
-    Private Sub txtItemName_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub txtItemName_Click(sender As System.Object, e As System.EventArgs) Handles txtItemName.Click
         LoadForm("ITEMMASTER", True, Val(txtItemName.Tag), False, 0, 0, False, False, Nothing, False, Nothing, "")
     End Sub
-    Private Sub BTNrEFRESHsUBWINDOW_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BTNrEFRESHsUBWINDOW_Click(sender As System.Object, e As System.EventArgs) Handles BTNrEFRESHsUBWINDOW.Click
         Call BindSubwindow()
 
         Dim not1 As New notifier
@@ -49,7 +49,7 @@ Partial Public Class frmBatchShifting
 
     End Sub
 
-    Private Sub btnPrintbarCode_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnPrintbarCode_Click(sender As System.Object, e As System.EventArgs) Handles btnPrintbarCode.Click
         If dgvSubMenu.CurrentCell Is Nothing Then Exit Sub
         frmBarCode.Show()
         Try
@@ -76,7 +76,7 @@ Partial Public Class frmBatchShifting
 #End Region
 
 #Region "Batch Code search display"
-    Private Sub DGVBatch_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DGVBatch_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DGVBatch.MouseDown
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
                 batchDisplay.Visible = False
@@ -101,7 +101,7 @@ Partial Public Class frmBatchShifting
 #End Region
 #End Region
 
-    Private Sub tlpmaintable_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub tlpmaintable_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles tlpmaintable.Paint
 
     End Sub
 

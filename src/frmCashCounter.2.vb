@@ -27,7 +27,7 @@ Partial Public Class frmCashCounter
     Dim GSales As Integer
     Dim mytrans As transSettings
 
-    Private Sub cboCostCentre_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboCostCentre_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCostCentre.SelectedIndexChanged
         Dim strCostcenterId As String
         Try
             strCostcenterId = " and Tblsales.CCID = " & cboCostCentre.ItemData(cboCostCentre.SelectedIndex) & " "
@@ -40,7 +40,7 @@ Partial Public Class frmCashCounter
         End Try
     End Sub
 
-    Private Sub dgvreturn_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvreturn_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvreturn.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         Dim MID As String = ""
         MID = dgvreturn.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
@@ -53,7 +53,7 @@ Partial Public Class frmCashCounter
         End With
     End Sub
 
-    Private Sub dgvSales_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvSales_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSales.CellContentClick
         On Error Resume Next
 
         If Not Me.ActiveControl.Name = dgvSales.Name Then Exit Sub
@@ -120,7 +120,7 @@ Partial Public Class frmCashCounter
 
     End Sub
 
-    Private Sub txtBillNo_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtBillNo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBillNo.KeyDown
         Try
             If e.KeyCode = Keys.Tab Then
                 txtCashAmount.Focus()
@@ -185,7 +185,7 @@ Partial Public Class frmCashCounter
 
     End Sub
 
-    Private Sub txtBillNo_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtBillNo_TextChanged(sender As Object, e As EventArgs) Handles txtBillNo.TextChanged
 
     End Sub
     Private Sub CreditCal()
@@ -196,69 +196,69 @@ Partial Public Class frmCashCounter
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
-    Private Sub txtDiscountAmount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDiscountAmount_TextChanged(sender As Object, e As EventArgs) Handles txtDiscountAmount.TextChanged
         If Not Me.ActiveControl.Name = txtDiscountAmount.Name Then Exit Sub
         Call CreditCal()
     End Sub
-    Private Sub txtCardAmount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCardAmount_TextChanged(sender As Object, e As EventArgs) Handles txtCardAmount.TextChanged
         If Not Me.ActiveControl.Name = txtCardAmount.Name Then Exit Sub
         Call CreditCal()
 
     End Sub
-    Private Sub txtWalletAmount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtWalletAmount_TextChanged(sender As Object, e As EventArgs) Handles txtWalletAmount.TextChanged
         If Not Me.ActiveControl.Name = txtWalletAmount.Name Then Exit Sub
         Call CreditCal()
     End Sub
-    Private Sub txtOtherPayment_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtOtherPayment_TextChanged(sender As Object, e As EventArgs) Handles txtOtherPayment.TextChanged
         If Not Me.ActiveControl.Name = txtOtherPayment.Name Then Exit Sub
         Call CreditCal()
     End Sub
 
 
-    Private Sub txtCashAmount_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtCashAmount_GotFocus(sender As Object, e As EventArgs) Handles txtCashAmount.GotFocus
         txtCashAmount.Font = New Font("Tahoma", 17, FontStyle.Bold)
         txtCashAmount.MyFont = New Font("Tahoma", 17, FontStyle.Bold)
     End Sub
 
-    Private Sub txtCashAmount_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtCashAmount_LostFocus(sender As Object, e As EventArgs) Handles txtCashAmount.LostFocus
         txtCashAmount.Font = New Font("Tahoma", 17, FontStyle.Bold)
         txtCashAmount.MyFont = New Font("Tahoma", 17, FontStyle.Bold)
     End Sub
-    Private Sub txtCashAmount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCashAmount_TextChanged(sender As Object, e As EventArgs) Handles txtCashAmount.TextChanged
         If Not Me.ActiveControl.Name = txtCashAmount.Name Then Exit Sub
         Call CreditCal()
     End Sub
 
-    Private Sub btnSearch_Click(sender As Object, e As EventArgs)
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         ShowSearch(Me, "SELECT  InvId, InVNo, InVDate FROM  tblCashPaymentCounter Order  by InVId desc ", MVchType, MVchTypeID, "", "", Date.MinValue, Date.MinValue)
     End Sub
-    Private Sub btnEdit_Click(sender As Object, e As EventArgs)
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         LoadForm("EDIT WINDOW", True, 0, False, 0, 0, False, False, Nothing, False, Nothing, "")
     End Sub
-    Private Sub btnsettings_Click(sender As Object, e As EventArgs)
+    Private Sub btnsettings_Click(sender As Object, e As EventArgs) Handles btnsettings.Click
         LoadForm("VCHTYPE", True, MVchTypeID, False, 0, 0, False, False, Nothing, False, Nothing, "")
     End Sub
-    Private Sub btnVersion_Click(sender As Object, e As EventArgs)
+    Private Sub btnVersion_Click(sender As Object, e As EventArgs) Handles btnVersion.Click
         panelPrintSettings.Visible = Not panelPrintSettings.Visible
 
         panelPrintSettings.Left = (Me.Width - panelPrintSettings.Width) / 2
         panelPrintSettings.Top = (Me.Height - panelPrintSettings.Height) / 2
         panelPrintSettings.BringToFront()
     End Sub
-    Private Sub TabPage1_Click(sender As Object, e As EventArgs)
+    Private Sub TabPage1_Click(sender As Object, e As EventArgs) Handles TabPage1.Click
         GSales = 1
     End Sub
-    Private Sub TabPage2_Click(sender As Object, e As EventArgs)
+    Private Sub TabPage2_Click(sender As Object, e As EventArgs) Handles TabPage2.Click
         GSales = 0
     End Sub
-    Private Sub TabControl1_Click(sender As Object, e As EventArgs)
+    Private Sub TabControl1_Click(sender As Object, e As EventArgs) Handles TabControl1.Click
         If TabControl1.SelectedIndex = 0 Then
             GSales = 1
         Else
             GSales = 0
         End If
     End Sub
-    Private Sub btnCloseprintSettings_Click(sender As Object, e As EventArgs)
+    Private Sub btnCloseprintSettings_Click(sender As Object, e As EventArgs) Handles btnCloseprintSettings.Click
         Me.panelPrintSettings.Visible = False
     End Sub
     Private Sub FillPrintDetails(Optional ByVal blnPreview As Boolean = False)
@@ -340,11 +340,11 @@ Partial Public Class frmCashCounter
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub cmbPrintScheme1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbPrintScheme1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbPrintScheme1.SelectedIndexChanged
 
     End Sub
 
-    Private Sub btnDelete_Click(sender As Object, e As EventArgs)
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Dim LngID As Long
         Dim rs As sqlControl
         Dim strInvoiceIDs As String
@@ -363,15 +363,15 @@ Partial Public Class frmCashCounter
         End Try
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
 
     End Sub
 
-    Private Sub txtSalesTotal_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtSalesTotal_TextChanged(sender As Object, e As EventArgs) Handles txtSalesTotal.TextChanged
 
     End Sub
 
-    Private Sub txtrefNo_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtrefNo_TextChanged(sender As Object, e As EventArgs) Handles txtrefNo.TextChanged
 
     End Sub
 End Class

@@ -5,7 +5,7 @@ Imports System.Threading.Tasks
 Partial Public Class frmCashCounter
     Inherits System.Windows.Forms.Form
 
-    Private Async Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Async Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         Dim MlngVochID As Long = 0
         Dim InvIDs, InvNos As String

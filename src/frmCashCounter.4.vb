@@ -196,7 +196,7 @@ Partial Public Class frmCashCounter
         End Try
     End Function
 
-    Private Async Sub btnTestPrint1_Click(sender As Object, e As EventArgs)
+    Private Async Sub btnTestPrint1_Click(sender As Object, e As EventArgs) Handles btnTestPrint1.Click
         Try
             ' Scheme data 2 opens the print designer, 1 opens the barcode form, and anything else
             ' runs a test print through the report viewer.

@@ -4,8 +4,8 @@ Partial Public Class frmCashCounter
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents cmbWalletsLedger As DCSCustomControls.ComboBoxDCS
-    Friend WithEvents LabelRALNEZO11 As DCSCustomControls.LabelDCS
-    Friend WithEvents LabelRALNEZO12 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS11 As DCSCustomControls.LabelDCS
+    Friend WithEvents LabelDCS12 As DCSCustomControls.LabelDCS
     Friend WithEvents txtbalance As DCSCustomControls.LabelDCS
     Friend WithEvents txtReturnTotal As DCSCustomControls.LabelDCS
     Friend WithEvents txtSalesTotal As DCSCustomControls.LabelDCS
@@ -93,7 +93,7 @@ Partial Public Class frmCashCounter
     ''' <summary>
     ''' F1 jumps to the bill number, F2 to the cash amount, and Escape closes the form.
     ''' </summary>
-    Private Sub frmCashCounter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmCashCounter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.F1 Then
                 txtBillNo.Focus()
@@ -106,7 +106,7 @@ Partial Public Class frmCashCounter
 
         End Try
     End Sub
-    Private Sub frmCashCounter_Load(sender As Object, e As EventArgs)
+    Private Sub frmCashCounter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
 
@@ -173,7 +173,7 @@ Partial Public Class frmCashCounter
 L0:
         Resume Next
     End Sub
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
     ''' <summary>
@@ -257,7 +257,7 @@ L0:
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
-    Private Sub btnNext_Click(sender As Object, e As EventArgs)
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
         Try
             UPDOWNINVOICES(True)
         Catch ex As Exception
@@ -265,7 +265,7 @@ L0:
         End Try
     End Sub
 
-    Private Sub btnPrevious_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrevious_Click(sender As Object, e As EventArgs) Handles btnPrevious.Click
         Try
             UPDOWNINVOICES(False)
         Catch ex As Exception

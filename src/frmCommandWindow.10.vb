@@ -5,7 +5,7 @@ Partial Public Class frmCommandWindow
     ''' Rebuilds the tblVoucher schema and recreates both voucher procedures. No transaction is
     ''' opened here, and each statement is a separate Execute call.
     ''' </summary>
-    Private Sub btnVoucher_Click(sender As Object, e As EventArgs)
+    Private Sub btnVoucher_Click(sender As Object, e As EventArgs) Handles btnVoucher.Click
         ' On Error Resume Next
         Dim ObjsqlControl As New sqlControl
         ObjsqlControl.ShowExceptionAutomatically = False
@@ -323,7 +323,7 @@ Partial Public Class frmCommandWindow
     ''' <summary>
     ''' Recomputes each stock row's quantity from its item history.
     ''' </summary>
-    Private Sub btnStockQty_Click(sender As Object, e As EventArgs)
+    Private Sub btnStockQty_Click(sender As Object, e As EventArgs) Handles btnStockQty.Click
         Dim ObjsqlControl As New sqlControl
         ObjsqlControl.ShowExceptionAutomatically = False
         Cursor = Cursors.WaitCursor
@@ -342,7 +342,7 @@ Partial Public Class frmCommandWindow
     ''' Resets the fixed ledgers and account groups, normalises the HSN slab fields, then rebuilds
     ''' the group hierarchy.
     ''' </summary>
-    Private Sub cmdAccRestructure_Click(sender As Object, e As EventArgs)
+    Private Sub cmdAccRestructure_Click(sender As Object, e As EventArgs) Handles cmdAccRestructure.Click
         Dim ObjsqlControl As New sqlControl
         ObjsqlControl.ShowExceptionAutomatically = False
         Cursor = Cursors.WaitCursor

@@ -3,7 +3,7 @@ Imports System.Net.Mail
 Imports System.Net.Mime
 Partial Public Class frmCommandWindow
     Inherits System.Windows.Forms.Form
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         Try
             Dim Sql As New sqlControl

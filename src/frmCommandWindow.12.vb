@@ -186,7 +186,7 @@ Partial Public Class frmCommandWindow
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
-    Private Sub btnClear_Click(sender As Object, e As EventArgs)
+    Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
         Try
             Me.txtQuery.Text = ""
             Me.DvgData.Rows.Clear()
@@ -195,7 +195,7 @@ Partial Public Class frmCommandWindow
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
-    Private Sub btnExecute_Click(sender As Object, e As EventArgs)
+    Private Sub btnExecute_Click(sender As Object, e As EventArgs) Handles btnExecute.Click
         Try
             ' The comparison ignores case but not surrounding spaces, so " convert" is sent to
             ' loadcontrol as a query instead of opening the upgrade dialog.
@@ -279,7 +279,7 @@ Partial Public Class frmCommandWindow
     ''' table already exists. If the first create fails, the second is skipped because control jumps
     ''' to the catch.
     ''' </summary>
-    Private Sub CMDMOBILEDB_Click(sender As Object, e As EventArgs)
+    Private Sub CMDMOBILEDB_Click(sender As Object, e As EventArgs) Handles CMDMOBILEDB.Click
         Try
             Dim query As String
             Me.Cursor = Cursors.WaitCursor
@@ -320,7 +320,7 @@ Partial Public Class frmCommandWindow
     ''' Patches tblitemhistory from tblitemstock. Each step touches only rows that are still null,
     ''' so the patch can be run again.
     ''' </summary>
-    Private Sub BtnStockPatch_Click(sender As Object, e As EventArgs)
+    Private Sub BtnStockPatch_Click(sender As Object, e As EventArgs) Handles BtnStockPatch.Click
         Dim cn As New sqlControl
         Dim cn1 As New sqlControl
 
@@ -368,7 +368,7 @@ Partial Public Class frmCommandWindow
     ''' with ParentID 1 to 10. A LEDGEROPENING entry with ID 1005 is then appended, matching the
     ''' 1005 case in updateVchtypeSettings.
     ''' </summary>
-    Private Sub TabControl1_Click(sender As Object, e As EventArgs)
+    Private Sub TabControl1_Click(sender As Object, e As EventArgs) Handles TabControl1.Click
         If TabControl1.SelectedTab.Name = tpAdvancedChecking.Name Then
             loadcontrol(cboVchtype, "SELECT TOP (1000) [VchTypeID] ,[VchType],ParentID  FROM [tblVchType]   where ParentID in (1,2,3,4,5,6,7,8,9,10)", False, False, True, False)
             cboVchtype.AddItem("LEDGEROPENING", 1005, CStr(1005), -1)

@@ -1,7 +1,7 @@
 Partial Public Class frmCommandWindow
     Inherits System.Windows.Forms.Form
 
-    Private Sub ResaveAccounts_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ResaveAccounts_Click(sender As System.Object, e As System.EventArgs) Handles ResaveAccounts.Click
         Try
 
             Me.Cursor = Cursors.WaitCursor
@@ -24,7 +24,7 @@ Partial Public Class frmCommandWindow
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub btnBatchCodeReset_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnBatchCodeReset_Click(sender As System.Object, e As System.EventArgs) Handles btnBatchCodeReset.Click
         Try
 
             Me.Cursor = Cursors.WaitCursor

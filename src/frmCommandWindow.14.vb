@@ -7,7 +7,7 @@ Imports ZensaNo.mdlMain
 Partial Public Class frmCommandWindow
     Inherits System.Windows.Forms.Form
 
-    Private Sub btncorrectstockidissue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btncorrectstockidissue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncorrectstockidissue.Click
         Try
             Dim con As New sqlControl
             Dim con1 As New sqlControl
@@ -38,7 +38,7 @@ Partial Public Class frmCommandWindow
         End Try
     End Sub
 
-    Private Sub btnEnableDisableTrigger_Click(sender As Object, e As EventArgs)
+    Private Sub btnEnableDisableTrigger_Click(sender As Object, e As EventArgs) Handles btnEnableDisableTrigger.Click
         Dim cn As New sqlControl
 
         ' When checked, the three tblItemHistory triggers are enabled; otherwise they are
@@ -58,11 +58,11 @@ Partial Public Class frmCommandWindow
         writeuserlog(UserActivity.UpdateEntry, "Weighted Average C rate trigger removed", "Weighted Average C rate trigger removed", 0, 0, "", 0, "CommandWindow")
     End Sub
 
-    Private Sub tpAdvancedChecking_Click(sender As Object, e As EventArgs)
+    Private Sub tpAdvancedChecking_Click(sender As Object, e As EventArgs) Handles tpAdvancedChecking.Click
 
     End Sub
 
-    Private Sub BtnClearIntegrity_Click(sender As Object, e As EventArgs)
+    Private Sub BtnClearIntegrity_Click(sender As Object, e As EventArgs) Handles BtnClearIntegrity.Click
 
         Try
             Dim cn As New sqlControl
@@ -102,7 +102,7 @@ Partial Public Class frmCommandWindow
         MsgBox("Done ", MsgBoxStyle.Information)
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
         ' The cess update runs only when stateID is 32. Only tax classes with IgstTaxper of 12 or
         ' more get floodcessPer set to 1.
         If DCSApp.stateID = 32 Then
@@ -119,7 +119,7 @@ Partial Public Class frmCommandWindow
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If MsgBox("Do you want to delete the image data ", msgBoxStyle.YesNo) = vbYes Then
             Dim con As New sqlControl
             con.Execute("Delete  from tblImageData")
@@ -165,7 +165,7 @@ Partial Public Class frmCommandWindow
             MsgBox(ex.Message)
         End Try
     End Function
-    Private Sub btnTra_Click(sender As Object, e As EventArgs)
+    Private Sub btnTra_Click(sender As Object, e As EventArgs) Handles btnTra.Click
         Try
             If MsgBox("Do you want to Upload previous transations for MobApp ", vbYesNo) = vbYes Then
 
@@ -179,10 +179,10 @@ Partial Public Class frmCommandWindow
         End Try
     End Sub
 
-    Private Sub tpMaintanance_Click(sender As Object, e As EventArgs)
+    Private Sub tpMaintanance_Click(sender As Object, e As EventArgs) Handles tpMaintanance.Click
 
     End Sub
-    Private Sub btnCriticalupdate_Click(sender As Object, e As EventArgs)
+    Private Sub btnCriticalupdate_Click(sender As Object, e As EventArgs) Handles btnCriticalupdate.Click
 
         ' Every statement still runs after one fails. The ALTER TABLE ADD lines fail once the
         ' column exists, so a repeat run skips them and continues to the following UPDATEs.
@@ -245,7 +245,7 @@ Partial Public Class frmCommandWindow
         con.Execute(" update tblledger Set Lname='<GENERAL SUPPLIER>' ,LaliasName='<GENERAL SUPPLIER>' where lid=100 ")
         MsgBox("DONE")
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         Dim SelectedQuery As String = ""
 
@@ -263,7 +263,7 @@ Partial Public Class frmCommandWindow
         loadcontrol(DvgData, SelectedQuery, False, False, True, False)
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         frmQueryToString.Show()
         frmQueryToString.Focus()
         Dim cn As New sqlControl
@@ -277,7 +277,7 @@ Partial Public Class frmCommandWindow
 
     End Sub
 
-    Private Sub cmdJson_Click(sender As Object, e As EventArgs)
+    Private Sub cmdJson_Click(sender As Object, e As EventArgs) Handles cmdJson.Click
         Dim cn As New sqlControl
         cn.Open("Select * from tblItemmaster")
         Dim strJson As String = GetJson(cn.sqlDT)
@@ -372,7 +372,7 @@ Partial Public Class frmCommandWindow
         Return serializer.Serialize(rows)
     End Function
 
-    Private Sub btnClearTransactions_Click(sender As Object, e As EventArgs)
+    Private Sub btnClearTransactions_Click(sender As Object, e As EventArgs) Handles btnClearTransactions.Click
         If MsgBox("Do you want to delete all transactions", vbQuestion + vbYesNo) = vbNo Then Exit Sub
         frmpassword.ShowDialog()
         ' Nothing is deleted unless the password dialog reports success.
@@ -389,7 +389,7 @@ Partial Public Class frmCommandWindow
 
     End Sub
 
-    Private Sub btnClearAllData_Click(sender As Object, e As EventArgs)
+    Private Sub btnClearAllData_Click(sender As Object, e As EventArgs) Handles btnClearAllData.Click
         If MsgBox("Do you want to delete all transactions and masters including batch. this action will clear all data . it is a critical action", vbQuestion + vbYesNo) = vbNo Then Exit Sub
         frmpassword.ShowDialog()
         If frmpassword.BlnPasswordSuccess = False Then
@@ -404,7 +404,7 @@ Partial Public Class frmCommandWindow
         End If
     End Sub
 
-    Private Sub btncheckdb_Click(sender As Object, e As EventArgs)
+    Private Sub btncheckdb_Click(sender As Object, e As EventArgs) Handles btncheckdb.Click
 
         On Error Resume Next
         Dim con As New sqlControl
@@ -433,11 +433,11 @@ Partial Public Class frmCommandWindow
 
     End Sub
 
-    Private Sub btnExcel_Click(sender As Object, e As EventArgs)
+    Private Sub btnExcel_Click(sender As Object, e As EventArgs) Handles btnExcel.Click
         exportGridToCSV(DvgData, "Query analyser", "", "")
     End Sub
 
-    Private Sub btnTouchBatchPatch_Click(sender As Object, e As EventArgs)
+    Private Sub btnTouchBatchPatch_Click(sender As Object, e As EventArgs) Handles btnTouchBatchPatch.Click
         Dim con1 As New sqlControl
         ' TOP (100) PERCENT with ORDER BY walks the sales items in InvID order.
         con1.Open("SELECT        TOP (100) PERCENT InvID,ID, ItemId, BatchCode, BatchUnique, SlNo " & vbCrLf &

@@ -7,7 +7,7 @@ Partial Public Class frmCommandWindow
     ''' can be run again on an upgraded database. Later steps still run when an earlier one did not
     ''' apply, so anything that depends on an earlier step has to tolerate its absence.
     ''' </summary>
-    Private Sub cmdUpdateDatabase_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdUpdateDatabase_Click(sender As System.Object, e As System.EventArgs) Handles cmdUpdateDatabase.Click
         ' Every statement below relies on this handler. An error in one SQL.Execute moves on to
         ' the next line and keeps no record of it. Without it, the first "column already exists"
         ' or "object already exists" error would stop the upgrade, and the cursor would never be

@@ -15,7 +15,7 @@ Imports System.Text.Encoding
 Partial Class frmCommandWindow
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnSetforeignkeys_Click(sender As Object, e As EventArgs)
+    Private Sub btnSetforeignkeys_Click(sender As Object, e As EventArgs) Handles btnSetforeignkeys.Click
         ' Any statement that fails is skipped and the next one still runs, so rerunning this
         ' command retries every step. Steps that already exist, such as an index or key of the
         ' same name, simply fail again. There is no transaction, so steps that succeeded stay

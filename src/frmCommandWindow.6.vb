@@ -8,7 +8,7 @@ Partial Public Class frmCommandWindow
     ''' exception skips all later ones. The statements after End Try run either way and sit outside
     ''' any handler, so an exception there leaves this method.
     ''' </summary>
-    Private Sub btnViews_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnViews_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViews.Click
 
         ' This one instance serves every statement inside and after the Try, so settings made on
         ' it apply to all of them.

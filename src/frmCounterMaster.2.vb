@@ -54,7 +54,7 @@ Partial Public Class frmCounterMaster
 
 #End Region
 
-    Private Sub trvMain_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub trvMain_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvMain.AfterSelect
         Try
             lblSystemName.Text = e.Node.Text
 
@@ -128,7 +128,7 @@ Partial Public Class frmCounterMaster
 
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             frmDenomination.ctlpassed = txtIssueamount
             ' The issue denominations are loaded before the dialog is shown, so it opens with the
@@ -144,7 +144,7 @@ Partial Public Class frmCounterMaster
             Exit Sub
         End Try
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
             frmDenomination.ctlpassed = txtReceiptAmount
             frmDenomination.ShowDialog()
@@ -157,7 +157,7 @@ Partial Public Class frmCounterMaster
         End Try
     End Sub
 
-    Private Sub cbouserledger_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbouserledger_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbouserledger.SelectedIndexChanged
         Try
 
             CheckCounterState(cbouserledger.ItemData(cbouserledger.SelectedIndex), lblSystemName.Text)
@@ -167,7 +167,7 @@ Partial Public Class frmCounterMaster
         End Try
     End Sub
 
-    Private Sub btnSaveReceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveReceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveReceipt.Click
         Try
             ' A zero receipt amount is allowed only after the user confirms it.
             If Val(txtReceiptAmount.Text) = 0 Then
@@ -252,7 +252,7 @@ Partial Public Class frmCounterMaster
         End Try
     End Sub
 
-    Private Sub dgvOpenCounters_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvOpenCounters_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvOpenCounters.CellContentClick
         Try
             Dim strQuery As String
             ' Header clicks give RowIndex -1 and are ignored. ClearData runs first so amounts and

@@ -122,7 +122,7 @@ Partial Public Class frmCounterMaster
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Function
-    Private Sub dgvCounterHistory_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvCounterHistory_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCounterHistory.CellContentClick
         Try
             Dim CurrentQuery As String
             Dim DblExpenses As Double, DblNetAmount As Double
@@ -170,17 +170,17 @@ L0:
 
     End Function
 
-    Private Sub cboSystem_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSystem_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSystem.SelectedIndexChanged
         FillCounterHistory()
     End Sub
-    Private Sub cboUser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboUser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUser.SelectedIndexChanged
         FillCounterHistory()
 
     End Sub
-    Private Sub dtpfrom_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpfrom_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpfrom.ValueChanged
         FillCounterHistory()
     End Sub
-    Private Sub dtpTo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpTo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpTo.ValueChanged
         FillCounterHistory()
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -215,7 +215,7 @@ L0:
             strMessage = txtPrintData.Text
 
             ' The SMS body is the report text exactly as shown in txtPrintData.
-            SendSMSWHATSAPP("SMS", strMessage)
+            SendSMSWHATSAPP("SMS", strMessage, "", "", "", "")
             Me.Cursor = Cursors.Default
 
 
@@ -290,11 +290,11 @@ L0:
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub txtIssueamount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtIssueamount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIssueamount.TextChanged
 
     End Sub
 
-    Private Sub txtPrintData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPrintData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPrintData.TextChanged
 
     End Sub
 

@@ -292,7 +292,7 @@ Partial Public Class frmCounterMaster
         End Try
     End Sub
 
-    Private Sub frmCounterMaster_Load(sender As Object, e As EventArgs)
+    Private Sub frmCounterMaster_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             With New sqlControl
@@ -406,7 +406,7 @@ Partial Public Class frmCounterMaster
             MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         End Try
     End Sub
-    Private Sub btnSaveIssue_Click(sender As Object, e As EventArgs)
+    Private Sub btnSaveIssue_Click(sender As Object, e As EventArgs) Handles btnSaveIssue.Click
         Try
             ' An empty label means no workstation has been picked from the tree.
             If Me.lblSystemName.Text = "" Then

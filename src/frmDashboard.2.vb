@@ -33,7 +33,7 @@ Partial Public Class frmDashBoard
     ''' Colours are applied before any data is read. A failure anywhere in this block is shown as a
     ''' message box and stops the remaining steps, including the trial notice.
     ''' </summary>
-    Private Sub frmDashBoard_Load(sender As Object, e As EventArgs)
+    Private Sub frmDashBoard_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             Windowframe.BackColor = My.Settings.MyBGColor

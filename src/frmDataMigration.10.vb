@@ -150,11 +150,11 @@ Partial Public Class frmDataMigration
 
                 ' These editions use the same routine as the Dubai edition.
                 Case "IBIZ STD 5.4", "IBIZ ERP 2.7", "IBIZ PRO", "IBIZ ERP 4.5"
-                    MigrateFromTempTable54Dubai()
+                    MigrateFromTempTable54()
 
 
                 Case "IBIZ STD 5.4 Dubai"
-                    MigrateFromTempTable54Dubai()
+                    MigrateFromTempTable54()
 
                 ' An unknown type is only reported and logged; nothing is cleared or migrated.
                 Case Else

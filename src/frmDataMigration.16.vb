@@ -16,7 +16,7 @@ Partial Public Class frmDataMigration
                     ' DoEvents lets the form repaint the new log entry before the import below
                     ' holds the UI thread.
                     Application.DoEvents()
-                    ImportToTempTableSTD54()
+                    ImportFromStd54()
                     Application.DoEvents()
                     Await AddLog(mMigrationType & " migration completed", False)
                     Application.DoEvents()
@@ -38,7 +38,7 @@ Partial Public Class frmDataMigration
                 Case "IBIZ ERP 4.5"
                     Await AddLog("Staring " & mMigrationType & " migration", False)
                     Application.DoEvents()
-                    ImportToTempTableERP45()
+                    ImportFromStd54()
                     Application.DoEvents()
                     Await AddLog(mMigrationType & " migration completed", False)
                     Application.DoEvents()
@@ -54,7 +54,7 @@ Partial Public Class frmDataMigration
                 Case "IBIZ STD 5.4 Dubai"
                     Await AddLog("Staring " & mMigrationType & " migration", False)
                     Application.DoEvents()
-                    ImportToTempTableSTD54Dubai()
+                    ImportFromStd54Dubai()
                     Application.DoEvents()
                     Await AddLog(mMigrationType & " migration completed", False)
                     Application.DoEvents()

@@ -5,7 +5,7 @@ Partial Public Class frmDeviceIntegration
     ''' Applies the user's language and window colours, then fills the controls and runs
     ''' disablecontrol. These steps run in this order every time the form loads.
     ''' </summary>
-    Private Sub frmDeviceIntegration_Load(sender As Object, e As EventArgs)
+    Private Sub frmDeviceIntegration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim mysettings As New mylanguage
         ' A failure while applying the language is only shown in a message box. Loading carries

@@ -6,7 +6,7 @@ Imports ThoughtWorks.QRCode.Codec.Util
 Partial Public Class frmDeviceIntegration
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnsave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnsave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnsave.Click
         Try
             ' Tag 0 saves the scale settings under the computer name shown in the label. Any other
             ' Tag value, such as the 10100 given to the all-machines entry, saves them under an

@@ -7,7 +7,7 @@ Partial Public Class frmDeviceIntegration
     ''' and computer, then closes the form. Only the barcode model number is required; the invoice
     ''' model number may be left blank.
     ''' </summary>
-    Private Sub BtnSaveWMWBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnSaveWMWBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSaveWMWBarCode.Click
         Try
             If Trim(txtBDevicemodelNo.Text.ToString) = "" Then
                 MessageBox.Show("Enter Device Model No")
@@ -49,7 +49,7 @@ Partial Public Class frmDeviceIntegration
     ''' Saves the customer pole-display serial-port settings for this voucher type and computer,
     ''' then closes the form.
     ''' </summary>
-    Private Sub BtnPoleSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPoleSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPoleSave.Click
         Try
             ' A width of 0 or non-numeric text falls back to 20. The value is written back to the
             ' box so the later Val calls read 20.

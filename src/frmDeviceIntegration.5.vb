@@ -167,18 +167,18 @@ Partial Public Class frmDeviceIntegration
     End Function
 
 
-    Private Sub btnCloseWMWBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCloseWMWBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseWMWBarCode.Click
         Me.Close()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Me.Close()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
-    Private Sub txtQtyFieldIdentificationValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtQtyFieldIdentificationValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtQtyFieldIdentificationValue.TextChanged
 
         On Error Resume Next
         ' Rebuilds only when the user is typing in the sender. Text assigned from code, as in
@@ -253,40 +253,40 @@ Partial Public Class frmDeviceIntegration
     End Sub
 #Region "Common"
 
-    Private Sub tgsBarcodeScaning_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tgsBarcodeScaning_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tgsBarcodeScaning.CheckedChanged
         ' Each device toggle refreshes which controls can be edited, so a tab's inputs follow its
         ' on or off state.
         disablecontrol()
     End Sub
-    Private Sub tgsInvoiceNoScaning_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tgsInvoiceNoScaning_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tgsInvoiceNoScaning.CheckedChanged
         disablecontrol()
     End Sub
 
-    Private Sub tgsPoledisplay_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tgsPoledisplay_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tgsPoledisplay.CheckedChanged
         disablecontrol()
     End Sub
 
-    Private Sub tgsWM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tgsWM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tgsWM.CheckedChanged
         disablecontrol()
     End Sub
 
-    Private Sub tgsBarcodeScaning_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsBarcodeScaning_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsBarcodeScaning.KeyDown
         ' All toggles share one key handler, so keyboard behaviour is the same on every tab.
         KeyDownCode(e)
     End Sub
 
-    Private Sub tgsInvoiceNoScaning_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsInvoiceNoScaning_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsInvoiceNoScaning.KeyDown
         KeyDownCode(e)
     End Sub
 
-    Private Sub tgsWM_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsWM_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsWM.KeyDown
         KeyDownCode(e)
     End Sub
 
-    Private Sub tgsPoledisplay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsPoledisplay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsPoledisplay.KeyDown
         KeyDownCode(e)
     End Sub
-    Private Sub btncloseInvNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btncloseInvNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncloseInvNo.Click
         Me.Close()
     End Sub
 

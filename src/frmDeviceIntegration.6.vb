@@ -5,7 +5,7 @@ Imports System.Drawing.Imaging
 Partial Public Class frmDeviceIntegration
     Inherits System.Windows.Forms.Form
 
-    Private Sub BtnSaveInv_Click(sender As Object, e As EventArgs)
+    Private Sub BtnSaveInv_Click(sender As Object, e As EventArgs) Handles BtnSaveInv.Click
         Try
 
             ' Whitespace-only input counts as empty, so a model number of spaces is rejected

@@ -81,7 +81,7 @@ Partial Public Class frmDeviceIntegration
         FirstString = FirstString & Space(FirstlineLength - Len(FirstText)) & FirstText & Space(FirstlineLength - Len(SecondText)) & SecondText
         Return FirstString
     End Function
-    Private Sub cmbPoleFlowControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbPoleFlowControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPoleFlowControl.SelectedIndexChanged
 
     End Sub
     Private Sub btnTestWeighingMachine_Click(sender As Object, e As EventArgs) Handles btnTestWeighingMachine.Click
@@ -173,7 +173,7 @@ Partial Public Class frmDeviceIntegration
 
     End Sub
 
-    Private Sub txtInvSecondfeildlength_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtInvSecondfeildlength_TextChanged(sender As Object, e As EventArgs) Handles txtInvSecondfeildlength.TextChanged
 
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmEmployee
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If Not CheckUserPermission(IIf(MblnEditMode, UserActivity.UpdateEntry, UserActivity.new_Entry), "Employee", False, "") Then Exit Sub
         Try
             Dim StrSQL As String

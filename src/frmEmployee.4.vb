@@ -1,7 +1,7 @@
 Partial Public Class frmEmployee
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Try
             ' Lists at most 1000 employees, sorted by name. txtEmpCode_KeyDown sends this same
             ' query.
@@ -11,7 +11,7 @@ Partial Public Class frmEmployee
         End Try
     End Sub
 
-    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         Try
             OpenFileDialog1.CheckFileExists = True
             OpenFileDialog1.ShowReadOnly = False
@@ -31,7 +31,7 @@ Partial Public Class frmEmployee
         End Try
     End Sub
 
-    Private Sub btnDeletePhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDeletePhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeletePhoto.Click
         ' Clears the picture and its path together so they never disagree.
         pbEmployee.Image = Nothing
         imagepath = Nothing
@@ -51,22 +51,22 @@ Partial Public Class frmEmployee
     End Sub
 
 
-    Private Sub cmbEmployeeLedger_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbEmployeeLedger_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbEmployeeLedger.KeyDown
 
     End Sub
 
     ''' <summary>
     ''' Every toggle switch sends its keys through KeyDownCode so they all respond the same way.
     ''' </summary>
-    Private Sub tgsOwnerOfResidence_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsOwnerOfResidence_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsOwnerOfResidence.KeyDown
         KeyDownCode(e)
     End Sub
 
-    Private Sub tgsSpouseEmployed_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsSpouseEmployed_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsSpouseEmployed.KeyDown
         KeyDownCode(e)
     End Sub
 
-    Private Sub tgsMaritalStatus_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsMaritalStatus_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsMaritalStatus.KeyDown
         KeyDownCode(e)
     End Sub
 
@@ -74,17 +74,17 @@ Partial Public Class frmEmployee
         KeyDownCode(e)
     End Sub
 
-    Private Sub tgsStaffLedger_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsStaffLedger_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsStaffLedger.KeyDown
         KeyDownCode(e)
 
     End Sub
 
-    Private Sub tgsSalesMan_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tgsSalesMan_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tgsSalesMan.KeyDown
         KeyDownCode(e)
 
     End Sub
 
-    Private Sub txtEmpCode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtEmpCode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEmpCode.KeyDown
         Try
             ' Only the Down arrow opens the search. Other keys pass through to normal typing.
             If e.KeyCode = Keys.Down Then
@@ -101,30 +101,30 @@ Partial Public Class frmEmployee
         End Try
     End Sub
 
-    Private Sub txtEmpCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtEmpCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEmpCode.TextChanged
 
     End Sub
 
     ''' <summary>
     ''' SetToolTip on each hover replaces any earlier text for that control.
     ''' </summary>
-    Private Sub btnSave_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.MouseHover
         Me.ToolTip1.SetToolTip(Me.btnSave, "Click here to save this item.F5 is the keyboard shortcut")
     End Sub
 
-    Private Sub btnClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.MouseHover
         Me.ToolTip1.SetToolTip(Me.btnClose, "Click here to close the item window")
     End Sub
 
-    Private Sub btnDeletePhoto_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnDeletePhoto_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeletePhoto.MouseHover
         Me.ToolTip1.SetToolTip(Me.btnDeletePhoto, "Click here to delete the image of this Employee")
     End Sub
 
-    Private Sub btnBrowse_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnBrowse_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.MouseHover
         Me.ToolTip1.SetToolTip(Me.btnBrowse, "Click here to select image of the Employee")
     End Sub
 
-    Private Sub btnSearch_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSearch_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.MouseHover
         Me.ToolTip1.SetToolTip(Me.btnSearch, "Click here to open search window of available Employee")
     End Sub
 

@@ -140,7 +140,7 @@ L0:
     Private Sub lblCDKey_Click(sender As System.Object, e As System.EventArgs) Handles lblCDKey.Click
         Try
             ' The software details are synchronised only when a web connection is found.
-            If IsWebConnected() = True Then
+            If IsWebConnected = True Then
                 SynchSoftwareDetails(True)
             End If
         Catch ex As Exception

@@ -99,7 +99,7 @@ Partial Public Class frmHsnCode
 
     End Sub
 
-    Private Sub frmHsnCode_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmHsnCode_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.F5 Then
                 cmdSave_Click(Me, e)
@@ -110,7 +110,7 @@ Partial Public Class frmHsnCode
         End Try
     End Sub
 
-    Private Sub frmHsnCode_Load(sender As Object, e As EventArgs)
+    Private Sub frmHsnCode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim objLanguage As New mylanguage
         Try
             objLanguage.SetLanguageinForm(Me)

@@ -123,7 +123,7 @@ Partial Public Class frmInwardtransaction
                             End If
                         Else
                             AmtQuotient = Format(Amount / MinRndLimit, NumLimit)
-                            BigAmtReminder = "0." & Mid(Val(AmtQuotient), InStr(Val(AmtQuotient), ".", vbBinaryCompare) + 1, Len(AmtQuotient) - InStr(Val(AmtQuotient), ".", vbBinaryCompare))
+                            BigAmtReminder = "0." & Mid(Val(AmtQuotient), InStr(CStr(Val(AmtQuotient)), ".", vbBinaryCompare) + 1, Len(AmtQuotient) - InStr(CStr(Val(AmtQuotient)), ".", vbBinaryCompare))
                             ' A limit of 1 or less adds either the limit or twice the limit to the
                             ' whole part. For example, 12.30 with limit 0.5 gives 12.50, and 12.70
                             ' gives 13.00. If the quotient text has no point, nothing is assigned.
@@ -158,7 +158,7 @@ Partial Public Class frmInwardtransaction
                             End If
                         Else
                             AmtQuotient = Format(Amount / MinRndLimit, NumLimit)
-                            BigAmtReminder = "0." & Mid(Val(AmtQuotient), InStr(Val(AmtQuotient), ".", vbBinaryCompare) + 1, Len(AmtQuotient) - InStr(Val(AmtQuotient), ".", vbBinaryCompare))
+                            BigAmtReminder = "0." & Mid(Val(AmtQuotient), InStr(CStr(Val(AmtQuotient)), ".", vbBinaryCompare) + 1, Len(AmtQuotient) - InStr(CStr(Val(AmtQuotient)), ".", vbBinaryCompare))
                             If InStr(1, AmtQuotient, ".", vbTextCompare) > 0 Then RoundOffStr = Format(WholeDigits - IIf((Val("0." & RemAmt) <= MinRndLimit), 0, (-MinRndLimit)), NumLimit)
                         End If
                     Case 4      'Do Nothing

@@ -8,7 +8,7 @@ Partial Public Class frmItemBatch
     ''' single, packet and box rows in one transaction, passes the saved batch back through
     ''' myItemDetails and closes the form.
     ''' </summary>
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         ' Editing needs update rights and a new batch needs entry rights on the item master.
         ' Without them the save ends here.
         If Not CheckUserPermission(IIf(MblnEditMode, UserActivity.UpdateEntry, UserActivity.new_Entry), "ItemMaster", False, "") Then Exit Sub

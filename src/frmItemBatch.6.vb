@@ -90,7 +90,7 @@ Partial Public Class frmItemBatch
     ''' Recalculates only while this box has focus. Text set by code while another control is
     ''' focused does not run calculateRate again.
     ''' </summary>
-    Private Sub txtSRatePer1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSRatePer1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSRatePer1.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtSRatePer1.Name Then
             Exit Sub

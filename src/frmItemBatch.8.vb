@@ -146,7 +146,7 @@ Partial Public Class frmItemBatch
     ''' user is editing that control. Values that the calculation writes into other fields then
     ''' cause no further recalculation.
     ''' </summary>
-    Private Sub txtPrate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPrate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPrate.TextChanged
         'calculate other rates
 
         On Error Resume Next
@@ -158,7 +158,7 @@ Partial Public Class frmItemBatch
 
     End Sub
 
-    Private Sub txtCrate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCrate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCrate.TextChanged
 
         On Error Resume Next
         If Me.ActiveControl.Name <> txtCrate.Name Then
@@ -168,7 +168,7 @@ Partial Public Class frmItemBatch
         calculateRate()
     End Sub
 
-    Private Sub cmbPrate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbPrate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrate.SelectedIndexChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> cmbPrate.Name Then
 
@@ -176,7 +176,7 @@ Partial Public Class frmItemBatch
         End If
         calculateRate()
     End Sub
-    Private Sub txtSRatePer2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSRatePer2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSRatePer2.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtSRatePer2.Name Then
 
@@ -185,7 +185,7 @@ Partial Public Class frmItemBatch
         calculateRate()
     End Sub
 
-    Private Sub txtSRatePer3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSRatePer3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSRatePer3.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtSRatePer3.Name Then
 
@@ -194,7 +194,7 @@ Partial Public Class frmItemBatch
         calculateRate()
     End Sub
 
-    Private Sub txtSRatePer4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSRatePer4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSRatePer4.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtSRatePer4.Name Then
 
@@ -203,7 +203,7 @@ Partial Public Class frmItemBatch
         calculateRate()
     End Sub
 
-    Private Sub txtSRatePer5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSRatePer5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSRatePer5.KeyDown
         On Error Resume Next
         ' Enter without Shift moves to the second tab page, but only when the control has one.
         If e.KeyCode = 13 And e.Shift = False Then
@@ -215,7 +215,7 @@ Partial Public Class frmItemBatch
             Application.DoEvents()
         End If
     End Sub
-    Private Sub txtSRatePer5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSRatePer5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSRatePer5.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtSRatePer5.Name Then
 
@@ -225,7 +225,7 @@ Partial Public Class frmItemBatch
     End Sub
 
 
-    Private Sub txtMRPPer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMRPPer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMRPPer.TextChanged
 
         On Error Resume Next
         If Me.ActiveControl.Name <> txtMRPPer.Name Then
@@ -256,7 +256,7 @@ Partial Public Class frmItemBatch
         End Try
     End Sub
 
-    Private Sub btnBatch_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnBatch_Click(sender As System.Object, e As System.EventArgs) Handles btnBatch.Click
         ' Edit mode asks for update rights and new mode for new-entry rights on ItemMaster. If the
         ' user lacks them, nothing is opened.
         If CheckUserPermission(IIf(MblnEditMode = True, UserActivity.UpdateEntry, UserActivity.new_Entry), "ItemMaster", False, "") = False Then
@@ -273,11 +273,11 @@ Partial Public Class frmItemBatch
             Exit Sub
         End Try
     End Sub
-    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
 
-    Private Sub txtPacketPrate_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketPrate_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketPrate.TextChanged
         'calculate other rates
 
         On Error Resume Next
@@ -288,7 +288,7 @@ Partial Public Class frmItemBatch
         calculatePacketRate()
     End Sub
 
-    Private Sub txtPacketCrate_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketCrate_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketCrate.TextChanged
         'calculate other rates
 
         On Error Resume Next
@@ -298,7 +298,7 @@ Partial Public Class frmItemBatch
         End If
         calculatePacketRate()
     End Sub
-    Private Sub txtBoxPrate_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxPrate_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxPrate.TextChanged
         'calculate other rates
 
         On Error Resume Next
@@ -309,7 +309,7 @@ Partial Public Class frmItemBatch
         calculateBoxRate()
     End Sub
 
-    Private Sub txtBoxCrate_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxCrate_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxCrate.TextChanged
         'calculate other rates
 
         On Error Resume Next
@@ -322,7 +322,7 @@ Partial Public Class frmItemBatch
 
     End Sub
 
-    Private Sub cmbPacketPriceListPer_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cmbPacketPriceListPer_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbPacketPriceListPer.SelectedIndexChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> cmbPacketPriceListPer.Name Then
 
@@ -332,7 +332,7 @@ Partial Public Class frmItemBatch
     End Sub
 
 
-    Private Sub txtPacketPer_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketPer_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketPer.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtPacketPer.Name Then
 
@@ -341,7 +341,7 @@ Partial Public Class frmItemBatch
         calculatePacketRate()
     End Sub
 
-    Private Sub txtPacketSrate1Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketSrate1Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketSrate1Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtPacketSrate1Per.Name Then
 
@@ -350,7 +350,7 @@ Partial Public Class frmItemBatch
         calculatePacketRate()
     End Sub
 
-    Private Sub txtPacketSrate2Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketSrate2Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketSrate2Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtPacketSrate2Per.Name Then
 
@@ -360,7 +360,7 @@ Partial Public Class frmItemBatch
         calculatePacketRate()
     End Sub
 
-    Private Sub txtPacketSrate3Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketSrate3Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketSrate3Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtPacketSrate3Per.Name Then
 
@@ -371,7 +371,7 @@ Partial Public Class frmItemBatch
     End Sub
 
 
-    Private Sub txtPacketSrate4Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketSrate4Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketSrate4Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtPacketSrate4Per.Name Then
 
@@ -381,7 +381,7 @@ Partial Public Class frmItemBatch
         calculatePacketRate()
     End Sub
 
-    Private Sub txtPacketSrate5Per_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtPacketSrate5Per_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPacketSrate5Per.KeyDown
         On Error Resume Next
         If e.KeyCode = 13 And e.Shift = False Then
             ' Enter without Shift moves on to the third tab page, but only when it exists.
@@ -393,7 +393,7 @@ Partial Public Class frmItemBatch
         End If
     End Sub
 
-    Private Sub txtPacketSrate5Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtPacketSrate5Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketSrate5Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtPacketSrate5Per.Name Then
 
@@ -403,7 +403,7 @@ Partial Public Class frmItemBatch
     End Sub
 
 
-    Private Sub cmbBoxPriceliSt_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cmbBoxPriceliSt_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbBoxPriceliSt.SelectedIndexChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> cmbBoxPriceliSt.Name Then
 
@@ -412,7 +412,7 @@ Partial Public Class frmItemBatch
         calculateBoxRate()
     End Sub
 
-    Private Sub txtBoxMRPPer_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxMRPPer_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxMRPPer.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtBoxMRPPer.Name Then
 
@@ -421,7 +421,7 @@ Partial Public Class frmItemBatch
         calculateBoxRate()
     End Sub
 
-    Private Sub txtBoxSrate1Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxSrate1Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxSrate1Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtBoxSrate1Per.Name Then
 
@@ -431,7 +431,7 @@ Partial Public Class frmItemBatch
     End Sub
 
 
-    Private Sub txtBoxSrate2Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxSrate2Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxSrate2Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtBoxSrate2Per.Name Then
 
@@ -440,7 +440,7 @@ Partial Public Class frmItemBatch
         calculateBoxRate()
     End Sub
 
-    Private Sub txtBoxSrate3Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxSrate3Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxSrate3Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtBoxSrate3Per.Name Then
 
@@ -448,7 +448,7 @@ Partial Public Class frmItemBatch
         End If
         calculateBoxRate()
     End Sub
-    Private Sub txtBoxSrate4Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxSrate4Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxSrate4Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtBoxSrate4Per.Name Then
 
@@ -457,7 +457,7 @@ Partial Public Class frmItemBatch
         calculateBoxRate()
     End Sub
 
-    Private Sub txtBoxSrate5Per_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtBoxSrate5Per_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxSrate5Per.TextChanged
         On Error Resume Next
         If Me.ActiveControl.Name <> txtBoxSrate5Per.Name Then
 

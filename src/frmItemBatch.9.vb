@@ -69,7 +69,7 @@ Partial Public Class frmItemBatch
     End Try
   End Sub
 
-  Private Sub txtBoxBatchCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+  Private Sub txtBoxBatchCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBoxBatchCode.Validating
     Dim StrItemCode As String = ""
     Try
       If Trim(txtBoxBatchCode.Text.ToString) = "" Then Exit Sub
@@ -97,7 +97,7 @@ Partial Public Class frmItemBatch
     End Try
   End Sub
 
-  Private Sub txtPacketBatchCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+  Private Sub txtPacketBatchCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtPacketBatchCode.Validating
     Dim StrItemCode As String = ""
     Try
       If Trim(txtPacketBatchCode.Text.ToString) = "" Then Exit Sub
@@ -119,12 +119,12 @@ Partial Public Class frmItemBatch
       MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Try
   End Sub
-  Private Sub txtBatchCode_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub txtBatchCode_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtBatchCode.KeyDown
     ' Enter and Tab both move straight to txtPrate.
     If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then txtPrate.Focus()
   End Sub
 
-  Private Sub txtBatchCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+  Private Sub txtBatchCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBatchCode.Validating
     Dim StrItemCode As String = ""
     Try
       If Trim(txtBatchCode.Text.ToString) = "" Then Exit Sub
@@ -146,7 +146,7 @@ Partial Public Class frmItemBatch
     End Try
   End Sub
 
-  Private Sub txtSerialNo3_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub txtSerialNo3_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtSerialNo3.KeyDown
     Try
       If e.KeyCode = Keys.Enter Then lblPrate.Focus()
     Catch ex As Exception
@@ -172,7 +172,7 @@ Partial Public Class frmItemBatch
       MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Try
   End Sub
-  Private Sub txtBoxConversion_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+  Private Sub txtBoxConversion_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBoxConversion.Validating
     Try
       ' The conversion is checked only when both box and packet units are chosen.
       If Trim(cmbBoxUnit.Text.ToString) <> "" And Trim(cmbPacketUnit.Text) <> "" Then
@@ -195,36 +195,36 @@ Partial Public Class frmItemBatch
 
   End Sub
 
-  Private Sub txtConversion_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub txtConversion_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtConversion.TextChanged
   End Sub
-  Private Sub cmbUnit_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub cmbUnit_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbUnit.KeyDown
     KeyDownCode(e)
   End Sub
 
-  Private Sub cmbUnit_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+  Private Sub cmbUnit_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cmbUnit.SelectedIndexChanged
   End Sub
 
-  Private Sub dtpExpiry_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub dtpExpiry_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dtpExpiry.KeyDown
     KeyDownCode(e)
   End Sub
 
-  Private Sub dtpExpiry_ValueChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub dtpExpiry_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpExpiry.ValueChanged
 
   End Sub
 
-  Private Sub cmbPacketUnit_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub cmbPacketUnit_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbPacketUnit.KeyDown
     KeyDownCode(e)
   End Sub
 
-  Private Sub cmbPacketUnit_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub cmbPacketUnit_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbPacketUnit.SelectedIndexChanged
 
   End Sub
 
-  Private Sub cmbBoxUnit_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub cmbBoxUnit_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbBoxUnit.KeyDown
     KeyDownCode(e)
   End Sub
 
-  Private Sub cmbBoxUnit_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+  Private Sub cmbBoxUnit_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cmbBoxUnit.SelectedIndexChanged
 
   End Sub
 
@@ -245,19 +245,19 @@ Partial Public Class frmItemBatch
   End Sub
 
 
-  Private Sub lblItemCode_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub lblItemCode_Click(sender As System.Object, e As System.EventArgs) Handles lblItemCode.Click
 
   End Sub
 
-  Private Sub txtBatchCode_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub txtBatchCode_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBatchCode.TextChanged
 
   End Sub
 
-  Private Sub txtPacketBatchCode_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub txtPacketBatchCode_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPacketBatchCode.TextChanged
 
   End Sub
 
-  Private Sub txtBoxBatchCode_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub txtBoxBatchCode_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBoxBatchCode.TextChanged
 
   End Sub
 

@@ -35,12 +35,12 @@ Partial Public Class frmItemMaster
                     ' The field is filled only when empty, so a translation the user has typed or
                     ' corrected is never overwritten on refocus.
                     If txtItemCodeUniCode.Text = "" Then
-                        Dim ltranslator As New RALNEZO.GoogleTranslator.Translator
+                        Dim ltranslator As New DCS.GoogleTranslator.Translator
                         txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", DCSApp.StrAlternatelanguage, True)
                     End If
                 Else
                     If txtItemCodeUniCode.Text = "" Then
-                        Dim ltranslator As New RALNEZO.GoogleTranslator.Translator
+                        Dim ltranslator As New DCS.GoogleTranslator.Translator
                         txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", DCSApp.StrAlternatelanguage, True)
                     End If
                 End If

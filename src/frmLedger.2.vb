@@ -351,7 +351,7 @@ Partial Public Class frmLedger
         End Try
     End Sub
 
-    Private Sub frmLedger_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmLedger_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             ' F5 saves the ledger.
             If e.KeyCode = Keys.F5 Then

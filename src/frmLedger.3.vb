@@ -196,7 +196,7 @@ Partial Public Class frmLedger
     ''' The language setup has its own Try so that a translation failure does not stop the lookups
     ''' from loading.
     ''' </summary>
-    Sub frmLedger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Sub frmLedger_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = frmMDIParent.Icon
         Try
             Dim lan As New mylanguage

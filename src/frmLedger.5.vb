@@ -219,10 +219,10 @@ Partial Public Class frmLedger
         End Try
     End Sub
 
-    Private Sub dgvOpening_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs)
+    Private Sub dgvOpening_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgvOpening.RowsAdded
     End Sub
 
-    Private Sub dgvOpening_DataError(sender As Object, e As DataGridViewDataErrorEventArgs)
+    Private Sub dgvOpening_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dgvOpening.DataError
         ' The notification appears only when the date column is not typed as DateTime. When it is
         ' typed as DateTime, the data error raises no notification here.
         If dgvOpening.Columns("VchDate").ValueType.ToString <> "System.DateTime" Then

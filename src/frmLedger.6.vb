@@ -253,11 +253,11 @@ Partial Public Class frmLedger
 
     End Sub
 
-    Private Sub frmLedger_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub frmLedger_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
 
     End Sub
 
-    Private Sub frmLedger_Resize(sender As Object, e As EventArgs)
+    Private Sub frmLedger_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Try
             ' The panel covers the form less a margin. For example, an 800 x 600 form gives a 750
             ' x 500 panel. Any error while resizing is ignored.

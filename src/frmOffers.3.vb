@@ -179,7 +179,7 @@ errHandle:
         Resume Next
     End Sub
 
-    Private Sub txtSellingitem_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtSellingitem_GotFocus(sender As Object, e As EventArgs) Handles txtSellingitem.GotFocus
         txtSellingitem.BackColor = Color.LightGreen
         IntSerach = 1
 

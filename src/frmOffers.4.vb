@@ -1,7 +1,7 @@
 Partial Public Class frmOffers
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtofferitem_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtofferitem_TextChanged(sender As Object, e As EventArgs) Handles txtofferitem.TextChanged
         ' The search popup opens only while the user is typing in this box. Text set from code,
         ' such as loading a grid row or copying the selling item for offer type 0, raises this
         ' event too, and this check keeps those changes from opening the search.
@@ -34,7 +34,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub frmOffers_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmOffers_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             ' Escape without Shift works in two steps. The first press closes an open search panel
             ' and returns focus to the free quantity box. The next press closes the form.
@@ -50,7 +50,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub frmOffers_Load(sender As Object, e As EventArgs)
+    Private Sub frmOffers_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim myLang As New mylanguage
         Try
             myLang.SetLanguageinForm(Me)
@@ -139,7 +139,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub dvgData_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dvgData_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dvgData.CellClick
         Try
             Dim DelValue As String = ""
             DelValue = dvgData.CurrentCell.Value
@@ -153,7 +153,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub dvgData_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dvgData_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dvgData.CellContentClick
         Try
             If e.RowIndex < 0 Then Exit Sub
 
@@ -203,15 +203,15 @@ Partial Public Class frmOffers
     ''' Clicking a label re-enables its field after one of the LostFocus handlers below has locked
     ''' it.
     ''' </summary>
-    Private Sub LabelDCS6_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDCS6_Click(sender As Object, e As EventArgs) Handles LabelDCS6.Click
         txtNofreeQty.Enabled = True
     End Sub
 
-    Private Sub LabelDCS8_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDCS8_Click(sender As Object, e As EventArgs) Handles LabelDCS8.Click
         txtratediscount.Enabled = True
     End Sub
 
-    Private Sub LabelDCS9_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDCS9_Click(sender As Object, e As EventArgs) Handles LabelDCS9.Click
         txtrate.Enabled = True
     End Sub
 
@@ -220,7 +220,7 @@ Partial Public Class frmOffers
     ''' text, the other two are locked. The type selection writes "0" into the unused fields, and
     ''' "0" counts as filled.
     ''' </summary>
-    Private Sub txtNofreeQty_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtNofreeQty_LostFocus(sender As Object, e As EventArgs) Handles txtNofreeQty.LostFocus
         Try
             If txtNofreeQty.Text <> "" Then
                 txtrate.Enabled = False
@@ -231,7 +231,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub txtratediscount_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtratediscount_LostFocus(sender As Object, e As EventArgs) Handles txtratediscount.LostFocus
         Try
             If txtratediscount.Text <> "" Then
                 txtrate.Enabled = False
@@ -242,7 +242,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub txtrate_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtrate_LostFocus(sender As Object, e As EventArgs) Handles txtrate.LostFocus
         Try
             If txtrate.Text <> "" Then
                 txtratediscount.Enabled = False
@@ -253,7 +253,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub cboTypeofoffer_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cboTypeofoffer_KeyDown(sender As Object, e As KeyEventArgs) Handles cboTypeofoffer.KeyDown
 
         Try
             If e.KeyCode = Keys.Enter Then
@@ -272,7 +272,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub cboTypeofoffer_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboTypeofoffer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTypeofoffer.SelectedIndexChanged
         Try
             ' The exact text "Category Wise Point Sellement" swaps the layout. Columns 2 and 3
             ' collapse to 0 and columns 4 and 5 take 31.8% each for the category list. Every other

@@ -1,7 +1,7 @@
 Partial Public Class frmOffers
     Inherits Form
 
-    Private Sub txtnoqtyoffer_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtnoqtyoffer_TextChanged(sender As Object, e As EventArgs) Handles txtnoqtyoffer.TextChanged
         Try
             ' Re-runs the offer-type handler so anything it derives is recalculated whenever this
             ' quantity changes.
@@ -46,7 +46,7 @@ Partial Public Class frmOffers
     End Sub
 
 
-    Private Sub frmOffers_Resize(sender As Object, e As EventArgs)
+    Private Sub frmOffers_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Try
             ' The panel takes the lower part of the form: its top is at 45% of the height and it
             ' is 45% tall. A form 800 high gives top 360, height 360 and bottom 720.
@@ -60,7 +60,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
-    Private Sub btnTimeBoundary_Click(sender As Object, e As EventArgs)
+    Private Sub btnTimeBoundary_Click(sender As Object, e As EventArgs) Handles btnTimeBoundary.Click
         If PanelBoundaries.Visible = True Then
             PanelBoundaries.Visible = False
             PanelBoundaries.SendToBack()
@@ -72,7 +72,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub btnDayBoundary_Click(sender As Object, e As EventArgs)
+    Private Sub btnDayBoundary_Click(sender As Object, e As EventArgs) Handles btnDayBoundary.Click
         If PanelBoundaries.Visible = True Then
             PanelBoundaries.Visible = False
             PanelBoundaries.SendToBack()
@@ -280,7 +280,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub DGVCategoryWiseLaw_CellEnter(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DGVCategoryWiseLaw_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVCategoryWiseLaw.CellEnter
         Try
 
             Dim cur As String = ""
@@ -316,7 +316,7 @@ Partial Public Class frmOffers
     End Sub
 
 
-    Private Sub DGVItemWiseLaw_CellEnter(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DGVItemWiseLaw_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVItemWiseLaw.CellEnter
         Try
 
             Dim cur As String = ""
@@ -330,11 +330,11 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub txtItem_Invalidated(sender As Object, e As InvalidateEventArgs)
+    Private Sub txtItem_Invalidated(sender As Object, e As InvalidateEventArgs) Handles txtItem.Invalidated
 
     End Sub
 
-    Private Sub txtItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtItem_KeyDown(sender As Object, e As KeyEventArgs) Handles txtItem.KeyDown
         Try
             If e.KeyCode = Windows.Forms.Keys.F3 Then
                 If FillItemPO(txtItem.Text.ToString) = True Then
@@ -358,7 +358,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub txtItem_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtItem_TextChanged(sender As Object, e As EventArgs) Handles txtItem.TextChanged
         Dim cntl As Control = Me.ActiveControl
         ' The search only runs while txtItem has focus, so filling the box from code (as the grid
         ' click does) does not open the lookup.
@@ -394,7 +394,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub btnAddCum_Click(sender As Object, e As EventArgs)
+    Private Sub btnAddCum_Click(sender As Object, e As EventArgs) Handles btnAddCum.Click
         Try
             If txtItem.Text = "" Then
                 Dim shwNt As New notifier
@@ -458,7 +458,7 @@ Partial Public Class frmOffers
         End Try
 
     End Sub
-    Private Sub DGVItemWiseLaw_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DGVItemWiseLaw_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVItemWiseLaw.CellClick
         Try
 
             Dim cur As String = ""
@@ -473,7 +473,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub DGVItemWiseLaw_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DGVItemWiseLaw_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVItemWiseLaw.CellContentClick
 
         If e.RowIndex < 0 Then
             Exit Sub
@@ -496,7 +496,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub RbtnSalesValue_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RbtnSalesValue_CheckedChanged(sender As Object, e As EventArgs) Handles RbtnSalesValue.CheckedChanged
         Try
 
             If RbtnSalesValue.Checked = True Then

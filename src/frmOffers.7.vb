@@ -9,7 +9,7 @@ Imports DCSCustomControls
 Partial Public Class frmOffers
     Inherits System.Windows.Forms.Form
 
-    Private Sub RbtnItemCate_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RbtnItemCate_CheckedChanged(sender As Object, e As EventArgs) Handles RbtnItemCate.CheckedChanged
         Try
             If RbtnItemCate.Checked = True Then
                 tabItemSales.TabPages.Remove(mTabP2)
@@ -30,7 +30,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub BtnAddCate_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddCate_Click(sender As Object, e As EventArgs) Handles BtnAddCate.Click
         Try
             If cboCategory.Text = "" Then
                 Dim msg As New notifier
@@ -79,7 +79,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub DGVCategoryWiseLaw_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVCategoryWiseLaw_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVCategoryWiseLaw.CellClick
         Try
             Dim ButtonTextvalue As String = ""
             ButtonTextvalue = CStr(DGVCategoryWiseLaw.CurrentCell.Value)
@@ -90,7 +90,7 @@ Partial Public Class frmOffers
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub DGVCategoryWiseLaw_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVCategoryWiseLaw_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVCategoryWiseLaw.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex <> 4 Then
             'Item selected in grid
@@ -125,7 +125,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub txtsales_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtsales_LostFocus(sender As Object, e As EventArgs) Handles txtsales.LostFocus
         If Val(txtsales.Text) = 0 Then 'Sale Qty Less Than
             txtsaleQty.Enabled = True
         Else
@@ -133,7 +133,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtsales_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtsales_TextChanged(sender As Object, e As EventArgs) Handles txtsales.TextChanged
         If Val(txtsales.Text) = 0 Then 'Sale Qty Less Than
             txtsaleQty.Enabled = True
         Else
@@ -141,7 +141,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtsaleQty_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtsaleQty_LostFocus(sender As Object, e As EventArgs) Handles txtsaleQty.LostFocus
 
         If Val(txtsaleQty.Text) = 0 Then 'Sale Value Less Than
             txtsales.Enabled = True
@@ -151,7 +151,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub txtsaleQty_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtsaleQty_TextChanged(sender As Object, e As EventArgs) Handles txtsaleQty.TextChanged
         If Val(txtsaleQty.Text) = 0 Then 'Sale Value Less Than
             txtsales.Enabled = True
         Else
@@ -159,7 +159,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtSalesValueCate_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSalesValueCate_LostFocus(sender As Object, e As EventArgs) Handles txtSalesValueCate.LostFocus
         If Val(txtSalesValueCate.Text) = 0 Then 'Sale Qty Less Than
             txtSaleQtyCate.Enabled = True
         Else
@@ -167,7 +167,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtSalesValueCate_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtSalesValueCate_TextChanged(sender As Object, e As EventArgs) Handles txtSalesValueCate.TextChanged
         If Val(txtSalesValueCate.Text) = 0 Then 'Sale Qty Less Than
             txtSaleQtyCate.Enabled = True
         Else
@@ -175,7 +175,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtSaleQtyCate_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSaleQtyCate_LostFocus(sender As Object, e As EventArgs) Handles txtSaleQtyCate.LostFocus
         If Val(txtSaleQtyCate.Text) = 0 Then 'Sale value Less Than
             txtSalesValueCate.Enabled = True
         Else
@@ -183,7 +183,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtSaleQtyCate_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtSaleQtyCate_TextChanged(sender As Object, e As EventArgs) Handles txtSaleQtyCate.TextChanged
         If Val(txtSaleQtyCate.Text) = 0 Then
             'Sale value Less Than
             txtSalesValueCate.Enabled = True
@@ -192,13 +192,13 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtWhenBillAmtGreaterThan_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtWhenBillAmtGreaterThan_KeyDown(sender As Object, e As KeyEventArgs) Handles txtWhenBillAmtGreaterThan.KeyDown
         If e.KeyCode = Keys.Enter Then
             LabelDCS5.Focus()
         End If
     End Sub
 
-    Private Sub chkGiftCategoryWise_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkGiftCategoryWise_CheckedChanged(sender As Object, e As EventArgs) Handles chkGiftCategoryWise.CheckedChanged
         chkGiftCategoryWise.Checked = False
         If chkGiftCategoryWise.Checked = True Then
             LabelDCS53.Visible = True
@@ -229,7 +229,7 @@ Partial Public Class frmOffers
     End Sub
 
 
-    Private Sub btnGift_Click(sender As Object, e As EventArgs)
+    Private Sub btnGift_Click(sender As Object, e As EventArgs) Handles btnGift.Click
         Try
             If cboGiftCate.Text = "" Then
                 Dim msg As New notifier
@@ -295,7 +295,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub DGVGiftVoucher_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVGiftVoucher_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVGiftVoucher.CellClick
         Try
             Dim ButtonTextvalue As String = ""
             ButtonTextvalue = CStr(DGVGiftVoucher.CurrentCell.Value)
@@ -307,7 +307,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub DGVGiftVoucher_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGVGiftVoucher_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVGiftVoucher.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex <> 5 Then
             'Item selected in grid
@@ -327,7 +327,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub txtGiftVoucherDiscountAmt_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtGiftVoucherDiscountAmt_TextChanged(sender As Object, e As EventArgs) Handles txtGiftVoucherDiscountAmt.TextChanged
         If Val(txtGiftVoucherDiscountAmt.Text) = 0 Then
             txtGiftVoucherDiscountPer.Enabled = True
         Else
@@ -335,7 +335,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtGiftVoucherDiscountPer_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtGiftVoucherDiscountPer_TextChanged(sender As Object, e As EventArgs) Handles txtGiftVoucherDiscountPer.TextChanged
         If Val(txtGiftVoucherDiscountPer.Text) = 0 Then
             txtGiftVoucherDiscountAmt.Enabled = True
         Else
@@ -343,7 +343,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub RbtnCategory_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RbtnCategory_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbtnCategory.CheckedChanged
         If Me.RbtnCategory.Checked = True Then
             tabItemSales.TabPages.Remove(mTabP2)
             tabItemSales.TabPages.Remove(mTabP1)
@@ -360,10 +360,10 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub LabelDCS46_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDCS46_Click(sender As Object, e As EventArgs) Handles LabelDCS46.Click
 
     End Sub
-    Private Sub txtOfferStartDaysFromInvdate_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtOfferStartDaysFromInvdate_TextChanged(sender As Object, e As EventArgs) Handles txtOfferStartDaysFromInvdate.TextChanged
 
         Try
             If Val(txtOfferStartDaysFromInvdate.Text) + Val(txtOfferEndDaysFromInvdate.Text) > 0 Then
@@ -378,11 +378,11 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub txtOfferEndDaysFromInvdate_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtOfferEndDaysFromInvdate_TextChanged(sender As Object, e As EventArgs) Handles txtOfferEndDaysFromInvdate.TextChanged
         txtOfferStartDaysFromInvdate_TextChanged(sender, e)
     End Sub
 
-    Private Sub TabOffer_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub TabOffer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabOffer.SelectedIndexChanged
 
     End Sub
 
@@ -390,7 +390,7 @@ Partial Public Class frmOffers
 
     End Sub
 
-    Private Sub txtGiftVchAmt_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtGiftVchAmt_TextChanged(sender As Object, e As EventArgs) Handles txtGiftVchAmt.TextChanged
         If Val(txtGiftVchAmt.Text) = 0 Then
             txtGiftVchPer.Enabled = True
         Else
@@ -398,7 +398,7 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtGiftVchPer_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtGiftVchPer_TextChanged(sender As Object, e As EventArgs) Handles txtGiftVchPer.TextChanged
         If Val(txtGiftVchPer.Text) = 0 Then
             txtGiftVchAmt.Enabled = True
         Else
@@ -406,15 +406,15 @@ Partial Public Class frmOffers
         End If
     End Sub
 
-    Private Sub txtnoqtyoffer_MouseHover(sender As Object, e As EventArgs)
+    Private Sub txtnoqtyoffer_MouseHover(sender As Object, e As EventArgs) Handles txtnoqtyoffer.MouseHover
 
     End Sub
 
-    Private Sub txtMaxRedeemablePoints_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMaxRedeemablePoints_TextChanged(sender As Object, e As EventArgs) Handles txtMaxRedeemablePoints.TextChanged
 
     End Sub
 
-    Private Sub txtDiscount_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDiscount_TextChanged(sender As Object, e As EventArgs) Handles txtDiscount.TextChanged
 
     End Sub
 End Class

@@ -94,15 +94,15 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub txtSellingitem_Layout(sender As Object, e As LayoutEventArgs)
+    Private Sub txtSellingitem_Layout(sender As Object, e As LayoutEventArgs) Handles txtSellingitem.Layout
 
     End Sub
 
-    Private Sub txtSellingitem_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSellingitem_LostFocus(sender As Object, e As EventArgs) Handles txtSellingitem.LostFocus
         txtSellingitem.BackColor = Color.White
     End Sub
 
-    Private Sub txtSellingitem_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub txtSellingitem_SizeChanged(sender As Object, e As EventArgs) Handles txtSellingitem.SizeChanged
     End Sub
     Private Sub txtoffereditem_TextChanged(sender As Object, e As EventArgs)
         ' The handler only reacts while the focus is in txtSellingitem. Text set from code
@@ -133,7 +133,7 @@ Partial Public Class frmOffers
         End Try
     End Sub
 
-    Private Sub btnaddtoGrid_Click(sender As Object, e As EventArgs)
+    Private Sub btnaddtoGrid_Click(sender As Object, e As EventArgs) Handles btnaddtoGrid.Click
         Try
             ' Offer type index 4 skips all item and quantity checks.
             If Not (cboTypeofoffer.SelectedIndex = 4) Then
@@ -416,12 +416,12 @@ Partial Public Class frmOffers
         BindSubwindow()
     End Sub
 
-    Private Sub txtofferitem_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtofferitem_GotFocus(sender As Object, e As EventArgs) Handles txtofferitem.GotFocus
         txtofferitem.BackColor = Color.LightGreen
         IntSerach = 2
     End Sub
 
-    Private Sub txtofferitem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtofferitem_KeyDown(sender As Object, e As KeyEventArgs) Handles txtofferitem.KeyDown
 
         Try
             If e.KeyCode = Keys.F3 Then
@@ -551,7 +551,7 @@ Partial Public Class frmOffers
         End Try
 
     End Sub
-    Private Sub txtofferitem_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtofferitem_LostFocus(sender As Object, e As EventArgs) Handles txtofferitem.LostFocus
         txtofferitem.BackColor = Color.White
 
     End Sub

@@ -353,7 +353,7 @@ PROC_ERR:
         Left = 0
     End Sub
 
-    Private Sub btnRefresh_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRefresh_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         fillPreview(sender, e)
     End Sub
 

@@ -295,19 +295,19 @@ Partial Public Class frmReceiptGST
         ToolTip1.SetToolTip(btnPartyEdit, "Click here to edit the party")
     End Sub
 
-    Private Sub btnPrevious_MouseHover(sender As Object, e As EventArgs)
+    Private Sub btnPrevious_MouseHover(sender As Object, e As EventArgs) Handles btnPrevious.MouseHover
         ToolTip1.SetToolTip(btnPrevious, "Click here to open prvious Voucher")
     End Sub
 
-    Private Sub btnNext_MouseHover(sender As Object, e As EventArgs)
+    Private Sub btnNext_MouseHover(sender As Object, e As EventArgs) Handles btnNext.MouseHover
         ToolTip1.SetToolTip(btnNext, "Click here to open next Voucher")
     End Sub
 
-    Private Sub btnSearch_MouseHover(sender As Object, e As EventArgs)
+    Private Sub btnSearch_MouseHover(sender As Object, e As EventArgs) Handles btnSearch.MouseHover
         ToolTip1.SetToolTip(btnSearch, "Click here to open search window of available vouchers")
     End Sub
 
-    Private Sub btnsettings_MouseHover(sender As Object, e As EventArgs)
+    Private Sub btnsettings_MouseHover(sender As Object, e As EventArgs) Handles btnSettings.MouseHover
         ToolTip1.SetToolTip(btnSettings, "Click here to change any settings of this voucher")
     End Sub
 
@@ -335,7 +335,7 @@ Partial Public Class frmReceiptGST
         ToolTip1.SetToolTip(btnCancel, "Click here to cancel this voucher.F7 is the keyboard shortcut")
     End Sub
 
-    Private Sub btnRefresh_MouseHover(sender As Object, e As EventArgs)
+    Private Sub btnRefresh_MouseHover(sender As Object, e As EventArgs) Handles btnRefresh.MouseHover
         ToolTip1.SetToolTip(btnRefresh, "Click here to refresh content of this voucher.F8 is the keyboard shortcut")
     End Sub
 

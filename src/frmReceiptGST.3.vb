@@ -25,7 +25,7 @@ Partial Public Class frmReceiptGST
                     n.shownotification("Searching items", "Could not find any item")
                     Exit Sub
                 Else
-                    If mytrans.IntSmartSearchBehavourMode = IntSmartSearchBehavour.AddSelectsUsingFill_OrHighLightOnTable Then
+                    If mytrans.IntSmartSearchBehavourMode = SmartSearchBehavourModes.SearchList Then
 
                         panelsearch.Visible = False
                         If dgvSubMenu.Rows.Count = 0 Then Exit Sub
@@ -45,7 +45,7 @@ Partial Public Class frmReceiptGST
                         End If
                         panelsearch.Visible = False
 
-                    ElseIf mytrans.IntSmartSearchBehavourMode = IntSmartSearchBehavour.AddSelectsUsingName Then
+                    ElseIf mytrans.IntSmartSearchBehavourMode = SmartSearchBehavourModes.JustSearch Then
 
                         ' When the popup is hidden, the Tag from the previous selection is passed
                         ' on unchanged.
@@ -58,7 +58,7 @@ Partial Public Class frmReceiptGST
                         Else
                             ShowSubWindow(txtSearch.Text)
                         End If
-                    ElseIf mytrans.IntSmartSearchBehavourMode = IntSmartSearchBehavour.AddSelectsUsingBarcode_othercasescellhighlight Then
+                    ElseIf mytrans.IntSmartSearchBehavourMode = SmartSearchBehavourModes.JustSearchDispname_NoWildcard_evethoughitexactItem Then
                         If panelsearch.Visible Then
                             txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                         End If

@@ -43,7 +43,7 @@ Partial Public Class frmReceiptGST
     ''' Decimal places always come from DCSApp.Gdecimal; with Gdecimal 2, 18 gives "18.00". On
     ''' failure the value is returned as text.
     ''' </summary>
-    Function FormatAmt(myValue As Double, MyFormat As String) As String
+    Function FormatAmt(myValue As Double, Optional MyFormat As String = "") As String
         Try
             Return Format(Val(myValue), "f" + DCSApp.Gdecimal.ToString + "")
         Catch ex As Exception

@@ -139,7 +139,7 @@ Partial Public Class frmRepacking
         If Name = "" Then Name = " "
         Return New ReportParameter(Name, Value)
     End Function
-    Public Function FormatAmt(ByVal myValue As Double, ByVal MyFormat As String) As String
+    Public Function FormatAmt(ByVal myValue As Double, Optional ByVal MyFormat As String = "") As String
 
         Try
             ' The number of decimals comes from DCSApp.Gdecimal. For example, with Gdecimal 2,

@@ -48,7 +48,7 @@ Tryagain:
 
                 ' L is the integer part taken from the text before the point. For example, 12.75
                 ' gives 12.
-                L = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                L = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
 
                 If D = 0 Then
                     AD = Amount
@@ -122,7 +122,7 @@ Tryagain:
                     ' the fraction is too small to show in the format.
                     Amount = CStr(Amount) & ".0000000001"
                 End If
-                L = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                L = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
 
                 ' Limits above 1 round up to the next multiple of the limit. For example, 123.40
                 ' with limit 5 gives W = "24.68" and a remainder of 3.40, so the result is 123.40
@@ -160,7 +160,7 @@ GoToDecimalDown:
                 If D = 0 Then
                     Amount = CStr(Amount) & ".0000000001"
                 End If
-                L = Strings.Left(Amount, InStr(1, Amount, ".") - 1)
+                L = Strings.Left(Amount, InStr(1, CStr(Amount), ".") - 1)
                 If D = 0 Then
                     ' The tiny fraction is removed again once L is taken, so the division below
                     ' sees the real amount.

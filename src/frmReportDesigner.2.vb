@@ -12,7 +12,7 @@ Partial Public Class frmReportDesigner
     ''' must already exist on pnlBody under the name "txtFields" plus the item name, as built by
     ''' PlaceItemControls.
     ''' </summary>
-    Private Sub chkFields_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub chkFields_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles chkFields.ItemCheck
 
         Try
             'Do not run unless it is Active, otherwise it would override other codes
@@ -301,7 +301,7 @@ Partial Public Class frmReportDesigner
     ''' Shows or hides the page-footer total box for the ticked numeric column and wires or unwires
     ''' its key and focus events.
     ''' </summary>
-    Private Sub chkTotalFields_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub chkTotalFields_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles chkTotalFields.ItemCheck
 
         Try
             'Do not run unless it is Active, otherwise it would override other codes
@@ -339,7 +339,7 @@ Partial Public Class frmReportDesigner
 
     End Sub
 
-    Private Sub chkHeader_ControlRemoved(sender As Object, e As ControlEventArgs)
+    Private Sub chkHeader_ControlRemoved(sender As Object, e As ControlEventArgs) Handles chkHeader.ControlRemoved
 
     End Sub
 
@@ -423,7 +423,7 @@ Partial Public Class frmReportDesigner
     End Function
 
 
-    Private Sub chkHeader_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub chkHeader_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles chkHeader.ItemCheck
 
         AddHeaderControl(sender, e)
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class frmReportDesigner
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmReportDesigner_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmReportDesigner_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             lblRuler.Text = ""
             SetMyCaption()

@@ -141,7 +141,7 @@ Partial Public Class frmReportDesigner
     End Sub
 
 
-    Private Sub chkHeader_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub chkHeader_SelectedIndexChanged(sender As Object, e As EventArgs) Handles chkHeader.SelectedIndexChanged
 
     End Sub
 
@@ -195,7 +195,7 @@ Partial Public Class frmReportDesigner
 
     End Sub
 
-    Private Sub chkFields_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub chkFields_SelectedIndexChanged(sender As Object, e As EventArgs) Handles chkFields.SelectedIndexChanged
 
     End Sub
 

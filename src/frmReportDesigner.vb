@@ -36,7 +36,7 @@ Partial Public Class frmReportDesigner
     ''' The menu caption doubles as the mode flag. The layout is saved on close only while the
     ''' caption reads "Done", meaning design mode was entered during this session.
     ''' </summary>
-    Private Sub frmReportDesigner_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub frmReportDesigner_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If mnuDesigner.Text = "Done" Then
             SaveReportFormats()
         End If

@@ -374,7 +374,7 @@ Public Class frmSearchFast
 
     Private Sub btnprint_Click(sender As Object, e As EventArgs) Handles btnprint.Click
         Try
-            exportGridToCSV(DGVsearch, "Edit Window", MSearchFormtype)
+            exportGridToCSV(DGVsearch, "Edit Window", MSearchFormtype, "")
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

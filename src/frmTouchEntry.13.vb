@@ -32,11 +32,11 @@ Partial Public Class frmTouchEntry
         Try
             Dim I As Integer
             If mytrans.StrColWidth Is Nothing Then Exit Sub
-            For I = 1 To StrColWidth.Length - 1
-                If Val(StrColWidth(I)) = 0 Then
+            For I = 1 To mytrans.StrColWidth.Length - 1
+                If Val(mytrans.StrColWidth(I)) = 0 Then
                     dgvItem.Columns(I).Visible = False
                 Else
-                    dgvItem.Columns(I).Width = Val(StrColWidth(I))
+                    dgvItem.Columns(I).Width = Val(mytrans.StrColWidth(I))
                     dgvItem.Columns(I).Visible = True
                 End If
             Next
@@ -192,12 +192,12 @@ Partial Public Class frmTouchEntry
         If mytrans.intDEFMOPID < 0 Then mytrans.intDEFMOPID = 0
         cmbMOP.SelectedIndex = mytrans.intDEFMOPID
         SetMOPToButton(cmbMOP.Text)
-        flpMOP.Visible = Not BLNLOCKMOP
+        flpMOP.Visible = Not mytrans.BLNLOCKMOP
         ' When the mode of payment is locked, its button row collapses to zero height.
-        If BLNLOCKMOP = True Then mainPanel.RowStyles(2).Height = 0
-        cmbTaxMode.SelectItem(intDEFTAXMODEID)
-        If intDEFAGENTID < 0 Then intDEFAGENTID = 0
-        cmbagent.SelectItem(intDEFAGENTID)
+        If mytrans.BLNLOCKMOP = True Then mainPanel.RowStyles(2).Height = 0
+        cmbTaxMode.SelectItem(mytrans.intDEFTAXMODEID)
+        If mytrans.intDEFAGENTID < 0 Then mytrans.intDEFAGENTID = 0
+        cmbagent.SelectItem(mytrans.intDEFAGENTID)
         If mytrans.intDEFPRICELISTID < 0 Then
             mytrans.intDEFPRICELISTID = 1
         End If
@@ -327,7 +327,7 @@ Partial Public Class frmTouchEntry
         End Try
         ' With blnSearchButtonDisplayTodaysEntryOnly set, the search is limited to the application
         ' date and this counter.
-        ShowSearch(Me, "", mytrans.MVchType, mytrans.MVchTypeID, "", IIf(blnSearchButtonDisplayTodaysEntryOnly = True, " and InvDate='" & Format(DCSApp.AppDate, "dd/MMM/yyyy") & "' and counterID=" & DCSApp.CounterID, ""), Date.MinValue, Date.MinValue)
+        ShowSearch(Me, "", mytrans.MVchType, mytrans.MVchTypeID, "", IIf(mytrans.blnSearchButtonDisplayTodaysEntryOnly = True, " and InvDate='" & Format(DCSApp.AppDate, "dd/MMM/yyyy") & "' and counterID=" & DCSApp.CounterID, ""), Date.MinValue, Date.MinValue)
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub txtDiscAmount_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDiscAmount.KeyDown
@@ -378,7 +378,7 @@ Partial Public Class frmTouchEntry
                 Next
             End If
             ' In new mode a non-zero balance means unsaved entries, and navigating discards them.
-            If BlnEditMode = False And Val(lblBalance.Text) <> 0 Then
+            If mytrans.BlnEditMode = False And Val(lblBalance.Text) <> 0 Then
                 If MsgBox("An unsaved voucher is pending. invoice navigation will clear the unsaved voucher. Do you want to proceed any way", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
             End If
             Dim MyCLS As New sqlControl
@@ -504,7 +504,7 @@ Partial Public Class frmTouchEntry
             btnSave_Click(sender, e)
             ' Only a new bill gets an invoice number on hold, so only then is the user told how to
             ' recall it.
-            If BlnEditMode = False Then NotifyIcon("Bill HOLD", "This Bill Put on HOLD. Invoice Number assigned.Click HOLD button when window is in new mode (Zero amount) ", 5000)
+            If mytrans.BlnEditMode = False Then NotifyIcon("Bill HOLD", "This Bill Put on HOLD. Invoice Number assigned.Click HOLD button when window is in new mode (Zero amount) ", 5000)
         Else
 
             panelHold.Visible = True

@@ -61,7 +61,7 @@ Partial Public Class frmTouchEntry
             Exit Sub
 
         End If
-        If strNoteVchTypeIDS = "" Then
+        If mytrans.strNoteVchTypeIDS = "" Then
             MsgBox("Please goto vchtype Settings and select concerned delivery note/receipt Note Voucher types ro proceed")
             Exit Sub
         End If
@@ -69,7 +69,7 @@ Partial Public Class frmTouchEntry
         cmbVchtype.Items.Clear()
         ' The setting is spliced into IN(...), so it must be a comma-separated list of numeric
         ' voucher type IDs. An empty list would give IN() and is stopped above.
-        loadcontrol(cmbVchtype, "Select vchtypeID,vchtype,parentID from tblvchtype where vchtypeID in(" & strNoteVchTypeIDS & ")", False, False, True, False)
+        loadcontrol(cmbVchtype, "Select vchtypeID,vchtype,parentID from tblvchtype where vchtypeID in(" & mytrans.strNoteVchTypeIDS & ")", False, False, True, False)
         LOADCONVERTVOUCHERS("")
 
     End Sub
@@ -78,11 +78,11 @@ Partial Public Class frmTouchEntry
     ''' Loads quotation voucher types into the combo without clearing it first.
     ''' </summary>
     Private Sub btnQuotation_CheckedChanged(sender As Object, e As EventArgs) Handles btnQuotation.CheckedChanged
-        If strQuotationVchTypeIDS = "" Then
+        If mytrans.strQuotationVchTypeIDS = "" Then
             MsgBox("Please goto vchtype Settings and select concerned Order Voucher types ro proceed")
             Exit Sub
         End If
-        loadcontrol(cmbVchtype, "Select vchtypeID,vchtype,parentID from tblvchtype where vchtypeID in(" & strQuotationVchTypeIDS & ")", False, False, True, False)
+        loadcontrol(cmbVchtype, "Select vchtypeID,vchtype,parentID from tblvchtype where vchtypeID in(" & mytrans.strQuotationVchTypeIDS & ")", False, False, True, False)
         LOADCONVERTVOUCHERS("")
     End Sub
 
@@ -95,12 +95,12 @@ Partial Public Class frmTouchEntry
             Exit Sub
 
         End If
-        If strOrderVchTypeIDS = "" Then
+        If mytrans.strOrderVchTypeIDS = "" Then
             MsgBox("Please goto vchtype Settings and select concerned Order Voucher types to proceed")
             Exit Sub
         End If
         cmbVchtype.Items.Clear()
-        loadcontrol(cmbVchtype, "Select vchtypeID,vchtype,ParentID from tblvchtype where vchtypeID in(" & strOrderVchTypeIDS & ")", False, False, True, False)
+        loadcontrol(cmbVchtype, "Select vchtypeID,vchtype,ParentID from tblvchtype where vchtypeID in(" & mytrans.strOrderVchTypeIDS & ")", False, False, True, False)
         LOADCONVERTVOUCHERS("")
     End Sub
 

@@ -222,7 +222,7 @@ Partial Public Class frmTouchEntry
         panelSearchReturn.SendToBack()
     End Sub
 
-    Private Sub lblBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBalance.Click
 
     End Sub
 

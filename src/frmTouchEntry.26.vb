@@ -64,7 +64,7 @@ Partial Public Class frmTouchEntry
                 strPrintSchemeName = cmbPrintScheme1.Text
                 Dim BarCodeWin As New frmBarCode
                 BarCodeWin.MdiParent = frmMDIParent
-                DockChildForm(BarCodeWin)
+                DockChildForm(BarCodeWin, "")
                 BarCodeWin.Show()
                 ' Val drops leading zeros, so prefix "S" with number "0012" is passed as
                 ' "S12".
@@ -76,7 +76,7 @@ Partial Public Class frmTouchEntry
                 ' Text-mode printing happens only when print-immediately or preview is set.
                 If mytrans.BLNPRINTIMMEDIATELY = True Or mytrans.BLNSHOWPREVIEW = True Then
                     FillPrintDetails(False, , 1)
-                    PD.SetformType(mytrans.MParentVchTypeID, Val(cmbPrintScheme1.ItemData(cmbPrintScheme1.SelectedIndex)), mytrans.MVchTypeID, cmbPrintScheme1.Text)
+                    PD.SetformType(mytrans.MParentVchTypeID, Val(cmbPrintScheme1.ItemData(cmbPrintScheme1.SelectedIndex)), mytrans.MVchTypeID, cmbPrintScheme1.Text, True, False)
                     PD.Show()
                     PD.Focus()
                     If mytrans.BLNPRINTCONFIRMATION = True Then
@@ -94,7 +94,7 @@ Partial Public Class frmTouchEntry
                 Await AddLog("Completed Print dos print")
 
             ElseIf cmbPrintScheme1.ItemDataString(cmbPrintScheme1.SelectedIndex) = 3 Then '3 for windows print
-                PrintBillWindows(sender, e)
+                PrintBillWindows(sender, e, 1)
             Else
                 Await AddLog("ShowWindowsPrint")
                 Await ShowWindowsPrint()

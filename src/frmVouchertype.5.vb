@@ -150,7 +150,7 @@ Partial Public Class frmVouchertype
     ''' <summary>
     ''' F5 saves the entry from the keyboard.
     ''' </summary>
-    Private Sub frmVouchertype_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmVouchertype_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 Then
             btnSave_Click(Me, e)
         End If
@@ -162,7 +162,7 @@ Partial Public Class frmVouchertype
     ''' LoadInitializeCom. An exception anywhere stops the remaining steps and is shown as a
     ''' message.
     ''' </summary>
-    Private Sub frmVouchertype_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmVouchertype_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fld As String
         Try
 

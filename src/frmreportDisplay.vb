@@ -616,7 +616,7 @@ Public Class frmreportDisplay
 
     End Sub
 
-    Private Sub DGVsearch_DataBindingComplete(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs)
+    Private Sub DGVsearch_DataBindingComplete(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DGVsearch.DataBindingComplete
         Try
 
             If DGVsearch.Columns.Count > 1 Then

@@ -119,7 +119,7 @@ Partial Public Class frmtransaction
     ''' blnLoadGrid wins over Blndelete: when loading, the grid is refilled from tblExtraCharges and
     ''' the method returns without deleting or inserting anything.
     ''' </summary>
-    Private Sub InsertDeleteExtraCosts(ByVal Blndelete As Boolean, ByRef InvID As Long, ByVal blnLoadGrid As Boolean)
+    Private Sub InsertDeleteExtraCosts(ByVal Blndelete As Boolean, ByRef InvID As Long, Optional ByVal blnLoadGrid As Boolean = False)
         Try
             Dim sqlCnn As New sqlControl
             If blnLoadGrid Then
@@ -279,7 +279,7 @@ L0:     MsgBox(Err.Description, vbExclamation)
     Private Sub txtRefNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRefNo.TextChanged
     End Sub
 
-    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
         tlpStaff.Visible = False
         tlpEffectiveDate.Visible = False
     End Sub

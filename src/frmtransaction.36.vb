@@ -262,22 +262,22 @@ Partial Public Class frmtransaction
                     Me.DGVItem.Item(cItemCode, rownos).Value = Me.dgvItemMaster.Item(1, 7).Value
                     Dim decDefault_MRP As Double = Val(Me.dgvItemMaster.Item(1, 11).Value)
 
-                    Me.DGVItem.Item(cBatch, rownos).Value = ""
+                    Me.DGVItem.Item(CSerialNo, rownos).Value = ""
                     Me.DGVItem.Item(cQty, rownos).Value = Val(trans.transItems(count).Qty)
-                    Me.DGVItem.Item(cFreeQty, rownos).Value = Val(trans.transItems(count).Free)
-                    Me.DGVItem.Item(cUnique, rownos).Value = trans.transItems(count).BatchUnique
+                    Me.DGVItem.Item(cFree, rownos).Value = Val(trans.transItems(count).Free)
+                    Me.DGVItem.Item(cBarCode, rownos).Value = trans.transItems(count).BatchUnique
 
 
                     Me.DGVItem.Item(cRate, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).Rate), "")
                     Me.DGVItem.Item(cRate, rownos).Tag = trans.transItems(count).Rate
                     Me.DGVItem.Item(cCrate, rownos).Value = trans.transItems(count).CRate
                     Me.DGVItem.Item(cRatediscper, rownos).Value = trans.transItems(count).iRateDiscPer
-                    Me.DGVItem.Item(cItemDiscPer, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).ItemDiscountPer), DCSApp.Gdecimal)
-                    Me.DGVItem.Item(cItemDiscAmount, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).ItemDiscount), DCSApp.Gdecimal)
-                    Me.DGVItem.Item(cItemDiscType, rownos).Value = "BillDisc"
+                    Me.DGVItem.Item(cDiscPer, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).ItemDiscountPer), DCSApp.Gdecimal)
+                    Me.DGVItem.Item(cDiscAmount, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).ItemDiscount), DCSApp.Gdecimal)
+                    Me.DGVItem.Item(cBillDisc, rownos).Value = "BillDisc"
                     Me.DGVItem.Item(cTaxable, rownos).Value = "dbltaxableValueAfterItemDiscount"
-                    Me.DGVItem.Item(cTaxperc, rownos).Value = Me.FormatAmt(Val(Val(trans.transItems(count).TaxPer)), DCSApp.Gdecimal)
-                    Me.DGVItem.Item(cTaxperc, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).TaxPer), DCSApp.Gdecimal)
+                    Me.DGVItem.Item(ctaxPer, rownos).Value = Me.FormatAmt(Val(Val(trans.transItems(count).TaxPer)), DCSApp.Gdecimal)
+                    Me.DGVItem.Item(ctaxPer, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).TaxPer), DCSApp.Gdecimal)
                     Me.DGVItem.Item(ctax, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).TaxAmount), DCSApp.Gdecimal)
                     Me.DGVItem.Item(cIGST, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).IGSTTaxPer), DCSApp.Gdecimal)
                     Me.DGVItem.Item(cSGST, rownos).Value = Me.FormatAmt(Val(trans.transItems(count).SGSTTaxPer), DCSApp.Gdecimal)

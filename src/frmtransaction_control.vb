@@ -216,7 +216,7 @@ Partial Public Class frmtransaction
                                         ' rate, its units go only to column 8, and cBlnOfferItem
                                         ' marks it as an offer row.
                                         DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = 0
-                                        Dim CPRate As Double = Val(rs.Item("Prate"))
+                                        Dim cmbRate As Double = Val(rs.Item("Prate"))
                                         DGVItem.Item(6, DGVItem.Rows.Count - 1).Value = ""
                                         ' Unlike the same item case, MaxRationing does not cap
                                         ' this free quantity.

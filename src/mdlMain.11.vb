@@ -188,7 +188,7 @@ Partial Module mdlMain
         Dim RsFile = New ClsFileOperation
         ' The file is one per company code. Dispose releases the handle from Create before
         ' FileOperation opens the file.
-        If File.Exists(Application.StartupPath & "\Resources\" & DCSApp.CompanyCode & "MRuLIst.txt") = False Then System.IO.File.Create(Application.StartupPath & "\Resources\" & DCSApp.CompanyCode & "MRuLIst.txt").Dispose()
+        If System.IO.File.Exists(Application.StartupPath & "\Resources\" & DCSApp.CompanyCode & "MRuLIst.txt") = False Then System.IO.File.Create(Application.StartupPath & "\Resources\" & DCSApp.CompanyCode & "MRuLIst.txt").Dispose()
         ' Each entry is one line: name, ID, parent ID, EDIT or NEW, and reference ID, separated by
         ' "<|>".
         RsFile.FileOperation(Application.StartupPath & "\Resources\" & DCSApp.CompanyCode & "MRuLIst.txt", False, VchtypeName & "<|>" & VchtypeID & "<|>" & ParentVchID & "<|>" & IIf(BlnEdit, "EDIT", "NEW") & "<|>" & RefID & vbCrLf, True)

@@ -26,7 +26,7 @@ Partial Module mdlMain
     ''' without doing so, and an unmatched name or parent type returns False with nothing shown.
     ''' strImportResult is written only when trans is given and an import runs.
     ''' </summary>
-    Public Function LoadForm(FormName As String, EditMode As Boolean, refID As Long, Optional blnSupressUserPermission As Boolean = False, Optional VchtypeID As Long = 0, Optional ParentVchTypeID As Long = 0, Optional BlnOpenIndividual As Boolean = False, Optional blnNoStartTrans As Boolean = False, Optional Passingform As Form = Nothing, Optional loadtomemoryOnly As Boolean = False, Optional trans As clstransactionStockJournal = Nothing, Optional ByRef strImportResult As String = "") As Boolean
+    Public Function LoadForm(FormName As String, Optional EditMode As Boolean = False, Optional refID As Long = 0, Optional blnSupressUserPermission As Boolean = False, Optional VchtypeID As Long = 0, Optional ParentVchTypeID As Long = 0, Optional BlnOpenIndividual As Boolean = False, Optional blnNoStartTrans As Boolean = False, Optional Passingform As Form = Nothing, Optional loadtomemoryOnly As Boolean = False, Optional trans As clstransactionStockJournal = Nothing, Optional ByRef strImportResult As String = "") As Boolean
         Try
             Dim formname1 As String
             Dim blnTouchScreen As Boolean

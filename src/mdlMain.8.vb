@@ -266,7 +266,7 @@ l1:
         Resume
     End Sub
     ''*****the following sub rotuine shows search window
-    Public Sub ShowSearch(frm As Form, QueryToSearch As String, vchtype As String, vchtypeID As Long, Optional DefaultSearch As String = "", Optional FilterToAppendInquery As String = "", Optional FromDate As Date = #12:00:00 AM#, Optional ToDate As Date = #12:00:00 AM#)
+    Public Sub ShowSearch(frm As Form, QueryToSearch As String, vchtype As String, Optional vchtypeID As Long = 0, Optional DefaultSearch As String = "", Optional FilterToAppendInquery As String = "", Optional FromDate As Date = #12:00:00 AM#, Optional ToDate As Date = #12:00:00 AM#)
         Try
 
 

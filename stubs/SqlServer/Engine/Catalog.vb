@@ -8,6 +8,7 @@ Namespace Engine
         Public Nullable As Boolean = True
         Public DefaultSql As String         ' T-SQL text of the default, or Nothing
         Public Identity As Boolean
+        Public Computed As Boolean          ' a computed column (SQLite: a generated column)
     End Class
 
     Public Class TableDef
@@ -89,7 +90,12 @@ Namespace Engine
                     t.Columns.Add(c)
                 End While
             End Using
-            If t.Columns.Count > 0 Then Return t
+            If t.Columns.Count > 0 Then
+                Using r = s.Query("SELECT name FROM pragma_table_xinfo(@n, @s) WHERE hidden IN (2, 3)", "@n", t.Name, "@s", If(schema = "", "main", schema))
+                    While r.Read : t.Find(r.GetString(0)).Computed = True : End While
+                End Using
+                Return t
+            End If
             ' a table or view SQLite has without T-SQL definitions: its columns with the types their values give
             Using r = s.Query($"SELECT name, type FROM pragma_table_info(@n, @s)", "@n", t.Name, "@s", If(schema = "", "main", schema))
                 While r.Read

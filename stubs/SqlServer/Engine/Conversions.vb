@@ -87,7 +87,7 @@ Namespace Engine
                             Throw Overflow(v, t)
                         End Try
                     End If
-                    d = Math.Round(d, t.Scale, MidpointRounding.AwayFromZero)
+                    d = Math.Round(d, t.Scale, MidpointRounding.AwayFromZero) + New Decimal(0, 0, 0, False, CByte(Math.Min(28, t.Scale)))   ' keeps the type's scale (5 as numeric(18,2) is 5.00)
                     If Math.Abs(d) >= CDec(Math.Pow(10, Math.Min(28, t.Precision - t.Scale))) AndAlso t.Precision - t.Scale < 29 Then Throw Overflow(v, t)
                     Return d
                 Case TypeFamily.Float

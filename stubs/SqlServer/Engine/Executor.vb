@@ -118,6 +118,7 @@ Namespace Engine
         End Sub
 
         Public Sub Run(st As TSqlStatement)
+            If BeforeStatement.Any(Function(h) h(Me, st)) Then Return
             Select Case True
                 Case TypeOf st Is SelectStatement : RunSelect(CType(st, SelectStatement))
                 Case TypeOf st Is InsertStatement
@@ -399,7 +400,7 @@ Namespace Engine
             Dim t As New TableDef With {.Schema = schema, .Name = name}
             Dim keys As New List(Of KeyDef)
             For Each cd In st.Definition.ColumnDefinitions
-                If cd.DataType Is Nothing Then Throw SqlServerException.Unsupported("computed columns")
+                If cd.DataType Is Nothing Then Continue For    ' a computed column: AfterCreateTable adds it
                 Dim c As New ColumnDef With {.Name = cd.ColumnIdentifier.Value, .Type = SqlType.FromRef(cd.DataType)}
                 If cd.IdentityOptions IsNot Nothing Then
                     c.Identity = True : c.Nullable = False
@@ -433,6 +434,9 @@ Namespace Engine
                 keys.Add(kd)
             Next
             Catalog.CreateTable(S, t, keys)
+            AfterCreateTable?.Invoke(Me, st, t)
         End Sub
+        ''' <summary>What CREATE TABLE leaves to the DDL part (computed columns, foreign keys, named defaults).</summary>
+        Public Shared AfterCreateTable As Action(Of Executor, CreateTableStatement, TableDef)
     End Class
 End Namespace

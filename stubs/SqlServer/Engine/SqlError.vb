@@ -36,6 +36,7 @@ Namespace Engine
             If m.StartsWith("UNIQUE constraint failed:") OrElse m.StartsWith("PRIMARY KEY") Then
                 Return New SqlServerException(2627, $"Violation of PRIMARY KEY constraint. Cannot insert duplicate key in object 'dbo.{table}'.", 14, 1)
             End If
+            If m.StartsWith("FOREIGN KEY constraint failed") Then Return New SqlServerException(547, "The statement conflicted with a FOREIGN KEY constraint.", 16, 0)
             If m.StartsWith("NOT NULL constraint failed:") Then
                 Dim col = m.Substring(27).Trim, dot = col.LastIndexOf("."c)
                 Return New SqlServerException(515, $"Cannot insert the value NULL into column '{col.Substring(dot + 1)}', table '{If(db = "", "", db & ".")}dbo.{If(dot > 0, col.Substring(0, dot), table)}'; column does not allow nulls. INSERT fails.", 16, 2)

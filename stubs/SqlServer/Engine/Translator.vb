@@ -64,6 +64,7 @@ Namespace Engine
         Public Function ResolveTable(n As SchemaObjectName) As TableDef
             Dim name = n.BaseIdentifier.Value
             Dim schema = If(name.StartsWith("#"), "temp", S.SchemaOf(n.DatabaseIdentifier?.Value))
+            If schema = "temp" AndAlso TempTable?.Invoke(Me, name) IsNot Nothing Then Return TempTable(Me, name)
             Dim t = Catalog.GetTable(S, schema, name)
             If t Is Nothing Then Throw SqlServerException.InvalidObject(TextOf(n).Replace("[", "").Replace("]", ""))
             Return t
@@ -73,6 +74,8 @@ Namespace Engine
             Select Case True
                 Case TypeOf r Is NamedTableReference
                     Dim n = CType(r, NamedTableReference)
+                    For Each h In MoreNamed : Dim x = h(Me, n, sc) : If x IsNot Nothing Then Return x
+                    Next
                     Dim t = ResolveTable(n.SchemaObject)
                     Dim src As New Source With {.Alias = If(n.Alias?.Value, t.Name), .Table = t}
                     src.Columns.AddRange(t.Columns)
@@ -90,6 +93,7 @@ Namespace Engine
                 Case TypeOf r Is QualifiedJoin
                     Dim j = CType(r, QualifiedJoin)
                     Dim a = TableSql(j.FirstTableReference, sc), b = TableSql(j.SecondTableReference, sc)
+                    If TypeOf j.SecondTableReference Is JoinTableReference Then b = "(" & b & ")"   ' A JOIN B JOIN C ON .. ON ..
                     Dim kind = JoinKw(j.QualifiedJoinType)
                     Return a & kind & b & " ON " & Bool(j.SearchCondition, sc)
                 Case TypeOf r Is UnqualifiedJoin
@@ -208,8 +212,14 @@ Namespace Engine
                 End If
             End If
             r.Sql = sb.ToString
+            If q.ForClause IsNot Nothing Then
+                If MoreFor Is Nothing Then Throw SqlServerException.Unsupported("FOR XML")
+                Return MoreFor(Me, q, r)
+            End If
             Return r
         End Function
+        ''' <summary>SELECT ... FOR XML, added with the functions.</summary>
+        Public Shared MoreFor As Func(Of Translator, QuerySpecification, Translated, Translated)
 
         Private Sub AddOut(r As Translated, items As List(Of String), e As TExpr, name As String, variable As String, names As IList(Of String))
             Dim i = r.Columns.Count
@@ -278,7 +288,7 @@ Namespace Engine
                                               Return cd
                                           End Function).ToList
             Else
-                cols = t.Columns.Where(Function(c) Not c.Identity).ToList
+                cols = t.Columns.Where(Function(c) Not c.Identity AndAlso Not c.Computed).ToList
             End If
             Dim id = t.IdentityColumn
             If id IsNot Nothing AndAlso cols.Contains(id) AndAlso Not String.Equals(S.IdentityInsert, t.Name, StringComparison.OrdinalIgnoreCase) Then

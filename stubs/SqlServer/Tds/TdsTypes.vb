@@ -66,12 +66,12 @@ Namespace Tds
                 Case "money", "smallmoney"
                     If isNull Then w.B(0) : Return
                     Dim m = CLng(Decimal.Round(System.Convert.ToDecimal(v, inv) * 10000D))
-                    If t.Name = "smallmoney" Then w.B(4) : w.I32(CInt(m)) Else w.B(8) : w.I32(CInt(m >> 32)) : w.I32(CInt(m And &HFFFFFFFFL))
+                    If t.Name = "smallmoney" Then w.B(4) : w.I32(CInt(m)) Else w.B(8) : w.I32(CInt(m >> 32)) : w.Bytes(BitConverter.GetBytes(m).Take(4).ToArray)
                 Case "numeric", "decimal"
                     If isNull Then w.B(0) : Return
                     Dim d = Decimal.Round(System.Convert.ToDecimal(v, inv), t.Scale, MidpointRounding.AwayFromZero)
                     Dim bits = Decimal.GetBits(d), sc = (bits(3) >> 16) And &HFF
-                    Dim mag = New BigInteger(CUInt(bits(0))) + (New BigInteger(CUInt(bits(1))) << 32) + (New BigInteger(CUInt(bits(2))) << 64)
+                    Dim mag = New BigInteger(CUInt(bits(0) And &HFFFFFFFFL)) + (New BigInteger(CUInt(bits(1) And &HFFFFFFFFL)) << 32) + (New BigInteger(CUInt(bits(2) And &HFFFFFFFFL)) << 64)
                     mag *= BigInteger.Pow(10, t.Scale - sc)
                     Dim len = DecLen(t.Precision), raw = mag.ToByteArray
                     Dim b(len - 2) As Byte
