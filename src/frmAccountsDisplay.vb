@@ -390,6 +390,7 @@ Public Class frmAccountsDisplay
     ''' <summary>Receipts and payments of the cash and bank ledgers in the period by contra ledger (transfers among them left out), the same with a column per cash or bank ledger (payments negative), or the cash flow: by the contra's top group under operating, investing and financing activities.</summary>
     Private Sub FillCashMovements()
         Dim books As List(Of Long) = BookLedgers(16, 17)
+        books.RemoveAll(Function(b) Not mBal.ContainsKey(b))
         Dim columnar As Boolean = (MStrDisplayType = "RECEIPTSPAYMENTSBANKCOLUMNAR"), flow As Boolean = (MStrDisplayType = "CASHFLOW")
         Dim nb As Integer = If(columnar, Math.Max(books.Count, 1), 1)
         ' key (contra ledger; the contra's top group for the cash flow) -> receipts, then payments, per column
@@ -419,7 +420,7 @@ Public Class frmAccountsDisplay
             For Each act As String In {"Operating Activities", "Investing Activities", "Financing Activities"}
                 AddLine(New Object() {act}, , , , 3, False)
                 For Each g As Long In Roots()
-                    If sums.ContainsKey(g) AndAlso Activity(g) = act Then AddLine(New Object() {"    " & MasterName(True, g), Amt(sums(g)(0)), Amt(sums(g)(1))}, "ACCOUNTGROUP", g)
+                    If sums.ContainsKey(g) AndAlso Activity(g) = act AndAlso sums(g).Any(Function(x) Math.Round(x, 2) <> 0) Then AddLine(New Object() {"    " & MasterName(True, g), Amt(sums(g)(0)), Amt(sums(g)(1))}, "ACCOUNTGROUP", g)
                 Next
             Next
         Else

@@ -41,7 +41,7 @@ Public Class frmBoardRate
             Else
                 txtVchNo.Tag = 0
                 txtVchNo.Text = GetMaxID("tblBoardRateMaster", "AutoNum", "VchTypeID=" & Val(VchTypeID))
-                dtpVchDate.Value = DCSApp.AppDate
+                dtpVchDate.Value = If(DCSApp.AppDate = Date.MinValue, Today, DCSApp.AppDate)
                 dtpVchTime.Value = Now
                 ' The billing windows read the board rates of cost centre 1, so it is the default.
                 cboCostCentre.SelectItem(1)

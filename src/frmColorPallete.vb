@@ -5,9 +5,11 @@
 ''' </summary>
 Public Class frmColorPallete
     Private mStartColor As Color
+    Private mblnChosen As Boolean
 
     Public Sub SHOWwITHcOLOR(ByVal MyStartColor As Color)
         mStartColor = MyStartColor
+        mblnChosen = False
         MYColor.BackColor = MyStartColor
     End Sub
 
@@ -29,6 +31,7 @@ Public Class frmColorPallete
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        mblnChosen = True
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
@@ -39,7 +42,7 @@ Public Class frmColorPallete
     End Sub
 
     Private Sub frmColorPallete_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If Me.DialogResult <> DialogResult.OK Then MYColor.BackColor = mStartColor
+        If Not mblnChosen Then MYColor.BackColor = mStartColor
     End Sub
 
     Private Sub frmColorPallete_Load(sender As Object, e As EventArgs) Handles MyBase.Load

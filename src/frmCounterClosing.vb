@@ -13,7 +13,9 @@ Public Class frmCounterClosing
 
     ''' <summary>The default instance is shown again for every closing, so it reloads each time it appears.</summary>
     Private Sub frmCounterClosing_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        If Visible Then LoadCounter()
+        If Not Visible Then Exit Sub
+        DialogResult = DialogResult.None
+        LoadCounter()
     End Sub
 
     Private Sub LoadCounter()

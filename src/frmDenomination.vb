@@ -66,6 +66,11 @@ Public Class frmDenomination
         Me.Close()
     End Sub
 
+    ''' <summary>The window is shown again for every count; the last count's result must not carry over.</summary>
+    Private Sub frmDenomination_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then DialogResult = DialogResult.None
+    End Sub
+
     Private Sub frmDenomination_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 Then btnOK_Click(sender, e)
     End Sub

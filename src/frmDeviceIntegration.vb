@@ -210,7 +210,7 @@ Partial Public Class frmDeviceIntegration
     Friend WithEvents lblInvFirstFeildnameandlength As DCSCustomControls.LabelDCS
     Friend WithEvents lblSampleFormat As DCSCustomControls.LabelDCS
 
-    Dim rs As sqlControl
+    Dim rs As New sqlControl
     Dim TypeOfMachine As String
     ''' <summary>
     ''' Class-level Integer fields start at 0. Code that reads this before it is assigned gets 0,
@@ -227,10 +227,10 @@ Partial Public Class frmDeviceIntegration
     ''' </summary>
     Dim StrComputerName As String
     ''' <summary>
-    ''' This is declared without New, so it stays Nothing until assigned. Queue(Of String) is not
-    ''' thread-safe, so access from a serial event thread and the UI thread must be synchronized.
-    ''' Dequeue on an empty queue throws InvalidOperationException, so check Count first.
+    ''' Queue(Of String) is not thread-safe, so access from a serial event thread and the UI thread
+    ''' must be synchronized. Dequeue on an empty queue throws InvalidOperationException, so check
+    ''' Count first.
     ''' </summary>
-    Dim Q As Queue(Of String)
+    Dim Q As New Queue(Of String)
 
 End Class

@@ -87,8 +87,8 @@ Partial Class frmEmployee
     ''' A class-level Dim declares a Private field, so cn and rs belong to one form instance and are
     ''' not shared between two open copies of this form.
     ''' </summary>
-    Dim cn As sqlControl
-    Dim rs As sqlControl
+    Dim cn As New sqlControl
+    Dim rs As New sqlControl
     ''' <summary>
     ''' A String field starts as Nothing, not an empty string, so code that reads it before it is
     ''' assigned must allow for Nothing.

@@ -1,7 +1,7 @@
 Partial Public Class frmHsnCode
     Inherits System.Windows.Forms.Form
 
-    Dim cn As sqlControl
+    Dim cn As New sqlControl
     Public ControlPassed As DCSCustomControls.ComboBoxDCS
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         ' The permission checked depends on the mode: update when editing, new entry otherwise.

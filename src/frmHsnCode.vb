@@ -2,8 +2,8 @@ Partial Public Class frmHsnCode
     Inherits System.Windows.Forms.Form
 
     Dim MblnEditMode As Boolean
-    Dim rs As sqlControl
-    Dim rs1 As sqlControl
+    Dim rs As New sqlControl
+    Dim rs1 As New sqlControl
 
     Public Sub Loadwindow(ByRef blnEditMode As Boolean, Optional ByVal RefId As Integer = 0)
         MblnEditMode = blnEditMode

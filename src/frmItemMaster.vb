@@ -57,7 +57,7 @@ Partial Public Class frmItemMaster
     ''' cn and rs are separate sqlControl fields and both start as Nothing; neither is created by
     ''' this declaration.
     ''' </summary>
-    Private cn As sqlControl
+    Private cn As New sqlControl
     Private rs As sqlControl
     Private mblnPurchaseInclusive As Boolean
     Private mblnSalesInclusive As Boolean

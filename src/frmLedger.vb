@@ -20,8 +20,8 @@ Partial Public Class frmLedger
     ''' Starts as False, so the form begins in the non-edit state until this is set.
     ''' </summary>
     Dim MblnEditMode As Boolean
-    Dim cn As sqlControl
-    Dim rs As sqlControl
+    Dim cn As New sqlControl
+    Dim rs As New sqlControl
     Dim NoNodeSelected As Boolean
     ''' <summary>
     ''' An Integer field, so it starts as 0 until assigned.

@@ -228,20 +228,20 @@ Partial Public Class frmOffers
     ''' Dim at class level is Private. These sqlControl fields hold Nothing until assigned, so any
     ''' use before assignment raises a NullReferenceException.
     ''' </summary>
-    Dim cn As sqlControl
-    Dim rs As sqlControl
-    Dim rs1 As sqlControl
-    Dim rs2 As sqlControl
-    Dim rs3 As sqlControl
+    Dim cn As New sqlControl
+    Dim rs As New sqlControl
+    Dim rs1 As New sqlControl
+    Dim rs2 As New sqlControl
+    Dim rs3 As New sqlControl
     ''' <summary>
     ''' This starts at 0, which is also a valid first row index. A zero value does not by itself
     ''' show that a row was chosen.
     ''' </summary>
     Private CurRowPos As Int32
-    Dim bsdata As sqlControl
+    Dim bsdata As New sqlControl
 
-    Dim bs As sqlControl
-    Dim bsB As sqlControl
+    Dim bs As New sqlControl
+    Dim bsB As New sqlControl
     ''' <summary>
     ''' This starts as False on every new form.
     ''' </summary>

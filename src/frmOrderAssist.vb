@@ -6,6 +6,7 @@
 ''' </summary>
 Public Class frmOrderAssist
     Public Sub SetWindow()
+        DialogResult = DialogResult.None
         gobjprint.OrderDetails = ""
         dgvOrders.Rows.Clear()
         lblParty.Text = ""

@@ -54,9 +54,10 @@ Public Class frmPricelist
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
         Dim baseCol As DataGridViewColumn = Choose(cmbRateBase.SelectedIndex + 1, colCurrentRate, colPrate, colCrate, colMRP)
         If baseCol Is Nothing Then baseCol = colCurrentRate
+        Dim intDecimals As Integer = If(Val(DCSApp.Gdecimal & "") > 0, CInt(Val(DCSApp.Gdecimal & "")), 2)
         For Each r As DataGridViewRow In dgvItems.Rows
             Dim dblBase As Double = Val(r.Cells(baseCol.Index).Value & "")
-            r.Cells(colNewRate.Index).Value = Math.Round(dblBase + dblBase * Val(txtPercent.Text) / 100, CInt(Val(DCSApp.Gdecimal & "")))
+            r.Cells(colNewRate.Index).Value = Math.Round(dblBase + dblBase * Val(txtPercent.Text) / 100, intDecimals)
         Next
     End Sub
 

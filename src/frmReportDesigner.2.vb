@@ -5,7 +5,7 @@ Partial Public Class frmReportDesigner
     Friend WithEvents chkFields As DCSCustomControls.CheckedListBoxDCS
     Friend WithEvents chkTotalFields As DCSCustomControls.CheckedListBoxDCS
 
-    Dim mrs As sqlControl
+    Dim mrs As New sqlControl
 
     ''' <summary>
     ''' Shows or hides the body text box for the ticked field and wires its editing events. The box

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' The program's first window and main form: the SQL Server to work on and the company to open,
+''' The program's first window: the SQL Server to work on and the company to open,
 ''' listed from dcsStartup.tblCompany. A server without dcsStartup gets it from the program's
 ''' script, and a company without its database gets one from the template script, finished by the
 ''' command window's database update. The choice is kept in My.Settings (SQLServerName,
@@ -13,11 +13,15 @@ Public Class frmServerName
     ''' <summary>The server the company list was read from.</summary>
     Dim mServerName As String
 
-    ''' <summary>The program's connection string with this window's server and the given database.</summary>
+    ''' <summary>
+    ''' The program's connection string with this window's server and the given database, unpooled:
+    ''' every sqlControl keeps its own connection open, more of them than a pool allows.
+    ''' </summary>
     Private Function ServerConnectionString(ByVal strDatabase As String) As String
         Dim csb As New SqlConnectionStringBuilder(My.Settings.ConnectionString)
         csb.DataSource = Trim(txtServerName.Text)
         csb.InitialCatalog = strDatabase
+        csb.Pooling = False
         Return csb.ConnectionString
     End Function
 
@@ -63,6 +67,8 @@ Public Class frmServerName
             End If
             Dim strCode As String = cmbCompany.ItemDataString(cmbCompany.SelectedIndex)
             Me.Cursor = Cursors.WaitCursor
+            ' Disabled while it works: the message boxes of the database update let clicks through.
+            Me.Enabled = False
             Dim blnNewDatabase As Boolean
             Using rs As New sqlControl(ServerConnectionString("master"))
                 rs.ShowExceptionAutomatically = False
@@ -79,6 +85,8 @@ Public Class frmServerName
             My.Settings.SQLServerName = Trim(txtServerName.Text)
             My.Settings.ConnectionString = ServerConnectionString(strCode)
             mycn.ConnectionString = My.Settings.ConnectionString
+            ' Saved now: the main window ends the program with End, which skips the save on exit.
+            My.Settings.Save()
             If blnNewDatabase Then
                 Dim strError As String = CreateDatabaseFromScript(My.Settings.ConnectionString, "Company.sql")
                 If strError <> "" Then Throw New Exception(strError)
@@ -89,27 +97,17 @@ Public Class frmServerName
             DCSApp.CompanyCode = strCode
             DCSApp.CompanyName = cmbCompany.Text
             Me.Cursor = Cursors.Default
-            Me.Hide()
             frmlogin.Show()
             frmlogin.Focus()
+            Me.Close()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            Me.Enabled = True
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.Close()
-    End Sub
-
-    ''' <summary>
-    ''' Closed before anyone logged in, the program ends, as it is the main form. Once a user is in,
-    ''' closing only hides it.
-    ''' </summary>
-    Private Sub frmServerName_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason = CloseReason.UserClosing And DCSApp.UserName & "" <> "" Then
-            e.Cancel = True
-            Me.Hide()
-        End If
     End Sub
 End Class

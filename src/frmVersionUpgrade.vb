@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Version upgrade, opened from the command window by the command CONVERT: converts the open
 ''' company's database to this version of the program by running the command window's database
-''' update steps on it.
+''' update steps on it (each of them reports its own end, e.g. the update's DONE).
 ''' </summary>
 Public Class frmVersionUpgrade
 
@@ -22,7 +22,6 @@ Public Class frmVersionUpgrade
             lblStatus.Text = "Database converted to version " & ProgramVersion()
             Me.Cursor = Cursors.Default
             btnConvert.Enabled = True
-            MessageBox.Show(lblStatus.Text, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             btnConvert.Enabled = True

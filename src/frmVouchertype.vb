@@ -42,8 +42,8 @@ Partial Public Class frmVouchertype
     ''' being in edit mode until something sets it.
     ''' </summary>
     Dim MblnEditMode As Boolean
-    Dim cn As sqlControl
-    Dim rs As sqlControl
+    Dim cn As New sqlControl
+    Dim rs As New sqlControl
     ''' <summary>
     ''' The field starts as Nothing, so a ColorDialog instance has to be created before ShowDialog
     ''' or any property is used on it.

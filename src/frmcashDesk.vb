@@ -13,6 +13,8 @@ Public Class frmcashDesk
     ''' </summary>
     Public Sub Loadwindow(ByVal CashDesk As clsCashDesk)
         MyCashDesk = CashDesk
+        ' The window is shown again for every bill; the last bill's result must not carry over.
+        DialogResult = DialogResult.None
         loadcontrol(cboCardLedger, "select LID,LAliasName from tblLedger where Blnbank=1 and ActiveStatus=1 order by LAliasName", False, False, False, False)
         loadcontrol(cboChequeLedger, "select LID,LAliasName from tblLedger where Blnbank=1 and ActiveStatus=1 order by LAliasName", False, False, False, False)
         loadcontrol(cboWalletLedger, "select LID,LAliasName from tblLedger where BlnWallet=1 and ActiveStatus=1 order by LAliasName", False, False, False, False)
@@ -23,7 +25,7 @@ Public Class frmcashDesk
         For Each t As TextBox In {txtCash, txtCardAmount, txtWalletAmount, txtChequeAmount, txtCreditAmount, txtCardNotes, txtWalletNotes, txtChequeNo}
             t.Text = ""
         Next
-        dtpChequeDate.Value = DCSApp.AppDate
+        dtpChequeDate.Value = If(DCSApp.AppDate = Date.MinValue, Today, DCSApp.AppDate)
         txtCash.Text = CashDesk.dBLbILLaMOUNT
         If CashDesk.blnEditMode Then
             Dim rs As New sqlControl

@@ -51,9 +51,9 @@ Public Class frmlogin
             frmMDIParent.tsslCompany.Text = DCSApp.CompanyName
             frmMDIParent.TSSLServerName.Text = DCSApp.SqlServerName
             Me.Cursor = Cursors.Default
-            Me.Close()
             frmMDIParent.Show()
             frmExplorer.InitExplorer()
+            Me.Close()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

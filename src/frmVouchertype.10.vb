@@ -1,0 +1,122 @@
+Partial Public Class frmVouchertype
+    Inherits System.Windows.Forms.Form
+
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
+        ShowSearch(Me, "", "VOUCHERTYPE", 0, "", "", Date.MinValue, Date.MinValue)
+    End Sub
+
+    Private Sub btnSecondScreen_Click(sender As Object, e As EventArgs) Handles btnSecondScreen.Click
+        tabVchTYpe.SelectedIndex = 11
+    End Sub
+
+    ''' <summary>
+    ''' The device buttons open the device settings of this voucher type on the matching tab
+    ''' (frmDeviceIntegration.loadwindow: WMB weighing scale barcode, WM weighing machine, P pole).
+    ''' </summary>
+    Private Sub ShowDeviceIntegration(ByVal StrType As String)
+        Dim frmDevice As New frmDeviceIntegration
+        frmDevice.MdiParent = frmMDIParent
+        Call DockChildForm(frmDevice, "")
+        frmDevice.Show()
+        frmDevice.loadwindow(Val(txtVchType.Tag), StrType)
+        frmDevice.Focus()
+    End Sub
+
+    Private Sub btnTErminalDevice_Click(sender As Object, e As EventArgs) Handles btnTErminalDevice.Click
+        ShowDeviceIntegration("WMB")
+    End Sub
+
+    Private Sub btnWeighingMachine_Click(sender As Object, e As EventArgs) Handles btnWeighingMachine.Click
+        ShowDeviceIntegration("WM")
+    End Sub
+
+    Private Sub btnPOleDisplay_Click(sender As Object, e As EventArgs) Handles btnPOleDisplay.Click
+        ShowDeviceIntegration("P")
+    End Sub
+
+    ''' <summary>
+    ''' Touch-only settings and the MMRP sort order are shown only while touch mode is ticked.
+    ''' </summary>
+    Private Sub chkTouchMode_CheckedChanged(sender As Object, e As EventArgs) Handles chkTouchMode.CheckedChanged
+        lblTouchSettings.Visible = chkTouchMode.Checked
+        chkLstTochSettings.Visible = chkTouchMode.Checked
+        lblMMRPSubwindow.Visible = chkTouchMode.Checked
+        cmbMMRPSortOrder.Visible = chkTouchMode.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Previews the custom or the fixed grid colours; a label text that is no colour name is passed over.
+    ''' </summary>
+    Private Sub tgsEnableCustColor_CheckedChanged(sender As Object, e As EventArgs) Handles tgsEnableCustColor.CheckedChanged
+        Try
+            changeGRidColorScheme()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ' Colour slots 4, 8, 9 and 10 of CmbColor_SelectedIndexChanged.
+    Private Sub lblHeaderfontColor_Click(sender As Object, e As EventArgs) Handles lblHeaderfontColor.Click
+        Try
+            gblCount = 4
+            ShowColorPicker(lblHeaderfontColor.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub lblFontColor_Click(sender As Object, e As EventArgs) Handles lblFontColor.Click
+        Try
+            gblCount = 8
+            ShowColorPicker(lblFontColor.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub lblWindowBackColor_Click(sender As Object, e As EventArgs) Handles lblWindowBackColor.Click
+        Try
+            gblCount = 9
+            ShowColorPicker(lblWindowBackColor.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub lblContrastBackColor_Click(sender As Object, e As EventArgs) Handles lblContrastBackColor.Click
+        Try
+            gblCount = 10
+            ShowColorPicker(lblContrastBackColor.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnSave_MouseHover(sender As Object, e As EventArgs) Handles btnSave.MouseHover
+        ToolTip1.SetToolTip(btnSave, "Click here to save this voucher type.F5 is the keyboard shortcut")
+    End Sub
+
+    Private Sub BtnClose_MouseHover(sender As Object, e As EventArgs) Handles BtnClose.MouseHover
+        ToolTip1.SetToolTip(BtnClose, "Click here to close the window")
+    End Sub
+
+    Private Sub btnSearch_MouseHover(sender As Object, e As EventArgs) Handles btnSearch.MouseHover
+        ToolTip1.SetToolTip(btnSearch, "Click here to open search window of available voucher types")
+    End Sub
+
+    Private Sub btnReset_MouseHover(sender As Object, e As EventArgs) Handles btnReset.MouseHover
+        ToolTip1.SetToolTip(btnReset, "Click here to reset the grid column widths")
+    End Sub
+
+    Private Sub btnTErminalDevice_MouseHover(sender As Object, e As EventArgs) Handles btnTErminalDevice.MouseHover
+        ToolTip1.SetToolTip(btnTErminalDevice, "Click here to set the weighing machine barcode of this voucher type")
+    End Sub
+
+    Private Sub btnWeighingMachine_MouseHover(sender As Object, e As EventArgs) Handles btnWeighingMachine.MouseHover
+        ToolTip1.SetToolTip(btnWeighingMachine, "Click here to set the weighing machine of this voucher type")
+    End Sub
+
+    Private Sub btnPOleDisplay_MouseHover(sender As Object, e As EventArgs) Handles btnPOleDisplay.MouseHover
+        ToolTip1.SetToolTip(btnPOleDisplay, "Click here to set the pole display of this voucher type")
+    End Sub
+
+End Class
