@@ -97,6 +97,7 @@ Public Class frmServerName
             DCSApp.CompanyCode = strCode
             DCSApp.CompanyName = cmbCompany.Text
             Me.Cursor = Cursors.Default
+            Me.Enabled = True
             frmlogin.Show()
             frmlogin.Focus()
             Me.Close()

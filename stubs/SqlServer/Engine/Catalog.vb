@@ -92,7 +92,10 @@ Namespace Engine
             End Using
             If t.Columns.Count > 0 Then
                 Using r = s.Query("SELECT name FROM pragma_table_xinfo(@n, @s) WHERE hidden IN (2, 3)", "@n", t.Name, "@s", If(schema = "", "main", schema))
-                    While r.Read : t.Find(r.GetString(0)).Computed = True : End While
+                    While r.Read
+                        Dim c = t.Find(r.GetString(0))
+                        If c IsNot Nothing Then c.Computed = True
+                    End While
                 End Using
                 Return t
             End If

@@ -34,6 +34,7 @@ Namespace Engine
         Public Shared Sub RegisterStandIn()
             Executor.MoreStatement.Add(Function(x, st) New Ddl(x).Run(st))
             Executor.AfterCreateTable = Sub(x, st, t) Call New Ddl(x).AfterCreate(st, t)
+            Executor.ForeignKeyConflict = AddressOf Conflict
             AddHandler Builtins.Registering, Sub(c)
                                                  Using cmd = c.CreateCommand
                                                      cmd.CommandText = "PRAGMA foreign_keys = ON; PRAGMA legacy_alter_table = ON;"
@@ -241,6 +242,39 @@ Namespace Engine
         Private Function Reload(t As TableDef) As TableDef
             Threading.Interlocked.Increment(Catalog.Version)
             Return Catalog.GetTable(S, t.Schema, t.Name)
+        End Function
+
+        ''' <summary>A statement SQLite refused for a foreign key: run again with the check deferred, SQLite's foreign_key_check
+        ''' tells which key, and it is all undone. The error is SQL Server's 547 with the key's name.</summary>
+        Private Shared Function Conflict(x As Executor, tr As Translator, q As Translated) As SqlServerException
+            Dim s = x.S, kind = q.Sql.TrimStart.Split(" "c)(0).ToUpperInvariant
+            Dim t = q.Target
+            Dim fallback As New SqlServerException(547, $"The {kind} statement conflicted with a FOREIGN KEY constraint." & vbCrLf & "The statement has been terminated.", 16, 0)
+            If t Is Nothing Then Return fallback
+            Dim d As New Ddl(x)
+            Dim found As (Child As String, Fk As FkDef) = Nothing
+            s.Exec("SAVEPOINT __fkcheck; PRAGMA defer_foreign_keys = ON")
+            Try
+                Using c = x.Command(tr, q.Sql)
+                    c.ExecuteNonQuery()
+                End Using
+                For Each child In {t.Name}.Concat(d.ReferencingFks(t).Select(Function(f) f.Table)).Distinct(StringComparer.OrdinalIgnoreCase)
+                    Dim r = d.Rows($"SELECT parent, fkid FROM pragma_foreign_key_check(@t, @s) LIMIT 1", "@t", child, "@s", If(t.Schema = "", "main", t.Schema))
+                    If r.Count = 0 Then Continue For
+                    Dim cols = d.Rows("SELECT ""from"" FROM pragma_foreign_key_list(@t, @s) WHERE id = @i ORDER BY seq", "@t", child, "@s", If(t.Schema = "", "main", t.Schema), "@i", r(0)(1)).Select(Function(v) CStr(v(0))).ToList
+                    Dim ct = Catalog.GetTable(s, t.Schema, child)
+                    Dim fk = d.ForeignKeys(ct).FirstOrDefault(Function(f) SameCols(f.Cols, cols))
+                    If fk IsNot Nothing Then found = (child, fk) : Exit For
+                Next
+            Catch ex As Exception
+            Finally
+                s.Exec("ROLLBACK TO __fkcheck; RELEASE __fkcheck; PRAGMA defer_foreign_keys = OFF")
+            End Try
+            If found.Fk Is Nothing Then Return fallback
+            Dim onChild = String.Equals(found.Child, t.Name, StringComparison.OrdinalIgnoreCase) AndAlso kind <> "DELETE"
+            Return New SqlServerException(547, If(onChild,
+                $"The {kind} statement conflicted with the FOREIGN KEY constraint ""{found.Fk.Name}"". The conflict occurred in database ""{s.Database}"", table ""dbo.{found.Fk.RefTable}"", column '{found.Fk.RefCols(0)}'.",
+                $"The {kind} statement conflicted with the REFERENCE constraint ""{found.Fk.Name}"". The conflict occurred in database ""{s.Database}"", table ""dbo.{found.Fk.Table}"", column '{found.Fk.Cols(0)}'.") & vbCrLf & "The statement has been terminated.", 16, 0)
         End Function
 
         ' ---------------------------------------------------------------- CREATE TABLE: what Executor.CreateTable leaves

@@ -351,6 +351,7 @@ Namespace Engine
                     n = c.ExecuteNonQuery
                 End Using
             Catch ex As SqliteException
+                If ex.Message.Contains("FOREIGN KEY constraint failed") AndAlso ForeignKeyConflict IsNot Nothing Then Throw ForeignKeyConflict(Me, t, q)
                 Dim m = System.Text.RegularExpressions.Regex.Match(ex.Message, "UNIQUE constraint failed: ([^']*)")
                 If m.Success AndAlso q.Target IsNot Nothing Then
                     Dim cols = String.Join(",", m.Groups(1).Value.Split(","c).Select(Function(x) x.Trim.Substring(x.Trim.IndexOf("."c) + 1)))
@@ -366,6 +367,9 @@ Namespace Engine
             If isInsert AndAlso n > 0 AndAlso q.Target?.IdentityColumn IsNot Nothing Then S.LastIdentity = Catalog.CurrentIdentity(S, q.Target)
             Done(n)
         End Sub
+
+        ''' <summary>The SQL Server error naming the foreign key a failed INSERT/UPDATE/DELETE conflicted with (added with the DDL).</summary>
+        Public Shared ForeignKeyConflict As Func(Of Executor, Translator, Translated, SqlServerException)
 
         ''' <summary>SELECT ... INTO: a new table with the query's columns and types, filled by the query.</summary>
         Private Sub SelectInto(st As SelectStatement)

@@ -47,6 +47,10 @@ Namespace Engine
                 Case TypeOf v Is CreateViewStatement
                     If Catalog.ObjectExists(s, schema, name) Then Throw New SqlServerException(2714, $"There is already an object named '{name}' in the database.", 16, 3)
             End Select
+            Dim qs = TryCast(v.SelectStatement.QueryExpression, QuerySpecification)
+            If v.SelectStatement.QueryExpression.OrderByClause IsNot Nothing AndAlso (qs Is Nothing OrElse qs.TopRowFilter Is Nothing) AndAlso v.SelectStatement.QueryExpression.OffsetClause Is Nothing Then
+                Throw New SqlServerException(1033, "The ORDER BY clause is invalid in views, inline functions, derived tables, subqueries, and common table expressions, unless TOP, OFFSET or FOR XML is also specified.", 15, 1)
+            End If
             Dim tr = x.Tr
             Dim q = tr.Query(v.SelectStatement.QueryExpression, Nothing, True, If(v.Columns.Count > 0, v.Columns.Select(Function(c) c.Value).ToList, Nothing))
             If v.Columns.Count > 0 AndAlso v.Columns.Count <> q.Columns.Count Then
