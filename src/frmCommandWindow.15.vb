@@ -10,9 +10,15 @@ Partial Public Class frmCommandWindow
     Friend Sub UpgradeDatabaseToThisVersion()
         BtnSp_Click()
         btnVoucher_Click(Nothing, EventArgs.Empty)
-        cmdUpdateDatabase_Click(Nothing, EventArgs.Empty)
+        UpdateDatabase(Nothing, EventArgs.Empty)
         btnViews_Click(Nothing, EventArgs.Empty)
-        cmdUpdateDatabase_Click(Nothing, EventArgs.Empty)
+        UpdateDatabase(Nothing, EventArgs.Empty)
         Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub cmdUpdateDatabase_Click(sender As System.Object, e As System.EventArgs) Handles cmdUpdateDatabase.Click
+        UpdateDatabase(sender, e)
+        ' DONE is shown even when some statements did not apply.
+        MsgBox("DONE", MsgBoxStyle.Critical)
     End Sub
 End Class

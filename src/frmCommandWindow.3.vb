@@ -7,7 +7,7 @@ Partial Public Class frmCommandWindow
     ''' can be run again on an upgraded database. Later steps still run when an earlier one did not
     ''' apply, so anything that depends on an earlier step has to tolerate its absence.
     ''' </summary>
-    Private Sub cmdUpdateDatabase_Click(sender As System.Object, e As System.EventArgs) Handles cmdUpdateDatabase.Click
+    Friend Sub UpdateDatabase(sender As System.Object, e As System.EventArgs)
         ' Every statement below relies on this handler. An error in one SQL.Execute moves on to
         ' the next line and keeps no record of it. Without it, the first "column already exists"
         ' or "object already exists" error would stop the upgrade, and the cursor would never be
@@ -1066,7 +1066,5 @@ Partial Public Class frmCommandWindow
         ' Reached after any mix of failed and applied steps, because of Resume Next. No failure
         ' count is kept.
         Me.Cursor = Cursors.Default
-        ' DONE is shown even when some statements did not apply.
-        MsgBox("DONE", MsgBoxStyle.Critical)
     End Sub
 End Class

@@ -88,7 +88,7 @@ Partial Public Class frmRegistration
                 MsgBox("Enter mobile no", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-            Dim rs As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
+            Dim rs As New sqlControl("Data Source=" & My.Settings.ReportServerIP & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
 
 
             Dim BlnRegister As Boolean = False
@@ -170,7 +170,7 @@ Partial Public Class frmRegistration
                 Exit Sub
             End If
 
-            Dim rsOnline As New sqlControl("Data Source=203.0.113.10,2255;Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
+            Dim rsOnline As New sqlControl("Data Source=" & My.Settings.ReportServerIP & ";Initial Catalog=DCSONLINE;User ID=sa;password=YOUR_PASSWORD")
             Dim rsCompare As New sqlControl()
 
 
