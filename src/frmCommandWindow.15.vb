@@ -3,8 +3,9 @@ Partial Public Class frmCommandWindow
 
     ''' <summary>
     ''' The database update steps of this window in the order a version upgrade needs them:
-    ''' procedures, the voucher table, the schema update, the views, and the schema update once more
-    ''' for the steps that need those views. Each step passes over what is already applied.
+    ''' procedures, the voucher table, the schema update, the views, the schema update once more for
+    ''' the steps that need those views, and the views once more for those that need that update.
+    ''' Each step passes over what is already applied.
     ''' Called by frmVersionUpgrade.
     ''' </summary>
     Friend Sub UpgradeDatabaseToThisVersion()
@@ -13,6 +14,7 @@ Partial Public Class frmCommandWindow
         UpdateDatabase(Nothing, EventArgs.Empty)
         btnViews_Click(Nothing, EventArgs.Empty)
         UpdateDatabase(Nothing, EventArgs.Empty)
+        btnViews_Click(Nothing, EventArgs.Empty)
         Me.Cursor = Cursors.Default
     End Sub
 

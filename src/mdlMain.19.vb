@@ -19,7 +19,7 @@ Partial Module mdlMain
         End Using
         Using cn As New sqlControl(ConnectionString)
             cn.ShowExceptionAutomatically = False
-            For Each strBatch As String In Regex.Split(File.ReadAllText(Application.StartupPath & "\Database\" & ScriptName), "^\s*GO\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
+            For Each strBatch As String In Regex.Split(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", ScriptName)), "^\s*GO\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
                 If Trim(strBatch) <> "" Then cn.Execute(strBatch)
                 If cn.Exception <> "" Then Return ScriptName & ": " & cn.Exception
             Next

@@ -1,0 +1,81 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helper: the program's windows run on one UI thread of their own, as in the program, and
+''' the message boxes they show meanwhile are answered (the next queued answer, else the first
+''' button) and their texts kept.
+''' </summary>
+Public Module UI
+    Private mInvoker As Control
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>Called once for each modal window of the program that opens (not message boxes).</summary>
+    Public OnDialog As Action(Of Form)
+
+    Public Sub Run(action As Action)
+        If mInvoker Is Nothing Then Start()
+        Dim err As Exception = Nothing
+        mInvoker.Invoke(New MethodInvoker(Sub()
+                                              Try
+                                                  action()
+                                              Catch ex As Exception
+                                                  err = ex
+                                              End Try
+                                          End Sub))
+        If err IsNot Nothing Then Throw New Exception(err.ToString, err)
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Dim r As T
+        Run(Sub() r = f())
+        Return r
+    End Function
+
+    ''' <summary>The message boxes' texts since the last call, joined by new lines.</summary>
+    Public Function TakeMessages() As String
+        SyncLock Messages
+            Dim s = String.Join(vbLf, Messages)
+            Messages.Clear()
+            Return s
+        End SyncLock
+    End Function
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                mInvoker = New Control
+                                mInvoker.CreateControl()
+                                Dim timer As New System.Windows.Forms.Timer With {.Interval = 150}
+                                AddHandler timer.Tick, AddressOf AnswerDialogs
+                                timer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private ReadOnly mSeen As New HashSet(Of Form)
+
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        Const Flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
+                If Not f.Visible Then Continue For
+                SyncLock Messages
+                    Messages.Add(CStr(f.GetType.GetField("msgbox_text", Flags).GetValue(f)))
+                End SyncLock
+                Dim buttons = CType(f.GetType.GetField("buttons", Flags).GetValue(f), Button()).Where(Function(b) b IsNot Nothing)
+                Dim answer = If(Answers.Count > 0, Answers.Dequeue.ToString, buttons.First.Text)
+                buttons.First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
+            ElseIf f.Modal AndAlso f.Visible AndAlso OnDialog IsNot Nothing AndAlso mSeen.Add(f) Then
+                OnDialog(f)
+            End If
+        Next
+    End Sub
+End Module
