@@ -399,7 +399,7 @@ Partial Public Class frmLedger
         Try
             ' Runs only while the grid has focus, so programmatic cell moves neither default dates
             ' nor recompute the total.
-            If Me.ActiveControl.Name <> dgvOpening.Name Then Exit Sub
+            If Me.ActiveControl Is Nothing OrElse Me.ActiveControl.Name <> dgvOpening.Name Then Exit Sub
 
             If e.ColumnIndex = 1 And dgvOpening.Rows(e.RowIndex).Cells(1).Value = Nothing Then
                 ' An empty date cell defaults to the day before the financial year start, which is

@@ -52,8 +52,7 @@ Partial Public Class frmLedger
     Private mBlnWarnDuplicateMobileNo As Boolean
     Private MBlnBlockDuplicateMobileNo As Boolean
     ''' <summary>
-    ''' Holds Nothing until a List is assigned. Calling Add or Count before that throws a
-    ''' NullReferenceException, so a new list must be created before each match pass.
+    ''' The nodes a tree search found; cleared before each match pass.
     ''' </summary>
-    Dim NodesThatMatch As List(Of TreeNode)
+    Dim NodesThatMatch As New List(Of TreeNode)
 End Class

@@ -9,6 +9,9 @@ Public Module Session
 
     Public Sub Login()
         If mLoggedIn Then Return
+        ' The program keeps its files in Resources beside its exe; here that is the test host's folder.
+        Dim res = IO.Path.Combine(Application.StartupPath, "Resources")
+        If Not IO.Directory.Exists(res) Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources"), res)
         UI.Run(Sub()
                    ' A run beside others may point the program at a stand-in of its own.
                    If Environment.GetEnvironmentVariable("TEST_SQLSERVER") <> "" Then Global.ZensaNo.My.Settings.SQLServerName = Environment.GetEnvironmentVariable("TEST_SQLSERVER")
