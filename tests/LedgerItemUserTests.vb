@@ -36,4 +36,36 @@ Public Class LedgerItemUserTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Item_Saved_With_Its_Rates_And_Reopened()
+        Session.Login()
+        Dim code = "IT" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   Assert.True(LoadForm("ITEMMASTER", False, 0), UI.TakeMessages())
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code & " SOAP"
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtPrate.Text = "80"
+                   f.txtMRP.Text = "120"
+                   f.txtSRate1.Text = "100"
+                   f.btnSave.PerformClick()
+               End Sub)
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Assert.True(id IsNot Nothing, UI.TakeMessages())
+        Assert.Equal(100D, CDec(Session.Scalar("select Srate1 from tblItemStock where ItemID=" & id)))
+        Assert.Equal(120D, CDec(Session.Scalar("select MRP from tblItemStock where ItemID=" & id)))
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", True, CLng(id))
+                   Dim f = Opened(Of frmItemMaster)()
+                   Assert.Equal(code & " SOAP", f.txtItemName.Text)
+                   Assert.Equal(100.0, Val(f.txtSRate1.Text))
+                   f.txtSRate1.Text = "105"
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(105D, CDec(Session.Scalar("select Srate1 from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class
