@@ -173,7 +173,7 @@ Partial Public Class frmtransaction
 
                     txtRefNo.Text = cnn("RefNo")
                     ' A blank EffectiveDate leaves the picker at its current value.
-                    If cnn("EffectiveDate") <> "" Then
+                    If cnn("EffectiveDate").ToString <> "" Then
                         DtpEffectiveDate.Value = CDate(cnn("EffectiveDate"))
                     End If
 

@@ -281,7 +281,7 @@ Partial Public Class frmtransaction
                     ' 0.4.
                     Case AccountsVchType.Purchase, AccountsVchType.SalesReturn
                         DrLid = Val(dgvAccounts("CrLID", i).Value)
-                        LID = Val(dgvAccounts("DRLID", i).Value)
+                        LID = Val(dgvAccounts("DrLID", i).Value)
                         If Val(Val(dgvAccounts("Amount", i).Value)) > 0 Then
                             debit = Val(dgvAccounts("Amount", i).Value)
                             credit = 0
@@ -291,7 +291,7 @@ Partial Public Class frmtransaction
                         End If
 
                     Case AccountsVchType.Sales, AccountsVchType.purchaseReturn
-                        DrLid = Val(dgvAccounts("DRLID", i).Value)
+                        DrLid = Val(dgvAccounts("DrLID", i).Value)
                         LID = Val(dgvAccounts("CrLID", i).Value)
                         If Val(Val(dgvAccounts("Amount", i).Value)) < 0 Then
                             debit = Math.Abs(Val(dgvAccounts("Amount", i).Value))
@@ -307,10 +307,10 @@ Partial Public Class frmtransaction
                     Dim str As String = ""
                     ' The description is mapped to an uppercase tag for the voucher. Tax rows pass
                     ' an empty tag.
-                    If dgvAccounts("Desc", i).Value = "CashDiscount" Then str = "CASHDISCOUNT"
-                    If dgvAccounts("Desc", i).Value = "OtherExpense" Then str = "OtherExpense".ToUpper
-                    If dgvAccounts("Desc", i).Value = "RoundOff" Then str = "RoundOff".ToUpper
-                    If dgvAccounts("Desc", i).Value = "AgentCommission" Then str = "AgentCommission".ToUpper
+                    If dgvAccounts("DESC", i).Value = "CashDiscount" Then str = "CASHDISCOUNT"
+                    If dgvAccounts("DESC", i).Value = "OtherExpense" Then str = "OtherExpense".ToUpper
+                    If dgvAccounts("DESC", i).Value = "RoundOff" Then str = "RoundOff".ToUpper
+                    If dgvAccounts("DESC", i).Value = "AgentCommission" Then str = "AgentCommission".ToUpper
                     ' The voucher date is passed as text in the form dd/MMM/yyyy, and the time
                     ' value is passed separately.
                     mdlMain.VoucherInsert(cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex), mytrans.MVchTypeID, Format(dtpVchDate.Value, "dd/MMM/yyyy"), dtVchDate, Val(LID.ToString), Val(DrLid.ToString), Val(txtVchNo.Tag), txtvchnoPrefix.Text & txtVchNo.Text, str, Val(credit), debit, cmbagent.ItemData(cmbagent.SelectedIndex), cmbStaff.ItemData(cmbStaff.SelectedIndex), 0, 0, False, txtNarration.Text)

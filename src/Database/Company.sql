@@ -55,7 +55,7 @@ CREATE TABLE tblVchType (VchTypeID numeric(18,0) NOT NULL PRIMARY KEY, ActiveSta
 GO
 CREATE TABLE tblSales (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
@@ -74,7 +74,7 @@ CREATE TABLE tblSales (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount
 GO
 CREATE TABLE tblPurchase (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
@@ -93,7 +93,7 @@ CREATE TABLE tblPurchase (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmo
 GO
 CREATE TABLE tblStockJournal (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
@@ -112,7 +112,7 @@ CREATE TABLE tblStockJournal (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCom
 GO
 CREATE TABLE tblOrder (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
@@ -565,4 +565,31 @@ UPDATE tblVchType SET returnVchtypeID = 4 WHERE ParentID IN (2, 4, 6, 15)
 UPDATE tblVchType SET GeneralSettings = 'blnmanufacturer,blnCategory,blnDepartment,blnProductGroup,blnunit,blnUnicodeItemcode,blnUnicodeItemName,blnProductDescription,blnProductType,blnROL,blnPartNumber,blnUAC,blnNotes,blnImage,blnMinimumqty,blnMaximumqty,blnMinimumRate,blnMaximumRate,blnRack,blnAgentCommission,blnAdditionalCharge,blnNormalItemSingleBarcode,blnBoardRateProductSingleBarcode,blnBatchWithSingleMRP,blnBatchWithMultiMRP,blnBatchWithMultiMRP&Expiry' WHERE VchTypeID = 502
 UPDATE tblVchType SET GeneralSettings = 'blnShowAddress,blnShowDesignation,blnShowPhone,blnShowPassword,blnShowEnrollNo,blnShowCategory,blnShowStaffLedger,blnShowPensionAc,blnShowInsuranceCompany,blnShowInsurancePolicyNo,blnShowInsuranceMonthlyAmount,blnShowGroupInsuranceScheduleNo,blnShowGPFAcNo,blnShowGSLIAccNo,blnShowDateofJoin,blnShowDateofBirth,blnShowInsuranceMaturity,blnShowDateofPromotion,blnShowDateofIncrement,blnShowDateofRetirement,blnShowSalaryPerMonth,blnShowPermisibleHolidays,blnShowSortID,blnShowEmployeeLedger,blnShowTargetAmount,blnShowIncentivePercentage,blnShowCommisionPercentage,blnShowcommisionAmount,blnShowQualification,blnShowNOofFamilyMembers,blnShowFather,blnShowBloodGroup,blnShowPanCard,blnShowDrivingLicenceNo,blnShowPassportNo,blnShowmaritalStatus,blnShowSex,blnShowNominee,blnShowSpouse,blnShowSpouseEmployed,blnShowOwnerofResidence,blnShowBankAccNo,blnShowDrivinglicenceExp,blnShowPassportExpiry,blnShowImage' WHERE VchTypeID = 503
 UPDATE tblVchType SET GeneralSettings = 'blnUnicodeName,blnUnicodeAliasName,blnAccountGroupTree,blnAccountGroupList,blnShowBillWiseDiscount,blnShowBankLedger,blnShowWalletLedger,blnShowCouponLedger,blnShowTransCommission,blnShowOpeningBalance,blnShowOpeningType,blnShowAddress,blnShowEmail,blnShowMobileNumber,blnShowLandPhone,blnShowTaxRegistrationNo,blnShowDateofBirth,blnShowCreditDays,blnShowCreditAmount,blnShowCustomerCard,blnShowDiscountOnBill,blnShowTDSPercentage,blnShowSMSScheme,blnShowSendWelcomeSMS,blnShowLedgerNameUnicode,blnShowAliasNameUnicode,blnShowContactPerson,blnShowBankAccount,blnShowDrivingLicence,blnHSNCODE' WHERE VchTypeID = 504
+GO
+-- Stock history of the sales side (parents 1 sales and 3 sales return, the types Sp_InsertItemStock
+-- reads from tblSalesItem): each line of a voucher that posts stock (BlnStockInsert) writes its row
+-- in tblItemHistory, which Sp_InsertItemStock then sums into the stock; a line changed or removed
+-- takes its row out first. Quantities in pieces use the batch's unit conversion.
+CREATE TRIGGER Trg_SalesItemHistory ON tblSalesItem FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM DELETED d WHERE d.Id = tblItemHistory.UniqueID AND d.invid = tblItemHistory.RefId)
+  AND VchTypeID IN (SELECT VchTypeID FROM tblVchType WHERE ParentID IN (1, 3))
+ INSERT INTO tblItemHistory (ID, STOCKHISID, VchDate, RefId, ItemID, Slno, UniqueID, VchTypeID, Vchtype, CCID, GodownID, BatchCode, BatchUnique,
+  basebatchunique, stockgroupid, Expiry, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut, TotalPieceQtyIn, TotalPieceQtyOut, Prate, Srate, Crate, MRP,
+  BaseBatchCrate, blncancel)
+ SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + 1, (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + 1, s.InvDate, i.invid, i.ItemId,
+  i.SlNo, i.Id, s.VchTypeID, v.VchType, s.CCID, 0, i.BatchCode, i.BatchUnique, ISNULL(b.BatchUnique, i.BatchUnique), st.itemStockGroupId, i.Expiry,
+  CASE WHEN v.ParentID = 3 THEN ISNULL(i.Qty, 0) + ISNULL(i.Free, 0) ELSE 0 END,
+  CASE WHEN v.ParentID = 1 THEN ISNULL(i.Qty, 0) + ISNULL(i.Free, 0) ELSE 0 END,
+  CASE WHEN v.ParentID = 3 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
+  CASE WHEN v.ParentID = 1 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
+  CASE WHEN v.ParentID = 3 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
+  CASE WHEN v.ParentID = 1 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
+  i.Prate, i.Rate, i.CRate, i.MRP, i.BaseCRate, ISNULL(s.Cancelled, 0)
+ FROM INSERTED i INNER JOIN tblSales s ON s.InvId = i.invid INNER JOIN tblVchType v ON v.VchTypeID = s.VchTypeID
+  LEFT JOIN tblItemStock st ON st.BatchUnique = i.BatchUnique AND st.ItemID = i.ItemId
+  LEFT JOIN tblItemStock b ON b.itemStockGroupId = st.itemStockGroupId AND b.ItemID = i.ItemId AND b.UnitID = 0
+ WHERE v.ParentID IN (1, 3) AND ISNULL(s.BlnStockInsert, 0) = 1
+END
 GO

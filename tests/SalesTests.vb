@@ -1,0 +1,91 @@
+Imports ZensaNo
+
+Public Class SalesTests
+    ''' <summary>The window of that type the program opened last.</summary>
+    Private Shared Function Opened(Of T As Form)() As T
+        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
+    End Function
+
+    ''' <summary>An item made in the Item Master with the given selling rate; returns its code.</summary>
+    Private Shared Function NewItem(rate As String) As String
+        Dim code = "SI" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code & " ITEM"
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtPrate.Text = "50"
+                   f.txtMRP.Text = rate
+                   f.txtSRate1.Text = rate
+                   f.btnSave.PerformClick()
+                   f.Close()
+               End Sub)
+        Return code
+    End Function
+
+    ''' <summary>Types an item code and quantity into the voucher's entry line and adds the line.</summary>
+    Private Shared Sub Enter(f As frmtransaction, code As String, qty As String)
+        f.txtSearch.Text = code
+        f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Return))
+        f.txtQty.Text = qty
+        f.btnFill.PerformClick()
+    End Sub
+
+    ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
+    Private Shared Sub Save(f As frmtransaction)
+        UI.OnDialog = Sub(d)
+                          d.Close()
+                      End Sub
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Assert.Equal("", t.Result)
+    End Sub
+
+    <Fact>
+    Public Sub Sale_Saved_Reopened_Edited_And_Deleted_Moves_The_Stock()
+        Session.Login()
+        Dim code = NewItem("100")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 1, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "2")
+                           Return w
+                       End Function)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(200D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Assert.Equal(200D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        ' Reopened, the line comes back; a changed quantity replaces the old rows.
+        f = UI.Run(Function()
+                       LoadForm("", True, CLng(inv), False, 1, 1)
+                       Dim w = Opened(Of frmtransaction)()
+                       Dim diag = "cols=" & w.DGVItem.Columns.Count & " rows=" & String.Join(",", w.DGVItem.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Count.ToString & If(r.IsNewRow, "n", "")))
+                       Assert.True(w.DGVItem.Rows.Count > 0, diag & UI.TakeMessages())
+                       Assert.Equal(code & " ITEM", CStr(w.DGVItem.Item(2, 0).Value))
+                       Assert.Equal(2.0, Val(w.DGVItem.Item(7, 0).Value))
+                       w.DGVItem.Item(7, 0).Value = 3
+                       Return w
+                   End Function)
+        Save(f)
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(300D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-3D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Assert.Equal(300D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        ' Deleted, the voucher, its history and its accounts are gone and the stock is back.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub()
+                   LoadForm("", True, CLng(inv), False, 1, 1)
+                   Opened(Of frmtransaction)().btnDelete.PerformClick()
+               End Sub)
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblSales where InvID=" & inv)))
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblItemHistory where ItemID=" & id)))
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+End Class
