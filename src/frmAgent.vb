@@ -131,7 +131,7 @@ Public Class frmAgent
                     Me.txtPhone.Text = rs.fields("PHONE")
                     ' An empty value means off. Otherwise "0" means off and any other value means
                     ' on.
-                    If rs("blnItemwiseCommission") = "" Then
+                    If rs("blnItemwiseCommission").ToString = "" Then
                         tgsActive.Checked = False
                     Else
                         tgsActive.Checked = IIf(rs.fields("blnItemwiseCommission").ToString = 0, False, True)

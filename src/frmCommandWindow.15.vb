@@ -4,7 +4,8 @@ Partial Public Class frmCommandWindow
     ''' <summary>
     ''' The database update steps of this window in the order a version upgrade needs them:
     ''' procedures, the voucher table, the schema update, the views, the schema update once more for
-    ''' the steps that need those views, and the views once more for those that need that update.
+    ''' the steps that need those views, the views once more for those that need that update, and
+    ''' the masters' user log triggers (the Activity Monitor's rows).
     ''' Each step passes over what is already applied.
     ''' Called by frmVersionUpgrade.
     ''' </summary>
@@ -15,7 +16,12 @@ Partial Public Class frmCommandWindow
         btnViews_Click(Nothing, EventArgs.Empty)
         UpdateDatabase(Nothing, EventArgs.Empty)
         btnViews_Click(Nothing, EventArgs.Empty)
+        userlogtrigger()
         Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub btnTrigger_Click(sender As Object, e As EventArgs) Handles btnTrigger.Click
+        userlogtrigger()
     End Sub
 
     Private Sub cmdUpdateDatabase_Click(sender As System.Object, e As System.EventArgs) Handles cmdUpdateDatabase.Click

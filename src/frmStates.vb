@@ -114,7 +114,7 @@ Public Class frmStates
                     Else
                         cmbStateType.Text = rs("StateType").ToString
                     End If
-                    If cmbCountry.SelectedIndex < 0 Or rs("CountryID") = "" Then
+                    If cmbCountry.SelectedIndex < 0 Or rs("CountryID").ToString = "" Then
                         cmbCountry.SelectItem(DCSApp.CountryID)
                     Else
                         cmbCountry.SelectItem(CInt(Val(rs("CountryID"))))
