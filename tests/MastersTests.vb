@@ -59,4 +59,112 @@ Public Class MastersTests
                End Sub)
         Assert.Equal("Insert", Session.Scalar("select Action from tblUserLog where WindowName='Category' and ActionDescription='Insert New category " & name & "' and Username='admin'"))
     End Sub
+
+    ''' <summary>The texts of the notification pop-ups (NotifyIcon) open now.</summary>
+    Private Shared Function Toasts() As List(Of String)
+        Return UI.Run(Function() Application.OpenForms.Cast(Of Form).Where(Function(t) t.GetType.Name = "ToastForm").Select(Function(t) CStr(CObj(t.GetType.GetField("n", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(t)).ContentText)).ToList)
+    End Function
+
+    <Fact>
+    Public Sub Manufacturer_Duplicate_Name_Is_Refused()
+        Session.Login()
+        Dim name = "Mnf" & Now.Ticks Mod 100000000
+        Dim f = Open(Of frmManufacturer)("Manufacturer")
+        For i = 1 To 2
+            UI.Run(Sub()
+                       f.txtManufactureName.Text = name
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Next
+        Assert.Equal("Manufacture Name is exists.", UI.TakeMessages())
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblManufacturer where MnfName='" & name & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Unit_Counts_And_Conversions()
+        Session.Login()
+        Dim name = "Box" & Now.Ticks Mod 100000000
+        Dim blnunit = DCSApp.blnunit
+        Dim f = Open(Of frmUnit)("Unit")
+        Try
+            ' Without multi units a second unit is refused with a notification.
+            DCSApp.blnunit = False
+            UI.Run(Sub() f.cmbUnit.SelectedItem = "2")
+            Assert.Contains("Not possible to create multi units", Toasts())
+            Assert.False(UI.Run(Function() f.txtAlterUnitName.Visible))
+            DCSApp.blnunit = True
+            UI.Run(Sub()
+                       f.cmbUnit.SelectedItem = "1"
+                       f.cmbUnit.SelectedItem = "2"
+                       Assert.True(f.txtAlterUnitName.Visible)
+                       f.txtUnitName.Text = name
+                       f.txtdefaultUnit.Text = "NOS"
+                       f.txtAlterUnitName.Text = "BOX"
+                       f.txtAlterUnitConversion.Text = "0.5"
+                       f.btnSave.PerformClick()
+                   End Sub)
+            Assert.Equal("Please correct Conversion value to continue.", UI.TakeMessages())
+            UI.Run(Sub()
+                       f.txtAlterUnitConversion.Text = "12"
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Finally
+            DCSApp.blnunit = blnunit
+        End Try
+        Assert.Equal(12.0, CDbl(Session.Scalar("select AlterUnitConv from tblUnit where NoOfUnit=2 and DefaultUnitName='NOS' and UnitName='" & name & "'")))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
+    Public Sub Tax_Class_Splits_IGST_Into_CGST_And_SGST()
+        Session.Login()
+        Dim name = "GST" & Now.Ticks Mod 100000000
+        Dim f = Open(Of frmTaxClass)("TaxClass")
+        UI.Run(Sub()
+                   f.txtTaxName.Text = name
+                   f.txtIGSTTaxPer.Text = "18"
+                   f.chkRateInclusiveOfTax.Checked = True
+                   f.cmdSave.PerformClick()
+               End Sub)
+        Assert.Equal("9 9 1", Session.Scalar("select cast(CGSTTaxPer as varchar(9)) + ' ' + cast(SGSTTaxPer as varchar(9)) + ' ' + cast(RateInclusive as varchar(9)) from tblTaxClass where IGSTTaxPer=18 and TaxName='" & name & "'"))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
+    Public Sub Account_Group_Needs_A_Parent_Group()
+        Session.Login()
+        Dim name = "Grp" & Now.Ticks Mod 100000000
+        Dim f = Open(Of frmAccountsGroup)("AccountGroup")
+        UI.Run(Sub()
+                   f.txtAccountGroup.Text = name
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal("Please Select Account Group", UI.TakeMessages())
+        Dim parent = UI.Run(Function()
+                                Dim n = f.trvAccountGroup.Nodes(0)
+                                f.trvAccountGroup.SelectedNode = n
+                                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.trvAccountGroup, {EventArgs.Empty})
+                                f.btnSave.PerformClick()
+                                Return n.Name.Replace("KEY", "")
+                            End Function)
+        Assert.Equal("," & parent & Session.Scalar("select HID from tblAccountGroup where AccountGroupID=" & parent), Session.Scalar("select HID from tblAccountGroup where ParentID=" & parent & " and AccountGroup='" & name & "'"))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
+    Public Sub Currency_Value_Gives_Its_Exchange_Rate_And_Saves()
+        Session.Login()
+        Dim f = Open(Of frmCurrencyConversion)("Currency")
+        UI.Run(Sub()
+                   f.ActiveControl = f.txtUSDCurrencyValue
+                   f.txtUSDCurrencyValue.Text = "4"
+                   Assert.Equal("0.25", f.txtUSDExchangeRates.Text)
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(0.25, CDbl(Session.Scalar("select Exchangerate from tblCurrencyConversion where CurrencyName='USD' and CurrencyValue=4")))
+        Assert.Contains("Saved", Toasts())
+        f = Open(Of frmCurrencyConversion)("Currency")
+        Assert.Equal("4", UI.Run(Function() f.txtUSDCurrencyValue.Text))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
