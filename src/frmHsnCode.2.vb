@@ -68,24 +68,24 @@ Partial Public Class frmHsnCode
 
                 ' The tax class id is looked up by the name shown in the row. It is kept in the
                 ' cell Tag and then read back with Val for the duplicate check and the insert.
-                dgvTaxDetails.Item("Taxclass", I).Tag = GetTableValue("tblTaxclass", "TaxclassId", "where TaxName='" & Replace(dgvTaxDetails.Rows(I).Cells("TaxClass").Value & "", "'", "''") & "'")
+                dgvTaxDetails.Item("TaxClass", I).Tag = GetTableValue("tblTaxclass", "TaxclassId", "where TaxName='" & Replace(dgvTaxDetails.Rows(I).Cells("TaxClass").Value & "", "'", "''") & "'")
                 ' Unlike HSNCodeUnique, code and description are joined with no separator here.
                 ' For example, 1001 and Wheat give "1001Wheat".
                 Dim strHSNCodeDescription As String = Replace(txtHSNCode.Text.ToString, "'", "''") & Replace(txtHSNDescription.Text.ToString, "'", "''")
-                Dim TaxClassID As Integer = Val(dgvTaxDetails.Item("Taxclass", I).Tag)
+                Dim TaxClassID As Integer = Val(dgvTaxDetails.Item("TaxClass", I).Tag)
 
                 If CheckDuplicateHSNTAXCLASS(HSNID, strHSNCodeDescription, TaxClassID, MblnEditMode) = True Then
                     Me.Cursor = Cursors.Default
-                    MsgBox("Hsncode and Taxclass is exists.[" & Replace(txtHSNCode.Text.ToString, "'", "''") & " and " & dgvTaxDetails.Item("Taxclass", I).Value & " ] " & cn.Exception)
+                    MsgBox("Hsncode and Taxclass is exists.[" & Replace(txtHSNCode.Text.ToString, "'", "''") & " and " & dgvTaxDetails.Item("TaxClass", I).Value & " ] " & cn.Exception)
                     cboTaxClass.Focus()
                     Exit Sub
                 Else
                     ' Only slab rows carry the four slab tax class ids and the start and end
                     ' values. Other rows write zeros in those columns.
                     If dgvTaxDetails.Item("SlabSystem", I).Value = 1 Then
-                        SSQL = "Insert Into tblHSNCodeDetail (HSNID,TaxClassID,TaxClass,BlnEffectiveDate,EffectiveDate,TaxClassID1,TaxClassID2,TaxClassID3,TaxClassID4,blnSlabSystem,ValueStartSB1,ValueStartSB2,ValueStartSB3,ValueStartSB4,ValueENDSB1,ValueENDSB2,ValueENDSB3,ValueENDSB4,slabtaxString) values (" & HSNID & "," & Val(dgvTaxDetails.Item("Taxclass", I).Tag) & ",'" & Replace(dgvTaxDetails.Item("Taxclass", I).Value & "", "'", "''") & "' ," & IIf(dgvTaxDetails.Item("WithEffectFrom", I).Value = 1, 1, 0) & ",'" & Replace(dgvTaxDetails.Item("EffectiveDate", I).Value & "", "'", "''") & "'," & Val(dgvTaxDetails.Item("TaxclassID1", I).Value) & "," & Val(dgvTaxDetails.Item("TaxclassID2", I).Value) & "," & Val(dgvTaxDetails.Item("TaxclassID3", I).Value) & "," & Val(dgvTaxDetails.Item("TaxclassID4", I).Value) & "," & IIf(dgvTaxDetails.Item("SlabSystem", I).Value = 1, 1, 0) & "," & Val(dgvTaxDetails.Item("StartSB1", I).Value) & "," & Val(dgvTaxDetails.Item("StartSB2", I).Value) & "," & Val(dgvTaxDetails.Item("StartSB3", I).Value) & "," & Val(dgvTaxDetails.Item("StartSB4", I).Value) & "," & Val(dgvTaxDetails.Item("EndSB1", I).Value) & "," & Val(dgvTaxDetails.Item("EndSB2", I).Value) & "," & Val(dgvTaxDetails.Item("EndSB3", I).Value) & "," & Val(dgvTaxDetails.Item("EndSB4", I).Value) & ",'" & Replace(GetSlabString(I) & "", "'", "''") & "')"
+                        SSQL = "Insert Into tblHSNCodeDetail (HSNID,TaxClassID,TaxClass,BlnEffectiveDate,EffectiveDate,TaxClassID1,TaxClassID2,TaxClassID3,TaxClassID4,blnSlabSystem,ValueStartSB1,ValueStartSB2,ValueStartSB3,ValueStartSB4,ValueENDSB1,ValueENDSB2,ValueENDSB3,ValueENDSB4,slabtaxString) values (" & HSNID & "," & Val(dgvTaxDetails.Item("TaxClass", I).Tag) & ",'" & Replace(dgvTaxDetails.Item("TaxClass", I).Value & "", "'", "''") & "' ," & IIf(dgvTaxDetails.Item("WithEffectFrom", I).Value = 1, 1, 0) & ",'" & Replace(dgvTaxDetails.Item("EffectiveDate", I).Value & "", "'", "''") & "'," & Val(dgvTaxDetails.Item("TaxClassID1", I).Value) & "," & Val(dgvTaxDetails.Item("TaxClassID2", I).Value) & "," & Val(dgvTaxDetails.Item("TaxClassID3", I).Value) & "," & Val(dgvTaxDetails.Item("TaxClassID4", I).Value) & "," & IIf(dgvTaxDetails.Item("SlabSystem", I).Value = 1, 1, 0) & "," & Val(dgvTaxDetails.Item("StartSB1", I).Value) & "," & Val(dgvTaxDetails.Item("StartSB2", I).Value) & "," & Val(dgvTaxDetails.Item("StartSB3", I).Value) & "," & Val(dgvTaxDetails.Item("StartSB4", I).Value) & "," & Val(dgvTaxDetails.Item("ENDSB1", I).Value) & "," & Val(dgvTaxDetails.Item("ENDSB2", I).Value) & "," & Val(dgvTaxDetails.Item("ENDSB3", I).Value) & "," & Val(dgvTaxDetails.Item("ENDSB4", I).Value) & ",'" & Replace(GetSlabString(I) & "", "'", "''") & "')"
                     Else
-                        SSQL = "Insert Into tblHSNCodeDetail (HSNID,TaxClassID,TaxClass,BlnEffectiveDate,EffectiveDate,TaxClassID1,TaxClassID2,TaxClassID3,TaxClassID4,blnSlabSystem,ValueStartSB1,ValueStartSB2,ValueStartSB3,ValueStartSB4,ValueENDSB1,ValueENDSB2,ValueENDSB3,ValueENDSB4,slabtaxString) values (" & HSNID & "," & Val(dgvTaxDetails.Item("Taxclass", I).Tag) & ",'" & Replace(dgvTaxDetails.Item("Taxclass", I).Value & "", "'", "''") & "' ," & IIf(dgvTaxDetails.Item("WithEffectFrom", I).Value = 1, 1, 0) & ",'" & Replace(dgvTaxDetails.Item("EffectiveDate", I).Value & "", "'", "''") & "',0,0,0,0," & IIf(dgvTaxDetails.Item("SlabSystem", I).Value = True, 1, 0) & ",0,0,0,0,0,0,0,0,'" & Replace(GetSlabString(I) & "", "'", "''") & "')"
+                        SSQL = "Insert Into tblHSNCodeDetail (HSNID,TaxClassID,TaxClass,BlnEffectiveDate,EffectiveDate,TaxClassID1,TaxClassID2,TaxClassID3,TaxClassID4,blnSlabSystem,ValueStartSB1,ValueStartSB2,ValueStartSB3,ValueStartSB4,ValueENDSB1,ValueENDSB2,ValueENDSB3,ValueENDSB4,slabtaxString) values (" & HSNID & "," & Val(dgvTaxDetails.Item("TaxClass", I).Tag) & ",'" & Replace(dgvTaxDetails.Item("TaxClass", I).Value & "", "'", "''") & "' ," & IIf(dgvTaxDetails.Item("WithEffectFrom", I).Value = 1, 1, 0) & ",'" & Replace(dgvTaxDetails.Item("EffectiveDate", I).Value & "", "'", "''") & "',0,0,0,0," & IIf(dgvTaxDetails.Item("SlabSystem", I).Value = True, 1, 0) & ",0,0,0,0,0,0,0,0,'" & Replace(GetSlabString(I) & "", "'", "''") & "')"
                     End If
                     cn.Execute(SSQL)
                 End If
@@ -131,7 +131,7 @@ Partial Public Class frmHsnCode
     Private Function checkSlabValues(ByVal Currow As Integer) As Boolean
         Try
             checkSlabValues = True
-            If dgvTaxDetails.Item("StartSB1", Currow).Value = 0 And dgvTaxDetails.Item("StartSB2", Currow).Value = 0 And dgvTaxDetails.Item("StartSB3", Currow).Value = 0 And dgvTaxDetails.Item("StartSB4", Currow).Value = 0 And dgvTaxDetails.Item("EndSB1", Currow).Value = 0 And dgvTaxDetails.Item("EndSB2", Currow).Value = 0 And dgvTaxDetails.Item("EndSB3", Currow).Value = 0 And dgvTaxDetails.Item("EndSB4", Currow).Value = 0 Then
+            If dgvTaxDetails.Item("StartSB1", Currow).Value = 0 And dgvTaxDetails.Item("StartSB2", Currow).Value = 0 And dgvTaxDetails.Item("StartSB3", Currow).Value = 0 And dgvTaxDetails.Item("StartSB4", Currow).Value = 0 And dgvTaxDetails.Item("ENDSB1", Currow).Value = 0 And dgvTaxDetails.Item("ENDSB2", Currow).Value = 0 And dgvTaxDetails.Item("ENDSB3", Currow).Value = 0 And dgvTaxDetails.Item("ENDSB4", Currow).Value = 0 Then
                 Return False
             Else
                 Return True

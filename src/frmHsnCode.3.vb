@@ -98,7 +98,7 @@ Partial Public Class frmHsnCode
             End If
             btnaddtoGrid.Text = "Update"
             CurRowPos = e.RowIndex
-            cboTaxClass.SelectItem(Val(dgvTaxDetails.Item("Taxclass", e.RowIndex).Tag))
+            cboTaxClass.SelectItem(Val(dgvTaxDetails.Item("TaxClass", e.RowIndex).Tag))
             ' The SlabSystem value is used directly as the combo index: 1 opens the slab panel for
             ' this row, and any other value closes it.
             cboSlabCheck.SelectedIndex = dgvTaxDetails.Item("SlabSystem", e.RowIndex).Value
@@ -112,10 +112,10 @@ Partial Public Class frmHsnCode
             dtpEffectiveDate.Enabled = True
             ' A row with no effective date shows the application date in the picker. The row keeps
             ' its empty cell until it is saved from the editors.
-            If dgvTaxDetails.Item("effectiveDate", e.RowIndex).Value = "" Then
+            If dgvTaxDetails.Item("EffectiveDate", e.RowIndex).Value = "" Then
                 dtpEffectiveDate.Value = FormatDateTime(DCSApp.AppDate, DateFormat.ShortDate)
             Else
-                dtpEffectiveDate.Value = FormatDateTime(dgvTaxDetails.Item("effectiveDate", e.RowIndex).Value, DateFormat.ShortDate)
+                dtpEffectiveDate.Value = FormatDateTime(dgvTaxDetails.Item("EffectiveDate", e.RowIndex).Value, DateFormat.ShortDate)
             End If
             chkEffect.Checked = Val(dgvTaxDetails.Item("WithEffectFrom", e.RowIndex).Value) <> 0
             DisplaySlabDetails(e.RowIndex)

@@ -157,7 +157,7 @@ Partial Public Class frmHsnCode
                         cboTaxClass.Focus()
                         Exit Sub
                     Else
-                        dgvTaxDetails.Columns("Taxclass").Visible = True
+                        dgvTaxDetails.Columns("TaxClass").Visible = True
                         dgvTaxDetails.Rows.Add()
                         ' The grid keeps its new-row placeholder last, so after Rows.Add the row
                         ' just added sits at Count - 2, one above the placeholder.
@@ -211,13 +211,13 @@ Partial Public Class frmHsnCode
             For i As Integer = 0 To dgvTaxDetails.Rows.Count - 1
                 If RowNo <> 0 Then
                     If i <> RowNo Then
-                        If Val(dgvTaxDetails("Taxclass", i).Tag) = Taxclass And TaxType = dgvTaxDetails("SlabSystem", i).Value And dgvTaxDetails("Taxclass", i).Value <> "" And dgvTaxDetails("Taxclass", i).Value <> Nothing Then
+                        If Val(dgvTaxDetails("TaxClass", i).Tag) = Taxclass And TaxType = dgvTaxDetails("SlabSystem", i).Value And dgvTaxDetails("TaxClass", i).Value <> "" And dgvTaxDetails("TaxClass", i).Value <> Nothing Then
                             functionReturnValue = True : Exit For
                         End If
                     End If
                 Else
                     If i <> RowNo Then
-                        If Val(dgvTaxDetails("Taxclass", i).Tag) = Taxclass And TaxType = dgvTaxDetails("SlabSystem", i).Value And dgvTaxDetails("Taxclass", i).Value <> "" And dgvTaxDetails("Taxclass", i).Value <> Nothing Then
+                        If Val(dgvTaxDetails("TaxClass", i).Tag) = Taxclass And TaxType = dgvTaxDetails("SlabSystem", i).Value And dgvTaxDetails("TaxClass", i).Value <> "" And dgvTaxDetails("TaxClass", i).Value <> Nothing Then
                             functionReturnValue = True : Exit For
                         End If
                     End If
@@ -257,16 +257,16 @@ Partial Public Class frmHsnCode
             If e.ColumnIndex <> 5 Then
                 btnaddtoGrid.Text = "Update"
                 CurRowPos = e.RowIndex
-                cboTaxClass.SelectItem(CInt(Val(dgvTaxDetails("Taxclass", e.RowIndex).Tag)))
+                cboTaxClass.SelectItem(CInt(Val(dgvTaxDetails("TaxClass", e.RowIndex).Tag)))
                 ' Setting SelectedIndex raises SelectedIndexChanged, which switches the visible
                 ' controls to match the row's slab setting.
                 cboSlabCheck.SelectedIndex = CInt(dgvTaxDetails("SlabSystem", e.RowIndex).Value)
                 dtpEffectiveDate.Enabled = True
                 ' A row saved without a date shows AppDate in the picker.
-                If dgvTaxDetails("effectiveDate", e.RowIndex).Value = "" Then
+                If dgvTaxDetails("EffectiveDate", e.RowIndex).Value = "" Then
                     dtpEffectiveDate.Value = CDate(FormatDateTime(DCSApp.AppDate, DateFormat.ShortDate))
                 Else
-                    dtpEffectiveDate.Value = CDate(FormatDateTime(CDate(dgvTaxDetails("effectiveDate", e.RowIndex).Value), DateFormat.ShortDate))
+                    dtpEffectiveDate.Value = CDate(FormatDateTime(CDate(dgvTaxDetails("EffectiveDate", e.RowIndex).Value), DateFormat.ShortDate))
                 End If
                 ' The cell holds a CheckState, so Val gives 0 for Unchecked and 1 or 2 for Checked
                 ' or Indeterminate. Any nonzero value ticks the box.

@@ -31,10 +31,12 @@ Partial Public Class frmHsnCode
                     ' The stored StockOrService text is matched against the items, so the combo
                     ' items must be strings equal to the stored values.
                     cboGoodsService.SelectedItem = rs1.Item("StockOrService").ToString
+                    rs.AddParam("@HSNID", RefId)
+                    rs.Open("Select DEMOHSNID From tblHsnCode Where HSNID=@HSNID")
                     chkDemo.Checked = IIf(Val(rs!DEMOHSNID & "") = 1, True, False)
                     Dim i As Integer = 0
                     While Not rs1.eof
-                        dgvTaxDetails.Columns("Taxclass").Visible = True
+                        dgvTaxDetails.Columns("TaxClass").Visible = True
                         dgvTaxDetails.Rows.Add()
                         ' Only the first row has its with-effect-from and date cells locked. Rows
                         ' after it keep these cells editable.
@@ -147,13 +149,15 @@ Partial Public Class frmHsnCode
                 Dim Del As New System.Windows.Forms.DataGridViewButtonColumn
                 Del.Width = 10
                 Del.UseColumnTextForButtonValue = True
-                Del.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
                 Del.FlatStyle = FlatStyle.Standard
                 Del.CellTemplate.Style.BackColor = Color.Red
                 Del.Text = "Delete"
                 ' The Delete button goes after the designer columns, so their indexes do not move.
                 ' ClearControl locks cells 3 and 4 by position.
                 dgvTaxDetails.Columns.Insert(dgvTaxDetails.ColumnCount, Del)
+                ' Set once the column is in: Mono sizes a DisplayedCells column on insert before the
+                ' existing rows have its cell, and throws.
+                Del.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
                 Dim D As New DataGridViewTextBoxColumn
 
                 ' The hidden columns are read and written by Name, so Name must match the strings

@@ -167,4 +167,35 @@ Public Class MastersTests
         Assert.Equal("4", UI.Run(Function() f.txtUSDCurrencyValue.Text))
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    <Fact>
+    Public Sub HSN_Code_With_Its_Tax_Class_Saves_And_Reopens()
+        Session.Login()
+        Dim code = CStr(Now.Ticks Mod 100000000)
+        Dim f = Open(Of frmHsnCode)("HSNCode")
+        Dim tax = UI.Run(Function()
+                             f.txtHSNCode.Text = code
+                             f.txtHSNDescription.Text = "Rice"
+                             f.cboTaxClass.SelectedIndex = 1
+                             Dim t = f.cboTaxClass.Text
+                             f.btnaddtoGrid.PerformClick()
+                             ' The same tax class twice is refused.
+                             f.cboTaxClass.SelectItem(f.dgvTaxDetails(0, 0).Tag)
+                             f.btnaddtoGrid.PerformClick()
+                             f.cmdSave.PerformClick()
+                             Return t
+                         End Function)
+        Assert.Equal("Taxclass already Exist in Tax Class Please Select another Taxclass", UI.TakeMessages())
+        Dim id = Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & code & " - Rice'")
+        Assert.Equal(tax, Session.Scalar("select TaxClass from tblHSNCodeDetail where HSNID=" & CLng(id)))
+        f = Open(Of frmHsnCode)("HSNCode", CLng(id))
+        UI.Run(Sub()
+                   Assert.Equal(tax, f.dgvTaxDetails(0, 0).Value)
+                   f.txtHSNDescription.Text = "Paddy"
+                   f.cmdSave.PerformClick()
+               End Sub)
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblHSNCodeDetail where HSNID=" & CLng(id))))
+        Assert.Equal(code & " - Paddy", Session.Scalar("select HSNCodeUnique from tblHsnCode where HSNID=" & CLng(id)))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
