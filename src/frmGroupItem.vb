@@ -328,7 +328,6 @@ Public Class frmGroupItem
     ''' </summary>
     Private Sub txtItemName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemName.TextChanged
         If txtItemName.Text.ToString <> "" Then
-            frmSubwindow.Show()
             Try
                 With frmSubwindow
                     .MdiParent = My.Forms.frmMDIParent
@@ -344,6 +343,8 @@ Public Class frmGroupItem
 
             Finally
             End Try
+            ' Shown once it is an MDI child: Mono refuses MdiParent on a window already shown.
+            frmSubwindow.Show()
             frmSubwindow.SetFormType(Me, "", "ITEMMASTER", 0)
             frmSubwindow.Focus()
 
@@ -361,7 +362,6 @@ Public Class frmGroupItem
             If FillItem(txtFinishedItem.Text.ToString) = True Then
                 lblItem.Focus()
             ElseIf txtFinishedItem.Text.ToString <> "" Then
-                frmSubwindow.Show()
                 Try
                     With frmSubwindow
                         .MdiParent = My.Forms.frmMDIParent
@@ -377,6 +377,7 @@ Public Class frmGroupItem
 
                 Finally
                 End Try
+                frmSubwindow.Show()
                 frmSubwindow.SetFormType(Me, "", "ITEMMASTER", 0)
                 frmSubwindow.Focus()
                 Exit Sub

@@ -198,4 +198,37 @@ Public Class MastersTests
         Assert.Equal(code & " - Paddy", Session.Scalar("select HSNCodeUnique from tblHsnCode where HSNID=" & CLng(id)))
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    ''' <summary>An item with one stock row (as the item master leaves it), code and name alike; gives its ItemID.</summary>
+    Private Shared Function NewItem(code As String) As Long
+        Dim id = CLng(Session.Scalar("select isnull(max(ItemID),0)+1 from tblItemMaster"))
+        Dim cn As New sqlControl
+        cn.Execute("insert into tblItemMaster (ItemID,ItemCode,ItemName,ActiveStatus,CategoryID,UNITID,Unit) values (" & id & ",'" & code & "','" & code & "',1,1,1,'NOS')")
+        cn.Execute("insert into tblItemStock (ItemID,BatchUnique,BatchCode,UnitID,Unit1,itemStockGroupId,ActiveStatus) values (" & id & ",'" & code & "','" & code & "',1,'NOS'," & id & ",1)")
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub Group_Item_Saves_Its_Raw_Materials()
+        Session.Login()
+        Dim n = Now.Ticks Mod 100000000
+        Dim fin = NewItem("GF" & n), raw = NewItem("GR" & n)
+        Dim f = Open(Of frmGroupItem)("GroupItem")
+        UI.Run(Sub()
+                   f.btnFill.PerformClick()
+                   f.txtFinishedItem.Text = "GF" & n
+                   f.txtItemName.Text = "GR" & n
+                   GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtItemName, {New KeyEventArgs(Keys.Enter)})
+                   f.cboUnit.SelectedIndex = 0
+                   f.txtQty.Text = "2.5"
+                   f.btnFill.PerformClick()
+                   f.BtnSave.PerformClick()
+               End Sub)
+        Assert.Contains("Please enter Item details.", Toasts())
+        Dim id = Session.Scalar("select ID from tblGroupItemMaster where Qty=2.5 and Unit='NOS' and FinishedItemID=" & fin & " and RawMaterialItemID=" & raw)
+        Assert.NotNull(id)
+        f = Open(Of frmGroupItem)("GroupItem", CLng(id))
+        Assert.Equal("GR" & n, UI.Run(Function() f.DvgRawMaterial(0, 0).Value))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
