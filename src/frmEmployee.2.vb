@@ -88,7 +88,7 @@ Partial Public Class frmEmployee
                         Val(txtCommision.Text.ToString()) & "," &
                         Val(txtCommissionAmt.Text.ToString()) & "," &
                         IIf(tgsSalesMan.Checked, 1, 0) & ",'" &
-                        Replace(imagepath.ToString(), "'", "''") & "','" &
+                        Replace(imagepath & "", "'", "''") & "','" &
                         Replace(txtInsuranceCompany.Text.ToString(), "'", "''") & "','" &
                         Replace(txtEmpCode.Text.ToString(), "'", "''") & "'," &
                         IIf(tgsDeactivate.Checked, 1, 0) & ",'" &
@@ -175,7 +175,7 @@ Partial Public Class frmEmployee
                         "Commission=" & Val(txtCommision.Text.ToString()) & "," &
                         "CommissionAmt=" & Val(txtCommissionAmt.Text.ToString()) & "," &
                         "blnSalesStaff=" & IIf(tgsSalesMan.Checked, 1, 0) & "," &
-                        "PhotoPath='" & Replace(imagepath.ToString(), "'", "''") & "'," &
+                        "PhotoPath='" & Replace(imagepath & "", "'", "''") & "'," &
                         "InsCompany='" & Replace(txtInsuranceCompany.Text.ToString(), "'", "''") & "'," &
                         "EmpCode='" & Replace(txtEmpCode.Text.ToString(), "'", "''") & "'," &
                         "DrivingLicenceNo='" & Replace(txtDrivingLicenceNumber.Text.ToString(), "'", "''") & "'," &

@@ -297,7 +297,7 @@ Partial Public Class frmEmployee
                     ' The ledger list is loaded only when the stored LID is neither empty nor "0".
                     ' The "<No Ledger>" entry is added after the query rows and carries the value
                     ' 0.
-                    If rs("LID") <> "" And rs("LID") <> "0" Then
+                    If rs("LID").ToString <> "" And rs("LID").ToString <> "0" Then
                         loadcontrol(cmbEmployeeLedger, "select LID,LName from tblLedger where AccountgroupID in (20) order by Lname", False, False, False, False)
                         cmbEmployeeLedger.AddItem("<No Ledger>", 0, "0", 0)
                         cmbEmployeeLedger.SelectItem(rs("LID"))
@@ -306,7 +306,7 @@ Partial Public Class frmEmployee
                     cmbEmployeeLedger.Tag = rs("LID")
                     ' The Tag holds the raw stored LID. A stored "0" is not empty, so it still
                     ' switches the staff ledger toggle on.
-                    If cmbEmployeeLedger.Tag <> "" Then tgsStaffLedger.Checked = True
+                    If cmbEmployeeLedger.Tag.ToString <> "" Then tgsStaffLedger.Checked = True
 
                     ' Only the exact stored text "Married" checks the toggle. This method never
                     ' unchecks it, so it keeps whatever state it had before.

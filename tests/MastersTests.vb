@@ -231,4 +231,34 @@ Public Class MastersTests
         Assert.Equal("GR" & n, UI.Run(Function() f.DvgRawMaterial(0, 0).Value))
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    <Fact>
+    Public Sub Employee_Saves_And_Its_Code_Is_Unique()
+        Session.Login()
+        Dim code = "E" & Now.Ticks Mod 100000000
+        Dim f = Open(Of frmEmployee)("Employee")
+        UI.Run(Sub()
+                   f.txtName.Text = "Ravi " & code
+                   f.txtEmpCode.Text = code
+                   f.tgsSalesMan.Checked = True
+                   f.btnSave.PerformClick()
+               End Sub)
+        Dim id = Session.Scalar("select EmpID from tblEmployee where blnSalesStaff=1 and EmpCode='" & code & "'")
+        Assert.NotNull(id)
+        UI.Run(Sub()
+                   f.txtName.Text = "Other " & code
+                   f.txtEmpCode.Text = code
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal("Employee Code Already Exists", UI.TakeMessages())
+        f = Open(Of frmEmployee)("Employee", CLng(id))
+        UI.Run(Sub()
+                   Assert.Equal("Ravi " & code, f.txtName.Text)
+                   Assert.True(f.tgsSalesMan.Checked)
+                   f.txtPhone.Text = "98470"
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal("98470", Session.Scalar("select PhNo from tblEmployee where EmpID=" & CLng(id)))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
