@@ -261,4 +261,23 @@ Public Class MastersTests
         Assert.Equal("98470", Session.Scalar("select PhNo from tblEmployee where EmpID=" & CLng(id)))
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    <Fact>
+    Public Sub Messaging_Template_Saves_With_Its_Vouchers()
+        Session.Login()
+        Dim body = "Thanks " & Now.Ticks Mod 100000000
+        Dim f = Open(Of frmMessagingMaster)("MessagingMaster")
+        Dim vch = UI.Run(Function()
+                             f.cbowhentosendsms.SelectedIndex = 0
+                             f.lstVchtypes.SetItemChecked(1, True)
+                             f.txtTemplate.Text = body
+                             f.btnaddSMStoGrid.PerformClick()
+                             f.btnSave.PerformClick()
+                             Return CStr(f.lstVchtypes.ItemData(1))
+                         End Function)
+        Assert.Equal(vch, Session.Scalar("select vchtypeids from tblMessagingMaster where UniQueID=1 and MessagingAppName='WhatsApp Messaging App API' and SendingScenarios='On Making Transaction' and MessageBody='" & body & "'"))
+        f = Open(Of frmMessagingMaster)("MessagingMaster")
+        Assert.Contains(body, UI.Run(Function() f.dgvSMSTemplates.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value & "").ToList))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class

@@ -276,7 +276,7 @@ CREATE TABLE tblCompanyMaster (Address varchar(max), CDKEY varchar(50), City var
 GO
 CREATE TABLE tblAppSettings (KeyName varchar(500), valueName varchar(500))
 GO
-CREATE TABLE tblMessagingMaster (UniQueID numeric(18,0) NOT NULL PRIMARY KEY, ActiveStatus numeric(18,0), API varchar(500),
+CREATE TABLE tblMessagingMaster (UniQueID numeric(18,0) NOT NULL, ActiveStatus numeric(18,0), API varchar(500),
  ExportFileType varchar(500), LastUpdateDate datetime, LastUpdateTime datetime, MessageBody varchar(max), MessageSubject varchar(max),
  MessagingAppName varchar(500), Password varchar(500), SendingScenarios varchar(500), SystemName varchar(50), UserID numeric(18,0),
  UserName varchar(500), vchtypeids varchar(max))
