@@ -280,4 +280,21 @@ Public Class MastersTests
         Assert.Contains(body, UI.Run(Function() f.dgvSMSTemplates.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value & "").ToList))
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    <Fact>
+    Public Sub Currency_Exchange_Rate_Saves_For_Its_Currency()
+        Session.Login()
+        Dim name = "Dinar" & Now.Ticks Mod 100000000
+        Dim cid = CLng(Session.Scalar("select isnull(max(CurrencyID),0)+1 from tblCurrency"))
+        Call New sqlControl().Execute("insert into tblCurrency (CurrencyID,FormalName) values (" & cid & ",'" & name & "')")
+        Dim f = Open(Of FrmCurrencyExchage)("CurrencyExchange")
+        UI.Run(Sub()
+                   f.dgvExchange(0, 0).Value = name
+                   f.dgvExchange(1, 0).Value = "80"
+                   f.dgvExchange.Rows.Add()
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(80.0, CDbl(Session.Scalar("select Conversion from tblCurrencyDetail where CurrencyID=" & cid)))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
