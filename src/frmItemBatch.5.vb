@@ -475,7 +475,9 @@ Partial Public Class frmItemBatch
             End If
             ' The price-list mode is remembered only after a successful save.
             SaveSettings("ItemMasterPLMode", cmbPrate.SelectedIndex)
-            Me.Close()
+            ' A modal window closes without validating its fields, as on .NET; Mono's Close would
+            ' validate the batch code just saved and refuse it as a duplicate.
+            If Modal Then DialogResult = DialogResult.Cancel Else Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Exceptions raised before the transaction opened also land here, so the rollback is

@@ -68,4 +68,41 @@ Public Class LedgerItemUserTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Batch_Created_For_An_Item()
+        Session.Login()
+        Dim code = "BT" & Now.Ticks Mod 100000000
+        Dim shown As Boolean
+        ' The batch window opens as a dialog once the item is saved; it is filled after the dialog watcher returns.
+        UI.OnDialog = Sub(d)
+                          Dim b = TryCast(d, frmItemBatch)
+                          If b Is Nothing Then Return
+                          shown = True
+                          b.BeginInvoke(New MethodInvoker(Sub()
+                                                              b.txtBatchCode.Text = code & "B1"
+                                                              b.txtPrate.Text = "40"
+                                                              b.txtMRP.Text = "60"
+                                                              b.txtSRate1.Text = "55"
+                                                              b.cmdSave.PerformClick()
+                                                          End Sub))
+                      End Sub
+        Try
+            UI.Run(Sub()
+                       LoadForm("ITEMMASTER", False, 0)
+                       Dim f = Opened(Of frmItemMaster)()
+                       f.txtItemCode.Text = code
+                       f.txtItemName.Text = code & " RICE"
+                       f.cmbBatchMode.SelectItem(clsBatchModes.BatchWithSingleMRP)
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Finally
+            UI.OnDialog = Nothing
+        End Try
+        Assert.True(shown, UI.TakeMessages())
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Assert.Equal(55D, CDec(Session.Scalar("select Srate1 from tblItemStock where BatchCode='" & code & "B1' and ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class

@@ -12,6 +12,10 @@ Public Module Session
         ' The program keeps its files in Resources beside its exe; here that is the test host's folder.
         Dim res = IO.Path.Combine(Application.StartupPath, "Resources")
         If Not IO.Directory.Exists(res) Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources"), res)
+        ' Mono reads My.Settings from the host exe's config, which lacks the program's: start from the program's defaults.
+        For Each p As Configuration.SettingsProperty In Global.ZensaNo.My.Settings.Properties
+            Global.ZensaNo.My.Settings(p.Name) = New Configuration.SettingsPropertyValue(p) With {.SerializedValue = p.DefaultValue}.PropertyValue
+        Next
         UI.Run(Sub()
                    ' A run beside others may point the program at a stand-in of its own.
                    If Environment.GetEnvironmentVariable("TEST_SQLSERVER") <> "" Then Global.ZensaNo.My.Settings.SQLServerName = Environment.GetEnvironmentVariable("TEST_SQLSERVER")
