@@ -335,7 +335,7 @@ Partial Public Class frmOffers
                         ' ItemCategoryID holds an item id for ItemWise rows and a category id for
                         ' CategoryWise rows.
                         DGVItemWiseLaw.Rows(i).Cells("ItemName").Value = GetTableValue("tblItemMaster", "ItemName", "Where itemid =" & Val(rs2.fields("ItemCategoryID").ToString()))
-                        DGVItemWiseLaw.Rows(i).Cells("PRate").Value = rs2.fields("Prate").ToString()
+                        DGVItemWiseLaw.Rows(i).Cells("Prate").Value = rs2.fields("Prate").ToString()
                         DGVItemWiseLaw.Rows(i).Cells("MRP").Value = rs2.fields("MRP").ToString()
                         DGVItemWiseLaw.Rows(i).Cells("OnSalesValue").Value = rs2.fields("OnSalesValue").ToString()
                         DGVItemWiseLaw.Rows(i).Cells("OnQty").Value = rs2.fields("SaleQty").ToString()

@@ -136,7 +136,7 @@ Partial Public Class frmOffers
                 PblnPoints = 0
                 For i = 0 To dvgData.Rows.Count - 1
                     If dvgData.Item("SellingItem", i).Value <> "" Then
-                        SaveString = "Insert Into tblOfferItems ([ID],[BuyQty],[MaxRationing],[OfferType],[FreeQty],[RateDisPer],[FixedRate] ,SellingItemId,OfferItemId,SellingStockID,OfferStockID,WhenBillAmtGreaterThan) values (" & Mid & " , " & Val(dvgData.Item("NoofQtyBuy", i).Value) & "," & Val(dvgData.Item("Rationing", i).Value) & ",'" & Replace(dvgData.Item("TypeofOffer", i).Value & "", "'", "''") & "'," & Val(dvgData.Item("NoofFree", i).Value) & "," & Val(dvgData.Item("RateDiscountPer", i).Value) & "," & Val(dvgData.Item("RateAmount", i).Value) & "," & Val(dvgData.Item("SellingItemId", i).Value) & ", " & Val(dvgData.Item("OfferItemId", i).Value) & "," & Val(dvgData.Item("SellingItemStockId", i).Value) & ", " & Val(dvgData.Item("OfferStockID", i).Value) & "," & Val(dvgData.Item("BillAmt", i).Value) & ")"
+                        SaveString = "Insert Into tblOfferItems ([ID],[BuyQty],[MaxRationing],[OfferType],[FreeQty],[RateDisPer],[FixedRate] ,SellingItemId,OfferItemId,SellingStockID,OfferStockID,WhenBillAmtGreaterThan) values (" & Mid & " , " & Val(dvgData.Item("NoofQtyBuy", i).Value) & "," & Val(dvgData.Item("Rationing", i).Value) & ",'" & Replace(dvgData.Item("TypeOfOffer", i).Value & "", "'", "''") & "'," & Val(dvgData.Item("NoofFree", i).Value) & "," & Val(dvgData.Item("RateDiscountPer", i).Value) & "," & Val(dvgData.Item("RateAmount", i).Value) & "," & Val(dvgData.Item("SellingItemId", i).Value) & ", " & Val(dvgData.Item("OfferItemId", i).Value) & "," & Val(dvgData.Item("SellingItemStockId", i).Value) & ", " & Val(dvgData.Item("OfferStockID", i).Value) & "," & Val(dvgData.Item("BillAmt", i).Value) & ")"
                         cn.Execute(SaveString)
                     End If
                 Next
@@ -146,13 +146,13 @@ Partial Public Class frmOffers
             ' value.
             For j = 0 To DGVItemWiseLaw.Rows.Count - 1
                 If DGVItemWiseLaw.Item("ItemName", j).Value <> "" Then
-                    SaveString = "Insert Into tblOfferCumilativeItems ([ID],[TypeID],[ItemCategoryID],[Prate],[MRP],[SalesValue],[SaleQty],[PointPerSaleValueQty] ) values (" & Mid & " ,'ItemWise', " & Val(DGVItemWiseLaw.Item("ItemName", j).Tag) & "," & Val(DGVItemWiseLaw.Item("Prate", j).Value) & "," & Val(DGVItemWiseLaw.Item("MRP", j).Value) & "," & Val(DGVItemWiseLaw.Item("OnsalesValue", j).Value) & "," & Val(DGVItemWiseLaw.Item("OnQty", j).Value) & "," & Val(DGVItemWiseLaw.Item("Points", j).Value) & ")"
+                    SaveString = "Insert Into tblOfferCumilativeItems ([ID],[TypeID],[ItemCategoryID],[Prate],[MRP],[SalesValue],[SaleQty],[PointPerSaleValueQty] ) values (" & Mid & " ,'ItemWise', " & Val(DGVItemWiseLaw.Item("ItemName", j).Tag) & "," & Val(DGVItemWiseLaw.Item("Prate", j).Value) & "," & Val(DGVItemWiseLaw.Item("MRP", j).Value) & "," & Val(DGVItemWiseLaw.Item("OnSalesValue", j).Value) & "," & Val(DGVItemWiseLaw.Item("OnQty", j).Value) & "," & Val(DGVItemWiseLaw.Item("Points", j).Value) & ")"
                     cn.Execute(SaveString)
                 End If
             Next
             For j = 0 To DGVCategoryWiseLaw.Rows.Count - 1
                 If DGVCategoryWiseLaw.Item("CateName", j).Value <> "" Then
-                    SaveString = "Insert Into tblOfferCumilativeItems ([ID],[TypeID],[ItemCategoryID],[SalesValue],[SaleQty],[PointPerSaleValueQty] ) values (" & Mid & " ,'CategoryWise', " & Val(DGVCategoryWiseLaw.Item("CateName", j).Tag) & "," & Val(DGVCategoryWiseLaw.Item("CatesaleValue", j).Value) & "," & Val(DGVCategoryWiseLaw.Item("CateQty", j).Value) & "," & Val(DGVCategoryWiseLaw.Item("CatePoint", j).Value) & ")"
+                    SaveString = "Insert Into tblOfferCumilativeItems ([ID],[TypeID],[ItemCategoryID],[SalesValue],[SaleQty],[PointPerSaleValueQty] ) values (" & Mid & " ,'CategoryWise', " & Val(DGVCategoryWiseLaw.Item("CateName", j).Tag) & "," & Val(DGVCategoryWiseLaw.Item("CateSaleValue", j).Value) & "," & Val(DGVCategoryWiseLaw.Item("CateQty", j).Value) & "," & Val(DGVCategoryWiseLaw.Item("CatePoint", j).Value) & ")"
                     cn.Execute(SaveString)
                 End If
             Next

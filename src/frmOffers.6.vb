@@ -486,7 +486,7 @@ Partial Public Class frmOffers
             txtItem.Text = DGVItemWiseLaw.Item("ItemName", e.RowIndex).Value
             txtItem.Tag = DGVItemWiseLaw.Item("ItemName", e.RowIndex).Tag
             txtPrate.Text = Val(DGVItemWiseLaw.Item("Prate", e.RowIndex).Value)
-            TxtMrp.Text = Val(DGVItemWiseLaw.Item("Mrp", e.RowIndex).Value)
+            TxtMrp.Text = Val(DGVItemWiseLaw.Item("MRP", e.RowIndex).Value)
             txtsales.Text = Val(DGVItemWiseLaw.Item("OnSalesValue", e.RowIndex).Value)
             txtsaleQty.Text = Val(DGVItemWiseLaw.Item("OnQty", e.RowIndex).Value)
             txtPointSales.Text = Val(DGVItemWiseLaw.Item("Points", e.RowIndex).Value)

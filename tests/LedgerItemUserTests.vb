@@ -6,6 +6,17 @@ Public Class LedgerItemUserTests
         Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
     End Function
 
+    ''' <summary>Logs out and in again through the login window, as a user does.</summary>
+    Private Shared Sub LoginAs(user As String, password As String)
+        UI.Run(Sub()
+                   LoadForm("LOGOUT")
+                   Dim l = Global.ZensaNo.My.MyProject.Forms.frmlogin
+                   l.txtUserName.Text = user
+                   l.txtPassword.Text = password
+                   l.btnLogin.PerformClick()
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Ledger_Saved_And_Reopened()
         Session.Login()
@@ -36,6 +47,21 @@ Public Class LedgerItemUserTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    ''' <summary>An item saved through the item master (single barcode, one rate), its id.</summary>
+    Private Shared Function NewItem(code As String, srate1 As String) As Long
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code & " ITEM"
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtSRate1.Text = srate1
+                   f.btnSave.PerformClick()
+                   f.Close()
+               End Sub)
+        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'"))
+    End Function
 
     <Fact>
     Public Sub Item_Saved_With_Its_Rates_And_Reopened()
@@ -102,6 +128,34 @@ Public Class LedgerItemUserTests
         Assert.True(shown, UI.TakeMessages())
         Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
         Assert.Equal(55D, CDec(Session.Scalar("select Srate1 from tblItemStock where BatchCode='" & code & "B1' and ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Offer_Items_Add_To_Its_Grid_And_The_Offer_Is_Saved()
+        Session.Login()
+        Dim code = "OF" & Now.Ticks Mod 100000000
+        Dim item = NewItem(code, "30")
+        ' Offers are a feature of the settings, read at login.
+        AppSettingsManage("blnCustomercardOffers", True, "1")
+        LoginAs("admin", "admin")
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 77)
+                   Dim f = Opened(Of frmOffers)()
+                   f.txtOfferName.Text = code
+                   f.RbtnItemCate.Checked = True
+                   f.txtItem.Text = code & " ITEM"
+                   f.txtItem.Tag = item
+                   f.txtsaleQty.Text = "2"
+                   f.txtPointSales.Text = "5"
+                   f.btnAddCum.PerformClick()
+                   Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
+                   f.btnSave.PerformClick()
+               End Sub)
+        Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+        Assert.True(id IsNot Nothing, UI.TakeMessages())
+        Assert.Equal(5D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='ItemWise' and ID=" & id & " and ItemCategoryID=" & item)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
