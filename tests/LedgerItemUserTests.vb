@@ -159,4 +159,27 @@ Public Class LedgerItemUserTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Price_List_Updated_And_Seen_In_The_Items_Rates()
+        Session.Login()
+        Dim code = "PL" & Now.Ticks Mod 100000000
+        Dim item = NewItem(code, "30")
+        UI.Run(Sub()
+                   LoadForm("PRICELISTUPDATOR", False, 0)
+                   Dim f = Opened(Of frmPricelist)()
+                   f.cmbPriceList.SelectItem(1)
+                   f.txtSearch.Text = code
+                   f.btnShow.PerformClick()
+                   Assert.Equal(1, f.dgvItems.Rows.Count)
+                   f.txtPercent.Text = "10"
+                   f.btnApply.PerformClick()
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Contains("1 rate(s) of SRate1 updated", UI.TakeMessages())
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", True, item)
+                   Assert.Equal(33.0, Val(Opened(Of frmItemMaster)().txtSRate1.Text))
+               End Sub)
+    End Sub
 End Class
