@@ -182,4 +182,79 @@ Public Class LedgerItemUserTests
                    Assert.Equal(33.0, Val(Opened(Of frmItemMaster)().txtSRate1.Text))
                End Sub)
     End Sub
+
+    ''' <summary>A user group with the given ticks (window key, right column) saved in the user-group window, and a user of it saved in the user window.</summary>
+    Private Shared Sub NewUser(name As String, password As String, ParamArray rights()() As String)
+        UI.Run(Sub()
+                   LoadForm("USER GROUP", False, 0)
+                   Dim g = Opened(Of frmUserGroup)()
+                   g.txtGroupName.Text = name & "GRP"
+                   For Each r In rights
+                       Dim row = g.dgvRights.Rows.Cast(Of DataGridViewRow).First(Function(x) UCase(Replace(CStr(x.Cells("WindowKey").Value), " ", "")) = r(0))
+                       row.Cells(r(1)).Value = True
+                   Next
+                   g.btnSave.PerformClick()
+                   g.Close()
+                   LoadForm("USER", False, 0)
+                   Dim u = Opened(Of frmUser)()
+                   u.txtName.Text = name
+                   u.txtPassword.Text = password
+                   u.txtConfirmPassword.Text = password
+                   u.cmbGroup.SelectItem(CInt(Session.Scalar("select ID from tblUserGroupMaster where GroupName='" & name & "GRP'")))
+                   u.btnSave.PerformClick()
+                   u.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_User_Lacking_A_Right_Is_Refused_That_Window_And_Save_And_The_Admin_Is_Not()
+        Session.Login()
+        Dim name = "U" & Now.Ticks Mod 10000000
+        NewUser(name, "pw1", {"LEDGER", "BlnDisplay"})
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblUserGroupRights r join tblUserMaster u on u.GroupID=r.GroupID where u.UserName='" & name & "'")))
+        Try
+            LoginAs(name, "pw1")
+            Assert.Equal(name, DCSApp.UserName)
+            UI.Run(Sub()
+                       Assert.False(LoadForm("ITEMMASTER", False, 0))
+                       Assert.True(LoadForm("LEDGER", False, 0))
+                       Dim f = Opened(Of frmLedger)()
+                       f.txtName.Text = name
+                       f.txtAliasName.Text = name
+                       f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                       f.btnSave.PerformClick()
+                       f.Close()
+                   End Sub)
+            Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblLedger where LName='" & name & "'")))
+        Finally
+            LoginAs("admin", "admin")
+        End Try
+        Assert.Equal("admin", DCSApp.UserName.ToLower)
+        UI.Run(Sub() Assert.True(LoadForm("ITEMMASTER", False, 0)))
+    End Sub
+
+    <Fact>
+    Public Sub A_Changed_Password_Works_At_Login_And_The_Old_One_Is_Refused()
+        Session.Login()
+        Dim name = "P" & Now.Ticks Mod 10000000
+        NewUser(name, "old1", {"CHANGEPASSWORD", "BlnDisplay"})
+        Try
+            LoginAs(name, "old1")
+            UI.Run(Sub()
+                       Assert.True(LoadForm("CHANGE PASSWORD", False, 0))
+                       Dim f = Opened(Of frmChangePassword)()
+                       f.txtOldPassword.Text = "old1"
+                       f.txtNewPassword.Text = "new2"
+                       f.txtConfirmPassword.Text = "new2"
+                       f.btnSave.PerformClick()
+                   End Sub)
+            UI.TakeMessages()
+            LoginAs(name, "old1")
+            Assert.Contains("password is wrong", UI.TakeMessages())
+            LoginAs(name, "new2")
+            Assert.Equal(name, DCSApp.UserName)
+        Finally
+            LoginAs("admin", "admin")
+        End Try
+    End Sub
 End Class
