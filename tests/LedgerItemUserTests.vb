@@ -138,21 +138,27 @@ Public Class LedgerItemUserTests
         Dim code = "OF" & Now.Ticks Mod 100000000
         Dim item = NewItem(code, "30")
         ' Offers are a feature of the settings, read at login.
+        Dim before = AppSettingsManage("blnCustomercardOffers", False)
         AppSettingsManage("blnCustomercardOffers", True, "1")
-        LoginAs("admin", "admin")
-        UI.Run(Sub()
-                   LoadForm("", False, 0, False, 77)
-                   Dim f = Opened(Of frmOffers)()
-                   f.txtOfferName.Text = code
-                   f.RbtnItemCate.Checked = True
-                   f.txtItem.Text = code & " ITEM"
-                   f.txtItem.Tag = item
-                   f.txtsaleQty.Text = "2"
-                   f.txtPointSales.Text = "5"
-                   f.btnAddCum.PerformClick()
-                   Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
-                   f.btnSave.PerformClick()
-               End Sub)
+        Try
+            LoginAs("admin", "admin")
+            UI.Run(Sub()
+                       LoadForm("", False, 0, False, 77)
+                       Dim f = Opened(Of frmOffers)()
+                       f.txtOfferName.Text = code
+                       f.RbtnItemCate.Checked = True
+                       f.txtItem.Text = code & " ITEM"
+                       f.txtItem.Tag = item
+                       f.txtsaleQty.Text = "2"
+                       f.txtPointSales.Text = "5"
+                       f.btnAddCum.PerformClick()
+                       Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Finally
+            AppSettingsManage("blnCustomercardOffers", True, before)
+            LoginAs("admin", "admin")
+        End Try
         Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
         Assert.True(id IsNot Nothing, UI.TakeMessages())
         Assert.Equal(5D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='ItemWise' and ID=" & id & " and ItemCategoryID=" & item)))
@@ -256,5 +262,52 @@ Public Class LedgerItemUserTests
         Finally
             LoginAs("admin", "admin")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Software_Features_Of_The_Chosen_Version_Are_Listed_And_Loaded()
+        Session.Login()
+        UI.Run(Sub()
+                   Dim f As New frmSoftwareFEatures
+                   f.Show()
+                   Assert.Contains("Cost Centre", f.dgvfeatures.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                   f.RBTBaseVersion.PerformClick()
+                   Assert.False(f.dgvfeatures.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Cost Centre").Visible)
+                   f.Dispose()
+               End Sub)
+        Dim saved = DCSApp.SoftwareType
+        Try
+            DCSApp.SoftwareType = "BASIC"
+            Dim c As New clsfeaturecontrol
+            Assert.False(SoftwareFEatures.BlnCostCentre)
+            Assert.True(SoftwareFEatures.FinancialAccounts)
+        Finally
+            DCSApp.SoftwareType = saved
+            Dim c As New clsfeaturecontrol
+        End Try
+        Assert.True(SoftwareFEatures.BlnCostCentre = (saved = "STANDARD" Or saved = "PREMIUM"))
+    End Sub
+
+    <Fact>
+    Public Sub Item_Sale_Rate_Follows_A_Markup_On_The_Purchase_Rate_Or_A_Discount_On_The_MRP()
+        Session.Login()
+        Dim code = "RT" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.cmbPrate.SelectedIndex = 0
+                   f.txtSRate1Per.Text = "25"
+                   f.txtPrate.Text = "80"
+                   Assert.Equal("100.00", f.txtSRate1.Text)
+                   f.cmbPrate.SelectedIndex = 2
+                   f.txtMRP.Text = "200"
+                   Assert.Equal("150.00", f.txtSRate1.Text)
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(150D, CDec(Session.Scalar("select s.Srate1 from tblItemStock s join tblItemMaster m on m.ItemID=s.ItemID where m.ItemCode='" & code & "'")))
+        Assert.Equal(2D, CDec(Session.Scalar("select s.DiscMode from tblItemStock s join tblItemMaster m on m.ItemID=s.ItemID where m.ItemCode='" & code & "'")))
     End Sub
 End Class
