@@ -34,7 +34,7 @@ Partial Public Class frmExplorer
         Me.DGVExplorer.Columns.Add(myColumnTextA)
         ' Add invisible column for tagging purposes
         Dim dgvc As New DataGridViewButtonColumn
-        dgvc.Width = 0
+        dgvc.Width = dgvc.MinimumWidth ' the narrowest a column can be (.NET takes 0 as that; Mono refuses 0)
         dgvc.Visible = False
         DGVExplorer.Columns.Add(dgvc)
         DGVExplorer.DataSource = Nothing

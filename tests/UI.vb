@@ -48,6 +48,13 @@ Public Module UI
         Dim t As New Thread(Sub()
                                 mInvoker = New Control
                                 mInvoker.CreateControl()
+                                ' An error of a window's event ends up as a message, as the program's users would see it.
+                                Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                                AddHandler Application.ThreadException, Sub(s, ex)
+                                                                            SyncLock Messages
+                                                                                Messages.Add(ex.Exception.Message)
+                                                                            End SyncLock
+                                                                        End Sub
                                 Dim timer As New System.Windows.Forms.Timer With {.Interval = 150}
                                 AddHandler timer.Tick, AddressOf AnswerDialogs
                                 timer.Start()
@@ -74,7 +81,9 @@ Public Module UI
                 Dim answer = If(Answers.Count > 0, Answers.Dequeue.ToString, buttons.First.Text)
                 buttons.First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
             ElseIf f.Modal AndAlso f.Visible AndAlso OnDialog IsNot Nothing AndAlso mSeen.Add(f) Then
-                OnDialog(f)
+                ' Posted, so that message boxes the dialog shows are answered by the next ticks.
+                Dim handler = OnDialog
+                mInvoker.BeginInvoke(New MethodInvoker(Sub() handler(f)))
             End If
         Next
     End Sub
