@@ -147,7 +147,7 @@ Partial Public Class frmReceiptGST
                 ' debit amount of 500 gives (0, 500), and -500 gives (500, 0).
                 If blnSales Then
                     CrLedgerID = Val(dgvAccounts("CrLID", cntRow).Value)
-                    CostCentreID = Val(dgvAccounts("DRLID", cntRow).Value)
+                    CostCentreID = Val(dgvAccounts("DrLID", cntRow).Value)
                     If Val(Val(dgvAccounts("Amount", cntRow).Value)) > 0 Then
                         sgstamount = Val(dgvAccounts("Amount", cntRow).Value)
                         igstamount = 0
@@ -158,7 +158,7 @@ Partial Public Class frmReceiptGST
                 Else
                     ' On the credit side, the ledger IDs are taken the opposite way round from the
                     ' debit side.
-                    CrLedgerID = (Val(dgvAccounts("DRLID", cntRow).Value))
+                    CrLedgerID = (Val(dgvAccounts("DrLID", cntRow).Value))
                     CostCentreID = Val(dgvAccounts("CrLID", cntRow).Value)
 
                     If Val(Val(dgvAccounts("Amount", cntRow).Value)) < 0 Then

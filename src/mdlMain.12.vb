@@ -1332,6 +1332,8 @@ Partial Module mdlMain
                     Case 7 To 10 'FROM GST
 
                         Dim ConSAsd As New frmReceiptGST
+                        ' An MDI child before SetWindow shows it: Mono cannot make a shown window one (its Load tries).
+                        ConSAsd.MdiParent = frmMDIParent
                         Call DockChildForm(ConSAsd, "")
                         ConSAsd.SetWindow(VchtypeID)
                         ConSAsd.LoadWindow("", EditMode, refID, "", True, VchtypeID, ParentVchTypeID, -1, False)
