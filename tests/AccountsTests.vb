@@ -89,4 +89,48 @@ Public Class AccountsTests
         Assert.Contains(no1 & "|Received|Collected|STATE BANK", rows)
         Assert.Contains(no2 & "|Received|Holding|STATE BANK", rows)
     End Sub
+    ''' <summary>Opens an Accounts menu statement as the menu does and returns its rows (visible cells joined by |), then closes it.</summary>
+    Private Shared Function Statement(name As String, Optional detailed As Boolean = False) As List(Of String)
+        Return UI.Run(Function()
+                          LoadForm(name)
+                          Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmAccountsDisplay).Last
+                          If detailed Then f.chkDetailed.Checked = True
+                          Dim rows = f.dgvDetails.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) c.Value & ""))).ToList
+                          f.Close()
+                          Return rows
+                      End Function)
+    End Function
+
+    ''' <summary>The amount on the statement row that starts with label (its last amount; a " Cr" balance negative), or 0.</summary>
+    Private Shared Function Figure(rows As List(Of String), label As String) As Double
+        Dim row = rows.FirstOrDefault(Function(r) ("|" & r).Contains("|" & label & "|"))
+        If row Is Nothing Then Return 0
+        Dim cell = row.Split("|"c).Last(Function(c) c <> "")
+        Return CDbl(cell.Replace(" Dr", "").Replace(" Cr", "")) * If(cell.EndsWith(" Cr"), -1, 1)
+    End Function
+
+    <Fact>
+    Public Sub Accounts_Statements_Agree_With_The_Posted_Vouchers()
+        Session.Login()
+        Dim profit = Function() Figure(Statement("PROFITANDLOSSACCOUNT"), "Net Profit") - Figure(Statement("PROFITANDLOSSACCOUNT"), "Net Loss")
+        Dim cashBefore = Figure(Statement("CASHBOOK"), "Closing Balance"), profitBefore = profit()
+        Dim r = SaveVoucher(7, Cash, "CashDiscount Received", 400), p = SaveVoucher(8, Cash, "Agent Commission", 150)
+        Dim narr = Function(id As Long) CStr(Session.Scalar("select UserNarration from tblAccVoucher where InvId=" & id))
+        Dim day = Statement("DAYBOOK")
+        Assert.Equal(2, day.Where(Function(x) x.Contains("|" & narr(r) & "|")).Count)
+        Assert.Equal(2, day.Where(Function(x) x.Contains("|" & narr(p) & "|")).Count)
+        Dim book = Statement("CASHBOOK")
+        Assert.Contains(book, Function(x) x.Contains("|Receipt|") AndAlso x.Contains("|" & narr(r) & "|400.00|"))
+        Assert.Contains(book, Function(x) x.Contains("|Payment|") AndAlso x.Contains("|" & narr(p) & "||150.00|"))
+        Assert.Equal(cashBefore + 250, Figure(book, "Closing Balance"))
+        Assert.Equal(CDbl(Session.Scalar("select sum(AmountD - AmountC) from tblVoucher where DrLID=" & Cash & " and isnull(Optional, 0)=0")), Figure(book, "Closing Balance"))
+        ' The trial balance and the balance sheet balance; the profit moves by the income less the expense.
+        Dim tb = Statement("TRIALBALANCE").Last.Split("|"c)
+        Assert.Equal(tb(1), tb(2))
+        Assert.Equal(profitBefore + 250, profit())
+        Dim bs = Statement("BALANCESHEET")
+        Dim total = bs.Last.Split("|"c)
+        Assert.Equal(total(1), total(2))
+        Assert.Equal(profit(), Figure(bs, "Profit & Loss A/c"))
+    End Sub
 End Class
