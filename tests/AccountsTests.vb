@@ -133,4 +133,24 @@ Public Class AccountsTests
         Assert.Equal(total(1), total(2))
         Assert.Equal(profit(), Figure(bs, "Profit & Loss A/c"))
     End Sub
+    <Fact>
+    Public Sub Gift_Voucher_View_Lists_Issued_Vouchers_With_Their_Status()
+        Session.Login()
+        ' Issued as a sale issues them; the second one's validity has ended.
+        Dim issue = Function(validTo As Date)
+                        Dim g As New clsCustomerPointSettlement(0, DCSApp.AppDate, 100, DCSApp.AppDate.AddDays(-30), validTo, 0, "Next purchase", 0, 2, 0, 0, 0, "9000000001", 1000, 500, "GIFT") With {.GiftVoucherCount = 1}
+                        Assert.True(g.SaveGiftVoucher(New sqlControl))
+                        Return g.GiftVoucherNo
+                    End Function
+        Dim active = issue(DCSApp.AppDate.AddDays(30)), expired = issue(DCSApp.AppDate.AddDays(-1))
+        Dim rows = UI.Run(Function()
+                              LoadForm("GIFTVOUCHERVIEW")
+                              Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmgiftVoucherView).Last
+                              Dim r = f.dgvGift.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(x) CLng(x.Cells("VoucherNo").Value), Function(x) x.Cells("Status").Value & "|" & CDbl(x.Cells("Amount").Value))
+                              f.Close()
+                              Return r
+                          End Function)
+        Assert.Equal("ACTIVE|100", rows(active))
+        Assert.Equal("EXPIRED|100", rows(expired))
+    End Sub
 End Class
