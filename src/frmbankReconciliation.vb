@@ -274,8 +274,8 @@ Public Class frmbankReconciliation
             For J = 0 To dgvDetails.Rows.Count - 1
                 ' The four summary rows at the bottom have no Date, so IsDate keeps them out of
                 ' matching.
-                If IsDate(dgvDetails.Item("DATE", J).Value) Then
-                    If CDate(dgvICICI("VALUEDATE", I).Value) = CDate(dgvDetails.Item("DATE", J).Value) And Val(dgvICICI.Item("AMOUNT", I).Value) = Val(dgvDetails.Item("DebitSub", J).Value) + Val(dgvDetails.Item("CreditSub", J).Value) Then
+                If IsDate(dgvDetails.Item("Date", J).Value) Then
+                    If CDate(dgvICICI("VALUEDATE", I).Value) = CDate(dgvDetails.Item("Date", J).Value) And Val(dgvICICI.Item("AMOUNT", I).Value) = Val(dgvDetails.Item("DebitSub", J).Value) + Val(dgvDetails.Item("CreditSub", J).Value) Then
                         ' An empty VchNo, as on the Opening row, makes InStr return 1 against any
                         ' non-empty remark, so such a pair gets the full LightGreen match.
                         If InStr(dgvICICI.Item("REMARKS", I).Value.ToString, dgvDetails.Item("VchNo", J).Value) > 0 Then
@@ -283,7 +283,7 @@ Public Class frmbankReconciliation
                             dgvDetails.Rows(J).Cells("VchNo").Style.BackColor = Color.LightGreen
                         Else
                             dgvICICI.Rows(I).Cells("VALUEDATE").Style.BackColor = Color.PaleGreen
-                            dgvDetails.Rows(J).Cells("DATE").Style.BackColor = Color.PaleGreen
+                            dgvDetails.Rows(J).Cells("Date").Style.BackColor = Color.PaleGreen
 
                         End If
                     End If
@@ -485,7 +485,7 @@ Public Class frmbankReconciliation
             Do While Not sqlcon.eof()
                 dgvDetails.Rows.Add("")
                 dgvDetails.Item("Date", dgvDetails.Rows.Count - 1).Value = Format(CDate(sqlcon!VchDate), "dd/MMM/yyyy")
-                If Val(CStr(sqlcon!Reconciled)) > 0 Then
+                If Val(sqlcon!Reconciled & "") > 0 Then
                     dgvDetails.Item("ReconcileDate", dgvDetails.Rows.Count - 1).Value = Format(CDate(sqlcon!ReconcileDate), "dd/MMM/yyyy")
                 End If
                 dgvDetails.Item("Particulars", dgvDetails.Rows.Count - 1).Value = sqlcon!LaliasName
@@ -634,18 +634,18 @@ Public Class frmbankReconciliation
                         ' removes day/month ambiguity in the SQL literal.
                         dgvDetails.Rows(LOopVar).Cells(1).Value = Format(CDate(dgvDetails.Item("ReconcileDate", LOopVar).Value), "dd/MMM/yyyy")
                         ReconciledTotal = ReconciledTotal + Val(dgvDetails.Item("DebitSub", LOopVar).Value) + Val(dgvDetails.Item("CreditSub", LOopVar).Value)
-                        sqlcon.Execute("update tblVoucher set reconciled=1,reconcileDate='" & Format(CDate(dgvDetails.Item("ReconcileDate", LOopVar).Value), "dd/MMM/yyyy") & "' where refID =" & Val(dgvDetails.Item("DrilldownID", LOopVar).Value) & " and vchtypeID=" & Val(dgvDetails.Item("DrillDownType", LOopVar).Value))
+                        sqlcon.Execute("update tblVoucher set reconciled=1,reconcileDate='" & Format(CDate(dgvDetails.Item("ReconcileDate", LOopVar).Value), "dd/MMM/yyyy") & "' where refID =" & Val(dgvDetails.Item("DrillDownID", LOopVar).Value) & " and vchtypeID=" & Val(dgvDetails.Item("DrillDownType", LOopVar).Value))
                         If sqlcon.RecordCount > 0 Then
                             NotifyIcon("Bank Reconciliation", "Reconciled Voucher " & dgvDetails.Rows(LOopVar).Cells(4).Value, 5000)
                         End If
                     Else
                         dgvDetails.Rows(LOopVar).Cells(1).Value = ""
-                        sqlcon.Execute("update tblVoucher set reconciled=0,reconcileDate=vchdate where refID =" & Val(dgvDetails.Item("DrilldownID", LOopVar).Value) & " and vchtypeID=" & Val(dgvDetails.Item("DrillDownType", LOopVar).Value))
+                        sqlcon.Execute("update tblVoucher set reconciled=0,reconcileDate=vchdate where refID =" & Val(dgvDetails.Item("DrillDownID", LOopVar).Value) & " and vchtypeID=" & Val(dgvDetails.Item("DrillDownType", LOopVar).Value))
                         PendingTotal = PendingTotal + Val(dgvDetails.Item("DebitSub", LOopVar).Value) + Val(dgvDetails.Item("CreditSub", LOopVar).Value)
                     End If
                 Else
                     dgvDetails.Rows(LOopVar).Cells(1).Value = ""
-                    sqlcon.Execute("update tblVoucher set reconciled=0,reconcileDate=vchdate where refID =" & Val(dgvDetails.Item("DrilldownID", LOopVar).Value) & " and vchtypeID=" & Val(dgvDetails.Item("DrillDownType", LOopVar).Value))
+                    sqlcon.Execute("update tblVoucher set reconciled=0,reconcileDate=vchdate where refID =" & Val(dgvDetails.Item("DrillDownID", LOopVar).Value) & " and vchtypeID=" & Val(dgvDetails.Item("DrillDownType", LOopVar).Value))
                     PendingTotal = PendingTotal + Val(dgvDetails.Item("DebitSub", LOopVar).Value) + Val(dgvDetails.Item("CreditSub", LOopVar).Value)
                 End If
             Next

@@ -153,4 +153,24 @@ Public Class AccountsTests
         Assert.Equal("ACTIVE|100", rows(active))
         Assert.Equal("EXPIRED|100", rows(expired))
     End Sub
+    <Fact>
+    Public Sub Bank_Reconciliation_Marks_A_Bank_Posting_Reconciled()
+        Session.Login()
+        Dim contra = SaveVoucher(10, Bank, "CASH", 120)
+        Dim shown = UI.Run(Function()
+                               LoadForm("BankReconciliation")
+                               Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmbankReconciliation).Last
+                               f.cboLedger.SelectItem(Bank)
+                               f.btnShow.PerformClick()
+                               Dim row = f.dgvDetails.Rows.Cast(Of DataGridViewRow).First(Function(x) Val(x.Cells("DrillDownID").Value & "") = contra AndAlso Val(x.Cells("DrillDownType").Value & "") = 10)
+                               row.Cells("ReconcileDate").Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
+                               f.btnSave.PerformClick()
+                               Dim amount = row.Cells("DebitSub").Value & ""
+                               f.Close()
+                               Return amount
+                           End Function)
+        Assert.Equal("120.00", shown)
+        Assert.Equal("Done", UI.TakeMessages())
+        Assert.Equal(2, CInt(Session.Scalar("select count(*) from tblVoucher where RefID=" & contra & " and VchTypeID=10 and Reconciled=1")))
+    End Sub
 End Class
