@@ -103,10 +103,10 @@ Partial Public Class frmCounterMaster
             ' uses the same strwhere, so both grid and totals use the same filters.
             sqlCon.Open("SELECT        Sum(dbo.tblCounterMaster.IssueAmount) TotalCashIssued,  Sum(ReceiptAmount) as ActualCash,sum(SwCash) as CollectionasPersoftware,Sum(ExcessShort) as ShortorExcess FROM            dbo.tblCounterMaster LEFT OUTER JOIN dbo.tblUserMaster ON dbo.tblCounterMaster.UserID = dbo.tblUserMaster.UserID  where blnopen=0 and issuedate between '" & Me.dtpfrom.Value & "' and '" & Me.dtpTo.Value & "' " & strwhere & "")
             If Not sqlCon.eof Then
-                txtTotalCashIssued.Text = Format(Val(sqlCon("TotalCashIssued")), DCSApp.GBizAmt)
-                txtCollectionasPersoftware.Text = Format(Val(sqlCon("CollectionasPersoftware")), DCSApp.GBizAmt)
-                txtActualCash.Text = Format(Val(sqlCon("ActualCash")), DCSApp.GBizAmt)
-                txtShortorExcess.Text = Format(Val(sqlCon("ShortorExcess")), DCSApp.GBizAmt)
+                txtTotalCashIssued.Text = Format(Val(sqlCon("TotalCashIssued") & ""), DCSApp.GBizAmt)
+                txtCollectionasPersoftware.Text = Format(Val(sqlCon("CollectionasPersoftware") & ""), DCSApp.GBizAmt)
+                txtActualCash.Text = Format(Val(sqlCon("ActualCash") & ""), DCSApp.GBizAmt)
+                txtShortorExcess.Text = Format(Val(sqlCon("ShortorExcess") & ""), DCSApp.GBizAmt)
             End If
 
         Catch ex As Exception

@@ -95,8 +95,8 @@ Partial Public Class frmCounterMaster
 
                 End If
 
-                Me.MstrIssueDeno = rst!IssueDenominations
-                Me.MstrRecieptDeno = rst!ReceiptDenominations
+                Me.MstrIssueDeno = rst!IssueDenominations & ""
+                Me.MstrRecieptDeno = rst!ReceiptDenominations & ""
                 lblStatus.Text = "Hi " & GetTableValue("tblUserMaster", "UserName", " where UserID=" & UserID) & " You have an open Work session : " & Format(CDate(rst!IssueDate), "dd/MMM/yyyy") & " " & Format(CDate(rst!IssueTime), "HH:mm:ss") & " " & SystemName
 
                 If Not IsDBNull(rst!ReceiptTime) Then
@@ -109,7 +109,7 @@ Partial Public Class frmCounterMaster
 
                 End If
 
-                Me.txtReceiptAmount.Text = Val(rst!ReceiptAmount)
+                Me.txtReceiptAmount.Text = Val(rst!ReceiptAmount & "")
 
 
                 ' In an open session the issued amount is locked, and only the receipt side can be
@@ -210,8 +210,8 @@ Partial Public Class frmCounterMaster
 
                 End If
 
-                Me.MstrIssueDeno = rst!IssueDenominations
-                Me.MstrRecieptDeno = rst!ReceiptDenominations
+                Me.MstrIssueDeno = rst!IssueDenominations & ""
+                Me.MstrRecieptDeno = rst!ReceiptDenominations & ""
                 lblStatus.Text = "Hi " & GetTableValue("tblUserMaster", "UserName", " where UserID=" & rst!userId) & " You have an open Work session : " & Format(CDate(rst!IssueDate), "dd/MMM/yyyy") & " " & Format(CDate(rst!IssueTime), "HH:mm:ss") & " " & rst!SystemName
 
                 If Not IsDBNull(rst!ReceiptTime) Then
@@ -224,7 +224,7 @@ Partial Public Class frmCounterMaster
 
                 End If
 
-                Me.txtReceiptAmount.Text = Val(rst!ReceiptAmount)
+                Me.txtReceiptAmount.Text = Val(rst!ReceiptAmount & "")
 
 
                 If Val(rst!BLNOpen) = 1 Then

@@ -173,4 +173,58 @@ Public Class AccountsTests
         Assert.Equal("Done", UI.TakeMessages())
         Assert.Equal(2, CInt(Session.Scalar("select count(*) from tblVoucher where RefID=" & contra & " and VchTypeID=10 and Reconciled=1")))
     End Sub
+    ''' <summary>A cashier: a user with a staff ledger (group 20), as counter sessions need; made once.</summary>
+    Private Shared Function Cashier() As Integer
+        If CInt(Session.Scalar("select count(*) from tblUserMaster where UserID=91")) = 0 Then
+            Dim rs As New sqlControl
+            rs.Execute("insert into tblLedger (LID, LName, LAliasName, GroupName, AccountGroupID, ActiveStatus) values (9001, 'CASHIER', 'CASHIER', 'LEDGER', 20, 1)")
+            rs.Execute("insert into tblUserMaster (UserID, UserName, Pwd, GroupID, Status, userledgerID) values (91, 'CASHIER', '', 1, 1, 9001)")
+        End If
+        Return 91
+    End Function
+
+    ''' <summary>Answers the program's dialogs: counts cash as 2 x 500 and 3 x 100, takes the first button of its message window.</summary>
+    Private Shared Sub Dialogs(d As Form)
+        If TypeOf d Is frmDenomination Then
+            Dim den = CType(d, frmDenomination)
+            For Each r As DataGridViewRow In den.dgvDenomination.Rows
+                Select Case Val(r.Cells(0).Value & "")
+                    Case 500 : r.Cells(1).Value = "2"
+                    Case 100 : r.Cells(1).Value = "3"
+                End Select
+            Next
+            den.btnOK.PerformClick()
+        ElseIf TypeOf d Is frmCustomMessageBox Then
+            SyncLock UI.Messages : UI.Messages.Add(CType(d, frmCustomMessageBox).lblMessage.Text) : End SyncLock
+            CType(CType(d, frmCustomMessageBox).flpButtons.Controls(0), Button).PerformClick()
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub Counter_Session_Is_Opened_With_Counted_Cash_And_Received()
+        Session.Login()
+        Dim user = Cashier()
+        Call New sqlControl().Execute("update tblCounterMaster set BLNOpen=0 where UserID=" & user)
+        UI.OnDialog = AddressOf Dialogs
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 89, 89)
+                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                   f.cbouserledger.SelectItem(user)
+                   f.Button1.PerformClick()
+                   f.btnSaveIssue.PerformClick()
+               End Sub)
+        Dim counter = CLng(Session.Scalar("select max(CounterID) from tblCounterMaster where UserID=" & user & " and BLNOpen=1"))
+        Assert.Equal(1300.0, CDbl(Session.Scalar("select IssueAmount from tblCounterMaster where CounterID=" & counter)))
+        Assert.Equal("500x2,100x3", Session.Scalar("select IssueDenominations from tblCounterMaster where CounterID=" & counter))
+        ' The open session is shown again for its receipt: 1250 counted against 1300 issued.
+        UI.Run(Sub()
+                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                   Assert.Equal(counter.ToString, f.txtCounterID.Text)
+                   f.txtReceiptAmount.Text = "1250"
+                   f.btnSaveReceipt.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal("0|1250|1300|-50", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) from tblCounterMaster where CounterID=" & counter))
+        Assert.Contains("Counter Closed", UI.TakeMessages())
+    End Sub
 End Class
