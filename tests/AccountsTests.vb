@@ -227,4 +227,48 @@ Public Class AccountsTests
         Assert.Equal("0|1250|1300|-50", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) from tblCounterMaster where CounterID=" & counter))
         Assert.Contains("Counter Closed", UI.TakeMessages())
     End Sub
+    <Fact>
+    Public Sub Counter_Closing_Counts_The_Drawer_And_Closes_The_Session()
+        Session.Login()
+        Dim user = Cashier()
+        Call New sqlControl().Execute("update tblCounterMaster set BLNOpen=0 where UserID=" & user)
+        UI.OnDialog = AddressOf Dialogs
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 89, 89)
+                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                   f.cbouserledger.SelectItem(user)
+                   f.txtIssueamount.Text = "1000"
+                   f.btnSaveIssue.PerformClick()
+                   f.Close()
+               End Sub)
+        Dim counter = CLng(Session.Scalar("select max(CounterID) from tblCounterMaster where UserID=" & user & " and BLNOpen=1"))
+        ' The cashier's billing window finds the open session and closes it: the drawer counted as 1300.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        Dim result = UI.Run(Function()
+                                Dim keep = {DCSApp.strUserID, DCSApp.UserLedgerID}
+                                DCSApp.strUserID = user : DCSApp.UserLedgerID = 9001
+                                assignCounterstatus()
+                                DCSApp.strUserID = keep(0) : DCSApp.UserLedgerID = keep(1)
+                                Assert.Equal(counter, CLng(DCSApp.CounterID))
+                                UI.OnDialog = Sub(d)
+                                                  If TypeOf d Is frmCounterClosing Then
+                                                      Dim c = CType(d, frmCounterClosing)
+                                                      ' Queued, so that the count's own dialog is answered once this one returns.
+                                                      c.BeginInvoke(New MethodInvoker(Sub()
+                                                                                          c.btnDenomination.PerformClick()
+                                                                                          c.btnCloseCounter.PerformClick()
+                                                                                      End Sub))
+                                                  Else
+                                                      Dialogs(d)
+                                                  End If
+                                              End Sub
+                                Dim closing = Global.ZensaNo.My.MyProject.Forms.frmCounterClosing
+                                closing.MVchTypeID = 1
+                                closing.mvchdate = DCSApp.AppDate
+                                Return closing.ShowDialog()
+                            End Function)
+        Assert.Equal(DialogResult.OK, result)
+        Assert.Equal(0, CInt(DCSApp.CounterID))
+        Assert.Equal("0|1300|1000|300|500x2,100x3", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) + '|' + ReceiptDenominations from tblCounterMaster where CounterID=" & counter))
+    End Sub
 End Class

@@ -64,6 +64,8 @@ Public Module UI
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         Const Flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        ' A default instance shown again (ShowDialog on the same form) is a new dialog.
+        mSeen.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.GetType.FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                 If Not f.Visible Then Continue For
