@@ -1777,7 +1777,7 @@ Partial Class frmInwardtransaction
         Me.btnAccounts.Name = "btnAccounts"
         'DESC
         Me.DESC.HeaderText = "DESC"
-        Me.DESC.Name = "DESC"
+        Me.DESC.Name = "Desc"
         'TaxPer
         Me.TaxPer.HeaderText = "TaxPer"
         Me.TaxPer.Name = "TaxPer"
@@ -1786,7 +1786,7 @@ Partial Class frmInwardtransaction
         Me.Amount.Name = "Amount"
         'DrLID
         Me.DrLID.HeaderText = "DRLID"
-        Me.DrLID.Name = "DrLID"
+        Me.DrLID.Name = "DRLID"
         'DrLedger
         Me.DrLedger.HeaderText = "DrLedger"
         Me.DrLedger.Name = "DrLedger"

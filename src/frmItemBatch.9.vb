@@ -270,7 +270,7 @@ Partial Public Class frmItemBatch
       ' starting ID.
       objcontrol.Open("Select Max(BatchID) + 1 as BatchID From tblItemStock ")
       If Not objcontrol.eof Then
-        lngMaxCode = Val(objcontrol("BatchID"))
+        lngMaxCode = Val(objcontrol("BatchID").ToString)
       End If
       ' Without DCSApp.blnBatchCode the ID starts at 1; otherwise the user is asked until a
       ' positive number is entered, and a cancelled prompt gives 0 and asks again.

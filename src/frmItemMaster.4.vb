@@ -133,7 +133,7 @@ Partial Public Class frmItemMaster
             Else : cmbBatchMode.Enabled = True
             End If
             dgvBatchDetails.Columns.Item("ItemStockID").Visible = False
-            dgvBatchDetails.Columns.Item("ItemStockGroupID").Visible = False
+            dgvBatchDetails.Columns.Item("ItemStockGroupId").Visible = False
 
             ' Without price lists, only MRP and Srate1 stay visible. Pricelist row 5 supplies the
             ' MRP header and row 0 the Srate1 header.

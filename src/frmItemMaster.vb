@@ -54,11 +54,10 @@ Partial Public Class frmItemMaster
     Private BatchMode As clsBatchModes
     Private MblnEditMode As Boolean
     ''' <summary>
-    ''' cn and rs are separate sqlControl fields and both start as Nothing; neither is created by
-    ''' this declaration.
+    ''' cn and rs are separate sqlControl fields.
     ''' </summary>
     Private cn As New sqlControl
-    Private rs As sqlControl
+    Private rs As New sqlControl
     Private mblnPurchaseInclusive As Boolean
     Private mblnSalesInclusive As Boolean
     Private MPaxper As Double

@@ -72,14 +72,17 @@ CREATE TABLE tblSales (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount
  TaxAmt float, TaxModeID numeric(18,0), TaxType varchar(500), TermsOfDelivery varchar(max), UserID numeric(18,0), UserIDAuth numeric(18,0),
  UserNarration varchar(max), VchType varchar(500), VchTypeID numeric(18,0))
 GO
+-- In tblPurchase and tblStockJournal, EffectiveDate is text (the voucher windows test it against '' when they reopen
+-- a voucher); their blnconverted, and DiscMode and srate1per..srate5per of their item lines, start at 0 (no save
+-- writes them; the reopening reads them with Val).
 CREATE TABLE tblPurchase (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
  DespatchDetails varchar(max), DestCCID numeric(18,0), Discount float, DiscPer float, DPerType_ManualCalc_Customer varchar(500),
- EffectiveDate datetime, Email varchar(500), ExtraCharges float, FloodCessTot float, GiftVoucherAmount float, GiftVoucherNo varchar(50),
+ EffectiveDate varchar(50), Email varchar(500), ExtraCharges float, FloodCessTot float, GiftVoucherAmount float, GiftVoucherNo varchar(50),
  GrossAmt float, GrossAmtraw float, GrossAmtScrap float, GSTTotal float, GSTTotalraw float, GSTTotalScrap float, GSTType varchar(500),
  IGSTTotal float, ImplementingStateCode varchar(500), IntegrityStatus varchar(50), InvDate datetime, InvNo varchar(500), ItemDiscountTotal float,
  LastUpdateDate datetime, LastUpdateTime datetime, LedgerId numeric(18,0), MobileNo varchar(500), MOP varchar(500), NetAmount float,
@@ -93,12 +96,12 @@ CREATE TABLE tblPurchase (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmo
 GO
 CREATE TABLE tblStockJournal (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
  DespatchDetails varchar(max), DestCCID numeric(18,0), Discount float, DiscPer float, DPerType_ManualCalc_Customer varchar(500),
- EffectiveDate datetime, Email varchar(500), ExtraCharges float, FloodCessTot float, GiftVoucherAmount float, GiftVoucherNo varchar(50),
+ EffectiveDate varchar(50), Email varchar(500), ExtraCharges float, FloodCessTot float, GiftVoucherAmount float, GiftVoucherNo varchar(50),
  GrossAmt float, GrossAmtraw float, GrossAmtScrap float, GSTTotal float, GSTTotalraw float, GSTTotalScrap float, GSTType varchar(500),
  IGSTTotal float, ImplementingStateCode varchar(500), IntegrityStatus varchar(50), InvDate datetime, InvNo varchar(500), ItemDiscountTotal float,
  LastUpdateDate datetime, LastUpdateTime datetime, LedgerId numeric(18,0), MobileNo varchar(500), MOP varchar(500), NetAmount float,
@@ -144,28 +147,28 @@ CREATE TABLE tblSalesItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float
 GO
 CREATE TABLE tblPurchaseItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float, BaseCRate float, Batch varchar(50), BatchCode varchar(500),
  BatchUnique varchar(500), blnCessOnTax numeric(18,0), blndelete numeric(18,0), BlnOfferItem numeric(18,0), blnQtyIN numeric(18,0), cgsttaxamt float,
- CGSTTaxPer float, Costrate float, CostValue float, CRate float, CRateTaxInclusive float, DiscMode float, Discount float, EnteredQty float,
+ CGSTTaxPer float, Costrate float, CostValue float, CRate float, CRateTaxInclusive float, DiscMode float DEFAULT 0, Discount float, EnteredQty float,
  Expiry datetime, FinishedItemID numeric(18,0), FinishedItemStockID numeric(18,0), Free float, GrossAmount float, GroupItemID numeric(18,0),
  GSTTaxAmt float, GSTTaxPer float, IAgentCommPercent float, iCessAmt float, iCessOnTax float, IcessPercent float,
  Id numeric(18,0) IDENTITY(1,1) NOT NULL, iFloodCessAmt float, IFloodCessPer float, igsttaxamt float, IGSTTaxPer float, INetAmount float,
  InonTaxableAmount float, intItemType numeric(18,0), IQtyCompCessAmt float, IQtyCompCessPer float, iRateDiscount float, iRateDiscPer float,
  ITaxableAmount float, ItemDiscount float, ItemDiscountPer float, ItemId numeric(18,0), ItemStockID numeric(18,0), MRP float, Prate float,
  Profit float, ProfitPer float, Qty float, Rate float, RateInclusive numeric(18,0), SerialNos varchar(500), sgsttaxamt float, SGSTTaxPer float,
- srate1 float, srate1per float, srate2 float, srate2per float, srate3 float, srate3per float, srate4 float, srate4per float, srate5 float,
- srate5per float, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
+ srate1 float, srate1per float DEFAULT 0, srate2 float, srate2per float DEFAULT 0, srate3 float, srate3per float DEFAULT 0, srate4 float, srate4per float DEFAULT 0, srate5 float,
+ srate5per float DEFAULT 0, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
  UnitId numeric(18,0))
 GO
 CREATE TABLE tblStockJournalItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float, BaseCRate float, Batch varchar(50), BatchCode varchar(500),
  BatchUnique varchar(500), blnCessOnTax numeric(18,0), blndelete numeric(18,0), BlnOfferItem numeric(18,0), blnQtyIN numeric(18,0), cgsttaxamt float,
- CGSTTaxPer float, Costrate float, CostValue float, CRate float, CRateTaxInclusive float, DiscMode float, Discount float, EnteredQty float,
+ CGSTTaxPer float, Costrate float, CostValue float, CRate float, CRateTaxInclusive float, DiscMode float DEFAULT 0, Discount float, EnteredQty float,
  Expiry datetime, FinishedItemID numeric(18,0), FinishedItemStockID numeric(18,0), Free float, GrossAmount float, GroupItemID numeric(18,0),
  GSTTaxAmt float, GSTTaxPer float, IAgentCommPercent float, iCessAmt float, iCessOnTax float, IcessPercent float,
  Id numeric(18,0) IDENTITY(1,1) NOT NULL, iFloodCessAmt float, IFloodCessPer float, igsttaxamt float, IGSTTaxPer float, INetAmount float,
  InonTaxableAmount float, intItemType numeric(18,0), IQtyCompCessAmt float, IQtyCompCessPer float, iRateDiscount float, iRateDiscPer float,
  ITaxableAmount float, ItemDiscount float, ItemDiscountPer float, ItemId numeric(18,0), ItemStockID numeric(18,0), MRP float, Prate float,
  Profit float, ProfitPer float, Qty float, Rate float, RateInclusive numeric(18,0), SerialNos varchar(500), sgsttaxamt float, SGSTTaxPer float,
- srate1 float, srate1per float, srate2 float, srate2per float, srate3 float, srate3per float, srate4 float, srate4per float, srate5 float,
- srate5per float, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
+ srate1 float, srate1per float DEFAULT 0, srate2 float, srate2per float DEFAULT 0, srate3 float, srate3per float DEFAULT 0, srate4 float, srate4per float DEFAULT 0, srate5 float,
+ srate5per float DEFAULT 0, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
  UnitId numeric(18,0))
 GO
 CREATE TABLE tblOrderItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float, BaseCRate float, Batch varchar(50), BatchCode varchar(500),
@@ -445,6 +448,75 @@ BEGIN
  IF @Level = 1 RETURN @QTY / (ISNULL(@BoxUnit, 1) * ISNULL(@BaseUnit, 1))
  IF @Level = 2 RETURN @QTY / (ISNULL(@CartonUnit, 1) * ISNULL(@BoxUnit, 1) * ISNULL(@BaseUnit, 1))
  RETURN 0
+END
+GO
+-- Stock history: every item line of a purchase, purchase return, note or stock journal, while its voucher
+-- moves stock (BlnStockInsert, not cancelled), is one tblItemHistory row (UniqueID = the line's Id): inward
+-- lines (blnQtyIN 1) in QtyIN, outward lines (0) in QtyOut, a transfer line (-1) out of CCID and into
+-- DestCCID; TotalPieceQty* in pieces of the batch's stock group. Sp_InsertItemStock sums these rows after each
+-- line it saves.
+CREATE TRIGGER Trg_PurchaseItemHistory ON tblPurchaseItem FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM deleted d INNER JOIN tblPurchase m ON m.InvId = d.invid
+  WHERE tblItemHistory.UniqueID = d.Id AND tblItemHistory.RefId = d.invid AND tblItemHistory.VchTypeID = m.VchTypeID)
+ INSERT INTO tblItemHistory (ID, RefId, Slno, UniqueID, ItemID, VchTypeID, Vchtype, VchDate, CCID, GodownID, BatchCode, BatchUnique,
+  basebatchunique, stockgroupid, Expiry, MRP, Prate, Srate, Crate, BaseBatchCrate, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut,
+  TotalPieceQtyIn, TotalPieceQtyOut, blncancel)
+ SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + ROW_NUMBER() OVER (ORDER BY x.Id), x.invid, x.SlNo, x.Id, x.ItemId, x.VchTypeID,
+  x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
+  x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
+ FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty + ISNULL(i.Free, 0) END AS QOut,
+   CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
+    WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
+  FROM inserted i INNER JOIN tblPurchase m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
+   LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
+   LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0) x
+ -- A line taken out of its voucher gives its batch and item their stock back from the history left.
+ UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
+ WHERE EXISTS (SELECT 1 FROM deleted d WHERE d.ItemId = tblItemStock.ItemID AND d.BatchUnique = tblItemStock.BatchUnique AND d.Id NOT IN (SELECT Id FROM inserted))
+ UPDATE tblItemMaster SET Qty = (SELECT ISNULL(SUM(ISNULL(h.TotalPieceQtyIn, 0) - ISNULL(h.TotalPieceQtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemMaster.ItemID AND ISNULL(h.blncancel, 0) = 0)
+ WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
+END
+GO
+CREATE TRIGGER Trg_StockJournalItemHistory ON tblStockJournalItem FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM deleted d INNER JOIN tblStockJournal m ON m.InvId = d.invid
+  WHERE tblItemHistory.UniqueID = d.Id AND tblItemHistory.RefId = d.invid AND tblItemHistory.VchTypeID = m.VchTypeID)
+ INSERT INTO tblItemHistory (ID, RefId, Slno, UniqueID, ItemID, VchTypeID, Vchtype, VchDate, CCID, GodownID, BatchCode, BatchUnique,
+  basebatchunique, stockgroupid, Expiry, MRP, Prate, Srate, Crate, BaseBatchCrate, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut,
+  TotalPieceQtyIn, TotalPieceQtyOut, blncancel)
+ SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + ROW_NUMBER() OVER (ORDER BY x.Id), x.invid, x.SlNo, x.Id, x.ItemId, x.VchTypeID,
+  x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
+  x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
+ FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty + ISNULL(i.Free, 0) END AS QOut,
+   CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
+    WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
+  FROM inserted i INNER JOIN tblStockJournal m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
+   LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
+   LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0
+  UNION ALL SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.DestCCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
+   i.Qty + ISNULL(i.Free, 0) AS QIn, 0 AS QOut,
+   CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
+    WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
+  FROM inserted i INNER JOIN tblStockJournal m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
+   LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
+   LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0 AND i.blnQtyIN = -1) x
+ -- A line taken out of its voucher gives its batch and item their stock back from the history left.
+ UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
+ WHERE EXISTS (SELECT 1 FROM deleted d WHERE d.ItemId = tblItemStock.ItemID AND d.BatchUnique = tblItemStock.BatchUnique AND d.Id NOT IN (SELECT Id FROM inserted))
+ UPDATE tblItemMaster SET Qty = (SELECT ISNULL(SUM(ISNULL(h.TotalPieceQtyIn, 0) - ISNULL(h.TotalPieceQtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemMaster.ItemID AND ISNULL(h.blncancel, 0) = 0)
+ WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
 END
 GO
 -- Seed rows the program expects in every new company (the upgrade routine adds department 1,
