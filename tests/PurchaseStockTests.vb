@@ -85,4 +85,110 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m.Replace("Do you want to remove this item '" & c & "'", "").Trim = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Purchase_Cost_Rate_Spreads_Discount_Over_Free_Goods_And_Credit_Needs_A_Party()
+        Session.Login()
+        Dim c = Code("PC")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
+        Dim m = UI.Run(Function()
+                           w.txtSearch.Text = c
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                           w.txtQty.Text = "10" : w.txtFree.Text = "2" : w.txtrate.Text = "90"
+                           w.txtItemDiscPer.Text = "10" : w.txtMRP.Text = "130" : w.txtSrate1.Text = "110"
+                           w.btnFill.PerformClick()
+                           w.cmbMOP.SelectedIndex = 1
+                           w.btnSave.PerformClick()
+                           Dim refused = UI.TakeMessages()
+                           w.cmbMOP.SelectedIndex = 0
+                           w.btnSave.PerformClick()
+                           Return refused
+                       End Function)
+        Assert.Equal("Please choose party for Credit Sale.", m)
+        Assert.Equal(1.0, Num("select count(*) from tblPurchaseItem where ItemId=" & id))
+        ' 10 + 2 free at 90 less 10% = 810, so each piece costs 67.5; the batch takes the new rates.
+        Assert.Equal(67.5, Num("select CRate from tblPurchaseItem where ItemId=" & id))
+        Assert.Equal("67.5 90 130 110 12", Session.Scalar("select cast(Crate as varchar) + ' ' + cast(Prate as varchar) + ' ' + cast(MRP as varchar) + ' ' + cast(Srate1 as varchar) + ' ' + cast(Qty as varchar) from tblItemStock where ItemID=" & id))
+        Assert.Equal(810.0, Num("select BillAmt from tblPurchase where InvId=(select InvId from tblPurchaseItem where ItemId=" & id & ")"))
+        m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Opening_Stock_Entered_In_The_Batch_Voucher_Gives_The_Opening_Stock_Value()
+        Session.Login()
+        Dim c = Code("OS")
+        Dim id = NewItem(c)
+        Dim before = UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, ""))
+        Dim w = OpenInward(1005)
+        UI.Run(Sub()
+                   AddLine(w, c, 10, 50)
+                   AddLine(w, c, 10, 60)
+                   w.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(20.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        ' 20 pieces at their average cost of 55.
+        Assert.Equal(55.0, Num("select WACrate from tblStockAvgPerday where itemId=" & id))
+        Assert.Equal(1100.0, UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, "")) - before)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_Note_Adds_And_Delivery_Note_Takes_Stock_In_The_Same_Window()
+        Session.Login()
+        Dim c = Code("PR")
+        Dim id = NewItem(c)
+        For Each t In {6, 5}
+            Dim w = OpenInward(t)
+            UI.Run(Sub()
+                       AddLine(w, c, If(t = 6, 7, 3), 80)
+                       w.btnSave.PerformClick()
+                   End Sub)
+        Next
+        Assert.Equal(7.0, Num("select sum(Qty) from tblStockJournalItem where ItemId=" & id & " and blnQtyIN=1"))
+        Assert.Equal(3.0, Num("select sum(QtyOut) from tblItemHistory where ItemID=" & id & " and VchTypeID=5"))
+        Assert.Equal(4.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+End Class
+Public Class PurchaseExplore
+    <Fact>
+    Public Sub Explore()
+        Session.Login()
+        Dim c = "EX" & (Now.Ticks \ 1000) Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Application.OpenForms.OfType(Of frmItemMaster).Last
+                   f.txtItemCode.Text = c : f.txtItemName.Text = c : f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtPrate.Text = "80" : f.txtMRP.Text = "120" : f.txtSRate1.Text = "100"
+                   f.btnSave.PerformClick() : f.Close()
+               End Sub)
+        Dim w As frmInwardtransaction = Nothing
+        UI.Run(Sub()
+                   Dim i = CInt(mytblVchtypelOCATE(2, 0))
+                   mytblVchtype.BlnTouchScreen(i) = 1
+                   LoadForm("", False, 0, False, 2)
+                   w = Application.OpenForms.OfType(Of frmInwardtransaction).Last
+                   w.txtSearch.Text = c
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQty.Text = "10" : w.txtFree.Text = "2" : w.txtrate.Text = "90" : w.txtMRP.Text = "130" : w.txtSrate1.Text = "110"
+                   w.txtItemDiscPer.Text = "10"
+                   w.btnFill.PerformClick()
+                   For k = 0 To w.DGVItem.ColumnCount - 1
+                       Console.WriteLine(k & " " & w.DGVItem.Columns(k).Name & "=" & CStr(w.DGVItem(k, 0).Value & ""))
+                   Next
+                   Console.WriteLine("bal=" & w.lblBalance.Text)
+               End Sub)
+        Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
+        UI.Run(Sub() w.btnSave.PerformClick())
+        Console.WriteLine("MSG " & UI.TakeMessages())
+        Dim rs As New sqlControl
+        rs.Open("select s.* from tblItemStock s join tblItemMaster m on m.ItemID=s.ItemID where m.ItemCode='" & c & "'")
+        For Each col As DataColumn In rs.sqlDT.Columns
+            Console.WriteLine("STOCK " & col.ColumnName & "=" & CStr(rs.sqlDT.Rows(0)(col) & ""))
+        Next
+    End Sub
 End Class

@@ -519,6 +519,70 @@ BEGIN
  WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
 END
 GO
+-- Weighted average cost per piece of a base batch in a cost centre on each day it moves: all its inward pieces up to
+-- that day at their base cost rate (BaseBatchCrate). MyStockHistory values stock (BaseWACrate) at these rates.
+CREATE PROCEDURE Sp_StockAvgPerDay @ItemID numeric(18,0), @BatchUnique varchar(500), @CCID numeric(18,0) AS
+BEGIN
+ SET NOCOUNT ON
+ DELETE FROM tblStockAvgPerday WHERE itemId = @ItemID AND BatchUnique = @BatchUnique AND CCID = @CCID
+ INSERT INTO tblStockAvgPerday (id, itemId, BatchUnique, CCID, vchdate, WACrate)
+ SELECT (SELECT ISNULL(MAX(id), 0) FROM tblStockAvgPerday) + ROW_NUMBER() OVER (ORDER BY d.VchDate), @ItemID, @BatchUnique, @CCID, d.VchDate, d.WACrate
+ FROM (SELECT v.VchDate, (SELECT SUM(h.TotalPieceQtyIn * ISNULL(h.BaseBatchCrate, 0)) / SUM(h.TotalPieceQtyIn) FROM tblItemHistory h
+   WHERE h.ItemID = @ItemID AND h.basebatchunique = @BatchUnique AND h.CCID = @CCID AND ISNULL(h.blncancel, 0) = 0
+   AND h.TotalPieceQtyIn > 0 AND h.VchDate <= v.VchDate) AS WACrate
+  FROM (SELECT DISTINCT VchDate FROM tblItemHistory WHERE ItemID = @ItemID AND basebatchunique = @BatchUnique AND CCID = @CCID
+   AND ISNULL(blncancel, 0) = 0) v) d
+ WHERE d.WACrate IS NOT NULL
+END
+GO
+CREATE TRIGGER Trig_InsertAvgStockPerDay ON tblItemHistory FOR INSERT AS
+BEGIN
+ SET NOCOUNT ON
+ DECLARE @I numeric(18,0), @B varchar(500), @C numeric(18,0)
+ DECLARE curInsertAvg CURSOR LOCAL FOR SELECT DISTINCT ItemID, basebatchunique, CCID FROM inserted
+ OPEN curInsertAvg
+ FETCH NEXT FROM curInsertAvg INTO @I, @B, @C
+ WHILE @@FETCH_STATUS = 0
+ BEGIN
+  EXEC Sp_StockAvgPerDay @I, @B, @C
+  FETCH NEXT FROM curInsertAvg INTO @I, @B, @C
+ END
+ CLOSE curInsertAvg
+ DEALLOCATE curInsertAvg
+END
+GO
+CREATE TRIGGER Trig_UpdateAvgStockPerDay ON tblItemHistory FOR UPDATE AS
+BEGIN
+ SET NOCOUNT ON
+ DECLARE @I numeric(18,0), @B varchar(500), @C numeric(18,0)
+ DECLARE curUpdateAvg CURSOR LOCAL FOR SELECT DISTINCT ItemID, basebatchunique, CCID FROM inserted UNION SELECT ItemID, basebatchunique, CCID FROM deleted
+ OPEN curUpdateAvg
+ FETCH NEXT FROM curUpdateAvg INTO @I, @B, @C
+ WHILE @@FETCH_STATUS = 0
+ BEGIN
+  EXEC Sp_StockAvgPerDay @I, @B, @C
+  FETCH NEXT FROM curUpdateAvg INTO @I, @B, @C
+ END
+ CLOSE curUpdateAvg
+ DEALLOCATE curUpdateAvg
+END
+GO
+CREATE TRIGGER Trig_DeleteAvgStockPerDay ON tblItemHistory FOR DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ DECLARE @I numeric(18,0), @B varchar(500), @C numeric(18,0)
+ DECLARE curDeleteAvg CURSOR LOCAL FOR SELECT DISTINCT ItemID, basebatchunique, CCID FROM deleted
+ OPEN curDeleteAvg
+ FETCH NEXT FROM curDeleteAvg INTO @I, @B, @C
+ WHILE @@FETCH_STATUS = 0
+ BEGIN
+  EXEC Sp_StockAvgPerDay @I, @B, @C
+  FETCH NEXT FROM curDeleteAvg INTO @I, @B, @C
+ END
+ CLOSE curDeleteAvg
+ DEALLOCATE curDeleteAvg
+END
+GO
 -- Seed rows the program expects in every new company (the upgrade routine adds department 1,
 -- price list 6 and the GST unit names itself).
 INSERT INTO tblAccountGroup (AccountGroupID, AccountGroup, ParentID, HID, Nature, SortOrder, MaintainBudget, ACTIVESTATUS) VALUES
