@@ -183,6 +183,12 @@ Partial Public Class frmCommandWindow
 
     End Sub
     Private Sub btnCriticalupdate_Click(sender As Object, e As EventArgs) Handles btnCriticalupdate.Click
+        CriticalUpdate()
+        MsgBox("DONE")
+    End Sub
+
+    ''' <summary>The critical update's statements (also a step of UpgradeDatabaseToThisVersion).</summary>
+    Friend Sub CriticalUpdate()
 
         ' Every statement still runs after one fails. The ALTER TABLE ADD lines fail once the
         ' column exists, so a repeat run skips them and continues to the following UPDATEs.
@@ -243,7 +249,6 @@ Partial Public Class frmCommandWindow
         con.Execute("Update tblledger set blnbank = 1 where LID = 4")
         con.Execute(" update tblledger Set Lname='<GENERAL CUSTOMER>' ,LaliasName='<GENERAL CUSTOMER>' where lid=101 ")
         con.Execute(" update tblledger Set Lname='<GENERAL SUPPLIER>' ,LaliasName='<GENERAL SUPPLIER>' where lid=100 ")
-        MsgBox("DONE")
     End Sub
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 

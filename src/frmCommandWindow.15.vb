@@ -4,7 +4,8 @@ Partial Public Class frmCommandWindow
     ''' <summary>
     ''' The database update steps of this window in the order a version upgrade needs them:
     ''' procedures, the voucher table, the schema update, the views, the schema update once more for
-    ''' the steps that need those views, and the views once more for those that need that update.
+    ''' the steps that need those views, the views once more for those that need that update, and the
+    ''' critical update.
     ''' Each step passes over what is already applied.
     ''' Called by frmVersionUpgrade.
     ''' </summary>
@@ -15,6 +16,7 @@ Partial Public Class frmCommandWindow
         btnViews_Click(Nothing, EventArgs.Empty)
         UpdateDatabase(Nothing, EventArgs.Empty)
         btnViews_Click(Nothing, EventArgs.Empty)
+        CriticalUpdate()
         Me.Cursor = Cursors.Default
     End Sub
 

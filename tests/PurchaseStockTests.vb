@@ -136,6 +136,47 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Repacking_Turns_Raw_Material_Into_Finished_Goods_And_Prints()
+        Session.Login()
+        Dim fin = Code("RF"), raw = Code("RR")
+        Dim finId = NewItem(fin), rawId = NewItem(raw)
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 20)
+                   Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   w.tabItems.SelectedTab = w.tpgFinishedProduct
+                   w.txtSearch.Text = fin
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQty.Text = "2" : w.txtrate.Text = "80"
+                   w.btnFill.PerformClick()
+                   w.tabItems.SelectedTab = w.tpgRawMaterials
+                   w.txtSearch.Text = raw
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQtyRaw.Text = "5" : w.txtRateRaw.Text = "80"
+                   w.btnFillRaw.PerformClick()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(2.0, Num("select Qty from tblItemStock where ItemID=" & finId))
+        Assert.Equal(-5.0, Num("select Qty from tblItemStock where ItemID=" & rawId))
+        Assert.Equal(5.0, Num("select sum(QtyOut) from tblItemHistory where VchTypeID=20 and ItemID=" & rawId))
+        Dim inv = CLng(Num("select InvID from tblRepackingItem where ItemId=" & finId))
+        Assert.Equal(400.0, Num("select GrossAmtraw from tblRepacking where InvId=" & inv))
+        ' Reopened, its test print opens the layout designer on the voucher's lines.
+        Dim fields = UI.Run(Function()
+                                LoadForm("", True, inv, False, 20)
+                                Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
+                                w.btnVersion.PerformClick()
+                                w.btnTestPrint1.PerformClick()
+                                Dim d = Application.OpenForms.OfType(Of frmReportDesigner).Last
+                                Dim s = String.Join(",", d.chkFields.Items.Cast(Of Object))
+                                d.Close()
+                                Return s
+                            End Function)
+        Assert.Contains("ItemName", fields)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Receipt_Note_Adds_And_Delivery_Note_Takes_Stock_In_The_Same_Window()
         Session.Login()
         Dim c = Code("PR")
@@ -155,10 +196,7 @@ Public Class PurchaseStockTests
     End Sub
 End Class
 Public Class PurchaseExplore
-    <Fact>
-    Public Sub Explore()
-        Session.Login()
-        Dim c = "EX" & (Now.Ticks \ 1000) Mod 100000000
+    Private Shared Function Item(c As String) As Long
         UI.Run(Sub()
                    LoadForm("ITEMMASTER", False, 0)
                    Dim f = Application.OpenForms.OfType(Of frmItemMaster).Last
@@ -166,29 +204,51 @@ Public Class PurchaseExplore
                    f.txtPrate.Text = "80" : f.txtMRP.Text = "120" : f.txtSRate1.Text = "100"
                    f.btnSave.PerformClick() : f.Close()
                End Sub)
-        Dim w As frmInwardtransaction = Nothing
+        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & c & "'"))
+    End Function
+    <Fact>
+    Public Sub Explore()
+        Session.Login()
+        Dim fin = "FI" & (Now.Ticks \ 1000) Mod 100000000
+        Dim raw = "RA" & (Now.Ticks \ 1000) Mod 100000000
+        Item(fin) : Item(raw)
+        Dim w As frmRepacking = Nothing
+        UI.OnDialog = Sub(f)
+                          Console.WriteLine("DIALOG " & f.Name)
+                          f.Close()
+                      End Sub
         UI.Run(Sub()
-                   Dim i = CInt(mytblVchtypelOCATE(2, 0))
-                   mytblVchtype.BlnTouchScreen(i) = 1
-                   LoadForm("", False, 0, False, 2)
-                   w = Application.OpenForms.OfType(Of frmInwardtransaction).Last
-                   w.txtSearch.Text = c
+                   LoadForm("", False, 0, False, 20)
+                   w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   Console.WriteLine("OPEN " & UI.TakeMessages())
+                   w.tabItems.SelectedTab = w.tpgFinishedProduct
+                   w.txtSearch.Text = fin
                    w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
-                   w.txtQty.Text = "10" : w.txtFree.Text = "2" : w.txtrate.Text = "90" : w.txtMRP.Text = "130" : w.txtSrate1.Text = "110"
-                   w.txtItemDiscPer.Text = "10"
+                   w.txtQty.Text = "2" : w.txtrate.Text = "80"
                    w.btnFill.PerformClick()
-                   For k = 0 To w.DGVItem.ColumnCount - 1
-                       Console.WriteLine(k & " " & w.DGVItem.Columns(k).Name & "=" & CStr(w.DGVItem(k, 0).Value & ""))
-                   Next
-                   Console.WriteLine("bal=" & w.lblBalance.Text)
+                   Console.WriteLine("FIN " & UI.TakeMessages() & " rows=" & w.DGVItem.RowCount)
+                   w.tabItems.SelectedTab = w.tpgRawMaterials
+                   w.txtSearch.Text = raw
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQtyRaw.Text = "5" : w.txtRateRaw.Text = "80"
+                   w.btnFillRaw.PerformClick()
+                   Console.WriteLine("RAW " & UI.TakeMessages() & " rows=" & w.dgvItemRaw.RowCount)
                End Sub)
         Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
         UI.Run(Sub() w.btnSave.PerformClick())
-        Console.WriteLine("MSG " & UI.TakeMessages())
-        Dim rs As New sqlControl
-        rs.Open("select s.* from tblItemStock s join tblItemMaster m on m.ItemID=s.ItemID where m.ItemCode='" & c & "'")
-        For Each col As DataColumn In rs.sqlDT.Columns
-            Console.WriteLine("STOCK " & col.ColumnName & "=" & CStr(rs.sqlDT.Rows(0)(col) & ""))
-        Next
+        Console.WriteLine("SAVE " & UI.TakeMessages())
+        Console.WriteLine("REP " & CStr(Session.Scalar("select count(*) from tblRepacking")) & " items " & CStr(Session.Scalar("select count(*) from tblRepackingItem")))
+        Dim inv = CLng(Session.Scalar("select max(InvId) from tblRepacking"))
+        UI.Run(Sub()
+                   LoadForm("", True, inv, False, 20)
+                   w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   Console.WriteLine("EDIT " & UI.TakeMessages() & " rows=" & w.DGVItem.RowCount & " raw=" & w.dgvItemRaw.RowCount & " bal=" & w.lblBalance.Text & " scheme=" & w.cmbPrintScheme1.Text & " btnPrint=" & w.btnPrint.Visible)
+                   w.btnVersion.PerformClick() : w.btnTestPrint1.PerformClick()
+                   Console.WriteLine("PRINT " & UI.TakeMessages())
+                   For Each f As Form In Application.OpenForms
+                       Console.WriteLine("FORM " & f.Name & " " & f.Visible)
+                   Next
+               End Sub)
+        Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
     End Sub
 End Class

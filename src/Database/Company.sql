@@ -450,7 +450,7 @@ BEGIN
  RETURN 0
 END
 GO
--- Stock history: every item line of a purchase, purchase return, note or stock journal, while its voucher
+-- Stock history: every item line of a purchase, purchase return, note, stock journal or repacking, while its voucher
 -- moves stock (BlnStockInsert, not cancelled), is one tblItemHistory row (UniqueID = the line's Id): inward
 -- lines (blnQtyIN 1) in QtyIN, outward lines (0) in QtyOut, a transfer line (-1) out of CCID and into
 -- DestCCID; TotalPieceQty* in pieces of the batch's stock group. Sp_InsertItemStock sums these rows after each
@@ -510,6 +510,45 @@ BEGIN
    LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
    LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
   WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0 AND i.blnQtyIN = -1) x
+ -- A line taken out of its voucher gives its batch and item their stock back from the history left.
+ UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
+ WHERE EXISTS (SELECT 1 FROM deleted d WHERE d.ItemId = tblItemStock.ItemID AND d.BatchUnique = tblItemStock.BatchUnique AND d.Id NOT IN (SELECT Id FROM inserted))
+ UPDATE tblItemMaster SET Qty = (SELECT ISNULL(SUM(ISNULL(h.TotalPieceQtyIn, 0) - ISNULL(h.TotalPieceQtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemMaster.ItemID AND ISNULL(h.blncancel, 0) = 0)
+ WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
+END
+GO
+-- The repacking lines (finished goods in, raw materials out, scrap in), as the upgrade and the critical update leave
+-- them, with the Free the print reads;
+-- made here so that their history trigger can be, and the upgrade's own CREATE passes over it.
+CREATE TABLE tblRepackingItem (InvID numeric(18,0) NOT NULL, ItemId numeric(18,0), Qty float, Rate float, UnitId numeric(18,0), Batch varchar(50),
+ TaxPer float, TaxAmount float, MRP float, SlNo numeric(18,0), Prate float, SerialNos varchar(5000), BatchCode varchar(50), iCessOnTax float,
+ blnCessOnTax numeric(18,0), Expiry datetime, RateInclusive numeric(18,0), ITaxableAmount float, INetAmount float, GSTTaxPer float, GSTTaxAmt float,
+ BatchUnique varchar(150), blnQtyIN numeric(18,0), CRate float, Unit varchar(50), ItemStockID numeric(18,0), IcessPercent float, IcessAmt float,
+ IQtyCompCessPer float, IQtyCompCessAmt float, StockMRP float, BaseCRate float, InonTaxableAmount float, IAgentCommPercent float,
+ StrOfferDetails varchar(100), BlnOfferItem float, BlnDelete numeric(18,0), Id numeric(18,0) IDENTITY(1,1) NOT NULL, intItemType numeric(18,0),
+ FinishedItemID numeric(18,0), FinishedItemStockID numeric(18,0), GroupItemID numeric(18,0), Free float)
+GO
+CREATE TRIGGER Trg_RepackingItemHistory ON tblRepackingItem FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM deleted d INNER JOIN tblRepacking m ON m.InvId = d.InvID
+  WHERE tblItemHistory.UniqueID = d.Id AND tblItemHistory.RefId = d.invid AND tblItemHistory.VchTypeID = m.VchTypeID)
+ INSERT INTO tblItemHistory (ID, RefId, Slno, UniqueID, ItemID, VchTypeID, Vchtype, VchDate, CCID, GodownID, BatchCode, BatchUnique,
+  basebatchunique, stockgroupid, Expiry, MRP, Prate, Srate, Crate, BaseBatchCrate, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut,
+  TotalPieceQtyIn, TotalPieceQtyOut, blncancel)
+ SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + ROW_NUMBER() OVER (ORDER BY x.Id), x.invid, x.SlNo, x.Id, x.ItemId, x.VchTypeID,
+  x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
+  x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
+ FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty END AS QOut,
+   CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
+    WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
+  FROM inserted i INNER JOIN tblRepacking m ON m.InvId = i.InvID LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
+   LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
+   LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0) x
  -- A line taken out of its voucher gives its batch and item their stock back from the history left.
  UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
   WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
@@ -698,6 +737,8 @@ UPDATE tblVchType SET ActiveStatus = 1, ShortKey = '', EasyKey = '', numberingCo
  UserID = 1, SystemName = '', LastUpdateDate = '01-Jan-2000', LastUpdateTime = '00:00:00'
 GO
 UPDATE tblVchType SET returnVchtypeID = 4 WHERE ParentID IN (2, 4, 6, 15)
+-- The repacking window sizes (and shows) its grid columns from these widths, as the voucher type window saves them.
+UPDATE tblVchType SET ColwidthStr = '150;150;100;75;0;0;75;75;75;75;75;0;0;0;0;0;0;0;0;0;0;0;75' WHERE ParentID IN (20, 41)
 UPDATE tblVchType SET GeneralSettings = 'blnmanufacturer,blnCategory,blnDepartment,blnProductGroup,blnunit,blnUnicodeItemcode,blnUnicodeItemName,blnProductDescription,blnProductType,blnROL,blnPartNumber,blnUAC,blnNotes,blnImage,blnMinimumqty,blnMaximumqty,blnMinimumRate,blnMaximumRate,blnRack,blnAgentCommission,blnAdditionalCharge,blnNormalItemSingleBarcode,blnBoardRateProductSingleBarcode,blnBatchWithSingleMRP,blnBatchWithMultiMRP,blnBatchWithMultiMRP&Expiry' WHERE VchTypeID = 502
 UPDATE tblVchType SET GeneralSettings = 'blnShowAddress,blnShowDesignation,blnShowPhone,blnShowPassword,blnShowEnrollNo,blnShowCategory,blnShowStaffLedger,blnShowPensionAc,blnShowInsuranceCompany,blnShowInsurancePolicyNo,blnShowInsuranceMonthlyAmount,blnShowGroupInsuranceScheduleNo,blnShowGPFAcNo,blnShowGSLIAccNo,blnShowDateofJoin,blnShowDateofBirth,blnShowInsuranceMaturity,blnShowDateofPromotion,blnShowDateofIncrement,blnShowDateofRetirement,blnShowSalaryPerMonth,blnShowPermisibleHolidays,blnShowSortID,blnShowEmployeeLedger,blnShowTargetAmount,blnShowIncentivePercentage,blnShowCommisionPercentage,blnShowcommisionAmount,blnShowQualification,blnShowNOofFamilyMembers,blnShowFather,blnShowBloodGroup,blnShowPanCard,blnShowDrivingLicenceNo,blnShowPassportNo,blnShowmaritalStatus,blnShowSex,blnShowNominee,blnShowSpouse,blnShowSpouseEmployed,blnShowOwnerofResidence,blnShowBankAccNo,blnShowDrivinglicenceExp,blnShowPassportExpiry,blnShowImage' WHERE VchTypeID = 503
 UPDATE tblVchType SET GeneralSettings = 'blnUnicodeName,blnUnicodeAliasName,blnAccountGroupTree,blnAccountGroupList,blnShowBillWiseDiscount,blnShowBankLedger,blnShowWalletLedger,blnShowCouponLedger,blnShowTransCommission,blnShowOpeningBalance,blnShowOpeningType,blnShowAddress,blnShowEmail,blnShowMobileNumber,blnShowLandPhone,blnShowTaxRegistrationNo,blnShowDateofBirth,blnShowCreditDays,blnShowCreditAmount,blnShowCustomerCard,blnShowDiscountOnBill,blnShowTDSPercentage,blnShowSMSScheme,blnShowSendWelcomeSMS,blnShowLedgerNameUnicode,blnShowAliasNameUnicode,blnShowContactPerson,blnShowBankAccount,blnShowDrivingLicence,blnHSNCODE' WHERE VchTypeID = 504
