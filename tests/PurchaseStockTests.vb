@@ -177,6 +177,35 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Batch_Shifted_To_A_New_Barcode_Keeps_Its_Stock_And_An_Unchanged_One_Is_Refused()
+        Session.Login()
+        Dim c = Code("BS")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, c, 6, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        Dim m = UI.Run(Function()
+                           LoadForm("", False, 0, False, 88, 88)
+                           Dim b = Application.OpenForms.OfType(Of frmBatchShifting).Last
+                           b.txtSearch.Text = c
+                           b.txtSearch_KeyDown(b.txtSearch, New KeyEventArgs(Keys.Enter))
+                           b.btnSave.PerformClick()
+                           Dim refused = UI.TakeMessages()
+                           b.txtBatchCode.Text = c & "N" : b.txtMRP.Text = "125" : b.txtSRate1.Text = "105"
+                           b.btnSave.PerformClick()
+                           Return refused
+                       End Function)
+        Assert.StartsWith("No difference between old barcode and new barcode details.", m)
+        Assert.Equal(1.0, Num("select count(*) from tblBatchShift where ItemID=" & id))
+        Assert.Equal(c & "N 125 105 6", Session.Scalar("select BatchCode + ' ' + cast(MRP as varchar) + ' ' + cast(Srate1 as varchar) + ' ' + cast(Qty as varchar) from tblItemStock where ItemID=" & id))
+        Assert.Equal(6.0, Num("select sum(QtyIN) from tblItemHistory where BatchUnique='" & c & "N'"))
+        m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Receipt_Note_Adds_And_Delivery_Note_Takes_Stock_In_The_Same_Window()
         Session.Login()
         Dim c = Code("PR")
@@ -209,46 +238,31 @@ Public Class PurchaseExplore
     <Fact>
     Public Sub Explore()
         Session.Login()
-        Dim fin = "FI" & (Now.Ticks \ 1000) Mod 100000000
-        Dim raw = "RA" & (Now.Ticks \ 1000) Mod 100000000
-        Item(fin) : Item(raw)
-        Dim w As frmRepacking = Nothing
+        Dim c = "BS" & (Now.Ticks \ 1000) Mod 100000000
+        Item(c)
         UI.OnDialog = Sub(f)
                           Console.WriteLine("DIALOG " & f.Name)
                           f.Close()
                       End Sub
+        Dim w As frmBatchShifting = Nothing
         UI.Run(Sub()
-                   LoadForm("", False, 0, False, 20)
-                   w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   LoadForm("", False, 0, False, 88, 88)
+                   w = Application.OpenForms.OfType(Of frmBatchShifting).Last
                    Console.WriteLine("OPEN " & UI.TakeMessages())
-                   w.tabItems.SelectedTab = w.tpgFinishedProduct
-                   w.txtSearch.Text = fin
+                   w.txtSearch.Text = c
                    w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
-                   w.txtQty.Text = "2" : w.txtrate.Text = "80"
-                   w.btnFill.PerformClick()
-                   Console.WriteLine("FIN " & UI.TakeMessages() & " rows=" & w.DGVItem.RowCount)
-                   w.tabItems.SelectedTab = w.tpgRawMaterials
-                   w.txtSearch.Text = raw
-                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
-                   w.txtQtyRaw.Text = "5" : w.txtRateRaw.Text = "80"
-                   w.btnFillRaw.PerformClick()
-                   Console.WriteLine("RAW " & UI.TakeMessages() & " rows=" & w.dgvItemRaw.RowCount)
+                   Console.WriteLine("FILL " & UI.TakeMessages() & " old=" & w.txtOldBarcode.Text & " new=" & w.txtBatchCode.Text & " mrp=" & w.txtMRP.Text & " oldmrp=" & w.txtOldMRP.Text & " srate1=" & w.txtSRate1.Text)
+                   w.txtBatchCode.Text = c & "N"
+                   w.txtMRP.Text = "125"
+                   w.txtSRate1.Text = "105"
                End Sub)
         Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
         UI.Run(Sub() w.btnSave.PerformClick())
         Console.WriteLine("SAVE " & UI.TakeMessages())
-        Console.WriteLine("REP " & CStr(Session.Scalar("select count(*) from tblRepacking")) & " items " & CStr(Session.Scalar("select count(*) from tblRepackingItem")))
-        Dim inv = CLng(Session.Scalar("select max(InvId) from tblRepacking"))
-        UI.Run(Sub()
-                   LoadForm("", True, inv, False, 20)
-                   w = Application.OpenForms.OfType(Of frmRepacking).Last
-                   Console.WriteLine("EDIT " & UI.TakeMessages() & " rows=" & w.DGVItem.RowCount & " raw=" & w.dgvItemRaw.RowCount & " bal=" & w.lblBalance.Text & " scheme=" & w.cmbPrintScheme1.Text & " btnPrint=" & w.btnPrint.Visible)
-                   w.btnVersion.PerformClick() : w.btnTestPrint1.PerformClick()
-                   Console.WriteLine("PRINT " & UI.TakeMessages())
-                   For Each f As Form In Application.OpenForms
-                       Console.WriteLine("FORM " & f.Name & " " & f.Visible)
-                   Next
-               End Sub)
-        Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
+        Dim rs As New sqlControl
+        rs.Open("select * from tblBatchShift")
+        For Each col As DataColumn In rs.sqlDT.Columns
+            If rs.sqlDT.Rows.Count > 0 Then Console.WriteLine("BS " & col.ColumnName & "=" & CStr(rs.sqlDT.Rows(0)(col) & ""))
+        Next
     End Sub
 End Class

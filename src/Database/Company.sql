@@ -558,6 +558,17 @@ BEGIN
  WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
 END
 GO
+-- A batch shift gives the shifted stock row its new batch code, MRP, rates and expiry, and moves the batch's history
+-- (and so its stock) to the new batch.
+CREATE TRIGGER Trg_BatchShift ON tblBatchShift FOR INSERT, UPDATE AS
+BEGIN
+ SET NOCOUNT ON
+ UPDATE h SET BatchUnique = i.BatchUnique, BatchCode = i.BatchCode FROM tblItemHistory h INNER JOIN inserted i ON h.ItemID = i.ItemID AND h.BatchUnique = i.OldBatchUnique
+ UPDATE h SET basebatchunique = i.BatchUnique FROM tblItemHistory h INNER JOIN inserted i ON h.ItemID = i.ItemID AND h.basebatchunique = i.OldBatchUnique
+ UPDATE s SET BatchUnique = i.BatchUnique, BatchCode = i.BatchCode, MRP = i.MRP, Prate = i.Prate, Crate = i.Crate, Srate1 = i.Srate1, Srate2 = i.Srate2,
+  Srate3 = i.Srate3, Srate4 = i.Srate4, Srate5 = i.Srate5, Expirydate = i.Expirydate FROM tblItemStock s INNER JOIN inserted i ON s.ItemStockID = i.ItemStockID
+END
+GO
 -- Weighted average cost per piece of a base batch in a cost centre on each day it moves: all its inward pieces up to
 -- that day at their base cost rate (BaseBatchCrate). MyStockHistory values stock (BaseWACrate) at these rates.
 CREATE PROCEDURE Sp_StockAvgPerDay @ItemID numeric(18,0), @BatchUnique varchar(500), @CCID numeric(18,0) AS
