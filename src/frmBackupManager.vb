@@ -257,6 +257,16 @@ Public Class frmBackupManager
     End Function
 
     ''' <summary>
+    ''' A C:\ path the server also names, as this machine opens it. Mono has no drive letters: there
+    ''' C:\ is the folder in the SystemDrive environment variable (the server's C:\ when it runs on
+    ''' this machine), as %SystemDrive% is C: on Windows.
+    ''' </summary>
+    Private Shared Function LocalPath(ByVal value As String) As String
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse Environ("SystemDrive") = "" Then Return value
+        Return Environ("SystemDrive") & Mid(value, 3)
+    End Function
+
+    ''' <summary>
     ''' str is "backup" or "restore". Any other value only resets the cursor.
     ''' </summary>
     Sub DatabaseFunctionality(ByVal str As String)
@@ -284,13 +294,13 @@ Public Class frmBackupManager
                 Me.Cursor = Cursors.WaitCursor
                 ' This delete is not recursive. If the folder still holds files it throws, and the
                 ' outer handler ends the backup with the exception message.
-                If (Directory.Exists("C:\SQLBK\" & cmbBackupDatabase.Text.ToString)) Then
-                    Directory.Delete("C:\SQLBK\" & cmbBackupDatabase.Text.ToString)
+                If (Directory.Exists(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))) Then
+                    Directory.Delete(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))
                 End If
-                If (Directory.Exists("C:\SQLBK\" & cmbBackupDatabase.Text.ToString) = False) Then
-                    Directory.CreateDirectory("C:\SQLBK\" & cmbBackupDatabase.Text.ToString)
+                If (Directory.Exists(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString)) = False) Then
+                    Directory.CreateDirectory(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))
                 End If
-                If Not (Directory.Exists("C:\SQLBK\" & cmbBackupDatabase.Text.ToString)) Then
+                If Not (Directory.Exists(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))) Then
                     MsgBox("Path not found. Could not create temporary file or directory for backup creation.")
                     Me.Cursor = Cursors.Default
                     Exit Sub
@@ -298,8 +308,8 @@ Public Class frmBackupManager
                 Dim BackupFailure As Boolean = False
                 ' BACKUP TO DISK appends a new backup set to an existing file by default, so a
                 ' leftover .bak is removed first to keep one set per archive.
-                If (File.Exists("C:\SQLBK\" & cmbBackupDatabase.Text.ToString & "\" & cmbBackupDatabase.Text.ToString & ".bak")) Then
-                    File.Delete("C:\SQLBK\" & cmbBackupDatabase.Text.ToString & "\" & cmbBackupDatabase.Text.ToString & ".bak")
+                If (File.Exists(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString & "\" & cmbBackupDatabase.Text.ToString & ".bak"))) Then
+                    File.Delete(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString & "\" & cmbBackupDatabase.Text.ToString & ".bak"))
                 End If
                 ' The SQL Server service writes this path on its own machine, while
                 ' CreateBakupFile looks for the .bak on this machine. Both must resolve the same
@@ -744,23 +754,23 @@ Public Class frmBackupManager
             Try
                 'Creates a zip file of the database in the specified location.
                 Dim bfile As String = ""
-                If File.Exists("C:\SQLBK\" & DBName.ToString & "\" & DBName.ToString & ".bak") Then
+                If File.Exists(LocalPath("C:\SQLBK\" & DBName.ToString & "\" & DBName.ToString & ".bak")) Then
                     ' Drops the five-character ".back" suffix and places the zip in C:\SQLBK,
                     ' outside the folder being zipped, so the archive cannot include itself. For
                     ' example, FileName "ACME<stamp>.back" gives C:\SQLBK\ACME<stamp>.zip.
-                    bfile = "C:\SQLBK\" & FileName.Substring(0, FileName.Length - 5) & ".zip"
+                    bfile = LocalPath("C:\SQLBK\" & FileName.Substring(0, FileName.Length - 5) & ".zip")
                     If bfile = "" Then
                         Return False
                     End If
                     ' The archive holds the company folder's contents, which is the single
                     ' <code>.bak entry. CreateRestoreFile later takes the database name from that
                     ' entry.
-                    System.IO.Compression.ZipFile.CreateFromDirectory("C:\SQLBK\" & DBName.ToString, bfile)
+                    System.IO.Compression.ZipFile.CreateFromDirectory(LocalPath("C:\SQLBK\" & DBName.ToString), bfile)
                     ' Copy without overwrite throws if the target exists. DatabaseFunctionality
                     ' refuses existing targets before this point.
                     File.Copy(bfile, FullFileName.ToString)
                     File.Delete(bfile)
-                    File.Delete("C:\SQLBK\" & DBName.ToString & "\" & DBName.ToString & ".bak")
+                    File.Delete(LocalPath("C:\SQLBK\" & DBName.ToString & "\" & DBName.ToString & ".bak"))
                 End If
                 Return True
             Catch ex As Exception
@@ -804,11 +814,11 @@ Public Class frmBackupManager
                 Dim EntryFound As Boolean = False
                 Dim realDBName As String = ""
                 Try
-                    If Directory.Exists("C:\SQLBK\RestoreFile") Then Directory.Delete("C:\SQLBK\RestoreFile", True)
-                    Directory.CreateDirectory("C:\SQLBK\RestoreFile")
+                    If Directory.Exists(LocalPath("C:\SQLBK\RestoreFile")) Then Directory.Delete(LocalPath("C:\SQLBK\RestoreFile"), True)
+                    Directory.CreateDirectory(LocalPath("C:\SQLBK\RestoreFile"))
                 Catch ex As Exception
                 End Try
-                If Not Directory.Exists("C:\SQLBK\RestoreFile") Then Return ""
+                If Not Directory.Exists(LocalPath("C:\SQLBK\RestoreFile")) Then Return ""
                 ' The restore target folder must exist before anything is extracted.
                 If System.IO.Directory.Exists(RestorePath) Then
                     If File.Exists(FullFileName) Then
@@ -835,7 +845,7 @@ Public Class frmBackupManager
                             End If
                         End If
                         Try
-                            archive.ExtractToDirectory("C:\SQLBK\RestoreFile")
+                            archive.ExtractToDirectory(LocalPath("C:\SQLBK\RestoreFile"))
                             archive.Dispose()
                         Catch ex As Exception
                             archive.Dispose()
@@ -862,7 +872,7 @@ Public Class frmBackupManager
         ''' Removes only the files; the folder stays and is wiped recursively at the next restore.
         ''' </summary>
         Friend Sub ClearRestoreFiles()
-            For Each s As String In Directory.GetFiles("C:\SQLBK\RestoreFile")
+            For Each s As String In Directory.GetFiles(LocalPath("C:\SQLBK\RestoreFile"))
                 File.Delete(s)
             Next
         End Sub
