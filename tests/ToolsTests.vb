@@ -11,23 +11,32 @@ Public Class ToolsTests
                    Dim server = Forms.frmServerName
                    server.Show()
                    server.cmbCompany.SelectItem(code)
+                   Assert.Equal(code, server.cmbCompany.ItemDataString(server.cmbCompany.SelectedIndex))
                    server.btnOK.PerformClick()
                    Forms.frmlogin.txtUserName.Text = "admin"
                    Forms.frmlogin.txtPassword.Text = "admin"
                    Forms.frmlogin.btnLogin.PerformClick()
                End Sub)
+        UI.TakeMessages()
     End Sub
 
     ''' <summary>A new company made in the Create Company window; its code.</summary>
-    Private Shared Function CreateCompany(name As String) As String
-        Dim code = "T" & Guid.NewGuid.ToString("N").Substring(0, 8)
+    Private Shared Function CreateCompany(name As String, Optional code As String = "") As String
+        If code = "" Then code = "T" & Guid.NewGuid.ToString("N").Substring(0, 8)
         UI.OnDialog = Sub(f)
                           Dim c = CType(f, frmCompanySettings)
                           c.txtCompanyName.Text = name
                           c.txtCompanyCode.Text = code
-                          c.BeginInvoke(New MethodInvoker(Sub() c.btnSave.PerformClick()))
+                          c.BeginInvoke(New MethodInvoker(Sub()
+                                                              c.btnSave.PerformClick()
+                                                              If c.Visible Then c.Close()
+                                                          End Sub))
                       End Sub
-        UI.Run(Sub() LoadForm("CREATECOMPANY"))
+        ' A dialog's window is kept when it closes; a new one is made for the next.
+        UI.Run(Sub()
+                   LoadForm("CREATECOMPANY")
+                   Forms.frmCompanySettings = Nothing
+               End Sub)
         Return code
     End Function
 
@@ -72,5 +81,85 @@ Public Class ToolsTests
         Assert.Contains("Restored database successfully.", msgs)
         Assert.Equal(101, CInt(Session.Scalar("Select ApplicationID From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")))
         Assert.Equal("Backup Co", Session.Scalar("Select CompanyName From [" & code & "].dbo.tblCompanyMaster"))
+    End Sub
+
+    <Fact>
+    Public Sub A_Company_Created_Is_Listed_And_Opens_And_A_Taken_Code_Is_Refused()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Created Co")
+        Assert.Contains("Company Created Co created.", UI.TakeMessages())
+        Try
+            OpenCompany(code)
+            Assert.Equal(code, DCSApp.CompanyCode)
+            Assert.Equal("Created Co", DCSApp.CompanyName)
+            Assert.Equal("Created Co", Session.Scalar("Select CompanyName From tblCompanyMaster"))
+            CreateCompany("Again", code)
+            CreateCompany("Bad code", "1A-")
+            Assert.Equal("Company Code Exists." & vbLf & "Please Enter a Company Code of letters, digits and _ , starting with a letter.", UI.TakeMessages())
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub The_Database_Update_Runs_To_Its_End_On_A_New_Company()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Update Co")
+        Try
+            OpenCompany(code)
+            UI.TakeMessages()
+            UI.Run(Sub()
+                       LoadForm("COMMANDWINDOW")
+                       Dim cw = Forms.frmCommandWindow
+                       cw.TabControl1.SelectedTab = cw.tpMaintanance
+                       cw.cmdUpdateDatabase.PerformClick()
+                       Assert.Equal(Cursors.Default, cw.Cursor)
+                   End Sub)
+            Assert.Equal("DONE", UI.TakeMessages())
+            ' Steps from its start, middle and end are in place.
+            Assert.Equal("<DEFAULT>", Session.Scalar("Select Department From tblDepartment Where DepartmentID=1"))
+            Assert.Equal(3, CInt(Session.Scalar("Select Count(*) From sys.columns Where (object_id=OBJECT_ID('tblItemMaster') And name='DepartmentID') Or (object_id=OBJECT_ID('tblOfferCumilativeItems') And name='ItemCategoryID') Or (object_id=OBJECT_ID('tblUserLog') And name='Deleted')")))
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub End_Of_Year_Moves_The_Year_And_Carries_The_Balances()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Year Co")
+        Try
+            OpenCompany(code)
+            Dim oldEnd = DCSApp.FyEndDate.Date
+            Dim dr = CLng(Session.Scalar("Select Min(LID) From tblLedger"))
+            Dim cr = CLng(Session.Scalar("Select Max(LID) From tblLedger"))
+            Dim drName = CStr(Session.Scalar("Select LName From tblLedger Where LID=" & dr))
+            UI.Run(Sub() VoucherInsert(1, 6, oldEnd.AddDays(-10), Now, dr, cr, 1, "1", "", 500, 0, 0, 0, 0, 0))
+            UI.OnDialog = Sub(f) CType(f, frmCustomMessageBox).flpButtons.Controls.OfType(Of Button).First(Function(b) b.Text = "Yes").PerformClick()
+            UI.TakeMessages()
+            UI.Run(Sub()
+                       LoadForm("ENDOFYEAR")
+                       Dim w = Forms.frmEndOfYear
+                       Dim balance = Function() w.dgvBalances.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Ledger").Value) = drName).Cells("Debit").Value
+                       Assert.Equal(500.0, CDbl(balance()))
+                       ' A year that ends before it starts is refused.
+                       w.dtpNewEnd.Value = w.dtpNewStart.Value.AddDays(-1)
+                       w.btnSave.PerformClick()
+                       Assert.Equal("The new year must end after it starts.", UI.TakeMessages())
+                       w.dtpNewEnd.Value = oldEnd.AddYears(1)
+                       w.btnSave.PerformClick()
+                       ' The new year's closing balances start from the old year's.
+                       Assert.Equal(500.0, CDbl(balance()))
+                   End Sub)
+            Assert.Contains("The financial year is closed.", UI.TakeMessages())
+            Assert.Equal(oldEnd.AddDays(1), DCSApp.FyStartDate)
+            Assert.Equal(oldEnd.AddDays(1), CDate(Session.Scalar("Select FystartDate From tblCompanyMaster")))
+            Assert.Equal(oldEnd.AddYears(1), CDate(Session.Scalar("Select FyEndDate From tblCompanyMaster")))
+        Finally
+            OpenCompany(home)
+        End Try
     End Sub
 End Class
