@@ -34,7 +34,7 @@ Partial Public Class frmExplorer
         Me.DGVExplorer.Columns.Add(myColumnTextA)
         ' Add invisible column for tagging purposes
         Dim dgvc As New DataGridViewButtonColumn
-        dgvc.Width = 0
+        dgvc.Width = dgvc.MinimumWidth
         dgvc.Visible = False
         DGVExplorer.Columns.Add(dgvc)
         DGVExplorer.DataSource = Nothing
@@ -55,13 +55,13 @@ Partial Public Class frmExplorer
                 If blnTransmenu = True Then
                     ' gStrTransMenuID is read at the same index as strMenu, so the two arrays must
                     ' line up. Val turns a non-numeric ID into 0.
-                    DGVExplorer.Rows.Add(New String() {strMenu(i), CStr(Val(gStrTransMenuID(i))), ""})
+                    DGVExplorer.Rows.Add(New String() {strMenu(i), CStr(Val(gStrTransMenuID(i)))})
                     ' iRow counts only the rows actually added, so it stays in step with the grid
                     ' rows even when entries are skipped.
                     DGVExplorer.Rows(iRow).MinimumHeight = gRowHeight
                     iRow = iRow + 1
                 Else
-                    DGVExplorer.Rows.Add(New String() {strMenu(i), strMenu(i), ""})
+                    DGVExplorer.Rows.Add(New String() {strMenu(i), strMenu(i)})
                     DGVExplorer.Rows(iRow).MinimumHeight = gRowHeight
                     iRow = iRow + 1
                 End If

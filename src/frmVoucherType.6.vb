@@ -279,7 +279,7 @@ Partial Public Class frmVouchertype
             Next
 
             DvgGeneralSetting.AllowUserToAddRows = False
-            DvgGeneralSetting.Columns(0).Width = 0
+            DvgGeneralSetting.Columns(0).Width = DvgGeneralSetting.Columns(0).MinimumWidth
             DvgGeneralSetting.Columns(0).Visible = False
             DvgGeneralSetting.Columns(1).Width = 200
 

@@ -119,4 +119,10 @@ Partial Public Class frmVouchertype
         ToolTip1.SetToolTip(btnPOleDisplay, "Click here to set the pole display of this voucher type")
     End Sub
 
+    ''' <summary>The discount source is chosen only while item-wise percentage discount is on, as Loadwindow shows it.</summary>
+    Private Sub TgsItemWisePercentageDiscount_CheckedChanged(sender As Object, e As EventArgs) Handles TgsItemWisePercentageDiscount.CheckedChanged
+        LblItemDiscountFrom.Visible = TgsItemWisePercentageDiscount.Checked
+        cmbItemDiscountFrom.Visible = TgsItemWisePercentageDiscount.Checked
+    End Sub
+
 End Class

@@ -162,4 +162,47 @@ Public Class ToolsTests
             OpenCompany(home)
         End Try
     End Sub
+
+    ''' <summary>A sales voucher type saved in the Voucher Type window: print preview for the admin group, round-off mode and prefix; its id.</summary>
+    Private Shared Function NewSalesVoucherType(preview As Boolean, roundOff As Integer, prefix As String) As Integer
+        Dim name = "VT " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim w = Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+                   w.txtVchType.Text = name
+                   w.cboParentVchType.Focus()
+                   w.cboParentVchType.SelectItem(1)
+                   Dim admin = w.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
+                   w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
+                   w.cboRoundoff.SelectedIndex = roundOff
+                   w.txtPrefix.Text = prefix
+                   ' The discount source shows only with item-wise percentage discount.
+                   w.btnDiscount.PerformClick()
+                   w.TgsItemWisePercentageDiscount.Checked = True
+                   Assert.True(w.cmbItemDiscountFrom.Visible)
+                   w.TgsItemWisePercentageDiscount.Checked = False
+                   Assert.False(w.cmbItemDiscountFrom.Visible)
+                   w.btnSave.Focus()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Return CInt(Session.Scalar("Select VchTypeID From tblVchType Where VchType='" & name & "'"))
+    End Function
+
+    <Fact>
+    Public Sub Two_Voucher_Types_Saved_With_Different_Settings_Read_Back_Through_FillVchTypeClass()
+        Session.Login()
+        UI.TakeMessages()
+        Dim a = NewSalesVoucherType(True, 1, "PA")
+        Dim b = NewSalesVoucherType(False, 2, "PB")
+        Assert.Equal("", UI.TakeMessages())
+        Dim ta As New transSettings, tb As New transSettings
+        UI.Run(Sub()
+                   FillVchTypeClass(a, ta)
+                   FillVchTypeClass(b, tb)
+               End Sub)
+        Assert.Equal({1, 1}, {ta.MParentVchTypeID, tb.MParentVchTypeID})
+        Assert.Equal({True, False}, {ta.BLNSHOWPREVIEW, tb.BLNSHOWPREVIEW})
+        Assert.Equal({1, 2}, {ta.IntRoundOffMode, tb.IntRoundOffMode})
+        Assert.Equal({"PA", "PB"}, {ta.Prefix, tb.Prefix})
+    End Sub
 End Class
