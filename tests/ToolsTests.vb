@@ -205,4 +205,39 @@ Public Class ToolsTests
         Assert.Equal({1, 2}, {ta.IntRoundOffMode, tb.IntRoundOffMode})
         Assert.Equal({"PA", "PB"}, {ta.Prefix, tb.Prefix})
     End Sub
+
+    <Fact>
+    Public Sub The_Command_Window_Maintenance_And_Query_Buttons_Act()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Maintenance Co")
+        Try
+            OpenCompany(code)
+            ' My.Forms keeps its windows per thread: the program's are those of its UI thread.
+            Dim cw = UI.Run(Function() Forms.frmCommandWindow)
+            UI.Run(Sub()
+                       LoadForm("COMMANDWINDOW")
+                       cw.TabControl1.SelectedTab = cw.tpMaintanance
+                       cw.btnEnableMobileSync.PerformClick()
+                   End Sub)
+            ' A user changed is marked for the mobile app.
+            Session.Scalar("Update tblUserMaster Set Status=Status")
+            Assert.Equal("Changed", Session.Scalar("Select Status From tblmobileSyncStatus Where TableName='User'"))
+            UI.Run(Sub() cw.btnDisableMobileSync.PerformClick())
+            Assert.True(IsDBNull(Session.Scalar("Select OBJECT_ID('TrgMobileSyncStatusUser')")))
+            Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
+
+            UI.Run(Sub()
+                       cw.TabControl1.SelectedTab = cw.tpQueryAnalyser
+                       cw.txtQuery.Text = "Select Count(*) As N From tblTaxClass Where IgstTaxper>=5"
+                       cw.btnExecute.PerformClick()
+                       Assert.Equal(1, CInt(cw.DvgData.Rows(0).Cells("N").Value))
+                       cw.btncheckdb.PerformClick()
+                       Assert.Contains("CHECKDB found 0 allocation errors", CStr(cw.DvgData.Rows(0).Cells("MessageText").Value))
+                   End Sub)
+            Assert.Equal("Check db completed ", UI.TakeMessages())
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
 End Class
