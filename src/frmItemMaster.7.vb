@@ -120,7 +120,7 @@ Partial Public Class frmItemMaster
             If Not cn.eof Then
                 ' On an empty table Max(...) + 1 is NULL, and Val turns it into 0, which the loop
                 ' below replaces.
-                Batchid = Val(cn("BatchID"))
+                Batchid = Val(cn("BatchID").ToString)
             End If
             ' Without numbered batch codes a missing id becomes 1. With numbered codes the user is
             ' asked again until a positive starting id is entered. A cancelled prompt returns "",

@@ -83,7 +83,7 @@ Partial Public Class frmMyreports
             ' is "WS01ACCT" (8 characters), so Mid(...,5,3) gives "ACC" and the view is
             ' "VWStockReportwithout_WS0_ACC". Names shorter than four characters give Mid a start
             ' below 1, which throws into the Catch.
-            Dim StrViewName As String = "VWStockReportwithout_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim StrViewName As String = "VWStockReportwithout_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQuery = ""
             Dim cmd1 As sqlControl = New sqlControl
             cmd1 = New sqlControl
@@ -126,7 +126,7 @@ Partial Public Class frmMyreports
 
             ' This uses the same workstation suffix as the other stock views, under an expiry
             ' prefix so it does not clash with them.
-            Dim StrViewName As String = "VWStockReportExpiry_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim StrViewName As String = "VWStockReportExpiry_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQuery = ""
             Dim cmd1 As sqlControl = New sqlControl
             cmd1 = New sqlControl
@@ -201,7 +201,7 @@ Partial Public Class frmMyreports
 
             ' This view is dated by DCSApp.AppDate instead of a parameter, and each workstation
             ' rebuilds its own copy on every call.
-            Dim StrViewName As String = "VWCurrentStockReport_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim StrViewName As String = "VWCurrentStockReport_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQuery = ""
             Dim cmd1 As sqlControl = New sqlControl
             cmd1 = New sqlControl
@@ -245,7 +245,7 @@ Partial Public Class frmMyreports
             Dim cmd As New sqlControl
             Dim strQuery As String
 
-            Dim StrViewName As String = "VWStockReport_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim StrViewName As String = "VWStockReport_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQuery = ""
             Dim cmd1 As sqlControl = New sqlControl
             cmd1 = New sqlControl
@@ -289,7 +289,7 @@ Partial Public Class frmMyreports
             Dim cmd As New sqlControl
             Dim strQuery As String
 
-            Dim StrViewName As String = "VWStockReportOnlyStock_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim StrViewName As String = "VWStockReportOnlyStock_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQuery = ""
             Dim cmd1 As sqlControl = New sqlControl
             cmd1 = New sqlControl

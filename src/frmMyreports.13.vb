@@ -10,7 +10,7 @@ Partial Public Class frmMyreports
             ' view name, so one machine never drops another's. For "ABCDEFGH", Mid(s,1,3)="ABC"
             ' and Mid(s,5,3)="EFG", giving "..._ABC_EFG". Names under four characters make the
             ' start index fall below 1, which Mid rejects, so the catch block runs.
-            Dim VWStockReportWithSrate$ = "VWStockReportWithSrate_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim VWStockReportWithSrate$ = "VWStockReportWithSrate_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
 
             Dim SQLstr$ = ""
             Dim SQLStat As New sqlControl
@@ -50,7 +50,7 @@ Partial Public Class frmMyreports
     Public Function CreateProfitView(ByVal frmdate As Date, ByVal toDate As Date) As String
         Try
             Dim SQL As New sqlControl
-            Dim VWProfitStatmentView$ = "VWProfitStatmentView_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim VWProfitStatmentView$ = "VWProfitStatmentView_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
 
             Dim SQLstr$ = ""
 
@@ -77,7 +77,7 @@ Partial Public Class frmMyreports
     Public Function CreateAutoViewforConsolidated(ByVal DtpfromDate As Date, DtpDate As Date) As String
         Try
             Dim SQL As New sqlControl
-            Dim VWStockReportConsolidated$ = "VWStockReportConsolidated_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim VWStockReportConsolidated$ = "VWStockReportConsolidated_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
 
             Dim SQLstr$ = ""
             Dim SQLStat As New sqlControl

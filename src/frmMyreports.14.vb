@@ -29,7 +29,7 @@ Partial Public Class frmMyreports
             ' characters, then the 3 starting at Length-3. For "ABCDEFGH" that gives
             ' VWStockReportConsolidated_ABC_EFG. A cleaned name shorter than 4 characters makes
             ' Mid's start below 1, which throws and lands in the Catch.
-            Dim strTableName = "VWStockReportConsolidated_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            Dim strTableName = "VWStockReportConsolidated_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
 
             Dim dtitems As New sqlControl
             Dim strSTR As String = ""

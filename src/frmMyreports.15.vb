@@ -24,7 +24,7 @@ Partial Public Class frmMyreports
         ' characters), giving "WSS" and Mid(…, 6, 3) = "ES0". The cleaned name must be at least 4
         ' characters, or Mid gets a start below 1 and throws. Workstations whose names agree in
         ' these six characters share one view.
-        vwname = "VWStockReportConsolidatedSub_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+        vwname = "VWStockReportConsolidatedSub_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
         strQry = ""
         Dim tempMconn As New sqlControl
         tempMconn = New sqlControl
@@ -81,7 +81,7 @@ Partial Public Class frmMyreports
             Mconn = New sqlControl
             Dim strQry As String
             Dim vwname As String
-            vwname = "VWLedgerWithOpening_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            vwname = "VWLedgerWithOpening_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQry = ""
             Dim tempMconn As New sqlControl
             tempMconn = New sqlControl
@@ -118,7 +118,7 @@ Partial Public Class frmMyreports
             Mconn = New sqlControl
             Dim strQry As String
             Dim vwname As String
-            vwname = "VWOpeningStockReport_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3, 3)
+            vwname = "VWOpeningStockReport_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), 1, 3) & "_" & Mid(DCSApp.StrComputerName.Replace("-", "").Replace("*", ""), Math.Max(1, DCSApp.StrComputerName.Replace("-", "").Replace("*", "").Length - 3), 3)
             strQry = ""
             Dim tempMconn As New sqlControl
             tempMconn = New sqlControl

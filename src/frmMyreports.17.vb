@@ -281,7 +281,9 @@ Partial Public Class frmMyreports
                 ' ImageKey is not numeric.
                 strledger = trvReports.SelectedNode.Text
                 stritemname = stritemname + " " + StrFilterCaption
-                Dim rptFrm As New frmreportDisplay : DockChildForm(rptFrm, "full") : rptFrm.Show()
+                ' On Mono a window that joins the main window only in its own Load takes the program down when
+                ' closed, so it joins before it is shown (Load sets the same parent again).
+                Dim rptFrm As New frmreportDisplay With {.MdiParent = frmMDIParent} : DockChildForm(rptFrm, "full") : rptFrm.Show()
                 rptFrm.ShowReport(stringQuery, sqlGraph1, sqlGraph2, sqlGraph3, sqlGraph4, sqlGraph5, strledger, Val(trvReports.SelectedNode.ImageKey), SqlSumFields, SqlFormatFields, SqlColumnWidth, StrDuplicateFields, strDailyfilter, StrQryfilter, SqlCumilativeSumFields, strType, mstrDataTableName, stritemname)
                 rptFrm.Show()
                 rptFrm.Visible = True

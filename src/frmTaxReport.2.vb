@@ -332,10 +332,10 @@ L0:
 
         InitVchtypes()
 
-        ' The date is built as text and converted implicitly, so it is read in day/month/year
-        ' order. The end date uses DaysInMonth, so February in a leap year gives 29.
-        dtpfrom.Value = 1 & "/" & DCSApp.AppDate.Month & "/" & DCSApp.AppDate.Year
-        dtpto.Value = DateTime.DaysInMonth(DCSApp.AppDate.Year, DCSApp.AppDate.Month) & "/" & DCSApp.AppDate.Month & "/" & DCSApp.AppDate.Year
+        ' The first and last day of the application date's month. The end date uses DaysInMonth,
+        ' so February in a leap year gives 29.
+        dtpfrom.Value = DateSerial(DCSApp.AppDate.Year, DCSApp.AppDate.Month, 1)
+        dtpto.Value = DateSerial(DCSApp.AppDate.Year, DCSApp.AppDate.Month, DateTime.DaysInMonth(DCSApp.AppDate.Year, DCSApp.AppDate.Month))
         lblCaption.BackColor = Color.FromArgb(132, 180, 130)
         lblCaption.Font = New Font(My.Settings.FontName, Convert.ToSingle(14), (FontStyle.Italic))
 

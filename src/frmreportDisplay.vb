@@ -772,7 +772,7 @@ Public Class frmreportDisplay
                     End If
 
                     Dim mstrSearchQuery = "SELECT      'VoucherOpen' as OpenType,InvId as UniqueId,VchTypeID as VchTypeID,CCID,0 as Column5,InvNo,InvDate,InvTime,Party,MobileNo,MOP,State,Email,GrossAmt,ItemDiscountTotal,Discount,OtherExpense,BillAmt FROM   " & mstrReportType & " " & mFilterText & mstrDateFilter & " order  by InvId"
-                    Dim oFrm As New frmreportDisplay
+                    Dim oFrm As New frmreportDisplay With {.MdiParent = frmMDIParent}
                     DockChildForm(oFrm, "full")
                     oFrm.Show()
                     oFrm.ShowReport(mstrSearchQuery, "", "", "", "", "", _
@@ -796,7 +796,7 @@ Public Class frmreportDisplay
                         mWhere = mItemWhere & mWhere1
                     End If
                     Dim mstrSearchQuery As String = "SELECT      'ItemAnalysis' as OpenType,ItemId as UniqueId,0 as Column3,0 as column4,0 as Column5,ItemCode,ItemName,Manufacturer,Category,PLUNO,(PGNAME) as ProductGroupName,sum(Qty) as Qty,sum(Rate) as Rate,sum(ItemAmount) as ItemAmount,sum(ItemDiscount) as ItemDiscount,sum(iNetAmount) as iNetAmount from " & mstrReportType & "item " & mstrFilter & mstrDateFilter & mWhere & " group by ItemCode,ItemName,Manufacturer,Category,PLUNO,PGNAME,ItemID"
-                    Dim oFrm As New frmreportDisplay
+                    Dim oFrm As New frmreportDisplay With {.MdiParent = frmMDIParent}
                     DockChildForm(oFrm, "full")
                     oFrm.Show()
                     oFrm.ShowReport(mstrSearchQuery, "", "", "", "", "", _

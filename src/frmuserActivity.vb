@@ -250,16 +250,16 @@ Public Class frmuserActivity
 
 
                         End If
-                        ' No Union is added after the part for the last action.
-                        If i = rsType.RecordCount - 1 Then
-                            strScreenMaster = strScreenMaster & " Select username , " & Mid(V, 1, V.Length - 1) & M
-
-                        Else
-                            strScreenMaster = strScreenMaster & " Select username , " & Mid(V, 1, V.Length - 1) & M & " Union "
-                        End If
                         rsValue.MoveNext()
                         j += 1
                     End While
+                    ' No Union is added after the part for the last action.
+                    If i = rsType.RecordCount - 1 Then
+                        strScreenMaster = strScreenMaster & " Select username , " & Mid(V, 1, V.Length - 1) & M
+
+                    Else
+                        strScreenMaster = strScreenMaster & " Select username , " & Mid(V, 1, V.Length - 1) & M & " Union "
+                    End If
                     rsType.MoveNext()
                     i += 1
                 End While

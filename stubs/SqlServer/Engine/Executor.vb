@@ -60,6 +60,10 @@ Namespace Engine
         Public Shared Function Parse(text As String) As TSqlScript
             Dim errs As IList(Of ParseError) = Nothing
             Dim script = CType(ParserFactory().Parse(New StringReader(text), errs), TSqlScript)
+            ' ScriptDom cannot read a window frame "ROWS BETWEEN n PRECEDING AND CURRENT ROW" inside a bracketed
+            ' comparison (CASE WHEN (SUM(x) OVER (...)) > 0), which SQL Server accepts: the one-bound form means the same.
+            Dim frame = System.Text.RegularExpressions.Regex.Replace(text, "\b(ROWS|RANGE)\s+BETWEEN\s+(UNBOUNDED|\d+)\s+PRECEDING\s+AND\s+CURRENT\s+ROW\b", "$1 $2 PRECEDING", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            If errs.Count > 0 AndAlso frame <> text Then script = CType(ParserFactory().Parse(New StringReader(frame), errs), TSqlScript)
             If errs.Count > 0 Then
                 Dim e = errs(0)
                 Dim near = e.Message
