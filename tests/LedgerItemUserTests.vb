@@ -6,6 +6,17 @@ Public Class LedgerItemUserTests
         Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
     End Function
 
+    ''' <summary>Logs out and in again through the login window, as a user does.</summary>
+    Private Shared Sub LoginAs(user As String, password As String)
+        UI.Run(Sub()
+                   LoadForm("LOGOUT")
+                   Dim l = Global.ZensaNo.My.MyProject.Forms.frmlogin
+                   l.txtUserName.Text = user
+                   l.txtPassword.Text = password
+                   l.btnLogin.PerformClick()
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Ledger_Saved_And_Reopened()
         Session.Login()
@@ -37,6 +48,21 @@ Public Class LedgerItemUserTests
         Assert.True(m = "", m)
     End Sub
 
+    ''' <summary>An item saved through the item master (single barcode, one rate), its id.</summary>
+    Private Shared Function NewItem(code As String, srate1 As String) As Long
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code & " ITEM"
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtSRate1.Text = srate1
+                   f.btnSave.PerformClick()
+                   f.Close()
+               End Sub)
+        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'"))
+    End Function
+
     <Fact>
     Public Sub Item_Saved_With_Its_Rates_And_Reopened()
         Session.Login()
@@ -67,5 +93,221 @@ Public Class LedgerItemUserTests
         Assert.Equal(105D, CDec(Session.Scalar("select Srate1 from tblItemStock where ItemID=" & id)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Batch_Created_For_An_Item()
+        Session.Login()
+        Dim code = "BT" & Now.Ticks Mod 100000000
+        Dim shown As Boolean
+        ' The batch window opens as a dialog once the item is saved; it is filled after the dialog watcher returns.
+        UI.OnDialog = Sub(d)
+                          Dim b = TryCast(d, frmItemBatch)
+                          If b Is Nothing Then Return
+                          shown = True
+                          b.BeginInvoke(New MethodInvoker(Sub()
+                                                              b.txtBatchCode.Text = code & "B1"
+                                                              b.txtPrate.Text = "40"
+                                                              b.txtMRP.Text = "60"
+                                                              b.txtSRate1.Text = "55"
+                                                              b.cmdSave.PerformClick()
+                                                          End Sub))
+                      End Sub
+        Try
+            UI.Run(Sub()
+                       LoadForm("ITEMMASTER", False, 0)
+                       Dim f = Opened(Of frmItemMaster)()
+                       f.txtItemCode.Text = code
+                       f.txtItemName.Text = code & " RICE"
+                       f.cmbBatchMode.SelectItem(clsBatchModes.BatchWithSingleMRP)
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Finally
+            UI.OnDialog = Nothing
+        End Try
+        Assert.True(shown, UI.TakeMessages())
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Assert.Equal(55D, CDec(Session.Scalar("select Srate1 from tblItemStock where BatchCode='" & code & "B1' and ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Offer_Items_Add_To_Its_Grid_And_The_Offer_Is_Saved()
+        Session.Login()
+        Dim code = "OF" & Now.Ticks Mod 100000000
+        Dim item = NewItem(code, "30")
+        ' Offers are a feature of the settings, read at login.
+        Dim before = AppSettingsManage("blnCustomercardOffers", False)
+        AppSettingsManage("blnCustomercardOffers", True, "1")
+        Try
+            LoginAs("admin", "admin")
+            UI.Run(Sub()
+                       LoadForm("", False, 0, False, 77)
+                       Dim f = Opened(Of frmOffers)()
+                       f.txtOfferName.Text = code
+                       f.RbtnItemCate.Checked = True
+                       f.txtItem.Text = code & " ITEM"
+                       f.txtItem.Tag = item
+                       f.txtsaleQty.Text = "2"
+                       f.txtPointSales.Text = "5"
+                       f.btnAddCum.PerformClick()
+                       Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Finally
+            AppSettingsManage("blnCustomercardOffers", True, before)
+            LoginAs("admin", "admin")
+        End Try
+        Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+        Assert.True(id IsNot Nothing, UI.TakeMessages())
+        Assert.Equal(5D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='ItemWise' and ID=" & id & " and ItemCategoryID=" & item)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Price_List_Updated_And_Seen_In_The_Items_Rates()
+        Session.Login()
+        Dim code = "PL" & Now.Ticks Mod 100000000
+        Dim item = NewItem(code, "30")
+        UI.Run(Sub()
+                   LoadForm("PRICELISTUPDATOR", False, 0)
+                   Dim f = Opened(Of frmPricelist)()
+                   f.cmbPriceList.SelectItem(1)
+                   f.txtSearch.Text = code
+                   f.btnShow.PerformClick()
+                   Assert.Equal(1, f.dgvItems.Rows.Count)
+                   f.txtPercent.Text = "10"
+                   f.btnApply.PerformClick()
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Contains("1 rate(s) of SRate1 updated", UI.TakeMessages())
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", True, item)
+                   Assert.Equal(33.0, Val(Opened(Of frmItemMaster)().txtSRate1.Text))
+               End Sub)
+    End Sub
+
+    ''' <summary>A user group with the given ticks (window key, right column) saved in the user-group window, and a user of it saved in the user window.</summary>
+    Private Shared Sub NewUser(name As String, password As String, ParamArray rights()() As String)
+        UI.Run(Sub()
+                   LoadForm("USER GROUP", False, 0)
+                   Dim g = Opened(Of frmUserGroup)()
+                   g.txtGroupName.Text = name & "GRP"
+                   For Each r In rights
+                       Dim row = g.dgvRights.Rows.Cast(Of DataGridViewRow).First(Function(x) UCase(Replace(CStr(x.Cells("WindowKey").Value), " ", "")) = r(0))
+                       row.Cells(r(1)).Value = True
+                   Next
+                   g.btnSave.PerformClick()
+                   g.Close()
+                   LoadForm("USER", False, 0)
+                   Dim u = Opened(Of frmUser)()
+                   u.txtName.Text = name
+                   u.txtPassword.Text = password
+                   u.txtConfirmPassword.Text = password
+                   u.cmbGroup.SelectItem(CInt(Session.Scalar("select ID from tblUserGroupMaster where GroupName='" & name & "GRP'")))
+                   u.btnSave.PerformClick()
+                   u.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_User_Lacking_A_Right_Is_Refused_That_Window_And_Save_And_The_Admin_Is_Not()
+        Session.Login()
+        Dim name = "U" & Now.Ticks Mod 10000000
+        NewUser(name, "pw1", {"LEDGER", "BlnDisplay"})
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblUserGroupRights r join tblUserMaster u on u.GroupID=r.GroupID where u.UserName='" & name & "'")))
+        Try
+            LoginAs(name, "pw1")
+            Assert.Equal(name, DCSApp.UserName)
+            UI.Run(Sub()
+                       Assert.False(LoadForm("ITEMMASTER", False, 0))
+                       Assert.True(LoadForm("LEDGER", False, 0))
+                       Dim f = Opened(Of frmLedger)()
+                       f.txtName.Text = name
+                       f.txtAliasName.Text = name
+                       f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                       f.btnSave.PerformClick()
+                       f.Close()
+                   End Sub)
+            Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblLedger where LName='" & name & "'")))
+        Finally
+            LoginAs("admin", "admin")
+        End Try
+        Assert.Equal("admin", DCSApp.UserName.ToLower)
+        UI.Run(Sub() Assert.True(LoadForm("ITEMMASTER", False, 0)))
+    End Sub
+
+    <Fact>
+    Public Sub A_Changed_Password_Works_At_Login_And_The_Old_One_Is_Refused()
+        Session.Login()
+        Dim name = "P" & Now.Ticks Mod 10000000
+        NewUser(name, "old1", {"CHANGEPASSWORD", "BlnDisplay"})
+        Try
+            LoginAs(name, "old1")
+            UI.Run(Sub()
+                       Assert.True(LoadForm("CHANGE PASSWORD", False, 0))
+                       Dim f = Opened(Of frmChangePassword)()
+                       f.txtOldPassword.Text = "old1"
+                       f.txtNewPassword.Text = "new2"
+                       f.txtConfirmPassword.Text = "new2"
+                       f.btnSave.PerformClick()
+                   End Sub)
+            UI.TakeMessages()
+            LoginAs(name, "old1")
+            Assert.Contains("password is wrong", UI.TakeMessages())
+            LoginAs(name, "new2")
+            Assert.Equal(name, DCSApp.UserName)
+        Finally
+            LoginAs("admin", "admin")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Software_Features_Of_The_Chosen_Version_Are_Listed_And_Loaded()
+        Session.Login()
+        UI.Run(Sub()
+                   Dim f As New frmSoftwareFEatures
+                   f.Show()
+                   Assert.Contains("Cost Centre", f.dgvfeatures.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                   f.RBTBaseVersion.PerformClick()
+                   Assert.False(f.dgvfeatures.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Cost Centre").Visible)
+                   f.Dispose()
+               End Sub)
+        Dim saved = DCSApp.SoftwareType
+        Try
+            DCSApp.SoftwareType = "BASIC"
+            Dim c As New clsfeaturecontrol
+            Assert.False(SoftwareFEatures.BlnCostCentre)
+            Assert.True(SoftwareFEatures.FinancialAccounts)
+        Finally
+            DCSApp.SoftwareType = saved
+            Dim c As New clsfeaturecontrol
+        End Try
+        Assert.True(SoftwareFEatures.BlnCostCentre = (saved = "STANDARD" Or saved = "PREMIUM"))
+    End Sub
+
+    <Fact>
+    Public Sub Item_Sale_Rate_Follows_A_Markup_On_The_Purchase_Rate_Or_A_Discount_On_The_MRP()
+        Session.Login()
+        Dim code = "RT" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.cmbPrate.SelectedIndex = 0
+                   f.txtSRate1Per.Text = "25"
+                   f.txtPrate.Text = "80"
+                   Assert.Equal("100.00", f.txtSRate1.Text)
+                   f.cmbPrate.SelectedIndex = 2
+                   f.txtMRP.Text = "200"
+                   Assert.Equal("150.00", f.txtSRate1.Text)
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(150D, CDec(Session.Scalar("select s.Srate1 from tblItemStock s join tblItemMaster m on m.ItemID=s.ItemID where m.ItemCode='" & code & "'")))
+        Assert.Equal(2D, CDec(Session.Scalar("select s.DiscMode from tblItemStock s join tblItemMaster m on m.ItemID=s.ItemID where m.ItemCode='" & code & "'")))
     End Sub
 End Class

@@ -1,0 +1,274 @@
+Public Class AccountsTests
+    Private Const Cash As Integer = 3, Bank As Integer = 4
+
+    ''' <summary>Opens an account voucher window as the menu does, enters one ledger line (search, pick, amount, fill) and saves it; returns the saved InvId (0 when nothing was saved).</summary>
+    Private Shared Function SaveVoucher(vchTypeID As Integer, account As Integer, ledger As String, amount As Double, Optional fill As Action(Of frmReceiptGST) = Nothing) As Long
+        Dim narration = "T" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, vchTypeID, vchTypeID)
+                   Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmReceiptGST).Last
+                   f.cmbLedger.SelectItem(account)
+                   f.txtNarration.Text = narration
+                   If ledger <> "" Then
+                       f.txtSearch.Text = ledger
+                       f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Enter))
+                       f.txtAmount.Text = amount.ToString
+                       f.btnFill.PerformClick()
+                   End If
+                   fill?.Invoke(f)
+                   f.btnSave.PerformClick()
+                   f.Close()
+               End Sub)
+        Return CLng(If(Session.Scalar("select InvId from tblAccVoucher where UserNarration='" & narration & "'"), 0))
+    End Function
+
+    ''' <summary>The posted amount of ledger lid in the voucher (debit positive), counting only postings with the given Optional flag.</summary>
+    Private Shared Function Posted(invId As Long, vchTypeID As Integer, lid As Integer, Optional optionalFlag As Integer = 0) As Double
+        Return CDbl(Session.Scalar("select isnull(sum(AmountD - AmountC), 0) from tblVoucher where RefID=" & invId & " and VchTypeID=" & vchTypeID & " and DrLID=" & lid & " and isnull(Optional, 0)=" & optionalFlag))
+    End Function
+
+    <Fact>
+    Public Sub Receipt_Debits_Cash_And_Credits_The_Ledger()
+        Session.Login()
+        Dim id = SaveVoucher(7, Cash, "CashDiscount Received", 500)
+        Assert.True(id > 0, UI.TakeMessages())
+        Assert.Equal(500.0, Posted(id, 7, Cash))
+        Assert.Equal(-500.0, Posted(id, 7, 39))
+        Assert.Equal(500.0, CDbl(Session.Scalar("select BillAmt from tblAccVoucher where InvId=" & id)))
+    End Sub
+
+    <Fact>
+    Public Sub Payment_Journal_And_Contra_Post_Both_Sides()
+        Session.Login()
+        Dim pay = SaveVoucher(8, Cash, "Agent Commission", 200)
+        Assert.Equal(-200.0, Posted(pay, 8, Cash))
+        Assert.Equal(200.0, Posted(pay, 8, 44))
+        ' Contra: cash paid into the bank.
+        Dim contra = SaveVoucher(10, Bank, "CASH", 300)
+        Assert.Equal(300.0, Posted(contra, 10, Bank))
+        Assert.Equal(-300.0, Posted(contra, 10, Cash))
+        Dim journal = SaveVoucher(9, Bank, "CashDiscount Paid", 50)
+        Assert.Equal(0.0, CDbl(Session.Scalar("select sum(AmountD - AmountC) from tblVoucher where RefID=" & journal & " and VchTypeID=9")))
+        Assert.Equal(50.0, CDbl(Session.Scalar("select sum(AmountD) from tblVoucher where RefID=" & journal & " and VchTypeID=9")))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
+    Public Sub A_Voucher_Without_Ledger_Lines_Is_Not_Saved()
+        Session.Login()
+        Dim before = CInt(Session.Scalar("select count(*) from tblAccVoucher"))
+        Assert.Equal(0L, SaveVoucher(7, Cash, "", 0))
+        Assert.Equal(before, CInt(Session.Scalar("select count(*) from tblAccVoucher")))
+    End Sub
+
+    <Fact>
+    Public Sub Cheque_Receipts_Post_Only_When_Collected_And_The_Register_Lists_Them()
+        Session.Login()
+        Dim cheque = Sub(no As String, status As String) SaveVoucher(7, Bank, "CashDiscount Received", 750,
+                                                                      Sub(f)
+                                                                          f.txtChequeno.Text = no
+                                                                          f.txtBankName.Text = "STATE BANK"
+                                                                          f.cmbStatus.Text = status
+                                                                      End Sub)
+        Dim no1 = "C" & Now.Ticks Mod 1000000, no2 = "H" & Now.Ticks Mod 1000000
+        cheque(no1, "Collected")
+        cheque(no2, "Holding")
+        Dim collected = CLng(Session.Scalar("select InvId from tblAccVoucher where ChequeNo='" & no1 & "'"))
+        Dim holding = CLng(Session.Scalar("select InvId from tblAccVoucher where ChequeNo='" & no2 & "'"))
+        Assert.Equal(750.0, Posted(collected, 7, Bank))
+        ' A cheque not yet collected is posted aside (Optional), out of the ledger balances.
+        Assert.Equal(0.0, Posted(holding, 7, Bank))
+        Assert.Equal(750.0, Posted(holding, 7, Bank, 1))
+        Dim rows = UI.Run(Function()
+                              LoadForm("CHEQUE REGISTER")
+                              Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmChequeRegister).Last
+                              Dim r = f.dgvCheques.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("ChequeNo").Value & "|" & x.Cells("Cheque").Value & "|" & x.Cells("Status").Value & "|" & x.Cells("BankName").Value).ToList
+                              f.Close()
+                              Return r
+                          End Function)
+        Assert.Contains(no1 & "|Received|Collected|STATE BANK", rows)
+        Assert.Contains(no2 & "|Received|Holding|STATE BANK", rows)
+    End Sub
+    ''' <summary>Opens an Accounts menu statement as the menu does and returns its rows (visible cells joined by |), then closes it.</summary>
+    Private Shared Function Statement(name As String, Optional detailed As Boolean = False) As List(Of String)
+        Return UI.Run(Function()
+                          LoadForm(name)
+                          Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmAccountsDisplay).Last
+                          If detailed Then f.chkDetailed.Checked = True
+                          Dim rows = f.dgvDetails.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) c.Value & ""))).ToList
+                          f.Close()
+                          Return rows
+                      End Function)
+    End Function
+
+    ''' <summary>The amount on the statement row that starts with label (its last amount; a " Cr" balance negative), or 0.</summary>
+    Private Shared Function Figure(rows As List(Of String), label As String) As Double
+        Dim row = rows.FirstOrDefault(Function(r) ("|" & r).Contains("|" & label & "|"))
+        If row Is Nothing Then Return 0
+        Dim cell = row.Split("|"c).Last(Function(c) c <> "")
+        Return CDbl(cell.Replace(" Dr", "").Replace(" Cr", "")) * If(cell.EndsWith(" Cr"), -1, 1)
+    End Function
+
+    <Fact>
+    Public Sub Accounts_Statements_Agree_With_The_Posted_Vouchers()
+        Session.Login()
+        Dim profit = Function() Figure(Statement("PROFITANDLOSSACCOUNT"), "Net Profit") - Figure(Statement("PROFITANDLOSSACCOUNT"), "Net Loss")
+        Dim cashBefore = Figure(Statement("CASHBOOK"), "Closing Balance"), profitBefore = profit()
+        Dim r = SaveVoucher(7, Cash, "CashDiscount Received", 400), p = SaveVoucher(8, Cash, "Agent Commission", 150)
+        Dim narr = Function(id As Long) CStr(Session.Scalar("select UserNarration from tblAccVoucher where InvId=" & id))
+        Dim day = Statement("DAYBOOK")
+        Assert.Equal(2, day.Where(Function(x) x.Contains("|" & narr(r) & "|")).Count)
+        Assert.Equal(2, day.Where(Function(x) x.Contains("|" & narr(p) & "|")).Count)
+        Dim book = Statement("CASHBOOK")
+        Assert.Contains(book, Function(x) x.Contains("|Receipt|") AndAlso x.Contains("|" & narr(r) & "|400.00|"))
+        Assert.Contains(book, Function(x) x.Contains("|Payment|") AndAlso x.Contains("|" & narr(p) & "||150.00|"))
+        Assert.Equal(cashBefore + 250, Figure(book, "Closing Balance"))
+        Assert.Equal(CDbl(Session.Scalar("select sum(AmountD - AmountC) from tblVoucher where DrLID=" & Cash & " and isnull(Optional, 0)=0")), Figure(book, "Closing Balance"))
+        ' The trial balance and the balance sheet balance; the profit moves by the income less the expense.
+        Dim tb = Statement("TRIALBALANCE").Last.Split("|"c)
+        Assert.Equal(tb(1), tb(2))
+        Assert.Equal(profitBefore + 250, profit())
+        Dim bs = Statement("BALANCESHEET")
+        Dim total = bs.Last.Split("|"c)
+        Assert.Equal(total(1), total(2))
+        Assert.Equal(profit(), Figure(bs, "Profit & Loss A/c"))
+    End Sub
+    <Fact>
+    Public Sub Gift_Voucher_View_Lists_Issued_Vouchers_With_Their_Status()
+        Session.Login()
+        ' Issued as a sale issues them; the second one's validity has ended.
+        Dim issue = Function(validTo As Date)
+                        Dim g As New clsCustomerPointSettlement(0, DCSApp.AppDate, 100, DCSApp.AppDate.AddDays(-30), validTo, 0, "Next purchase", 0, 2, 0, 0, 0, "9000000001", 1000, 500, "GIFT") With {.GiftVoucherCount = 1}
+                        Assert.True(g.SaveGiftVoucher(New sqlControl))
+                        Return g.GiftVoucherNo
+                    End Function
+        Dim active = issue(DCSApp.AppDate.AddDays(30)), expired = issue(DCSApp.AppDate.AddDays(-1))
+        Dim rows = UI.Run(Function()
+                              LoadForm("GIFTVOUCHERVIEW")
+                              Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmgiftVoucherView).Last
+                              Dim r = f.dgvGift.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(x) CLng(x.Cells("VoucherNo").Value), Function(x) x.Cells("Status").Value & "|" & CDbl(x.Cells("Amount").Value))
+                              f.Close()
+                              Return r
+                          End Function)
+        Assert.Equal("ACTIVE|100", rows(active))
+        Assert.Equal("EXPIRED|100", rows(expired))
+    End Sub
+    <Fact>
+    Public Sub Bank_Reconciliation_Marks_A_Bank_Posting_Reconciled()
+        Session.Login()
+        Dim contra = SaveVoucher(10, Bank, "CASH", 120)
+        Dim shown = UI.Run(Function()
+                               LoadForm("BankReconciliation")
+                               Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmbankReconciliation).Last
+                               f.cboLedger.SelectItem(Bank)
+                               f.btnShow.PerformClick()
+                               Dim row = f.dgvDetails.Rows.Cast(Of DataGridViewRow).First(Function(x) Val(x.Cells("DrillDownID").Value & "") = contra AndAlso Val(x.Cells("DrillDownType").Value & "") = 10)
+                               row.Cells("ReconcileDate").Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
+                               f.btnSave.PerformClick()
+                               Dim amount = row.Cells("DebitSub").Value & ""
+                               f.Close()
+                               Return amount
+                           End Function)
+        Assert.Equal("120.00", shown)
+        Assert.Equal("Done", UI.TakeMessages())
+        Assert.Equal(2, CInt(Session.Scalar("select count(*) from tblVoucher where RefID=" & contra & " and VchTypeID=10 and Reconciled=1")))
+    End Sub
+    ''' <summary>A cashier: a user with a staff ledger (group 20), as counter sessions need; made once.</summary>
+    Private Shared Function Cashier() As Integer
+        If CInt(Session.Scalar("select count(*) from tblUserMaster where UserID=91")) = 0 Then
+            Dim rs As New sqlControl
+            rs.Execute("insert into tblLedger (LID, LName, LAliasName, GroupName, AccountGroupID, ActiveStatus) values (9001, 'CASHIER', 'CASHIER', 'LEDGER', 20, 1)")
+            rs.Execute("insert into tblUserMaster (UserID, UserName, Pwd, GroupID, Status, userledgerID) values (91, 'CASHIER', '', 1, 1, 9001)")
+        End If
+        Return 91
+    End Function
+
+    ''' <summary>Answers the program's dialogs: counts cash as 2 x 500 and 3 x 100, takes the first button of its message window.</summary>
+    Private Shared Sub Dialogs(d As Form)
+        If TypeOf d Is frmDenomination Then
+            Dim den = CType(d, frmDenomination)
+            For Each r As DataGridViewRow In den.dgvDenomination.Rows
+                Select Case Val(r.Cells(0).Value & "")
+                    Case 500 : r.Cells(1).Value = "2"
+                    Case 100 : r.Cells(1).Value = "3"
+                End Select
+            Next
+            den.btnOK.PerformClick()
+        ElseIf TypeOf d Is frmCustomMessageBox Then
+            SyncLock UI.Messages : UI.Messages.Add(CType(d, frmCustomMessageBox).lblMessage.Text) : End SyncLock
+            CType(CType(d, frmCustomMessageBox).flpButtons.Controls(0), Button).PerformClick()
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub Counter_Session_Is_Opened_With_Counted_Cash_And_Received()
+        Session.Login()
+        Dim user = Cashier()
+        Call New sqlControl().Execute("update tblCounterMaster set BLNOpen=0 where UserID=" & user)
+        UI.OnDialog = AddressOf Dialogs
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 89, 89)
+                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                   f.cbouserledger.SelectItem(user)
+                   f.Button1.PerformClick()
+                   f.btnSaveIssue.PerformClick()
+               End Sub)
+        Dim counter = CLng(Session.Scalar("select max(CounterID) from tblCounterMaster where UserID=" & user & " and BLNOpen=1"))
+        Assert.Equal(1300.0, CDbl(Session.Scalar("select IssueAmount from tblCounterMaster where CounterID=" & counter)))
+        Assert.Equal("500x2,100x3", Session.Scalar("select IssueDenominations from tblCounterMaster where CounterID=" & counter))
+        ' The open session is shown again for its receipt: 1250 counted against 1300 issued.
+        UI.Run(Sub()
+                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                   Assert.Equal(counter.ToString, f.txtCounterID.Text)
+                   f.txtReceiptAmount.Text = "1250"
+                   f.btnSaveReceipt.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal("0|1250|1300|-50", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) from tblCounterMaster where CounterID=" & counter))
+        Assert.Contains("Counter Closed", UI.TakeMessages())
+    End Sub
+    <Fact>
+    Public Sub Counter_Closing_Counts_The_Drawer_And_Closes_The_Session()
+        Session.Login()
+        Dim user = Cashier()
+        Call New sqlControl().Execute("update tblCounterMaster set BLNOpen=0 where UserID=" & user)
+        UI.OnDialog = AddressOf Dialogs
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 89, 89)
+                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                   f.cbouserledger.SelectItem(user)
+                   f.txtIssueamount.Text = "1000"
+                   f.btnSaveIssue.PerformClick()
+                   f.Close()
+               End Sub)
+        Dim counter = CLng(Session.Scalar("select max(CounterID) from tblCounterMaster where UserID=" & user & " and BLNOpen=1"))
+        ' The cashier's billing window finds the open session and closes it: the drawer counted as 1300.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        Dim result = UI.Run(Function()
+                                Dim keep = {DCSApp.strUserID, DCSApp.UserLedgerID}
+                                DCSApp.strUserID = user : DCSApp.UserLedgerID = 9001
+                                assignCounterstatus()
+                                DCSApp.strUserID = keep(0) : DCSApp.UserLedgerID = keep(1)
+                                Assert.Equal(counter, CLng(DCSApp.CounterID))
+                                UI.OnDialog = Sub(d)
+                                                  If TypeOf d Is frmCounterClosing Then
+                                                      Dim c = CType(d, frmCounterClosing)
+                                                      ' Queued, so that the count's own dialog is answered once this one returns.
+                                                      c.BeginInvoke(New MethodInvoker(Sub()
+                                                                                          c.btnDenomination.PerformClick()
+                                                                                          c.btnCloseCounter.PerformClick()
+                                                                                      End Sub))
+                                                  Else
+                                                      Dialogs(d)
+                                                  End If
+                                              End Sub
+                                Dim closing = Global.ZensaNo.My.MyProject.Forms.frmCounterClosing
+                                closing.MVchTypeID = 1
+                                closing.mvchdate = DCSApp.AppDate
+                                Return closing.ShowDialog()
+                            End Function)
+        Assert.Equal(DialogResult.OK, result)
+        Assert.Equal(0, CInt(DCSApp.CounterID))
+        Assert.Equal("0|1300|1000|300|500x2,100x3", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) + '|' + ReceiptDenominations from tblCounterMaster where CounterID=" & counter))
+    End Sub
+End Class
