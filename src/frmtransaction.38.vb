@@ -5,6 +5,10 @@ Partial Public Class frmtransaction
         KeyDownCode(e)
     End Sub
 
+    Private Sub DtpEffectiveDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpEffectiveDate.ValueChanged
+
+    End Sub
+
     Private Sub cmbTaxMode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbTaxMode.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmbTaxMode.SuppressNavigation = True

@@ -509,7 +509,8 @@ Partial Public Class frmtransaction
                 dblNewDiscount = 0
                 If DGVItem.Item(7, Row).Value Is Nothing Then DGVItem.Item(7, Row).Value = ""
                 If DGVItem.Item(8, Row).Value Is Nothing Then DGVItem.Item(8, Row).Value = ""
-                Dim tmpGr As Double = Val(DGVItem.Item(7, Row).Value.ToString) + Val(DGVItem.Item(8, Row).Value.ToString)
+                ' Mono's new row keeps no value set in it, so its cells are read as Nothing (0).
+                Dim tmpGr As Double = Val(DGVItem.Item(7, Row).Value) + Val(DGVItem.Item(8, Row).Value)
                 If tmpGr > 0 Then
                     ' The bill-level adjustment (other expense minus cash discount plus round-off
                     ' plus cost allocation) is spread by value share per unit of column 7. For

@@ -34,9 +34,7 @@ Public Class SalesTests
 
     ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
     Private Shared Sub Save(f As frmtransaction)
-        UI.OnDialog = Sub(d)
-                          d.Close()
-                      End Sub
+        UI.OnDialog = Sub(d) d.Close()
         Dim t = UI.Run(Function() f.SaveThisTransaction())
         Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
         Assert.Equal("", t.Result)
@@ -63,8 +61,7 @@ Public Class SalesTests
         f = UI.Run(Function()
                        LoadForm("", True, CLng(inv), False, 1, 1)
                        Dim w = Opened(Of frmtransaction)()
-                       Dim diag = "cols=" & w.DGVItem.Columns.Count & " rows=" & String.Join(",", w.DGVItem.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Count.ToString & If(r.IsNewRow, "n", "")))
-                       Assert.True(w.DGVItem.Rows.Count > 0, diag & UI.TakeMessages())
+                       Assert.True(w.DGVItem.Rows.Count > 0, UI.TakeMessages())
                        Assert.Equal(code & " ITEM", CStr(w.DGVItem.Item(2, 0).Value))
                        Assert.Equal(2.0, Val(w.DGVItem.Item(7, 0).Value))
                        w.DGVItem.Item(7, 0).Value = 3
@@ -81,7 +78,7 @@ Public Class SalesTests
                    LoadForm("", True, CLng(inv), False, 1, 1)
                    Opened(Of frmtransaction)().btnDelete.PerformClick()
                End Sub)
-        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblSales where InvID=" & inv)))
+        Assert.True(0 = CInt(Session.Scalar("select count(*) from tblSales where InvID=" & inv)), UI.TakeMessages())
         Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblItemHistory where ItemID=" & id)))
         Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
         Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))

@@ -755,30 +755,32 @@ UPDATE tblVchType SET GeneralSettings = 'blnmanufacturer,blnCategory,blnDepartme
 UPDATE tblVchType SET GeneralSettings = 'blnShowAddress,blnShowDesignation,blnShowPhone,blnShowPassword,blnShowEnrollNo,blnShowCategory,blnShowStaffLedger,blnShowPensionAc,blnShowInsuranceCompany,blnShowInsurancePolicyNo,blnShowInsuranceMonthlyAmount,blnShowGroupInsuranceScheduleNo,blnShowGPFAcNo,blnShowGSLIAccNo,blnShowDateofJoin,blnShowDateofBirth,blnShowInsuranceMaturity,blnShowDateofPromotion,blnShowDateofIncrement,blnShowDateofRetirement,blnShowSalaryPerMonth,blnShowPermisibleHolidays,blnShowSortID,blnShowEmployeeLedger,blnShowTargetAmount,blnShowIncentivePercentage,blnShowCommisionPercentage,blnShowcommisionAmount,blnShowQualification,blnShowNOofFamilyMembers,blnShowFather,blnShowBloodGroup,blnShowPanCard,blnShowDrivingLicenceNo,blnShowPassportNo,blnShowmaritalStatus,blnShowSex,blnShowNominee,blnShowSpouse,blnShowSpouseEmployed,blnShowOwnerofResidence,blnShowBankAccNo,blnShowDrivinglicenceExp,blnShowPassportExpiry,blnShowImage' WHERE VchTypeID = 503
 UPDATE tblVchType SET GeneralSettings = 'blnUnicodeName,blnUnicodeAliasName,blnAccountGroupTree,blnAccountGroupList,blnShowBillWiseDiscount,blnShowBankLedger,blnShowWalletLedger,blnShowCouponLedger,blnShowTransCommission,blnShowOpeningBalance,blnShowOpeningType,blnShowAddress,blnShowEmail,blnShowMobileNumber,blnShowLandPhone,blnShowTaxRegistrationNo,blnShowDateofBirth,blnShowCreditDays,blnShowCreditAmount,blnShowCustomerCard,blnShowDiscountOnBill,blnShowTDSPercentage,blnShowSMSScheme,blnShowSendWelcomeSMS,blnShowLedgerNameUnicode,blnShowAliasNameUnicode,blnShowContactPerson,blnShowBankAccount,blnShowDrivingLicence,blnHSNCODE' WHERE VchTypeID = 504
 GO
--- Stock history of the sales side (parents 1 sales and 3 sales return, the types Sp_InsertItemStock
--- reads from tblSalesItem): each line of a voucher that posts stock (BlnStockInsert) writes its row
--- in tblItemHistory, which Sp_InsertItemStock then sums into the stock; a line changed or removed
--- takes its row out first. Quantities in pieces use the batch's unit conversion.
+-- The sales lines (invoice out, return in, by blnQtyIN) keep their stock history as the purchase lines do.
 CREATE TRIGGER Trg_SalesItemHistory ON tblSalesItem FOR INSERT, UPDATE, DELETE AS
 BEGIN
  SET NOCOUNT ON
- DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM DELETED d WHERE d.Id = tblItemHistory.UniqueID AND d.invid = tblItemHistory.RefId)
-  AND VchTypeID IN (SELECT VchTypeID FROM tblVchType WHERE ParentID IN (1, 3))
- INSERT INTO tblItemHistory (ID, STOCKHISID, VchDate, RefId, ItemID, Slno, UniqueID, VchTypeID, Vchtype, CCID, GodownID, BatchCode, BatchUnique,
-  basebatchunique, stockgroupid, Expiry, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut, TotalPieceQtyIn, TotalPieceQtyOut, Prate, Srate, Crate, MRP,
-  BaseBatchCrate, blncancel)
- SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + 1, (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + 1, s.InvDate, i.invid, i.ItemId,
-  i.SlNo, i.Id, s.VchTypeID, v.VchType, s.CCID, 0, i.BatchCode, i.BatchUnique, ISNULL(b.BatchUnique, i.BatchUnique), st.itemStockGroupId, i.Expiry,
-  CASE WHEN v.ParentID = 3 THEN ISNULL(i.Qty, 0) + ISNULL(i.Free, 0) ELSE 0 END,
-  CASE WHEN v.ParentID = 1 THEN ISNULL(i.Qty, 0) + ISNULL(i.Free, 0) ELSE 0 END,
-  CASE WHEN v.ParentID = 3 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
-  CASE WHEN v.ParentID = 1 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
-  CASE WHEN v.ParentID = 3 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
-  CASE WHEN v.ParentID = 1 THEN (ISNULL(i.Qty, 0) + ISNULL(i.Free, 0)) * CASE st.UnitID WHEN 1 THEN ISNULL(st.Unit2Conv, 1) WHEN 2 THEN ISNULL(st.Unit3Conv, 1) ELSE 1 END ELSE 0 END,
-  i.Prate, i.Rate, i.CRate, i.MRP, i.BaseCRate, ISNULL(s.Cancelled, 0)
- FROM INSERTED i INNER JOIN tblSales s ON s.InvId = i.invid INNER JOIN tblVchType v ON v.VchTypeID = s.VchTypeID
-  LEFT JOIN tblItemStock st ON st.BatchUnique = i.BatchUnique AND st.ItemID = i.ItemId
-  LEFT JOIN tblItemStock b ON b.itemStockGroupId = st.itemStockGroupId AND b.ItemID = i.ItemId AND b.UnitID = 0
- WHERE v.ParentID IN (1, 3) AND ISNULL(s.BlnStockInsert, 0) = 1
+ DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM deleted d INNER JOIN tblSales m ON m.InvId = d.invid
+  WHERE tblItemHistory.UniqueID = d.Id AND tblItemHistory.RefId = d.invid AND tblItemHistory.VchTypeID = m.VchTypeID)
+ INSERT INTO tblItemHistory (ID, RefId, Slno, UniqueID, ItemID, VchTypeID, Vchtype, VchDate, CCID, GodownID, BatchCode, BatchUnique,
+  basebatchunique, stockgroupid, Expiry, MRP, Prate, Srate, Crate, BaseBatchCrate, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut,
+  TotalPieceQtyIn, TotalPieceQtyOut, blncancel)
+ SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + ROW_NUMBER() OVER (ORDER BY x.Id), x.invid, x.SlNo, x.Id, x.ItemId, x.VchTypeID,
+  x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
+  x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
+ FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty + ISNULL(i.Free, 0) END AS QOut,
+   CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
+    WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
+  FROM inserted i INNER JOIN tblSales m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
+   LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
+   LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0) x
+ -- A line taken out of its voucher gives its batch and item their stock back from the history left.
+ UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
+ WHERE EXISTS (SELECT 1 FROM deleted d WHERE d.ItemId = tblItemStock.ItemID AND d.BatchUnique = tblItemStock.BatchUnique AND d.Id NOT IN (SELECT Id FROM inserted))
+ UPDATE tblItemMaster SET Qty = (SELECT ISNULL(SUM(ISNULL(h.TotalPieceQtyIn, 0) - ISNULL(h.TotalPieceQtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemMaster.ItemID AND ISNULL(h.blncancel, 0) = 0)
+ WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
 END
 GO
