@@ -34,7 +34,6 @@ Public Class SalesTests
 
     ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
     Private Shared Sub Save(f As frmtransaction)
-        UI.OnDialog = Sub(d) d.Close()
         Dim t = UI.Run(Function() f.SaveThisTransaction())
         Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
         Assert.Equal("", t.Result)
@@ -50,13 +49,24 @@ Public Class SalesTests
                            LoadForm("", False, 0, False, 1, 1)
                            Dim w = Opened(Of frmtransaction)()
                            Enter(w, code, "2")
+                           w.cmbMOP.SelectedIndex = 2
                            Return w
                        End Function)
+        ' A mixed payment opens the cash desk: 50 more than the bill is tendered in cash.
+        UI.OnDialog = Sub(d)
+                          Dim c = CType(d, frmcashDesk)
+                          c.txtCash.Text = CStr(Val(c.lblBillAmount.Text) + 50)
+                          c.btnSave.PerformClick()
+                      End Sub
         Save(f)
         Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
         Assert.Equal(200D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
         Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
-        Assert.Equal(200D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        ' Sales (ledger 40) credited, the party debited; the cash desk's cash (ledger 3) receives the bill from the party.
+        Assert.Equal(200D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where DrLID=40 and VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(200D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where DrLID=3 and VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(0D, CDec(Session.Scalar("select sum(AmountD-AmountC) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(-50D, CDec(Session.Scalar("select BalanceAmount from tblCashDeskDetails where VchTypeID=1 and InvID=" & inv)))
         ' Reopened, the line comes back; a changed quantity replaces the old rows.
         f = UI.Run(Function()
                        LoadForm("", True, CLng(inv), False, 1, 1)
@@ -71,7 +81,7 @@ Public Class SalesTests
         Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblSalesItem where InvID=" & inv)))
         Assert.Equal(300D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
         Assert.Equal(-3D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
-        Assert.Equal(300D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(300D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where DrLID=40 and VchTypeID=1 and RefID=" & inv)))
         ' Deleted, the voucher, its history and its accounts are gone and the stock is back.
         UI.Answers.Enqueue(DialogResult.Yes)
         UI.Run(Sub()
@@ -82,6 +92,67 @@ Public Class SalesTests
         Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblItemHistory where ItemID=" & id)))
         Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
         Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_Return_Takes_The_Stock_Back_And_Posts_It()
+        Session.Login()
+        Dim code = NewItem("80")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 3, 3)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           Return w
+                       End Function)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(3, CInt(Session.Scalar("select VchTypeID from tblSales where InvID=" & inv)))
+        Assert.Equal(80D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(1D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Assert.Equal(80D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where VchTypeID=3 and RefID=" & inv)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Touch_Entry_Bill_Saved()
+        Session.Login()
+        Dim code = NewItem("60")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        ' A sales voucher type in touch mode, made in the Voucher Type window.
+        Dim name = "TOUCH " & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim v = Opened(Of frmVouchertype)()
+                   v.txtVchType.Text = name
+                   v.cboParentVchType.Focus()
+                   v.cboParentVchType.SelectItem(1)
+                   v.chkTouchMode.Checked = True
+                   v.btnSave.Focus()
+                   v.btnSave.PerformClick()
+               End Sub)
+        Dim vt = CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmTouchEntry)()
+                           w.txtSearch.Text = code
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           w.txtSearch.Text = code
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           Return w
+                       End Function)
+        UI.OnDialog = Sub(d) CType(d, frmcashDesk).btnSave.PerformClick()
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(vt, CLng(Session.Scalar("select VchTypeID from tblSales where InvID=" & inv)))
+        Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
