@@ -7,7 +7,7 @@ Public Class SalesTests
     End Function
 
     ''' <summary>An item made in the Item Master with the given selling rate; returns its code.</summary>
-    Private Shared Function NewItem(rate As String) As String
+    Private Shared Function NewItem(rate As String, Optional hsn As Long = 0) As String
         Dim code = "SI" & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("ITEMMASTER", False, 0)
@@ -18,6 +18,7 @@ Public Class SalesTests
                    f.txtPrate.Text = "50"
                    f.txtMRP.Text = rate
                    f.txtSRate1.Text = rate
+                   If hsn > 0 Then f.cmbHSN.SelectItem(hsn)
                    f.btnSave.PerformClick()
                    f.Close()
                End Sub)
@@ -38,6 +39,23 @@ Public Class SalesTests
         Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
         Assert.Equal("", t.Result)
     End Sub
+
+    ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer) As Long
+        Dim name = "ST " & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim v = Opened(Of frmVouchertype)()
+                   v.txtVchType.Text = name
+                   v.cboParentVchType.Focus()
+                   v.cboParentVchType.SelectItem(1)
+                   v.chkTouchMode.Checked = touch
+                   v.cboRoundoff.SelectedIndex = roundOff
+                   v.btnSave.Focus()
+                   v.btnSave.PerformClick()
+               End Sub)
+        Return CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+    End Function
 
     <Fact>
     Public Sub Sale_Saved_Reopened_Edited_And_Deleted_Moves_The_Stock()
@@ -123,19 +141,7 @@ Public Class SalesTests
         Session.Login()
         Dim code = NewItem("60")
         Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
-        ' A sales voucher type in touch mode, made in the Voucher Type window.
-        Dim name = "TOUCH " & Now.Ticks Mod 100000000
-        UI.Run(Sub()
-                   LoadForm("VOUCHERTYPE", False, 0)
-                   Dim v = Opened(Of frmVouchertype)()
-                   v.txtVchType.Text = name
-                   v.cboParentVchType.Focus()
-                   v.cboParentVchType.SelectItem(1)
-                   v.chkTouchMode.Checked = True
-                   v.btnSave.Focus()
-                   v.btnSave.PerformClick()
-               End Sub)
-        Dim vt = CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+        Dim vt = NewSalesType(True, 0)
         UI.TakeMessages()
         Dim f = UI.Run(Function()
                            LoadForm("", False, 0, False, vt, 1)
@@ -153,6 +159,48 @@ Public Class SalesTests
         Assert.Equal(vt, CLng(Session.Scalar("select VchTypeID from tblSales where InvID=" & inv)))
         Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
         Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Sale_Tax_Discount_Round_Off_And_A_Refused_Credit_Sale()
+        Session.Login()
+        ' An item under an HSN code taxed at GST 5%.
+        Dim hsn = "H" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("HSNCode", False, 0)
+                   Dim h = Application.OpenForms.OfType(Of frmHsnCode).Last
+                   h.txtHSNCode.Text = hsn
+                   h.txtHSNDescription.Text = "Oil"
+                   h.cboTaxClass.SelectItem(2)
+                   h.btnaddtoGrid.PerformClick()
+                   h.cmdSave.PerformClick()
+               End Sub)
+        Dim code = NewItem("101", CLng(Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & hsn & " - Oil'")))
+        Dim vt = NewSalesType(False, 1)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           ' 101 less a 10% bill discount is 90.90 taxable, + 5% GST 4.545 = 95.445, rounded to 95.
+                           w.ActiveControl = w.txtDiscper
+                           w.txtDiscper.Text = "10"
+                           w.cmbMOP.SelectedIndex = 1
+                           Return w
+                       End Function)
+        ' A credit sale without a party is refused.
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000))
+        Assert.Equal("Please choose party for Credit Sale.", UI.TakeMessages())
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblSales where VchTypeID=" & vt)))
+        UI.Run(Sub() f.cmbMOP.SelectedIndex = 0)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
+        Assert.Equal(4.55, Math.Round(CDbl(Session.Scalar("select TaxAmount from tblSalesItem where InvID=" & inv)), 2))
+        Assert.Equal(95D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-0.45, Math.Round(CDbl(Session.Scalar("select RoundOFF from tblSales where InvID=" & inv)), 2))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub

@@ -784,3 +784,16 @@ BEGIN
  WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
 END
 GO
+-- An HSN code takes its tax class, slab and count of classes from its detail rows: the row with the latest
+-- effective date on or before today (GetTaxPer's choice), as the views that join tblHSNCode.TaxClassID read it.
+CREATE TRIGGER Trg_HSNCodeDetailTax ON tblHSNCodeDetail FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ UPDATE tblHSNCode SET
+  TaxClassID = (SELECT TOP 1 d.TaxClassID FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID AND ISNULL(d.EffectiveDate, '01-Jan-1900') <= GETDATE() ORDER BY d.EffectiveDate DESC),
+  blnSlabSystem = ISNULL((SELECT TOP 1 d.blnSlabSystem FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID AND ISNULL(d.EffectiveDate, '01-Jan-1900') <= GETDATE() ORDER BY d.EffectiveDate DESC), 0),
+  slabtaxString = ISNULL((SELECT TOP 1 d.slabtaxString FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID AND ISNULL(d.EffectiveDate, '01-Jan-1900') <= GETDATE() ORDER BY d.EffectiveDate DESC), ''),
+  NoofTaxClass = (SELECT COUNT(*) FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID)
+ WHERE HSNID IN (SELECT HSNID FROM inserted UNION SELECT HSNID FROM deleted)
+END
+GO
