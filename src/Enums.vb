@@ -30,7 +30,8 @@ Public Enum VchTypes
     VchPayment = 8
     JournalVoucher = 9
     VchJournal = 9
-    VchNotesProcessing = 10
+    ' The sales order: frmtransaction.31 checks its integrity on totals alone, as the other voucher windows check orders.
+    VchNotesProcessing = 14
     SalesOrder = 14
     PurchaseOrder = 15
     StockTransfer = 16

@@ -41,7 +41,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
-    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer) As Long
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False) As Long
         Dim name = "ST " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
@@ -51,6 +51,8 @@ Public Class SalesTests
                    v.cboParentVchType.SelectItem(1)
                    v.chkTouchMode.Checked = touch
                    v.cboRoundoff.SelectedIndex = roundOff
+                   Dim admin = v.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
+                   v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
                    v.btnSave.Focus()
                    v.btnSave.PerformClick()
                End Sub)
@@ -201,6 +203,52 @@ Public Class SalesTests
         Assert.Equal(4.55, Math.Round(CDbl(Session.Scalar("select TaxAmount from tblSalesItem where InvID=" & inv)), 2))
         Assert.Equal(95D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
         Assert.Equal(-0.45, Math.Round(CDbl(Session.Scalar("select RoundOFF from tblSales where InvID=" & inv)), 2))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Order_Quotation_And_Delivery_Note_Save_In_Their_Tables()
+        Session.Login()
+        Dim code = NewItem("70")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        UI.TakeMessages()
+        For Each v In {New With {.T = 14, .Table = "tblOrderItem"}, New With {.T = 18, .Table = "tblSalesItem"}, New With {.T = 5, .Table = "tblStockJournalItem"}}
+            Dim f = UI.Run(Function()
+                               LoadForm("", False, 0, False, v.T, v.T)
+                               Dim w = Opened(Of frmtransaction)()
+                               Enter(w, code, "1")
+                               Return w
+                           End Function)
+            Save(f)
+            Assert.Equal(70D, CDec(Session.Scalar("select sum(INetAmount) from " & v.Table & " where ItemID=" & id)))
+        Next
+        ' Only the delivery note moves the stock.
+        Assert.Equal(-1D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Bill_Saved_With_Preview_Opens_The_Print_Layout_On_Its_Lines()
+        Session.Login()
+        Dim code = NewItem("70")
+        Dim vt = NewSalesType(False, 0, True)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           Return w
+                       End Function)
+        Save(f)
+        ' The default Windows scheme has no layout yet: the designer opens on the bill's fields.
+        UI.Run(Sub()
+                   Assert.Equal("Windows", f.cmbPrintScheme1.Text)
+                   Dim d = Application.OpenForms.OfType(Of frmReportDesigner).Last
+                   Assert.Contains("ItemName", d.chkFields.Items.Cast(Of Object).Select(Function(o) o.ToString))
+                   d.Close()
+               End Sub)
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub

@@ -755,7 +755,8 @@ UPDATE tblVchType SET GeneralSettings = 'blnmanufacturer,blnCategory,blnDepartme
 UPDATE tblVchType SET GeneralSettings = 'blnShowAddress,blnShowDesignation,blnShowPhone,blnShowPassword,blnShowEnrollNo,blnShowCategory,blnShowStaffLedger,blnShowPensionAc,blnShowInsuranceCompany,blnShowInsurancePolicyNo,blnShowInsuranceMonthlyAmount,blnShowGroupInsuranceScheduleNo,blnShowGPFAcNo,blnShowGSLIAccNo,blnShowDateofJoin,blnShowDateofBirth,blnShowInsuranceMaturity,blnShowDateofPromotion,blnShowDateofIncrement,blnShowDateofRetirement,blnShowSalaryPerMonth,blnShowPermisibleHolidays,blnShowSortID,blnShowEmployeeLedger,blnShowTargetAmount,blnShowIncentivePercentage,blnShowCommisionPercentage,blnShowcommisionAmount,blnShowQualification,blnShowNOofFamilyMembers,blnShowFather,blnShowBloodGroup,blnShowPanCard,blnShowDrivingLicenceNo,blnShowPassportNo,blnShowmaritalStatus,blnShowSex,blnShowNominee,blnShowSpouse,blnShowSpouseEmployed,blnShowOwnerofResidence,blnShowBankAccNo,blnShowDrivinglicenceExp,blnShowPassportExpiry,blnShowImage' WHERE VchTypeID = 503
 UPDATE tblVchType SET GeneralSettings = 'blnUnicodeName,blnUnicodeAliasName,blnAccountGroupTree,blnAccountGroupList,blnShowBillWiseDiscount,blnShowBankLedger,blnShowWalletLedger,blnShowCouponLedger,blnShowTransCommission,blnShowOpeningBalance,blnShowOpeningType,blnShowAddress,blnShowEmail,blnShowMobileNumber,blnShowLandPhone,blnShowTaxRegistrationNo,blnShowDateofBirth,blnShowCreditDays,blnShowCreditAmount,blnShowCustomerCard,blnShowDiscountOnBill,blnShowTDSPercentage,blnShowSMSScheme,blnShowSendWelcomeSMS,blnShowLedgerNameUnicode,blnShowAliasNameUnicode,blnShowContactPerson,blnShowBankAccount,blnShowDrivingLicence,blnHSNCODE' WHERE VchTypeID = 504
 GO
--- The sales lines (invoice out, return in, by blnQtyIN) keep their stock history as the purchase lines do.
+-- The sales lines (invoice out, return in, by blnQtyIN) keep their stock history as the purchase lines do; a quotation's
+-- lines (blnQtyIN True, -1) move no stock.
 CREATE TRIGGER Trg_SalesItemHistory ON tblSalesItem FOR INSERT, UPDATE, DELETE AS
 BEGIN
  SET NOCOUNT ON
@@ -774,7 +775,7 @@ BEGIN
   FROM inserted i INNER JOIN tblSales m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
    LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
    LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
-  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0) x
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0 AND i.blnQtyIN IN (0, 1)) x
  -- A line taken out of its voucher gives its batch and item their stock back from the history left.
  UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
   WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
