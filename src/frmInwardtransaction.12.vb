@@ -375,7 +375,7 @@ Partial Public Class frmInwardtransaction
 
 
             If Not oDr.eof() Then
-                BatchID = Val(oDr("BatchID"))
+                BatchID = Val(oDr("BatchID").ToString)
             End If
 
             ' A missing or non-positive next id means no usable batch exists yet. With batch codes

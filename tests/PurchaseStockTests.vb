@@ -9,6 +9,8 @@ Public Class PurchaseStockTests
                    w.txtItemCode.Text = code
                    w.txtItemName.Text = code & " NAME"
                    w.cmbBatchMode.SelectItem(batchMode)
+                   ' Unit 1 (Default, single): the first unit by name may be another test's multi unit, which opens the batch window.
+                   w.cmbUnit.SelectItem(1)
                    w.txtPrate.Text = "80"
                    w.txtMRP.Text = "120"
                    w.txtSRate1.Text = "100"
@@ -222,47 +224,5 @@ Public Class PurchaseStockTests
         Assert.Equal(4.0, Num("select Qty from tblItemStock where ItemID=" & id))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
-    End Sub
-End Class
-Public Class PurchaseExplore
-    Private Shared Function Item(c As String) As Long
-        UI.Run(Sub()
-                   LoadForm("ITEMMASTER", False, 0)
-                   Dim f = Application.OpenForms.OfType(Of frmItemMaster).Last
-                   f.txtItemCode.Text = c : f.txtItemName.Text = c : f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
-                   f.txtPrate.Text = "80" : f.txtMRP.Text = "120" : f.txtSRate1.Text = "100"
-                   f.btnSave.PerformClick() : f.Close()
-               End Sub)
-        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & c & "'"))
-    End Function
-    <Fact>
-    Public Sub Explore()
-        Session.Login()
-        Dim c = "BS" & (Now.Ticks \ 1000) Mod 100000000
-        Item(c)
-        UI.OnDialog = Sub(f)
-                          Console.WriteLine("DIALOG " & f.Name)
-                          f.Close()
-                      End Sub
-        Dim w As frmBatchShifting = Nothing
-        UI.Run(Sub()
-                   LoadForm("", False, 0, False, 88, 88)
-                   w = Application.OpenForms.OfType(Of frmBatchShifting).Last
-                   Console.WriteLine("OPEN " & UI.TakeMessages())
-                   w.txtSearch.Text = c
-                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
-                   Console.WriteLine("FILL " & UI.TakeMessages() & " old=" & w.txtOldBarcode.Text & " new=" & w.txtBatchCode.Text & " mrp=" & w.txtMRP.Text & " oldmrp=" & w.txtOldMRP.Text & " srate1=" & w.txtSRate1.Text)
-                   w.txtBatchCode.Text = c & "N"
-                   w.txtMRP.Text = "125"
-                   w.txtSRate1.Text = "105"
-               End Sub)
-        Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
-        UI.Run(Sub() w.btnSave.PerformClick())
-        Console.WriteLine("SAVE " & UI.TakeMessages())
-        Dim rs As New sqlControl
-        rs.Open("select * from tblBatchShift")
-        For Each col As DataColumn In rs.sqlDT.Columns
-            If rs.sqlDT.Rows.Count > 0 Then Console.WriteLine("BS " & col.ColumnName & "=" & CStr(rs.sqlDT.Rows(0)(col) & ""))
-        Next
     End Sub
 End Class
