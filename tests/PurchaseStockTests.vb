@@ -225,4 +225,33 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+    <Fact>
+    Public Sub Purchase_Return_Sends_Stock_Back_To_The_Supplier()
+        Session.Login()
+        Dim c = Code("PT")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, c, 10, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        ' The menu opens a purchase return in the voucher window of the sales side.
+        Dim t = UI.Run(Function()
+                           LoadForm("", False, 0, False, 4, 4)
+                           Dim r = Application.OpenForms.OfType(Of frmtransaction).Last
+                           r.txtSearch.Text = c
+                           r.txtSearch_KeyDown(r.txtSearch, New KeyEventArgs(Keys.Enter))
+                           r.txtQty.Text = "3"
+                           r.btnFill.PerformClick()
+                           Return r.SaveThisTransaction()
+                       End Function)
+        Assert.True(t.Wait(60000), UI.TakeMessages())
+        Assert.Equal("", t.Result)
+        Dim inv = Num("select max(InvId) from tblPurchaseItem where ItemId=" & id)
+        Assert.Equal("4 240", Session.Scalar("select cast(VchTypeID as varchar) + ' ' + cast(BillAmt as varchar) from tblPurchase where InvId=" & inv))
+        Assert.Equal(3.0, Num("select sum(QtyOut) from tblItemHistory where VchTypeID=4 and ItemID=" & id))
+        Assert.Equal(7.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class
