@@ -156,6 +156,9 @@ Partial Public Class frmRepacking
                 ' leaving the cleared form.
                 If Not Sql.eof Then
                     loadWindow = True
+                    ' A loaded voucher can be deleted or cancelled (a row removed turns both off again).
+                    btnDelete.Enabled = True
+                    btnCancel.Enabled = True
                     mblnCancelled = False
                     If IsDBNull(Sql("Cancelled")) = False Then
                         mblnCancelled = Sql("Cancelled")

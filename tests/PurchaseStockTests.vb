@@ -174,6 +174,18 @@ Public Class PurchaseStockTests
                                 Return s
                             End Function)
         Assert.Contains("ItemName", fields)
+        ' Reopened, F6 prints (the Windows scheme, logged) and F7 cancels: the stock goes back.
+        Dim logged = Num("select count(*) from tblUserLog where NewData='PrintRepacking' and RefId=" & inv)
+        Dim key = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Application.OpenForms.OfType(Of frmRepacking).Last, {New KeyEventArgs(k)})
+        UI.Run(Sub()
+                   LoadForm("", True, inv, False, 20)
+                   key(Keys.F6)
+               End Sub)
+        Assert.Equal(logged + 1, Num("select count(*) from tblUserLog where NewData='PrintRepacking' and RefId=" & inv))
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub() key(Keys.F7))
+        Assert.Equal("Are you sure you want to cancel this Voucher", UI.TakeMessages())
+        Assert.Equal("1 0 0", Session.Scalar("select cast(Cancelled as varchar) + ' ' + (select cast(sum(Qty) as varchar) from tblItemStock where ItemID in (" & finId & "," & rawId & ")) + ' ' + (select cast(count(*) as varchar) from tblItemHistory where VchTypeID=20 and ItemID=" & rawId & ") from tblRepacking where InvId=" & inv))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
