@@ -266,4 +266,32 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+    <Fact>
+    Public Sub Physical_Stock_Count_Sets_The_Stock_Up_Or_Down_To_What_Was_Counted()
+        Session.Login()
+        Dim a = Code("PA"), b = Code("PB")
+        Dim ida = NewItem(a), idb = NewItem(b)
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, a, 6, 80)
+                   AddLine(w, b, 6, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 41)
+                   Dim p = Application.OpenForms.OfType(Of frmRepacking).Last
+                   For Each x In {(a, "4"), (b, "9")}
+                       p.txtSearch.Text = x.Item1
+                       p.txtSearch_KeyDown(p.txtSearch, New KeyEventArgs(Keys.Enter))
+                       p.txtQty.Text = x.Item2
+                       p.btnFill.PerformClick()
+                   Next
+                   p.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(4.0, Num("select Qty from tblItemStock where ItemID=" & ida))
+        Assert.Equal(9.0, Num("select Qty from tblItemStock where ItemID=" & idb))
+        Assert.Equal("-2 3", Session.Scalar("select cast(min(Qty) as varchar) + ' ' + cast(max(Qty) as varchar) from tblStockJournalItem where ItemId in (" & ida & "," & idb & ")"))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class

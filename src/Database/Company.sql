@@ -455,6 +455,7 @@ GO
 -- lines (blnQtyIN 1) in QtyIN, outward lines (0) in QtyOut, a transfer line (-1) out of CCID and into
 -- DestCCID; TotalPieceQty* in pieces of the batch's stock group. Sp_InsertItemStock sums these rows after each
 -- line it saves.
+-- A physical stock line holds the signed difference counted - stock (outward when negative), so it goes out by its size.
 CREATE TRIGGER Trg_PurchaseItemHistory ON tblPurchaseItem FOR INSERT, UPDATE, DELETE AS
 BEGIN
  SET NOCOUNT ON
@@ -495,7 +496,7 @@ BEGIN
   x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
   x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
  FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
-   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty + ISNULL(i.Free, 0) END AS QOut,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE ABS(i.Qty) + ISNULL(i.Free, 0) END AS QOut,
    CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
     WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
   FROM inserted i INNER JOIN tblStockJournal m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
