@@ -294,4 +294,35 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+    <Fact>
+    Public Sub New_Batch_Made_In_The_Batch_Window_From_A_Voucher_Line()
+        Session.Login()
+        Dim c = Code("NB")
+        Dim id = NewItem(c)
+        Dim shown = False
+        ' The batch window is a dialog; it is filled once the watcher has returned.
+        UI.OnDialog = Sub(d)
+                          Dim b = TryCast(d, frmItemBatch)
+                          If b Is Nothing Then Return
+                          shown = True
+                          b.BeginInvoke(New MethodInvoker(Sub()
+                                                              b.txtBatchCode.Text = c & "B2"
+                                                              b.txtPrate.Text = "90" : b.txtMRP.Text = "150" : b.txtSRate1.Text = "140"
+                                                              b.cmdSave.PerformClick()
+                                                          End Sub))
+                      End Sub
+        Dim w = OpenInward(2)
+        Try
+            UI.Run(Sub()
+                       AddLine(w, c, 6, 80)
+                       GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w.DGVItem, {New DataGridViewCellEventArgs(3, 0)})
+                   End Sub)
+        Finally
+            UI.OnDialog = Nothing
+        End Try
+        Assert.True(shown, UI.TakeMessages())
+        Assert.Equal("90 150 140", Session.Scalar("select cast(Prate as varchar) + ' ' + cast(MRP as varchar) + ' ' + cast(Srate1 as varchar) from tblItemStock where BatchUnique='" & c & "B2' and ItemID=" & id))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class
