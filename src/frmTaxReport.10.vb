@@ -107,7 +107,7 @@ Partial Public Class frmTaxReport
                 dgvTax.Rows.Add()
                 dgvTax("InvID", dgvTax.Rows.Count - 1).Value = SQL2("InvID")
                 dgvTax("InvNo", dgvTax.Rows.Count - 1).Value = SQL2("INvNo")
-                dgvTax("invDate", dgvTax.Rows.Count - 1).Value = SQL2("INvDate")
+                dgvTax("INvDate", dgvTax.Rows.Count - 1).Value = SQL2("INvDate")
                 dgvTax("GSTType", dgvTax.Rows.Count - 1).Value = SQL2("GSTType")
                 dgvTax("Party", dgvTax.Rows.Count - 1).Value = SQL2("Party")
                 dgvTax("PartyGSTIN", dgvTax.Rows.Count - 1).Value = SQL2("PartyGSTIN")

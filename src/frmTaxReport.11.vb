@@ -108,7 +108,7 @@ Partial Public Class frmTaxReport
 
                 dgvTax("InvID", dgvTax.Rows.Count - 1).Value = Con("InvID")
                 dgvTax("InvNo", dgvTax.Rows.Count - 1).Value = Con("INvNo")
-                dgvTax("invDate", dgvTax.Rows.Count - 1).Value = Con("INvDate")
+                dgvTax("INvDate", dgvTax.Rows.Count - 1).Value = Con("INvDate")
                 dgvTax("GSTType", dgvTax.Rows.Count - 1).Value = Con("GSTType")
                 dgvTax("Party", dgvTax.Rows.Count - 1).Value = Con("Party")
                 dgvTax("PartyGSTIN", dgvTax.Rows.Count - 1).Value = Con("PartyGSTIN")

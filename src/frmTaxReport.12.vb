@@ -121,7 +121,7 @@ Partial Public Class frmTaxReport
                 dgvTax.Rows.Add()
                 dgvTax.Item("InvID", dgvTax.Rows.Count - 1).Value = MainSql("InvID")
                 dgvTax.Item("InvNo", dgvTax.Rows.Count - 1).Value = MainSql("INvNo")
-                dgvTax.Item("invDate", dgvTax.Rows.Count - 1).Value = MainSql("INvDate")
+                dgvTax.Item("INvDate", dgvTax.Rows.Count - 1).Value = MainSql("INvDate")
                 dgvTax.Item("GSTType", dgvTax.Rows.Count - 1).Value = MainSql("GSTType")
                 dgvTax.Item("Party", dgvTax.Rows.Count - 1).Value = MainSql("Party")
                 dgvTax.Item("CashDiscount", dgvTax.Rows.Count - 1).Value = MainSql("CashDiscount")

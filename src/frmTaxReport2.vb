@@ -101,7 +101,7 @@ Partial Public Class frmTaxReport
                 dgvTax.Rows.Add()
                 dgvTax.Item("InvID", dgvTax.Rows.Count - 1).Value = Rs("InvID")
                 dgvTax.Item("InvNo", dgvTax.Rows.Count - 1).Value = Rs("INvNo")
-                dgvTax.Item("invDate", dgvTax.Rows.Count - 1).Value = Rs("INvDate")
+                dgvTax.Item("INvDate", dgvTax.Rows.Count - 1).Value = Rs("INvDate")
                 dgvTax.Item("GSTType", dgvTax.Rows.Count - 1).Value = Rs("GSTType")
                 dgvTax.Item("Party", dgvTax.Rows.Count - 1).Value = Rs("Party")
                 dgvTax.Item("PartyGSTIN", dgvTax.Rows.Count - 1).Value = Rs("PartyGSTIN")

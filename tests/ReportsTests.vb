@@ -11,11 +11,17 @@ Public Class ReportsTests
         End Get
     End Property
 
+    ' A day of this run's own in the financial year before the application date, so earlier runs do not add to its figures.
+    Private Shared Function RunDay(shift As Integer) As Date
+        Dim span = Math.Max(1, (DCSApp.AppDate - DCSApp.FyStartDate).Days - 1)
+        Return DCSApp.FyStartDate.AddDays((CInt(Now.TimeOfDay.TotalMinutes) + shift) Mod span)
+    End Function
+
     Private Shared Sub EnsureSale()
         Session.Login()
         If mInvNo <> "" Then Return
         mCode = "RPT" & Now.ToString("HHmmss")
-        mDay = DCSApp.FyStartDate.AddDays(40)
+        mDay = RunDay(0)
         UI.Run(Sub()
                    LoadForm("ITEMMASTER", False, 0)
                    Dim im = Mdi.MdiChildren.OfType(Of frmItemMaster).Last
@@ -79,5 +85,26 @@ Public Class ReportsTests
         Dim line = items.Single(Function(r) r("ItemCode") & "" = mCode)
         Assert.Equal(2, Val(line("Qty")))
         Assert.Empty(ShowReport("SALESREPORTS", "Sales Day Book", mDay.AddDays(1), mDay.AddDays(2)).Where(Function(r) r("InvNo") & "" = mInvNo))
+    End Sub
+
+    <Fact>
+    Public Sub Ledger_Report_Runs_A_Balance_From_Debit_To_Credit_And_Asks_For_A_Ledger()
+        Session.Login()
+        ' Agent Commission (44) gets 100 on one day and gives 150 the next, posted by the program's own voucher code
+        ' (earlier postings only add an opening line).
+        Dim d1 = RunDay(7), no = "RPT" & Now.ToString("HHmmss")
+        Assert.True(UI.Run(Function() VoucherInsert(1, 9, d1, Now, 44, 3, 0, no & "A", "", 100, 0, 0, 0, 0, 0)))
+        Assert.True(UI.Run(Function() VoucherInsert(1, 9, d1.AddDays(1), Now, 3, 44, 0, no & "B", "", 150, 0, 0, 0, 0, 0)))
+        Dim rows = ShowReport("ACCOUNTSREPORTS", "Ledger", d1, d1.AddDays(1), Sub(f) f.cmbLedger.SelectItem(44))
+        Assert.Equal("", UI.TakeMessages())
+        Dim a = rows.Single(Function(r) r("VoucherNo") & "" = no & "A"), b = rows.Single(Function(r) r("VoucherNo") & "" = no & "B")
+        Assert.Equal(100, Val(a("Debit")))
+        Assert.Equal(150, Val(b("Credit")))
+        ' The running balance reads "100.00 Dr" then "50.00 Cr" on a fresh company: each line moves it by its amount.
+        Dim signed = Function(x As Object) Val(x) * If(CStr(x).EndsWith(" Cr"), -1, 1)
+        Assert.Matches("^\d+\.\d\d (Dr|Cr)$", CStr(a("Balance")))
+        Assert.Equal(signed(a("Balance")) - 150, signed(b("Balance")))
+        ShowReport("ACCOUNTSREPORTS", "Ledger", d1, d1, Sub(f) f.cmbLedger.SelectedIndex = -1)
+        Assert.Contains("Please Select Ledger", UI.TakeMessages())
     End Sub
 End Class
