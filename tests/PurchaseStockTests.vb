@@ -1,0 +1,268 @@
+Imports System.Reflection
+
+Public Class PurchaseStockTests
+    ''' <summary>An item saved through the item master window; returns its ItemID.</summary>
+    Private Shared Function NewItem(code As String, Optional batchMode As String = clsBatchModes.NormalItem) As Long
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim w = Application.OpenForms.OfType(Of frmItemMaster).Last
+                   w.txtItemCode.Text = code
+                   w.txtItemName.Text = code & " NAME"
+                   w.cmbBatchMode.SelectItem(batchMode)
+                   w.txtPrate.Text = "80"
+                   w.txtMRP.Text = "120"
+                   w.txtSRate1.Text = "100"
+                   w.btnSave.PerformClick()
+                   w.Close()
+               End Sub)
+        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'"))
+    End Function
+
+    Private Shared Function Code(prefix As String) As String
+        Return prefix & (Now.Ticks \ 1000) Mod 100000000
+    End Function
+
+    ''' <summary>The voucher window of a type opened from the menu with the type's touch (batch) setting on.</summary>
+    Private Shared Function OpenInward(vchTypeId As Integer, Optional edit As Boolean = False, Optional invId As Long = 0) As frmInwardtransaction
+        Return UI.Run(Function()
+                          Dim i = CInt(mytblVchtypelOCATE(vchTypeId, 0))
+                          mytblVchtype.BlnTouchScreen(i) = 1
+                          LoadForm("", edit, invId, False, vchTypeId)
+                          mytblVchtype.BlnTouchScreen(i) = 0
+                          Return Application.OpenForms.OfType(Of frmInwardtransaction).Last
+                      End Function)
+    End Function
+
+    ''' <summary>Types the item code in the search box, presses Enter, fills quantity and rate, and adds the line.</summary>
+    Private Shared Sub AddLine(w As frmInwardtransaction, itemCode As String, qty As Double, rate As Double, Optional mrp As Double = 0)
+        w.txtSearch.Text = itemCode
+        w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+        w.txtQty.Text = qty.ToString
+        w.txtrate.Text = rate.ToString
+        If mrp > 0 Then w.txtMRP.Text = mrp.ToString
+        w.btnFill.PerformClick()
+    End Sub
+
+    Private Shared Sub ClickCell(g As DataGridView, col As String, row As Integer)
+        g.CurrentCell = g(col, row)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(g.Columns(col).Index, row)})
+    End Sub
+
+    Private Shared Function Num(sql As String) As Double
+        Return Val(Session.Scalar(sql) & "")
+    End Function
+
+    <Fact>
+    Public Sub Purchase_In_Batch_Voucher_Raises_Stock_And_An_Edit_Replaces_Its_Rows()
+        Session.Login()
+        Dim c = Code("PB")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, c, 10, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        Dim inv = Num("select max(InvId) from tblPurchaseItem where ItemId=" & id)
+        Assert.True(inv > 0, UI.TakeMessages())
+        Assert.Equal(10.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Assert.Equal(10.0, Num("select sum(QtyIN) from tblItemHistory where ItemID=" & id))
+        Assert.Equal(800.0, Num("select sum(AmountD) from tblVoucher where RefID=" & inv & " and VchTypeID=2"))
+
+        ' Reopened, its line removed and the item entered again with 4: the old rows go.
+        w = OpenInward(2, True, CLng(inv))
+        UI.Run(Sub()
+                   Assert.True(w.DGVItem.RowCount > 1, UI.TakeMessages())
+                   Assert.Equal(c, w.DGVItem(1, 0).Value)
+                   UI.Answers.Enqueue(DialogResult.Yes)
+                   ClickCell(w.DGVItem, "ButtonDeleteColumn", 0)
+                   AddLine(w, c, 4, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(4.0, Num("select sum(Qty) from tblPurchaseItem where InvId=" & inv))
+        Assert.Equal(4.0, Num("select sum(QtyIN) from tblItemHistory where ItemID=" & id))
+        Assert.Equal(4.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Assert.Equal(320.0, Num("select sum(AmountD) from tblVoucher where RefID=" & inv & " and VchTypeID=2"))
+        Dim m = UI.TakeMessages()
+        Assert.True(m.Replace("Do you want to remove this item '" & c & "'", "").Trim = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_Cost_Rate_Spreads_Discount_Over_Free_Goods_And_Credit_Needs_A_Party()
+        Session.Login()
+        Dim c = Code("PC")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
+        Dim m = UI.Run(Function()
+                           w.txtSearch.Text = c
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                           w.txtQty.Text = "10" : w.txtFree.Text = "2" : w.txtrate.Text = "90"
+                           w.txtItemDiscPer.Text = "10" : w.txtMRP.Text = "130" : w.txtSrate1.Text = "110"
+                           w.btnFill.PerformClick()
+                           w.cmbMOP.SelectedIndex = 1
+                           w.btnSave.PerformClick()
+                           Dim refused = UI.TakeMessages()
+                           w.cmbMOP.SelectedIndex = 0
+                           w.btnSave.PerformClick()
+                           Return refused
+                       End Function)
+        Assert.Equal("Please choose party for Credit Sale.", m)
+        Assert.Equal(1.0, Num("select count(*) from tblPurchaseItem where ItemId=" & id))
+        ' 10 + 2 free at 90 less 10% = 810, so each piece costs 67.5; the batch takes the new rates.
+        Assert.Equal(67.5, Num("select CRate from tblPurchaseItem where ItemId=" & id))
+        Assert.Equal("67.5 90 130 110 12", Session.Scalar("select cast(Crate as varchar) + ' ' + cast(Prate as varchar) + ' ' + cast(MRP as varchar) + ' ' + cast(Srate1 as varchar) + ' ' + cast(Qty as varchar) from tblItemStock where ItemID=" & id))
+        Assert.Equal(810.0, Num("select BillAmt from tblPurchase where InvId=(select InvId from tblPurchaseItem where ItemId=" & id & ")"))
+        m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Opening_Stock_Entered_In_The_Batch_Voucher_Gives_The_Opening_Stock_Value()
+        Session.Login()
+        Dim c = Code("OS")
+        Dim id = NewItem(c)
+        Dim before = UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, ""))
+        Dim w = OpenInward(1005)
+        UI.Run(Sub()
+                   AddLine(w, c, 10, 50)
+                   AddLine(w, c, 10, 60)
+                   w.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(20.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        ' 20 pieces at their average cost of 55.
+        Assert.Equal(55.0, Num("select WACrate from tblStockAvgPerday where itemId=" & id))
+        Assert.Equal(1100.0, UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, "")) - before)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Repacking_Turns_Raw_Material_Into_Finished_Goods_And_Prints()
+        Session.Login()
+        Dim fin = Code("RF"), raw = Code("RR")
+        Dim finId = NewItem(fin), rawId = NewItem(raw)
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 20)
+                   Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   w.tabItems.SelectedTab = w.tpgFinishedProduct
+                   w.txtSearch.Text = fin
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQty.Text = "2" : w.txtrate.Text = "80"
+                   w.btnFill.PerformClick()
+                   w.tabItems.SelectedTab = w.tpgRawMaterials
+                   w.txtSearch.Text = raw
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQtyRaw.Text = "5" : w.txtRateRaw.Text = "80"
+                   w.btnFillRaw.PerformClick()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(2.0, Num("select Qty from tblItemStock where ItemID=" & finId))
+        Assert.Equal(-5.0, Num("select Qty from tblItemStock where ItemID=" & rawId))
+        Assert.Equal(5.0, Num("select sum(QtyOut) from tblItemHistory where VchTypeID=20 and ItemID=" & rawId))
+        Dim inv = CLng(Num("select InvID from tblRepackingItem where ItemId=" & finId))
+        Assert.Equal(400.0, Num("select GrossAmtraw from tblRepacking where InvId=" & inv))
+        ' Reopened, its test print opens the layout designer on the voucher's lines.
+        Dim fields = UI.Run(Function()
+                                LoadForm("", True, inv, False, 20)
+                                Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
+                                w.btnVersion.PerformClick()
+                                w.btnTestPrint1.PerformClick()
+                                Dim d = Application.OpenForms.OfType(Of frmReportDesigner).Last
+                                Dim s = String.Join(",", d.chkFields.Items.Cast(Of Object))
+                                d.Close()
+                                Return s
+                            End Function)
+        Assert.Contains("ItemName", fields)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Batch_Shifted_To_A_New_Barcode_Keeps_Its_Stock_And_An_Unchanged_One_Is_Refused()
+        Session.Login()
+        Dim c = Code("BS")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, c, 6, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        Dim m = UI.Run(Function()
+                           LoadForm("", False, 0, False, 88, 88)
+                           Dim b = Application.OpenForms.OfType(Of frmBatchShifting).Last
+                           b.txtSearch.Text = c
+                           b.txtSearch_KeyDown(b.txtSearch, New KeyEventArgs(Keys.Enter))
+                           b.btnSave.PerformClick()
+                           Dim refused = UI.TakeMessages()
+                           b.txtBatchCode.Text = c & "N" : b.txtMRP.Text = "125" : b.txtSRate1.Text = "105"
+                           b.btnSave.PerformClick()
+                           Return refused
+                       End Function)
+        Assert.StartsWith("No difference between old barcode and new barcode details.", m)
+        Assert.Equal(1.0, Num("select count(*) from tblBatchShift where ItemID=" & id))
+        Assert.Equal(c & "N 125 105 6", Session.Scalar("select BatchCode + ' ' + cast(MRP as varchar) + ' ' + cast(Srate1 as varchar) + ' ' + cast(Qty as varchar) from tblItemStock where ItemID=" & id))
+        Assert.Equal(6.0, Num("select sum(QtyIN) from tblItemHistory where BatchUnique='" & c & "N'"))
+        m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_Note_Adds_And_Delivery_Note_Takes_Stock_In_The_Same_Window()
+        Session.Login()
+        Dim c = Code("PR")
+        Dim id = NewItem(c)
+        For Each t In {6, 5}
+            Dim w = OpenInward(t)
+            UI.Run(Sub()
+                       AddLine(w, c, If(t = 6, 7, 3), 80)
+                       w.btnSave.PerformClick()
+                   End Sub)
+        Next
+        Assert.Equal(7.0, Num("select sum(Qty) from tblStockJournalItem where ItemId=" & id & " and blnQtyIN=1"))
+        Assert.Equal(3.0, Num("select sum(QtyOut) from tblItemHistory where ItemID=" & id & " and VchTypeID=5"))
+        Assert.Equal(4.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+End Class
+Public Class PurchaseExplore
+    Private Shared Function Item(c As String) As Long
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Application.OpenForms.OfType(Of frmItemMaster).Last
+                   f.txtItemCode.Text = c : f.txtItemName.Text = c : f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtPrate.Text = "80" : f.txtMRP.Text = "120" : f.txtSRate1.Text = "100"
+                   f.btnSave.PerformClick() : f.Close()
+               End Sub)
+        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & c & "'"))
+    End Function
+    <Fact>
+    Public Sub Explore()
+        Session.Login()
+        Dim c = "BS" & (Now.Ticks \ 1000) Mod 100000000
+        Item(c)
+        UI.OnDialog = Sub(f)
+                          Console.WriteLine("DIALOG " & f.Name)
+                          f.Close()
+                      End Sub
+        Dim w As frmBatchShifting = Nothing
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 88, 88)
+                   w = Application.OpenForms.OfType(Of frmBatchShifting).Last
+                   Console.WriteLine("OPEN " & UI.TakeMessages())
+                   w.txtSearch.Text = c
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   Console.WriteLine("FILL " & UI.TakeMessages() & " old=" & w.txtOldBarcode.Text & " new=" & w.txtBatchCode.Text & " mrp=" & w.txtMRP.Text & " oldmrp=" & w.txtOldMRP.Text & " srate1=" & w.txtSRate1.Text)
+                   w.txtBatchCode.Text = c & "N"
+                   w.txtMRP.Text = "125"
+                   w.txtSRate1.Text = "105"
+               End Sub)
+        Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
+        UI.Run(Sub() w.btnSave.PerformClick())
+        Console.WriteLine("SAVE " & UI.TakeMessages())
+        Dim rs As New sqlControl
+        rs.Open("select * from tblBatchShift")
+        For Each col As DataColumn In rs.sqlDT.Columns
+            If rs.sqlDT.Rows.Count > 0 Then Console.WriteLine("BS " & col.ColumnName & "=" & CStr(rs.sqlDT.Rows(0)(col) & ""))
+        Next
+    End Sub
+End Class

@@ -1,0 +1,243 @@
+Imports ZensaNo.My.MyProject
+
+Public Class ToolsTests
+    Private Shared Sub Log(s As String)
+        IO.File.AppendAllText("/tmp/tools/log.txt", vbLf & s)
+    End Sub
+
+    ''' <summary>Opens the company through the server window and logs in as admin, as a user changes company.</summary>
+    Private Shared Sub OpenCompany(code As String)
+        UI.Run(Sub()
+                   Dim server = Forms.frmServerName
+                   server.Show()
+                   server.cmbCompany.SelectItem(code)
+                   Assert.Equal(code, server.cmbCompany.ItemDataString(server.cmbCompany.SelectedIndex))
+                   server.btnOK.PerformClick()
+                   Forms.frmlogin.txtUserName.Text = "admin"
+                   Forms.frmlogin.txtPassword.Text = "admin"
+                   Forms.frmlogin.btnLogin.PerformClick()
+               End Sub)
+        UI.TakeMessages()
+    End Sub
+
+    ''' <summary>A new company made in the Create Company window; its code.</summary>
+    Private Shared Function CreateCompany(name As String, Optional code As String = "") As String
+        If code = "" Then code = "T" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.OnDialog = Sub(f)
+                          Dim c = CType(f, frmCompanySettings)
+                          c.txtCompanyName.Text = name
+                          c.txtCompanyCode.Text = code
+                          c.BeginInvoke(New MethodInvoker(Sub()
+                                                              c.btnSave.PerformClick()
+                                                              If c.Visible Then c.Close()
+                                                          End Sub))
+                      End Sub
+        ' A dialog's window is kept when it closes; a new one is made for the next.
+        UI.Run(Sub()
+                   LoadForm("CREATECOMPANY")
+                   Forms.frmCompanySettings = Nothing
+               End Sub)
+        Return code
+    End Function
+
+    ''' <summary>Types the file name in a file dialog and presses its Open/Save button.</summary>
+    Private Shared Sub FileDialogPick(f As Form, file As String)
+        f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub A_Backup_Taken_In_The_Backup_Window_Restores_As_The_Company()
+        Session.Login()
+        ' Mono has no drive letters: C:\ is the stand-in's data folder, where it puts a C:\ path.
+        Environment.SetEnvironmentVariable("SystemDrive", IO.Path.GetDirectoryName(CStr(Session.Scalar("select filename from master.dbo.sysdatabases where name='master'"))))
+        Dim code = CreateCompany("Backup Co")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath, code & ".back")
+        UI.OnDialog = Sub(f)
+                          If TypeOf f Is frmBackupManager Then
+                              Dim b = CType(f, frmBackupManager)
+                              f.BeginInvoke(New MethodInvoker(Sub()
+                                                                  b.cmbBackupDatabase.SelectItem(code)
+                                                                  b.btnBrowseBackupPath.PerformClick()
+                                                                  b.cmdBackup.PerformClick()
+                                                                  ' The company is lost, then restored from its backup.
+                                                                  Session.Scalar("Drop Database [" & code & "] Delete From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")
+                                                                  b.btnSettingsRestore.PerformClick()
+                                                                  b.btnBrowseRestoreFile.PerformClick()
+                                                                  b.cmdrestore.PerformClick()
+                                                                  b.Close()
+                                                              End Sub))
+                          Else
+                              FileDialogPick(f, file)
+                          End If
+                      End Sub
+        UI.TakeMessages()
+        UI.Answers.Enqueue(DialogResult.OK)
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub() LoadForm("BACKUP DATABASE"))
+        Dim msgs = UI.TakeMessages()
+        Assert.True(IO.File.Exists(file), msgs)
+        Assert.Contains("Backup set belongs to another company " & code, msgs)
+        Assert.Contains("Restored database successfully.", msgs)
+        Assert.Equal(101, CInt(Session.Scalar("Select ApplicationID From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")))
+        Assert.Equal("Backup Co", Session.Scalar("Select CompanyName From [" & code & "].dbo.tblCompanyMaster"))
+    End Sub
+
+    <Fact>
+    Public Sub A_Company_Created_Is_Listed_And_Opens_And_A_Taken_Code_Is_Refused()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Created Co")
+        Assert.Contains("Company Created Co created.", UI.TakeMessages())
+        Try
+            OpenCompany(code)
+            Assert.Equal(code, DCSApp.CompanyCode)
+            Assert.Equal("Created Co", DCSApp.CompanyName)
+            Assert.Equal("Created Co", Session.Scalar("Select CompanyName From tblCompanyMaster"))
+            CreateCompany("Again", code)
+            CreateCompany("Bad code", "1A-")
+            Assert.Equal("Company Code Exists." & vbLf & "Please Enter a Company Code of letters, digits and _ , starting with a letter.", UI.TakeMessages())
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub The_Database_Update_Runs_To_Its_End_On_A_New_Company()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Update Co")
+        Try
+            OpenCompany(code)
+            UI.TakeMessages()
+            UI.Run(Sub()
+                       LoadForm("COMMANDWINDOW")
+                       Dim cw = Forms.frmCommandWindow
+                       cw.TabControl1.SelectedTab = cw.tpMaintanance
+                       cw.cmdUpdateDatabase.PerformClick()
+                       Assert.Equal(Cursors.Default, cw.Cursor)
+                   End Sub)
+            Assert.Equal("DONE", UI.TakeMessages())
+            ' Steps from its start, middle and end are in place.
+            Assert.Equal("<DEFAULT>", Session.Scalar("Select Department From tblDepartment Where DepartmentID=1"))
+            Assert.Equal(3, CInt(Session.Scalar("Select Count(*) From sys.columns Where (object_id=OBJECT_ID('tblItemMaster') And name='DepartmentID') Or (object_id=OBJECT_ID('tblOfferCumilativeItems') And name='ItemCategoryID') Or (object_id=OBJECT_ID('tblUserLog') And name='Deleted')")))
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub End_Of_Year_Moves_The_Year_And_Carries_The_Balances()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Year Co")
+        Try
+            OpenCompany(code)
+            Dim oldEnd = DCSApp.FyEndDate.Date
+            Dim dr = CLng(Session.Scalar("Select Min(LID) From tblLedger"))
+            Dim cr = CLng(Session.Scalar("Select Max(LID) From tblLedger"))
+            Dim drName = CStr(Session.Scalar("Select LName From tblLedger Where LID=" & dr))
+            UI.Run(Sub() VoucherInsert(1, 6, oldEnd.AddDays(-10), Now, dr, cr, 1, "1", "", 500, 0, 0, 0, 0, 0))
+            UI.OnDialog = Sub(f) CType(f, frmCustomMessageBox).flpButtons.Controls.OfType(Of Button).First(Function(b) b.Text = "Yes").PerformClick()
+            UI.TakeMessages()
+            UI.Run(Sub()
+                       LoadForm("ENDOFYEAR")
+                       Dim w = Forms.frmEndOfYear
+                       Dim balance = Function() w.dgvBalances.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Ledger").Value) = drName).Cells("Debit").Value
+                       Assert.Equal(500.0, CDbl(balance()))
+                       ' A year that ends before it starts is refused.
+                       w.dtpNewEnd.Value = w.dtpNewStart.Value.AddDays(-1)
+                       w.btnSave.PerformClick()
+                       Assert.Equal("The new year must end after it starts.", UI.TakeMessages())
+                       w.dtpNewEnd.Value = oldEnd.AddYears(1)
+                       w.btnSave.PerformClick()
+                       ' The new year's closing balances start from the old year's.
+                       Assert.Equal(500.0, CDbl(balance()))
+                   End Sub)
+            Assert.Contains("The financial year is closed.", UI.TakeMessages())
+            Assert.Equal(oldEnd.AddDays(1), DCSApp.FyStartDate)
+            Assert.Equal(oldEnd.AddDays(1), CDate(Session.Scalar("Select FystartDate From tblCompanyMaster")))
+            Assert.Equal(oldEnd.AddYears(1), CDate(Session.Scalar("Select FyEndDate From tblCompanyMaster")))
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+
+    ''' <summary>A sales voucher type saved in the Voucher Type window: print preview for the admin group, round-off mode and prefix; its id.</summary>
+    Private Shared Function NewSalesVoucherType(preview As Boolean, roundOff As Integer, prefix As String) As Integer
+        Dim name = "VT " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim w = Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+                   w.txtVchType.Text = name
+                   w.cboParentVchType.Focus()
+                   w.cboParentVchType.SelectItem(1)
+                   Dim admin = w.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
+                   w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
+                   w.cboRoundoff.SelectedIndex = roundOff
+                   w.txtPrefix.Text = prefix
+                   ' The discount source shows only with item-wise percentage discount.
+                   w.btnDiscount.PerformClick()
+                   w.TgsItemWisePercentageDiscount.Checked = True
+                   Assert.True(w.cmbItemDiscountFrom.Visible)
+                   w.TgsItemWisePercentageDiscount.Checked = False
+                   Assert.False(w.cmbItemDiscountFrom.Visible)
+                   w.btnSave.Focus()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Return CInt(Session.Scalar("Select VchTypeID From tblVchType Where VchType='" & name & "'"))
+    End Function
+
+    <Fact>
+    Public Sub Two_Voucher_Types_Saved_With_Different_Settings_Read_Back_Through_FillVchTypeClass()
+        Session.Login()
+        UI.TakeMessages()
+        Dim a = NewSalesVoucherType(True, 1, "PA")
+        Dim b = NewSalesVoucherType(False, 2, "PB")
+        Assert.Equal("", UI.TakeMessages())
+        Dim ta As New transSettings, tb As New transSettings
+        UI.Run(Sub()
+                   FillVchTypeClass(a, ta)
+                   FillVchTypeClass(b, tb)
+               End Sub)
+        Assert.Equal({1, 1}, {ta.MParentVchTypeID, tb.MParentVchTypeID})
+        Assert.Equal({True, False}, {ta.BLNSHOWPREVIEW, tb.BLNSHOWPREVIEW})
+        Assert.Equal({1, 2}, {ta.IntRoundOffMode, tb.IntRoundOffMode})
+        Assert.Equal({"PA", "PB"}, {ta.Prefix, tb.Prefix})
+    End Sub
+
+    <Fact>
+    Public Sub The_Command_Window_Maintenance_And_Query_Buttons_Act()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Maintenance Co")
+        Try
+            OpenCompany(code)
+            ' My.Forms keeps its windows per thread: the program's are those of its UI thread.
+            Dim cw = UI.Run(Function() Forms.frmCommandWindow)
+            UI.Run(Sub()
+                       LoadForm("COMMANDWINDOW")
+                       cw.TabControl1.SelectedTab = cw.tpMaintanance
+                       cw.btnEnableMobileSync.PerformClick()
+                   End Sub)
+            ' A user changed is marked for the mobile app.
+            Session.Scalar("Update tblUserMaster Set Status=Status")
+            Assert.Equal("Changed", Session.Scalar("Select Status From tblmobileSyncStatus Where TableName='User'"))
+            UI.Run(Sub() cw.btnDisableMobileSync.PerformClick())
+            Assert.True(IsDBNull(Session.Scalar("Select OBJECT_ID('TrgMobileSyncStatusUser')")))
+            Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
+
+            UI.Run(Sub()
+                       cw.TabControl1.SelectedTab = cw.tpQueryAnalyser
+                       cw.txtQuery.Text = "Select Count(*) As N From tblTaxClass Where IgstTaxper>=5"
+                       cw.btnExecute.PerformClick()
+                       Assert.Equal(1, CInt(cw.DvgData.Rows(0).Cells("N").Value))
+                       cw.btncheckdb.PerformClick()
+                       Assert.Contains("CHECKDB found 0 allocation errors", CStr(cw.DvgData.Rows(0).Cells("MessageText").Value))
+                   End Sub)
+            Assert.Equal("Check db completed ", UI.TakeMessages())
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+End Class
