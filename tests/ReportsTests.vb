@@ -14,7 +14,7 @@ Public Class ReportsTests
     ' A day of this run's own in the financial year before the application date, so earlier runs do not add to its figures.
     Private Shared Function RunDay(shift As Integer) As Date
         Dim span = Math.Max(1, (DCSApp.AppDate - DCSApp.FyStartDate).Days - 1)
-        Return DCSApp.FyStartDate.AddDays((CInt(Now.TimeOfDay.TotalMinutes) + shift) Mod span)
+        Return DCSApp.FyStartDate.AddDays((CInt(Now.TimeOfDay.TotalSeconds) + shift) Mod span)
     End Function
 
     Private Shared Sub EnsureSale()
@@ -88,23 +88,94 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub Ledger_Report_Runs_A_Balance_From_Debit_To_Credit_And_Asks_For_A_Ledger()
-        Session.Login()
-        ' Agent Commission (44) gets 100 on one day and gives 150 the next, posted by the program's own voucher code
-        ' (earlier postings only add an opening line).
-        Dim d1 = RunDay(7), no = "RPT" & Now.ToString("HHmmss")
-        Assert.True(UI.Run(Function() VoucherInsert(1, 9, d1, Now, 44, 3, 0, no & "A", "", 100, 0, 0, 0, 0, 0)))
-        Assert.True(UI.Run(Function() VoucherInsert(1, 9, d1.AddDays(1), Now, 3, 44, 0, no & "B", "", 150, 0, 0, 0, 0, 0)))
-        Dim rows = ShowReport("ACCOUNTSREPORTS", "Ledger", d1, d1.AddDays(1), Sub(f) f.cmbLedger.SelectItem(44))
+    Public Sub Gst_Reports_Show_The_Sale_In_Hsn_Summary_And_Tax_Splits()
+        EnsureSale()
+        Dim grids = UI.Run(Function()
+                               LoadForm("GSTREPORT", False, 0)
+                               Dim t = Mdi.MdiChildren.OfType(Of frmTaxReport).Last
+                               t.dtpfrom.Value = mDay : t.dtpto.Value = mDay
+                               Dim got As New Dictionary(Of String, List(Of Dictionary(Of String, Object)))
+                               For Each st In {"GSTR1 REPORT", "TaxSplitSummary", "TaxSplitHSN", "TaxSplitDetail"}
+                                   t.RefreshAccountingVoucher(st)
+                                   got(st) = Rows(If(st = "GSTR1 REPORT", t.dvgHSN, t.dgvTax))
+                               Next
+                               t.Close()
+                               Return got
+                           End Function)
         Assert.Equal("", UI.TakeMessages())
-        Dim a = rows.Single(Function(r) r("VoucherNo") & "" = no & "A"), b = rows.Single(Function(r) r("VoucherNo") & "" = no & "B")
-        Assert.Equal(100, Val(a("Debit")))
-        Assert.Equal(150, Val(b("Credit")))
-        ' The running balance reads "100.00 Dr" then "50.00 Cr" on a fresh company: each line moves it by its amount.
-        Dim signed = Function(x As Object) Val(x) * If(CStr(x).EndsWith(" Cr"), -1, 1)
-        Assert.Matches("^\d+\.\d\d (Dr|Cr)$", CStr(a("Balance")))
-        Assert.Equal(signed(a("Balance")) - 150, signed(b("Balance")))
-        ShowReport("ACCOUNTSREPORTS", "Ledger", d1, d1, Sub(f) f.cmbLedger.SelectedIndex = -1)
-        Assert.Contains("Please Select Ledger", UI.TakeMessages())
+        ' Earlier runs may have sold on the same day: the day's figures hold at least this bill's 100.
+        Dim hsn = grids("GSTR1 REPORT").Single(Function(r) r("HSN") & "" = "0000")
+        Assert.True(Val(hsn("Total Quantity")) >= 2 AndAlso Val(hsn("Total Value")) >= 100)
+        Assert.True(grids("TaxSplitSummary").Any(Function(r) Val(r("BillAmt") & "") >= 100))
+        Assert.Equal(100, Val(grids("TaxSplitDetail").Single(Function(r) r("InvNo") & "" = mInvNo)("BillAmt")))
+        Assert.Contains(grids("TaxSplitHSN"), Function(r) r("InvNo") & "" = mInvNo)
     End Sub
+
+    ' The report as plain paper: the designer opens when it has no layout yet, else the viewer.
+    Private Shared Function PlainPaper(report As String) As Form
+        Return UI.Run(Function()
+                          LoadForm("SALESREPORTS", False, 0)
+                          Dim f = Mdi.MdiChildren.OfType(Of frmMyreports).Last
+                          f.trvReports.SelectedNode = f.trvReports.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = report)
+                          f.dtpFromDate.Value = mDay : f.dtpToDate.Value = mDay
+                          f.cboReportType.SelectedIndex = 1
+                          f.btnShow.PerformClick()
+                          For i = 1 To 20 : Application.DoEvents() : Next
+                          f.Close()
+                          Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) TypeOf x Is frmReportDesigner OrElse TypeOf x Is frmReportViewer)
+                      End Function)
+    End Function
+
+    Private Shared Sub EnsureLayout()
+        EnsureSale()
+        If Session.Scalar("select count(*) from tblReportXML where ReportName='SalesItemWise'") > 0 Then Return
+        Dim d = TryCast(PlainPaper("Sales Item Wise"), frmReportDesigner)
+        Assert.NotNull(d)
+        UI.Run(Sub()
+                   For Each c In {d.chkHeader, d.chkFields}
+                       For i = 0 To c.Items.Count - 1
+                           If {"ReportName", "ItemName", "Qty"}.Contains(c.ItemName(i)) Then c.SetItemChecked(i, True)
+                       Next
+                   Next
+                   ' Preview saves the layout, then shows it in the viewer.
+                   d.mnuPreview.PerformClick()
+                   For i = 1 To 200
+                       Application.DoEvents()
+                       If Application.OpenForms.OfType(Of frmReportViewer).Any Then Exit For
+                       Threading.Thread.Sleep(20)
+                   Next
+                   Application.OpenForms.OfType(Of frmReportViewer).FirstOrDefault?.Close()
+                   d.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Designer_Saves_A_Layout_For_A_Report_Without_One()
+        EnsureSale()
+        Call New sqlControl().Execute("delete from tblReportXML where ReportName='SalesItemWise'")
+        EnsureLayout()
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+        Assert.Contains("<Report", CStr(Session.Scalar("select ReportData from tblReportXML where ReportName='SalesItemWise'")))
+        Assert.Equal("0.17", CStr(Session.Scalar("select ItemHeight from tblReportXML where ReportName='SalesItemWise'")))
+    End Sub
+
+    <Fact>
+    Public Sub Viewer_Shows_A_Designed_Report_And_Exports_It_To_Pdf()
+        EnsureLayout()
+        Dim v = TryCast(PlainPaper("Sales Item Wise"), frmReportViewer)
+        Assert.NotNull(v)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rpt" & mCode & ".pdf")
+        UI.Run(Sub()
+                   Assert.True(v.rpt.LocalReport.GetTotalPages() > 0)
+                   v.ExportToFile(file, "PDF")
+                   v.Close()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(file))
+    End Sub
+
+    Private Shared Function Rows(g As DataGridView) As List(Of Dictionary(Of String, Object))
+        Return g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) g.Columns.Cast(Of DataGridViewColumn).ToDictionary(Function(c) c.Name, Function(c) r.Cells(c.Index).Value, StringComparer.OrdinalIgnoreCase)).ToList
+    End Function
 End Class

@@ -285,13 +285,13 @@ CREATE TABLE tblMessagingMaster (UniQueID numeric(18,0) NOT NULL, ActiveStatus n
  UserName varchar(500), vchtypeids varchar(max))
 GO
 CREATE TABLE tblReportXML (ReportID numeric(18,0) IDENTITY(1,1) NOT NULL PRIMARY KEY, blnDontSplitItemToNextLine numeric(18,0),
- blnItemBottomBorder numeric(18,0), blnItemLeftBorder numeric(18,0), blnItemRightBorder numeric(18,0), blnItemTopBorder numeric(18,0),
+ blnItemBottomBorder bit, blnItemLeftBorder bit, blnItemRightBorder bit, blnItemTopBorder bit,
  blnShowDescription numeric(18,0), BlnShowSerialNo numeric(18,0), blnTemplateFile numeric(18,0), BottomBorder varchar(500),
  BottomMargin varchar(500), CharWidth numeric(18,0), CharWidthSerialNo numeric(18,0), DesignData varchar(max), DesignerHeight float,
  FileData nvarchar(max), isBarcode numeric(18,0), ItemCaptionBold varchar(500), ItemCaptionSize varchar(500), LeftBorder varchar(500),
  LeftMargin varchar(500), NoOfItems numeric(18,0), PaperHeight varchar(500), PaperWidth varchar(500), ReportData varchar(max),
  ReportName varchar(500), RightBorder varchar(500), RightMargin varchar(500), TemplateFileName varchar(500), TopBorder varchar(500),
- TopMargin varchar(500), VchtypeID numeric(18,0))
+ TopMargin varchar(500), VchtypeID numeric(18,0), HeaderHeight varchar(500), FooterHeight varchar(500), ItemHeight varchar(500))
 GO
 CREATE TABLE tblDeviceConfig (BCQtyFieldVal varchar(50), BCQtyFieldValQR varchar(50), BCString varchar(max), BCWeightFieldVal varchar(500),
  BCWeightFieldValQR varchar(50), BDeviceModelNo varchar(500), BlnBarcode numeric(18,0), blnInvoice numeric(18,0), blnPole numeric(18,0),
