@@ -822,7 +822,11 @@ Partial Class frmDataMigration
         '
         Me.dgvLog.AllowUserToDeleteRows = False
         Me.dgvLog.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        ' The client ID's text above has already written a log row (ClearCompany); Mono gives its blank new row
+        ' no cells for columns added after it, so the new row is made again once the columns are in, as .NET has it.
+        Me.dgvLog.AllowUserToAddRows = False
         Me.dgvLog.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DateTime, Me.ActivityLog})
+        Me.dgvLog.AllowUserToAddRows = True
         Me.TableLayoutPanelDCS1.SetColumnSpan(Me.dgvLog, 4)
         Me.dgvLog.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvLog.Location = New System.Drawing.Point(182, 272)

@@ -1,10 +1,6 @@
 Imports ZensaNo.My.MyProject
 
 Public Class ToolsTests
-    Private Shared Sub Log(s As String)
-        IO.File.AppendAllText("/tmp/tools/log.txt", vbLf & s)
-    End Sub
-
     ''' <summary>Opens the company through the server window and logs in as admin, as a user changes company.</summary>
     Private Shared Sub OpenCompany(code As String)
         UI.Run(Sub()
@@ -236,6 +232,72 @@ Public Class ToolsTests
                        Assert.Contains("CHECKDB found 0 allocation errors", CStr(cw.DvgData.Rows(0).Cells("MessageText").Value))
                    End Sub)
             Assert.Equal("Check db completed ", UI.TakeMessages())
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+    ''' <summary>Waits (up to 20 s) until the program's UI thread sees done.</summary>
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        For i = 1 To 200
+            If UI.Run(done) Then Exit Sub
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Fail("Waited in vain")
+    End Sub
+
+    <Fact>
+    Public Sub Data_Migration_Excel_Read_Needs_OleDb_And_Staged_Rows_Migrate_To_Items()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Migration Co")
+        Try
+            OpenCompany(code)
+            Dim w As frmDataMigration = Nothing
+            ' The window opened from its menu (its loading ends after its first log line is written), Excel chosen as the migration type.
+            Dim chooseExcel = Sub()
+                                  UI.Run(Sub()
+                                             LoadForm("DataMigration")
+                                             w = Forms.frmDataMigration
+                                         End Sub)
+                                  WaitFor(Function() w.lblTempMigration.Text <> "")
+                                  UI.Run(Sub()
+                                             w.dgvMigrationType.CurrentCell = w.dgvMigrationType(0, 0)
+                                             GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.dgvMigrationType, {New DataGridViewCellEventArgs(0, 0)})
+                                         End Sub)
+                              End Sub
+            ' A step's window work goes on after its log line is written: each click waits for the page it leads to.
+            Dim clickTo = Sub(b As Button, page As TabPage)
+                              UI.Run(Sub() b.PerformClick())
+                              WaitFor(Function() w.tabMigration.SelectedTab Is page)
+                          End Sub
+            UI.TakeMessages()
+            chooseExcel()
+            clickTo(w.btnNext, w.tpgExcel)
+            UI.Run(Sub() w.txtExcelFile.Text = IO.Path.Combine(IO.Path.GetTempPath, "items.xls"))
+            clickTo(w.btnNext, w.tpgImportData)
+            UI.Run(Sub()
+                       w.btnImportData.PerformClick()
+                       w.btnImportToTempTable.PerformClick()
+                   End Sub)
+            WaitFor(Function() w.btnNext.Enabled)
+            ' Mono has no OLE DB: the sheet cannot be read.
+            Assert.Equal("OleDb is not implemented." & vbLf & "OleDb is not implemented." & vbLf & "Imported to temporary table", UI.TakeMessages())
+            ' Rows an import left in the temporary table are opened and migrated, amending the company.
+            Session.Scalar("Insert into migratedata (ItemCode,ItemName,ItemCodeUniCode,ItemNameUniCode,Category,MnfName,Description,BlnExpiry,PLUNo,HSNCODE,VAT,CGSTTaxPer,SGSTTaxPer,IGSTTaxPer,CessPer,BatchCode,Expirydate,RateInclusive,RateInclusivePurchase,QOH,MRP,Prate,Crate,Srate1,Srate2,Srate3,Srate4,Srate5,rack,unit,ccname) values ('MIG1','Migrated Soap','','','Mig Cat','Mig Mnf','',0,7001,'3401',18,9,9,18,0,'B1','31-Dec-2030',0,0,12,50,30,30,45,45,50,50,50,'R1','PCS','')")
+            UI.Run(Sub() w.Close())
+            chooseExcel()
+            clickTo(w.btnNext, w.tpgExcel)
+            clickTo(w.btnNext, w.tpgImportData)
+            clickTo(w.btnNext, w.tpgMigrate)
+            UI.Run(Sub()
+                       w.tgsAmendData.Checked = True
+                       w.btnMigrate.PerformClick()
+                   End Sub)
+            WaitFor(Function() w.lblMigrateStatus.Text = "Migration completed")
+            Assert.Equal("Migration Completed.", UI.TakeMessages())
+            Assert.Equal("Migrated Soap", Session.Scalar("Select ItemName From tblItemMaster Where ItemCode='MIG1'"))
+            Assert.Equal("Mig Cat", Session.Scalar("Select c.Category From tblItemMaster i Join tblCategories c On c.CategoryID=i.CategoryID Where i.ItemCode='MIG1'"))
+            Assert.Equal(50.0, CDbl(Session.Scalar("Select s.MRP From tblItemStock s Join tblItemMaster i On i.ItemID=s.ItemID Where i.ItemCode='MIG1' And s.BatchCode='B1'")))
         Finally
             OpenCompany(home)
         End Try

@@ -381,7 +381,7 @@ CREATE TABLE tblItemHistory (BaseBatchCrate float, basebatchunique varchar(500),
 GO
 
 -- Tables other jobs read or write that no upgrade step creates.
-CREATE TABLE migratedata (MigrateID numeric(18,0) IDENTITY(1,1) NOT NULL)
+CREATE TABLE migratedata (MigrateID numeric(18,0) IDENTITY(1,1) NOT NULL, QOH float)
 CREATE TABLE tblImageData (TemplateID numeric(18,0), ImageName varchar(200), SourceWindow varchar(100), ImageData varbinary(max))
 CREATE TABLE JHMA_Logs (ID numeric(18,0), MachineNo varchar(50), BillNo numeric(18,0), BillDate datetime, BarCodeInLabel varchar(100), Itemcode varchar(100), BarCode varchar(100), PluNo varchar(50), Qty float, Price float, Total float, InvNo varchar(50))
 CREATE TABLE tbltransSMSScheme (SMSSchID numeric(18,0) NOT NULL PRIMARY KEY, SMSName varchar(100), APIString varchar(max))
