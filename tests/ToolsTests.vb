@@ -298,6 +298,44 @@ Public Class ToolsTests
             Assert.Equal("Migrated Soap", Session.Scalar("Select ItemName From tblItemMaster Where ItemCode='MIG1'"))
             Assert.Equal("Mig Cat", Session.Scalar("Select c.Category From tblItemMaster i Join tblCategories c On c.CategoryID=i.CategoryID Where i.ItemCode='MIG1'"))
             Assert.Equal(50.0, CDbl(Session.Scalar("Select s.MRP From tblItemStock s Join tblItemMaster i On i.ItemID=s.ItemID Where i.ItemCode='MIG1' And s.BatchCode='B1'")))
+            Assert.Equal(1, CInt(Session.Scalar("Select Count(*) From tblUserLog Where WindowName='DATAMIGRATION'")))
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Convert_In_The_Command_Window_Upgrades_An_Old_Database_And_Its_User_Log_Records_A_Deleted_Item()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Upgrade Co")
+        Try
+            OpenCompany(code)
+            ' A database of an older version: without the item master's user log trigger and the user activity view.
+            Session.Scalar("Drop Trigger Trg_ItemmasterUserLog Drop View VwMSUserActivity")
+            Dim status = ""
+            UI.OnDialog = Sub(f)
+                              Dim v = CType(f, frmVersionUpgrade)
+                              v.BeginInvoke(New MethodInvoker(Sub()
+                                                                  v.btnConvert.PerformClick()
+                                                                  status = v.lblStatus.Text
+                                                                  v.Close()
+                                                              End Sub))
+                          End Sub
+            UI.TakeMessages()
+            UI.Answers.Enqueue(DialogResult.Yes)
+            UI.Run(Sub()
+                       LoadForm("COMMANDWINDOW")
+                       Dim cw = Forms.frmCommandWindow
+                       cw.TabControl1.SelectedTab = cw.tpQueryAnalyser
+                       cw.txtQuery.Text = "convert"
+                       cw.btnExecute.PerformClick()
+                   End Sub)
+            Assert.StartsWith("Convert the database of Upgrade Co (" & code & ") to version ", UI.TakeMessages())
+            Assert.StartsWith("Database converted to version ", status)
+            Assert.False(IsDBNull(Session.Scalar("Select OBJECT_ID('VwMSUserActivity')")))
+            Session.Scalar("Insert Into tblItemMaster (ItemID,ItemCode,ItemName,UserID,SystemName) Values (9001,'ULOG1','Logged Item'," & DCSApp.strUserID & ",'PC')")
+            UI.Run(Sub() DeletemasterTrans("ITEMMASTER", 9001))
+            Assert.Equal("Delete", Session.Scalar("Select Action From tblUserLog Where WindowName='ItemMaster' And UniqueFiledValue='ULOG1'"))
         Finally
             OpenCompany(home)
         End Try
