@@ -616,7 +616,7 @@ Public Class frmBackupManager
         lblHeader.Text = "Database Configuration Tool [BACKUP DATABASE]"
         cmdBackup.Focus()
     End Sub
-    Private Sub btnSettingsRestore_Click(sender As Object, e As EventArgs) Handles btnSettingsRestore.Click
+    Public Sub btnSettingsRestore_Click(sender As Object, e As EventArgs) Handles btnSettingsRestore.Click
         TabControl1.SelectedIndex = 1
         lblHeader.Text = "Database Configuration Tool [RESTORE DATABASE]"
         cmdrestore.Focus()

@@ -85,6 +85,16 @@ Partial Module mdlMain
                             End If
                         End If
 
+                    Case "RESTORE DATABASE", "RESTOREDATABASE"
+                        ' The Tools menu's Restore Database: the backup window on its restore page.
+                        If frmBackupManager.LoadWindow(frmBackupManager.BackupRestore.Restore, DCSApp.CompanyCode) Then
+                            frmBackupManager.btnSettingsRestore_Click(Nothing, Nothing)
+                            frmBackupManager.ShowDialog()
+                        Else
+                            frmBackupManager.Close()
+                            frmBackupManager.Dispose()
+                        End If
+
                     Case "GROUPSMS"
                         '******************************
                         Dim FRMGROUPSMSE As frmGroupSMS

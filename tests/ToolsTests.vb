@@ -49,18 +49,19 @@ Public Class ToolsTests
         Environment.SetEnvironmentVariable("SystemDrive", IO.Path.GetDirectoryName(CStr(Session.Scalar("select filename from master.dbo.sysdatabases where name='master'"))))
         Dim code = CreateCompany("Backup Co")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, code & ".back")
+        ' Backup from the Tools menu's Backup Database; the company is lost; Restore Database brings it back.
         UI.OnDialog = Sub(f)
                           If TypeOf f Is frmBackupManager Then
                               Dim b = CType(f, frmBackupManager)
                               f.BeginInvoke(New MethodInvoker(Sub()
-                                                                  b.cmbBackupDatabase.SelectItem(code)
-                                                                  b.btnBrowseBackupPath.PerformClick()
-                                                                  b.cmdBackup.PerformClick()
-                                                                  ' The company is lost, then restored from its backup.
-                                                                  Session.Scalar("Drop Database [" & code & "] Delete From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")
-                                                                  b.btnSettingsRestore.PerformClick()
-                                                                  b.btnBrowseRestoreFile.PerformClick()
-                                                                  b.cmdrestore.PerformClick()
+                                                                  If IO.File.Exists(file) Then
+                                                                      b.btnBrowseRestoreFile.PerformClick()
+                                                                      b.cmdrestore.PerformClick()
+                                                                  Else
+                                                                      b.cmbBackupDatabase.SelectItem(code)
+                                                                      b.btnBrowseBackupPath.PerformClick()
+                                                                      b.cmdBackup.PerformClick()
+                                                                  End If
                                                                   b.Close()
                                                               End Sub))
                           Else
@@ -69,10 +70,15 @@ Public Class ToolsTests
                       End Sub
         UI.TakeMessages()
         UI.Answers.Enqueue(DialogResult.OK)
+        UI.Run(Sub()
+                   LoadForm("BACKUP DATABASE")
+                   Forms.frmBackupManager = Nothing
+               End Sub)
+        Assert.True(IO.File.Exists(file), UI.TakeMessages())
+        Session.Scalar("Drop Database [" & code & "] Delete From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")
         UI.Answers.Enqueue(DialogResult.Yes)
-        UI.Run(Sub() LoadForm("BACKUP DATABASE"))
+        UI.Run(Sub() LoadForm("Restore Database"))
         Dim msgs = UI.TakeMessages()
-        Assert.True(IO.File.Exists(file), msgs)
         Assert.Contains("Backup set belongs to another company " & code, msgs)
         Assert.Contains("Restored database successfully.", msgs)
         Assert.Equal(101, CInt(Session.Scalar("Select ApplicationID From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")))
