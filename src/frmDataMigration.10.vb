@@ -5,8 +5,8 @@ Partial Public Class frmDataMigration
     Inherits Form
 
     ''' <summary>
-    ''' Async Sub so the log writes can be awaited; the migration steps themselves run synchronously
-    ''' on the UI thread, and every exception is caught below.
+    ''' Async Sub so the log writes can be awaited; each migration step is awaited, so it ends before
+    ''' the next one starts, and every exception is caught below.
     ''' </summary>
     Private Async Sub btnMigrate_Click(sender As Object, e As EventArgs) Handles btnMigrate.Click
         Try
@@ -35,10 +35,10 @@ Partial Public Class frmDataMigration
 
 
                         lblMigrateStatus.Text = "Clearing Data"
-                        fnClearTransation()
+                        Await fnClearTransation()
                         pbMigrate.Value = 20
                         lblMigrateStatus.Text = "Clearing Data"
-                        fnClearTransation()
+                        Await fnClearTransation()
 
                     End If
 
@@ -58,7 +58,7 @@ Partial Public Class frmDataMigration
                     ' Each step blocks the UI thread, so DoEvents lets the new status text paint
                     ' before and after the step.
                     Application.DoEvents()
-                    FnCreateCostCentre()
+                    Await FnCreateCostCentre()
                     Application.DoEvents()
                     pbMigrate.Value = 25
 
@@ -67,7 +67,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "Unit migrating"
                     Application.DoEvents()
-                    FnCrateUnit()
+                    Await FnCrateUnit()
                     Application.DoEvents()
                     pbMigrate.Value = 30
 
@@ -77,7 +77,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "Category migrating"
                     Application.DoEvents()
-                    FnCrateCategory()
+                    Await FnCrateCategory()
                     Application.DoEvents()
                     pbMigrate.Value = 30
 
@@ -87,7 +87,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "Taxclass migrating."
                     Application.DoEvents()
-                    FnCrateTaxClassID()
+                    Await FnCrateTaxClassID()
                     Application.DoEvents()
                     pbMigrate.Value = 40
 
@@ -96,7 +96,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "Manufacturer migrating."
                     Application.DoEvents()
-                    FnCrateManufacture()
+                    Await FnCrateManufacture()
                     Application.DoEvents()
                     pbMigrate.Value = 50
 
@@ -107,7 +107,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "HSNCODE migrating."
                     Application.DoEvents()
-                    FnCrateHSNCODE()
+                    Await FnCrateHSNCODE()
                     Application.DoEvents()
                     pbMigrate.Value = 60
 
@@ -116,7 +116,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "Item Master migrating."
                     Application.DoEvents()
-                    fnCreateItemMaster()
+                    Await fnCreateItemMaster()
                     Application.DoEvents()
                     pbMigrate.Value = 70
 
@@ -126,7 +126,7 @@ Partial Public Class frmDataMigration
 
                     lblMigrateStatus.Text = "Batchcode migrating."
                     Application.DoEvents()
-                    FnCreateBatch()
+                    Await FnCreateBatch()
                     Application.DoEvents()
                     pbMigrate.Value = 100
 

@@ -24,7 +24,7 @@ Partial Public Class frmDataMigration
             ' between steps.
             Application.DoEvents()
 
-            AddMigrateDataColumns()
+            Await AddMigrateDataColumns()
             If txtExcelFile.Text <> "" Then
                 Await ExcelMigration(txtExcelFile.Text)
 

@@ -18,7 +18,7 @@ Partial Public Class frmDataMigration
         Try
             ' An empty query leaves without logging or showing anything.
             If Query = "" Then Exit Try
-            AddMigrateDataColumns()
+            Await AddMigrateDataColumns()
             Dim sql As New sqlControl
             sql.Open(Query)
             Dim dt As DataTable = sql.sqlDT

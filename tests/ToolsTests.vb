@@ -279,6 +279,17 @@ Public Class ToolsTests
             UI.TakeMessages()
             chooseExcel()
             clickTo(w.btnNext, w.tpgExcel)
+            ' The template: the temporary table's columns in a workbook for the user to fill and save (Excel's stand-in window).
+            UI.Run(Sub() w.btnExceltemplate.PerformClick())
+            Dim book As Form = Nothing
+            WaitFor(Function()
+                        book = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "BookWindow")
+                        Return book IsNot Nothing AndAlso book.Controls.OfType(Of DataGridView).First.RowCount > 5
+                    End Function)
+            UI.Run(Sub()
+                       Assert.Equal("ItemCode", book.Controls.OfType(Of DataGridView).First()(0, 5).Value)
+                       book.Close()
+                   End Sub)
             UI.Run(Sub() w.txtExcelFile.Text = IO.Path.Combine(IO.Path.GetTempPath, "items.xls"))
             clickTo(w.btnNext, w.tpgImportData)
             UI.Run(Sub()
@@ -299,12 +310,12 @@ Public Class ToolsTests
                        w.tgsAmendData.Checked = True
                        w.btnMigrate.PerformClick()
                    End Sub)
-            WaitFor(Function() w.lblMigrateStatus.Text = "Migration completed")
+            ' The migration ends by writing it in the user log.
+            WaitFor(Function() CInt(Session.Scalar("Select Count(*) From tblUserLog Where WindowName='DATAMIGRATION'")) = 1)
             Assert.Equal("Migration Completed.", UI.TakeMessages())
             Assert.Equal("Migrated Soap", Session.Scalar("Select ItemName From tblItemMaster Where ItemCode='MIG1'"))
             Assert.Equal("Mig Cat", Session.Scalar("Select c.Category From tblItemMaster i Join tblCategories c On c.CategoryID=i.CategoryID Where i.ItemCode='MIG1'"))
             Assert.Equal(50.0, CDbl(Session.Scalar("Select s.MRP From tblItemStock s Join tblItemMaster i On i.ItemID=s.ItemID Where i.ItemCode='MIG1' And s.BatchCode='B1'")))
-            Assert.Equal(1, CInt(Session.Scalar("Select Count(*) From tblUserLog Where WindowName='DATAMIGRATION'")))
         Finally
             OpenCompany(home)
         End Try
