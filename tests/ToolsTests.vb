@@ -1,10 +1,6 @@
 Imports ZensaNo.My.MyProject
 
 Public Class ToolsTests
-    Private Shared Sub Log(s As String)
-        IO.File.AppendAllText("/tmp/tools/log.txt", vbLf & s)
-    End Sub
-
     ''' <summary>Opens the company through the server window and logs in as admin, as a user changes company.</summary>
     Private Shared Sub OpenCompany(code As String)
         UI.Run(Sub()
@@ -53,18 +49,19 @@ Public Class ToolsTests
         Environment.SetEnvironmentVariable("SystemDrive", IO.Path.GetDirectoryName(CStr(Session.Scalar("select filename from master.dbo.sysdatabases where name='master'"))))
         Dim code = CreateCompany("Backup Co")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, code & ".back")
+        ' Backup from the Tools menu's Backup Database; the company is lost; Restore Database brings it back.
         UI.OnDialog = Sub(f)
                           If TypeOf f Is frmBackupManager Then
                               Dim b = CType(f, frmBackupManager)
                               f.BeginInvoke(New MethodInvoker(Sub()
-                                                                  b.cmbBackupDatabase.SelectItem(code)
-                                                                  b.btnBrowseBackupPath.PerformClick()
-                                                                  b.cmdBackup.PerformClick()
-                                                                  ' The company is lost, then restored from its backup.
-                                                                  Session.Scalar("Drop Database [" & code & "] Delete From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")
-                                                                  b.btnSettingsRestore.PerformClick()
-                                                                  b.btnBrowseRestoreFile.PerformClick()
-                                                                  b.cmdrestore.PerformClick()
+                                                                  If IO.File.Exists(file) Then
+                                                                      b.btnBrowseRestoreFile.PerformClick()
+                                                                      b.cmdrestore.PerformClick()
+                                                                  Else
+                                                                      b.cmbBackupDatabase.SelectItem(code)
+                                                                      b.btnBrowseBackupPath.PerformClick()
+                                                                      b.cmdBackup.PerformClick()
+                                                                  End If
                                                                   b.Close()
                                                               End Sub))
                           Else
@@ -73,10 +70,15 @@ Public Class ToolsTests
                       End Sub
         UI.TakeMessages()
         UI.Answers.Enqueue(DialogResult.OK)
+        UI.Run(Sub()
+                   LoadForm("BACKUP DATABASE")
+                   Forms.frmBackupManager = Nothing
+               End Sub)
+        Assert.True(IO.File.Exists(file), UI.TakeMessages())
+        Session.Scalar("Drop Database [" & code & "] Delete From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")
         UI.Answers.Enqueue(DialogResult.Yes)
-        UI.Run(Sub() LoadForm("BACKUP DATABASE"))
+        UI.Run(Sub() LoadForm("Restore Database"))
         Dim msgs = UI.TakeMessages()
-        Assert.True(IO.File.Exists(file), msgs)
         Assert.Contains("Backup set belongs to another company " & code, msgs)
         Assert.Contains("Restored database successfully.", msgs)
         Assert.Equal(101, CInt(Session.Scalar("Select ApplicationID From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")))
@@ -236,6 +238,121 @@ Public Class ToolsTests
                        Assert.Contains("CHECKDB found 0 allocation errors", CStr(cw.DvgData.Rows(0).Cells("MessageText").Value))
                    End Sub)
             Assert.Equal("Check db completed ", UI.TakeMessages())
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+    ''' <summary>Waits (up to 20 s) until the program's UI thread sees done.</summary>
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        For i = 1 To 200
+            If UI.Run(done) Then Exit Sub
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Fail("Waited in vain")
+    End Sub
+
+    <Fact>
+    Public Sub Data_Migration_Excel_Read_Needs_OleDb_And_Staged_Rows_Migrate_To_Items()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Migration Co")
+        Try
+            OpenCompany(code)
+            Dim w As frmDataMigration = Nothing
+            ' The window opened from its menu (its loading ends after its first log line is written), Excel chosen as the migration type.
+            Dim chooseExcel = Sub()
+                                  UI.Run(Sub()
+                                             LoadForm("DataMigration")
+                                             w = Forms.frmDataMigration
+                                         End Sub)
+                                  WaitFor(Function() w.lblTempMigration.Text <> "")
+                                  UI.Run(Sub()
+                                             w.dgvMigrationType.CurrentCell = w.dgvMigrationType(0, 0)
+                                             GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.dgvMigrationType, {New DataGridViewCellEventArgs(0, 0)})
+                                         End Sub)
+                              End Sub
+            ' A step's window work goes on after its log line is written: each click waits for the page it leads to.
+            Dim clickTo = Sub(b As Button, page As TabPage)
+                              UI.Run(Sub() b.PerformClick())
+                              WaitFor(Function() w.tabMigration.SelectedTab Is page)
+                          End Sub
+            UI.TakeMessages()
+            chooseExcel()
+            clickTo(w.btnNext, w.tpgExcel)
+            ' The template: the temporary table's columns in a workbook for the user to fill and save (Excel's stand-in window).
+            UI.Run(Sub() w.btnExceltemplate.PerformClick())
+            Dim book As Form = Nothing
+            WaitFor(Function()
+                        book = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "BookWindow")
+                        Return book IsNot Nothing AndAlso book.Controls.OfType(Of DataGridView).First.RowCount > 5
+                    End Function)
+            UI.Run(Sub()
+                       Assert.Equal("ItemCode", book.Controls.OfType(Of DataGridView).First()(0, 5).Value)
+                       book.Close()
+                   End Sub)
+            UI.Run(Sub() w.txtExcelFile.Text = IO.Path.Combine(IO.Path.GetTempPath, "items.xls"))
+            clickTo(w.btnNext, w.tpgImportData)
+            UI.Run(Sub()
+                       w.btnImportData.PerformClick()
+                       w.btnImportToTempTable.PerformClick()
+                   End Sub)
+            WaitFor(Function() w.btnNext.Enabled)
+            ' Mono has no OLE DB: the sheet cannot be read.
+            Assert.Equal("OleDb is not implemented." & vbLf & "OleDb is not implemented." & vbLf & "Imported to temporary table", UI.TakeMessages())
+            ' Rows an import left in the temporary table are opened and migrated, amending the company.
+            Session.Scalar("Insert into migratedata (ItemCode,ItemName,ItemCodeUniCode,ItemNameUniCode,Category,MnfName,Description,BlnExpiry,PLUNo,HSNCODE,VAT,CGSTTaxPer,SGSTTaxPer,IGSTTaxPer,CessPer,BatchCode,Expirydate,RateInclusive,RateInclusivePurchase,QOH,MRP,Prate,Crate,Srate1,Srate2,Srate3,Srate4,Srate5,rack,unit,ccname) values ('MIG1','Migrated Soap','','','Mig Cat','Mig Mnf','',0,7001,'3401',18,9,9,18,0,'B1','31-Dec-2030',0,0,12,50,30,30,45,45,50,50,50,'R1','PCS','')")
+            UI.Run(Sub() w.Close())
+            chooseExcel()
+            clickTo(w.btnNext, w.tpgExcel)
+            clickTo(w.btnNext, w.tpgImportData)
+            clickTo(w.btnNext, w.tpgMigrate)
+            UI.Run(Sub()
+                       w.tgsAmendData.Checked = True
+                       w.btnMigrate.PerformClick()
+                   End Sub)
+            ' The migration ends by writing it in the user log.
+            WaitFor(Function() CInt(Session.Scalar("Select Count(*) From tblUserLog Where WindowName='DATAMIGRATION'")) = 1)
+            Assert.Equal("Migration Completed.", UI.TakeMessages())
+            Assert.Equal("Migrated Soap", Session.Scalar("Select ItemName From tblItemMaster Where ItemCode='MIG1'"))
+            Assert.Equal("Mig Cat", Session.Scalar("Select c.Category From tblItemMaster i Join tblCategories c On c.CategoryID=i.CategoryID Where i.ItemCode='MIG1'"))
+            Assert.Equal(50.0, CDbl(Session.Scalar("Select s.MRP From tblItemStock s Join tblItemMaster i On i.ItemID=s.ItemID Where i.ItemCode='MIG1' And s.BatchCode='B1'")))
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Convert_In_The_Command_Window_Upgrades_An_Old_Database_And_Its_User_Log_Records_A_Deleted_Item()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Upgrade Co")
+        Try
+            OpenCompany(code)
+            ' A database of an older version: without the item master's user log trigger and the user activity view.
+            Session.Scalar("Drop Trigger Trg_ItemmasterUserLog Drop View VwMSUserActivity")
+            Dim status = ""
+            UI.OnDialog = Sub(f)
+                              Dim v = CType(f, frmVersionUpgrade)
+                              v.BeginInvoke(New MethodInvoker(Sub()
+                                                                  v.btnConvert.PerformClick()
+                                                                  status = v.lblStatus.Text
+                                                                  v.Close()
+                                                              End Sub))
+                          End Sub
+            UI.TakeMessages()
+            UI.Answers.Enqueue(DialogResult.Yes)
+            UI.Run(Sub()
+                       LoadForm("COMMANDWINDOW")
+                       Dim cw = Forms.frmCommandWindow
+                       cw.TabControl1.SelectedTab = cw.tpQueryAnalyser
+                       cw.txtQuery.Text = "convert"
+                       cw.btnExecute.PerformClick()
+                   End Sub)
+            Assert.StartsWith("Convert the database of Upgrade Co (" & code & ") to version ", UI.TakeMessages())
+            Assert.StartsWith("Database converted to version ", status)
+            Assert.False(IsDBNull(Session.Scalar("Select OBJECT_ID('VwMSUserActivity')")))
+            Session.Scalar("Insert Into tblItemMaster (ItemID,ItemCode,ItemName,UserID,SystemName) Values (9001,'ULOG1','Logged Item'," & DCSApp.strUserID & ",'PC')")
+            UI.Run(Sub() DeletemasterTrans("ITEMMASTER", 9001))
+            Assert.Equal("Delete", Session.Scalar("Select Action From tblUserLog Where WindowName='ItemMaster' And UniqueFiledValue='ULOG1'"))
         Finally
             OpenCompany(home)
         End Try
