@@ -79,7 +79,7 @@ Partial Public Class frmCashCounter
 
             Dim rs As New sqlControl
             Dim rs1 As New sqlControl
-            rs1.Open("Select InvIds from tblCashCounterPayment Where Invid = " & Val(txtVchNo.Tag))
+            rs1.Open("Select InvIds from tblCashPaymentCounter Where Invid = " & Val(txtVchNo.Tag))
 
 
             Dim lstparam As New List(Of ReportParameter)

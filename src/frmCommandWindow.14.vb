@@ -202,9 +202,8 @@ Partial Public Class frmCommandWindow
         While Not cn1.eof
             ' CurrentBalance is the debit total minus the credit total over vouchers whose DrLid
             ' is this ledger, rounded to 3 places. For example, AmountD 150.5 + 49.5 and AmountC
-            ' 80 gives 120.000. A ledger with no such vouchers gets NULL, because SUM over no rows
-            ' is NULL.
-            con.Execute(" Update tblledger Set CurrentBalance = Round((select  Sum(Isnull(AmountD,0)) - Sum(Isnull(AmountC,0)) from tblVoucher where DrLid =" & Val(cn1("LID")) & "),3)" &
+            ' 80 gives 120.000. A ledger with no such vouchers gets 0.
+            con.Execute(" Update tblledger Set CurrentBalance = Isnull(Round((select  Sum(Isnull(AmountD,0)) - Sum(Isnull(AmountC,0)) from tblVoucher where DrLid =" & Val(cn1("LID")) & "),3),0)" &
                         " where LID =" & Val(cn1("LID")))
             Application.DoEvents()
             cn1.MoveNext()

@@ -77,7 +77,7 @@ Partial Public Class frmReceiptGST
                 ' Only ledger tags above 101 are looked up in tblLedger. Otherwise the party
                 ' fields are reset and only the phone and party code come from the form.
                 If Val(txtpartySearch.Tag) > 101 Then
-                    rsledger.Open("Select LAliasname,address,Phone,Fax,Lname,MobileNo,EmailAddress from tblLedger where LedgerID=" & Val(txtpartySearch.Tag))
+                    rsledger.Open("Select LAliasname,address,Phone,Fax,Lname,MobileNo,EmailAddress from tblLedger where LID=" & Val(txtpartySearch.Tag))
                     If Not rsledger.eof() Then
                         If IsDBNull(rsledger.Item("Address")) = False Then
                             .PartyAddress = ""

@@ -131,7 +131,8 @@ Public Class AccountsTests
         Dim bs = Statement("BALANCESHEET")
         Dim total = bs.Last.Split("|"c)
         Assert.Equal(total(1), total(2))
-        Assert.Equal(profit(), Figure(bs, "Profit & Loss A/c"))
+        ' Its profit and loss line: this period's profit plus what earlier postings and opening stock left (other tests' data).
+        Assert.Equal(profit(), Figure(Statement("BALANCESHEET", True), "    Current Period"))
     End Sub
     <Fact>
     Public Sub Gift_Voucher_View_Lists_Issued_Vouchers_With_Their_Status()
