@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' The language file of the current language (Resources\Language\&lt;language&gt;.mdb, a Jet
 ''' database read through OleDb): one table of captions per form, in English and in the language.

@@ -1,6 +1,3 @@
-Imports System.ComponentModel
-Imports System.Xml
-
 ''' <summary>
 ''' Keeps the layout of a form's controls in an XML file: name, parent, place, size, visibility,
 ''' text, font, colour, alignment and the barcode flag of each named control. The report designer

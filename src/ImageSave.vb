@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Drawing.Imaging
-
 ''' <summary>
 ''' Pictures kept in the database (tblImageData): an item's or employee's photo, a report
 ''' layout's images. A row is found by TemplateID (the item, employee or report ID), ImageName

@@ -1,10 +1,3 @@
-Imports System.Threading
-Imports Google.Apis.Auth.OAuth2
-Imports Google.Apis.Drive.v3
-Imports Google.Apis.Services
-Imports Google.Apis.Upload
-Imports Google.Apis.Util.Store
-
 ''' <summary>
 ''' Puts files on the Google Drive of the account set in Settings (Google Drive Version 3 API:
 ''' tblAppSettings APIClientID and SecretKey) and shares them. The account's consent is asked once
@@ -46,7 +39,7 @@ Public Class clsGoogleDrive
         Dim secrets As New ClientSecrets With {.ClientId = AppSetting("APIClientID"), .ClientSecret = AppSetting("SecretKey")}
         If secrets.ClientId = "" OrElse secrets.ClientSecret = "" Then Throw New InvalidOperationException("Google Drive API ClientID and Secret Key are not set. Please set them in Settings.")
         ' The consent in the browser is waited for at most two minutes.
-        Using wait As New CancellationTokenSource(TimeSpan.FromMinutes(2))
+        Using wait As New System.Threading.CancellationTokenSource(TimeSpan.FromMinutes(2))
             Dim credential As UserCredential = Await GoogleWebAuthorizationBroker.AuthorizeAsync(secrets, {DriveService.Scope.Drive}, "user", wait.Token,
                 New FileDataStore(IO.Path.Combine(Application.StartupPath, "Resources", "GoogleDrive"), True))
             mService = New DriveService(New BaseClientService.Initializer With {.HttpClientInitializer = credential, .ApplicationName = My.Settings.MainProductName})

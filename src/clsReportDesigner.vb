@@ -1,8 +1,3 @@
-Imports System.Globalization
-Imports System.Text.RegularExpressions
-Imports System.Xml
-Imports Microsoft.Reporting.WinForms
-
 ''' <summary>
 ''' Turns a layout of the report designer (frmReportDesigner) into an RDLC report. The text boxes of
 ''' the page header and footer show their text: a report parameter where it is a tag such as

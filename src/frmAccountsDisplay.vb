@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' The accounts statements (every item of the Accounts menu) and the ledger and group drill-downs.
 ''' All are worked out from the posted vouchers: a posting is a pair of tblVoucher rows, one per

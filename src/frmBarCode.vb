@@ -1,6 +1,3 @@
-Imports System.Drawing.Printing
-Imports BarcodeFree
-
 ''' <summary>
 ''' Barcode labels (print scheme 1 and the Barcode Manager). loadwindow lists a voucher's lines
 ''' with one label per unit; the search box adds batches by barcode (batch code) or by item name

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Creates a company: a new company database named by its code, copied from the template company
 ''' (company 101 in dcsStartup.tblCompany) with Transferdatabase, given its name and financial

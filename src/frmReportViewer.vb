@@ -1,6 +1,3 @@
-Imports Microsoft.Reporting.WinForms
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' Shows, prints and exports an RDLC layout filled from an open sqlControl. The voucher type's
 ''' print settings passed to LoadReport decide how it behaves: the window stays in view for a

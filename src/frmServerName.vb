@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The program's first window: the SQL Server to work on and the company to open,
 ''' listed from dcsStartup.tblCompany. A server without dcsStartup gets it from the program's

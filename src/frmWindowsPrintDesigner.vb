@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' Print scheme 3 (FlexiPrint): prints the voucher the calling window filled into gobjprint
 ''' (FillPrintDetails) on a Windows printer through a PrintDocument: company and party heading,

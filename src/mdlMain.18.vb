@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Security.Cryptography
-Imports System.Net.NetworkInformation
-
 Partial Module mdlMain
 
     Partial Public Structure MyApplication

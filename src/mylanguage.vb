@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Shows a form in the current language (DCSApp.Strlanguage): the captions, inline texts, tool
 ''' tips and on/off texts of its controls come from the form's table in the language file

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The program's database class. Each instance keeps its own connection; Open buffers every row
 ''' of a query in sqlDT and stands on the first row. Errors fill Exception instead of throwing.

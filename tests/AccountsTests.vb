@@ -1,4 +1,10 @@
 Public Class AccountsTests
+    Implements IDisposable
+
+    ' A test's dialog handler ends with the test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
     Private Const Cash As Integer = 3, Bank As Integer = 4
 
     ''' <summary>Opens an account voucher window as the menu does, enters one ledger line (search, pick, amount, fill) and saves it; returns the saved InvId (0 when nothing was saved).</summary>

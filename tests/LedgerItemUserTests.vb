@@ -1,5 +1,3 @@
-Imports ZensaNo
-
 Public Class LedgerItemUserTests
     ''' <summary>The window of that type the program opened last.</summary>
     Private Shared Function Opened(Of T As Form)() As T

@@ -1,5 +1,3 @@
-Imports ZensaNo.My.MyProject
-
 ''' <summary>The simple master windows, opened as the Masters menu opens them, saved, reopened for edit.</summary>
 Public Class MastersTests
     ''' <summary>Opens a window as the menu (new) or the search (edit) does, and gives the window that opened.</summary>
@@ -83,7 +81,7 @@ Public Class MastersTests
     <Fact>
     Public Sub Unit_Counts_And_Conversions()
         Session.Login()
-        Dim name = "Box" & Now.Ticks Mod 100000000
+        Dim name = "Pack" & Now.Ticks Mod 100000000 ' after "Default" by name: the item master takes the first unit by name
         Dim blnunit = DCSApp.blnunit
         Dim f = Open(Of frmUnit)("Unit")
         Try

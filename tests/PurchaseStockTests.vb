@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class PurchaseStockTests
     ''' <summary>An item saved through the item master window; returns its ItemID.</summary>
     Private Shared Function NewItem(code As String, Optional batchMode As String = clsBatchModes.NormalItem) As Long

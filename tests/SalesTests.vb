@@ -1,6 +1,10 @@
-Imports ZensaNo
-
 Public Class SalesTests
+    Implements IDisposable
+
+    ' A test's dialog handler ends with the test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
     ''' <summary>The window of that type the program opened last.</summary>
     Private Shared Function Opened(Of T As Form)() As T
         Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last

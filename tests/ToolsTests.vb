@@ -1,17 +1,21 @@
-Imports ZensaNo.My.MyProject
-
 Public Class ToolsTests
+    Implements IDisposable
+
+    ' A test's dialog handler ends with the test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
     ''' <summary>Opens the company through the server window and logs in as admin, as a user changes company.</summary>
     Private Shared Sub OpenCompany(code As String)
         UI.Run(Sub()
-                   Dim server = Forms.frmServerName
+                   Dim server = Global.ZensaNo.My.MyProject.Forms.frmServerName
                    server.Show()
                    server.cmbCompany.SelectItem(code)
                    Assert.Equal(code, server.cmbCompany.ItemDataString(server.cmbCompany.SelectedIndex))
                    server.btnOK.PerformClick()
-                   Forms.frmlogin.txtUserName.Text = "admin"
-                   Forms.frmlogin.txtPassword.Text = "admin"
-                   Forms.frmlogin.btnLogin.PerformClick()
+                   Global.ZensaNo.My.MyProject.Forms.frmlogin.txtUserName.Text = "admin"
+                   Global.ZensaNo.My.MyProject.Forms.frmlogin.txtPassword.Text = "admin"
+                   Global.ZensaNo.My.MyProject.Forms.frmlogin.btnLogin.PerformClick()
                End Sub)
         UI.TakeMessages()
     End Sub
@@ -31,7 +35,7 @@ Public Class ToolsTests
         ' A dialog's window is kept when it closes; a new one is made for the next.
         UI.Run(Sub()
                    LoadForm("CREATECOMPANY")
-                   Forms.frmCompanySettings = Nothing
+                   Global.ZensaNo.My.MyProject.Forms.frmCompanySettings = Nothing
                End Sub)
         Return code
     End Function
@@ -72,7 +76,7 @@ Public Class ToolsTests
         UI.Answers.Enqueue(DialogResult.OK)
         UI.Run(Sub()
                    LoadForm("BACKUP DATABASE")
-                   Forms.frmBackupManager = Nothing
+                   Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
                End Sub)
         Assert.True(IO.File.Exists(file), UI.TakeMessages())
         Session.Scalar("Drop Database [" & code & "] Delete From dcsStartup.dbo.tblCompany Where CompanyCode='" & code & "'")
@@ -114,7 +118,7 @@ Public Class ToolsTests
             UI.TakeMessages()
             UI.Run(Sub()
                        LoadForm("COMMANDWINDOW")
-                       Dim cw = Forms.frmCommandWindow
+                       Dim cw = Global.ZensaNo.My.MyProject.Forms.frmCommandWindow
                        cw.TabControl1.SelectedTab = cw.tpMaintanance
                        cw.cmdUpdateDatabase.PerformClick()
                        Assert.Equal(Cursors.Default, cw.Cursor)
@@ -136,7 +140,7 @@ Public Class ToolsTests
         Try
             OpenCompany(code)
             Dim oldEnd = DCSApp.FyEndDate.Date
-            Dim dr = CLng(Session.Scalar("Select Min(LID) From tblLedger"))
+            Dim dr = CLng(Session.Scalar("Select Min(LID) From tblLedger Where LID Not In (Select DrLID From tblVoucher)")) ' a ledger of its own: the company is a copy of one other tests post to
             Dim cr = CLng(Session.Scalar("Select Max(LID) From tblLedger"))
             Dim drName = CStr(Session.Scalar("Select LName From tblLedger Where LID=" & dr))
             UI.Run(Sub() VoucherInsert(1, 6, oldEnd.AddDays(-10), Now, dr, cr, 1, "1", "", 500, 0, 0, 0, 0, 0))
@@ -144,7 +148,7 @@ Public Class ToolsTests
             UI.TakeMessages()
             UI.Run(Sub()
                        LoadForm("ENDOFYEAR")
-                       Dim w = Forms.frmEndOfYear
+                       Dim w = Global.ZensaNo.My.MyProject.Forms.frmEndOfYear
                        Dim balance = Function() w.dgvBalances.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Ledger").Value) = drName).Cells("Debit").Value
                        Assert.Equal(500.0, CDbl(balance()))
                        ' A year that ends before it starts is refused.
@@ -170,7 +174,7 @@ Public Class ToolsTests
         Dim name = "VT " & Guid.NewGuid.ToString("N").Substring(0, 8)
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
-                   Dim w = Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+                   Dim w = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
                    w.txtVchType.Text = name
                    w.cboParentVchType.Focus()
                    w.cboParentVchType.SelectItem(1)
@@ -216,7 +220,7 @@ Public Class ToolsTests
         Try
             OpenCompany(code)
             ' My.Forms keeps its windows per thread: the program's are those of its UI thread.
-            Dim cw = UI.Run(Function() Forms.frmCommandWindow)
+            Dim cw = UI.Run(Function() Global.ZensaNo.My.MyProject.Forms.frmCommandWindow)
             UI.Run(Sub()
                        LoadForm("COMMANDWINDOW")
                        cw.TabControl1.SelectedTab = cw.tpMaintanance
@@ -263,7 +267,7 @@ Public Class ToolsTests
             Dim chooseExcel = Sub()
                                   UI.Run(Sub()
                                              LoadForm("DataMigration")
-                                             w = Forms.frmDataMigration
+                                             w = Global.ZensaNo.My.MyProject.Forms.frmDataMigration
                                          End Sub)
                                   WaitFor(Function() w.lblTempMigration.Text <> "")
                                   UI.Run(Sub()
@@ -342,7 +346,7 @@ Public Class ToolsTests
             UI.Answers.Enqueue(DialogResult.Yes)
             UI.Run(Sub()
                        LoadForm("COMMANDWINDOW")
-                       Dim cw = Forms.frmCommandWindow
+                       Dim cw = Global.ZensaNo.My.MyProject.Forms.frmCommandWindow
                        cw.TabControl1.SelectedTab = cw.tpQueryAnalyser
                        cw.txtQuery.Text = "convert"
                        cw.btnExecute.PerformClick()

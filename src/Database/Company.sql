@@ -653,6 +653,7 @@ GO
 INSERT INTO tblLedger (LID, LName, LAliasName, AccountGroupID, GroupName, Blnbank, TaxParameter, TaxParameterType, IGSTTaxPer, CGSTTaxPer, SGSTTaxPer) VALUES
  (0,'OPENING BALANCE','OPENING BALANCE',0,'LEDGER',0,'DEFAULT','',0,0,0),
  (3,'CASH','CASH',17,'LEDGER',0,'DEFAULT','',0,0,0), (4,'BANK','BANK',16,'LEDGER',1,'DEFAULT','',0,0,0),
+ (20,'ROUND OFF','ROUND OFF',9,'LEDGER',0,'DEFAULT','',0,0,0),
  (38,'CashDiscount Paid','CashDiscount Paid',9,'LEDGER',0,'DEFAULT','',0,0,0),
  (39,'CashDiscount Received','CashDiscount Received',7,'LEDGER',0,'DEFAULT','',0,0,0),
  (40,'EXCEMPTED SALES','EXCEMPTED SALES',13,'LEDGER',0,'EXCEMPTED','SALES',0,0,0),

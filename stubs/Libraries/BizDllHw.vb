@@ -2,7 +2,6 @@
 ' machine's ids (machine id, CPU signature, disk and board details as the system shows them) and
 ' never makes or accepts a registration: ProcessRegistration6 refuses, DecryptExpiry reads nothing,
 ' so an unregistered copy stays a trial.
-Imports System.IO
 
 Namespace BizDllHw
     Public Class Functions

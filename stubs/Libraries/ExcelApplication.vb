@@ -3,8 +3,6 @@
 ' Interior.Color, Locked, MergeCells, AutoFit, SaveAs, Visible, Quit. The workbook is a ClosedXML
 ' workbook (.xlsx); .xls files are read with ExcelDataReader. A visible application shows each
 ' workbook in a small window with Save As, where the user saves it as with Excel.
-Imports System.IO
-Imports ClosedXML.Excel
 
 Namespace Excel
     <System.Runtime.InteropServices.ProgId("Excel.Application")>

@@ -1,6 +1,5 @@
 ' Stand-in for the COM class Scripting.FileSystemObject (made by CreateObject): OpenTextFile and the
 ' TextStream's AtEndOfStream, ReadAll and Close, reading bytes one to one as characters.
-Imports System.IO
 
 Namespace Scripting
     <System.Runtime.InteropServices.ProgId("Scripting.FileSystemObject")>

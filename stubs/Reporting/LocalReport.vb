@@ -3,9 +3,6 @@
 ' renderer: it reads the report definition (from ReportPath or LoadReportDefinition), fills it from
 ' the data sources and parameters (RdlcLayout.vb) and renders it as PDF (PDFsharp), as a Word
 ' (RTF) or Excel (XML spreadsheet) text layout, or prints it through a PrintDocument.
-Imports System.Collections.ObjectModel
-Imports System.Drawing.Printing
-Imports System.IO
 
 Namespace Microsoft.Reporting.WinForms
     Public Enum ProcessingMode

@@ -4,7 +4,6 @@
 ' =Fields!X.Value, =Parameters!X.Value, =Sum(Fields!X.Value, "DS"), =Globals!PageNumber, "a" & b,
 ' Format(..), IIf(..), moves items below a growing table down and breaks the body into pages.
 ' Charts, matrices, images, subreports and grouping are not drawn.
-Imports System.Text.RegularExpressions
 
 Namespace Microsoft.Reporting.WinForms
     Friend Class PageItem

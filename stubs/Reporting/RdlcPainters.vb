@@ -2,11 +2,6 @@
 ' (screen, printer) or into a PDF (PDFsharp, with fonts from the DejaVu files of this machine),
 ' draws text set in a Code 128 barcode font as bars, and writes the pages' text as RTF (Word) or
 ' as an XML spreadsheet (Excel).
-Imports System.IO
-Imports System.Text
-Imports PdfSharp.Drawing
-Imports PdfSharp.Fonts
-Imports PdfSharp.Pdf
 
 Namespace Microsoft.Reporting.WinForms
     Friend MustInherit Class Painter

@@ -1,7 +1,6 @@
 ' Stand-in for Microsoft.Reporting.WinForms.ReportViewer, the report viewer control: a toolbar
 ' (pages, zoom, print, export to PDF/Word/Excel) over the current page of its LocalReport, drawn by
 ' the plain renderer of this library.
-Imports System.Drawing.Printing
 
 Namespace Microsoft.Reporting.WinForms
     Public Class ReportViewer

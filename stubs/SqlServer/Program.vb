@@ -1,8 +1,5 @@
 ' Part of the SQL Server stand-in: the console program. Listens on 127.0.0.1 (--port, 1433 by default) and keeps
 ' one SQLite file per database in the data folder (--data), serving each client connection on its own thread.
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
 
 Module Program
     Function Main(args As String()) As Integer

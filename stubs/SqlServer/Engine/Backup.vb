@@ -2,7 +2,6 @@
 ' ALTER DATABASE ... MODIFY FILE, BACKUP DATABASE TO DISK (a copy of the SQLite file with the file list in
 ' __tsql_backup), RESTORE FILELISTONLY / DATABASE (WITH MOVE, REPLACE), DBCC CHECKDB and SHRINKDATABASE. A disk path
 ' 'C:\a\b.bak' names the file a/b.bak under the data folder. Logical and physical file names live in master's __tsql_files.
-Imports System.Text.RegularExpressions
 
 Namespace Engine
     Public Class DbFile

@@ -1,7 +1,5 @@
 ' Part of the SQL Server stand-in: what each SQLite connection gets to behave as SQL Server — the collation
 ' SQL_Latin1_General_CP1_CI_AS, LIKE with [] classes, and the functions the translated SQL calls (tsql_*).
-Imports System.Collections.Concurrent
-Imports System.Text.RegularExpressions
 
 Namespace Engine
     Public Module Builtins

@@ -1,5 +1,4 @@
 ' Part of the SQL Server stand-in: the T-SQL definitions kept beside the SQLite tables (declared types, identity, defaults, objects).
-Imports System.Threading
 
 Namespace Engine
     Public Class ColumnDef

@@ -1,5 +1,4 @@
 ' Part of the SQL Server stand-in: conversions between values as SQL Server does them (CAST, implicit conversions, storage).
-Imports System.Text.RegularExpressions
 
 Namespace Engine
     Public Module Conversions

@@ -1,7 +1,6 @@
 ' Part of the SQL Server stand-in: the rest of the T-SQL functions the program uses — DATEADD/DATEDIFF/DATENAME/DATEPART,
 ' FORMAT (.NET format strings), QUOTENAME, REPLICATE, CHAR, SPACE, SUBSTRING, window functions (ROW_NUMBER() OVER),
 ' FOR XML PATH('') string aggregation, datetime arithmetic (GETDATE()-1, datetime + datetime) and CONVERT's date styles.
-Imports System.Text.RegularExpressions
 
 Namespace Engine
     Public Class Functions2

@@ -1,6 +1,5 @@
 ' Part of the SQL Server stand-in: stored procedures kept as T-SQL and run by the interpreter (CREATE/ALTER/DROP
 ' PROCEDURE, EXEC from T-SQL, RPC calls with OUTPUT parameters), EXEC('...') and sp_executesql.
-Imports System.Text.RegularExpressions
 
 Namespace Engine
     ''' <summary>An argument of a procedure call; Name is "" for a positional one. Output values come back in Value/Type.</summary>

@@ -1,7 +1,5 @@
 ' Part of the SQL Server stand-in: scalar user functions (CREATE/ALTER/DROP FUNCTION) kept as T-SQL; a call dbo.f(...)
 ' in a query becomes tsql_udf('f', ...), a SQLite function that runs the body in the interpreter of the calling session.
-Imports System.Collections.Concurrent
-Imports System.Runtime.CompilerServices
 
 Namespace Engine
     Public Class FunctionReturn

@@ -1,7 +1,5 @@
 ' Part of the SQL Server stand-in: one client connection speaking TDS 7.x (PRELOGIN, LOGIN7, SQL batch, RPC,
 ' transaction manager, attention) on its own thread; the statements go to the engine (Engine.Executor).
-Imports System.Net.Sockets
-Imports SqlServer.Engine
 
 Namespace Tds
     Public Class TdsConnection

@@ -1,7 +1,5 @@
 ' Part of the SQL Server stand-in: TDS data types — TYPE_INFO and values of result columns and output parameters,
 ' and the typed parameters of RPC requests.
-Imports System.Numerics
-Imports SqlServer.Engine
 
 Namespace Tds
     Public Module TdsTypes
