@@ -50,18 +50,19 @@ Partial Public Class frmExplorer
         Dim i As Integer
         ' The last element of strMenu is never listed, and empty entries are skipped without
         ' adding a row.
+        ' Each row gets one value per column (name and tag); Mono refuses a value past the last column.
         For i = 0 To UBound(strMenu) - 1
             If strMenu(i) <> "" Then
                 If blnTransmenu = True Then
                     ' gStrTransMenuID is read at the same index as strMenu, so the two arrays must
                     ' line up. Val turns a non-numeric ID into 0.
-                    DGVExplorer.Rows.Add(New String() {strMenu(i), CStr(Val(gStrTransMenuID(i))), ""})
+                    DGVExplorer.Rows.Add(New String() {strMenu(i), CStr(Val(gStrTransMenuID(i)))})
                     ' iRow counts only the rows actually added, so it stays in step with the grid
                     ' rows even when entries are skipped.
                     DGVExplorer.Rows(iRow).MinimumHeight = gRowHeight
                     iRow = iRow + 1
                 Else
-                    DGVExplorer.Rows.Add(New String() {strMenu(i), strMenu(i), ""})
+                    DGVExplorer.Rows.Add(New String() {strMenu(i), strMenu(i)})
                     DGVExplorer.Rows(iRow).MinimumHeight = gRowHeight
                     iRow = iRow + 1
                 End If
