@@ -339,7 +339,7 @@ RetryLoadVchTypeStuffs:
                     'Ledger Based Vchtypes
                     Rs.Open("SELECT SUBSTRING(( Select  distinct ',' + CAST(isBarcode AS VARCHAR) FROM tblReportXML where isBarcode in(0,2,3) and VchtypeID=" & vchtypeID & " FOR XML PATH('')), 2,10000)  AS Csv ")
                     If Not Rs.eof Then
-                        Csv = Rs("Csv") ' returns  1,2,3
+                        Csv = Rs("Csv") & "" ' returns  1,2,3
                     End If
                     ' InStr on the joined string works only while every code is a single digit; a
                     ' code such as 10 would also match "0" and "1".
@@ -361,7 +361,7 @@ RetryLoadVchTypeStuffs:
                 Case 2, 20, 1005
                     Rs.Open("SELECT SUBSTRING(( Select  distinct ',' + CAST(isBarcode AS VARCHAR) FROM tblReportXML where isBarcode in(1,0,2,3) and VchtypeID=" & vchtypeID & " FOR XML PATH('')), 2,10000)  AS Csv ")
                     If Not Rs.eof Then
-                        Csv = Rs("Csv") ' returns  1,2,3
+                        Csv = Rs("Csv") & "" ' returns  1,2,3
                     End If
                     If InStr(Csv, "0") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('Windows'," & vchtypeID & ",0,'','',0,0,0)")
@@ -378,7 +378,7 @@ RetryLoadVchTypeStuffs:
                 Case Else
                     Rs.Open("SELECT SUBSTRING(( Select  distinct ',' + CAST(isBarcode AS VARCHAR) FROM tblReportXML where isBarcode in(0,2,3) and VchtypeID=" & vchtypeID & " FOR XML PATH('')), 2,10000)  AS Csv ")
                     If Not Rs.eof Then
-                        Csv = Rs("Csv") ' returns  1,2,3
+                        Csv = Rs("Csv") & "" ' returns  1,2,3
                     End If
                     If InStr(Csv, "0") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('Windows'," & vchtypeID & ",0,'','',0,0,0)")

@@ -125,4 +125,76 @@ Partial Public Class frmVouchertype
         cmbItemDiscountFrom.Visible = TgsItemWisePercentageDiscount.Checked
     End Sub
 
+    ''' <summary>The bill discount source is chosen only while bill-wise discount is on, as the item discount source follows item-wise percentage discount.</summary>
+    Private Sub TGSBillWiseDiscount_CheckedChanged(sender As Object, e As EventArgs) Handles TGSBillWiseDiscount.CheckedChanged
+        LabelDCS2.Visible = TGSBillWiseDiscount.Checked
+        cboBillDiscAutoFill.Visible = TGSBillWiseDiscount.Checked
+    End Sub
+
+    ' The amount discount has no further choice on this page; the toggle is read at save.
+    Private Sub TgsItemWiseAmountDiscount_CheckedChanged(sender As Object, e As EventArgs) Handles TgsItemWiseAmountDiscount.CheckedChanged
+    End Sub
+
+    ''' <summary>The block rounds to Normal, Upward or Downward only (RoundOffAmount); None and Manual take none.</summary>
+    Private Sub cboRoundoff_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboRoundoff.SelectedIndexChanged
+        txtRoundOffBlock.Enabled = cboRoundoff.SelectedIndex > 0 And cboRoundoff.SelectedIndex < 4
+    End Sub
+
+    ''' <summary>The custom colour swatches are shown only while custom colours are enabled.</summary>
+    Private Sub tgsEnableCustColor_Click(sender As Object, e As EventArgs) Handles tgsEnableCustColor.Click
+        PanelColorSetting.Visible = tgsEnableCustColor.Checked
+    End Sub
+
+    ''' <summary>Resets the voucher numbers of the range to the starting number, as Start Reindex does.</summary>
+    Private Sub btnresetVchNo_Click(sender As Object, e As EventArgs) Handles btnresetVchNo.Click
+        Button1_Click(sender, e)
+    End Sub
+
+    ' A ticked box is committed at once, so the value saved is the one shown.
+    Private Sub DGVConfig_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVConfig.CellContentClick
+        DGVConfig.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
+    Private Sub DvgGeneralSetting_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DvgGeneralSetting.CellContentClick
+        DvgGeneralSetting.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
+    ''' <summary>Shows only the general settings whose description holds the typed text.</summary>
+    Private Sub txtProperty_TextChanged(sender As Object, e As EventArgs) Handles txtProperty.TextChanged
+        DvgGeneralSetting.CurrentCell = Nothing
+        For Each r As DataGridViewRow In DvgGeneralSetting.Rows
+            If Not r.IsNewRow Then r.Visible = InStr(r.Cells(1).Value & "", txtProperty.Text, CompareMethod.Text) > 0
+        Next
+    End Sub
+
+    ' The parent list is a drop-down list: its text changes only with the selection, which
+    ' cboParentVchType_SelectedIndexChanged handles.
+    Private Sub cboParentVchType_TextChanged(sender As Object, e As EventArgs) Handles cboParentVchType.TextChanged
+    End Sub
+
+    Private Sub cboParentVchType_Validated(sender As Object, e As EventArgs) Handles cboParentVchType.Validated
+    End Sub
+
+    ' The colour is taken on CmbColor_SelectedIndexChanged; focus alone changes nothing.
+    Private Sub CmbColor_GotFocus(sender As Object, e As EventArgs) Handles CmbColor.GotFocus
+    End Sub
+
+    ' The linked voucher types are read with GetCheckedItemdata at save.
+    Private Sub LstOrderVoucherType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LstOrderVoucherType.SelectedIndexChanged
+    End Sub
+
+    ' These texts are read at save.
+    Private Sub txtCounterBilling_TextChanged(sender As Object, e As EventArgs) Handles txtCounterBilling.TextChanged
+    End Sub
+
+    Private Sub txtRoundOffBlock_TextChanged(sender As Object, e As EventArgs) Handles txtRoundOffBlock.TextChanged
+    End Sub
+
+    Private Sub txtSortOrder_TextChanged(sender As Object, e As EventArgs) Handles txtSortOrder.TextChanged
+    End Sub
+
+    ' Enter moves on in the box itself and F5 saves through the form's KeyDown.
+    Private Sub txtVchType_KeyDown(sender As Object, e As KeyEventArgs) Handles txtVchType.KeyDown
+    End Sub
+
 End Class

@@ -165,21 +165,22 @@ Partial Public Class frmVouchertype
                     End If
                     ' An empty stored value keeps the first item, which FillVirtualSearchCombos
                     ' already selected.
-                    If rs("intEnterKeyBehavourMode") <> "" Then
+                    ' The numeric fields are joined with "" so they compare as text with "".
+                    If rs("intEnterKeyBehavourMode") & "" <> "" Then
                         cboenterbehavour.SelectItem(CInt(rs("intEnterKeyBehavourMode")))
                     End If
-                    If rs("intDefaultFocusColumnID") <> "" Then
+                    If rs("intDefaultFocusColumnID") & "" <> "" Then
                         cboCursorFocus.SelectItem(CInt(rs("intDefaultFocusColumnID")))
                     End If
-                    If rs("blnRateDiscount") <> "" Then
+                    If rs("blnRateDiscount") & "" <> "" Then
                         tgsRateDiscount.Checked = IIf(Val(rs.fields("blnRateDiscount")) = 0, False, True)
                     End If
                     '09.02.2023
-                    If rs("BlnBillWiseDisc") <> "" Then
+                    If rs("BlnBillWiseDisc") & "" <> "" Then
                         TGSBillWiseDiscount.Checked = IIf(Val(rs.fields("BlnBillWiseDisc")) = 0, False, True)
                     End If
                     '10252
-                    If rs("BlnItemWisePerDisc") <> "" Then
+                    If rs("BlnItemWisePerDisc") & "" <> "" Then
                         TgsItemWisePercentageDiscount.Checked = IIf(Val(rs.fields("BlnItemWisePerDisc")) = 0, False, True)
 
                     End If
@@ -193,7 +194,7 @@ Partial Public Class frmVouchertype
                         LblItemDiscountFrom.Visible = False
                         cmbItemDiscountFrom.Visible = False
                     End If
-                    If rs("BlnItemWiseAmtDisc") <> "" Then
+                    If rs("BlnItemWiseAmtDisc") & "" <> "" Then
                         TgsItemWiseAmountDiscount.Checked = IIf(Val(rs.fields("BlnItemWiseAmtDisc")) = 0, False, True)
                     End If
                     '10252
@@ -204,7 +205,7 @@ Partial Public Class frmVouchertype
                     End If
                     '5784 IMEI Avoding Null While Loading 
                     If cmbItemDiscountFrom.Items.Count > 0 Then
-                        If rs("ItemDiscountFrom") <> "" Then
+                        If rs("ItemDiscountFrom") & "" <> "" Then
                             cmbItemDiscountFrom.Text = cmbItemDiscountFrom.Items(CInt(rs.fields("ItemDiscountFrom")))
                         Else
                             cmbItemDiscountFrom.SelectedIndex = 0
@@ -212,7 +213,7 @@ Partial Public Class frmVouchertype
                     End If
 
                     If cboBillDiscAutoFill.Items.Count > 0 Then
-                        If rs("BillDiscountFrom") <> "" Then
+                        If rs("BillDiscountFrom") & "" <> "" Then
                             ' Val turns a non-numeric value into 0, which picks the first item.
                             cboBillDiscAutoFill.Text = cboBillDiscAutoFill.Items(Val(rs.fields("BillDiscountFrom")))
                         Else
@@ -222,7 +223,7 @@ Partial Public Class frmVouchertype
                     '5784 IMEI Avoding Null While Loading 
                     '6058 IMEI Adding MMRPSortOrder In Touch Setting
                     If cmbMMRPSortOrder.Items.Count > 0 Then
-                        If rs("MMRPSortOrder") <> "" Then
+                        If rs("MMRPSortOrder") & "" <> "" Then
                             cmbMMRPSortOrder.SelectItem(CInt(rs.fields("MMRPSortOrder")))
                         Else
                             cmbMMRPSortOrder.SelectedIndex = 0
@@ -253,7 +254,7 @@ Partial Public Class frmVouchertype
 
                     cboPrintScheme.SelectItem(Convert.ToInt32(rs.fields("DEFPRINTID")))
                     txtEasyKey.Text = rs("easykey")
-                    If rs("DEFPRINTID2") = "" Then
+                    If rs("DEFPRINTID2") & "" = "" Then
                         cboPrintScheme2.SelectedIndex = 0
                     Else
                         cboPrintScheme2.SelectItem(Convert.ToInt32(rs.fields("DEFPRINTID2")))

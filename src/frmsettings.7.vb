@@ -7,4 +7,8 @@ Partial Public Class frmsettings
         bindstatus = 1
     End Sub
 
+    ' The panel only lays out its controls; it has nothing of its own to paint.
+    Private Sub TableLayoutPanel3_Paint(sender As Object, e As PaintEventArgs) Handles TableLayoutPanel3.Paint
+    End Sub
+
 End Class

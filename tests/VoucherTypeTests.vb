@@ -1,0 +1,64 @@
+Imports ZensaNo.My.MyProject
+
+Public Class VoucherTypeTests
+    Private Shared Function Window() As frmVouchertype
+        Return Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+    End Function
+
+    <Fact>
+    Public Sub Voucher_Type_Toggles_Save_And_Reset_Voucher_No_Renumbers_Its_Bills()
+        Session.Login()
+        UI.TakeMessages()
+        Dim name = "VT " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim w = Window()
+                   w.txtVchType.Text = name
+                   w.cboParentVchType.Focus()
+                   w.cboParentVchType.SelectItem(1)
+                   w.txtPrefix.Text = "RV"
+                   ' The settings search hides the general settings that do not match.
+                   w.txtProperty.Text = "no such setting"
+                   Assert.DoesNotContain(w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow), Function(r) r.Visible)
+                   w.txtProperty.Text = ""
+                   w.btnDiscount.PerformClick()
+                   w.TGSBillWiseDiscount.Checked = True
+                   Assert.True(w.cboBillDiscAutoFill.Visible)
+                   w.TgsItemWiseAmountDiscount.Checked = True
+                   w.cboRoundoff.SelectedIndex = 4
+                   Assert.False(w.txtRoundOffBlock.Enabled)
+                   w.btnSave.Focus()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Dim id = CInt(Session.Scalar("Select VchTypeID From tblVchType Where VchType='" & name & "'"))
+        Dim t As New transSettings
+        UI.Run(Sub() FillVchTypeClass(id, t))
+        Assert.Equal({True, True, False}, {t.BlnBillWiseDisc, t.BlnItemWiseAmtDisc, t.BlnItemWisePerDisc})
+        Assert.Equal(4, t.IntRoundOffMode)
+
+        ' Two bills numbered 7 and 9 are numbered again from 1 by Reset Voucher No.
+        Dim inv = CLng(Session.Scalar("Select IsNull(Max(InvId),0)+1 From tblSales"))
+        Dim cn As New sqlControl
+        For Each n In {7, 9}
+            cn.Execute("Insert Into tblSales(InvId,InvNo,AutoNum,Prefix,InvDate,VchTypeID) Values(" & inv + n \ 9 & ",'X" & n & "'," & n & ",'X','" & Format(DCSApp.AppDate, "dd/MMM/yyyy") & "'," & id & ")")
+        Next
+        Try
+            Assert.Equal("", UI.TakeMessages())
+            UI.Run(Sub()
+                       LoadForm("VOUCHERTYPE", True, id)
+                       Dim w = Window()
+                       Assert.True(w.TGSBillWiseDiscount.Checked And w.TgsItemWiseAmountDiscount.Checked)
+                       w.btnReindex.PerformClick()
+                       w.btnresetVchNo.PerformClick()
+                   End Sub)
+            ' The window loads the saved type without errors; the reset asks, then renumbers.
+            Dim msgs = UI.TakeMessages()
+            Assert.StartsWith("For testing purpose only", msgs)
+            Assert.EndsWith("Reindexed", msgs)
+            Assert.Equal("RV1", Session.Scalar("Select InvNo From tblSales Where InvId=" & inv))
+            Assert.Equal("RV2", Session.Scalar("Select InvNo From tblSales Where InvId=" & inv + 1))
+        Finally
+            cn.Execute("Delete From tblSales Where VchTypeID=" & id)
+        End Try
+    End Sub
+End Class
