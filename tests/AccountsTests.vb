@@ -1,4 +1,10 @@
 Public Class AccountsTests
+    Implements IDisposable
+
+    ' A test's dialog handler ends with the test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
     Private Const Cash As Integer = 3, Bank As Integer = 4
 
     ''' <summary>Opens an account voucher window as the menu does, enters one ledger line (search, pick, amount, fill) and saves it; returns the saved InvId (0 when nothing was saved).</summary>
@@ -131,7 +137,8 @@ Public Class AccountsTests
         Dim bs = Statement("BALANCESHEET")
         Dim total = bs.Last.Split("|"c)
         Assert.Equal(total(1), total(2))
-        Assert.Equal(profit(), Figure(bs, "Profit & Loss A/c"))
+        ' Its profit and loss line: this period's profit plus what earlier postings and opening stock left (other tests' data).
+        Assert.Equal(profit(), Figure(Statement("BALANCESHEET", True), "    Current Period"))
     End Sub
     <Fact>
     Public Sub Gift_Voucher_View_Lists_Issued_Vouchers_With_Their_Status()

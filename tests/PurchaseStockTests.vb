@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class PurchaseStockTests
     ''' <summary>An item saved through the item master window; returns its ItemID.</summary>
     Private Shared Function NewItem(code As String, Optional batchMode As String = clsBatchModes.NormalItem) As Long
@@ -9,6 +7,8 @@ Public Class PurchaseStockTests
                    w.txtItemCode.Text = code
                    w.txtItemName.Text = code & " NAME"
                    w.cmbBatchMode.SelectItem(batchMode)
+                   ' Unit 1 (Default, single): the first unit by name may be another test's multi unit, which opens the batch window.
+                   w.cmbUnit.SelectItem(1)
                    w.txtPrate.Text = "80"
                    w.txtMRP.Text = "120"
                    w.txtSRate1.Text = "100"
@@ -172,6 +172,18 @@ Public Class PurchaseStockTests
                                 Return s
                             End Function)
         Assert.Contains("ItemName", fields)
+        ' Reopened, F6 prints (the Windows scheme, logged) and F7 cancels: the stock goes back.
+        Dim logged = Num("select count(*) from tblUserLog where NewData='PrintRepacking' and RefId=" & inv)
+        Dim key = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Application.OpenForms.OfType(Of frmRepacking).Last, {New KeyEventArgs(k)})
+        UI.Run(Sub()
+                   LoadForm("", True, inv, False, 20)
+                   key(Keys.F6)
+               End Sub)
+        Assert.Equal(logged + 1, Num("select count(*) from tblUserLog where NewData='PrintRepacking' and RefId=" & inv))
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub() key(Keys.F7))
+        Assert.Equal("Are you sure you want to cancel this Voucher", UI.TakeMessages())
+        Assert.Equal("1 0 0", Session.Scalar("select cast(Cancelled as varchar) + ' ' + (select cast(sum(Qty) as varchar) from tblItemStock where ItemID in (" & finId & "," & rawId & ")) + ' ' + (select cast(count(*) as varchar) from tblItemHistory where VchTypeID=20 and ItemID=" & rawId & ") from tblRepacking where InvId=" & inv))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
@@ -223,46 +235,92 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
-End Class
-Public Class PurchaseExplore
-    Private Shared Function Item(c As String) As Long
-        UI.Run(Sub()
-                   LoadForm("ITEMMASTER", False, 0)
-                   Dim f = Application.OpenForms.OfType(Of frmItemMaster).Last
-                   f.txtItemCode.Text = c : f.txtItemName.Text = c : f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
-                   f.txtPrate.Text = "80" : f.txtMRP.Text = "120" : f.txtSRate1.Text = "100"
-                   f.btnSave.PerformClick() : f.Close()
-               End Sub)
-        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & c & "'"))
-    End Function
     <Fact>
-    Public Sub Explore()
+    Public Sub Purchase_Return_Sends_Stock_Back_To_The_Supplier()
         Session.Login()
-        Dim c = "BS" & (Now.Ticks \ 1000) Mod 100000000
-        Item(c)
-        UI.OnDialog = Sub(f)
-                          Console.WriteLine("DIALOG " & f.Name)
-                          f.Close()
-                      End Sub
-        Dim w As frmBatchShifting = Nothing
+        Dim c = Code("PT")
+        Dim id = NewItem(c)
+        Dim w = OpenInward(2)
         UI.Run(Sub()
-                   LoadForm("", False, 0, False, 88, 88)
-                   w = Application.OpenForms.OfType(Of frmBatchShifting).Last
-                   Console.WriteLine("OPEN " & UI.TakeMessages())
-                   w.txtSearch.Text = c
-                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
-                   Console.WriteLine("FILL " & UI.TakeMessages() & " old=" & w.txtOldBarcode.Text & " new=" & w.txtBatchCode.Text & " mrp=" & w.txtMRP.Text & " oldmrp=" & w.txtOldMRP.Text & " srate1=" & w.txtSRate1.Text)
-                   w.txtBatchCode.Text = c & "N"
-                   w.txtMRP.Text = "125"
-                   w.txtSRate1.Text = "105"
+                   AddLine(w, c, 10, 80)
+                   w.btnSave.PerformClick()
                End Sub)
-        Threading.Thread.Sleep(CInt(Val(Environment.GetEnvironmentVariable("EXPLORE_WAIT"))))
-        UI.Run(Sub() w.btnSave.PerformClick())
-        Console.WriteLine("SAVE " & UI.TakeMessages())
-        Dim rs As New sqlControl
-        rs.Open("select * from tblBatchShift")
-        For Each col As DataColumn In rs.sqlDT.Columns
-            If rs.sqlDT.Rows.Count > 0 Then Console.WriteLine("BS " & col.ColumnName & "=" & CStr(rs.sqlDT.Rows(0)(col) & ""))
-        Next
+        ' The menu opens a purchase return in the voucher window of the sales side.
+        Dim t = UI.Run(Function()
+                           LoadForm("", False, 0, False, 4, 4)
+                           Dim r = Application.OpenForms.OfType(Of frmtransaction).Last
+                           r.txtSearch.Text = c
+                           r.txtSearch_KeyDown(r.txtSearch, New KeyEventArgs(Keys.Enter))
+                           r.txtQty.Text = "3"
+                           r.btnFill.PerformClick()
+                           Return r.SaveThisTransaction()
+                       End Function)
+        Assert.True(t.Wait(60000), UI.TakeMessages())
+        Assert.Equal("", t.Result)
+        Dim inv = Num("select max(InvId) from tblPurchaseItem where ItemId=" & id)
+        Assert.Equal("4 240", Session.Scalar("select cast(VchTypeID as varchar) + ' ' + cast(BillAmt as varchar) from tblPurchase where InvId=" & inv))
+        Assert.Equal(3.0, Num("select sum(QtyOut) from tblItemHistory where VchTypeID=4 and ItemID=" & id))
+        Assert.Equal(7.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+    <Fact>
+    Public Sub Physical_Stock_Count_Sets_The_Stock_Up_Or_Down_To_What_Was_Counted()
+        Session.Login()
+        Dim a = Code("PA"), b = Code("PB")
+        Dim ida = NewItem(a), idb = NewItem(b)
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, a, 6, 80)
+                   AddLine(w, b, 6, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 41)
+                   Dim p = Application.OpenForms.OfType(Of frmRepacking).Last
+                   For Each x In {(a, "4"), (b, "9")}
+                       p.txtSearch.Text = x.Item1
+                       p.txtSearch_KeyDown(p.txtSearch, New KeyEventArgs(Keys.Enter))
+                       p.txtQty.Text = x.Item2
+                       p.btnFill.PerformClick()
+                   Next
+                   p.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(4.0, Num("select Qty from tblItemStock where ItemID=" & ida))
+        Assert.Equal(9.0, Num("select Qty from tblItemStock where ItemID=" & idb))
+        Assert.Equal("-2 3", Session.Scalar("select cast(min(Qty) as varchar) + ' ' + cast(max(Qty) as varchar) from tblStockJournalItem where ItemId in (" & ida & "," & idb & ")"))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+    <Fact>
+    Public Sub New_Batch_Made_In_The_Batch_Window_From_A_Voucher_Line()
+        Session.Login()
+        Dim c = Code("NB")
+        Dim id = NewItem(c)
+        Dim shown = False
+        ' The batch window is a dialog; it is filled once the watcher has returned.
+        UI.OnDialog = Sub(d)
+                          Dim b = TryCast(d, frmItemBatch)
+                          If b Is Nothing Then Return
+                          shown = True
+                          b.BeginInvoke(New MethodInvoker(Sub()
+                                                              b.txtBatchCode.Text = c & "B2"
+                                                              b.txtPrate.Text = "90" : b.txtMRP.Text = "150" : b.txtSRate1.Text = "140"
+                                                              b.cmdSave.PerformClick()
+                                                          End Sub))
+                      End Sub
+        Dim w = OpenInward(2)
+        Try
+            UI.Run(Sub()
+                       AddLine(w, c, 6, 80)
+                       GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w.DGVItem, {New DataGridViewCellEventArgs(3, 0)})
+                   End Sub)
+        Finally
+            UI.OnDialog = Nothing
+        End Try
+        Assert.True(shown, UI.TakeMessages())
+        Assert.Equal("90 150 140", Session.Scalar("select cast(Prate as varchar) + ' ' + cast(MRP as varchar) + ' ' + cast(Srate1 as varchar) from tblItemStock where BatchUnique='" & c & "B2' and ItemID=" & id))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
     End Sub
 End Class

@@ -55,7 +55,7 @@ CREATE TABLE tblVchType (VchTypeID numeric(18,0) NOT NULL PRIMARY KEY, ActiveSta
 GO
 CREATE TABLE tblSales (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
@@ -115,7 +115,7 @@ CREATE TABLE tblStockJournal (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCom
 GO
 CREATE TABLE tblOrder (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0), blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
  CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
  ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
@@ -285,13 +285,13 @@ CREATE TABLE tblMessagingMaster (UniQueID numeric(18,0) NOT NULL, ActiveStatus n
  UserName varchar(500), vchtypeids varchar(max))
 GO
 CREATE TABLE tblReportXML (ReportID numeric(18,0) IDENTITY(1,1) NOT NULL PRIMARY KEY, blnDontSplitItemToNextLine numeric(18,0),
- blnItemBottomBorder numeric(18,0), blnItemLeftBorder numeric(18,0), blnItemRightBorder numeric(18,0), blnItemTopBorder numeric(18,0),
+ blnItemBottomBorder bit, blnItemLeftBorder bit, blnItemRightBorder bit, blnItemTopBorder bit,
  blnShowDescription numeric(18,0), BlnShowSerialNo numeric(18,0), blnTemplateFile numeric(18,0), BottomBorder varchar(500),
  BottomMargin varchar(500), CharWidth numeric(18,0), CharWidthSerialNo numeric(18,0), DesignData varchar(max), DesignerHeight float,
  FileData nvarchar(max), isBarcode numeric(18,0), ItemCaptionBold varchar(500), ItemCaptionSize varchar(500), LeftBorder varchar(500),
  LeftMargin varchar(500), NoOfItems numeric(18,0), PaperHeight varchar(500), PaperWidth varchar(500), ReportData varchar(max),
  ReportName varchar(500), RightBorder varchar(500), RightMargin varchar(500), TemplateFileName varchar(500), TopBorder varchar(500),
- TopMargin varchar(500), VchtypeID numeric(18,0))
+ TopMargin varchar(500), VchtypeID numeric(18,0), HeaderHeight varchar(500), FooterHeight varchar(500), ItemHeight varchar(500))
 GO
 CREATE TABLE tblDeviceConfig (BCQtyFieldVal varchar(50), BCQtyFieldValQR varchar(50), BCString varchar(max), BCWeightFieldVal varchar(500),
  BCWeightFieldValQR varchar(50), BDeviceModelNo varchar(500), BlnBarcode numeric(18,0), blnInvoice numeric(18,0), blnPole numeric(18,0),
@@ -381,7 +381,7 @@ CREATE TABLE tblItemHistory (BaseBatchCrate float, basebatchunique varchar(500),
 GO
 
 -- Tables other jobs read or write that no upgrade step creates.
-CREATE TABLE migratedata (MigrateID numeric(18,0) IDENTITY(1,1) NOT NULL)
+CREATE TABLE migratedata (MigrateID numeric(18,0) IDENTITY(1,1) NOT NULL, QOH float)
 CREATE TABLE tblImageData (TemplateID numeric(18,0), ImageName varchar(200), SourceWindow varchar(100), ImageData varbinary(max))
 CREATE TABLE JHMA_Logs (ID numeric(18,0), MachineNo varchar(50), BillNo numeric(18,0), BillDate datetime, BarCodeInLabel varchar(100), Itemcode varchar(100), BarCode varchar(100), PluNo varchar(50), Qty float, Price float, Total float, InvNo varchar(50))
 CREATE TABLE tbltransSMSScheme (SMSSchID numeric(18,0) NOT NULL PRIMARY KEY, SMSName varchar(100), APIString varchar(max))
@@ -455,6 +455,7 @@ GO
 -- lines (blnQtyIN 1) in QtyIN, outward lines (0) in QtyOut, a transfer line (-1) out of CCID and into
 -- DestCCID; TotalPieceQty* in pieces of the batch's stock group. Sp_InsertItemStock sums these rows after each
 -- line it saves.
+-- A physical stock line holds the signed difference counted - stock (outward when negative), so it goes out by its size.
 CREATE TRIGGER Trg_PurchaseItemHistory ON tblPurchaseItem FOR INSERT, UPDATE, DELETE AS
 BEGIN
  SET NOCOUNT ON
@@ -495,7 +496,7 @@ BEGIN
   x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
   x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
  FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
-   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty + ISNULL(i.Free, 0) END AS QOut,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE ABS(i.Qty) + ISNULL(i.Free, 0) END AS QOut,
    CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
     WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
   FROM inserted i INNER JOIN tblStockJournal m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
@@ -652,6 +653,7 @@ GO
 INSERT INTO tblLedger (LID, LName, LAliasName, AccountGroupID, GroupName, Blnbank, TaxParameter, TaxParameterType, IGSTTaxPer, CGSTTaxPer, SGSTTaxPer) VALUES
  (0,'OPENING BALANCE','OPENING BALANCE',0,'LEDGER',0,'DEFAULT','',0,0,0),
  (3,'CASH','CASH',17,'LEDGER',0,'DEFAULT','',0,0,0), (4,'BANK','BANK',16,'LEDGER',1,'DEFAULT','',0,0,0),
+ (20,'ROUND OFF','ROUND OFF',9,'LEDGER',0,'DEFAULT','',0,0,0),
  (38,'CashDiscount Paid','CashDiscount Paid',9,'LEDGER',0,'DEFAULT','',0,0,0),
  (39,'CashDiscount Received','CashDiscount Received',7,'LEDGER',0,'DEFAULT','',0,0,0),
  (40,'EXCEMPTED SALES','EXCEMPTED SALES',13,'LEDGER',0,'EXCEMPTED','SALES',0,0,0),
@@ -754,4 +756,47 @@ UPDATE tblVchType SET ColwidthStr = '150;150;100;75;0;0;75;75;75;75;75;0;0;0;0;0
 UPDATE tblVchType SET GeneralSettings = 'blnmanufacturer,blnCategory,blnDepartment,blnProductGroup,blnunit,blnUnicodeItemcode,blnUnicodeItemName,blnProductDescription,blnProductType,blnROL,blnPartNumber,blnUAC,blnNotes,blnImage,blnMinimumqty,blnMaximumqty,blnMinimumRate,blnMaximumRate,blnRack,blnAgentCommission,blnAdditionalCharge,blnNormalItemSingleBarcode,blnBoardRateProductSingleBarcode,blnBatchWithSingleMRP,blnBatchWithMultiMRP,blnBatchWithMultiMRP&Expiry' WHERE VchTypeID = 502
 UPDATE tblVchType SET GeneralSettings = 'blnShowAddress,blnShowDesignation,blnShowPhone,blnShowPassword,blnShowEnrollNo,blnShowCategory,blnShowStaffLedger,blnShowPensionAc,blnShowInsuranceCompany,blnShowInsurancePolicyNo,blnShowInsuranceMonthlyAmount,blnShowGroupInsuranceScheduleNo,blnShowGPFAcNo,blnShowGSLIAccNo,blnShowDateofJoin,blnShowDateofBirth,blnShowInsuranceMaturity,blnShowDateofPromotion,blnShowDateofIncrement,blnShowDateofRetirement,blnShowSalaryPerMonth,blnShowPermisibleHolidays,blnShowSortID,blnShowEmployeeLedger,blnShowTargetAmount,blnShowIncentivePercentage,blnShowCommisionPercentage,blnShowcommisionAmount,blnShowQualification,blnShowNOofFamilyMembers,blnShowFather,blnShowBloodGroup,blnShowPanCard,blnShowDrivingLicenceNo,blnShowPassportNo,blnShowmaritalStatus,blnShowSex,blnShowNominee,blnShowSpouse,blnShowSpouseEmployed,blnShowOwnerofResidence,blnShowBankAccNo,blnShowDrivinglicenceExp,blnShowPassportExpiry,blnShowImage' WHERE VchTypeID = 503
 UPDATE tblVchType SET GeneralSettings = 'blnUnicodeName,blnUnicodeAliasName,blnAccountGroupTree,blnAccountGroupList,blnShowBillWiseDiscount,blnShowBankLedger,blnShowWalletLedger,blnShowCouponLedger,blnShowTransCommission,blnShowOpeningBalance,blnShowOpeningType,blnShowAddress,blnShowEmail,blnShowMobileNumber,blnShowLandPhone,blnShowTaxRegistrationNo,blnShowDateofBirth,blnShowCreditDays,blnShowCreditAmount,blnShowCustomerCard,blnShowDiscountOnBill,blnShowTDSPercentage,blnShowSMSScheme,blnShowSendWelcomeSMS,blnShowLedgerNameUnicode,blnShowAliasNameUnicode,blnShowContactPerson,blnShowBankAccount,blnShowDrivingLicence,blnHSNCODE' WHERE VchTypeID = 504
+GO
+-- The sales lines (invoice out, return in, by blnQtyIN) keep their stock history as the purchase lines do; a quotation's
+-- lines (blnQtyIN True, -1) move no stock.
+CREATE TRIGGER Trg_SalesItemHistory ON tblSalesItem FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ DELETE FROM tblItemHistory WHERE EXISTS (SELECT 1 FROM deleted d INNER JOIN tblSales m ON m.InvId = d.invid
+  WHERE tblItemHistory.UniqueID = d.Id AND tblItemHistory.RefId = d.invid AND tblItemHistory.VchTypeID = m.VchTypeID)
+ INSERT INTO tblItemHistory (ID, RefId, Slno, UniqueID, ItemID, VchTypeID, Vchtype, VchDate, CCID, GodownID, BatchCode, BatchUnique,
+  basebatchunique, stockgroupid, Expiry, MRP, Prate, Srate, Crate, BaseBatchCrate, QtyIN, QtyOut, PieceQtyIn, PieceQtyOut,
+  TotalPieceQtyIn, TotalPieceQtyOut, blncancel)
+ SELECT (SELECT ISNULL(MAX(ID), 0) FROM tblItemHistory) + ROW_NUMBER() OVER (ORDER BY x.Id), x.invid, x.SlNo, x.Id, x.ItemId, x.VchTypeID,
+  x.VchType, x.InvDate, x.HisCCID, 0, x.BatchCode, x.BatchUnique, x.BaseBatch, x.GroupID, x.Expiry, x.MRP, x.Prate, x.Rate, x.CRate, x.BaseCRate,
+  x.QIn, x.QOut, x.QIn * x.Factor, x.QOut * x.Factor, x.QIn * x.Factor, x.QOut * x.Factor, 0
+ FROM (SELECT i.*, m.VchTypeID, v.VchType, m.InvDate, m.CCID AS HisCCID, ISNULL(b.BatchUnique, i.BatchUnique) AS BaseBatch, s.itemStockGroupId AS GroupID,
+   CASE WHEN i.blnQtyIN = 1 THEN i.Qty + ISNULL(i.Free, 0) ELSE 0 END AS QIn, CASE WHEN i.blnQtyIN = 1 THEN 0 ELSE i.Qty + ISNULL(i.Free, 0) END AS QOut,
+   CASE s.UnitID WHEN 1 THEN ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1)
+    WHEN 2 THEN ISNULL(NULLIF(b.Unit3Conv, 0), 1) * ISNULL(NULLIF(b.Unit2Conv, 0), 1) * ISNULL(NULLIF(b.Unit1Conv, 0), 1) ELSE 1 END AS Factor
+  FROM inserted i INNER JOIN tblSales m ON m.InvId = i.invid LEFT JOIN tblVchType v ON v.VchTypeID = m.VchTypeID
+   LEFT JOIN tblItemStock s ON s.ItemStockID = i.ItemStockID
+   LEFT JOIN tblItemStock b ON b.ItemID = s.ItemID AND b.itemStockGroupId = s.itemStockGroupId AND b.UnitID = 0
+  WHERE ISNULL(m.BlnStockInsert, 0) <> 0 AND ISNULL(m.Cancelled, 0) = 0 AND i.blnQtyIN IN (0, 1)) x
+ -- A line taken out of its voucher gives its batch and item their stock back from the history left.
+ UPDATE tblItemStock SET Qty = (SELECT ISNULL(SUM(ISNULL(h.QtyIN, 0) - ISNULL(h.QtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemStock.ItemID AND h.BatchUnique = tblItemStock.BatchUnique AND ISNULL(h.blncancel, 0) = 0)
+ WHERE EXISTS (SELECT 1 FROM deleted d WHERE d.ItemId = tblItemStock.ItemID AND d.BatchUnique = tblItemStock.BatchUnique AND d.Id NOT IN (SELECT Id FROM inserted))
+ UPDATE tblItemMaster SET Qty = (SELECT ISNULL(SUM(ISNULL(h.TotalPieceQtyIn, 0) - ISNULL(h.TotalPieceQtyOut, 0)), 0) FROM tblItemHistory h
+  WHERE h.ItemID = tblItemMaster.ItemID AND ISNULL(h.blncancel, 0) = 0)
+ WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
+END
+GO
+-- An HSN code takes its tax class, slab and count of classes from its detail rows: the row with the latest
+-- effective date on or before today (GetTaxPer's choice), as the views that join tblHSNCode.TaxClassID read it.
+CREATE TRIGGER Trg_HSNCodeDetailTax ON tblHSNCodeDetail FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ UPDATE tblHSNCode SET
+  TaxClassID = (SELECT TOP 1 d.TaxClassID FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID AND ISNULL(d.EffectiveDate, '01-Jan-1900') <= GETDATE() ORDER BY d.EffectiveDate DESC),
+  blnSlabSystem = ISNULL((SELECT TOP 1 d.blnSlabSystem FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID AND ISNULL(d.EffectiveDate, '01-Jan-1900') <= GETDATE() ORDER BY d.EffectiveDate DESC), 0),
+  slabtaxString = ISNULL((SELECT TOP 1 d.slabtaxString FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID AND ISNULL(d.EffectiveDate, '01-Jan-1900') <= GETDATE() ORDER BY d.EffectiveDate DESC), ''),
+  NoofTaxClass = (SELECT COUNT(*) FROM tblHSNCodeDetail d WHERE d.HSNID = tblHSNCode.HSNID)
+ WHERE HSNID IN (SELECT HSNID FROM inserted UNION SELECT HSNID FROM deleted)
+END
 GO

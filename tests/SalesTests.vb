@@ -1,0 +1,259 @@
+Public Class SalesTests
+    Implements IDisposable
+
+    ' A test's dialog handler ends with the test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
+    ''' <summary>The window of that type the program opened last.</summary>
+    Private Shared Function Opened(Of T As Form)() As T
+        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
+    End Function
+
+    ''' <summary>An item made in the Item Master with the given selling rate; returns its code.</summary>
+    Private Shared Function NewItem(rate As String, Optional hsn As Long = 0) As String
+        Dim code = "SI" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code & " ITEM"
+                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                   f.txtPrate.Text = "50"
+                   f.txtMRP.Text = rate
+                   f.txtSRate1.Text = rate
+                   If hsn > 0 Then f.cmbHSN.SelectItem(hsn)
+                   f.btnSave.PerformClick()
+                   f.Close()
+               End Sub)
+        Return code
+    End Function
+
+    ''' <summary>Types an item code and quantity into the voucher's entry line and adds the line.</summary>
+    Private Shared Sub Enter(f As frmtransaction, code As String, qty As String)
+        f.txtSearch.Text = code
+        f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Return))
+        f.txtQty.Text = qty
+        f.btnFill.PerformClick()
+    End Sub
+
+    ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
+    Private Shared Sub Save(f As frmtransaction)
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Assert.Equal("", t.Result)
+    End Sub
+
+    ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False) As Long
+        Dim name = "ST " & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim v = Opened(Of frmVouchertype)()
+                   v.txtVchType.Text = name
+                   v.cboParentVchType.Focus()
+                   v.cboParentVchType.SelectItem(1)
+                   v.chkTouchMode.Checked = touch
+                   v.cboRoundoff.SelectedIndex = roundOff
+                   Dim admin = v.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
+                   v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
+                   v.btnSave.Focus()
+                   v.btnSave.PerformClick()
+               End Sub)
+        Return CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+    End Function
+
+    <Fact>
+    Public Sub Sale_Saved_Reopened_Edited_And_Deleted_Moves_The_Stock()
+        Session.Login()
+        Dim code = NewItem("100")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 1, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "2")
+                           w.cmbMOP.SelectedIndex = 2
+                           Return w
+                       End Function)
+        ' A mixed payment opens the cash desk: 50 more than the bill is tendered in cash.
+        UI.OnDialog = Sub(d)
+                          Dim c = CType(d, frmcashDesk)
+                          c.txtCash.Text = CStr(Val(c.lblBillAmount.Text) + 50)
+                          c.btnSave.PerformClick()
+                      End Sub
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(200D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        ' Sales (ledger 40) credited, the party debited; the cash desk's cash (ledger 3) receives the bill from the party.
+        Assert.Equal(200D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where DrLID=40 and VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(200D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where DrLID=3 and VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(0D, CDec(Session.Scalar("select sum(AmountD-AmountC) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(-50D, CDec(Session.Scalar("select BalanceAmount from tblCashDeskDetails where VchTypeID=1 and InvID=" & inv)))
+        ' Reopened, the line comes back; a changed quantity replaces the old rows.
+        f = UI.Run(Function()
+                       LoadForm("", True, CLng(inv), False, 1, 1)
+                       Dim w = Opened(Of frmtransaction)()
+                       Assert.True(w.DGVItem.Rows.Count > 0, UI.TakeMessages())
+                       Assert.Equal(code & " ITEM", CStr(w.DGVItem.Item(2, 0).Value))
+                       Assert.Equal(2.0, Val(w.DGVItem.Item(7, 0).Value))
+                       w.DGVItem.Item(7, 0).Value = 3
+                       Return w
+                   End Function)
+        Save(f)
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(300D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-3D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Assert.Equal(300D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where DrLID=40 and VchTypeID=1 and RefID=" & inv)))
+        ' Deleted, the voucher, its history and its accounts are gone and the stock is back.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub()
+                   LoadForm("", True, CLng(inv), False, 1, 1)
+                   Opened(Of frmtransaction)().btnDelete.PerformClick()
+               End Sub)
+        Assert.True(0 = CInt(Session.Scalar("select count(*) from tblSales where InvID=" & inv)), UI.TakeMessages())
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblItemHistory where ItemID=" & id)))
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_Return_Takes_The_Stock_Back_And_Posts_It()
+        Session.Login()
+        Dim code = NewItem("80")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 3, 3)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           Return w
+                       End Function)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(3, CInt(Session.Scalar("select VchTypeID from tblSales where InvID=" & inv)))
+        Assert.Equal(80D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(1D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Assert.Equal(80D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where VchTypeID=3 and RefID=" & inv)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Touch_Entry_Bill_Saved()
+        Session.Login()
+        Dim code = NewItem("60")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim vt = NewSalesType(True, 0)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmTouchEntry)()
+                           w.txtSearch.Text = code
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           w.txtSearch.Text = code
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           Return w
+                       End Function)
+        UI.OnDialog = Sub(d) CType(d, frmcashDesk).btnSave.PerformClick()
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(vt, CLng(Session.Scalar("select VchTypeID from tblSales where InvID=" & inv)))
+        Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Sale_Tax_Discount_Round_Off_And_A_Refused_Credit_Sale()
+        Session.Login()
+        ' An item under an HSN code taxed at GST 5%.
+        Dim hsn = "H" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("HSNCode", False, 0)
+                   Dim h = Application.OpenForms.OfType(Of frmHsnCode).Last
+                   h.txtHSNCode.Text = hsn
+                   h.txtHSNDescription.Text = "Oil"
+                   h.cboTaxClass.SelectItem(2)
+                   h.btnaddtoGrid.PerformClick()
+                   h.cmdSave.PerformClick()
+               End Sub)
+        Dim code = NewItem("101", CLng(Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & hsn & " - Oil'")))
+        Dim vt = NewSalesType(False, 1)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           ' 101 less a 10% bill discount is 90.90 taxable, + 5% GST 4.545 = 95.445, rounded to 95.
+                           w.ActiveControl = w.txtDiscper
+                           w.txtDiscper.Text = "10"
+                           w.cmbMOP.SelectedIndex = 1
+                           Return w
+                       End Function)
+        ' A credit sale without a party is refused.
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000))
+        Assert.Equal("Please choose party for Credit Sale.", UI.TakeMessages())
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblSales where VchTypeID=" & vt)))
+        UI.Run(Sub() f.cmbMOP.SelectedIndex = 0)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
+        Assert.Equal(4.55, Math.Round(CDbl(Session.Scalar("select TaxAmount from tblSalesItem where InvID=" & inv)), 2))
+        Assert.Equal(95D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(-0.45, Math.Round(CDbl(Session.Scalar("select RoundOFF from tblSales where InvID=" & inv)), 2))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Order_Quotation_And_Delivery_Note_Save_In_Their_Tables()
+        Session.Login()
+        Dim code = NewItem("70")
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        UI.TakeMessages()
+        For Each v In {New With {.T = 14, .Table = "tblOrderItem"}, New With {.T = 18, .Table = "tblSalesItem"}, New With {.T = 5, .Table = "tblStockJournalItem"}}
+            Dim f = UI.Run(Function()
+                               LoadForm("", False, 0, False, v.T, v.T)
+                               Dim w = Opened(Of frmtransaction)()
+                               Enter(w, code, "1")
+                               Return w
+                           End Function)
+            Save(f)
+            Assert.Equal(70D, CDec(Session.Scalar("select sum(INetAmount) from " & v.Table & " where ItemID=" & id)))
+        Next
+        ' Only the delivery note moves the stock.
+        Assert.Equal(-1D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Bill_Saved_With_Preview_Opens_The_Print_Layout_On_Its_Lines()
+        Session.Login()
+        Dim code = NewItem("70")
+        Dim vt = NewSalesType(False, 0, True)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           Return w
+                       End Function)
+        Save(f)
+        ' The default Windows scheme has no layout yet: the designer opens on the bill's fields.
+        UI.Run(Sub()
+                   Assert.Equal("Windows", f.cmbPrintScheme1.Text)
+                   Dim d = Application.OpenForms.OfType(Of frmReportDesigner).Last
+                   Assert.Contains("ItemName", d.chkFields.Items.Cast(Of Object).Select(Function(o) o.ToString))
+                   d.Close()
+               End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+End Class
