@@ -233,11 +233,12 @@ Public Class ToolsTests
             Assert.True(IsDBNull(Session.Scalar("Select OBJECT_ID('TrgMobileSyncStatusUser')")))
             Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
 
+            Dim n = CInt(Session.Scalar("Select Count(*) From tblTaxClass Where IgstTaxper>=5"))
             UI.Run(Sub()
                        cw.TabControl1.SelectedTab = cw.tpQueryAnalyser
                        cw.txtQuery.Text = "Select Count(*) As N From tblTaxClass Where IgstTaxper>=5"
                        cw.btnExecute.PerformClick()
-                       Assert.Equal(1, CInt(cw.DvgData.Rows(0).Cells("N").Value))
+                       Assert.Equal(n, CInt(cw.DvgData.Rows(0).Cells("N").Value))
                        cw.btncheckdb.PerformClick()
                        Assert.Contains("CHECKDB found 0 allocation errors", CStr(cw.DvgData.Rows(0).Cells("MessageText").Value))
                    End Sub)

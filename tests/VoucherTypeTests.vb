@@ -1,8 +1,6 @@
-Imports ZensaNo.My.MyProject
-
 Public Class VoucherTypeTests
     Private Shared Function Window() As frmVouchertype
-        Return Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
     End Function
 
     <Fact>
@@ -19,7 +17,7 @@ Public Class VoucherTypeTests
                    w.txtPrefix.Text = "RV"
                    ' The settings search hides the general settings that do not match.
                    w.txtProperty.Text = "no such setting"
-                   Assert.DoesNotContain(w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow), Function(r) r.Visible)
+                   Assert.DoesNotContain(w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow), Function(r) r.Visible AndAlso Not r.IsNewRow)
                    w.txtProperty.Text = ""
                    w.btnDiscount.PerformClick()
                    w.TGSBillWiseDiscount.Checked = True
