@@ -133,9 +133,11 @@ Public Class sqlControl
         Loop
     End Sub
 
-    ''' <summary>A column of the current row, by name (any case) or index; NULL comes back as DBNull.</summary>
+    ''' <summary>A column of the current row, by name (any case) or index; NULL comes back as DBNull, and
+    ''' Nothing past the rows (eof), which callers test for a missing value.</summary>
     Default Public ReadOnly Property Item(ByVal Field As Object) As Object
         Get
+            If pos >= sqlDT.Rows.Count Then Return Nothing
             If TypeOf Field Is String Then Return sqlDT.Rows(pos)(CStr(Field))
             Return sqlDT.Rows(pos)(CInt(Field))
         End Get
