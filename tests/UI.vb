@@ -41,6 +41,14 @@ Public Module UI
     End Function
 
     Private Sub Start()
+        ' Under Xvfb, Mono's first connection to the display now and then fails and ends the thread: start it again.
+        For attempt = 1 To 3
+            If StartThread() Then Return
+        Next
+        Throw New TimeoutException("The UI thread did not start.")
+    End Sub
+
+    Private Function StartThread() As Boolean
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 mInvoker = New Control
@@ -61,8 +69,8 @@ Public Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
-        ready.WaitOne()
-    End Sub
+        Return ready.WaitOne(30000)
+    End Function
 
     Private ReadOnly mSeen As New HashSet(Of Form)
 
