@@ -55,6 +55,8 @@ Public Class SalesTests
                    v.cboParentVchType.SelectItem(1)
                    v.chkTouchMode.Checked = touch
                    v.cboRoundoff.SelectedIndex = roundOff
+                   ' GST (tax mode 1): the window offers the tax modes by their sort order, where another test's new mode may come first.
+                   v.cboTaxMode.SelectItem(1)
                    Dim admin = v.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
                    v.btnSave.Focus()
