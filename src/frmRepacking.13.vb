@@ -882,11 +882,8 @@ Partial Public Class frmRepacking
             MyRawBarcode.Visible = DCSApp.blnBatchCode
             MyRawExpiry.Visible = DCSApp.blnBatchCode
         End If
-        ' Mono keeps the grids' blank new row with the cells it had before the columns above were
-        ' added; made again, it has a cell for every column, as under .NET.
-        For Each grd As DataGridView In {DGVItem, dgvItemRaw}
-            If grd.AllowUserToAddRows Then grd.AllowUserToAddRows = False : grd.AllowUserToAddRows = True
-        Next
+        RemakeNewRow(DGVItem)
+        RemakeNewRow(dgvItemRaw)
         '================================== Scrap Item Menu===================================
         If mytrans.blnshowscrap = True Then
             ' The scrap grid follows the raw order for positions 0 to 27, without the three

@@ -942,9 +942,7 @@ Partial Public Class frmtransaction
         End If
 
 
-        ' Mono keeps the new row it made with the first column, with one cell; turning it off and
-        ' on rebuilds it with every column, as .NET has it.
-        If DGVItem.AllowUserToAddRows Then DGVItem.AllowUserToAddRows = False : DGVItem.AllowUserToAddRows = True
+        RemakeNewRow(DGVItem)
         ' Totals are computed once the grids and calculation rows exist.
         CALCTOTAL(False)
 

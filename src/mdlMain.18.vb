@@ -404,4 +404,12 @@ Partial Module mdlMain
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Mono keeps a grid's blank new row with the cells it had before later columns were added;
+    ''' turned off and on, the new row has a cell for every column, as under .NET.
+    ''' </summary>
+    Public Sub RemakeNewRow(ByVal grd As DataGridView)
+        If grd.AllowUserToAddRows Then grd.AllowUserToAddRows = False : grd.AllowUserToAddRows = True
+    End Sub
+
 End Module

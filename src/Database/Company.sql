@@ -455,7 +455,6 @@ GO
 -- lines (blnQtyIN 1) in QtyIN, outward lines (0) in QtyOut, a transfer line (-1) out of CCID and into
 -- DestCCID; TotalPieceQty* in pieces of the batch's stock group. Sp_InsertItemStock sums these rows after each
 -- line it saves.
--- A physical stock line holds the signed difference counted - stock (outward when negative), so it goes out by its size.
 CREATE TRIGGER Trg_PurchaseItemHistory ON tblPurchaseItem FOR INSERT, UPDATE, DELETE AS
 BEGIN
  SET NOCOUNT ON
@@ -484,6 +483,7 @@ BEGIN
  WHERE ItemID IN (SELECT ItemId FROM deleted WHERE Id NOT IN (SELECT Id FROM inserted))
 END
 GO
+-- A physical stock line holds the signed difference counted - stock (outward when negative), so it goes out by its size.
 CREATE TRIGGER Trg_StockJournalItemHistory ON tblStockJournalItem FOR INSERT, UPDATE, DELETE AS
 BEGIN
  SET NOCOUNT ON
