@@ -362,4 +362,47 @@ Public Class ToolsTests
             OpenCompany(home)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Device_Settings_Saved_For_A_Voucher_Type_Show_Again_And_Reach_Its_Settings()
+        Session.Login()
+        UI.TakeMessages()
+        Dim id = NewSalesVoucherType(False, 1, "DV")
+        ' The Voucher Type window's device buttons (on its default masters tab) open the device settings of that type.
+        Dim open = Function(pole As Boolean) UI.Run(Function()
+                                                        LoadForm("VOUCHERTYPE", True, id)
+                                                        Dim vt = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+                                                        vt.tabVchTYpe.SelectedTab = vt.TabPage3
+                                                        If pole Then vt.btnPOleDisplay.PerformClick() Else vt.btnWeighingMachine.PerformClick()
+                                                        vt.Close()
+                                                        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmDeviceIntegration).Last
+                                                    End Function)
+        Dim d = open(True)
+        UI.Run(Sub()
+                   d.tbccontrol.SelectedTab = d.TabPage3
+                   d.tgsPoledisplay.Checked = True
+                   d.cmbPolePort.Text = "COM3"
+                   d.cmbPoleBitsPerSecond.Text = "2400"
+                   d.TxtTestMessage.Text = "Welcome"
+                   d.BtnPoleSave.PerformClick()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+        ' Opened again, it shows the pole display as saved; the weighing machine is added to the same row.
+        d = open(False)
+        UI.Run(Sub()
+                   Assert.True(d.tgsPoledisplay.Checked)
+                   Assert.Equal({"COM3", "2400", "Welcome"}, {d.cmbPolePort.Text, d.cmbPoleBitsPerSecond.Text, d.TxtTestMessage.Text})
+                   d.tbccontrol.SelectedTab = d.TabPage2
+                   d.tgsWM.Checked = True
+                   d.cmbPort.Text = "COM5"
+                   d.cmbdatabits.Text = "7"
+                   d.btnsave.PerformClick()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+        Assert.Equal(1, CInt(Session.Scalar("Select Count(*) From tblDeviceConfig Where VchTypeID=" & id)))
+        ' The voucher type's settings, read when a voucher window opens, carry both devices.
+        Dim t As New transSettings
+        UI.Run(Sub() FillVchTypeClass(id, t))
+        Assert.Equal({"True", "COM3", "Welcome", "True", "COM5", "7"}, {t.PD_BlnPoleDisplayEnabled.ToString, t.PD_Port, t.PD_TestMessage, t.WM_BlnWeighingMachineEnabled.ToString, t.WM_Port, t.WM_DataBit.ToString})
+    End Sub
 End Class
