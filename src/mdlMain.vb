@@ -142,6 +142,14 @@ Partial Module mdlMain
         Else
             Exit Sub
         End If
+        ' The points settled on the bill leave the customer's point ledger, as the bill's message
+        ' tells; an edited bill's rows were deleted before.
+        If DBPrevOfferSalesInv > 0 Then
+            Dim mysqlSettled As New sqlControl
+            mysqlSettled.AddParam("@InvID", IntInvId) : mysqlSettled.AddParam("@Points", DBPrevOfferSalesInv) : mysqlSettled.AddParam("@VchTypeID", InvVchtypeID)
+            mysqlSettled.AddParam("@InvDate", DtInvDate) : mysqlSettled.AddParam("@CCID", IntCardID) : mysqlSettled.AddParam("@LID", IntLedgerId)
+            mysqlSettled.Execute("Insert into tblCCardLedger (OfferID,CustomerID,InvID,DrPoint,CrPoint,VchTypeID,Invdate,BillAmount,CCID) Select CustomerCardID,LID,@InvID,0,@Points,@VchTypeID,@InvDate,0,@CCID From tblLedger Where LID=@LID")
+        End If
 
         Try
             'Get the Offers defined for this ledger.

@@ -45,7 +45,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
-    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False) As Long
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False) As Long
         Dim name = "ST " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
@@ -59,6 +59,7 @@ Public Class SalesTests
                    v.cboTaxMode.SelectItem(1)
                    Dim admin = v.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
+                   v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYOFFER").Cells(admin).Value = offer
                    v.btnSave.Focus()
                    v.btnSave.PerformClick()
                End Sub)
@@ -255,6 +256,86 @@ Public Class SalesTests
                    Assert.Contains("ItemName", d.chkFields.Items.Cast(Of Object).Select(Function(o) o.ToString))
                    d.Close()
                End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Points_Earned_On_A_Sale_Are_Settled_On_The_Next()
+        Session.Login()
+        Dim code = NewItem("100")
+        Dim item = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim vt = NewSalesType(False, 0, False, True)
+        ' Customer offers are a feature of the settings, read at login.
+        Dim before = AppSettingsManage("blnCustomercardOffers", False)
+        Dim relogin = Sub() UI.Run(Sub()
+                                       LoadForm("LOGOUT")
+                                       Dim l = Global.ZensaNo.My.MyProject.Forms.frmlogin
+                                       l.txtUserName.Text = "admin"
+                                       l.txtPassword.Text = "admin"
+                                       l.btnLogin.PerformClick()
+                                   End Sub)
+        AppSettingsManage("blnCustomercardOffers", True, "1")
+        Try
+            relogin()
+            ' An offer: 10 points per 100 of the item sold; past 15 points, 50 off the bill and the points settled.
+            UI.Run(Sub()
+                       LoadForm("", False, 0, False, 77)
+                       Dim o = Opened(Of frmOffers)()
+                       o.txtOfferName.Text = code
+                       o.RbtnItemCate.Checked = True
+                       o.txtItem.Text = code & " ITEM"
+                       o.txtItem.Tag = item
+                       o.txtsales.Text = "100"
+                       o.txtPointSales.Text = "10"
+                       o.btnAddCum.PerformClick()
+                       o.txttargetpoint.Text = "15"
+                       o.txtDiscount.Text = "50"
+                       o.cboreachingTarget.Text = "Give a Discount Amount and Settle"
+                       o.btnSave.PerformClick()
+                   End Sub)
+            Dim offer = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+            Assert.True(offer IsNot Nothing, UI.TakeMessages())
+            ' A customer holding the offer's card.
+            UI.Run(Sub()
+                       LoadForm("LEDGER", False, 0)
+                       Dim l = Opened(Of frmLedger)()
+                       l.txtName.Text = code
+                       l.txtAliasName.Text = code
+                       l.trvAccountGroup.SelectedNode = l.trvAccountGroup.Nodes.Find("10KEY", True)(0)
+                       l.cboCustomerCard.SelectItem(CInt(offer))
+                       l.btnSave.PerformClick()
+                   End Sub)
+            Dim lid = Session.Scalar("select LID from tblLedger where LName='" & code & "'")
+            Assert.Equal(CDec(offer), CDec(Session.Scalar("select CustomerCardID from tblLedger where LID=" & lid)))
+            UI.TakeMessages()
+            Dim sale = Function(qty As String) UI.Run(Function()
+                                                          LoadForm("", False, 0, False, vt, 1)
+                                                          Dim w = Opened(Of frmtransaction)()
+                                                          w.txtpartySearch.Text = code
+                                                          w.txtpartySearch_KeyDown(w.txtpartySearch, New KeyEventArgs(Keys.Return))
+                                                          Enter(w, code, qty)
+                                                          Return w
+                                                      End Function)
+            ' The first sale of 200 earns 20 points.
+            Save(sale("2"))
+            Assert.Equal(20.0, CDbl(Session.Scalar("select sum(DrPoint) from tblCCardLedger where CustomerID=" & lid)))
+            Assert.Equal("", UI.TakeMessages())
+            ' The next sale: the target is reached; the points window settles 15 points for 50 off.
+            Dim f = sale("1")
+            Assert.Contains("reached his target points 20", UI.TakeMessages())
+            UI.OnDialog = Sub(d) CType(d, frmcustomerpointsSettling).btnSave.PerformClick()
+            Save(f)
+            Dim inv = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
+            Assert.Equal(15.0, CDbl(Session.Scalar("select CustomerpointsSettled from tblSales where InvID=" & inv)))
+            Assert.Equal(50D, CDec(Session.Scalar("select CashDiscount from tblSales where InvID=" & inv)))
+            Assert.Equal(50D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+            ' The settled points leave the point ledger: 20 + 10 earned now - 15 settled.
+            Assert.Equal(15.0, CDbl(Session.Scalar("select sum(DrPoint-CrPoint) from tblCCardLedger where CustomerID=" & lid)))
+        Finally
+            AppSettingsManage("blnCustomercardOffers", True, before)
+            relogin()
+        End Try
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
