@@ -1,20 +1,4 @@
 Public Class LedgerItemUserTests
-    ''' <summary>The window of that type the program opened last.</summary>
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
-    End Function
-
-    ''' <summary>Logs out and in again through the login window, as a user does.</summary>
-    Private Shared Sub LoginAs(user As String, password As String)
-        UI.Run(Sub()
-                   LoadForm("LOGOUT")
-                   Dim l = Global.ZensaNo.My.MyProject.Forms.frmlogin
-                   l.txtUserName.Text = user
-                   l.txtPassword.Text = password
-                   l.btnLogin.PerformClick()
-               End Sub)
-    End Sub
-
     <Fact>
     Public Sub Ledger_Saved_And_Reopened()
         Session.Login()
@@ -45,21 +29,6 @@ Public Class LedgerItemUserTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
-
-    ''' <summary>An item saved through the item master (single barcode, one rate), its id.</summary>
-    Private Shared Function NewItem(code As String, srate1 As String) As Long
-        UI.Run(Sub()
-                   LoadForm("ITEMMASTER", False, 0)
-                   Dim f = Opened(Of frmItemMaster)()
-                   f.txtItemCode.Text = code
-                   f.txtItemName.Text = code & " ITEM"
-                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
-                   f.txtSRate1.Text = srate1
-                   f.btnSave.PerformClick()
-                   f.Close()
-               End Sub)
-        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'"))
-    End Function
 
     <Fact>
     Public Sub Item_Saved_With_Its_Rates_And_Reopened()

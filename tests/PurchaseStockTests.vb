@@ -1,23 +1,4 @@
 Public Class PurchaseStockTests
-    ''' <summary>An item saved through the item master window; returns its ItemID.</summary>
-    Private Shared Function NewItem(code As String, Optional batchMode As String = clsBatchModes.NormalItem) As Long
-        UI.Run(Sub()
-                   LoadForm("ITEMMASTER", False, 0)
-                   Dim w = Application.OpenForms.OfType(Of frmItemMaster).Last
-                   w.txtItemCode.Text = code
-                   w.txtItemName.Text = code & " NAME"
-                   w.cmbBatchMode.SelectItem(batchMode)
-                   ' Unit 1 (Default, single): the first unit by name may be another test's multi unit, which opens the batch window.
-                   w.cmbUnit.SelectItem(1)
-                   w.txtPrate.Text = "80"
-                   w.txtMRP.Text = "120"
-                   w.txtSRate1.Text = "100"
-                   w.btnSave.PerformClick()
-                   w.Close()
-               End Sub)
-        Return CLng(Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'"))
-    End Function
-
     Private Shared Function Code(prefix As String) As String
         Return prefix & (Now.Ticks \ 1000) Mod 100000000
     End Function
@@ -56,7 +37,7 @@ Public Class PurchaseStockTests
     Public Sub Purchase_In_Batch_Voucher_Raises_Stock_And_An_Edit_Replaces_Its_Rows()
         Session.Login()
         Dim c = Code("PB")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         Dim w = OpenInward(2)
         UI.Run(Sub()
                    AddLine(w, c, 10, 80)
@@ -90,7 +71,7 @@ Public Class PurchaseStockTests
     Public Sub Purchase_Cost_Rate_Spreads_Discount_Over_Free_Goods_And_Credit_Needs_A_Party()
         Session.Login()
         Dim c = Code("PC")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         Dim w = OpenInward(2)
         Dim m = UI.Run(Function()
                            w.txtSearch.Text = c
@@ -119,7 +100,7 @@ Public Class PurchaseStockTests
     Public Sub Opening_Stock_Entered_In_The_Batch_Voucher_Gives_The_Opening_Stock_Value()
         Session.Login()
         Dim c = Code("OS")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         Dim before = UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, ""))
         Dim w = OpenInward(1005)
         UI.Run(Sub()
@@ -139,7 +120,7 @@ Public Class PurchaseStockTests
     Public Sub Repacking_Turns_Raw_Material_Into_Finished_Goods_And_Prints()
         Session.Login()
         Dim fin = Code("RF"), raw = Code("RR")
-        Dim finId = NewItem(fin), rawId = NewItem(raw)
+        Dim finId = NewItem(fin, "100"), rawId = NewItem(raw, "100")
         UI.Run(Sub()
                    LoadForm("", False, 0, False, 20)
                    Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
@@ -192,7 +173,7 @@ Public Class PurchaseStockTests
     Public Sub Batch_Shifted_To_A_New_Barcode_Keeps_Its_Stock_And_An_Unchanged_One_Is_Refused()
         Session.Login()
         Dim c = Code("BS")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         Dim w = OpenInward(2)
         UI.Run(Sub()
                    AddLine(w, c, 6, 80)
@@ -221,7 +202,7 @@ Public Class PurchaseStockTests
     Public Sub Receipt_Note_Adds_And_Delivery_Note_Takes_Stock_In_The_Same_Window()
         Session.Login()
         Dim c = Code("PR")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         For Each t In {6, 5}
             Dim w = OpenInward(t)
             UI.Run(Sub()
@@ -239,7 +220,7 @@ Public Class PurchaseStockTests
     Public Sub Purchase_Return_Sends_Stock_Back_To_The_Supplier()
         Session.Login()
         Dim c = Code("PT")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         Dim w = OpenInward(2)
         UI.Run(Sub()
                    AddLine(w, c, 10, 80)
@@ -268,7 +249,7 @@ Public Class PurchaseStockTests
     Public Sub Physical_Stock_Count_Sets_The_Stock_Up_Or_Down_To_What_Was_Counted()
         Session.Login()
         Dim a = Code("PA"), b = Code("PB")
-        Dim ida = NewItem(a), idb = NewItem(b)
+        Dim ida = NewItem(a, "100"), idb = NewItem(b, "100")
         Dim w = OpenInward(2)
         UI.Run(Sub()
                    AddLine(w, a, 6, 80)
@@ -296,7 +277,7 @@ Public Class PurchaseStockTests
     Public Sub New_Batch_Made_In_The_Batch_Window_From_A_Voucher_Line()
         Session.Login()
         Dim c = Code("NB")
-        Dim id = NewItem(c)
+        Dim id = NewItem(c, "100")
         Dim shown = False
         ' The batch window is a dialog; it is filled once the watcher has returned.
         UI.OnDialog = Sub(d)

@@ -5,29 +5,6 @@ Public Class SalesTests
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.OnDialog = Nothing
     End Sub
-    ''' <summary>The window of that type the program opened last.</summary>
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
-    End Function
-
-    ''' <summary>An item made in the Item Master with the given selling rate; returns its code.</summary>
-    Private Shared Function NewItem(rate As String, Optional hsn As Long = 0) As String
-        Dim code = "SI" & Now.Ticks Mod 100000000
-        UI.Run(Sub()
-                   LoadForm("ITEMMASTER", False, 0)
-                   Dim f = Opened(Of frmItemMaster)()
-                   f.txtItemCode.Text = code
-                   f.txtItemName.Text = code & " ITEM"
-                   f.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
-                   f.txtPrate.Text = "50"
-                   f.txtMRP.Text = rate
-                   f.txtSRate1.Text = rate
-                   If hsn > 0 Then f.cmbHSN.SelectItem(hsn)
-                   f.btnSave.PerformClick()
-                   f.Close()
-               End Sub)
-        Return code
-    End Function
 
     ''' <summary>Types an item code and quantity into the voucher's entry line and adds the line.</summary>
     Private Shared Sub Enter(f As frmtransaction, code As String, qty As String)
@@ -69,8 +46,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Sale_Saved_Reopened_Edited_And_Deleted_Moves_The_Stock()
         Session.Login()
-        Dim code = NewItem("100")
-        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim code = "SI" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
         UI.TakeMessages()
         Dim f = UI.Run(Function()
                            LoadForm("", False, 0, False, 1, 1)
@@ -126,8 +102,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Sales_Return_Takes_The_Stock_Back_And_Posts_It()
         Session.Login()
-        Dim code = NewItem("80")
-        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim code = "SI" & Now.Ticks Mod 100000000, id = NewItem(code, "80")
         UI.TakeMessages()
         Dim f = UI.Run(Function()
                            LoadForm("", False, 0, False, 3, 3)
@@ -148,8 +123,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Touch_Entry_Bill_Saved()
         Session.Login()
-        Dim code = NewItem("60")
-        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim code = "SI" & Now.Ticks Mod 100000000, id = NewItem(code, "60")
         Dim vt = NewSalesType(True, 0)
         UI.TakeMessages()
         Dim f = UI.Run(Function()
@@ -186,7 +160,7 @@ Public Class SalesTests
                    h.btnaddtoGrid.PerformClick()
                    h.cmdSave.PerformClick()
                End Sub)
-        Dim code = NewItem("101", CLng(Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & hsn & " - Oil'")))
+        Dim code = "SI" & Now.Ticks Mod 100000000 : NewItem(code, "101", hsn:=CLng(Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & hsn & " - Oil'")))
         Dim vt = NewSalesType(False, 1)
         UI.TakeMessages()
         Dim f = UI.Run(Function()
@@ -217,8 +191,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Order_Quotation_And_Delivery_Note_Save_In_Their_Tables()
         Session.Login()
-        Dim code = NewItem("70")
-        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim code = "SI" & Now.Ticks Mod 100000000, id = NewItem(code, "70")
         UI.TakeMessages()
         For Each v In {New With {.T = 14, .Table = "tblOrderItem"}, New With {.T = 18, .Table = "tblSalesItem"}, New With {.T = 5, .Table = "tblStockJournalItem"}}
             Dim f = UI.Run(Function()
@@ -239,7 +212,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Bill_Saved_With_Preview_Opens_The_Print_Layout_On_Its_Lines()
         Session.Login()
-        Dim code = NewItem("70")
+        Dim code = "SI" & Now.Ticks Mod 100000000 : NewItem(code, "70")
         Dim vt = NewSalesType(False, 0, True)
         UI.TakeMessages()
         Dim f = UI.Run(Function()
@@ -263,21 +236,13 @@ Public Class SalesTests
     <Fact>
     Public Sub Points_Earned_On_A_Sale_Are_Settled_On_The_Next()
         Session.Login()
-        Dim code = NewItem("100")
-        Dim item = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Dim code = "SI" & Now.Ticks Mod 100000000, item = NewItem(code, "100")
         Dim vt = NewSalesType(False, 0, False, True)
         ' Customer offers are a feature of the settings, read at login.
         Dim before = AppSettingsManage("blnCustomercardOffers", False)
-        Dim relogin = Sub() UI.Run(Sub()
-                                       LoadForm("LOGOUT")
-                                       Dim l = Global.ZensaNo.My.MyProject.Forms.frmlogin
-                                       l.txtUserName.Text = "admin"
-                                       l.txtPassword.Text = "admin"
-                                       l.btnLogin.PerformClick()
-                                   End Sub)
         AppSettingsManage("blnCustomercardOffers", True, "1")
         Try
-            relogin()
+            LoginAs("admin", "admin")
             ' An offer: 10 points per 100 of the item sold; past 15 points, 50 off the bill and the points settled.
             UI.Run(Sub()
                        LoadForm("", False, 0, False, 77)
@@ -334,7 +299,7 @@ Public Class SalesTests
             Assert.Equal(15.0, CDbl(Session.Scalar("select sum(DrPoint-CrPoint) from tblCCardLedger where CustomerID=" & lid)))
         Finally
             AppSettingsManage("blnCustomercardOffers", True, before)
-            relogin()
+            LoginAs("admin", "admin")
         End Try
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)

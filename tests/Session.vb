@@ -31,6 +31,17 @@ Public Module Session
         mLoggedIn = True
     End Sub
 
+    ''' <summary>Logs out and in again through the login window, as a user does.</summary>
+    Public Sub LoginAs(user As String, password As String)
+        UI.Run(Sub()
+                   LoadForm("LOGOUT")
+                   Dim l = Global.ZensaNo.My.MyProject.Forms.frmlogin
+                   l.txtUserName.Text = user
+                   l.txtPassword.Text = password
+                   l.btnLogin.PerformClick()
+               End Sub)
+    End Sub
+
     ''' <summary>The first value of a query on the open company.</summary>
     Public Function Scalar(sql As String) As Object
         Dim rs As New sqlControl
@@ -38,5 +49,30 @@ Public Module Session
         Dim v = If(rs.eof, Nothing, rs(0))
         rs.Close()
         Return v
+    End Function
+
+    ''' <summary>The window of that type the program opened last.</summary>
+    Public Function Opened(Of T As Form)() As T
+        Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
+    End Function
+
+    ''' <summary>An item made in the Item Master, selling at rate; returns its ItemID.</summary>
+    Public Function NewItem(code As String, rate As String, Optional batchMode As String = clsBatchModes.NormalItem, Optional hsn As Long = 0) As Long
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim f = Opened(Of frmItemMaster)()
+                   f.txtItemCode.Text = code
+                   f.txtItemName.Text = code & " ITEM"
+                   f.cmbBatchMode.SelectItem(batchMode)
+                   ' Unit 1 (Default, single): the first unit by name may be another test's multi unit, which opens the batch window.
+                   f.cmbUnit.SelectItem(1)
+                   f.txtPrate.Text = "80"
+                   f.txtMRP.Text = rate
+                   f.txtSRate1.Text = rate
+                   If hsn > 0 Then f.cmbHSN.SelectItem(hsn)
+                   f.btnSave.PerformClick()
+                   f.Close()
+               End Sub)
+        Return CLng(Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'"))
     End Function
 End Module
