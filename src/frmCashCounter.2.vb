@@ -21,7 +21,7 @@ Partial Public Class frmCashCounter
     Friend WithEvents cmbPrintScheme1 As DCSCustomControls.ComboBoxDCS
     Friend WithEvents lblTotalAmount As DCSCustomControls.LabelDCS
 
-    Dim rs As sqlControl
+    Dim rs As New sqlControl
     Dim MVchType As String
     Dim MVchTypeID As Long
     Dim GSales As Integer

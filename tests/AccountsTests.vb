@@ -278,4 +278,59 @@ Public Class AccountsTests
         Assert.Equal(0, CInt(DCSApp.CounterID))
         Assert.Equal("0|1300|1000|300|500x2,100x3", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) + '|' + ReceiptDenominations from tblCounterMaster where CounterID=" & counter))
     End Sub
+
+    <Fact>
+    Public Sub Counter_Bill_Is_Settled_In_The_Cash_Counter()
+        Session.Login()
+        Dim code = "CC" & Now.Ticks Mod 100000000
+        ' A bill of 2 x 120 saved at the billing counter with the Counter mode of payment waits for the cash counter.
+        Dim bill = UI.Run(Function()
+                              LoadForm("ITEMMASTER", False, 0)
+                              Dim m = Application.OpenForms.OfType(Of frmItemMaster).Last
+                              m.txtItemCode.Text = code : m.txtItemName.Text = code
+                              m.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
+                              m.txtPrate.Text = "50" : m.txtMRP.Text = "120" : m.txtSRate1.Text = "120"
+                              m.btnSave.PerformClick()
+                              m.Close()
+                              LoadForm("", False, 0, False, 1, 1)
+                              Dim w = Application.OpenForms.OfType(Of frmtransaction).Last
+                              w.txtSearch.Text = code
+                              w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                              w.txtQty.Text = "2"
+                              w.btnFill.PerformClick()
+                              w.cmbMOP.SelectedIndex = 3
+                              Return w.SaveThisTransaction()
+                          End Function)
+        Assert.True(bill.Wait(60000) AndAlso bill.Result = "", UI.TakeMessages())
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+        Assert.Equal("Counter|0", Session.Scalar("select MOP + '|' + cast(isnull(blnCashPaid, 0) as varchar(5)) from tblSales where InvID=" & inv))
+        ' The cash counter lists it; its number typed in picks it, and 240 received in cash settles it.
+        Dim settled = UI.Run(Function()
+                                 LoadForm("", False, 0, False, 102, 102)
+                                 Dim c = Application.OpenForms.OfType(Of frmCashCounter).Last
+                                 Dim no = CLng(c.txtVchNo.Tag)
+                                 ' The counter's print scheme (none is the voucher type's default) is picked in its print settings.
+                                 c.cmbPrintScheme1.SelectedIndex = 0
+                                 ' The counter lists the pending bills of its cost centre (the first by name until one is chosen): the bill's.
+                                 c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
+                                 c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+                                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+                                 Assert.Equal("240", c.lblTotalAmount.Text)
+                                 c.ActiveControl = c.txtCashAmount
+                                 c.txtCashAmount.Text = "240"
+                                 c.btnSave.PerformClick()
+                                 ' Saved, the window starts a new settlement where the bill is no longer pending.
+                                 Assert.DoesNotContain(c.dgvSales.Rows.Cast(Of DataGridViewRow), Function(r) Val(r.Cells(2).Value & "") = inv)
+                                 Return no
+                             End Function)
+        Assert.Equal(inv.ToString & "|240|240|0", Session.Scalar("select InvIDs + '|' + cast(SalesTotal as varchar(20)) + '|' + cast(CashAmount as varchar(20)) + '|' + cast(CreditAmount as varchar(20)) from tblCashPaymentCounter where InvID=" & settled))
+        Assert.Equal("1", Session.Scalar("select cast(blnCashPaid as varchar(5)) from tblSales where InvID=" & inv))
+        ' The cash received moves from the counter ledger (100) to cash.
+        Assert.Equal(240.0, Posted(settled, 102, Cash))
+        Assert.Equal(-240.0, Posted(settled, 102, 100))
+        ' Closed apart from its opening: Mono sends a window closed in the turn that showed it that turn's pending messages.
+        UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).Last.Close())
+        Dim said = UI.TakeMessages()
+        Assert.True(said = "", said)
+    End Sub
 End Class

@@ -339,6 +339,8 @@ Namespace Engine
                         list = String.Join(", ", p.Values.Select(Function(v)
                                                                      Dim a = x, b = Expr(v, sc)
                                                                      Unify(a, b)
+                                                                     ' A string tested against numbers is converted to a number, as SQL Server does.
+                                                                     If a IsNot x Then x = a : ci = False
                                                                      If b.Type IsNot Nothing AndAlso b.Type.Family = TypeFamily.Str Then ci = True
                                                                      Return b.Sql
                                                                  End Function))
