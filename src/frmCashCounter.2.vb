@@ -356,7 +356,7 @@ Partial Public Class frmCashCounter
                 rs = New sqlControl
                 Call GetInvidsandInvNos(strInvoiceIDs, strInvoice)
                 rs.Execute("Delete from tblvoucher where refid=" & LngID & " and vchtypeID=" & mytrans.MVchTypeID)
-                rs.Execute("Update tblsales set blnCashpaid = 1 where cast(Invid as Varchar(100)) in (" & strInvoiceIDs & ")")
+                rs.Execute("Update tblsales set blnCashpaid = 0 where cast(Invid as Varchar(100)) in (" & strInvoiceIDs & ")")
             End If
         Catch ex As Exception
 

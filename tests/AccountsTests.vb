@@ -282,16 +282,9 @@ Public Class AccountsTests
     <Fact>
     Public Sub Counter_Bill_Is_Settled_In_The_Cash_Counter()
         Session.Login()
-        Dim code = "CC" & Now.Ticks Mod 100000000
+        Dim code = "CC" & Now.Ticks Mod 100000000, item = NewItem(code, "120")
         ' A bill of 2 x 120 saved at the billing counter with the Counter mode of payment waits for the cash counter.
         Dim bill = UI.Run(Function()
-                              LoadForm("ITEMMASTER", False, 0)
-                              Dim m = Application.OpenForms.OfType(Of frmItemMaster).Last
-                              m.txtItemCode.Text = code : m.txtItemName.Text = code
-                              m.cmbBatchMode.SelectItem(clsBatchModes.NormalItem)
-                              m.txtPrate.Text = "50" : m.txtMRP.Text = "120" : m.txtSRate1.Text = "120"
-                              m.btnSave.PerformClick()
-                              m.Close()
                               LoadForm("", False, 0, False, 1, 1)
                               Dim w = Application.OpenForms.OfType(Of frmtransaction).Last
                               w.txtSearch.Text = code
@@ -302,7 +295,7 @@ Public Class AccountsTests
                               Return w.SaveThisTransaction()
                           End Function)
         Assert.True(bill.Wait(60000) AndAlso bill.Result = "", UI.TakeMessages())
-        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & item))
         Assert.Equal("Counter|0", Session.Scalar("select MOP + '|' + cast(isnull(blnCashPaid, 0) as varchar(5)) from tblSales where InvID=" & inv))
         ' The cash counter lists it; its number typed in picks it, and 240 received in cash settles it.
         Dim settled = UI.Run(Function()
@@ -328,8 +321,17 @@ Public Class AccountsTests
         ' The cash received moves from the counter ledger (100) to cash.
         Assert.Equal(240.0, Posted(settled, 102, Cash))
         Assert.Equal(-240.0, Posted(settled, 102, 100))
+        ' Reopened and deleted, the settlement's postings go and the bill waits for the counter again.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub()
+                   LoadForm("", True, settled, False, 102, 102)
+                   Application.OpenForms.OfType(Of frmCashCounter).Last.btnDelete.PerformClick()
+               End Sub)
+        Assert.Equal("Are you sure you want to delete this voucher", UI.TakeMessages())
+        Assert.Equal(0.0, Posted(settled, 102, Cash))
+        Assert.Equal("0", Session.Scalar("select cast(blnCashPaid as varchar(5)) from tblSales where InvID=" & inv))
         ' Closed apart from its opening: Mono sends a window closed in the turn that showed it that turn's pending messages.
-        UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).Last.Close())
+        UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).ToList.ForEach(Sub(c) c.Close()))
         Dim said = UI.TakeMessages()
         Assert.True(said = "", said)
     End Sub
