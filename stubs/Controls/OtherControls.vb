@@ -44,6 +44,16 @@ Namespace DCSCustomControls
             End Set
         End Property
 
+        ' Date text in any form sets Value, as the .NET picker does (Mono's reads only its own display format).
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                If value = "" Then MyBase.Text = value Else Me.Value = Date.Parse(value)
+            End Set
+        End Property
+
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             look.Enter(Me)
             MyBase.OnEnter(e)
