@@ -84,7 +84,8 @@ Public Class ReportsTests
         Dim items = ShowReport("SALESREPORTS", "Sales Item Wise", mDay, mDay)
         Dim line = items.Single(Function(r) r("ItemCode") & "" = mCode)
         Assert.Equal(2, Val(line("Qty")))
-        Assert.Empty(ShowReport("SALESREPORTS", "Sales Day Book", mDay.AddDays(1), mDay.AddDays(2)).Where(Function(r) r("InvNo") & "" = mInvNo))
+        ' The range may reach today, when other tests' voucher types number their bills from 1 as well.
+        Assert.Empty(ShowReport("SALESREPORTS", "Sales Day Book", mDay.AddDays(1), mDay.AddDays(2)).Where(Function(r) r("InvNo") & "" = mInvNo AndAlso Val(r("VchTypeID")) = 1))
     End Sub
 
     <Fact>
