@@ -104,28 +104,19 @@ Public Class LedgerItemUserTests
         Session.Login()
         Dim code = "OF" & Now.Ticks Mod 100000000
         Dim item = NewItem(code, "30")
-        ' Offers are a feature of the settings, read at login.
-        Dim before = AppSettingsManage("blnCustomercardOffers", False)
-        AppSettingsManage("blnCustomercardOffers", True, "1")
-        Try
-            LoginAs("admin", "admin")
-            UI.Run(Sub()
-                       LoadForm("", False, 0, False, 77)
-                       Dim f = Opened(Of frmOffers)()
-                       f.txtOfferName.Text = code
-                       f.RbtnItemCate.Checked = True
-                       f.txtItem.Text = code & " ITEM"
-                       f.txtItem.Tag = item
-                       f.txtsaleQty.Text = "2"
-                       f.txtPointSales.Text = "5"
-                       f.btnAddCum.PerformClick()
-                       Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
-                       f.btnSave.PerformClick()
-                   End Sub)
-        Finally
-            AppSettingsManage("blnCustomercardOffers", True, before)
-            LoginAs("admin", "admin")
-        End Try
+        WithCustomerOffers(Sub() UI.Run(Sub()
+                                   LoadForm("", False, 0, False, 77)
+                                   Dim f = Opened(Of frmOffers)()
+                                   f.txtOfferName.Text = code
+                                   f.RbtnItemCate.Checked = True
+                                   f.txtItem.Text = code & " ITEM"
+                                   f.txtItem.Tag = item
+                                   f.txtsaleQty.Text = "2"
+                                   f.txtPointSales.Text = "5"
+                                   f.btnAddCum.PerformClick()
+                                   Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
+                                   f.btnSave.PerformClick()
+                               End Sub))
         Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
         Assert.True(id IsNot Nothing, UI.TakeMessages())
         Assert.Equal(5D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='ItemWise' and ID=" & id & " and ItemCategoryID=" & item)))

@@ -238,69 +238,63 @@ Public Class SalesTests
         Session.Login()
         Dim code = "SI" & Now.Ticks Mod 100000000, item = NewItem(code, "100")
         Dim vt = NewSalesType(False, 0, False, True)
-        ' Customer offers are a feature of the settings, read at login.
-        Dim before = AppSettingsManage("blnCustomercardOffers", False)
-        AppSettingsManage("blnCustomercardOffers", True, "1")
-        Try
-            LoginAs("admin", "admin")
-            ' An offer: 10 points per 100 of the item sold; past 15 points, 50 off the bill and the points settled.
-            UI.Run(Sub()
-                       LoadForm("", False, 0, False, 77)
-                       Dim o = Opened(Of frmOffers)()
-                       o.txtOfferName.Text = code
-                       o.RbtnItemCate.Checked = True
-                       o.txtItem.Text = code & " ITEM"
-                       o.txtItem.Tag = item
-                       o.txtsales.Text = "100"
-                       o.txtPointSales.Text = "10"
-                       o.btnAddCum.PerformClick()
-                       o.txttargetpoint.Text = "15"
-                       o.txtDiscount.Text = "50"
-                       o.cboreachingTarget.Text = "Give a Discount Amount and Settle"
-                       o.btnSave.PerformClick()
-                   End Sub)
-            Dim offer = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
-            Assert.True(offer IsNot Nothing, UI.TakeMessages())
-            ' A customer holding the offer's card.
-            UI.Run(Sub()
-                       LoadForm("LEDGER", False, 0)
-                       Dim l = Opened(Of frmLedger)()
-                       l.txtName.Text = code
-                       l.txtAliasName.Text = code
-                       l.trvAccountGroup.SelectedNode = l.trvAccountGroup.Nodes.Find("10KEY", True)(0)
-                       l.cboCustomerCard.SelectItem(CInt(offer))
-                       l.btnSave.PerformClick()
-                   End Sub)
-            Dim lid = Session.Scalar("select LID from tblLedger where LName='" & code & "'")
-            Assert.Equal(CDec(offer), CDec(Session.Scalar("select CustomerCardID from tblLedger where LID=" & lid)))
-            UI.TakeMessages()
-            Dim sale = Function(qty As String) UI.Run(Function()
-                                                          LoadForm("", False, 0, False, vt, 1)
-                                                          Dim w = Opened(Of frmtransaction)()
-                                                          w.txtpartySearch.Text = code
-                                                          w.txtpartySearch_KeyDown(w.txtpartySearch, New KeyEventArgs(Keys.Return))
-                                                          Enter(w, code, qty)
-                                                          Return w
-                                                      End Function)
-            ' The first sale of 200 earns 20 points.
-            Save(sale("2"))
-            Assert.Equal(20.0, CDbl(Session.Scalar("select sum(DrPoint) from tblCCardLedger where CustomerID=" & lid)))
-            Assert.Equal("", UI.TakeMessages())
-            ' The next sale: the target is reached; the points window settles 15 points for 50 off.
-            Dim f = sale("1")
-            Assert.Contains("reached his target points 20", UI.TakeMessages())
-            UI.OnDialog = Sub(d) CType(d, frmcustomerpointsSettling).btnSave.PerformClick()
-            Save(f)
-            Dim inv = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
-            Assert.Equal(15.0, CDbl(Session.Scalar("select CustomerpointsSettled from tblSales where InvID=" & inv)))
-            Assert.Equal(50D, CDec(Session.Scalar("select CashDiscount from tblSales where InvID=" & inv)))
-            Assert.Equal(50D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
-            ' The settled points leave the point ledger: 20 + 10 earned now - 15 settled.
-            Assert.Equal(15.0, CDbl(Session.Scalar("select sum(DrPoint-CrPoint) from tblCCardLedger where CustomerID=" & lid)))
-        Finally
-            AppSettingsManage("blnCustomercardOffers", True, before)
-            LoginAs("admin", "admin")
-        End Try
+        WithCustomerOffers(
+            Sub()
+                ' An offer: 10 points per 100 of the item sold; past 15 points, 50 off the bill and the points settled.
+                UI.Run(Sub()
+                           LoadForm("", False, 0, False, 77)
+                           Dim o = Opened(Of frmOffers)()
+                           o.txtOfferName.Text = code
+                           o.RbtnItemCate.Checked = True
+                           o.txtItem.Text = code & " ITEM"
+                           o.txtItem.Tag = item
+                           o.txtsales.Text = "100"
+                           o.txtPointSales.Text = "10"
+                           o.btnAddCum.PerformClick()
+                           o.txttargetpoint.Text = "15"
+                           o.txtDiscount.Text = "50"
+                           o.cboreachingTarget.Text = "Give a Discount Amount and Settle"
+                           o.btnSave.PerformClick()
+                       End Sub)
+                Dim offer = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+                Assert.True(offer IsNot Nothing, UI.TakeMessages())
+                ' A customer holding the offer's card.
+                UI.Run(Sub()
+                           LoadForm("LEDGER", False, 0)
+                           Dim l = Opened(Of frmLedger)()
+                           l.txtName.Text = code
+                           l.txtAliasName.Text = code
+                           l.trvAccountGroup.SelectedNode = l.trvAccountGroup.Nodes.Find("10KEY", True)(0)
+                           l.cboCustomerCard.SelectItem(CInt(offer))
+                           l.btnSave.PerformClick()
+                       End Sub)
+                Dim lid = Session.Scalar("select LID from tblLedger where LName='" & code & "'")
+                Assert.Equal(CDec(offer), CDec(Session.Scalar("select CustomerCardID from tblLedger where LID=" & lid)))
+                UI.TakeMessages()
+                Dim sale = Function(qty As String) UI.Run(Function()
+                                                              LoadForm("", False, 0, False, vt, 1)
+                                                              Dim w = Opened(Of frmtransaction)()
+                                                              w.txtpartySearch.Text = code
+                                                              w.txtpartySearch_KeyDown(w.txtpartySearch, New KeyEventArgs(Keys.Return))
+                                                              Enter(w, code, qty)
+                                                              Return w
+                                                          End Function)
+                ' The first sale of 200 earns 20 points.
+                Save(sale("2"))
+                Assert.Equal(20.0, CDbl(Session.Scalar("select sum(DrPoint) from tblCCardLedger where CustomerID=" & lid)))
+                Assert.Equal("", UI.TakeMessages())
+                ' The next sale: the target is reached; the points window settles 15 points for 50 off.
+                Dim f = sale("1")
+                Assert.Contains("reached his target points 20", UI.TakeMessages())
+                UI.OnDialog = Sub(d) CType(d, frmcustomerpointsSettling).btnSave.PerformClick()
+                Save(f)
+                Dim inv = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
+                Assert.Equal(15.0, CDbl(Session.Scalar("select CustomerpointsSettled from tblSales where InvID=" & inv)))
+                Assert.Equal(50D, CDec(Session.Scalar("select CashDiscount from tblSales where InvID=" & inv)))
+                Assert.Equal(50D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+                ' The settled points leave the point ledger: 20 + 10 earned now - 15 settled.
+                Assert.Equal(15.0, CDbl(Session.Scalar("select sum(DrPoint-CrPoint) from tblCCardLedger where CustomerID=" & lid)))
+            End Sub)
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub

@@ -42,6 +42,19 @@ Public Module Session
                End Sub)
     End Sub
 
+    ''' <summary>Runs body with customer card offers on (a setting read at login), then puts the setting back.</summary>
+    Public Sub WithCustomerOffers(body As Action)
+        Dim before = AppSettingsManage("blnCustomercardOffers", False)
+        AppSettingsManage("blnCustomercardOffers", True, "1")
+        Try
+            LoginAs("admin", "admin")
+            body()
+        Finally
+            AppSettingsManage("blnCustomercardOffers", True, before)
+            LoginAs("admin", "admin")
+        End Try
+    End Sub
+
     ''' <summary>The first value of a query on the open company.</summary>
     Public Function Scalar(sql As String) As Object
         Dim rs As New sqlControl
