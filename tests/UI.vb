@@ -41,18 +41,18 @@ Public Module UI
     End Function
 
     Private Sub Start()
-        ' Under Xvfb, Mono's first connection to the display now and then fails and ends the thread: start it again.
-        For attempt = 1 To 3
-            If StartThread() Then Return
-        Next
-        Throw New TimeoutException("The UI thread did not start.")
-    End Sub
-
-    Private Function StartThread() As Boolean
         Dim ready As New ManualResetEvent(False)
+        Dim startError As Exception = Nothing
         Dim t As New Thread(Sub()
-                                mInvoker = New Control
-                                mInvoker.CreateControl()
+                                Try
+                                    mInvoker = New Control
+                                    mInvoker.CreateControl()
+                                Catch ex As Exception
+                                    ' Mono's first display connection failed: the windows can't run in this test host.
+                                    startError = ex
+                                    ready.Set()
+                                    Return
+                                End Try
                                 ' An error of a window's event ends up as a message, as the program's users would see it.
                                 Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
                                 AddHandler Application.ThreadException, Sub(s, ex)
@@ -69,8 +69,12 @@ Public Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
-        Return ready.WaitOne(30000)
-    End Function
+        ready.WaitOne()
+        If startError IsNot Nothing Then
+            mInvoker = Nothing
+            Throw New Exception("The UI thread did not start.", startError)
+        End If
+    End Sub
 
     Private ReadOnly mSeen As New HashSet(Of Form)
 
