@@ -287,10 +287,7 @@ Public Class AccountsTests
         Dim bill = UI.Run(Function()
                               LoadForm("", False, 0, False, 1, 1)
                               Dim w = Application.OpenForms.OfType(Of frmtransaction).Last
-                              w.txtSearch.Text = code
-                              w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
-                              w.txtQty.Text = "2"
-                              w.btnFill.PerformClick()
+                              Enter(w, code, "2")
                               w.cmbMOP.SelectedIndex = 3
                               Return w.SaveThisTransaction()
                           End Function)

@@ -105,12 +105,7 @@ Public Class LedgerItemUserTests
         Dim code = "OF" & Now.Ticks Mod 100000000
         Dim item = NewItem(code, "30")
         WithCustomerOffers(Sub() UI.Run(Sub()
-                                   LoadForm("", False, 0, False, 77)
-                                   Dim f = Opened(Of frmOffers)()
-                                   f.txtOfferName.Text = code
-                                   f.RbtnItemCate.Checked = True
-                                   f.txtItem.Text = code & " ITEM"
-                                   f.txtItem.Tag = item
+                                   Dim f = OpenItemOffer(code, item)
                                    f.txtsaleQty.Text = "2"
                                    f.txtPointSales.Text = "5"
                                    f.btnAddCum.PerformClick()

@@ -230,10 +230,7 @@ Public Class PurchaseStockTests
         Dim t = UI.Run(Function()
                            LoadForm("", False, 0, False, 4, 4)
                            Dim r = Application.OpenForms.OfType(Of frmtransaction).Last
-                           r.txtSearch.Text = c
-                           r.txtSearch_KeyDown(r.txtSearch, New KeyEventArgs(Keys.Enter))
-                           r.txtQty.Text = "3"
-                           r.btnFill.PerformClick()
+                           Enter(r, c, "3")
                            Return r.SaveThisTransaction()
                        End Function)
         Assert.True(t.Wait(60000), UI.TakeMessages())

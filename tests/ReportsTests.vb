@@ -33,10 +33,7 @@ Public Class ReportsTests
                    LoadForm("", False, 0, False, 1, 1)
                    Dim s = Mdi.MdiChildren.OfType(Of frmtransaction).Last
                    s.dtpVchDate.Value = mDay
-                   s.txtSearch.Text = mCode
-                   s.txtSearch_KeyDown(s.txtSearch, New KeyEventArgs(Keys.Return))
-                   s.txtQty.Text = "2"
-                   s.btnFill.PerformClick()
+                   Enter(s, mCode, "2")
                    s.btnSave.PerformClick()
                End Sub)
         Dim sql = "select InvNo from tblSales s inner join tblSalesItem i on i.InvID = s.InvId inner join tblItemMaster m on m.ItemID = i.ItemId where m.ItemCode = '" & mCode & "'"

@@ -6,14 +6,6 @@ Public Class SalesTests
         UI.OnDialog = Nothing
     End Sub
 
-    ''' <summary>Types an item code and quantity into the voucher's entry line and adds the line.</summary>
-    Private Shared Sub Enter(f As frmtransaction, code As String, qty As String)
-        f.txtSearch.Text = code
-        f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Return))
-        f.txtQty.Text = qty
-        f.btnFill.PerformClick()
-    End Sub
-
     ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
     Private Shared Sub Save(f As frmtransaction)
         Dim t = UI.Run(Function() f.SaveThisTransaction())
@@ -242,12 +234,7 @@ Public Class SalesTests
             Sub()
                 ' An offer: 10 points per 100 of the item sold; past 15 points, 50 off the bill and the points settled.
                 UI.Run(Sub()
-                           LoadForm("", False, 0, False, 77)
-                           Dim o = Opened(Of frmOffers)()
-                           o.txtOfferName.Text = code
-                           o.RbtnItemCate.Checked = True
-                           o.txtItem.Text = code & " ITEM"
-                           o.txtItem.Tag = item
+                           Dim o = OpenItemOffer(code, item)
                            o.txtsales.Text = "100"
                            o.txtPointSales.Text = "10"
                            o.btnAddCum.PerformClick()

@@ -64,6 +64,25 @@ Public Module Session
         Return v
     End Function
 
+    ''' <summary>Types an item code and quantity into the voucher's entry line and adds the line.</summary>
+    Public Sub Enter(f As frmtransaction, code As String, qty As String)
+        f.txtSearch.Text = code
+        f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Return))
+        f.txtQty.Text = qty
+        f.btnFill.PerformClick()
+    End Sub
+
+    ''' <summary>The offer window opened from its menu, named code and item-wise on one item; the caller sets its rule and saves.</summary>
+    Public Function OpenItemOffer(code As String, item As Long) As frmOffers
+        LoadForm("", False, 0, False, 77)
+        Dim f = Opened(Of frmOffers)()
+        f.txtOfferName.Text = code
+        f.RbtnItemCate.Checked = True
+        f.txtItem.Text = code & " ITEM"
+        f.txtItem.Tag = item
+        Return f
+    End Function
+
     ''' <summary>The window of that type the program opened last.</summary>
     Public Function Opened(Of T As Form)() As T
         Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
