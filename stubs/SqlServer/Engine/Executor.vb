@@ -122,6 +122,7 @@ Namespace Engine
         End Sub
 
         Public Sub Run(st As TSqlStatement)
+            If RunAsGuest(st) Then Return
             If BeforeStatement.Any(Function(h) h(Me, st)) Then Return
             Select Case True
                 Case TypeOf st Is SelectStatement : RunSelect(CType(st, SelectStatement))
@@ -227,6 +228,85 @@ Namespace Engine
                     If Not RunMore(st) Then Throw SqlServerException.Unsupported("the statement " & st.GetType.Name.Replace("Statement", "").ToUpperInvariant)
             End Select
         End Sub
+
+        ''' <summary>A write of a session with no transaction while another session's transaction holds its database (see
+        ''' Session): it runs in that transaction, in a savepoint. Where it touches rows the transaction wrote, it waits for the
+        ''' transaction's end as SQL Server's lock does, until the client cancels it. False when no transaction holds the database.</summary>
+        Private Function RunAsGuest(st As TSqlStatement) As Boolean
+            Dim spec As DataModificationSpecification = Nothing
+            Select Case True
+                Case TypeOf st Is InsertStatement : spec = CType(st, InsertStatement).InsertSpecification
+                Case TypeOf st Is UpdateStatement : spec = CType(st, UpdateStatement).UpdateSpecification
+                Case TypeOf st Is DeleteStatement : spec = CType(st, DeleteStatement).DeleteSpecification
+                Case Else : Return False
+            End Select
+            Dim target = TryCast(spec.Target, NamedTableReference)
+            If S.TranCount > 0 OrElse target Is Nothing OrElse target.SchemaObject.DatabaseIdentifier IsNot Nothing Then Return False
+            ' temp tables and table variables live in the session's own connection
+            If st.ScriptTokenStream.Skip(st.FirstTokenIndex).Take(st.LastTokenIndex - st.FirstTokenIndex + 1).Any(Function(k) k.Text.StartsWith("#") OrElse (k.TokenType = TSqlTokenType.Variable AndAlso Not k.Text.StartsWith("@@") AndAlso If(Frame.Find(k.Text)?.Type?.Name, "table") = "table")) Then Return False
+            Dim host = S.Holder
+            If host Is Nothing Then Return False
+            SyncLock host.Gate
+                If Not host.Holds(S.File) Then Return False
+                Dim g As New Session With {.Conn = host.Conn, .Database = S.Database, .NoCount = S.NoCount, .IdentityInsert = S.IdentityInsert}
+                Dim rec As New Recorder, rows As HashSet(Of (String, Long))
+                host.Exec("SAVEPOINT guest")
+                host.GuestRows = New HashSet(Of (String, Long))
+                Try
+                    Call New Executor(g, rec) With {.Frame = Frame}.Run(st)
+                Catch
+                    If host.Holds(S.File) Then host.Exec("ROLLBACK TO guest; RELEASE guest")
+                    Throw
+                Finally
+                    rows = host.GuestRows : host.GuestRows = Nothing
+                End Try
+                If Not host.Conflicts(rows) Then
+                    host.Exec("RELEASE guest")
+                    Dim fr = Frame, db = S.Database, ii = S.IdentityInsert
+                    host.Guests.Add(Sub()
+                                        Try
+                                            Call New Executor(New Session With {.Conn = host.Conn, .Database = db, .IdentityInsert = ii}, New Recorder) With {.Frame = fr}.Run(st)
+                                        Catch ex As Exception
+                                            Console.Error.WriteLine($"spid {host.Spid}: a guest's write, run again after the rollback, failed: {ex.Message}")
+                                        End Try
+                                    End Sub)
+                    S.RowCount = g.RowCount
+                    If Not TypeOf g.LastIdentity Is DBNull Then S.LastIdentity = g.LastIdentity
+                    rec.Sent.ForEach(Sub(a) a(Sink))
+                    Return True
+                End If
+                host.Exec("ROLLBACK TO guest; RELEASE guest")
+            End SyncLock
+            Do While host.Holds(S.File)
+                If S.Interrupted Then Throw New SqlServerException(3617, "The query was cancelled by the client.", 16, 1, True)
+                Thread.Sleep(20)
+            Loop
+            Return RunAsGuest(st)
+        End Function
+
+        ''' <summary>Keeps what a guest's statement sends until the statement stands.</summary>
+        Private Class Recorder
+            Implements IResultSink
+            Public ReadOnly Sent As New List(Of Action(Of IResultSink))
+            Public Sub Columns(cols As IList(Of ResultColumn)) Implements IResultSink.Columns
+                Sent.Add(Sub(k) k.Columns(cols))
+            End Sub
+            Public Sub Row(values() As Object) Implements IResultSink.Row
+                Sent.Add(Sub(k) k.Row(values))
+            End Sub
+            Public Sub StatementDone(count As Long, hasCount As Boolean, isError As Boolean) Implements IResultSink.StatementDone
+                Sent.Add(Sub(k) k.StatementDone(count, hasCount, isError))
+            End Sub
+            Public Sub Message(ex As SqlServerException, isError As Boolean) Implements IResultSink.Message
+                Sent.Add(Sub(k) k.Message(ex, isError))
+            End Sub
+            Public Sub TransactionChanged(kind As Integer, descriptor As Long) Implements IResultSink.TransactionChanged
+                Sent.Add(Sub(k) k.TransactionChanged(kind, descriptor))
+            End Sub
+            Public Sub DatabaseChanged(newName As String, oldName As String) Implements IResultSink.DatabaseChanged
+                Sent.Add(Sub(k) k.DatabaseChanged(newName, oldName))
+            End Sub
+        End Class
 
         Private Shared Function CompoundOpOf(k As AssignmentKind) As BinaryExpressionType
             Select Case k

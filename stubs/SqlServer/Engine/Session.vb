@@ -56,6 +56,16 @@ Namespace Engine
         Public ReadOnly TableCache As New Dictionary(Of String, TableDef)
         Public TableCacheVersion As Integer
         Private ReadOnly attached As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        ' SQLite lets one connection write a file, SQL Server locks rows: while a transaction holds a database, a write of
+        ' another session without one runs inside it as a guest (Executor.RunAsGuest), unless it touches rows the
+        ' transaction wrote; a guest's write stands on its own, so it is run again when the transaction does not commit.
+        Private Shared ReadOnly Holders As New Dictionary(Of String, Session)(StringComparer.OrdinalIgnoreCase)
+        ''' <summary>Held while a request of this session runs, or a guest uses its connection.</summary>
+        Public ReadOnly Gate As New Object
+        Public File As String
+        Private ReadOnly Written As New HashSet(Of (String, Long))
+        Public GuestRows As HashSet(Of (String, Long))
+        Public ReadOnly Guests As New List(Of Action)
         Private Shared nextSpid As Integer = 50, nextTran As Long = 1
 
         Sub New()
@@ -82,6 +92,7 @@ Namespace Engine
             attached.Clear() : TableCache.Clear()
             Conn = OpenSqlite(f)
             Database = Path.GetFileNameWithoutExtension(f)
+            File = f
         End Sub
 
         ''' <summary>The SQLite schema a database name stands for: "" for the current one, else it is attached.</summary>
@@ -130,6 +141,11 @@ Namespace Engine
             If TranCount = 0 Then
                 Exec("BEGIN IMMEDIATE")
                 TranDescriptor = Threading.Interlocked.Increment(nextTran)
+                hook = AddressOf Updated
+                sqlite3_update_hook(Conn.Handle.DangerousGetHandle, hook, IntPtr.Zero)
+                SyncLock Holders
+                    Holders(File) = Me
+                End SyncLock
             End If
             TranCount += 1
             Return TranDescriptor
@@ -137,14 +153,65 @@ Namespace Engine
         Public Sub CommitTran()
             If TranCount = 0 Then Throw New SqlServerException(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.", 16, 1)
             TranCount -= 1
-            If TranCount = 0 AndAlso Not InSqliteTran Then Return
-            If TranCount = 0 Then Exec("COMMIT")
+            If TranCount > 0 Then Return
+            Dim open = InSqliteTran
+            If open Then Exec("COMMIT")
+            EndHold(open)
         End Sub
         Public Sub RollbackTran()
             If TranCount = 0 Then Throw New SqlServerException(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.", 16, 1)
             TranCount = 0
             If InSqliteTran Then Exec("ROLLBACK")
+            EndHold(False)
             Threading.Interlocked.Increment(Catalog.Version)
+        End Sub
+
+        ''' <summary>The session whose transaction holds this session's database, when another one's does.</summary>
+        Public Function Holder() As Session
+            Dim h As Session = Nothing
+            SyncLock Holders
+                If File IsNot Nothing Then Holders.TryGetValue(File, h)
+            End SyncLock
+            Return If(h Is Me, Nothing, h)
+        End Function
+        ''' <summary>True while this session's transaction holds the file (a guest checks it again under Gate).</summary>
+        Public Function Holds(f As String) As Boolean
+            SyncLock Holders
+                Dim h As Session = Nothing
+                Return Holders.TryGetValue(f, h) AndAlso h Is Me AndAlso InSqliteTran
+            End SyncLock
+        End Function
+        ''' <summary>True when a guest's rows are ones this session's transaction wrote.</summary>
+        Public Function Conflicts(rows As HashSet(Of (String, Long))) As Boolean
+            Return rows.Overlaps(Written)
+        End Function
+
+        ' The rows of the database's own tables the transaction (or a guest in it) writes, from SQLite's update hook.
+        <Runtime.InteropServices.UnmanagedFunctionPointer(Runtime.InteropServices.CallingConvention.Cdecl)>
+        Private Delegate Sub UpdateHook(v As IntPtr, type As Integer, db As IntPtr, table As IntPtr, rowid As Long)
+        Private Declare Function sqlite3_update_hook Lib "e_sqlite3" (db As IntPtr, f As UpdateHook, v As IntPtr) As IntPtr
+        Private hook As UpdateHook
+        Private Declare Function sqlite3_is_interrupted Lib "e_sqlite3" (db As IntPtr) As Integer
+        ''' <summary>True when the client cancelled the request (TdsConnection interrupts the connection).</summary>
+        Public Function Interrupted() As Boolean
+            Return sqlite3_is_interrupted(Conn.Handle.DangerousGetHandle) <> 0
+        End Function
+        Private Sub Updated(v As IntPtr, type As Integer, db As IntPtr, table As IntPtr, rowid As Long)
+            If Runtime.InteropServices.Marshal.PtrToStringUTF8(db) <> "main" Then Return
+            Dim t = Runtime.InteropServices.Marshal.PtrToStringUTF8(table)
+            If t.StartsWith("__tsql_") Then Return
+            If GuestRows IsNot Nothing Then GuestRows.Add((t, rowid)) Else If TranCount > 0 Then Written.Add((t, rowid))
+        End Sub
+
+        Private Sub EndHold(committed As Boolean)
+            SyncLock Holders
+                Dim h As Session = Nothing
+                If File IsNot Nothing AndAlso Holders.TryGetValue(File, h) AndAlso h Is Me Then Holders.Remove(File)
+            End SyncLock
+            Written.Clear()
+            Dim again = Guests.ToList
+            Guests.Clear()
+            If Not committed Then again.ForEach(Sub(g) g())
         End Sub
 
         ''' <summary>sp_reset_connection: back to the state after login (no transaction, temp tables, options).</summary>
@@ -168,11 +235,13 @@ Namespace Engine
         End Property
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            Try
-                If TranCount > 0 Then Exec("ROLLBACK")
-            Catch
-            End Try
-            Conn?.Dispose()
+            SyncLock Gate
+                Try
+                    If TranCount > 0 Then RollbackTran()
+                Catch
+                End Try
+                Conn?.Dispose()
+            End SyncLock
         End Sub
     End Class
 End Namespace

@@ -27,17 +27,19 @@ Namespace Tds
                     Dim type, status As Byte
                     Dim msg = ReadMessage(type, status)
                     If msg Is Nothing Then Exit Do
-                    If (status And 8) <> 0 Then session.Reset()     ' RESETCONNECTION: a pooled connection taken again
-                    Select Case type
-                        Case &H12 : PreLogin()
-                        Case &H10 : If Not Login(New TdsReader(msg)) Then Exit Do
-                        Case &H1 : Batch(New TdsReader(msg))
-                        Case &H3 : Rpc(New TdsReader(msg))
-                        Case &HE : TransactionManager(New TdsReader(msg))
-                        Case &H7 : BulkLoad(New TdsReader(msg))
-                        Case &H6 : WriteDone(&HFD, &H20, 0) : w.SendAll()
-                        Case Else : Exit Do
-                    End Select
+                    SyncLock session.Gate   ' another session's write may run in this one's transaction meanwhile (Executor.RunAsGuest)
+                        If (status And 8) <> 0 Then session.Reset()     ' RESETCONNECTION: a pooled connection taken again
+                        Select Case type
+                            Case &H12 : PreLogin()
+                            Case &H10 : If Not Login(New TdsReader(msg)) Then Exit Do
+                            Case &H1 : Batch(New TdsReader(msg))
+                            Case &H3 : Rpc(New TdsReader(msg))
+                            Case &HE : TransactionManager(New TdsReader(msg))
+                            Case &H7 : BulkLoad(New TdsReader(msg))
+                            Case &H6 : WriteDone(&HFD, &H20, 0) : w.SendAll()
+                            Case Else : Exit Do
+                        End Select
+                    End SyncLock
                 Loop
             Catch ex As IOException
             Catch ex As SocketException
