@@ -242,10 +242,10 @@ Namespace Engine
             End Select
             Dim target = TryCast(spec.Target, NamedTableReference)
             If S.TranCount > 0 OrElse target Is Nothing OrElse target.SchemaObject.DatabaseIdentifier IsNot Nothing Then Return False
-            ' temp tables and table variables live in the session's own connection
-            If st.ScriptTokenStream.Skip(st.FirstTokenIndex).Take(st.LastTokenIndex - st.FirstTokenIndex + 1).Any(Function(k) k.Text.StartsWith("#") OrElse (k.TokenType = TSqlTokenType.Variable AndAlso Not k.Text.StartsWith("@@") AndAlso If(Frame.Find(k.Text)?.Type?.Name, "table") = "table")) Then Return False
             Dim host = S.Holder
             If host Is Nothing Then Return False
+            ' temp tables and table variables live in the session's own connection
+            If st.ScriptTokenStream.Skip(st.FirstTokenIndex).Take(st.LastTokenIndex - st.FirstTokenIndex + 1).Any(Function(k) k.Text.StartsWith("#") OrElse (k.TokenType = TSqlTokenType.Variable AndAlso Not k.Text.StartsWith("@@") AndAlso If(Frame.Find(k.Text)?.Type?.Name, "table") = "table")) Then Return False
             SyncLock host.Gate
                 If Not host.Holds(S.File) Then Return False
                 Dim g As New Session With {.Conn = host.Conn, .Database = S.Database, .NoCount = S.NoCount, .IdentityInsert = S.IdentityInsert}
