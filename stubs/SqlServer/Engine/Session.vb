@@ -1,5 +1,5 @@
 ' Part of the SQL Server stand-in: the databases of the data folder, and one client's session (its SQLite connection,
-' current database, transaction, SET options).
+' current database, transaction and its hold on the database for other sessions' writes, SET options).
 Namespace Engine
     Public Module Databases
         Public Folder As String
