@@ -25,7 +25,7 @@ GO
 CREATE TABLE tblLedger (LID numeric(18,0) NOT NULL PRIMARY KEY, AccountGroupID numeric(18,0), ActiveStatus numeric(18,0), address varchar(max),
  AppearIn varchar(500), Area varchar(500), AreaID numeric(18,0), BankAccountNo varchar(500), BankIFSCCode varchar(500), BankNote varchar(500),
  Blnbank numeric(18,0), BlnBillwise numeric(18,0), blnCoupon numeric(18,0), blnSMSWelcome numeric(18,0), BlnWallet numeric(18,0), CCIDS varchar(max),
- CGSTTaxPer float, ContactPerson varchar(500), CreditDays float, CurrencyID numeric(18,0), CurrentBalance float, CustomerCardID numeric(18,0),
+ CGSTTaxPer float, ContactPerson varchar(500), CreditDays float, CurrencyID numeric(18,0), CurrentBalance float DEFAULT 0, CustomerCardID numeric(18,0),
  DiscPer float, DLNO varchar(500), DOB datetime, DummyLName varchar(500), Email varchar(500), EmailAddress varchar(max), Entrydate datetime,
  Fax varchar(500), GroupName varchar(500), HSNCODE varchar(500), HSNID numeric(18,0), IGSTTaxPer float, InterestPer float, LaliasName varchar(500),
  LastUpdateDate datetime, LastUpdateTime datetime, LedgerAliasNameUnicode nvarchar(500), LedgerNameUnicode nvarchar(500), LName varchar(500),
@@ -72,7 +72,7 @@ CREATE TABLE tblSales (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount
  TaxAmt float, TaxModeID numeric(18,0), TaxType varchar(500), TermsOfDelivery varchar(max), UserID numeric(18,0), UserIDAuth numeric(18,0),
  UserNarration varchar(max), VchType varchar(500), VchTypeID numeric(18,0))
 GO
--- In tblPurchase and tblStockJournal, EffectiveDate is text (the voucher windows test it against '' when they reopen
+-- In tblPurchase, tblStockJournal and tblAccVoucher, EffectiveDate is text (the voucher windows test it against '' when they reopen
 -- a voucher); their blnconverted, and DiscMode and srate1per..srate5per of their item lines, start at 0 (no save
 -- writes them; the reopening reads them with Val).
 CREATE TABLE tblPurchase (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
@@ -224,7 +224,7 @@ CREATE TABLE tblArea (AreaID numeric(18,0) NOT NULL PRIMARY KEY, Area varchar(50
  ParentID numeric(18,0), Remarks varchar(max), SystemName varchar(50), UserID numeric(18,0))
 GO
 CREATE TABLE tblAgent (AgentID numeric(18,0) NOT NULL PRIMARY KEY, ADDRESS varchar(max), AgentCode varchar(500), AgentDiscount float,
- AgentName varchar(500), Area varchar(500), blnItemwiseCommission numeric(18,0), Commission float, EMAIL varchar(500), LastUpdateDate datetime,
+ AgentName varchar(500), Area varchar(500) DEFAULT '', blnItemwiseCommission numeric(18,0), Commission float, EMAIL varchar(500), LastUpdateDate datetime,
  LastUpdateTime datetime, LID numeric(18,0), LOCATION varchar(500), PHONE varchar(500), SystemName varchar(50), UserID numeric(18,0),
  WEBSITE varchar(500))
 GO
@@ -339,7 +339,7 @@ GO
 CREATE TABLE tblAccVoucher (InvId numeric(18,0) NOT NULL PRIMARY KEY, ACCLedgerID numeric(18,0), AdavancedMode varchar(50), AutoNum numeric(18,0),
  BankName varchar(500), BillAmt float, BillTime datetime, BillType varchar(500), blnHold numeric(18,0), Cancelled numeric(18,0), CashDiscount float,
  CCID numeric(18,0), CGSTTotal float, ChequeDate datetime, ChequeNo varchar(500), CounterID numeric(18,0), DebitCredit varchar(500),
- EffectiveDate datetime, Email varchar(500), GrossAmt float, GSTType varchar(500), IGSTTotal float, InvDate datetime, InvNo varchar(500),
+ EffectiveDate varchar(50), Email varchar(500), GrossAmt float, GSTType varchar(500), IGSTTotal float, InvDate datetime, InvNo varchar(500),
  LastUpdateDate datetime, LastUpdateTime datetime, LedgerId numeric(18,0), MobileNo varchar(500), NetAmount float, NonTaxable float,
  Party varchar(500), PartyAddress varchar(max), partyCode varchar(500), PartyGSTIN varchar(500), Prefix varchar(500), QtyTotal float,
  REconciled numeric(18,0), RefNo varchar(500), SalesManID numeric(18,0), SalesTaxtype varchar(500), SGSTTotal float, SortNumber numeric(18,0),
@@ -641,19 +641,22 @@ END
 GO
 -- Seed rows the program expects in every new company (the upgrade routine adds department 1,
 -- price list 6 and the GST unit names itself).
+-- The ledger window finds the customers' and suppliers' groups (10, 11) by the names CUSTOMER and SUPPLIER, and gives
+-- them HSN -1 (NOT APPLICABLE). New groups and ledgers take the highest ID + 1 (GetMaxID), and only those above 100 and
+-- 1001 can be deleted (DeletemasterTrans): group 100 and ledger 1001 hold those places.
 INSERT INTO tblAccountGroup (AccountGroupID, AccountGroup, ParentID, HID, Nature, SortOrder, MaintainBudget, ACTIVESTATUS) VALUES
  (1,'CAPITAL ACCOUNT',0,',0,','Capital',1,0,1), (2,'CURRENT ASSETS',0,',0,','Current Assets',2,0,1),
  (3,'CURRENT LIABILITIES',0,',0,','Current Liability',3,0,1), (4,'FIXED ASSETS',0,',0,','Fixed Assets',4,0,1),
  (5,'INVESTMENTS',0,',0,','Investments',5,0,1), (6,'PURCHASE ACCOUNTS',0,',0,','Purchase',6,0,1),
  (7,'SALES ACCOUNTS',0,',0,','Sales',7,0,1), (8,'DIRECT EXPENSES',0,',0,','Direct Expense',8,0,1),
  (9,'INDIRECT EXPENSES',0,',0,','InDirect Expense',9,0,1), (24,'INDIRECT INCOME',0,',0,','InDirect Income',10,0,1),
- (10,'SUNDRY DEBTORS',2,',2,0,','Current Assets',1,0,1), (16,'BANK ACCOUNTS',2,',2,0,','Current Assets',2,0,1),
- (17,'CASH-IN-HAND',2,',2,0,','Current Assets',3,0,1), (11,'SUNDRY CREDITORS',3,',3,0,','Current Liability',1,0,1),
+ (10,'CUSTOMER',2,',2,0,','Current Assets',1,0,1), (16,'BANK ACCOUNTS',2,',2,0,','Current Assets',2,0,1),
+ (17,'CASH-IN-HAND',2,',2,0,','Current Assets',3,0,1), (11,'SUPPLIER',3,',3,0,','Current Liability',1,0,1),
  (15,'DUTIES AND TAXES',3,',3,0,','Current Liability',2,0,1), (30,'DEPOSITS',5,',5,0,','Investments',1,0,1),
  (12,'PURCHASE',6,',6,0,','Purchase',1,0,1), (28,'PURCHASE RETURN',6,',6,0,','Purchase',2,0,1),
  (31,'AGENT COMMISION PAYABLE',6,',6,0,','Purchase',3,0,1), (32,'PURCHASE EXPENSES',6,',6,0,','Purchase',4,0,1),
  (13,'SALES',7,',7,0,','Sales',1,0,1), (27,'SALES RETURN',7,',7,0,','Sales',2,0,1),
- (20,'STAFF',9,',9,0,','InDirect Expense',1,0,1)
+ (20,'STAFF',9,',9,0,','InDirect Expense',1,0,1), (100,'<RESERVED>',0,',0,','',11,0,0)
 GO
 INSERT INTO tblLedger (LID, LName, LAliasName, AccountGroupID, GroupName, Blnbank, TaxParameter, TaxParameterType, IGSTTaxPer, CGSTTaxPer, SGSTTaxPer) VALUES
  (0,'OPENING BALANCE','OPENING BALANCE',0,'LEDGER',0,'DEFAULT','',0,0,0),
@@ -683,9 +686,10 @@ INSERT INTO tblLedger (LID, LName, LAliasName, AccountGroupID, GroupName, Blnban
  (84,'PURCHASE RETURN IGST 5%','PURCHASE RETURN IGST 5%',15,'LEDGER',0,'TAXIGST','PURCHASERETURN',5,0,0), (85,'PURCHASE RETURN CESS','PURCHASE RETURN CESS',15,'LEDGER',0,'TAXCESS','PURCHASERETURN',0,0,0),
  (86,'PURCHASE RETURN COMP CESS','PURCHASE RETURN COMP CESS',15,'LEDGER',0,'TAXCOMPCESS','PURCHASERETURN',0,0,0), (87,'PURCHASE RETURN FLOOD CESS','PURCHASE RETURN FLOOD CESS',15,'LEDGER',0,'TAXFLOODCESS','PURCHASERETURN',0,0,0),
  (100,'<GENERAL SUPPLIER>','<GENERAL SUPPLIER>',11,'SUPPLIER',0,'DEFAULT','',0,0,0),
- (101,'<GENERAL CUSTOMER>','<GENERAL CUSTOMER>',10,'CUSTOMER',0,'DEFAULT','',0,0,0)
+ (101,'<GENERAL CUSTOMER>','<GENERAL CUSTOMER>',10,'CUSTOMER',0,'DEFAULT','',0,0,0),
+ (1001,'<RESERVED>','<RESERVED>',0,'LEDGER',0,'DEFAULT','',0,0,0)
 GO
-UPDATE tblLedger SET ActiveStatus = CASE WHEN LID = 41 THEN 0 ELSE 1 END, StateId = 32, AreaID = 1, PLId = 1, HSNID = 1, CustomerCardID = 0, CurrencyID = 0,
+UPDATE tblLedger SET ActiveStatus = CASE WHEN LID IN (41, 1001) THEN 0 ELSE 1 END, StateId = 32, AreaID = 1, PLId = 1, HSNID = 1, CustomerCardID = 0, CurrencyID = 0,
  Type = 'Debit (Customers, Assets)', OpBalance = 0, CurrentBalance = 0, CreditDays = 0, targetAmt = 0, DiscPer = 0, TransComn = 0, BlnBillwise = 0, BlnWallet = 0,
  blnCoupon = 0, blnSMSWelcome = 0, address = '', Phone = '', MobileNo = '', EmailAddress = '', Email = '', Fax = '', DLNO = '', TDS = '0', HSNCODE = '',
  ContactPerson = '', LedgerNameUnicode = N'', LedgerAliasNameUnicode = N'', BankAccountNo = '', BankIFSCCode = '', BankNote = '', WhatsAppNo = '', Notes = '',
@@ -703,7 +707,8 @@ INSERT INTO tblEmployee (EmpID, Name, EmpCode, LID, Address, Designation, PhNo, 
 INSERT INTO tblTaxMode (TaxModeID, TaxMode, CalculationID, SortNo, ActiveStatus) VALUES (1,'GST',2,1,1), (2,'VAT',1,2,1), (3,'NONE',0,3,1), (4,'EXPORT',0,4,1)
 INSERT INTO tblTaxClass (TaxClassID, TaxName, VAT, CGSTTaxPer, SGSTTaxPer, IGSTTaxPer, CessPer, CompCessQty, FloodCessPer, ExciseDutyPer, blnCessOntax, RateInclusive, RateInclusivePurchase, ActiveStatus)
  VALUES (1,'GST 0%',0,0,0,0,0,0,0,0,0,0,0,1), (2,'GST 5%',5,2.5,2.5,5,0,0,0,0,0,0,0,1)
-INSERT INTO tblHSNCode (HSNID, HSNCODE, HSNDECRIPTION, HSNCodeUnique, TaxClassID, NoofTaxClass, StockOrService, blnSlabSystem, slabtaxString, DEMOHSNID) VALUES (1,'0000','DEFAULT','0000',1,1,'Stock',0,'',0)
+INSERT INTO tblHSNCode (HSNID, HSNCODE, HSNDECRIPTION, HSNCodeUnique, TaxClassID, NoofTaxClass, StockOrService, blnSlabSystem, slabtaxString, DEMOHSNID) VALUES (1,'0000','DEFAULT','0000',1,1,'Stock',0,'',0),
+ (-1,'NOT APPLICABLE','','NOT APPLICABLE',1,0,'Service',0,'',0)
 INSERT INTO tblHSNCodeDetail (HSNID, TaxClassID, TaxClass, BlnEffectiveDate, EffectiveDate, blnSlabSystem, slabtaxString) VALUES (1,1,'GST 0%',0,'01-Apr-2017',0,'')
 INSERT INTO tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (1,'SRate1','SRate1',1), (2,'SRate2','SRate2',1), (3,'SRate3','SRate3',1), (4,'SRate4','SRate4',1), (5,'SRate5','SRate5',1), (6,'MRP','MRP',1)
 INSERT INTO tblCountry (CountryID, Country) VALUES (0,'India')
@@ -758,6 +763,8 @@ UPDATE tblVchType SET returnVchtypeID = 4 WHERE ParentID IN (2, 4, 6, 15)
 UPDATE tblVchType SET SearchSQL = 'select LedgerCode,LedgerName,AccountGroup,CurrentBalance, (cast(LedgerCode as varchar(50)) + cast(LedgerName as varchar(50)) + cast(AccountGroup as varchar(50)) + cast(CurrentBalance as varchar(50))) AS Anywhere,LedgerId from  VwLedgerBalance  order by LedgerCode,LedgerName,AccountGroup,CurrentBalance,LedgerId' WHERE ParentID IN (7, 8, 9, 10)
 -- The repacking window sizes (and shows) its grid columns from these widths, as the voucher type window saves them.
 UPDATE tblVchType SET ColwidthStr = '150;150;100;75;0;0;75;75;75;75;75;0;0;0;0;0;0;0;0;0;0;0;75' WHERE ParentID IN (20, 41)
+-- The account vouchers' line grid: SlNo, ledger code and name, qty, amount, the tax columns (hidden) and net amount.
+UPDATE tblVchType SET ColwidthStr = '0;150;150;75;100;0;0;0;0;0;0;100' WHERE ParentID IN (7, 8, 9, 10)
 UPDATE tblVchType SET GeneralSettings = 'blnmanufacturer,blnCategory,blnDepartment,blnProductGroup,blnunit,blnUnicodeItemcode,blnUnicodeItemName,blnProductDescription,blnProductType,blnROL,blnPartNumber,blnUAC,blnNotes,blnImage,blnMinimumqty,blnMaximumqty,blnMinimumRate,blnMaximumRate,blnRack,blnAgentCommission,blnAdditionalCharge,blnNormalItemSingleBarcode,blnBoardRateProductSingleBarcode,blnBatchWithSingleMRP,blnBatchWithMultiMRP,blnBatchWithMultiMRP&Expiry' WHERE VchTypeID = 502
 UPDATE tblVchType SET GeneralSettings = 'blnShowAddress,blnShowDesignation,blnShowPhone,blnShowPassword,blnShowEnrollNo,blnShowCategory,blnShowStaffLedger,blnShowPensionAc,blnShowInsuranceCompany,blnShowInsurancePolicyNo,blnShowInsuranceMonthlyAmount,blnShowGroupInsuranceScheduleNo,blnShowGPFAcNo,blnShowGSLIAccNo,blnShowDateofJoin,blnShowDateofBirth,blnShowInsuranceMaturity,blnShowDateofPromotion,blnShowDateofIncrement,blnShowDateofRetirement,blnShowSalaryPerMonth,blnShowPermisibleHolidays,blnShowSortID,blnShowEmployeeLedger,blnShowTargetAmount,blnShowIncentivePercentage,blnShowCommisionPercentage,blnShowcommisionAmount,blnShowQualification,blnShowNOofFamilyMembers,blnShowFather,blnShowBloodGroup,blnShowPanCard,blnShowDrivingLicenceNo,blnShowPassportNo,blnShowmaritalStatus,blnShowSex,blnShowNominee,blnShowSpouse,blnShowSpouseEmployed,blnShowOwnerofResidence,blnShowBankAccNo,blnShowDrivinglicenceExp,blnShowPassportExpiry,blnShowImage' WHERE VchTypeID = 503
 UPDATE tblVchType SET GeneralSettings = 'blnUnicodeName,blnUnicodeAliasName,blnAccountGroupTree,blnAccountGroupList,blnShowBillWiseDiscount,blnShowBankLedger,blnShowWalletLedger,blnShowCouponLedger,blnShowTransCommission,blnShowOpeningBalance,blnShowOpeningType,blnShowAddress,blnShowEmail,blnShowMobileNumber,blnShowLandPhone,blnShowTaxRegistrationNo,blnShowDateofBirth,blnShowCreditDays,blnShowCreditAmount,blnShowCustomerCard,blnShowDiscountOnBill,blnShowTDSPercentage,blnShowSMSScheme,blnShowSendWelcomeSMS,blnShowLedgerNameUnicode,blnShowAliasNameUnicode,blnShowContactPerson,blnShowBankAccount,blnShowDrivingLicence,blnHSNCODE' WHERE VchTypeID = 504

@@ -32,6 +32,7 @@ Namespace Engine
                                           If c Is Nothing Then Throw SqlServerException.InvalidColumn(n)
                                           Return c
                                       End Function).ToList
+            S.EnsureTran()
             Dim own = S.TranCount = 0
             If own Then S.Exec("BEGIN IMMEDIATE")
             Try

@@ -122,6 +122,7 @@ Namespace Engine
         End Sub
 
         Public Sub Run(st As TSqlStatement)
+            If Not TypeOf st Is TransactionStatement Then S.EnsureTran()
             If BeforeStatement.Any(Function(h) h(Me, st)) Then Return
             Select Case True
                 Case TypeOf st Is SelectStatement : RunSelect(CType(st, SelectStatement))

@@ -126,23 +126,32 @@ Namespace Engine
         End Function
 
         ' ---- transactions (BEGIN/COMMIT/ROLLBACK TRAN and the TDS transaction manager both come here)
+        ' As SQL Server's BEGIN TRAN locks nothing, SQLite's write lock is taken by the transaction's first statement
+        ' (EnsureTran), so other connections may still write meanwhile (a voucher's edit deletes its lines on another).
+        Private pendingBegin As Boolean
         Public Function BeginTran() As Long
             If TranCount = 0 Then
-                Exec("BEGIN IMMEDIATE")
+                pendingBegin = True
                 TranDescriptor = Threading.Interlocked.Increment(nextTran)
             End If
             TranCount += 1
             Return TranDescriptor
         End Function
+        Public Sub EnsureTran()
+            If Not pendingBegin Then Return
+            pendingBegin = False
+            Exec("BEGIN IMMEDIATE")
+        End Sub
         Public Sub CommitTran()
             If TranCount = 0 Then Throw New SqlServerException(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.", 16, 1)
             TranCount -= 1
+            If TranCount = 0 Then pendingBegin = False
             If TranCount = 0 AndAlso Not InSqliteTran Then Return
             If TranCount = 0 Then Exec("COMMIT")
         End Sub
         Public Sub RollbackTran()
             If TranCount = 0 Then Throw New SqlServerException(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.", 16, 1)
-            TranCount = 0
+            TranCount = 0 : pendingBegin = False
             If InSqliteTran Then Exec("ROLLBACK")
             Threading.Interlocked.Increment(Catalog.Version)
         End Sub
