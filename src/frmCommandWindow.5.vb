@@ -657,12 +657,13 @@ Partial Public Class frmCommandWindow
 
                         End Try
                         ' One row per journal line with no grouping, so header figures repeat on
-                        ' each line.
+                        ' each line. The agent join is outer: these windows save AgentID 0, which
+                        ' names no agent.
                         DB.Execute("CREATE VIEW [dbo].[vw" & strViewName & "DayBookDetailGST]   as SELECT        H.InvId, H.InvNo, H.InvDate, " & _
-                                                    "SUBSTRING(CONVERT(Varchar(19), H.BillTime, 100), LEN(CONVERT(Varchar(19), H.BillTime, 100)) - 6, 7) AS BillTime, dbo.tblVchType.VchType, dbo.tblCostCentre.CCName, H.MOP,  dbo.tblTaxMode.TaxMode, H.Party, dbo.tblLedger.LedgerName, dbo.tblLedger.LedgerCode, dbo.tblLedger.LedgerNameUnicode, dbo.tblLedger.LedgerAliasNameUnicode, H.Discount, H.TaxAmt, H.GrossAmt, H.Taxable, " & _
+                                                    "SUBSTRING(CONVERT(Varchar(19), H.BillTime, 100), LEN(CONVERT(Varchar(19), H.BillTime, 100)) - 6, 7) AS BillTime, dbo.tblVchType.VchType, dbo.tblCostCentre.CCName, H.MOP,  dbo.tblTaxMode.TaxMode, H.Party,dbo.tblLedger.Fax AS TAXNO, dbo.tblLedger.LedgerName, dbo.tblLedger.LedgerCode, dbo.tblLedger.LedgerNameUnicode, dbo.tblLedger.LedgerAliasNameUnicode, H.Discount, H.TaxAmt, H.GrossAmt, H.Taxable, " & _
                                                     " H.NonTaxable, H.ItemDiscountTotal, H.RoundOff, H.DiscPer, H.PartyAddress, H.CashDiscount, H.NetAmount, H.RefNo, " & _
                                                     "H.GSTType, H.ImplementingStateCode, H.StateID, H.CGSTTotal, H.SGSTTotal, H.IGSTTotal, H.PartyGSTIN,  " & _
-                                                    "H.BillType, H.EffectiveDate, H.partyCode, H.MobileNo, H.Email, H.AgentCommAmount, H.DeliveryDetails, H.DespatchDetails, H.TermsOfDelivery, H.FloodCessTot, H.CessAmountTot, H.QtyCompCessAmount, H.ExtraCharges, " & _
+                                                    "H.BillType, H.EffectiveDate, H.partyCode, H.MobileNo, H.Email, H.AgentCommAmount,dbo.tblAgent.AgentName,dbo.tblAgent.AgentCode ,H.DeliveryDetails, H.DespatchDetails, H.TermsOfDelivery, H.FloodCessTot, H.CessAmountTot, H.QtyCompCessAmount, H.ExtraCharges, " & _
                                                     " H.GiftVoucherAmount, H.DeliveryNoteDetails, H.OrderDetails, H.CustomerpointsSettled, H.BillAmt, dbo.tblItemMaster.ProductType, dbo.tblCategories.Category, " & _
                                                 "dbo.tblManufacturer.MnfName as Manufacturer, dbo.tblItemMaster.ItemCode,  dbo.tblItemMaster.ItemName, dbo.tblItemMaster.Description, dbo.tblItemMaster.Rack, " & _
                                                     "dbo.tblItemMaster.Notes, dbo.tblItemMaster.ItemNameUniCode, dbo.tblItemMaster.ItemCodeUniCode, dbo.tblItemMaster.UPC, HItem.Qty, isnull(HItem.EnteredQty,0) as EnteredQty  " & _
@@ -680,7 +681,7 @@ Partial Public Class frmCommandWindow
                                                     "   dbo.tblItemMaster ON HItem.ItemId = dbo.tblItemMaster.ItemID INNER JOIN" & _
                                                     "   dbo.tblHSNCode ON dbo.tblItemMaster.HSNID = dbo.tblHSNCode.HSNID INNER JOIN" & _
                                                     "  dbo.tblManufacturer ON dbo.tblItemMaster.MNFID = dbo.tblManufacturer.MnfID INNER JOIN " & _
-                                                    " dbo.tblVchType ON H.VchTypeID = dbo.tblVchType.VchTypeID INNER JOIN  dbo.tblCostCentre ON H.CCID = dbo.tblCostCentre.CCID INNER JOIN" & _
+                                                    " dbo.tblVchType ON H.VchTypeID = dbo.tblVchType.VchTypeID INNER JOIN  dbo.tblCostCentre ON H.CCID = dbo.tblCostCentre.CCID LEFT OUTER JOIN" & _
                                                     " dbo.tblAgent ON H.AgentID = dbo.tblAgent.AgentID INNER JOIN" & _
                                                     " dbo.tblTaxMode ON H.TaxModeID = dbo.tblTaxMode.TaxModeID INNER JOIN" & _
                                                     " dbo.tblLedger ON H.LedgerId = dbo.tblLedger.LID INNER JOIN" & _
@@ -865,14 +866,15 @@ Partial Public Class frmCommandWindow
                             Catch ex As Exception
 
                             End Try
-                            ' Same per-line layout as vwSalesDayBookDetailGST without TAXNO and
-                            ' the agent columns. Srate comes from SRate1 here, and
+                            ' Same per-line layout as vwSalesDayBookDetailGST, TAXNO and the
+                            ' agent columns included, the agent joined outer (the purchase window
+                            ' saves AgentID 0). Srate comes from SRate1 here, and
                             ' CrateTaxinclusive is added.
                             DB.Execute("CREATE VIEW [dbo].[vw" & strViewName & "DayBookDetailGST]   as SELECT        H.InvId, H.InvNo, H.InvDate, " & _
-                                                    "SUBSTRING(CONVERT(Varchar(19), H.BillTime, 100), LEN(CONVERT(Varchar(19), H.BillTime, 100)) - 6, 7) AS BillTime, dbo.tblVchType.VchType, dbo.tblCostCentre.CCName, H.MOP,  dbo.tblTaxMode.TaxMode, H.Party, dbo.tblLedger.LedgerName, dbo.tblLedger.LedgerCode, dbo.tblLedger.LedgerNameUnicode, dbo.tblLedger.LedgerAliasNameUnicode, H.Discount, H.TaxAmt, H.GrossAmt, H.Taxable, " & _
+                                                    "SUBSTRING(CONVERT(Varchar(19), H.BillTime, 100), LEN(CONVERT(Varchar(19), H.BillTime, 100)) - 6, 7) AS BillTime, dbo.tblVchType.VchType, dbo.tblCostCentre.CCName, H.MOP,  dbo.tblTaxMode.TaxMode, H.Party,dbo.tblLedger.Fax AS TAXNO, dbo.tblLedger.LedgerName, dbo.tblLedger.LedgerCode, dbo.tblLedger.LedgerNameUnicode, dbo.tblLedger.LedgerAliasNameUnicode, H.Discount, H.TaxAmt, H.GrossAmt, H.Taxable, " & _
                                                     " H.NonTaxable, H.ItemDiscountTotal, H.RoundOff, H.DiscPer, H.PartyAddress, H.CashDiscount, H.NetAmount, H.RefNo, " & _
                                                     "H.GSTType, H.ImplementingStateCode, H.StateID, H.CGSTTotal, H.SGSTTotal, H.IGSTTotal, H.PartyGSTIN,  " & _
-                                                    "H.BillType, H.EffectiveDate, H.partyCode, H.MobileNo, H.Email, H.AgentCommAmount, H.DeliveryDetails, H.DespatchDetails, H.TermsOfDelivery, H.FloodCessTot, H.CessAmountTot, H.QtyCompCessAmount, H.ExtraCharges, " & _
+                                                    "H.BillType, H.EffectiveDate, H.partyCode, H.MobileNo, H.Email, H.AgentCommAmount,dbo.tblAgent.AgentName,dbo.tblAgent.AgentCode ,H.DeliveryDetails, H.DespatchDetails, H.TermsOfDelivery, H.FloodCessTot, H.CessAmountTot, H.QtyCompCessAmount, H.ExtraCharges, " & _
                                                     " H.GiftVoucherAmount, H.DeliveryNoteDetails, H.OrderDetails, H.CustomerpointsSettled, H.BillAmt, dbo.tblItemMaster.ProductType, dbo.tblCategories.Category, " & _
                                                 "dbo.tblManufacturer.MnfName as Manufacturer, dbo.tblItemMaster.ItemCode,  dbo.tblItemMaster.ItemName, dbo.tblItemMaster.Description, dbo.tblItemMaster.Rack, " & _
                                                     "dbo.tblItemMaster.Notes, dbo.tblItemMaster.ItemNameUniCode, dbo.tblItemMaster.ItemCodeUniCode, dbo.tblItemMaster.UPC, HItem.MRP, HItem.Qty, " & _
@@ -892,7 +894,7 @@ Partial Public Class frmCommandWindow
                                                     "   dbo.tblItemMaster ON HItem.ItemId = dbo.tblItemMaster.ItemID INNER JOIN" & _
                                                     "   dbo.tblHSNCode ON dbo.tblItemMaster.HSNID = dbo.tblHSNCode.HSNID INNER JOIN" & _
                                                     "  dbo.tblManufacturer ON dbo.tblItemMaster.MNFID = dbo.tblManufacturer.MnfID INNER JOIN " & _
-                                                    " dbo.tblVchType ON H.VchTypeID = dbo.tblVchType.VchTypeID INNER JOIN  dbo.tblCostCentre ON H.CCID = dbo.tblCostCentre.CCID INNER JOIN" & _
+                                                    " dbo.tblVchType ON H.VchTypeID = dbo.tblVchType.VchTypeID INNER JOIN  dbo.tblCostCentre ON H.CCID = dbo.tblCostCentre.CCID LEFT OUTER JOIN" & _
                                                     " dbo.tblAgent ON H.AgentID = dbo.tblAgent.AgentID INNER JOIN" & _
                                                     " dbo.tblTaxMode ON H.TaxModeID = dbo.tblTaxMode.TaxModeID INNER JOIN" & _
                                                     " dbo.tblLedger ON H.LedgerId = dbo.tblLedger.LID INNER JOIN" & _
