@@ -165,6 +165,8 @@ Partial Public Class frmMyreports
     Function CreateViewAccountGroupWiseLedger()
         Try
             Dim cmd As New sqlControl
+            ' Swallowed without a box as well: SQL Server refuses the drop (3701) while the view does not exist yet.
+            cmd.ShowExceptionAutomatically = False
             cmd.Execute("Drop View vwAccountGroupWiseLedger ")
             ' A ledger's net balance lands in only one column. AmountD 500 and AmountC 200 gives
             ' Debit 300 and Credit 0, and equal sums give 0 in both.

@@ -245,6 +245,20 @@ Namespace Engine
                                                                                                   Return k.Sql & If(k.Type IsNot Nothing AndAlso k.Type.Family = TypeFamily.Str, " COLLATE CI", "") & If(x.SortOrder = SortOrder.Descending, " DESC", "")
                                                                                               End Function)))
             End If
+            ' The window frame (ROWS/RANGE BETWEEN ... AND ...), which SQLite writes as T-SQL does.
+            Dim w = o.WindowFrameClause
+            If w IsNot Nothing Then
+                Dim bound = Function(d As WindowDelimiter)
+                                Select Case d.WindowDelimiterType
+                                    Case WindowDelimiterType.UnboundedPreceding : Return "UNBOUNDED PRECEDING"
+                                    Case WindowDelimiterType.UnboundedFollowing : Return "UNBOUNDED FOLLOWING"
+                                    Case WindowDelimiterType.CurrentRow : Return "CURRENT ROW"
+                                    Case WindowDelimiterType.ValuePreceding : Return tr.Expr(d.OffsetValue, sc).Sql & " PRECEDING"
+                                    Case Else : Return tr.Expr(d.OffsetValue, sc).Sql & " FOLLOWING"
+                                End Select
+                            End Function
+                parts.Add(If(w.WindowFrameType = WindowFrameType.Rows, "ROWS ", "RANGE ") & If(w.Bottom Is Nothing, bound(w.Top), "BETWEEN " & bound(w.Top) & " AND " & bound(w.Bottom)))
+            End If
             Return New TExpr(e.Sql & " OVER (" & String.Join(" ", parts) & ")", e.Type)
         End Function
 
