@@ -341,10 +341,11 @@ Public Class frmCustomerAnalysis
             End If
             If (e.KeyCode = Keys.F12) Then
 
-                frmsubWindowLedger.Show()
                 With frmsubWindowLedger
                     .txtSearch.Text = ""
                     .MdiParent = frmMDIParent
+                    ' Shown once it is a child of the main window: its Load sets MdiParent again, which Mono cannot do while the window is being made.
+                    .Show()
                     .Location = Me.PointToScreen(New Point(txtCustomer.Left, txtCustomer.Top + 190))
                     Dim CustomerID As Integer = Val(txtCustomer.Tag)
                     .CONTROLPASSED = txtCustomer
