@@ -303,7 +303,7 @@ Partial Public Class frmTouchEntry
                     Select Case mytrans.MParentVchTypeID
                         Case enumVchType.Purchase, enumVchType.SalesReturn
                             svDrLocationID = Val(dgvAccounts.Item("CrLID", rowIndex).Value)
-                            DrLid = Val(dgvAccounts.Item("DRLID", rowIndex).Value)
+                            DrLid = Val(dgvAccounts.Item("DrLID", rowIndex).Value)
                             If Val(Val(dgvAccounts.Item("Amount", rowIndex).Value)) > 0 Then
                                 svCRAmount = Val(dgvAccounts.Item("Amount", rowIndex).Value)
                                 svDrAmount = 0
@@ -312,7 +312,7 @@ Partial Public Class frmTouchEntry
                                 svCRAmount = 0
                             End If
                         Case enumVchType.Sales, 4
-                            svDrLocationID = Val(dgvAccounts.Item("DRLID", rowIndex).Value)
+                            svDrLocationID = Val(dgvAccounts.Item("DrLID", rowIndex).Value)
                             DrLid = Val(dgvAccounts.Item("CrLID", rowIndex).Value)
                             If Val(Val(dgvAccounts.Item("Amount", rowIndex).Value)) < 0 Then
                                 svCRAmount = Abs(Val(dgvAccounts.Item("Amount", rowIndex).Value))
@@ -330,16 +330,16 @@ Partial Public Class frmTouchEntry
                     Dim descReference As String = ""
                     ' Only these four rows carry a reference tag; tax and sales rows are posted
                     ' with an empty one.
-                    If dgvAccounts.Item("Desc", rowIndex).Value = "CashDiscount" Then
+                    If dgvAccounts.Item("DESC", rowIndex).Value = "CashDiscount" Then
                         descReference = "CASHDISCOUNT"
                     End If
-                    If dgvAccounts.Item("Desc", rowIndex).Value = "OtherExpense" Then
+                    If dgvAccounts.Item("DESC", rowIndex).Value = "OtherExpense" Then
                         descReference = "OtherExpense".ToUpper
                     End If
-                    If dgvAccounts.Item("Desc", rowIndex).Value = "RoundOff" Then
+                    If dgvAccounts.Item("DESC", rowIndex).Value = "RoundOff" Then
                         descReference = "RoundOff".ToUpper
                     End If
-                    If dgvAccounts.Item("Desc", rowIndex).Value = "AgentCommission" Then
+                    If dgvAccounts.Item("DESC", rowIndex).Value = "AgentCommission" Then
                         descReference = "AgentCommission".ToUpper
                     End If
                     ' A failed insert stops posting and returns False. Entries already inserted
