@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Turns a layout of the report designer (frmReportDesigner) into an RDLC report. The text boxes of
 ''' the page header and footer show their text: a report parameter where it is a tag such as
-''' &lt;InvNo&gt; or a parameter's name, an expression where it starts with "=", else the text itself;
+''' &lt;InvNo&gt; or a parameter's name, an expression where it starts with "=", else the text itself,
+''' growing downward (CanGrow) so a longer text, such as the amount in words, shows whole;
 ''' the header and footer image items show their stored picture. The item columns of the body
 ''' become a table with a caption row and a row per record of the data set. Page size, margins,
 ''' borders, item height and caption font come from the layout's row in tblReportXML.
@@ -149,7 +150,7 @@ Public Class clsReportDesigner
                     New XElement(R + "Value", pic.Groups(1).Value), New XElement(R + "Sizing", "FitProportional"), pos))
             Else
                 Dim align As String = CType(c, TextBox).TextAlign.ToString
-                items.Add(Box(c.Name, {Paragraph(ValueOf(c.Text), c.Font, c.ForeColor, CType(c, ReportTextBoxDCS).IsBarcode, align)}, False, Nothing, pos))
+                items.Add(Box(c.Name, {Paragraph(ValueOf(c.Text), c.Font, c.ForeColor, CType(c, ReportTextBoxDCS).IsBarcode, align)}, True, Nothing, pos))
             End If
         Next
         Dim e As New XElement(R + Name, New XElement(R + "Height", Pt(height)))
