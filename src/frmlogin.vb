@@ -41,7 +41,7 @@ Public Class frmlogin
                 .UserLedgerID = Val(rs("userledgerID") & "")
                 .gBlnIsAdmin = (UCase(.UserName) = "ADMIN")
                 .StrComputerName = My.Computer.Name
-                .AppDate = Now
+                .AppDate = Today
             End With
             LoadCompanySettings()
             Dim features As New clsfeaturecontrol

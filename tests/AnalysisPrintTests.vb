@@ -6,6 +6,108 @@ Public Class AnalysisPrintTests
         UI.OnDialog = Nothing
     End Sub
 
+    ' A cash sale of one piece at 595 made today in a sales voucher type of this run's own, shared by the tests below.
+    Private Shared mType As Long
+    Private Shared mInv As Long
+
+    Private Shared Sub EnsureSale()
+        Session.Login()
+        If mInv > 0 Then Return
+        Dim code = "AP" & Now.Ticks Mod 100000000, id = NewItem(code, "595")
+        Dim name = "AP " & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim v = Opened(Of frmVouchertype)()
+                   v.txtVchType.Text = name
+                   v.cboParentVchType.Focus()
+                   v.cboParentVchType.SelectItem(1)
+                   v.cboTaxMode.SelectItem(1)
+                   v.btnSave.Focus()
+                   v.btnSave.PerformClick()
+               End Sub)
+        mType = CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, mType, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           Return w
+                       End Function)
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        mInv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id))
+        UI.Run(Sub() f.Close())
+        UI.TakeMessages()
+    End Sub
+
+    <Fact>
+    Public Sub DashBoard_Shows_Todays_Sale_Apart_From_The_Opening_Cash()
+        EnsureSale()
+        Dim got = UI.Run(Function()
+                             LoadForm("DASHBOARD", False, 0)
+                             Dim d = Opened(Of frmDashBoard)()
+                             d.btnHome.PerformClick()
+                             Dim r = {Val(d.txtSaleValue.Text), Val(d.txtCashOpBalance.Text)}
+                             d.Close()
+                             Return r
+                         End Function)
+        UI.TakeMessages()
+        ' Other tests may sell today too: the day's sale holds at least this bill.
+        Assert.True(got(0) >= 595, "sale value " & got(0))
+        ' The opening cash is the cash ledgers' balance before today, without today's bills.
+        Dim before = Val(Session.Scalar("select sum(v.AmountD) - sum(v.AmountC) from tblVoucher v inner join tblLedger l on l.LID = v.DrLID where l.AccountGroupID = 17 and v.Optional = 0 and v.VchDate < '" & Format(Today, "dd/MMM/yyyy") & "'") & "")
+        Assert.Equal(before, got(1), 2)
+    End Sub
+
+    <Fact>
+    Public Sub Printed_Bill_Shows_The_Whole_Amount_In_Words()
+        EnsureSale()
+        ' The bill opened again and its test print: the voucher type's "Windows" print has no layout yet, so the designer opens.
+        Dim w = UI.Run(Function()
+                           LoadForm("", True, mInv, False, mType, 1)
+                           Dim s = Opened(Of frmtransaction)()
+                           s.cmbPrintScheme1.SelectedIndex = s.cmbPrintScheme1.FindStringExact("Windows")
+                           ' The print settings panel, as its button shows it.
+                           s.panelPrintSettings.Visible = True
+                           s.btnTestPrint1.PerformClick()
+                           Return s
+                       End Function)
+        Dim d As frmReportDesigner = Nothing
+        For i = 1 To 100
+            d = UI.Run(Function() Application.OpenForms.OfType(Of frmReportDesigner).LastOrDefault)
+            If d IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.True(d IsNot Nothing, UI.TakeMessages())
+        Dim page = UI.Run(Function()
+                              ' The amount in words ticked in the footer, in the designer's default box, then the preview.
+                              For i = 0 To d.chkFooter.Items.Count - 1
+                                  If d.chkFooter.ItemName(i) = "InWords" Then d.chkFooter.SetItemChecked(i, True)
+                              Next
+                              d.mnuPreview.PerformClick()
+                              For i = 1 To 200
+                                  Application.DoEvents()
+                                  If Application.OpenForms.OfType(Of frmReportViewer).Any Then Exit For
+                                  Threading.Thread.Sleep(20)
+                              Next
+                              Dim v = Application.OpenForms.OfType(Of frmReportViewer).Last
+                              Dim sheet = v.rpt.Controls.OfType(Of Panel).First.Controls.OfType(Of Panel).First
+                              Dim b As New Drawing.Bitmap(sheet.Width, sheet.Height)
+                              sheet.DrawToBitmap(b, New Drawing.Rectangle(0, 0, b.Width, b.Height))
+                              v.Close() : d.Close() : w.Close()
+                              Return b
+                          End Function)
+        ' The page holds only the footer: the amount in words, and the designer's "Powered by" line below it.
+        ' Each line of text is a band of rows with ink; "Rupees Five Hundred Ninety Five Only" wraps in the
+        ' box's width to more than one line.
+        Dim bands = 0, inked = False
+        For y = 0 To page.Height - 1
+            Dim row = Enumerable.Range(0, page.Width).Any(Function(x) page.GetPixel(x, y).GetBrightness < 0.5)
+            If row AndAlso Not inked Then bands += 1
+            inked = row
+        Next
+        Assert.True(bands >= 4, bands & " lines of text")
+    End Sub
+
     <Fact>
     Public Sub Touch_Entry_Bill_Is_Posted_To_Its_Party()
         Session.Login()
@@ -29,7 +131,6 @@ Public Class AnalysisPrintTests
         UI.OnDialog = Sub(d) CType(d, frmcashDesk).btnSave.PerformClick()
         Dim t = UI.Run(Function() f.SaveThisTransaction())
         Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
-        For i = 1 To 20 : UI.Run(Sub() Application.DoEvents()) : Threading.Thread.Sleep(100) : Next
         Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
