@@ -147,16 +147,18 @@ Public Class frmBarCode
     End Sub
 
     Private Sub pdLabels_PrintPage(sender As Object, e As PrintPageEventArgs) Handles pdLabels.PrintPage
-        Dim w As Single = mLabelWidth / 0.254F, h As Single = mLabelHeight / 0.254F
+        ' In points (mm / 25.4 * 72): Mono's printer page places text in points whatever its page unit, so the bars are drawn in points too.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim w As Single = mLabelWidth / 25.4F * 72, h As Single = mLabelHeight / 25.4F * 72
         For c As Integer = 0 To mColumns - 1
             If mNextLabel >= mLabels.Count Then Exit For
-            DrawLabel(e.Graphics, mLabels(mNextLabel), (mLeftMargin / 0.254F) + c * w, mTopMargin / 0.254F, w, h)
+            DrawLabel(e.Graphics, mLabels(mNextLabel), (mLeftMargin / 25.4F * 72) + c * w, mTopMargin / 25.4F * 72, w, h)
             mNextLabel += 1
         Next
         e.HasMorePages = mNextLabel < mLabels.Count
     End Sub
 
-    ''' <summary>Company name, item name, the bars, the barcode text, then MRP and rate, in a label w x h (1/100 inch) at x, y.</summary>
+    ''' <summary>Company name, item name, the bars, the barcode text, then MRP and rate, in a label w x h (points) at x, y.</summary>
     Private Sub DrawLabel(ByVal g As Graphics, ByVal r As DataGridViewRow, ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal h As Single)
         Dim code As String = r.Cells(colBarcode.Index).Value & ""
         Using small As New Font("Arial", 6, FontStyle.Bold), normal As New Font("Arial", 7), sf As New StringFormat With {.Alignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}

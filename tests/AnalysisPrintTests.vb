@@ -109,6 +109,43 @@ Public Class AnalysisPrintTests
     End Sub
 
     <Fact>
+    Public Sub Barcode_Label_Prints_Bars_Code_And_Price_Apart()
+        Session.Login()
+        Dim code = "BL" & Now.Ticks Mod 100000000
+        NewItem(code, "75")
+        Dim ps = IO.Path.Combine(IO.Path.GetTempPath(), code & ".ps")
+        UI.Run(Sub()
+                   LoadForm("BARCODEMANAGER", False, 0)
+                   Dim b = Opened(Of frmBarCode)()
+                   b.rdbSearchItem.Checked = True
+                   b.txtSearchBarcode.Text = code
+                   b.txtSearchBarcode_TButtonClick(b.txtSearchBarcode, EventArgs.Empty)
+                   ' The printer's output kept in a file: the PostScript of the printer page.
+                   b.pdLabels.PrinterSettings.PrintToFile = True
+                   b.pdLabels.PrinterSettings.PrintFileName = ps
+                   b.btnPrint.PerformClick()
+                   b.Close()
+               End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+        ' The page as an image (Ghostscript, which the PDF printer brings): from the top, the company, the item's
+        ' name, the bars, the code and the MRP and rate line, each a band of rows with ink apart from the next.
+        Dim png = IO.Path.ChangeExtension(ps, ".png")
+        Using gs = Diagnostics.Process.Start("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=pnggray -r200 -sOutputFile=" & png & " " & ps)
+            gs.WaitForExit()
+        End Using
+        Using page As New Drawing.Bitmap(png)
+            Dim bands = 0, inked = False
+            For y = 0 To page.Height - 1
+                Dim row = Enumerable.Range(0, page.Width).Any(Function(x) page.GetPixel(x, y).GetBrightness < 0.5)
+                If row AndAlso Not inked Then bands += 1
+                inked = row
+            Next
+            Assert.Equal(5, bands)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Touch_Entry_Bill_Is_Posted_To_Its_Party()
         Session.Login()
         Dim code = "TP" & Now.Ticks Mod 100000000, id = NewItem(code, "60")
