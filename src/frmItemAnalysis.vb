@@ -424,10 +424,10 @@ Public Class frmItemAnalysis
             cboBatch.AddItem("<All>", 0, "", -1)
             cboBatch.Text = "<All>"
 
-            ' Both dates start at now, so the first listing shows only the calculated opening plus
-            ' today's movements.
-            dtpFromDate.Value = Now
-            dtpToDate.Value = Now
+            ' Both dates are today from midnight, so the first listing shows only the calculated
+            ' opening plus today's movements, and the charts today's bills.
+            dtpFromDate.Value = Today
+            dtpToDate.Value = Today
             ' Index 7 is "Bar" in the designer list. Setting it raises SelectedIndexChanged, which
             ' draws nothing while the Stock History tab, index 0, is selected.
             If cboGraphStyle.Items.Count > 0 Then cboGraphStyle.SelectedIndex = 7

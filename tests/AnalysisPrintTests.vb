@@ -9,11 +9,13 @@ Public Class AnalysisPrintTests
     ' A cash sale of one piece at 595 made today in a sales voucher type of this run's own, shared by the tests below.
     Private Shared mType As Long
     Private Shared mInv As Long
+    Private Shared mCode As String
 
     Private Shared Sub EnsureSale()
         Session.Login()
         If mInv > 0 Then Return
         Dim code = "AP" & Now.Ticks Mod 100000000, id = NewItem(code, "595")
+        mCode = code
         Dim name = "AP " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
@@ -56,6 +58,24 @@ Public Class AnalysisPrintTests
         ' The opening cash is the cash ledgers' balance before today, without today's bills.
         Dim before = Val(Session.Scalar("select sum(v.AmountD) - sum(v.AmountC) from tblVoucher v inner join tblLedger l on l.LID = v.DrLID where l.AccountGroupID = 17 and v.Optional = 0 and v.VchDate < '" & Format(Today, "dd/MMM/yyyy") & "'") & "")
         Assert.Equal(before, got(1), 2)
+    End Sub
+
+    <Fact>
+    Public Sub Item_Analysis_Charts_Todays_Sale()
+        EnsureSale()
+        Dim rows = UI.Run(Function()
+                              LoadForm("ITEMANALYSIS", False, 0)
+                              Dim a = Opened(Of frmItemAnalysis)()
+                              a.txtsearch.Text = mCode
+                              a.txtSearch_KeyDown(a.txtsearch, New KeyEventArgs(Keys.Return))
+                              ' The Sale Vs Purchase tab draws the item's sales by day.
+                              a.TabControl1.SelectedIndex = 1
+                              Dim n = CType(a.Graph1.DataSource, DataTable).Rows.Count
+                              a.Close()
+                              Return n
+                          End Function)
+        UI.TakeMessages()
+        Assert.Equal(1, rows)
     End Sub
 
     <Fact>
