@@ -135,7 +135,7 @@ Partial Public Class frmOffers
         Try
             ' Appending "" turns a Nothing cell into an empty string, and doubling quotes keeps a
             ' name containing an apostrophe valid inside the SQL literal.
-            Dim CatgeoryId As Integer = GetTableValue("tblCategories", "CategoryID", " Where Category ='" & Replace(DGVCategoryWiseLaw.Rows(Currow).Cells(0).Value & "", "'", "''") & "'")
+            Dim CatgeoryId As Integer = Val(GetTableValue("tblCategories", "CategoryID", " Where Category ='" & Replace(DGVCategoryWiseLaw.Rows(Currow).Cells(0).Value & "", "'", "''") & "'"))
             DGVCategoryWiseLaw.Rows(Currow).Cells(1).Tag = 0
             DGVCategoryWiseLaw.Rows(Currow).Cells(1).Tag = CatgeoryId
         Catch ex As Exception

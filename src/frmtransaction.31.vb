@@ -474,9 +474,9 @@ EndofInsertLineHeader: ' no insertion/updation required
                         IntegrityType = "Both"
                     End If
 
-                Case VchTypes.VchStkJournal, VchTypes.VChOpeningStock, VchTypes.VsalesNBBatch
+                Case VchTypes.VchStkJournal, VchTypes.VChOpeningStock, VchTypes.VsalesNBBatch, VchTypes.StockTransfer
                     IntegrityType = "Stock"
-                Case VchTypes.VchJournal, VchTypes.VchPayment, VchTypes.VchReceipts, VchTypes.VchNotesProcessing
+                Case VchTypes.VchJournal, VchTypes.VchPayment, VchTypes.VchReceipts, VchTypes.VchNotesProcessing, VchTypes.PurchaseOrder, 90
                     IntegrityType = "Integrity"
                 Case VchTypes.VchQuotation
                     IntegrityType = "NONE"

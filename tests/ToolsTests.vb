@@ -6,7 +6,7 @@ Public Class ToolsTests
         UI.OnDialog = Nothing
     End Sub
     ''' <summary>Opens the company through the server window and logs in as admin, as a user changes company.</summary>
-    Private Shared Sub OpenCompany(code As String)
+    Friend Shared Sub OpenCompany(code As String)
         UI.Run(Sub()
                    Dim server = Global.ZensaNo.My.MyProject.Forms.frmServerName
                    server.Show()
@@ -21,7 +21,7 @@ Public Class ToolsTests
     End Sub
 
     ''' <summary>A new company made in the Create Company window; its code.</summary>
-    Private Shared Function CreateCompany(name As String, Optional code As String = "") As String
+    Friend Shared Function CreateCompany(name As String, Optional code As String = "") As String
         If code = "" Then code = "T" & Guid.NewGuid.ToString("N").Substring(0, 8)
         UI.OnDialog = Sub(f)
                           Dim c = CType(f, frmCompanySettings)

@@ -748,7 +748,7 @@ UPDATE tblVchType SET ActiveStatus = 1, ShortKey = '', EasyKey = '', numberingCo
  BLNLOCKSALESMAN = 0, BLNLOCKPRINT = 0, BLNLOCKPRINT2 = 0, ColwidthStr = '', gridColor = 'White', gridHeaderColor = 'LightSteelBlue', gridselectedRow = 'LightBlue',
  GridHeaderFont = 'Black', GridBackColor = 'White', GridAlternatCellColor = 'WhiteSmoke', GridCellColor = 'White', GridFontColor = 'Black',
  Windowbackcolor = 'Control', ContrastBackColor = 'White', DefaultCriteria = '', SearchSQL = '', SearchSQLSettings = '', AdvancedSearchSQLEnabled = 0,
- SmartSearchBehavourMode = 0, intEnterKeyBehavourMode = 0, intDefaultFocusColumnID = 0, BlnTouchScreen = 0, StrTouchSetting = '', StrCalculationFields = '',
+ SmartSearchBehavourMode = 0, intEnterKeyBehavourMode = 1, intDefaultFocusColumnID = 1, BlnTouchScreen = 0, StrTouchSetting = '', StrCalculationFields = '',
  CRateCalMethod = 0, MMRPSortOrder = 0, ItemDiscountFrom = 0, BillDiscountFrom = 0, OrderVchTypeIds = '', NoteVchTypeIds = '', QuotationVchTypeIds = '',
  PrintCopies = 1, BlnEnableCustomFormColor = 0, blnMobileVoucher = 0, BlnHideZeroQtyFromVirtuaSearch = 0, returnVchtypeID = 3, GeneralSettings = '',
  CounterOpen = 'Counter Open Ready to Bill', CounterClosed = 'Counter Closed ', CounterBilling = 'HI, Welcome Back Dear . Here is your Invoice summary',
