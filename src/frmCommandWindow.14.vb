@@ -393,7 +393,7 @@ Partial Public Class frmCommandWindow
 
     End Sub
 
-    Private Sub btnClearAllData_Click(sender As Object, e As EventArgs) Handles btnClearAllData.Click
+    Friend Sub btnClearAllData_Click(sender As Object, e As EventArgs) Handles btnClearAllData.Click
         If MsgBox("Do you want to delete all transactions and masters including batch. this action will clear all data . it is a critical action", vbQuestion + vbYesNo) = vbNo Then Exit Sub
         frmpassword.ShowDialog()
         If frmpassword.BlnPasswordSuccess = False Then

@@ -632,7 +632,7 @@ Partial Public Class frmExplorer
             End If
             ' This entry depends only on admin status, with no permission check.
             If DCSApp.gBlnIsAdmin Then
-                gStrToolsMenu(4) = Trim("Clear all Data")
+                gStrToolsMenu(12) = Trim("Clear all Data")
             End If
 
             gStrMainMenu(0) = Trim("Settings")

@@ -19,11 +19,11 @@ Public Class frmGroupItem
             If SearchString <> "" Then
                 rs.Open("Select * from vwstockQty where ItemCode='" & SearchString.Replace("'", "''") & "'")
                 If Not rs.eof() Then
-                    txtFinishedItem.Text = rs.Item("itemname")
                     ' The stock ID goes on the label's Tag and the ItemID on the text box's Tag.
                     ' Save reads txtFinishedItem.Tag as FinishedItemID.
                     lblFinished.Tag = rs.Item("itemstockID")
                     txtFinishedItem.Tag = rs.Item("ItemID")
+                    txtFinishedItem.Text = rs.Item("itemname")
                     Return True
                 End If
             End If

@@ -71,6 +71,7 @@ Partial Class frmMDIParent
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.tsmState = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmCurrency = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmCurrencyExchange = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMMessaging = New System.Windows.Forms.ToolStripMenuItem()
         Me.GroupItemToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1.SuspendLayout()
@@ -242,7 +243,7 @@ Partial Class frmMDIParent
         '
         'tsmiMasters
         '
-        Me.tsmiMasters.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMDepartment, Me.TSMcategory, Me.tsmUnit, Me.TSMHSNCODE, Me.TSMProductGroup, Me.tsmItemMaster, Me.tsmTaxClass, Me.tsmTaxMode, Me.TSMManufacturer, Me.ToolStripSeparator1, Me.TSMEmployee, Me.tsmEMPcategory, Me.ToolStripSeparator3, Me.tsmCustomer, Me.tsmSupplier, Me.TSMAccountGroup, Me.tsmCostCentre, Me.tsmVoucherType, Me.tsmArea, Me.tsmAgent, Me.tsmLedger, Me.ToolStripSeparator2, Me.tsmState, Me.tsmCurrency, Me.TSMMessaging, Me.GroupItemToolStripMenuItem})
+        Me.tsmiMasters.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMDepartment, Me.TSMcategory, Me.tsmUnit, Me.TSMHSNCODE, Me.TSMProductGroup, Me.tsmItemMaster, Me.tsmTaxClass, Me.tsmTaxMode, Me.TSMManufacturer, Me.ToolStripSeparator1, Me.TSMEmployee, Me.tsmEMPcategory, Me.ToolStripSeparator3, Me.tsmCustomer, Me.tsmSupplier, Me.TSMAccountGroup, Me.tsmCostCentre, Me.tsmVoucherType, Me.tsmArea, Me.tsmAgent, Me.tsmLedger, Me.ToolStripSeparator2, Me.tsmState, Me.tsmCurrency, Me.tsmCurrencyExchange, Me.TSMMessaging, Me.GroupItemToolStripMenuItem})
         Me.tsmiMasters.Image = My.Resources.Resources.master
         Me.tsmiMasters.Name = "tsmiMasters"
         Me.tsmiMasters.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
@@ -415,6 +416,12 @@ Partial Class frmMDIParent
         Me.tsmCurrency.Size = New System.Drawing.Size(180, 22)
         Me.tsmCurrency.Text = "Currency"
         '
+        'tsmCurrencyExchange
+        '
+        Me.tsmCurrencyExchange.Name = "tsmCurrencyExchange"
+        Me.tsmCurrencyExchange.Size = New System.Drawing.Size(180, 22)
+        Me.tsmCurrencyExchange.Text = "Currency Exchange"
+        '
         'TSMMessaging
         '
         Me.TSMMessaging.Image = My.Resources.Resources.sms
@@ -484,6 +491,7 @@ Partial Class frmMDIParent
     Friend WithEvents tsmLedger As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmUnit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmCurrency As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCurrencyExchange As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMMessaging As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmCustomer As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmSupplier As System.Windows.Forms.ToolStripMenuItem

@@ -931,7 +931,7 @@ Public Class frmMDIParent
         frmExplorer.FillExplorerMenu(True, True, "Currency", 0, True, 0)
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub tsmCurrencyExchange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmCurrencyExchange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmCurrencyExchange.Click
         Me.Cursor = Cursors.WaitCursor
         frmExplorer.FillExplorerMenu(True, True, "CurrencyConversion", 0, True, 0)
         Me.Cursor = Cursors.Default

@@ -132,7 +132,7 @@ Public Class frmProductGroup
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         Try
-            ShowSearch(Me, "select PGID,PGName,PGDiscPer from tblproductgroup order by PGName", "Product Group", 0, "", "", Date.MinValue, Date.MinValue)
+            ShowSearch(Me, "select PGID,PGName,PGDiscPer from tblproductgroup order by PGName", "ProductGroup", 0, "", "", Date.MinValue, Date.MinValue)
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -143,9 +143,9 @@ Public Class frmProductGroup
             If e.KeyCode = Keys.Down Then
                 ' Typed text is passed on to the search. An empty box passes an empty string.
                 If txtProductGroupName.Text <> "" Then
-                    ShowSearch(Me, "select PGID,PGName,PGDiscPer from tblproductgroup order by PGName", "Product Group", 0, txtProductGroupName.Text, "", Date.MinValue, Date.MinValue)
+                    ShowSearch(Me, "select PGID,PGName,PGDiscPer from tblproductgroup order by PGName", "ProductGroup", 0, txtProductGroupName.Text, "", Date.MinValue, Date.MinValue)
                 Else
-                    ShowSearch(Me, "select PGID,PGName,PGDiscPer from tblproductgroup order by PGName", "Product Group", 0, "", "", Date.MinValue, Date.MinValue)
+                    ShowSearch(Me, "select PGID,PGName,PGDiscPer from tblproductgroup order by PGName", "ProductGroup", 0, "", "", Date.MinValue, Date.MinValue)
                 End If
 
             End If

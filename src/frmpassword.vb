@@ -19,9 +19,9 @@ Public Class frmpassword
                     Dim ObjNotifier As New notifier
                     ObjNotifier.shownotification("User authentification", "Authenticated")
                     BlnPasswordSuccess = True
-                    ' Hidden rather than closed, so this instance and its flag remain readable by
-                    ' the caller.
-                    Me.Visible = False
+                    ' Ends the dialog, which hides it: this instance and its flag remain readable by
+                    ' the caller, and (unlike hiding it under Mono) the windows behind are enabled again.
+                    Me.DialogResult = DialogResult.OK
                 Else
                     txtpassword.Focus()
                     NotifyIcon("Admin Section Access", "Incorrect password", 5000)

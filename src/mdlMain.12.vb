@@ -179,7 +179,7 @@ Partial Module mdlMain
                         '******************************
 
 
-                    Case "CURRENCYEXCHANGE", "CURRENCY EXCHANGE"
+                    Case "CURRENCYEXCHANGE", "CURRENCY EXCHANGE", "CURRENCYCONVERSION"
                         '******************************
                         Dim FormCurr As FrmCurrencyExchage
                         FormCurr = New FrmCurrencyExchage
@@ -867,6 +867,8 @@ Partial Module mdlMain
                         frmDataMigration.Focus()
                         LoadForm = True
                         '******************************
+                    Case "CLEAR ALL DATA"
+                        frmCommandWindow.btnClearAllData_Click(Nothing, Nothing)
                     Case "COMMANDWINDOW".ToUpper
                         '******************************
                         frmCommandWindow.MdiParent = frmMDIParent

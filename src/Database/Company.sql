@@ -707,6 +707,8 @@ INSERT INTO tblHSNCode (HSNID, HSNCODE, HSNDECRIPTION, HSNCodeUnique, TaxClassID
 INSERT INTO tblHSNCodeDetail (HSNID, TaxClassID, TaxClass, BlnEffectiveDate, EffectiveDate, blnSlabSystem, slabtaxString) VALUES (1,1,'GST 0%',0,'01-Apr-2017',0,'')
 INSERT INTO tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (1,'SRate1','SRate1',1), (2,'SRate2','SRate2',1), (3,'SRate3','SRate3',1), (4,'SRate4','SRate4',1), (5,'SRate5','SRate5',1), (6,'MRP','MRP',1)
 INSERT INTO tblCountry (CountryID, Country) VALUES (0,'India')
+-- The currencies the Currency Exchange window offers (the six of the Currency master and the cash desk).
+INSERT INTO tblCurrency (CurrencyID, FormalName, CurrencySymbol) VALUES (1,'USD','USD'), (2,'SAR','SAR'), (3,'BHD','BHD'), (4,'AED','AED'), (5,'KWD','KWD'), (6,'OMR','OMR')
 INSERT INTO tblStates (StateId, StateCode, State, StateType, Country, CountryID) VALUES
  (1,'01','Jammu and Kashmir','UT','India',0), (2,'02','Himachal Pradesh','State','India',0), (3,'03','Punjab','State','India',0), (4,'04','Chandigarh','UT','India',0),
  (5,'05','Uttarakhand','State','India',0), (6,'06','Haryana','State','India',0), (7,'07','Delhi','UT','India',0), (8,'08','Rajasthan','State','India',0),
