@@ -137,7 +137,7 @@ Partial Public Class frmDashBoard
             Dim mobjsql As New sqlControl
             mobjsql.Open(msql)
             If Not mobjsql.eof Then
-                If mobjsql!InvDate = "" Then
+                If mobjsql!InvDate & "" = "" Then
                     mSalesDate = DCSApp.AppDate
                 Else
                     mSalesDate = Format(CDate(mobjsql!InvDate), "dd/MMM/yyyy")

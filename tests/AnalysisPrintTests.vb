@@ -47,12 +47,14 @@ Public Class AnalysisPrintTests
         Dim got = UI.Run(Function()
                              LoadForm("DASHBOARD", False, 0)
                              Dim d = Opened(Of frmDashBoard)()
+                             UI.TakeMessages()
                              d.btnHome.PerformClick()
                              Dim r = {Val(d.txtSaleValue.Text), Val(d.txtCashOpBalance.Text)}
                              d.Close()
                              Return r
                          End Function)
-        UI.TakeMessages()
+        Dim box = UI.TakeMessages()
+        Assert.True(box = "", box)
         ' Other tests may sell today too: the day's sale holds at least this bill.
         Assert.True(got(0) >= 595, "sale value " & got(0))
         ' The opening cash is the cash ledgers' balance before today, without today's bills.
