@@ -257,11 +257,11 @@ Public Class frmBackupManager
     End Function
 
     ''' <summary>
-    ''' A C:\ path the server also names, as this machine opens it. Mono has no drive letters: there
-    ''' C:\ is the folder in the SystemDrive environment variable (the server's C:\ when it runs on
-    ''' this machine), as %SystemDrive% is C: on Windows.
+    ''' A C:\ path as this machine opens it. Mono has no drive letters: there C:\ is the folder in
+    ''' the SystemDrive environment variable (the server's C:\ when it runs on this machine), as
+    ''' %SystemDrive% is C: on Windows.
     ''' </summary>
-    Private Shared Function LocalPath(ByVal value As String) As String
+    Friend Shared Function LocalPath(ByVal value As String) As String
         If Type.GetType("Mono.Runtime") Is Nothing OrElse Environ("SystemDrive") = "" Then Return value
         Return Environ("SystemDrive") & Mid(value, 3)
     End Function
@@ -292,10 +292,9 @@ Public Class frmBackupManager
                 Progress(True, 50)
                 'Backup Directory Creation:-
                 Me.Cursor = Cursors.WaitCursor
-                ' This delete is not recursive. If the folder still holds files it throws, and the
-                ' outer handler ends the backup with the exception message.
+                ' A file left from an earlier backup goes with the folder.
                 If (Directory.Exists(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))) Then
-                    Directory.Delete(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))
+                    Directory.Delete(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString), True)
                 End If
                 If (Directory.Exists(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString)) = False) Then
                     Directory.CreateDirectory(LocalPath("C:\SQLBK\" & cmbBackupDatabase.Text.ToString))
@@ -772,7 +771,7 @@ Public Class frmBackupManager
                     File.Delete(bfile)
                     File.Delete(LocalPath("C:\SQLBK\" & DBName.ToString & "\" & DBName.ToString & ".bak"))
                 End If
-                Return True
+                Return File.Exists(FullFileName)
             Catch ex As Exception
                 MsgBox(ex.Message)
                 Return False

@@ -145,14 +145,14 @@ Partial Public Class frmMyreports
     Private Sub MakeReportToCsv(ByVal myquery As String, ByVal strReportKey As String, ByVal SqlSumFields As String)
         Try
 
-            If My.Computer.FileSystem.DirectoryExists("C:\GalbeDor\Report") = False Then
-                My.Computer.FileSystem.CreateDirectory("C:\GalbeDor\Report")
+            If My.Computer.FileSystem.DirectoryExists(frmBackupManager.LocalPath("C:\GalbeDor\Report")) = False Then
+                My.Computer.FileSystem.CreateDirectory(frmBackupManager.LocalPath("C:\GalbeDor\Report"))
             End If
 
             ' Dots, commas, slashes, question marks and spaces are removed from the key, and the
             ' space in the stamp is dropped, so the path has no blanks and reaches Excel as one
             ' unquoted argument. The stamp uses hh, a 12-hour clock with no AM/PM marker.
-            Dim Filename As String = "C:\GalbeDor\Report\" & strReportKey.Replace(".", "").Replace(",", "").Replace("/", "").Replace("\", "").Replace("?", "").Replace(" ", "") & Format(Now, "dd-MMM-yyyy hhmmss").Replace(" ", "") & ".csv"
+            Dim Filename As String = frmBackupManager.LocalPath("C:\GalbeDor\Report\") & strReportKey.Replace(".", "").Replace(",", "").Replace("/", "").Replace("\", "").Replace("?", "").Replace(" ", "") & Format(Now, "dd-MMM-yyyy hhmmss").Replace(" ", "") & ".csv"
             Dim SqlFields As String = String.Empty
             ' With no comma, or only a leading one, SqlFields stays empty and the export query is
             ' just "Select ".

@@ -249,7 +249,7 @@ L0:
 
 
     Public Sub exportGridToCSV(ByVal dgv As DataGridView, ByVal heading1 As String, ByVal heading2 As String, ByVal heading3 As String)
-        Dim destinationFolder = "c:\DCSData\Temp"
+        Dim destinationFolder = frmBackupManager.LocalPath("c:\DCSData\Temp")
         If Not System.IO.Directory.Exists(destinationFolder) Then
             System.IO.Directory.CreateDirectory(destinationFolder)
         End If

@@ -41,10 +41,10 @@ Partial Module mdlMain
         Dim StrRecord As String
         Dim i As Long = 0
         Dim spl() As String
-        If My.Computer.FileSystem.DirectoryExists("C:\DcsData\Settings") = False Then
-            My.Computer.FileSystem.CreateDirectory("C:\DcsData\Settings")
+        If My.Computer.FileSystem.DirectoryExists(frmBackupManager.LocalPath("C:\DcsData\Settings")) = False Then
+            My.Computer.FileSystem.CreateDirectory(frmBackupManager.LocalPath("C:\DcsData\Settings"))
         End If
-        Dim FILE_NAME As String = "C:\DcsData\Settings\cloudSettings.ini"
+        Dim FILE_NAME As String = frmBackupManager.LocalPath("C:\DcsData\Settings\cloudSettings.ini")
         If System.IO.File.Exists(FILE_NAME) = True Then
             Using objReader As New System.IO.StreamReader(FILE_NAME)
                 Do While objReader.Peek() >= 0

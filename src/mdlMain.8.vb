@@ -92,8 +92,8 @@ Partial Module mdlMain
             sqlname = Replace(sqlname, ".", "")
             sqlname = Replace(sqlname, ",", "")
             If Not DCSApp.blnOptimiseForOnline Then
-                If My.Computer.FileSystem.DirectoryExists("C:\DCSData\Data\" & sqlname) = False Then
-                    My.Computer.FileSystem.CreateDirectory("C:\DCSData\Data\" & sqlname)
+                If My.Computer.FileSystem.DirectoryExists(frmBackupManager.LocalPath("C:\DCSData\Data\" & sqlname)) = False Then
+                    My.Computer.FileSystem.CreateDirectory(frmBackupManager.LocalPath("C:\DCSData\Data\" & sqlname))
                 End If
                 DestDbpath = "C:\DCSData\Data\" & sqlname
             Else

@@ -1,0 +1,156 @@
+''' <summary>
+''' The jobs that write files under the program's C:\ (backups, exports) and print, with C:\ as the README's start
+''' gives it under Mono: the folder in SystemDrive, the stand-in's data folder, holding C:\DCSData.
+''' </summary>
+Public Class PrintPathTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
+
+    ''' <summary>Logs in and sets C:\ as the README's start does; the folder.</summary>
+    Private Shared Function Drive() As String
+        Session.Login()
+        Dim d = IO.Path.GetDirectoryName(CStr(Session.Scalar("select filename from master.dbo.sysdatabases where name='master'")))
+        IO.Directory.CreateDirectory(IO.Path.Combine(d, "DCSData"))
+        Environment.SetEnvironmentVariable("SystemDrive", d)
+        Return d
+    End Function
+
+    ''' <summary>The column headers and rows of a grid, each line its visible cells followed by commas.</summary>
+    Private Shared Function Shown(g As DataGridView) As List(Of String)
+        Dim lines = g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Concat(r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) If(IsDBNull(c.Value) OrElse c.Value Is Nothing, "", c.Value.ToString.Replace(",", " ")) & ","))).ToList
+        lines.Insert(0, String.Concat(g.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText & ",")))
+        Return lines
+    End Function
+
+    ''' <summary>Whether the file holds the grid's headers and then its rows.</summary>
+    Private Shared Sub AssertWritten(e As Tuple(Of String(), List(Of String)))
+        Dim at = Array.IndexOf(e.Item1, e.Item2(0))
+        Assert.True(at >= 0, e.Item2(0))
+        Assert.Equal(e.Item2, e.Item1.Skip(at).Take(e.Item2.Count).ToList)
+    End Sub
+
+    ''' <summary>The lines of the file an export wrote to C:\DCSData\Temp, and the rows its grid showed.</summary>
+    Private Shared Function Export(show As Func(Of Form), grid As Func(Of Form, DataGridView), excel As Func(Of Form, Button)) As Tuple(Of String(), List(Of String))
+        Dim temp = IO.Path.Combine(Drive(), "DCSData", "Temp")
+        Dim before = If(IO.Directory.Exists(temp), IO.Directory.GetFiles(temp), {})
+        Dim rows = UI.Run(Function()
+                              Dim f = show()
+                              excel(f).PerformClick()
+                              Dim r = Shown(grid(f))
+                              f.Close()
+                              Return r
+                          End Function)
+        ' Excel itself can't start here: the file written is the result.
+        Dim m = UI.TakeMessages()
+        Dim written = IO.Directory.GetFiles(temp).Except(before).ToList
+        Assert.True(written.Count = 1, m)
+        Return Tuple.Create(IO.File.ReadAllLines(written(0)), rows)
+    End Function
+
+    <Fact>
+    Public Sub Excel_Export_Of_A_Report_And_The_Trial_Balance_Writes_The_Rows_Shown()
+        Drive()
+        Dim code = "PX" & Now.Ticks Mod 100000000 : NewItem(code, "90")
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 1, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "2")
+                           Return w
+                       End Function)
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+        Dim inv = CStr(Session.Scalar("select InvNo from tblSales where InvId=(select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "'))"))
+        ' The report window's Excel button: its caption lines, the column headers, then the rows.
+        Dim book = Export(Function()
+                              LoadForm("SALESREPORTS", False, 0)
+                              Dim r = Opened(Of frmMyreports)()
+                              r.trvReports.SelectedNode = r.trvReports.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Sales Day Book")
+                              r.dtpFromDate.Value = DCSApp.AppDate : r.dtpToDate.Value = DCSApp.AppDate
+                              r.btnShow.PerformClick()
+                              r.Close()
+                              Return Opened(Of frmreportDisplay)()
+                          End Function, Function(d) CType(d, frmreportDisplay).DGVsearch, Function(d) CType(d, frmreportDisplay).btnExcel)
+        Assert.Contains(book.Item2, Function(r) r.StartsWith(inv & ",") OrElse r.Contains("," & inv & ","))
+        AssertWritten(book)
+        ' The trial balance's Excel button.
+        Dim tb = Export(Function()
+                            LoadForm("TRIALBALANCE")
+                            Return Opened(Of frmAccountsDisplay)()
+                        End Function, Function(d) CType(d, frmAccountsDisplay).dgvDetails, Function(d) CType(d, frmAccountsDisplay).btnExcel)
+        Assert.True(tb.Item2.Count > 2)
+        AssertWritten(tb)
+    End Sub
+
+    ''' <summary>Types the file name in a file dialog and presses its Open/Save button.</summary>
+    Private Shared Sub FileDialogPick(f As Form, file As String)
+        f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub A_Backup_Writes_Its_File_After_A_Failed_One_And_Restores_A_Changed_Record()
+        Dim d = Drive()
+        Dim code = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.OnDialog = Sub(w)
+                          Dim c = CType(w, frmCompanySettings)
+                          c.txtCompanyName.Text = "Backup Print Co"
+                          c.txtCompanyCode.Text = code
+                          c.BeginInvoke(New MethodInvoker(Sub()
+                                                              c.btnSave.PerformClick()
+                                                              If c.Visible Then c.Close()
+                                                          End Sub))
+                      End Sub
+        UI.Run(Sub()
+                   LoadForm("CREATECOMPANY")
+                   Global.ZensaNo.My.MyProject.Forms.frmCompanySettings = Nothing
+               End Sub)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath, code & ".back")
+        Dim restore = False
+        UI.OnDialog = Sub(w)
+                          If TypeOf w Is frmBackupManager Then
+                              Dim b = CType(w, frmBackupManager)
+                              w.BeginInvoke(New MethodInvoker(Sub()
+                                                                  If restore Then
+                                                                      b.btnBrowseRestoreFile.PerformClick()
+                                                                      b.cmdrestore.PerformClick()
+                                                                  Else
+                                                                      b.cmbBackupDatabase.SelectItem(code)
+                                                                      b.btnBrowseBackupPath.PerformClick()
+                                                                      b.cmdBackup.PerformClick()
+                                                                  End If
+                                                                  b.Close()
+                                                              End Sub))
+                          Else
+                              FileDialogPick(w, file)
+                          End If
+                      End Sub
+        Dim run = Function(menu As String)
+                      UI.TakeMessages()
+                      UI.Run(Sub()
+                                 LoadForm(menu)
+                                 Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
+                             End Sub)
+                      Return UI.TakeMessages()
+                  End Function
+        ' With C:\ elsewhere than the server's, the program finds no .bak: it says the backup failed, and the
+        ' server's .bak is left in C:\SQLBK.
+        Environment.SetEnvironmentVariable("SystemDrive", IO.Path.GetTempPath)
+        Dim m = run("BACKUP DATABASE")
+        Environment.SetEnvironmentVariable("SystemDrive", d)
+        Assert.Contains("Failed to backup database.", m)
+        Assert.False(IO.File.Exists(file), m)
+        ' The next backup goes past what was left, and writes its file.
+        m = run("BACKUP DATABASE")
+        Assert.Contains("Backup process completed successfully.", m)
+        Assert.True(IO.File.Exists(file), m)
+        ' A record changed after the backup comes back with the restore.
+        Session.Scalar("Update [" & code & "].dbo.tblCompanyMaster Set CompanyName='Changed' Select 1")
+        restore = True
+        m = run("Restore Database")
+        Assert.Contains("Restored database successfully.", m)
+        Assert.Equal("Backup Print Co", Session.Scalar("Select CompanyName From [" & code & "].dbo.tblCompanyMaster"))
+    End Sub
+End Class
