@@ -10,7 +10,7 @@ Partial Public Class frmCashCounter
     ''' </summary>
     Private Async Function ShowWindowsPrint(BlnTestPrint As Boolean) As Task
         Dim blnNoRecord As Boolean
-        Dim ReportFileName As String = "C:\DCSData\Report1.rdlc"
+        Dim ReportFileName As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
         Dim ReportName As String = cmbPrintScheme1.Text
         Try
 

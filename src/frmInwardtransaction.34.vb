@@ -169,7 +169,7 @@ Partial Public Class frmInwardtransaction
             Dim str As String
             Dim sw As System.IO.StreamWriter
             BlnPrintDefault = False
-            strPrintReportPath = "C:\DCSData\Report1.rdlc"
+            strPrintReportPath = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             StrSchemeName = cmbPrintScheme1.Text
             ' Single quotes in the scheme name are doubled before the name goes into the SQL text.
             rs.Open("Select ReportData from tblreportxml where vchtypeid =" & mytrans.MVchTypeID & " and reportname='" & StrSchemeName.Replace("'", "''") & "'")

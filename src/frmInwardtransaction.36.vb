@@ -97,11 +97,11 @@ Inherits System.Windows.Forms.Form
     Private Async Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim reportPath As String = "C:\DCSData\Report1.rdlc"
+            Dim reportPath As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             Dim reportPrinter As String = cmbPrintScheme1.Text
             ' With prefix "IN" and number "25", the Word file is written to
             ' C:\DCSData\invIN25.doc.
-            Await PrintBill(False, reportPath, reportPrinter, False, "Word", "C:\DCSData\inv" & txtvchnoPrefix.Text & txtVchNo.Text & ".doc", 1)
+            Await PrintBill(False, reportPath, reportPrinter, False, "Word", frmBackupManager.LocalPath("C:\DCSData\inv") & txtvchnoPrefix.Text & txtVchNo.Text & ".doc", 1)
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception

@@ -13,7 +13,7 @@ Partial Public Class frmMyreports
         Try
             Dim Mysql As New sqlControl
             Dim NDotNet As Boolean = False
-            Dim reportp As String = "C:\DCSData\Report1.rdlc"
+            Dim reportp As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             ' Spaces are stripped from the tree text, so the stored report name must be saved
             ' without spaces to match.
             Dim strRepName As String = Me.trvReports.SelectedNode.Text.Replace(" ", "").ToString

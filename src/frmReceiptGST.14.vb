@@ -170,7 +170,7 @@ Partial Public Class frmReceiptGST
 
             Dim blnReportSchemeNotExist As Boolean = False
 
-            Dim strReportFile As String = "C:\DCSData\Report1.rdlc"
+            Dim strReportFile As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             Dim schemName As String = cmbPrintScheme1.Text
 
             ' Apostrophes are doubled so the scheme name stays inside the SQL string literal.

@@ -91,12 +91,12 @@ Partial Public Class frmRepacking
         Dim Rptcollection As String
 
 
-        ReportName = "C:\RALNEZOData\Report1.rdlc"
+        ReportName = frmBackupManager.LocalPath("C:\RALNEZOData\Report1.rdlc")
         Rptcollection = cmbPrintScheme1.Text
 
         ' Unlike the barcode path, the file name uses the number box's raw text, so "RP" and
         ' "0012" give C:\RALNEZOData\invRP0012.doc.
-        Await PrintBill(False, ReportName, Rptcollection, False, "Word", "C:\RALNEZOData\inv" + txtvchnoPrefix.Text + txtVchNo.Text + ".doc")
+        Await PrintBill(False, ReportName, Rptcollection, False, "Word", frmBackupManager.LocalPath("C:\RALNEZOData\inv") + txtvchnoPrefix.Text + txtVchNo.Text + ".doc")
     End Sub
 
 End Class

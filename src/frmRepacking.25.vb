@@ -101,7 +101,7 @@ Partial Public Class frmRepacking
     Private Async Function ShowWindowsPrint(ByVal BlnTestPrint As Boolean) As Task
         Try
             Dim blnReportSchemeNotExist As Boolean = False
-            Dim strReportFile As String = "C:\DCSData\Report1.rdlc"
+            Dim strReportFile As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             Dim schemName As String = cmbPrintScheme1.Text
             Dim rsReport As New sqlControl
             rsReport.Open("Select ReportData from tblreportxml where vchtypeid =" & mytrans.MVchTypeID & " and reportname='" & schemName.Replace("'", "''") & "'")

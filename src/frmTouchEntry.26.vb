@@ -114,7 +114,7 @@ Partial Public Class frmTouchEntry
         Try
             Dim defaultReport As Boolean = False
             ' Every report print uses this one fixed template path.
-            Dim ReportTemplateName As String = "C:\DCSData\" & "Report1.rdlc"
+            Dim ReportTemplateName As String = frmBackupManager.LocalPath("C:\DCSData\") & "Report1.rdlc"
             Dim CurrentReportName As String
             CurrentReportName = cmbPrintScheme1.Text
             ' Doubling quotes keeps a name like Bob's Bill inside one SQL literal.

@@ -11,7 +11,7 @@ Partial Public Class frmtransaction
     Private Async Function ShowWindowsPrint(BlnTestPrint As Boolean) As Task
         Try
             Dim BlnNoData As Boolean
-            Dim StrReportPath As String = "C:\DCSData\Report1.rdlc"
+            Dim StrReportPath As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             Dim Printschemename As String = Me.cmbPrintScheme1.Text
             ' Single quotes in the scheme name are doubled so the name stays one SQL string
             ' literal.

@@ -85,11 +85,11 @@ Partial Public Class frmtransaction
 
     Private Async Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim fileName As String = "C:\DCSData\Report1.rdlc"
+        Dim fileName As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
         Dim Schemename As String = cmbPrintScheme1.Text
         ' Output name is prefix plus the raw voucher number text, e.g. "S" and "12" give
         ' C:\DCSData\invS12.doc.
-        Await PrintBill(False, fileName, Schemename, False, "Word", "C:\DCSData\inv" & txtvchnoPrefix.Text & txtVchNo.Text & ".doc", 1)
+        Await PrintBill(False, fileName, Schemename, False, "Word", frmBackupManager.LocalPath("C:\DCSData\inv") & txtvchnoPrefix.Text & txtVchNo.Text & ".doc", 1)
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -121,12 +121,12 @@ Partial Public Class frmtransaction
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
-            Dim fileName As String = "C:\DCSData\Report1.rdlc"
+            Dim fileName As String = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             Dim Schemename As String = cmbPrintScheme1.Text
             ' Set before PrintBill, so the empty check below only stops the send if that call
             ' clears the field.
-            mstrPDFPath = "C:\DCSData\inv" & txtvchnoPrefix.Text & txtVchNo.Text & ".pdf"
-            Await PrintBill(False, fileName, Schemename, False, "PDF", "C:\DCSData\inv" & txtvchnoPrefix.Text & txtVchNo.Text & ".pdf", 1)
+            mstrPDFPath = frmBackupManager.LocalPath("C:\DCSData\inv") & txtvchnoPrefix.Text & txtVchNo.Text & ".pdf"
+            Await PrintBill(False, fileName, Schemename, False, "PDF", frmBackupManager.LocalPath("C:\DCSData\inv") & txtvchnoPrefix.Text & txtVchNo.Text & ".pdf", 1)
             If mstrPDFPath = "" Then
                 MessageBox.Show("Cant send mail now .Incorrect Bill", "SalesMail", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Cursor = Cursors.Default

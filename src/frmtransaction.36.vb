@@ -113,14 +113,14 @@ Partial Public Class frmtransaction
             If strWhatsAppAuthToken.Contains("<INVOICEDOWNLOADLINK>") Then
 
 
-                strReportName = "C:\DCSData\Report1.rdlc"
+                strReportName = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
                 strPrintSchemeName = Me.cmbPrintScheme1.Text
 
                 ' The file name joins the prefix and the voucher number. For example, prefix "S"
                 ' and number "105" give C:\DCSData\invS105.pdf. The same name is also used for the
                 ' upload title.
-                mstrPDFPath = "C:\DCSData\inv" & Me.txtvchnoPrefix.Text & Me.txtVchNo.Text & ".pdf"
-                Await PrintBill(False, strReportName, strPrintSchemeName, False, "PDF", "C:\DCSData\inv" & Me.txtvchnoPrefix.Text & Me.txtVchNo.Text & ".pdf", 1)
+                mstrPDFPath = frmBackupManager.LocalPath("C:\DCSData\inv") & Me.txtvchnoPrefix.Text & Me.txtVchNo.Text & ".pdf"
+                Await PrintBill(False, strReportName, strPrintSchemeName, False, "PDF", frmBackupManager.LocalPath("C:\DCSData\inv") & Me.txtvchnoPrefix.Text & Me.txtVchNo.Text & ".pdf", 1)
 
                 ' The path was set to a non-empty value just above, so it can only be empty here
                 ' if PrintBill reset it.

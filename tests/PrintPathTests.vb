@@ -153,4 +153,75 @@ Public Class PrintPathTests
         Assert.Contains("Restored database successfully.", m)
         Assert.Equal("Backup Print Co", Session.Scalar("Select CompanyName From [" & code & "].dbo.tblCompanyMaster"))
     End Sub
+
+    ''' <summary>The text of the PDF the default printer (CUPS-PDF, its files in ~/PDF) writes while act runs, its words one space apart.</summary>
+    Private Shared Function Printed(act As Action) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(dir)
+        Dim before = IO.Directory.GetFiles(dir)
+        UI.Run(act)
+        For i = 1 To 300
+            UI.Run(Sub() Application.DoEvents())
+            Dim pdf = IO.Directory.GetFiles(dir).Except(before).FirstOrDefault
+            If pdf IsNot Nothing AndAlso New IO.FileInfo(pdf).Length > 0 Then
+                Threading.Thread.Sleep(1000)
+                Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = p.StandardOutput.ReadToEnd
+                p.WaitForExit()
+                Return String.Join(" ", text.Split({" "c, vbLf(0), vbCr(0), vbFormFeed(0)}, StringSplitOptions.RemoveEmptyEntries))
+            End If
+            Threading.Thread.Sleep(200)
+        Next
+        Throw New Exception("Nothing printed: " & UI.TakeMessages())
+    End Function
+
+    <Fact>
+    Public Sub F6_Prints_A_Sales_Bill_On_The_Seeded_Type_To_The_Default_Printer()
+        Drive()
+        Dim code = "PB" & Now.Ticks Mod 100000000 : NewItem(code, "120")
+        Dim key = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Opened(Of frmtransaction)(), {New KeyEventArgs(k)})
+        ' Sales prints at once: a scheme with no layout yet opens its designer on the saved bill, where the layout is made.
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 1, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "3")
+                           Return w
+                       End Function)
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+        Try
+            UI.Run(Sub()
+                       Dim d = Application.OpenForms.OfType(Of frmReportDesigner).Last
+                       For Each c In {d.chkHeader, d.chkFields, d.chkFooter}
+                           For i = 0 To c.Items.Count - 1
+                               If {"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}.Contains(c.ItemName(i)) Then c.SetItemChecked(i, True)
+                           Next
+                       Next
+                       ' Preview saves the layout.
+                       d.mnuPreview.PerformClick()
+                       For i = 1 To 200
+                           Application.DoEvents()
+                           If Application.OpenForms.OfType(Of frmReportViewer).Any Then Exit For
+                           Threading.Thread.Sleep(20)
+                       Next
+                       Application.OpenForms.OfType(Of frmReportViewer).FirstOrDefault?.Close()
+                       d.Close()
+                   End Sub)
+            ' Reopened, F6 prints it to the default printer.
+            Dim text = Printed(Sub()
+                                   LoadForm("", True, inv, False, 1, 1)
+                                   key(Keys.F6)
+                               End Sub)
+            ' The bill number, the line (item, quantity 3, amount 360.00), the bill amount and its words.
+            Assert.StartsWith(CStr(Session.Scalar("select InvNo from tblSales where InvId=" & inv)) & " ", text)
+            Assert.Contains(code, text)
+            Assert.Contains(" 3 360.00 ", text)
+            Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "360\.00").Count)
+            Assert.Matches("Rupees .*Three", text)
+        Finally
+            ' Other tests' bills on the seeded type don't print this layout.
+            Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID=1 And ReportName='Windows' Select 1")
+        End Try
+    End Sub
 End Class
