@@ -154,74 +154,125 @@ Public Class PrintPathTests
         Assert.Equal("Backup Print Co", Session.Scalar("Select CompanyName From [" & code & "].dbo.tblCompanyMaster"))
     End Sub
 
-    ''' <summary>The text of the PDF the default printer (CUPS-PDF, its files in ~/PDF) writes while act runs, its words one space apart.</summary>
-    Private Shared Function Printed(act As Action) As String
+    ''' <summary>
+    ''' The text of the PDF the default printer (CUPS-PDF, its files in ~/PDF) writes while act runs, its words one space
+    ''' apart; the first new one that holds mark, as other programs may print meanwhile.
+    ''' </summary>
+    Private Shared Function Printed(act As Action, mark As String) As String
         Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         IO.Directory.CreateDirectory(dir)
-        Dim before = IO.Directory.GetFiles(dir)
+        Dim seen As New HashSet(Of String)(IO.Directory.GetFiles(dir))
         UI.Run(act)
         For i = 1 To 300
             UI.Run(Sub() Application.DoEvents())
-            Dim pdf = IO.Directory.GetFiles(dir).Except(before).FirstOrDefault
-            If pdf IsNot Nothing AndAlso New IO.FileInfo(pdf).Length > 0 Then
+            For Each pdf In IO.Directory.GetFiles(dir).Where(Function(x) Not seen.Contains(x) AndAlso New IO.FileInfo(x).Length > 0)
                 Threading.Thread.Sleep(1000)
+                seen.Add(pdf)
                 Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim text = p.StandardOutput.ReadToEnd
+                Dim text = String.Join(" ", p.StandardOutput.ReadToEnd.Split({" "c, vbLf(0), vbCr(0), vbFormFeed(0)}, StringSplitOptions.RemoveEmptyEntries))
                 p.WaitForExit()
-                Return String.Join(" ", text.Split({" "c, vbLf(0), vbCr(0), vbFormFeed(0)}, StringSplitOptions.RemoveEmptyEntries))
-            End If
+                If text.Contains(mark) Then Return text
+            Next
             Threading.Thread.Sleep(200)
         Next
         Throw New Exception("Nothing printed: " & UI.TakeMessages())
     End Function
 
+    ''' <summary>
+    ''' The voucher saved on a seeded type printed at once: its scheme had no layout yet, so its designer opened on the
+    ''' voucher. There the layout is made of the fields named, and saved; then print prints it.
+    ''' </summary>
+    Private Shared Function DesignAndPrint(fields As String(), print As Action, mark As String) As String
+        Dim d = UI.Run(Function() Application.OpenForms.OfType(Of frmReportDesigner).LastOrDefault)
+        Assert.True(d IsNot Nothing, UI.TakeMessages())
+        UI.Run(Sub()
+                   For Each c In {d.chkHeader, d.chkFields, d.chkFooter}
+                       For i = 0 To c.Items.Count - 1
+                           If fields.Contains(c.ItemName(i)) Then c.SetItemChecked(i, True)
+                       Next
+                   Next
+                   ' Preview saves the layout.
+                   d.mnuPreview.PerformClick()
+                   For i = 1 To 200
+                       Application.DoEvents()
+                       If Application.OpenForms.OfType(Of frmReportViewer).Any Then Exit For
+                       Threading.Thread.Sleep(20)
+                   Next
+                   Application.OpenForms.OfType(Of frmReportViewer).FirstOrDefault?.Close()
+                   d.Close()
+               End Sub)
+        Return Printed(print, mark)
+    End Function
+
+    ''' <summary>The key F6 pressed on a window.</summary>
+    Private Shared Sub F6(w As Form)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.F6)})
+    End Sub
+
     <Fact>
-    Public Sub F6_Prints_A_Sales_Bill_On_The_Seeded_Type_To_The_Default_Printer()
+    Public Sub Seeded_Sales_And_Purchase_Print_With_F6_And_A_Receipt_On_Save_To_The_Default_Printer()
         Drive()
         Dim code = "PB" & Now.Ticks Mod 100000000 : NewItem(code, "120")
-        Dim key = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Opened(Of frmtransaction)(), {New KeyEventArgs(k)})
-        ' Sales prints at once: a scheme with no layout yet opens its designer on the saved bill, where the layout is made.
-        Dim f = UI.Run(Function()
-                           LoadForm("", False, 0, False, 1, 1)
-                           Dim w = Opened(Of frmtransaction)()
-                           Enter(w, code, "3")
-                           Return w
-                       End Function)
-        Dim t = UI.Run(Function() f.SaveThisTransaction())
-        Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
-        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
         Try
-            UI.Run(Sub()
-                       Dim d = Application.OpenForms.OfType(Of frmReportDesigner).Last
-                       For Each c In {d.chkHeader, d.chkFields, d.chkFooter}
-                           For i = 0 To c.Items.Count - 1
-                               If {"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}.Contains(c.ItemName(i)) Then c.SetItemChecked(i, True)
-                           Next
-                       Next
-                       ' Preview saves the layout.
-                       d.mnuPreview.PerformClick()
-                       For i = 1 To 200
-                           Application.DoEvents()
-                           If Application.OpenForms.OfType(Of frmReportViewer).Any Then Exit For
-                           Threading.Thread.Sleep(20)
-                       Next
-                       Application.OpenForms.OfType(Of frmReportViewer).FirstOrDefault?.Close()
-                       d.Close()
-                   End Sub)
-            ' Reopened, F6 prints it to the default printer.
-            Dim text = Printed(Sub()
-                                   LoadForm("", True, inv, False, 1, 1)
-                                   key(Keys.F6)
-                               End Sub)
+            ' A sale of 3 at 120.
+            Dim f = UI.Run(Function()
+                               LoadForm("", False, 0, False, 1, 1)
+                               Dim w = Opened(Of frmtransaction)()
+                               Enter(w, code, "3")
+                               Return w
+                           End Function)
+            Dim t = UI.Run(Function() f.SaveThisTransaction())
+            Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+            Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+            Dim text = DesignAndPrint({"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}, Sub()
+                                                                                                       LoadForm("", True, inv, False, 1, 1)
+                                                                                                       F6(Opened(Of frmtransaction)())
+                                                                                                   End Sub, code)
             ' The bill number, the line (item, quantity 3, amount 360.00), the bill amount and its words.
             Assert.StartsWith(CStr(Session.Scalar("select InvNo from tblSales where InvId=" & inv)) & " ", text)
             Assert.Contains(code, text)
             Assert.Contains(" 3 360.00 ", text)
             Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "360\.00").Count)
             Assert.Matches("Rupees .*Three", text)
+            ' A purchase of 5 at the item's purchase rate, 80, in the window the seeded type opens.
+            f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 2, 2)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "5")
+                           Return w
+                       End Function)
+            t = UI.Run(Function() f.SaveThisTransaction())
+            Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+            inv = CLng(Session.Scalar("select max(InvID) from tblPurchaseItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+            text = DesignAndPrint({"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}, Sub()
+                                                                                                  LoadForm("", True, inv, False, 2, 2)
+                                                                                                  F6(Opened(Of frmtransaction)())
+                                                                                              End Sub, code)
+            Assert.Contains(code, text)
+            Assert.Contains(" 5 400.00 ", text)
+            Assert.Matches("Rupees .*Four", text)
+            ' A receipt of 500 from a ledger into cash.
+            ' A receipt of 500 from a ledger into cash; saved, the next receipt prints at once.
+            Dim receipt = Sub(narration As String)
+                              LoadForm("", False, 0, False, 7, 7)
+                              Dim w = Opened(Of frmReceiptGST)()
+                              w.cmbLedger.SelectItem(3)
+                              w.txtNarration.Text = narration
+                              w.txtSearch.Text = "CashDiscount Received"
+                              w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                              w.txtAmount.Text = "500"
+                              w.btnFill.PerformClick()
+                              w.btnSave.PerformClick()
+                              w.Close()
+                          End Sub
+            UI.Run(Sub() receipt("R1" & code))
+            text = DesignAndPrint({"InvNo", "LName", "Amount", "NetAmount", "UserNarration", "InWords"}, Sub() receipt("R2" & code), "R2" & code)
+            ' The ledger's line (its amount as stored), the receipt's amount and its words.
+            Assert.Matches("CashDiscount 500 Received 500\.00 ", text)
+            Assert.Matches("Rupees .*Five", text)
         Finally
-            ' Other tests' bills on the seeded type don't print this layout.
-            Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID=1 And ReportName='Windows' Select 1")
+            ' Other tests' vouchers of the seeded types don't print these layouts.
+            Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID In (1, 2, 7) And ReportName='Windows' Select 1")
         End Try
     End Sub
 End Class
