@@ -580,6 +580,8 @@ Public Class frmAccountsDisplay
                 AddHandler doc.BeginPrint, Sub(s As Object, e As PrintEventArgs) mRow = 0
                 AddHandler doc.PrintPage,
                     Sub(s As Object, e As PrintPageEventArgs)
+                        ' A printer page under Mono places text in points: the page is drawn in points, scaled from its 1/100 inch.
+                        If TypeOf doc.PrintController Is StandardPrintController AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
                         Dim top As Single = e.MarginBounds.Top
                         Dim cols As List(Of DataGridViewColumn) = Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList
                         Dim scale As Single = CSng(e.MarginBounds.Width / Math.Max(1, cols.Sum(Function(c) c.Width)))
@@ -590,7 +592,7 @@ Public Class frmAccountsDisplay
                                               Dim r As New RectangleF(x, top, cols(i).Width * scale, h)
                                               If Header Then e.Graphics.FillRectangle(Brushes.LightGray, r)
                                               e.Graphics.DrawRectangle(Pens.Gray, r.X, r.Y, r.Width, r.Height)
-                                              Dim sf As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .LineAlignment = StringAlignment.Center,
+                                              Dim sf As New StringFormat With {.FormatFlags = StringFormatFlags.NoClip, .Trimming = StringTrimming.EllipsisCharacter, .LineAlignment = StringAlignment.Center,
                                                   .Alignment = If(cols(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight, StringAlignment.Far, StringAlignment.Near)}
                                               e.Graphics.DrawString(Texts(i), Grid.Font, Brushes.Black, r, sf)
                                               x += r.Width
@@ -598,7 +600,7 @@ Public Class frmAccountsDisplay
                                           top += h
                                       End Sub
                         If mRow = 0 Then
-                            Dim center As New StringFormat With {.Alignment = StringAlignment.Center}
+                            Dim center As New StringFormat With {.FormatFlags = StringFormatFlags.NoClip, .Alignment = StringAlignment.Center}
                             e.Graphics.DrawString(DCSApp.CompanyName, New Font("Times New Roman", 16, FontStyle.Bold), Brushes.Black, New RectangleF(e.MarginBounds.Left, top, e.MarginBounds.Width, 30), center)
                             e.Graphics.DrawString(Heading, New Font("Times New Roman", 10, FontStyle.Italic), Brushes.Black, New RectangleF(e.MarginBounds.Left, top + 30, e.MarginBounds.Width, 20), center)
                             top += 55
@@ -613,10 +615,22 @@ Public Class frmAccountsDisplay
                     End Sub
                 pd.Document = doc
                 pd.WindowState = FormWindowState.Maximized
+                JoinPreviewPrint(pd)
                 pd.ShowDialog()
             End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
+    End Sub
+
+    ''' <summary>Mono's print preview window leaves its Print button without effect: here it prints the previewed document.</summary>
+    Friend Shared Sub JoinPreviewPrint(ByVal pd As PrintPreviewDialog)
+        For Each t In pd.Controls.OfType(Of ToolBar)()
+            AddHandler t.ButtonClick, Sub(s As Object, a As ToolBarButtonClickEventArgs)
+                                          If a.Button IsNot t.Buttons(0) Then Return
+                                          pd.Document.PrintController = New StandardPrintController
+                                          pd.Document.Print()
+                                      End Sub
+        Next
     End Sub
 End Class

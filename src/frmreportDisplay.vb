@@ -428,6 +428,7 @@ Public Class frmreportDisplay
             End If
             pd.Document = PrintDocument1
             pd.WindowState = FormWindowState.Maximized
+            frmAccountsDisplay.JoinPreviewPrint(pd)
             pd.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

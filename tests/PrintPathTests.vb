@@ -275,4 +275,27 @@ Public Class PrintPathTests
             Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID In (1, 2, 7) And ReportName='Windows' Select 1")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_Report_Prints_Its_Rows_To_The_Default_Printer()
+        Drive()
+        ' The trial balance's Print: portrait (the question's No), then the preview window's Print button.
+        UI.OnDialog = Sub(w)
+                          Dim bar = w.Controls.OfType(Of ToolBar).First
+                          GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+                          w.Close()
+                      End Sub
+        UI.Answers.Enqueue(DialogResult.No)
+        Dim rows As List(Of String) = Nothing
+        Dim text = Printed(Sub()
+                               LoadForm("TRIALBALANCE")
+                               Dim f = Opened(Of frmAccountsDisplay)()
+                               rows = f.dgvDetails.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) c.FormattedValue & "").Where(Function(s) s <> ""))).ToList
+                               f.btnPrint.PerformClick()
+                               f.Close()
+                           End Sub, "Trial Balance as on")
+        Assert.StartsWith(DCSApp.CompanyName & " Trial Balance as on", text)
+        Assert.Contains("Particulars Debit Credit", text)
+        Assert.Contains(rows.Last, text)
+    End Sub
 End Class
