@@ -442,13 +442,15 @@ Public Class frmreportDisplay
         PrintPreviewDialog1.PrintPreviewControl.Zoom = 1.0 ' 1 zoom page
     End Sub
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim myFormat As New StringFormat(StringFormatFlags.LineLimit)
+        ' A printer page under Mono places text in points and drops clipped text: the page is drawn in points, scaled from its 1/100 inch.
+        If TypeOf PrintDocument1.PrintController Is StandardPrintController AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
+        Dim myFormat As New StringFormat(StringFormatFlags.LineLimit Or StringFormatFlags.NoClip)
         myFormat.LineAlignment = StringAlignment.Center
         myFormat.Trimming = StringTrimming.EllipsisCharacter
 
 
         Dim shRectHead As New Rectangle(40, 40, CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Width), lblCriteria.Height * 4)
-        Dim printFormatFirstRow As New StringFormat
+        Dim printFormatFirstRow As New StringFormat(StringFormatFlags.NoClip)
         printFormatFirstRow.Alignment = StringAlignment.Center
         printFormatFirstRow.LineAlignment = StringAlignment.Center
         e.Graphics.DrawString(DCSApp.CompanyName, New Font("Times New Roman", 18, FontStyle.Bold), Brushes.Black, _

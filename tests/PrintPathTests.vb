@@ -50,29 +50,37 @@ Public Class PrintPathTests
         Return Tuple.Create(IO.File.ReadAllLines(written(0)), rows)
     End Function
 
-    <Fact>
-    Public Sub Excel_Export_Of_A_Report_And_The_Trial_Balance_Writes_The_Rows_Shown()
-        Drive()
-        Dim code = "PX" & Now.Ticks Mod 100000000 : NewItem(code, "90")
+    ''' <summary>A voucher of the seeded type vt, in the window it opens, of qty of the item code, saved.</summary>
+    Private Shared Sub Save(vt As Integer, code As String, qty As String)
         Dim f = UI.Run(Function()
-                           LoadForm("", False, 0, False, 1, 1)
+                           LoadForm("", False, 0, False, vt, vt)
                            Dim w = Opened(Of frmtransaction)()
-                           Enter(w, code, "2")
+                           Enter(w, code, qty)
                            Return w
                        End Function)
         Dim t = UI.Run(Function() f.SaveThisTransaction())
         Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+    End Sub
+
+    ''' <summary>The report window of today's Sales Day Book, opened from the Sales Reports menu.</summary>
+    Private Shared Function DayBook() As frmreportDisplay
+        LoadForm("SALESREPORTS", False, 0)
+        Dim r = Opened(Of frmMyreports)()
+        r.trvReports.SelectedNode = r.trvReports.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Sales Day Book")
+        r.dtpFromDate.Value = DCSApp.AppDate : r.dtpToDate.Value = DCSApp.AppDate
+        r.btnShow.PerformClick()
+        r.Close()
+        Return Opened(Of frmreportDisplay)()
+    End Function
+
+    <Fact>
+    Public Sub Excel_Export_Of_A_Report_And_The_Trial_Balance_Writes_The_Rows_Shown()
+        Drive()
+        Dim code = "PX" & Now.Ticks Mod 100000000 : NewItem(code, "90")
+        Save(1, code, "2")
         Dim inv = CStr(Session.Scalar("select InvNo from tblSales where InvId=(select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "'))"))
         ' The report window's Excel button: its caption lines, the column headers, then the rows.
-        Dim book = Export(Function()
-                              LoadForm("SALESREPORTS", False, 0)
-                              Dim r = Opened(Of frmMyreports)()
-                              r.trvReports.SelectedNode = r.trvReports.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Sales Day Book")
-                              r.dtpFromDate.Value = DCSApp.AppDate : r.dtpToDate.Value = DCSApp.AppDate
-                              r.btnShow.PerformClick()
-                              r.Close()
-                              Return Opened(Of frmreportDisplay)()
-                          End Function, Function(d) CType(d, frmreportDisplay).DGVsearch, Function(d) CType(d, frmreportDisplay).btnExcel)
+        Dim book = Export(Function() DayBook(), Function(d) CType(d, frmreportDisplay).DGVsearch, Function(d) CType(d, frmreportDisplay).btnExcel)
         Assert.Contains(book.Item2, Function(r) r.StartsWith(inv & ",") OrElse r.Contains("," & inv & ","))
         AssertWritten(book)
         ' The trial balance's Excel button.
@@ -215,14 +223,7 @@ Public Class PrintPathTests
         Dim code = "PB" & Now.Ticks Mod 100000000 : NewItem(code, "120")
         Try
             ' A sale of 3 at 120.
-            Dim f = UI.Run(Function()
-                               LoadForm("", False, 0, False, 1, 1)
-                               Dim w = Opened(Of frmtransaction)()
-                               Enter(w, code, "3")
-                               Return w
-                           End Function)
-            Dim t = UI.Run(Function() f.SaveThisTransaction())
-            Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+            Save(1, code, "3")
             Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
             Dim text = DesignAndPrint({"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}, Sub()
                                                                                                        LoadForm("", True, inv, False, 1, 1)
@@ -235,14 +236,7 @@ Public Class PrintPathTests
             Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "360\.00").Count)
             Assert.Matches("Rupees .*Three", text)
             ' A purchase of 5 at the item's purchase rate, 80, in the window the seeded type opens.
-            f = UI.Run(Function()
-                           LoadForm("", False, 0, False, 2, 2)
-                           Dim w = Opened(Of frmtransaction)()
-                           Enter(w, code, "5")
-                           Return w
-                       End Function)
-            t = UI.Run(Function() f.SaveThisTransaction())
-            Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+            Save(2, code, "5")
             inv = CLng(Session.Scalar("select max(InvID) from tblPurchaseItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
             text = DesignAndPrint({"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}, Sub()
                                                                                                   LoadForm("", True, inv, False, 2, 2)
@@ -277,25 +271,42 @@ Public Class PrintPathTests
     End Sub
 
     <Fact>
-    Public Sub A_Report_Prints_Its_Rows_To_The_Default_Printer()
+    Public Sub The_Trial_Balance_And_A_Report_Print_Their_Rows_To_The_Default_Printer()
         Drive()
-        ' The trial balance's Print: portrait (the question's No), then the preview window's Print button.
+        Dim code = "PR" & Now.Ticks Mod 100000000 : NewItem(code, "70")
+        Save(1, code, "4")
+        ' Print asks for the orientation (No: portrait), then shows the preview window, whose Print button prints.
         UI.OnDialog = Sub(w)
                           Dim bar = w.Controls.OfType(Of ToolBar).First
                           GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
                           w.Close()
                       End Sub
-        UI.Answers.Enqueue(DialogResult.No)
+        Dim shown = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) c.FormattedValue & "").Where(Function(x) x <> ""))).ToList
         Dim rows As List(Of String) = Nothing
+        UI.Answers.Enqueue(DialogResult.No)
         Dim text = Printed(Sub()
                                LoadForm("TRIALBALANCE")
                                Dim f = Opened(Of frmAccountsDisplay)()
-                               rows = f.dgvDetails.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) c.FormattedValue & "").Where(Function(s) s <> ""))).ToList
+                               rows = shown(f.dgvDetails)
                                f.btnPrint.PerformClick()
                                f.Close()
                            End Sub, "Trial Balance as on")
         Assert.StartsWith(DCSApp.CompanyName & " Trial Balance as on", text)
         Assert.Contains("Particulars Debit Credit", text)
         Assert.Contains(rows.Last, text)
+        ' The report window's: today's Sales Day Book, its headers and this bill's row (number, date, time and type; the
+        ' columns past the page's width are left out).
+        Dim bill = CStr(Session.Scalar("select InvNo from tblSales where InvId=(select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "'))"))
+        Dim heads As String = Nothing
+        UI.Answers.Enqueue(DialogResult.No)
+        text = Printed(Sub()
+                           Dim d = DayBook()
+                           heads = String.Join(" ", d.DGVsearch.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Take(3).Select(Function(c) c.HeaderText))
+                           rows = d.DGVsearch.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("InvNo").Value & "" = bill AndAlso Val(r.Cells("BillAmt").Value & "") = 280).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Take(5).Select(Function(c) (c.FormattedValue & "").Trim).Where(Function(x) x <> ""))).ToList
+                           d.btnprint.PerformClick()
+                           d.Close()
+                       End Sub, "InvNo InvDate")
+        Assert.Contains(heads, text)
+        Assert.Contains(rows.Single, text)
     End Sub
 End Class
