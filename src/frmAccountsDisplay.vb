@@ -628,8 +628,10 @@ Public Class frmAccountsDisplay
         For Each t In pd.Controls.OfType(Of ToolBar)()
             AddHandler t.ButtonClick, Sub(s As Object, a As ToolBarButtonClickEventArgs)
                                           If a.Button IsNot t.Buttons(0) Then Return
+                                          Dim was = pd.Document.PrintController
                                           pd.Document.PrintController = New StandardPrintController
                                           pd.Document.Print()
+                                          pd.Document.PrintController = was
                                       End Sub
         Next
     End Sub
