@@ -51,18 +51,14 @@ Public Class frmMDIParent
         Try
             Dim mnuitem As ToolStripMenuItem
 
-            ' Items from index 2 onward are the dynamic top-level menus added by an earlier call.
-            ' The two designer menus stay at index 0 and 1.
-            Do While mnuMain.Items.Count > 2
-                mnuitem = mnuMain.Items(2)
-                If Not mnuitem.Name = ttmiSettings.Name And Not mnuitem.Name = tsmiMasters.Name Then
+            ' The dynamic top-level menus added by an earlier call go; the two designer menus stay,
+            ' and so do the unnamed items a maximised child's window merges into the strip.
+            For Each mnuitem In mnuMain.Items.OfType(Of ToolStripMenuItem).ToList
+                If Not mnuitem.Name = ttmiSettings.Name And Not mnuitem.Name = tsmiMasters.Name And Not mnuitem.Name = "" Then
                     mnuitem.DropDownItems.Clear()
                     mnuMain.Items.RemoveByKey(mnuitem.Name)
-                    ' RemoveByKey finds nothing for an item with an empty Name. That item would
-                    ' stay at index 2 and the loop would never end, so this exit stops it.
-                    If mnuitem.Name = "" Then Exit Do
                 End If
-            Loop
+            Next
 
 
             mnuMain.BackColor = My.Settings.MyBGColor

@@ -52,6 +52,11 @@ Public Class frmlogin
             frmMDIParent.TSSLServerName.Text = DCSApp.SqlServerName
             Me.Cursor = Cursors.Default
             frmMDIParent.Show()
+            ' Each login starts from every Settings and Masters entry shown, as a fresh start does;
+            ' InitExplorer then hides those this user's group may not open.
+            For Each mi As ToolStripItem In frmMDIParent.ttmiSettings.DropDownItems.Cast(Of ToolStripItem).Concat(frmMDIParent.tsmiMasters.DropDownItems.Cast(Of ToolStripItem))
+                mi.Visible = True
+            Next
             frmExplorer.InitExplorer()
             Me.Close()
         Catch ex As Exception

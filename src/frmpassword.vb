@@ -19,9 +19,9 @@ Public Class frmpassword
                     Dim ObjNotifier As New notifier
                     ObjNotifier.shownotification("User authentification", "Authenticated")
                     BlnPasswordSuccess = True
-                    ' Hidden rather than closed, so this instance and its flag remain readable by
-                    ' the caller.
-                    Me.Visible = False
+                    ' Closed as Cancel closes it: a dialog's instance and its flag stay readable by
+                    ' the caller after ShowDialog.
+                    Me.Close()
                 Else
                     txtpassword.Focus()
                     NotifyIcon("Admin Section Access", "Incorrect password", 5000)

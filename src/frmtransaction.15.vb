@@ -71,7 +71,6 @@ Partial Public Class frmtransaction
             Dim x As Single = ((frmMDIParent.ClientSize.Width - Me.Width) / 2)
             Dim y As Single = ((frmMDIParent.ClientSize.Height - Me.Height) / 2) - 30
             Me.SetBounds(x, y, Me.Width, Me.Height)
-            Me.MdiParent = frmMDIParent
             Me.Icon = frmMDIParent.Icon
             Dim WinSet As New WindowStyles
             WinSet.GridDefaultsStyle2(DGVBillSearch)

@@ -49,6 +49,9 @@ Partial Public Class frmtransaction
     Public Sub New()
         ' This call is required by the designer.
         InitializeComponent()
+        ' A child of the main window from the start: set in Load, after its window exists, Mono
+        ' made the window again, ran Load a second time and left the first window on the screen.
+        Me.MdiParent = frmMDIParent
     End Sub
 
     'Form overrides dispose to clean up the component list.
