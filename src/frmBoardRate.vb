@@ -169,7 +169,6 @@ Public Class frmBoardRate
     End Sub
 
     Private Sub frmBoardRate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.MdiParent = frmMDIParent
         ' The window styling spreads the grid's columns evenly; the designed widths are put back.
         Dim widths() As Integer = dgvItems.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Width).ToArray()
         Dim ws As New WindowStyles

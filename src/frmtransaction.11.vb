@@ -79,7 +79,6 @@ Partial Public Class frmtransaction
                         ShowSecondScreen("Closed")
                     End If
                     OpenClosePOledisplay(False)
-                    Me.Dispose()
                     Return
                 Else
                     e.Cancel = True

@@ -1146,6 +1146,8 @@ Partial Module mdlMain
                         frmMDIParent.Cursor = Cursors.AppStarting
                         Application.DoEvents()
                         Dim FORMCASHCOUNTER As New frmBoardRate
+                        ' A child before its window exists: set in its Load, Mono made the window again.
+                        FORMCASHCOUNTER.MdiParent = frmMDIParent
                         Call DockChildForm(FORMCASHCOUNTER, "full")
                         FORMCASHCOUNTER.Visible = False
                         FORMCASHCOUNTER.Show()

@@ -18,24 +18,21 @@ Public Class MainWindowTests
                    LoadForm("ITEMMASTER", False, 0)
                    Opened(Of frmItemMaster)().WindowState = FormWindowState.Maximized
                End Sub)
-        Try
-            Within(120, "Logout and login", Sub() LoginAs("admin", "admin"))
-            Within(120, "Saving a voucher type", Sub()
-                                                     LoadForm("VOUCHERTYPE", False, 0)
-                                                     Dim w = Opened(Of frmVouchertype)()
-                                                     w.txtVchType.Text = "MAX " & Guid.NewGuid.ToString("N").Substring(0, 8)
-                                                     w.cboParentVchType.SelectItem(1)
-                                                     w.btnSave.PerformClick()
-                                                 End Sub)
-            ' The menus are built once again, each once.
-            Assert.Equal(1, UI.Run(Function() Main.mnuMain.Items.OfType(Of ToolStripMenuItem).Count(Function(m) m.Text = "Transactions")))
-        Finally
-            UI.Run(Sub()
-                       For Each f In Main.MdiChildren.Where(Function(c) TypeOf c Is frmItemMaster OrElse TypeOf c Is frmVouchertype)
-                           f.Close()
-                       Next
-                   End Sub)
-        End Try
+        Within(120, "Logout and login", Sub() LoginAs("admin", "admin"))
+        Within(120, "Saving a voucher type", Sub()
+                                                 LoadForm("VOUCHERTYPE", False, 0)
+                                                 Dim w = Opened(Of frmVouchertype)()
+                                                 w.txtVchType.Text = "MAX " & Guid.NewGuid.ToString("N").Substring(0, 8)
+                                                 w.cboParentVchType.SelectItem(1)
+                                                 w.btnSave.PerformClick()
+                                             End Sub)
+        ' The menus are built once again, each once.
+        Assert.Equal(1, UI.Run(Function() Main.mnuMain.Items.OfType(Of ToolStripMenuItem).Count(Function(m) m.Text = "Transactions")))
+        UI.Run(Sub()
+                   For Each f In Main.MdiChildren.Where(Function(c) TypeOf c Is frmItemMaster OrElse TypeOf c Is frmVouchertype)
+                       f.Close()
+                   Next
+               End Sub)
     End Sub
 
     <Fact>
@@ -95,6 +92,44 @@ Public Class MainWindowTests
                            f.Close()
                        Next
                    End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_Voucher_Opened_For_Editing_And_Board_Rate_Close_Without_Harm()
+        Session.Login()
+        UI.TakeMessages()
+        ' A sales bill saved, then opened as the Edit Window opens it (parent type left to LoadForm).
+        Dim code = "EW" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim saved = UI.Run(Function()
+                               LoadForm("", False, 0, False, 1, 1)
+                               Dim w = Opened(Of frmtransaction)()
+                               Enter(w, code, "1")
+                               Return w.SaveThisTransaction()
+                           End Function)
+        Assert.True(saved.Wait(60000), "save hangs")
+        Dim inv = CLng(Session.Scalar("Select Max(InvID) From tblSalesItem Where ItemID=" & id))
+        UI.Run(Sub() Opened(Of frmtransaction)().Close())
+        UI.TakeMessages()
+        Try
+            UI.Run(Sub() LoadForm("", True, inv, False, 1, 0))
+            Dim bill = UI.Run(Function() Opened(Of frmtransaction)())
+            ' An open balance asks before closing; Yes closes.
+            UI.Answers.Enqueue(DialogResult.Yes)
+            Within(60, "Closing the bill", Sub() bill.Close())
+            Assert.StartsWith("You Are About To Close The Window", UI.TakeMessages())
+            Assert.True(UI.Run(Function() bill.IsDisposed And Not Main.MdiChildren.Contains(bill)))
+
+            UI.Run(Sub() LoadForm("", False, 0, False, 40, 40))
+            Dim board = UI.Run(Function() Opened(Of frmBoardRate)())
+            Within(60, "Closing Board Rate", Sub() board.btnClose.PerformClick())
+            Assert.True(UI.Run(Function() board.IsDisposed And Not Main.MdiChildren.Contains(board)))
+            ' The program goes on: a window opens afterwards.
+            Within(60, "A window opened afterwards", Sub() LoadForm("ITEMMASTER", False, 0))
+            UI.Run(Sub() Opened(Of frmItemMaster)().Close())
+            Assert.Equal("", UI.TakeMessages())
+        Finally
+            UI.Answers.Clear()
         End Try
     End Sub
 End Class
