@@ -79,6 +79,7 @@ Partial Public Class frmtransaction
                         ShowSecondScreen("Closed")
                     End If
                     OpenClosePOledisplay(False)
+                    Me.Dispose()
                     Return
                 Else
                     e.Cancel = True

@@ -96,9 +96,14 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub A_Voucher_Opened_For_Editing_And_Board_Rate_Close_Without_Harm()
+    Public Sub One_Purchase_Window_Opens_And_Vouchers_And_Board_Rate_Close_Without_Harm()
         Session.Login()
         UI.TakeMessages()
+        ' One click on Transactions > Purchase opens one Purchase window.
+        Dim before = UI.Run(Function() Main.MdiChildren.OfType(Of frmtransaction).Count)
+        UI.Run(Sub() Main.mnuMain.Items.OfType(Of ToolStripMenuItem).First(Function(m) m.Text = "Transactions").DropDownItems.OfType(Of ToolStripMenuItem).First(Function(m) m.Text = "Purchase").PerformClick())
+        Assert.Equal(before + 1, UI.Run(Function() Main.MdiChildren.OfType(Of frmtransaction).Count))
+        Within(60, "Closing the purchase", Sub() Opened(Of frmtransaction)().Close())
         ' A sales bill saved, then opened as the Edit Window opens it (parent type left to LoadForm).
         Dim code = "EW" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
         Dim saved = UI.Run(Function()
