@@ -212,6 +212,13 @@ Public Class PrintPathTests
         Return Printed(print, mark)
     End Function
 
+    ''' <summary>The whole amount in words printed: its box grows to more lines, which the page's layout may set beside other fields.</summary>
+    Private Shared Sub InWords(words As String, text As String)
+        For Each w In words.Split(" "c)
+            Assert.Matches("\b" & w & "\b", text)
+        Next
+    End Sub
+
     ''' <summary>The key F6 pressed on a window.</summary>
     Private Shared Sub F6(w As Form)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.F6)})
@@ -234,7 +241,7 @@ Public Class PrintPathTests
             Assert.Contains(code, text)
             Assert.Contains(" 3 360.00 ", text)
             Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "360\.00").Count)
-            Assert.Matches("Rupees .*Three", text)
+            InWords("Rupees Three Hundred Sixty Only", text)
             ' A purchase of 5 at the item's purchase rate, 80, in the window the seeded type opens.
             Save(2, code, "5")
             inv = CLng(Session.Scalar("select max(InvID) from tblPurchaseItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
@@ -244,7 +251,7 @@ Public Class PrintPathTests
                                                                                               End Sub, code)
             Assert.Contains(code, text)
             Assert.Contains(" 5 400.00 ", text)
-            Assert.Matches("Rupees .*Four", text)
+            InWords("Rupees Four Hundred Only", text)
             ' A receipt of 500 from a ledger into cash.
             ' A receipt of 500 from a ledger into cash; saved, the next receipt prints at once.
             Dim receipt = Sub(narration As String)
@@ -263,7 +270,7 @@ Public Class PrintPathTests
             text = DesignAndPrint({"InvNo", "LName", "Amount", "NetAmount", "UserNarration", "InWords"}, Sub() receipt("R2" & code), "R2" & code)
             ' The ledger's line (its amount as stored), the receipt's amount and its words.
             Assert.Matches("CashDiscount 500 Received 500\.00 ", text)
-            Assert.Matches("Rupees .*Five", text)
+            InWords("Rupees Five Hundred Only", text)
         Finally
             ' Other tests' vouchers of the seeded types don't print these layouts.
             Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID In (1, 2, 7) And ReportName='Windows' Select 1")
