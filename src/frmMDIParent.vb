@@ -747,10 +747,10 @@ Public Class frmMDIParent
         Dim child As Control
         Try
             TSSLPrg.Visible = False
-            ' The explorer is shown first and then made an MDI child. It is sized 20 pixels
+            ' The explorer is made an MDI child before it is shown (Mono remakes a shown form's windows). It is sized 20 pixels
             ' narrower and 90 pixels shorter than this window, and Resize keeps the same offsets.
-            frmExplorer.Show()
             frmExplorer.MdiParent = Me
+            frmExplorer.Show()
 
             Debug.Print(CStr(Me.Width))
             Debug.Print(CStr(Me.Height))

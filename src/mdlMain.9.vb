@@ -6,6 +6,8 @@ Partial Module mdlMain
     Public Sub DockChildForm(ByRef Form2Dock As Form, ByVal Position As String)
         Try
             Dim windowSize As Point
+            ' Made an MDI child before it is shown: under Mono a shown form made one later gets new windows, and its old ones stay on top taking clicks and keys.
+            Form2Dock.MdiParent = frmMDIParent
             ' Manual placement makes the Location values assigned below apply when the form is
             ' shown.
             Form2Dock.StartPosition = FormStartPosition.Manual
