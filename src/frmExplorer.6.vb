@@ -409,8 +409,9 @@ Partial Public Class frmExplorer
     Public Sub btnSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' The form is shown and then hidden so it exists before it is sized and parented. It
-            ' is made visible again only after loadwindow.
+            ' The form is made an MDI child first (under Mono a form shown on its own refuses to become one), shown and
+            ' then hidden so it exists before it is sized. It is made visible again only after loadwindow.
+            frmQuickSearch.MdiParent = frmMDIParent
             frmQuickSearch.Show()
             frmQuickSearch.Visible = False
             frmQuickSearch.WindowState = FormWindowState.Normal
@@ -421,7 +422,6 @@ Partial Public Class frmExplorer
             ' example, a grid width of 400 gives a width of 409, and a parent width of 1200 gives
             ' Left = 1200 - 409 - 20 = 771.
             frmQuickSearch.Left = frmMDIParent.Width - frmQuickSearch.Width - 20
-            frmQuickSearch.MdiParent = frmMDIParent
             frmQuickSearch.loadwindow()
             frmQuickSearch.Visible = True
             frmQuickSearch.Focus()

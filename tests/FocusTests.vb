@@ -1,0 +1,75 @@
+''' <summary>
+''' Typing and clicking into windows as the keyboard and mouse do: the left button and the keys reach a control as the
+''' window messages the display sends (posted to its window, taken by the program's message loop). Under Mono a window
+''' made an MDI child after it was shown gets new windows while its old ones stay on top, dead, taking the display's
+''' clicks and keys, which posted messages do not show: that part is checked by hand with xdotool.
+''' </summary>
+Public Class FocusTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+    End Sub
+
+    ''' <summary>Clicks c (left button down and up at x, y) and types text into it: each character's key message, Enter as its key down.</summary>
+    Private Shared Sub ClickAndType(c As Control, text As String, Optional x As Integer = 5, Optional y As Integer = 5)
+        Post(c, &H201, 1, x, y) : Post(c, &H202, 0, x, y)
+        For Each ch In text
+            If ch = vbCr Then Post(c, &H100, Keys.Return) : Post(c, &H101, Keys.Return) Else Post(c, &H102, AscW(ch))
+        Next
+        For i = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Private Shared Sub Post(c As Control, msg As Integer, wParam As Integer, Optional x As Integer = 0, Optional y As Integer = 0)
+        Dim m = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(BindingFlags.NonPublic Or BindingFlags.Static).First(Function(p) p.Name = "PostMessage")
+        m.Invoke(Nothing, {c.Handle, [Enum].ToObject(m.GetParameters()(1).ParameterType, msg), New IntPtr(wParam), New IntPtr(y << 16 Or x)})
+    End Sub
+
+    <Fact>
+    Public Sub Bill_Discount_Typed_Into_Its_Box_Is_Saved_And_Posted()
+        Session.Login()
+        Dim code = "FD" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, 1, 1)
+                           Return Opened(Of frmtransaction)()
+                       End Function)
+        UI.Run(Sub()
+                   Enter(f, code, "2")
+                   ClickAndType(f.txtDiscper, "10")
+                   Assert.Equal("10", f.txtDiscper.Text)
+               End Sub)
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Assert.Equal("", t.Result)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(10D, CDec(Session.Scalar("select DiscPer from tblSales where InvID=" & inv)))
+        Assert.Equal(180D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal(0D, CDec(Session.Scalar("select sum(AmountD-AmountC) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+        Assert.Equal(180D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where DrLID=3 and VchTypeID=1 and RefID=" & inv)))
+    End Sub
+
+    <Fact>
+    Public Sub Easy_Key_And_Search_Opens_The_Window_Typed()
+        Session.Login()
+        UI.TakeMessages()
+        Dim q = UI.Run(Function()
+                           Dim ex = Global.ZensaNo.My.MyProject.Forms.frmExplorer
+                           ClickAndType(ex.txtSearch, "Sales Order" & vbCr)
+                           Return Global.ZensaNo.My.MyProject.Forms.frmQuickSearch
+                       End Function)
+        Assert.True(UI.Run(Function() q.Visible), UI.TakeMessages())
+        Dim before = UI.Run(Function() Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmtransaction).Count)
+        UI.Run(Sub()
+                   Dim r = q.DGVSearch.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(4).Value) = "Sales Order")
+                   Dim cell = q.DGVSearch.GetCellDisplayRectangle(4, r.Index, False)
+                   ClickAndType(q.DGVSearch, "", cell.X + 5, cell.Y + 5)
+               End Sub)
+        Assert.Equal(before + 1, UI.Run(Function() Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmtransaction).Count))
+        Assert.Contains("Sales Order", UI.Run(Function() Opened(Of frmtransaction)().Text))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+End Class
