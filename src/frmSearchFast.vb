@@ -292,6 +292,8 @@ Public Class frmSearchFast
                     ' The list was just cleared and AnyWhere added first, so index 0 is always
                     ' AnyWhere, which txtSearch2_TextChanged relies on.
                     If cboSearchType.Items.Count > 0 Then cboSearchType.SelectedIndex = 0
+                    ' Unbound first: Mono's grid bound again to the same source keeps the old query's columns.
+                    DGVsearch.DataSource = Nothing
                     DGVsearch.DataSource = rsbind.bsData
                     DGVsearch.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
                     ' Every query puts its AnyWhere search column last, and this line hides it. A

@@ -72,4 +72,41 @@ Public Class FocusTests
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
+    <Fact>
+    Public Sub Tax_Mode_Is_Found_And_Opened_From_The_Edit_Window_And_Other_Searches_Still_Work()
+        Session.Login()
+        Dim name = "TM" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("TaxMode", False, 0)
+                   Dim tm = Application.OpenForms.OfType(Of frmTaxMode).Last
+                   ClickAndType(tm.txtTaxMode, name)
+                   tm.btnSave.PerformClick()
+                   tm.Close()
+               End Sub)
+        Dim id = Session.Scalar("select TaxModeID from tblTaxMode where TaxMode='" & name & "'")
+        Assert.True(id IsNot Nothing, UI.TakeMessages())
+        UI.TakeMessages()
+        Dim w = UI.Run(Function()
+                           LoadForm("BIZ SEARCH")
+                           Return Opened(Of frmEditWindow)()
+                       End Function)
+        Dim search = Function(node As String) UI.Run(Function()
+                                                         w.trvMain.SelectedNode = w.trvMain.Nodes(0).Nodes.Cast(Of TreeNode).SelectMany(Function(x) x.Nodes.Cast(Of TreeNode)).First(Function(x) x.Text = node)
+                                                         w.btnEdit.PerformClick()
+                                                         Return Global.ZensaNo.My.MyProject.Forms.frmSearchFast
+                                                     End Function)
+        ' The tax mode searched by its name and its row edited: the Tax Mode window opens on it.
+        Dim s = search("TaxMode")
+        Assert.Equal("", UI.TakeMessages())
+        UI.Run(Sub()
+                   ClickAndType(s.txtSearch2, name)
+                   Assert.Equal(1, s.DGVsearch.Rows.Count)
+                   s.btnEdit.PerformClick()
+               End Sub)
+        Assert.Equal(name, UI.Run(Function() Application.OpenForms.OfType(Of frmTaxMode).Last.txtTaxMode.Text))
+        ' Another search in the same window still lists its own columns.
+        s = search("Category")
+        Assert.Equal("CategoryID", UI.Run(Function() s.DGVsearch.Columns(0).Name))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
