@@ -52,6 +52,39 @@ Public Class FocusTests
     End Sub
 
     <Fact>
+    Public Sub Item_Offer_And_Gift_Voucher_Typed_Into_The_Offer_Window_Are_Saved()
+        Session.Login()
+        Dim code = "FO" & Now.Ticks Mod 100000000, item = NewItem(code, "30")
+        UI.TakeMessages()
+        ' The offer window is open with customer offers on.
+        WithCustomerOffers(Sub() UI.Run(Sub()
+                   LoadForm("", False, 0, False, 77)
+                   Dim f = Opened(Of frmOffers)()
+                   ClickAndType(f.txtOfferName, code)
+                   f.RbtnItemCate.PerformClick()
+                   ' The item by its code and F3, then its quantity and points, added to the offer's grid.
+                   ClickAndType(f.txtItem, code)
+                   Post(f.txtItem, &H100, Keys.F3) : Post(f.txtItem, &H101, Keys.F3)
+                   ClickAndType(f.txtsaleQty, "2")
+                   ClickAndType(f.txtPointSales, "5")
+                   f.btnAddCum.PerformClick()
+                   ' The gift voucher: its name, the bill amount it is given above and its amount.
+                   ClickAndType(f.txtGiftVoucherName, code & " GV")
+                   ClickAndType(f.TxtGiftWhenBillAmtGreater, "500")
+                   ClickAndType(f.txtGiftVchAmt, "50")
+                   f.btnSave.PerformClick()
+               End Sub))
+        Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+        Assert.True(id IsNot Nothing, UI.TakeMessages())
+        Assert.Equal(5D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='ItemWise' and ID=" & id & " and ItemCategoryID=" & item)))
+        Assert.Equal(code & " GV", Session.Scalar("select GiftVoucherName from tblOfferGift where ID=" & id))
+        Assert.Equal(50D, CDec(Session.Scalar("select GiftVchAmt from tblOfferGift where ID=" & id)))
+        Assert.Equal(500D, CDec(Session.Scalar("select GiftWhenBillAmtGreater from tblOfferGift where ID=" & id)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Easy_Key_And_Search_Opens_The_Window_Typed()
         Session.Login()
         UI.TakeMessages()
