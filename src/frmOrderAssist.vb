@@ -22,7 +22,7 @@ Public Class frmOrderAssist
         rs.AddParam("@ParentID", VchTypes.SalesOrder)
         rs.Open("select o.InvNo, o.InvDate, i.ItemId, m.ItemCode, m.ItemName, isnull(i.BalQty, i.Qty) as BalQty from tblOrder o inner join tblOrderItem i on i.invid=o.InvId " &
                 "inner join tblItemMaster m on m.ItemID=i.ItemId inner join tblVchType v on v.VchTypeID=o.VchTypeID where o.LedgerId=@LedgerID and v.ParentID=@ParentID " &
-                "and isnull(o.blnconverted,0)=0 and isnull(o.Cancelled,0)=0 and isnull(o.blnHold,0)=0 and isnull(i.blndelete,0)=0 and isnull(i.BalQty, i.Qty)>0 order by o.InvDate, o.InvId, i.SlNo")
+                "and isnull(o.blnconverted,0)=0 and isnull(o.Cancelled,0)=0 and isnull(o.blnHold,0)=0 and isnull(i.blndelete,1)=1 and isnull(i.BalQty, i.Qty)>0 order by o.InvDate, o.InvId, i.SlNo")
         Do While Not rs.eof
             dgvOrders.Rows.Add(False, rs("InvNo") & "", If(IsDate(rs("InvDate") & ""), Format(CDate(rs("InvDate")), "dd/MMM/yyyy"), ""), rs("ItemId"), rs("ItemCode") & "", rs("ItemName") & "", Val(rs("BalQty") & ""), Val(rs("BalQty") & ""))
             rs.MoveNext()

@@ -84,6 +84,58 @@ Public Class FocusTests
         Assert.True(m = "", m)
     End Sub
 
+    ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
+    Private Shared Sub Save(f As frmtransaction)
+        Dim t = UI.Run(Function() f.SaveThisTransaction())
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Assert.Equal("", t.Result)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_Order_Items_Pulled_Into_An_Invoice_By_The_Order_Assistant_Are_Saved()
+        Session.Login()
+        Dim code = "FA" & Now.Ticks Mod 100000000, item = NewItem(code, "40")
+        ' A customer, and a sales order of 3 for it.
+        UI.Run(Sub()
+                   LoadForm("LEDGER", False, 0)
+                   Dim l = Opened(Of frmLedger)()
+                   l.txtName.Text = code
+                   l.txtAliasName.Text = code
+                   l.trvAccountGroup.SelectedNode = l.trvAccountGroup.Nodes.Find("10KEY", True)(0)
+                   l.btnSave.PerformClick()
+               End Sub)
+        UI.TakeMessages()
+        Dim voucher = Function(type As Long) UI.Run(Function()
+                                                        LoadForm("", False, 0, False, type, type)
+                                                        Dim w = Opened(Of frmtransaction)()
+                                                        ClickAndType(w.txtpartySearch, code & vbCr)
+                                                        Return w
+                                                    End Function)
+        Dim o = voucher(14)
+        UI.Run(Sub() Enter(o, code, "3"))
+        Save(o)
+        ' The invoice: Settings opens its panel in front, the Order Assistant lists the order's line, all are taken.
+        Dim f = voucher(1)
+        UI.OnDialog = Sub(d)
+                          Dim a = CType(d, frmOrderAssist)
+                          If a.dgvOrders.Rows.Count = 0 Then a.btnCancel.PerformClick() : Return
+                          a.btnSelectAll.PerformClick()
+                          a.btnOK.PerformClick()
+                      End Sub
+        UI.Run(Sub()
+                   f.btnsettings.PerformClick()
+                   Assert.True(f.PanelSettings.Visible)
+                   Assert.Equal(0, f.Controls.GetChildIndex(f.PanelSettings))
+                   f.btnOrderAssist.PerformClick()
+               End Sub)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & item)
+        Assert.Equal(3.0, CDbl(Session.Scalar("select Qty from tblSalesItem where ItemID=" & item & " and InvID=" & inv)))
+        Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
     <Fact>
     Public Sub Easy_Key_And_Search_Opens_The_Window_Typed()
         Session.Login()
