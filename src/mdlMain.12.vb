@@ -1173,6 +1173,7 @@ Partial Module mdlMain
 
                     Case 77
                         Dim FORMCASHCOUNTER As New frmOffers
+                        FORMCASHCOUNTER.MdiParent = frmMDIParent
                         Call DockChildForm(FORMCASHCOUNTER, "full")
                         FORMCASHCOUNTER.Visible = False
                         FORMCASHCOUNTER.SetWindow(VchtypeID)
