@@ -77,11 +77,19 @@ Namespace Engine
                    $"FROM {p}__tsql_objects o WHERE o.type NOT IN ('U','V')"
         End Function
 
-        Private Function ColumnsSql(p As String, schema As String) As String
+        Private Function ColumnsSql(s As Session, p As String, schema As String) As String
+            ' A view SQLite no longer compiles (a view or table under it was made again without a column) is left out, as SQL Server's catalog still answers then.
+            Dim views As New List(Of String), broken As New List(Of String)
+            Using rd = s.Query($"SELECT name FROM {p}sqlite_master WHERE type = 'view'")
+                While rd.Read : views.Add(rd.GetString(0)) : End While
+            End Using
+            For Each v In views
+                Try : s.Scalar("SELECT count(*) FROM pragma_table_xinfo(@v, @s)", "@v", v, "@s", schema) : Catch ex As Exception : broken.Add(Catalog.Lit(v)) : End Try
+            Next
             Return $"SELECT o.object_id, o.name AS tbl, o.type AS otype, x.name, x.cid + 1 AS ord, coalesce(c.type, x.type) AS tt, coalesce(c.nullable, 1 - x.""notnull"") AS nullable, " &
                    $"CASE WHEN i.col IS NULL THEN 0 ELSE 1 END AS ident, CASE WHEN x.hidden IN (2, 3) THEN 1 ELSE 0 END AS computed, c.dflt FROM ({ObjectsSql(p)}) o " &
                    $"JOIN pragma_table_xinfo(o.name, {Catalog.Lit(schema)}) x LEFT JOIN {p}__tsql_columns c ON c.tbl = o.name AND c.col = x.name " &
-                   $"LEFT JOIN {p}__tsql_identity i ON i.tbl = o.name AND i.col = x.name WHERE o.type IN ('U','V') AND x.hidden <> 1"
+                   $"LEFT JOIN {p}__tsql_identity i ON i.tbl = o.name AND i.col = x.name WHERE o.type IN ('U','V') AND x.hidden <> 1" & If(broken.Count = 0, "", $" AND o.name NOT IN ({String.Join(", ", broken)})")
         End Function
 
         Private Const ObjectCols As String = "name nvarchar(128), object_id int, principal_id int, schema_id int, parent_object_id int, type char(2), type_desc nvarchar(60), create_date datetime, modify_date datetime, is_ms_shipped bit, is_published bit, is_schema_published bit"
@@ -136,7 +144,7 @@ Namespace Engine
                     c = Cols("object_id int, name nvarchar(128), column_id int, system_type_id tinyint, user_type_id int, max_length smallint, precision tinyint, scale tinyint, collation_name nvarchar(128), is_nullable bit, is_identity bit, is_computed bit")
                     sql = "SELECT object_id, name, ord AS column_id, tsql_typeinfo(tt, 'id') AS system_type_id, tsql_typeinfo(tt, 'id') AS user_type_id, tsql_typeinfo(tt, 'len') AS max_length, " &
                           "tsql_typeinfo(tt, 'prec') AS precision, tsql_typeinfo(tt, 'scale') AS scale, CASE WHEN tsql_typeinfo(tt, 'str') = 1 THEN 'SQL_Latin1_General_CP1_CI_AS' END AS collation_name, " &
-                          $"nullable AS is_nullable, ident AS is_identity, computed AS is_computed FROM ({ColumnsSql(p, If(sch = "", "main", sch))})"
+                          $"nullable AS is_nullable, ident AS is_identity, computed AS is_computed FROM ({ColumnsSql(s, p, If(sch = "", "main", sch))})"
                 Case "indexes", "partitions", "allocation_units"
                     Dim st = TableStats(s, p, If(sch = "", "main", sch))
                     Select Case name
@@ -166,7 +174,7 @@ Namespace Engine
                           "CASE WHEN nullable = 1 THEN 'YES' ELSE 'NO' END AS IS_NULLABLE, tsql_typeinfo(tt, 'name') AS DATA_TYPE, tsql_typeinfo(tt, 'chars') AS CHARACTER_MAXIMUM_LENGTH, " &
                           "CASE WHEN tsql_typeinfo(tt, 'chars') IS NOT NULL THEN tsql_typeinfo(tt, 'len') END AS CHARACTER_OCTET_LENGTH, CASE WHEN tsql_typeinfo(tt, 'prec') > 0 AND tsql_typeinfo(tt, 'id') NOT IN (40, 41, 42, 43, 58, 61) THEN tsql_typeinfo(tt, 'prec') END AS NUMERIC_PRECISION, " &
                           "CASE WHEN tsql_typeinfo(tt, 'prec') > 0 AND tsql_typeinfo(tt, 'id') NOT IN (40, 41, 42, 43, 58, 61, 59, 62) THEN tsql_typeinfo(tt, 'scale') END AS NUMERIC_SCALE, CASE WHEN tsql_typeinfo(tt, 'id') IN (40, 41, 42, 43, 58, 61) THEN tsql_typeinfo(tt, 'scale') END AS DATETIME_PRECISION, " &
-                          $"CASE WHEN tsql_typeinfo(tt, 'str') = 1 THEN 'SQL_Latin1_General_CP1_CI_AS' END AS COLLATION_NAME FROM ({ColumnsSql(p, If(sch = "", "main", sch))})"
+                          $"CASE WHEN tsql_typeinfo(tt, 'str') = 1 THEN 'SQL_Latin1_General_CP1_CI_AS' END AS COLLATION_NAME FROM ({ColumnsSql(s, p, If(sch = "", "main", sch))})"
                 Case Else
                     Throw SqlServerException.InvalidObject(Translator.TextOf(o).Replace("[", "").Replace("]", ""))
             End Select
