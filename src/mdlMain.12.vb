@@ -1173,7 +1173,6 @@ Partial Module mdlMain
 
                     Case 77
                         Dim FORMCASHCOUNTER As New frmOffers
-                        FORMCASHCOUNTER.MdiParent = frmMDIParent
                         Call DockChildForm(FORMCASHCOUNTER, "full")
                         FORMCASHCOUNTER.Visible = False
                         FORMCASHCOUNTER.SetWindow(VchtypeID)
