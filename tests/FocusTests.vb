@@ -84,13 +84,6 @@ Public Class FocusTests
         Assert.True(m = "", m)
     End Sub
 
-    ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
-    Private Shared Sub Save(f As frmtransaction)
-        Dim t = UI.Run(Function() f.SaveThisTransaction())
-        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
-        Assert.Equal("", t.Result)
-    End Sub
-
     <Fact>
     Public Sub Sales_Order_Items_Pulled_Into_An_Invoice_By_The_Order_Assistant_Are_Saved()
         Session.Login()
@@ -113,7 +106,7 @@ Public Class FocusTests
                                                     End Function)
         Dim o = voucher(14)
         UI.Run(Sub() Enter(o, code, "3"))
-        Save(o)
+        SalesTests.Save(o)
         ' The invoice: Settings opens its panel in front, the Order Assistant lists the order's line, all are taken.
         Dim f = voucher(1)
         UI.OnDialog = Sub(d)
@@ -128,7 +121,7 @@ Public Class FocusTests
                    Assert.Equal(0, f.Controls.GetChildIndex(f.PanelSettings))
                    f.btnOrderAssist.PerformClick()
                End Sub)
-        Save(f)
+        SalesTests.Save(f)
         Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & item)
         Assert.Equal(3.0, CDbl(Session.Scalar("select Qty from tblSalesItem where ItemID=" & item & " and InvID=" & inv)))
         Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))

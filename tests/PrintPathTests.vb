@@ -92,12 +92,6 @@ Public Class PrintPathTests
         AssertWritten(tb)
     End Sub
 
-    ''' <summary>Types the file name in a file dialog and presses its Open/Save button.</summary>
-    Private Shared Sub FileDialogPick(f As Form, file As String)
-        f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-        f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-    End Sub
-
     <Fact>
     Public Sub A_Backup_Writes_Its_File_After_A_Failed_One_And_Restores_A_Changed_Record()
         Dim d = Drive()
@@ -132,7 +126,7 @@ Public Class PrintPathTests
                                                                   b.Close()
                                                               End Sub))
                           Else
-                              FileDialogPick(w, file)
+                              ToolsTests.FileDialogPick(w, file)
                           End If
                       End Sub
         Dim run = Function(menu As String)

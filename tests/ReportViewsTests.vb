@@ -64,26 +64,9 @@ Public Class ReportViewsTests
         Assert.True(mSaleNo <> "" AndAlso m = "", m)
     End Sub
 
-    ''' <summary>Opens a report menu, runs one report of its list for today, closes the windows and gives the grid's rows.</summary>
+    ''' <summary>One report of a menu for the days around today, as ReportsTests runs it.</summary>
     Private Shared Function ShowReport(menu As String, report As String, Optional prepare As Action(Of frmMyreports) = Nothing) As List(Of Dictionary(Of String, Object))
-        Return UI.Run(Function()
-                          LoadForm(menu, False, 0)
-                          Dim f = Mdi.MdiChildren.OfType(Of frmMyreports).Last
-                          f.trvReports.SelectedNode = f.trvReports.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode).Concat({n})).First(Function(n) n.Text = report)
-                          f.dtpFromDate.Value = Today.AddDays(-1)
-                          f.dtpToDate.Value = Today.AddDays(1)
-                          prepare?.Invoke(f)
-                          f.btnShow.PerformClick()
-                          Dim d = Mdi.MdiChildren.OfType(Of frmreportDisplay).LastOrDefault
-                          Dim rows As New List(Of Dictionary(Of String, Object))
-                          If d Is Nothing Then Return rows
-                          For Each r As DataGridViewRow In d.DGVsearch.Rows
-                              If Not r.IsNewRow Then rows.Add(d.DGVsearch.Columns.Cast(Of DataGridViewColumn).ToDictionary(Function(c) c.Name, Function(c) r.Cells(c.Index).Value, StringComparer.OrdinalIgnoreCase))
-                          Next
-                          d.btnClose.PerformClick()
-                          f.Close()
-                          Return rows
-                      End Function)
+        Return ReportsTests.ShowReport(menu, report, Today.AddDays(-1), Today.AddDays(1), prepare)
     End Function
 
     <Fact>

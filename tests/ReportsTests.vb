@@ -47,12 +47,12 @@ Public Class ReportsTests
         Assert.NotEmpty(mInvNo)
     End Sub
 
-    ''' <summary>Opens a report menu, runs one report of its list for the dates, closes the windows and gives the grid's rows.</summary>
-    Private Shared Function ShowReport(menu As String, report As String, fromDate As Date, toDate As Date, Optional prepare As Action(Of frmMyreports) = Nothing) As List(Of Dictionary(Of String, Object))
+    ''' <summary>Opens a report menu, runs one report of its list (or of a sub-list) for the dates, closes the windows and gives the grid's rows.</summary>
+    Friend Shared Function ShowReport(menu As String, report As String, fromDate As Date, toDate As Date, Optional prepare As Action(Of frmMyreports) = Nothing) As List(Of Dictionary(Of String, Object))
         Return UI.Run(Function()
                           LoadForm(menu, False, 0)
                           Dim f = Mdi.MdiChildren.OfType(Of frmMyreports).Last
-                          f.trvReports.SelectedNode = f.trvReports.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = report)
+                          f.trvReports.SelectedNode = f.trvReports.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode).Concat({n})).First(Function(n) n.Text = report)
                           f.dtpFromDate.Value = fromDate
                           f.dtpToDate.Value = toDate
                           prepare?.Invoke(f)

@@ -7,7 +7,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>Saves the open voucher as its Save button does and waits for the save to end.</summary>
-    Private Shared Sub Save(f As frmtransaction)
+    Friend Shared Sub Save(f As frmtransaction)
         Dim t = UI.Run(Function() f.SaveThisTransaction())
         Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
         Assert.Equal("", t.Result)

@@ -41,7 +41,7 @@ Public Class ToolsTests
     End Function
 
     ''' <summary>Types the file name in a file dialog and presses its Open/Save button.</summary>
-    Private Shared Sub FileDialogPick(f As Form, file As String)
+    Friend Shared Sub FileDialogPick(f As Form, file As String)
         f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
         f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
