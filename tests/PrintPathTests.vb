@@ -223,6 +223,8 @@ Public Class PrintPathTests
         Drive()
         Dim code = "PB" & Now.Ticks Mod 100000000 : NewItem(code, "120")
         Try
+            ' Print Immediately After Save on, as the Voucher Type window sets it for admin.
+            Session.Scalar("Delete From tblvchtypeGenSettings Where VchTypeID In (1, 2, 7) And SettingsName='blnprintimmediately' Insert Into tblvchtypeGenSettings (VchTypeID, SettingsName, SettingsDescription, BlnEnabled, UserID) Select VchTypeID, 'blnprintimmediately', 'Print Immediately After Save', 1, 1 From tblVchType Where VchTypeID In (1, 2, 7) Select 1")
             ' A sale of 3 at 120.
             Save(1, code, "3")
             Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
@@ -266,8 +268,9 @@ Public Class PrintPathTests
             Assert.Matches("CashDiscount 500 Received 500\.00 ", text)
             InWords("Rupees Five Hundred Only", text)
         Finally
-            ' Other tests' vouchers of the seeded types don't print these layouts.
+            ' Other tests' vouchers of the seeded types don't print.
             Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID In (1, 2, 7) And ReportName='Windows' Select 1")
+            Session.Scalar("Delete From tblvchtypeGenSettings Where VchTypeID In (1, 2, 7) And SettingsName='blnprintimmediately' Select 1")
         End Try
     End Sub
 

@@ -764,13 +764,10 @@ GO
 UPDATE tblVchType SET returnVchtypeID = 4 WHERE ParentID IN (2, 4, 6, 15)
 UPDATE tblVchType SET SearchSQL = 'select LedgerCode,LedgerName,AccountGroup,CurrentBalance, (cast(LedgerCode as varchar(50)) + cast(LedgerName as varchar(50)) + cast(AccountGroup as varchar(50)) + cast(CurrentBalance as varchar(50))) AS Anywhere,LedgerId from  VwLedgerBalance  order by LedgerCode,LedgerName,AccountGroup,CurrentBalance,LedgerId' WHERE ParentID IN (7, 8, 9, 10)
 -- Printing as the voucher type window sets it up: the default print scheme of Sales, Purchase and Receipt is their
--- Windows layout (the Centralised Cash Counter's its DOS one), and they print at once, on save and with F6.
+-- Windows layout (the Centralised Cash Counter's its DOS one); printing on save and with F6 is the user's choice there.
 INSERT INTO tblReportXML (ReportName, VchtypeID, isBarcode, ReportData, DesignData, CharWidthSerialNo, BlnShowSerialNo, blnShowDescription) VALUES
  ('Windows',1,0,'','',0,0,0), ('Windows',2,0,'','',0,0,0), ('Windows',7,0,'','',0,0,0), ('DOS',102,2,'','',0,0,0)
 UPDATE tblVchType SET DEFPRINTID = (SELECT ReportID FROM tblReportXML r WHERE r.VchtypeID = tblVchType.VchTypeID) WHERE VchTypeID IN (1, 2, 7, 102)
-INSERT INTO tblvchtypeGenSettings (VchTypeID, SettingsName, SettingsDescription, BlnEnabled, UserID) VALUES
- (1,'blnprintimmediately','Print Immediately After Save',1,1), (2,'blnprintimmediately','Print Immediately After Save',1,1),
- (7,'blnprintimmediately','Print Immediately After Save',1,1)
 -- The repacking window sizes (and shows) its grid columns from these widths, as the voucher type window saves them.
 UPDATE tblVchType SET ColwidthStr = '150;150;100;75;0;0;75;75;75;75;75;0;0;0;0;0;0;0;0;0;0;0;75' WHERE ParentID IN (20, 41)
 -- The account vouchers' line grid: SlNo, ledger code and name, qty, amount, the tax columns (hidden) and net amount.
