@@ -69,7 +69,11 @@ Public Class MainWindowTests
                       End Sub
         Try
             UI.Answers.Enqueue(DialogResult.Yes)
-            UI.Run(Sub() Main.tsmDeleteCompany.PerformClick())
+            ' A new window: the backup and restore dialogs of other tests use the same default instance.
+            UI.Run(Sub()
+                       Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
+                       Main.tsmDeleteCompany.PerformClick()
+                   End Sub)
             UI.Run(Sub()
                        Dim f = Opened(Of frmBackupManager)()
                        Dim row = f.dgvSettings.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = code)

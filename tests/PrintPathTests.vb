@@ -132,6 +132,7 @@ Public Class PrintPathTests
         Dim run = Function(menu As String)
                       UI.TakeMessages()
                       UI.Run(Sub()
+                                 Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
                                  LoadForm(menu)
                                  Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
                              End Sub)

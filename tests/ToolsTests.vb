@@ -75,6 +75,7 @@ Public Class ToolsTests
         UI.TakeMessages()
         UI.Answers.Enqueue(DialogResult.OK)
         UI.Run(Sub()
+                   Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
                    LoadForm("BACKUP DATABASE")
                    Global.ZensaNo.My.MyProject.Forms.frmBackupManager = Nothing
                End Sub)
