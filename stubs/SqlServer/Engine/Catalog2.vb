@@ -79,6 +79,9 @@ Namespace Engine
 
         Private Function ColumnsSql(s As Session, p As String, schema As String) As String
             ' A view SQLite no longer compiles (a view or table under it was made again without a column) is left out, as SQL Server's catalog still answers then.
+            ' Found again only when the catalog has changed: the database update asks sys.columns hundreds of times.
+            Dim key = s.File & "|" & p & "|" & schema, ver = Catalog.Version, hit As Tuple(Of Integer, List(Of String)) = Nothing
+            If BrokenViews.TryGetValue(key, hit) AndAlso hit.Item1 = ver Then Return ColumnsSql(p, schema, hit.Item2)
             Dim views As New List(Of String), broken As New List(Of String)
             Using rd = s.Query($"SELECT name FROM {p}sqlite_master WHERE type = 'view'")
                 While rd.Read : views.Add(rd.GetString(0)) : End While
@@ -86,6 +89,13 @@ Namespace Engine
             For Each v In views
                 Try : s.Scalar("SELECT count(*) FROM pragma_table_xinfo(@v, @s)", "@v", v, "@s", schema) : Catch ex As Exception : broken.Add(Catalog.Lit(v)) : End Try
             Next
+            BrokenViews(key) = Tuple.Create(ver, broken)
+            Return ColumnsSql(p, schema, broken)
+        End Function
+
+        Private ReadOnly BrokenViews As New ConcurrentDictionary(Of String, Tuple(Of Integer, List(Of String)))
+
+        Private Function ColumnsSql(p As String, schema As String, broken As List(Of String)) As String
             Return $"SELECT o.object_id, o.name AS tbl, o.type AS otype, x.name, x.cid + 1 AS ord, coalesce(c.type, x.type) AS tt, coalesce(c.nullable, 1 - x.""notnull"") AS nullable, " &
                    $"CASE WHEN i.col IS NULL THEN 0 ELSE 1 END AS ident, CASE WHEN x.hidden IN (2, 3) THEN 1 ELSE 0 END AS computed, c.dflt FROM ({ObjectsSql(p)}) o " &
                    $"JOIN pragma_table_xinfo(o.name, {Catalog.Lit(schema)}) x LEFT JOIN {p}__tsql_columns c ON c.tbl = o.name AND c.col = x.name " &
