@@ -1,4 +1,7 @@
 Public Class frmEditWindow
+    ' Its own search list: the shared frmSearchFast is the MDI child that ShowSearch opens, and Mono cannot make it one
+    ' again once it has sat in this window's panel.
+    Private ReadOnly Search As New frmSearchFast
     Private Sub frmEditWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Icon = frmMDIParent.Icon
@@ -142,13 +145,13 @@ Public Class frmEditWindow
             Me.Cursor = Cursors.WaitCursor
             MIndexNEwEditAnalyse = 1
             ' The search form is placed in the panel first and then told which list to show.
-            addchildformtopanel(frmSearchFast)
+            addchildformtopanel(Search)
             Dim SelectNode As TreeNode
             SelectNode = trvMain.SelectedNode
             ' Master nodes are added without a key, so their Name is empty and Val gives 0. Only
             ' transaction nodes pass a real voucher type ID. If this fails, for example with no
             ' selected node, only the cursor is reset and no message is shown.
-            frmSearchFast.SetFormType(Me, "", UCase(trvMain.SelectedNode.Text), CInt(Val(trvMain.SelectedNode.Name)), "", DateTime.MinValue, DateTime.MinValue)
+            Search.SetFormType(Me, "", UCase(trvMain.SelectedNode.Text), CInt(Val(trvMain.SelectedNode.Name)), "", DateTime.MinValue, DateTime.MinValue)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

@@ -171,7 +171,7 @@ Public Class FocusTests
         Dim search = Function(node As String) UI.Run(Function()
                                                          w.trvMain.SelectedNode = w.trvMain.Nodes(0).Nodes.Cast(Of TreeNode).SelectMany(Function(x) x.Nodes.Cast(Of TreeNode)).First(Function(x) x.Text = node)
                                                          w.btnEdit.PerformClick()
-                                                         Return Global.ZensaNo.My.MyProject.Forms.frmSearchFast
+                                                         Return w.SplitContainer1.Panel2.Controls.OfType(Of frmSearchFast).Single
                                                      End Function)
         ' The tax mode searched by its name and its row edited: the Tax Mode window opens on it.
         Dim s = search("TaxMode")

@@ -66,7 +66,9 @@ Public Class SchemaTests
                               f.txtName.Text = agent
                               f.btnSave.PerformClick()
                               f.btnSearch.PerformClick()
-                              Return Found(agent)
+                              Dim r = Found(agent)
+                              Global.ZensaNo.My.MyProject.Forms.frmSearchFast.btnClose.PerformClick()
+                              Return r
                           End Function)
         Assert.Single(rows)
         Assert.Contains("|" & agent & "|", rows(0))
@@ -165,6 +167,8 @@ Public Class SchemaTests
                    Opened(Of frmAccountsGroup)().cmdSearch.PerformClick()
                    Assert.Single(Found(name))
                    Global.ZensaNo.My.MyProject.Forms.frmSearchFast.btnDelete.PerformClick()
+                   ' Closed as the user leaves it: left open, the next search shown in it keeps this text as its filter.
+                   Global.ZensaNo.My.MyProject.Forms.frmSearchFast.btnClose.PerformClick()
                End Sub)
         Dim m = UI.TakeMessages()
         Assert.DoesNotContain("Can't Delete", m)
