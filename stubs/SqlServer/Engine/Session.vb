@@ -234,13 +234,19 @@ Namespace Engine
             End Get
         End Property
 
+        ' Sessions end in bursts (a client's collector closes hundreds of connections it left open at once): their SQLite
+        ' connections are closed one at a time: freeing hundreds together starved a new login's schema read past its timeout.
+        Private Shared ReadOnly CloseLock As New Object
+
         Public Sub Dispose() Implements IDisposable.Dispose
             SyncLock Gate
                 Try
                     If TranCount > 0 Then RollbackTran()
                 Catch
                 End Try
-                Conn?.Dispose()
+                SyncLock CloseLock
+                    Conn?.Dispose()
+                End SyncLock
             End SyncLock
         End Sub
     End Class
