@@ -181,32 +181,6 @@ Public Class PrintPathTests
         Throw New Exception("Nothing printed: " & UI.TakeMessages())
     End Function
 
-    ''' <summary>
-    ''' The voucher saved on a seeded type printed at once: its scheme had no layout yet, so its designer opened on the
-    ''' voucher. There the layout is made of the fields named, and saved; then print prints it.
-    ''' </summary>
-    Private Shared Function DesignAndPrint(fields As String(), print As Action, mark As String) As String
-        Dim d = UI.Run(Function() Application.OpenForms.OfType(Of frmReportDesigner).LastOrDefault)
-        Assert.True(d IsNot Nothing, UI.TakeMessages())
-        UI.Run(Sub()
-                   For Each c In {d.chkHeader, d.chkFields, d.chkFooter}
-                       For i = 0 To c.Items.Count - 1
-                           If fields.Contains(c.ItemName(i)) Then c.SetItemChecked(i, True)
-                       Next
-                   Next
-                   ' Preview saves the layout.
-                   d.mnuPreview.PerformClick()
-                   For i = 1 To 200
-                       Application.DoEvents()
-                       If Application.OpenForms.OfType(Of frmReportViewer).Any Then Exit For
-                       Threading.Thread.Sleep(20)
-                   Next
-                   Application.OpenForms.OfType(Of frmReportViewer).FirstOrDefault?.Close()
-                   d.Close()
-               End Sub)
-        Return Printed(print, mark)
-    End Function
-
     ''' <summary>The whole amount in words printed: its box grows to more lines, which the page's layout may set beside other fields.</summary>
     Private Shared Sub InWords(words As String, text As String)
         For Each w In words.Split(" "c)
@@ -223,56 +197,41 @@ Public Class PrintPathTests
     Public Sub Seeded_Sales_And_Purchase_Print_With_F6_And_A_Receipt_On_Save_To_The_Default_Printer()
         Drive()
         Dim code = "PB" & Now.Ticks Mod 100000000 : NewItem(code, "120")
-        Try
-            ' Print Immediately After Save on, as the Voucher Type window sets it for admin.
-            Session.Scalar("Delete From tblvchtypeGenSettings Where VchTypeID In (1, 2, 7) And SettingsName='blnprintimmediately' Insert Into tblvchtypeGenSettings (VchTypeID, SettingsName, SettingsDescription, BlnEnabled, UserID) Select VchTypeID, 'blnprintimmediately', 'Print Immediately After Save', 1, 1 From tblVchType Where VchTypeID In (1, 2, 7) Select 1")
-            ' A sale of 3 at 120.
-            Save(1, code, "3")
-            Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
-            Dim text = DesignAndPrint({"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}, Sub()
-                                                                                                       LoadForm("", True, inv, False, 1, 1)
-                                                                                                       F6(Opened(Of frmtransaction)())
-                                                                                                   End Sub, code)
-            ' The bill number, the line (item, quantity 3, amount 360.00), the bill amount and its words.
-            Assert.StartsWith(CStr(Session.Scalar("select InvNo from tblSales where InvId=" & inv)) & " ", text)
-            Assert.Contains(code, text)
-            Assert.Contains(" 3 360.00 ", text)
-            Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "360\.00").Count)
-            InWords("Rupees Three Hundred Sixty Only", text)
-            ' A purchase of 5 at the item's purchase rate, 80, in the window the seeded type opens.
-            Save(2, code, "5")
-            inv = CLng(Session.Scalar("select max(InvID) from tblPurchaseItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
-            text = DesignAndPrint({"InvNo", "ItemName", "Qty", "INetAmount", "BillAmt", "InWords"}, Sub()
-                                                                                                  LoadForm("", True, inv, False, 2, 2)
-                                                                                                  F6(Opened(Of frmtransaction)())
-                                                                                              End Sub, code)
-            Assert.Contains(code, text)
-            Assert.Contains(" 5 400.00 ", text)
-            InWords("Rupees Four Hundred Only", text)
-            ' A receipt of 500 from a ledger into cash.
-            ' A receipt of 500 from a ledger into cash; saved, the next receipt prints at once.
-            Dim receipt = Sub(narration As String)
-                              LoadForm("", False, 0, False, 7, 7)
-                              Dim w = Opened(Of frmReceiptGST)()
-                              w.cmbLedger.SelectItem(3)
-                              w.txtNarration.Text = narration
-                              w.txtSearch.Text = "CashDiscount Received"
-                              w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
-                              w.txtAmount.Text = "500"
-                              w.btnFill.PerformClick()
-                              w.btnSave.PerformClick()
-                              w.Close()
-                          End Sub
-            UI.Run(Sub() receipt("R1" & code))
-            text = DesignAndPrint({"InvNo", "LName", "Amount", "NetAmount", "UserNarration", "InWords"}, Sub() receipt("R2" & code), "R2" & code)
-            ' The ledger's line (its amount as stored), the receipt's amount and its words.
-            Assert.Matches("CashDiscount 500 Received 500\.00 ", text)
-            InWords("Rupees Five Hundred Only", text)
-        Finally
-            ' Other tests' vouchers of the seeded types don't print.
-            Session.Scalar("Update tblReportXML Set ReportData='' Where VchtypeID In (1, 2, 7) And ReportName='Windows' Select 1")
-            Session.Scalar("Delete From tblvchtypeGenSettings Where VchTypeID In (1, 2, 7) And SettingsName='blnprintimmediately' Select 1")
-        End Try
+        ' A sale of 3 at 120, printed again with F6 in its reopened bill, in the shipped layout.
+        Save(1, code, "3")
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+        Dim text = Printed(Sub()
+                               LoadForm("", True, inv, False, 1, 1)
+                               F6(Opened(Of frmtransaction)())
+                           End Sub, code)
+        ' The voucher's name and number, the line (item, quantity 3, rate, amount 360.00), the bill amount and its words.
+        Assert.Contains(" Sales " & CStr(Session.Scalar("select InvNo from tblSales where InvId=" & inv)) & " ", text)
+        Assert.Contains(code & " ITEM 3 120.00 360.00 360.00 ", text)
+        InWords("Rupees Three Hundred Sixty Only", text)
+        ' A purchase of 5 at the item's purchase rate, 80, in the window the seeded type opens.
+        Save(2, code, "5")
+        inv = CLng(Session.Scalar("select max(InvID) from tblPurchaseItem where ItemID=(select ItemID from tblItemMaster where ItemCode='" & code & "')"))
+        text = Printed(Sub()
+                           LoadForm("", True, inv, False, 2, 2)
+                           F6(Opened(Of frmtransaction)())
+                       End Sub, code)
+        Assert.Contains(" 5 80.00 400.00 ", text)
+        InWords("Rupees Four Hundred Only", text)
+        ' A receipt of 500 from a ledger into cash prints as it is saved.
+        text = Printed(Sub()
+                           LoadForm("", False, 0, False, 7, 7)
+                           Dim w = Opened(Of frmReceiptGST)()
+                           w.cmbLedger.SelectItem(3)
+                           w.txtNarration.Text = "R" & code
+                           w.txtSearch.Text = "CashDiscount Received"
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                           w.txtAmount.Text = "500"
+                           w.btnFill.PerformClick()
+                           w.btnSave.PerformClick()
+                           w.Close()
+                       End Sub, "R" & code)
+        ' The ledger's line (its amount as stored), the receipt's amount, its words and narration.
+        Assert.Matches("CashDiscount Received 500 500\.00 Rupees Five Hundred Only R" & code, text)
     End Sub
 
     <Fact>

@@ -74,6 +74,16 @@ Public Class SchemaTests
         Assert.Contains("|" & agent & "|", rows(0))
     End Sub
 
+    ''' <summary>Closes the open receipt window once its save has ended: a receipt prints as it is saved, and the save clears the window after.</summary>
+    Private Shared Sub CloseSaved()
+        Dim f = UI.Run(Function() Opened(Of frmReceiptGST)())
+        For i = 1 To 100
+            If UI.Run(Function() Val(f.lblBalance.Text)) = 0 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        UI.Run(Sub() f.Close())
+    End Sub
+
     <Fact>
     Public Sub A_Saved_Receipt_And_Payment_Reopen_With_Their_Lines_And_The_Cheque_Status_Changes()
         Session.Login()
@@ -90,8 +100,8 @@ Public Class SchemaTests
                                   f.txtChequeno.Text = cheque & vchType
                                   f.cmbStatus.Text = status
                                   f.btnSave.PerformClick()
-                                  f.Close()
                               End Sub)
+                       CloseSaved()
                    End Sub
         save(7, "CashDiscount Received", "Holding")
         save(8, "Agent Commission", "Collected")
@@ -105,14 +115,16 @@ Public Class SchemaTests
                                                                                               If collect Then
                                                                                                   f.cmbStatus.Text = "Collected"
                                                                                                   f.btnSave.PerformClick()
+                                                                                              Else
+                                                                                                  f.Close()
                                                                                               End If
-                                                                                              f.Close()
                                                                                               Return r
                                                                                           End Function)
         Assert.Equal({"Agent Commission|640.00"}, lines(payment, 8, False))
         ' Closed unsaved, the payment asks whether to close.
         Assert.Equal("You Are About To Close The Window.Are You Sure?", UI.TakeMessages())
         Assert.Equal({"CashDiscount Received|640.00"}, lines(receipt, 7, True))
+        CloseSaved()
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
         Assert.Equal("Collected", CStr(Session.Scalar("select Status from tblAccVoucher where InvId=" & receipt)))

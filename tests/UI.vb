@@ -16,6 +16,9 @@ Public Module UI
         If mInvoker Is Nothing Then Start()
         Dim err As Exception = Nothing
         mInvoker.Invoke(New MethodInvoker(Sub()
+                                              ' Fonts the windows left are freed now, while this thread waits: Mono's libgdiplus frees them unsafely
+                                              ' on the finalizer thread while this one draws, and at times corrupts its heap (double free).
+                                              GC.Collect() : GC.WaitForPendingFinalizers()
                                               Try
                                                   action()
                                               Catch ex As Exception
