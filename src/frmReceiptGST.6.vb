@@ -7,7 +7,7 @@ Partial Public Class frmReceiptGST
 
     ''' <summary>
     ''' Sets the form up for one voucher type. mytrans is loaded first and every later step reads
-    ''' from it. The form is hidden until the grids are built. A runtime error in any step skips
+    ''' from it. The form is shown once the grids are built. A runtime error in any step skips
     ''' only that statement.
     ''' </summary>
     Public Sub SetWindow(ByVal MVchTypeID)
@@ -15,7 +15,6 @@ Partial Public Class frmReceiptGST
         ' failed. A bad query or column index therefore leaves that one control unset, and setup
         ' goes on without an error shown.
         On Error GoTo L2
-        Me.Visible = False
         mytrans.MVchTypeID = MVchTypeID
         ' Must run before anything that reads mytrans, such as the numbering, flags, column widths
         ' or debit groups.

@@ -14,7 +14,6 @@ Partial Public Class frmtransaction
         ' therefore never stops the setup; the method runs to its end with that one step left
         ' undone.
         On Error GoTo L15
-        Me.Visible = False
 
         mytrans.MVchTypeID = MVchTypeID
         ' FillVchTypeClass loads the voucher-type settings into mytrans. It must run before any
@@ -985,8 +984,8 @@ Partial Public Class frmtransaction
         dgvSubMenu.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         DGVBillSearch.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
 
-        ' The form stays hidden from the start of this method until here, and the edit mode is
-        ' reset so the screen opens for a new entry.
+        ' Not hidden at the start: under Mono a shown MDI child hidden and shown again stays under the
+        ' window activated meanwhile. The edit mode is reset so the screen opens for a new entry.
         mytrans.BlnEditMode = False
         Me.Visible = True
         Dim libararymode As Boolean = True
