@@ -58,8 +58,7 @@ Public Class PrintPathTests
                            Enter(w, code, qty)
                            Return w
                        End Function)
-        Dim t = UI.Run(Function() f.SaveThisTransaction())
-        Assert.True(t.Wait(60000) AndAlso t.Result = "", UI.TakeMessages())
+        SalesTests.Save(f)
     End Sub
 
     ''' <summary>The report window of today's Sales Day Book, opened from the Sales Reports menu.</summary>
@@ -96,39 +95,9 @@ Public Class PrintPathTests
     Public Sub A_Backup_Writes_Its_File_After_A_Failed_One_And_Restores_A_Changed_Record()
         Dim d = Drive()
         Dim code = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        UI.OnDialog = Sub(w)
-                          Dim c = CType(w, frmCompanySettings)
-                          c.txtCompanyName.Text = "Backup Print Co"
-                          c.txtCompanyCode.Text = code
-                          c.BeginInvoke(New MethodInvoker(Sub()
-                                                              c.btnSave.PerformClick()
-                                                              If c.Visible Then c.Close()
-                                                          End Sub))
-                      End Sub
-        UI.Run(Sub()
-                   LoadForm("CREATECOMPANY")
-                   Global.ZensaNo.My.MyProject.Forms.frmCompanySettings = Nothing
-               End Sub)
+        ToolsTests.CreateCompany("Backup Print Co", code)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, code & ".back")
-        Dim restore = False
-        UI.OnDialog = Sub(w)
-                          If TypeOf w Is frmBackupManager Then
-                              Dim b = CType(w, frmBackupManager)
-                              w.BeginInvoke(New MethodInvoker(Sub()
-                                                                  If restore Then
-                                                                      b.btnBrowseRestoreFile.PerformClick()
-                                                                      b.cmdrestore.PerformClick()
-                                                                  Else
-                                                                      b.cmbBackupDatabase.SelectItem(code)
-                                                                      b.btnBrowseBackupPath.PerformClick()
-                                                                      b.cmdBackup.PerformClick()
-                                                                  End If
-                                                                  b.Close()
-                                                              End Sub))
-                          Else
-                              ToolsTests.FileDialogPick(w, file)
-                          End If
-                      End Sub
+        UI.OnDialog = ToolsTests.BackupWindow(code, file)
         Dim run = Function(menu As String)
                       UI.TakeMessages()
                       UI.Run(Sub()
@@ -151,7 +120,6 @@ Public Class PrintPathTests
         Assert.True(IO.File.Exists(file), m)
         ' A record changed after the backup comes back with the restore.
         Session.Scalar("Update [" & code & "].dbo.tblCompanyMaster Set CompanyName='Changed' Select 1")
-        restore = True
         m = run("Restore Database")
         Assert.Contains("Restored database successfully.", m)
         Assert.Equal("Backup Print Co", Session.Scalar("Select CompanyName From [" & code & "].dbo.tblCompanyMaster"))

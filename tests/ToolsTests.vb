@@ -46,6 +46,31 @@ Public Class ToolsTests
         f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Answers the Backup and Restore windows as a user does: with no file yet, a backup of the company to file; with
+    ''' the file, a restore from it.
+    ''' </summary>
+    Friend Shared Function BackupWindow(code As String, file As String) As Action(Of Form)
+        Return Sub(f)
+                   If TypeOf f Is frmBackupManager Then
+                       Dim b = CType(f, frmBackupManager)
+                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                           If IO.File.Exists(file) Then
+                                                               b.btnBrowseRestoreFile.PerformClick()
+                                                               b.cmdrestore.PerformClick()
+                                                           Else
+                                                               b.cmbBackupDatabase.SelectItem(code)
+                                                               b.btnBrowseBackupPath.PerformClick()
+                                                               b.cmdBackup.PerformClick()
+                                                           End If
+                                                           b.Close()
+                                                       End Sub))
+                   Else
+                       FileDialogPick(f, file)
+                   End If
+               End Sub
+    End Function
+
     <Fact>
     Public Sub A_Backup_Taken_In_The_Backup_Window_Restores_As_The_Company()
         Session.Login()
@@ -54,24 +79,7 @@ Public Class ToolsTests
         Dim code = CreateCompany("Backup Co")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, code & ".back")
         ' Backup from the Tools menu's Backup Database; the company is lost; Restore Database brings it back.
-        UI.OnDialog = Sub(f)
-                          If TypeOf f Is frmBackupManager Then
-                              Dim b = CType(f, frmBackupManager)
-                              f.BeginInvoke(New MethodInvoker(Sub()
-                                                                  If IO.File.Exists(file) Then
-                                                                      b.btnBrowseRestoreFile.PerformClick()
-                                                                      b.cmdrestore.PerformClick()
-                                                                  Else
-                                                                      b.cmbBackupDatabase.SelectItem(code)
-                                                                      b.btnBrowseBackupPath.PerformClick()
-                                                                      b.cmdBackup.PerformClick()
-                                                                  End If
-                                                                  b.Close()
-                                                              End Sub))
-                          Else
-                              FileDialogPick(f, file)
-                          End If
-                      End Sub
+        UI.OnDialog = BackupWindow(code, file)
         UI.TakeMessages()
         UI.Answers.Enqueue(DialogResult.OK)
         UI.Run(Sub()
