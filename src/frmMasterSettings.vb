@@ -425,7 +425,7 @@ Public Class frmMasterSettings
                     ' Load types carry item data 0 to 3 in the order Centre, Left, Maximixed,
                     ' Individual Window, and the save writes that number into SortOrder. Item data
                     ' equals the index here, so a stored "2" selects Maximixed.
-                    If cboLoadType.Items.Count > 0 And rs("SortOrder") <> "" Then cboLoadType.SelectItem(Val(rs("SortOrder").ToString))
+                    If cboLoadType.Items.Count > 0 And rs("SortOrder").ToString <> "" Then cboLoadType.SelectItem(Val(rs("SortOrder").ToString))
                     ' cboShortKey keeps the default DropDown style, so setting Text shows the
                     ' stored key even when it is not one of the list items.
                     cboShortKey.Text = rs.fields("EasyKey")

@@ -295,4 +295,28 @@ Public Class MastersTests
         Assert.Equal(80.0, CDbl(Session.Scalar("select Conversion from tblCurrencyDetail where CurrencyID=" & cid)))
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    ''' <summary>Master Settings (Edit Window, MasterSettings, Edit on a master) shows the stored load type, key and features and saves a change.</summary>
+    <Fact>
+    Public Sub Master_Settings_Reopen_With_What_Was_Saved()
+        Session.Login()
+        UI.TakeMessages()
+        Dim f = Open(Of frmMasterSettings)("MasterSettings", 525)
+        UI.Run(Sub()
+                   Assert.Equal(2, f.lstFeatures.Items.Count)
+                   f.cboLoadType.SelectedIndex = 2
+                   f.cboShortKey.Text = "Alt+F9"
+                   f.lstFeatures.SetItemChecked(0, True)
+                   f.lstFeatures.SetItemChecked(1, False)
+                   f.btnSave.PerformClick()
+               End Sub)
+        f = Open(Of frmMasterSettings)("MasterSettings", 525)
+        UI.Run(Sub()
+                   Assert.Equal("Maximixed", f.cboLoadType.Text)
+                   Assert.Equal("Alt+F9", f.cboShortKey.Text)
+                   Assert.Equal("blnShowStateType", f.lstFeatures.GetCheckedItemDataString)
+                   f.Close()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
