@@ -292,6 +292,9 @@ Partial Public Class frmtransaction
                 End If
             End If
             dblDiscAmount = VAL(Me.txtDiscAmount.Text)
+            ' The gift voucher check of the offers below reads the bill total from the summary,
+            ' cleared above: it gets the first pass's total.
+            dgv.SetValue(cIGST, FormatAmt(Val(dblTotalAmt), DCSApp.Gdecimal))
             ' These totals are rebuilt in the second pass after the bill discount. Keeping the
             ' first-pass sums would count each row twice.
             dblTotalAmt = 0
@@ -462,9 +465,9 @@ Partial Public Class frmtransaction
             dgv.SetValue(cRateinclusive, FormatAmt(Val(dblRateInclusive), DCSApp.Gdecimal))
 
             ' The bill discount is already inside dblTotalAmt through the second pass, so only
-            ' cash discount and other expense are applied here.
-            BalanceAmt = FormatAmt(Val(dblTotalAmt) - Val(txtCashDiscount.Text) + Val(txtOtherExpense.Text), "")
-            BalanceAmt = FormatAmt(Val(dblTotalAmt) - Val(txtCashDiscount.Text) + Val(txtOtherExpense.Text), "")
+            ' cash discount, the gift voucher and other expense are applied here.
+            BalanceAmt = FormatAmt(Val(dblTotalAmt) - Val(txtCashDiscount.Text) - Val(txtGvDiscount.Text) + Val(txtOtherExpense.Text), "")
+            BalanceAmt = FormatAmt(Val(dblTotalAmt) - Val(txtCashDiscount.Text) - Val(txtGvDiscount.Text) + Val(txtOtherExpense.Text), "")
             Dim dblRoundOff As Double
 
             If mytrans.IntRoundOffMode > 0 Then

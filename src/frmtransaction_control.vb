@@ -341,7 +341,7 @@ Partial Public Class frmtransaction
                         If Val(dgv.GetValue(cIGST).ToString) > Val(rs("EligibilityBillAmount")) Then
                             If Val(rs("GiftVchAmount")) > 0 Then
                                 txtGvDiscount.Text = rs("GiftVchAmount")
-                                CALCTOTAL(False)
+                                CALCTOTAL(True)
                             End If
                         End If
                     End If

@@ -12,7 +12,7 @@ Public Class FocusTests
     End Sub
 
     ''' <summary>Clicks c (left button down and up at x, y) and types text into it: each character's key message, Enter as its key down.</summary>
-    Private Shared Sub ClickAndType(c As Control, text As String, Optional x As Integer = 5, Optional y As Integer = 5)
+    Friend Shared Sub ClickAndType(c As Control, text As String, Optional x As Integer = 5, Optional y As Integer = 5)
         Post(c, &H201, 1, x, y) : Post(c, &H202, 0, x, y)
         For Each ch In text
             If ch = vbCr Then Post(c, &H100, Keys.Return) : Post(c, &H101, Keys.Return) Else Post(c, &H102, AscW(ch))

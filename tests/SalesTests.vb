@@ -14,7 +14,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
-    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False) As Long
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False) As Long
         Dim name = "ST " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
@@ -29,6 +29,7 @@ Public Class SalesTests
                    Dim admin = v.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = DCSApp.strusergroupid).Index
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYOFFER").Cells(admin).Value = offer
+                   v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYGIFTVOUCHER").Cells(admin).Value = gift
                    v.btnSave.Focus()
                    v.btnSave.PerformClick()
                End Sub)
@@ -282,6 +283,56 @@ Public Class SalesTests
                 ' The settled points leave the point ledger: 20 + 10 earned now - 15 settled.
                 Assert.Equal(15.0, CDbl(Session.Scalar("select sum(DrPoint-CrPoint) from tblCCardLedger where CustomerID=" & lid)))
             End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Gift_Voucher_Issued_On_A_Sale_Is_Typed_Into_The_Next_And_Taken_Off_It()
+        Session.Login()
+        Dim code = "SG" & Now.Ticks Mod 100000000 : NewItem(code, "5")
+        Dim vt = NewSalesType(False, 0, False, False, True)
+        SchemaTests.NewLedger(code, "10KEY")
+        ' An offer: a bill above 300 gives a voucher of 50.
+        WithCustomerOffers(Sub() UI.Run(Sub()
+                                            LoadForm("", False, 0, False, 77)
+                                            Dim o = Opened(Of frmOffers)()
+                                            o.txtOfferName.Text = code
+                                            o.txtGiftVoucherName.Text = code
+                                            o.TxtGiftWhenBillAmtGreater.Text = "300"
+                                            o.txtGiftVchAmt.Text = "50"
+                                            o.btnSave.PerformClick()
+                                        End Sub))
+        Assert.True(Session.Scalar("select ID from tblOffer where OfferName='" & code & "'") IsNot Nothing, UI.TakeMessages())
+        Dim sale = Function(qty As String) UI.Run(Function()
+                                                      LoadForm("", False, 0, False, vt, 1)
+                                                      Dim w = Opened(Of frmtransaction)()
+                                                      FocusTests.ClickAndType(w.txtpartySearch, code & vbCr)
+                                                      Enter(w, code, qty)
+                                                      Return w
+                                                  End Function)
+        ' A bill of 440 issues a voucher of 50.
+        UI.OnDialog = Sub(d) CType(d, frmcustomerpointsSettling).btnSave.PerformClick()
+        Save(sale("88"))
+        Dim first = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
+        Dim no = CStr(Session.Scalar("select GiftVoucherNo from tblGiftVoucher where STATUS='ACTIVE' and SaleVchTypeID=" & vt & " and SaleRefID=" & first))
+        Assert.Equal(50D, CDec(Session.Scalar("select GiftVchAmount from tblGiftVoucher where GiftVoucherNo=" & no)))
+        ' The next bill of 375: an unknown number is refused, the voucher's is taken off the bill.
+        Dim f = sale("75")
+        UI.Run(Sub()
+                   FocusTests.ClickAndType(f.txtGiftVoucherNo, "999" & vbCr)
+                   Assert.Equal("", f.txtGiftVoucherNo.Text)
+                   FocusTests.ClickAndType(f.txtGiftVoucherNo, no & vbCr)
+                   Assert.Equal(50.0, Val(f.txtGvDiscount.Text))
+                   Assert.Equal(325.0, Val(f.lblBalance.Text))
+               End Sub)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & vt)
+        Assert.Equal(no, CStr(Session.Scalar("select GiftVoucherNo from tblSales where InvID=" & inv)))
+        Assert.Equal(50.0, CDbl(Session.Scalar("select GiftVoucherAmount from tblSales where InvID=" & inv)))
+        Assert.Equal(325.0, CDbl(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal("REDEEMED", Session.Scalar("select STATUS from tblGiftVoucher where GiftVoucherNo=" & no))
+        Assert.Equal(CDec(inv), CDec(Session.Scalar("select RedeemSalesID from tblGiftVoucher where GiftVoucherNo=" & no)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub

@@ -10,14 +10,14 @@ Public Class SchemaTests
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>A ledger saved from the Ledger window under group 9; returns its LID.</summary>
-    Private Shared Function NewLedger(name As String) As Long
+    ''' <summary>A ledger saved from the Ledger window under group 9 (or the group node given); returns its LID.</summary>
+    Friend Shared Function NewLedger(name As String, Optional group As String = "9KEY") As Long
         UI.Run(Sub()
                    LoadForm("LEDGER", False, 0)
                    Dim f = Opened(Of frmLedger)()
                    f.txtName.Text = name
                    f.txtAliasName.Text = name
-                   f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                   f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find(group, True)(0)
                    f.btnSave.PerformClick()
                    f.Close()
                End Sub)
