@@ -141,4 +141,31 @@ Public Class MainWindowTests
             UI.Answers.Clear()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Application_Settings_Saved_With_Only_The_Address_Changed_Keep_Bills_In_Rupees_And_Paise()
+        Session.Login()
+        Dim code = "AS" & Now.Ticks Mod 100000000 : NewItem(code, "100.5")
+        UI.TakeMessages()
+        UI.Run(Sub()
+                   Main.tsmApplicationSettingsToolStripMenuItems.PerformClick()
+                   Dim s = Opened(Of frmsettings)()
+                   s.txtaddress.Text = "1 Market Road"
+                   s.btnSave.PerformClick()
+                   s.Close()
+               End Sub)
+        Assert.EndsWith("Settings saved", UI.TakeMessages())
+        LoginAs("admin", "admin")
+        ' A bill's amount with two decimals, its words in Rupees and Paise.
+        Dim bill = UI.Run(Function()
+                              LoadForm("", False, 0, False, 1, 1)
+                              Dim w = Opened(Of frmtransaction)()
+                              Enter(w, code, "1")
+                              Return {w.lblBalance.Text, DCSApp.MajorCurrency, DCSApp.MinorCurrency}
+                          End Function)
+        Assert.Equal({"100.50", "Rupees", "Paise"}, bill)
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub() Opened(Of frmtransaction)().Close())
+        UI.Answers.Clear()
+    End Sub
 End Class

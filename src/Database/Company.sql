@@ -711,6 +711,9 @@ INSERT INTO tblHSNCode (HSNID, HSNCODE, HSNDECRIPTION, HSNCodeUnique, TaxClassID
  (-1,'NOT APPLICABLE','','NOT APPLICABLE',1,0,'Service',0,'',0)
 INSERT INTO tblHSNCodeDetail (HSNID, TaxClassID, TaxClass, BlnEffectiveDate, EffectiveDate, blnSlabSystem, slabtaxString) VALUES (1,1,'GST 0%',0,'01-Apr-2017',0,'')
 INSERT INTO tblPriceList (PLID, PriceList, PriceListName, ActiveStatus) VALUES (1,'SRate1','SRate1',1), (2,'SRate2','SRate2',1), (3,'SRate3','SRate3',1), (4,'SRate4','SRate4',1), (5,'SRate5','SRate5',1), (6,'MRP','MRP',1)
+-- The options the login takes when their row is missing, so that Application Settings shows and saves them back.
+INSERT INTO tblAppSettings (KeyName, valueName) VALUES ('TaxAndDutiesSettings','GST'), ('MajorCurrency','Rupees'), ('MinorCurrency','Paise'),
+ ('Language','English'), ('AlternateLanguage','English'), ('CurrencyDecimals','2'), ('QtyDecimalFormat','2')
 INSERT INTO tblCountry (CountryID, Country) VALUES (0,'India')
 -- The currencies the Currency Exchange window offers (the six of the Currency master and the cash desk).
 INSERT INTO tblCurrency (CurrencyID, FormalName, CurrencySymbol) VALUES (1,'USD','USD'), (2,'SAR','SAR'), (3,'BHD','BHD'), (4,'AED','AED'), (5,'KWD','KWD'), (6,'OMR','OMR')
