@@ -7,11 +7,11 @@ Public Class AccountsTests
     End Sub
     Private Const Cash As Integer = 3, Bank As Integer = 4
 
-    ''' <summary>Opens an account voucher window as the menu does, enters one ledger line (search, pick, amount, fill) and saves it; returns the saved InvId (0 when nothing was saved).</summary>
-    Private Shared Function SaveVoucher(vchTypeID As Integer, account As Integer, ledger As String, amount As Double, Optional fill As Action(Of frmReceiptGST) = Nothing) As Long
+    ''' <summary>Opens an account voucher window as the menu does (or reopens the voucher edit), enters one ledger line (search, pick, amount, fill) and saves it; returns the saved InvId (0 when nothing was saved).</summary>
+    Private Shared Function SaveVoucher(vchTypeID As Integer, account As Integer, ledger As String, amount As Double, Optional fill As Action(Of frmReceiptGST) = Nothing, Optional edit As Long = 0) As Long
         Dim narration = "T" & Guid.NewGuid.ToString("N").Substring(0, 12)
         UI.Run(Sub()
-                   LoadForm("", False, 0, False, vchTypeID, vchTypeID)
+                   LoadForm("", edit > 0, edit, False, vchTypeID, vchTypeID)
                    Dim f = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmReceiptGST).Last
                    f.cmbLedger.SelectItem(account)
                    f.txtNarration.Text = narration
@@ -139,6 +139,41 @@ Public Class AccountsTests
         Assert.Equal(total(1), total(2))
         ' Its profit and loss line: this period's profit plus what earlier postings and opening stock left (other tests' data).
         Assert.Equal(profit(), Figure(Statement("BALANCESHEET", True), "    Current Period"))
+    End Sub
+    <Fact>
+    Public Sub Ledger_Balances_Shown_In_A_Voucher_Window_Are_The_Trial_Balance_Figures()
+        Session.Login()
+        Const Party As String = "Agent Commission"
+        Dim r = SaveVoucher(7, Cash, Party, 400), p = SaveVoucher(8, Cash, Party, 150)
+        ' The receipt edited with a second line of 100, the payment deleted.
+        SaveVoucher(7, Cash, Party, 100, , r)
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub()
+                   LoadForm("", True, p, False, 8, 8)
+                   Opened(Of frmReceiptGST)().btnDelete.PerformClick()
+                   Opened(Of frmReceiptGST)().Close()
+               End Sub)
+        Assert.Equal(-500.0, Posted(r, 7, 44))
+        Assert.Equal(0.0, Posted(p, 8, 44))
+        ' A new receipt shows its cash account's balance, the party's in its search list and, once picked, beside its line.
+        Dim shown = UI.Run(Function()
+                               LoadForm("", False, 0, False, 7, 7)
+                               Dim f = Opened(Of frmReceiptGST)()
+                               f.cmbLedger.SelectItem(Cash)
+                               Dim listed = f.dgvSubMenu.Rows.Cast(Of DataGridViewRow).First(Function(x) Val(x.Cells(0).Value & "") = 44).Cells("CurrentBalance").Value
+                               f.txtSearch.Text = Party
+                               f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Enter))
+                               Dim s = {f.lblLedgerBalance.Text, f.lblQoh.Text, listed & ""}
+                               f.Close()
+                               Return s
+                           End Function)
+        Dim tb = Statement("TRIALBALANCE", True)
+        Dim tbLedger = Function(name As String) tb.Select(Function(x) x.Split("|"c)).Where(Function(c) c(0).Trim = "○ " & name).Sum(Function(c) Val(c(1)) - Val(c(2)))
+        Dim drCr = Function(s As String) If(s.StartsWith("Dr"), 1, -1) * Val(s.Substring(3))
+        Assert.Equal(tbLedger("CASH"), drCr(shown(0)))
+        Assert.Equal(tbLedger(Party), drCr(shown(1)))
+        Assert.Equal(tbLedger(Party), Val(shown(2)))
+        Assert.Contains("Are you sure you want to delete this Voucher", UI.TakeMessages())
     End Sub
     <Fact>
     Public Sub Gift_Voucher_View_Lists_Issued_Vouchers_With_Their_Status()

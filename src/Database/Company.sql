@@ -3,7 +3,7 @@
 -- program's own upgrade code finish it: frmCommandWindow BtnSp_Click, btnVoucher_Click,
 -- cmdUpdateDatabase_Click, btnViews_Click (with CreatingReportViews), cmdUpdateDatabase_Click once
 -- more and btnCriticalupdate_Click. Those create every table, view, procedure, function and seed
--- row they hold (tblVoucher, tblRepacking, tblDepartment, tblUnitMasterGST, GetMaxID,
+-- row they hold (tblRepacking, tblDepartment, tblUnitMasterGST, GetMaxID,
 -- Sp_InsertItemStock, SPVoucherHandling, OpeningStock, vwstockqty, ...), so none is written here.
 -- Tables hold the columns the code uses, already in the state the upgrade leaves them in.
 CREATE TABLE tblItemMaster (ItemID numeric(18,0) NOT NULL PRIMARY KEY, ActiveStatus numeric(18,0), AgentCommPer float, BatchMode varchar(500),
@@ -573,6 +573,22 @@ BEGIN
  UPDATE h SET basebatchunique = i.BatchUnique FROM tblItemHistory h INNER JOIN inserted i ON h.ItemID = i.ItemID AND h.basebatchunique = i.OldBatchUnique
  UPDATE s SET BatchUnique = i.BatchUnique, BatchCode = i.BatchCode, MRP = i.MRP, Prate = i.Prate, Crate = i.Crate, Srate1 = i.Srate1, Srate2 = i.Srate2,
   Srate3 = i.Srate3, Srate4 = i.Srate4, Srate5 = i.Srate5, Expirydate = i.Expirydate FROM tblItemStock s INNER JOIN inserted i ON s.ItemStockID = i.ItemStockID
+END
+GO
+-- The postings (a voucher's pair of rows: DrLID the ledger, CrLID its contra), as the upgrade leaves them, made here so
+-- that their trigger can be; the upgrade's own CREATE passes over it, and its ALTERs add the defaults.
+CREATE TABLE tblVoucher (MainID numeric(18,0) IDENTITY(1,1) NOT NULL, VchID numeric(18,0), VchDate datetime, vchTime datetime, DrLID numeric(18,0),
+ CrLID numeric(18,0), RefID numeric(18,0), AmountD float, AmountC float, AgentID numeric(18,0), SalesManID numeric(9,0), SortOrder numeric(18,0),
+ UserNarration varchar(200), [Optional] numeric(18,0), Reconciled numeric(18,0), ReconcileDate datetime, CurrencyID numeric(18,0), Conversion float,
+ VchTypeID numeric(8,0), CCID numeric(8,0), VchNo varchar(500), Mynarration varchar(5000))
+GO
+-- A ledger's CurrentBalance (the voucher windows' ledger balance, the ledger search lists) follows its postings as they
+-- are saved, changed or deleted: its debits less its credits, rounded to 3 places, as the critical update works it out.
+CREATE TRIGGER Trg_VoucherLedgerBalance ON tblVoucher FOR INSERT, UPDATE, DELETE AS
+BEGIN
+ SET NOCOUNT ON
+ UPDATE tblLedger SET CurrentBalance = ISNULL(ROUND((SELECT SUM(ISNULL(v.AmountD, 0)) - SUM(ISNULL(v.AmountC, 0)) FROM tblVoucher v WHERE v.DrLID = tblLedger.LID), 3), 0)
+ WHERE LID IN (SELECT DrLID FROM inserted UNION SELECT DrLID FROM deleted)
 END
 GO
 -- Weighted average cost per piece of a base batch in a cost centre on each day it moves: all its inward pieces up to
