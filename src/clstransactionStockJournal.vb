@@ -190,7 +190,7 @@ FROM      " & MasterTablename & "  as     tblStockJournal INNER JOIN
 
             While Not Mastercon.eof
                 InvId = Mastercon("InvID")
-                InvId = Mastercon("InvId")
+                Me.InvId = Mastercon("InvId")
                 InvNo = Mastercon("InvNo")
                 AutoNum = Mastercon("AutoNum")
                 Prefix = Mastercon("Prefix")
@@ -216,7 +216,7 @@ FROM      " & MasterTablename & "  as     tblStockJournal INNER JOIN
                 SortNumber = Val(Mastercon("SortNumber"))
 
                 DiscPer = Val(Mastercon("DiscPer"))
-                VchTypeID = Val(Mastercon("VchTypeID"))
+                Me.VchTypeID = Val(Mastercon("VchTypeID"))
                 CCID = Val(Mastercon("CCID"))
 
                 PartyAddress = Mastercon("PartyAddress")
@@ -978,7 +978,7 @@ FROM      " & MasterTablename & "  as     tblStockJournal INNER JOIN
                                    ," & transItems(i).Item.MRP & "
                                    ," & transItems(i).Item.ROL & "
                                    ,'" & transItems(i).Item.Rack.Replace("'", "''") & "'
-                                   ,'" & transItems(i).Item.Manufacturer.MnfName.Replace("'", "''") & "'
+                                   ," & transItems(i).Item.Manufacturer.MnfID & "
                                    ,1
                                    ,0
                                    ,'" & Replace(transItems(i).Item.ProductType, "'", "''") & "'
@@ -1018,7 +1018,7 @@ FROM      " & MasterTablename & "  as     tblStockJournal INNER JOIN
                     End If
                 End If
 
-                If transItems(i).ItemStockID = 0 Then
+                If transItems(i).Item.ItemStock.ItemStockID = 0 Then
                     'create batch. and update batch information
 
                     Dim cmd As New sqlControl

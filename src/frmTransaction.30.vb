@@ -36,7 +36,7 @@ Partial Public Class frmtransaction
 
             ' The form stays disabled while awaiting so the entry cannot be edited or saved
             ' twice meanwhile.
-            Dim blnstatus As Boolean = Await SaveToDatabase(False)
+            Dim blnstatus As Boolean = Await SaveToDatabase(blnForImportOnly)
             Me.Enabled = True
             frmExplorer.Cursor = Cursors.Default
             Me.Focus()

@@ -244,9 +244,6 @@ Partial Public Class frmtransaction
                 Me.txtFree.Text = trans.transItems(count).Free
                 Me.txtItemDiscAmount.Text = trans.transItems(count).ItemDiscount
                 Me.txtItemDiscPer.Text = trans.transItems(count).ItemDiscountPer
-                ' The rate box ends up holding Srate1. The grid rate further down is still taken
-                ' from Rate.
-                Me.txtrate.Text = Val(trans.transItems(count).Srate1)
 
 
                 Me.cboTaxInclusive.Text = trans.transItems(count).RateInclusive
@@ -292,7 +289,7 @@ Partial Public Class frmtransaction
 
                     Me.DGVItem.Item(cPrate, rownos).Value = Val(trans.transItems(count).Prate)
                     Me.DGVItem.Item(cCrate, rownos).Value = Val(trans.transItems(count).CRate)
-                    Me.DGVItem.Item(cItemCode, rownos).Tag = Val(trans.transItems(count).Unit)
+                    Me.DGVItem.Item(CUnit, rownos).Tag = Val(trans.transItems(count).Unit)
                     Me.DGVItem.Item(cCCessPer, rownos).Value = Val(trans.transItems(count).IcessPercent)
                     Me.DGVItem.Item(cCCompCessQty, rownos).Value = Val(trans.transItems(count).IQtyCompCessPer)
                     Me.DGVItem.Item(cFloodCessPer, rownos).Value = Val(trans.transItems(count).iFloodCessPer)

@@ -414,4 +414,68 @@ Public Class ToolsTests
         UI.Run(Sub() FillVchTypeClass(id, t))
         Assert.Equal({"True", "COM3", "Welcome", "True", "COM5", "7"}, {t.PD_BlnPoleDisplayEnabled.ToString, t.PD_Port, t.PD_TestMessage, t.WM_BlnWeighingMachineEnabled.ToString, t.WM_Port, t.WM_DataBit.ToString})
     End Sub
+
+    ''' <summary>The voucher of a master table with a line of the item: its type, party, amounts and line.</summary>
+    Private Shared Function Voucher(master As String, item As String) As Object()
+        Dim rs As New sqlControl
+        rs.Open("select m.VchTypeID, m.LedgerId, m.Party, m.GrossAmt, m.BillAmt, i.Qty, i.Rate from " & master & " m inner join " & master & "Item i on i.InvID=m.InvID inner join tblItemMaster im on im.ItemID=i.ItemID where im.ItemCode='" & item & "'")
+        Assert.Equal(1, rs.RecordCount)
+        Return rs.sqlDT.Rows(0).ItemArray
+    End Function
+
+    <Fact>
+    Public Sub A_Sale_And_A_Purchase_Exported_In_Transaction_Transformation_Import_Into_Another_Company()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        ' A company is a copy of the first: made before the item and its vouchers, it has none of them.
+        Dim code = CreateCompany("Transform Co")
+        Dim item = "TT" & Now.Ticks Mod 100000000, id = NewItem(item, "100")
+        ' A sale of 2 (type 1) and a purchase of 5 (type 2) of the item, each exported in its own file.
+        Dim files As New List(Of String)
+        For Each t In {1, 2}
+            Dim w = UI.Run(Function()
+                               LoadForm("", False, 0, False, t, t)
+                               Dim f = Opened(Of frmtransaction)()
+                               Enter(f, item, CStr(3 * t - 1))
+                               Return f
+                           End Function)
+            SalesTests.Save(w)
+            Dim inv = Session.Scalar("select max(InvID) from " & If(t = 1, "tblSalesItem", "tblPurchaseItem") & " where ItemID=" & id)
+            Thread.Sleep(1100) ' the file is named to the second
+            UI.TakeMessages()
+            files.Add(UI.Run(Function()
+                                 LoadForm("TRANSACTION TRANSFORMATION")
+                                 Dim x = Opened(Of frmTransactionTransformation)()
+                                 x.cboVchtype.SelectItem(t)
+                                 x.dtpFrom.Value = Today.AddYears(-5) : x.dtpTo.Value = Today.AddYears(5)
+                                 x.btnRefresh.PerformClick()
+                                 x.dgvTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(1).Value) = Val(inv)).Cells(0).Value = True
+                                 x.btnSyncAll.PerformClick()
+                                 x.Close()
+                                 Return IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "ExportImport"), "*.exim").OrderBy(Function(n) IO.File.GetLastWriteTime(n)).Last
+                             End Function))
+            Assert.Equal("Done", UI.TakeMessages())
+        Next
+        Dim sent = {"tblSales", "tblPurchase"}.ToDictionary(Function(m) m, Function(m) Voucher(m, item))
+        Try
+            OpenCompany(code)
+            UI.Run(Sub()
+                       LoadForm("TRANSACTION TRANSFORMATION")
+                       Dim x = Opened(Of frmTransactionTransformation)()
+                       x.tabMain.SelectedTab = x.tabImport
+                       For Each file In files
+                           x.txtJSONFileName.Text = file
+                           x.btnImportAllTransactions.PerformClick()
+                       Next
+                       x.Close()
+                   End Sub)
+            Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
+            ' Each arrives with its type, party, amounts and line.
+            For Each m In {"tblSales", "tblPurchase"}
+                Assert.Equal(sent(m), Voucher(m, item))
+            Next
+        Finally
+            OpenCompany(home)
+        End Try
+    End Sub
 End Class

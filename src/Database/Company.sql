@@ -7,10 +7,10 @@
 -- Sp_InsertItemStock, SPVoucherHandling, OpeningStock, vwstockqty, ...), so none is written here.
 -- Tables hold the columns the code uses, already in the state the upgrade leaves them in.
 CREATE TABLE tblItemMaster (ItemID numeric(18,0) NOT NULL PRIMARY KEY, ActiveStatus numeric(18,0), AgentCommPer float, BatchMode varchar(500),
- BlnExpiry numeric(18,0), CategoryID numeric(18,0), Coolie float, DepartmentID numeric(18,0), Description varchar(max), FinishedGoodID numeric(18,0),
- HSNID numeric(18,0), iCatDiscPer float, ImanDiscPer float, IntLocal numeric(18,0), IntNoOrWeight numeric(18,0), IPGDiscPer float,
+ BlnExpiry numeric(18,0), CategoryID numeric(18,0), Coolie float, DepartmentID numeric(18,0), Description varchar(max), FinishedGoodID numeric(18,0) DEFAULT 0,
+ HSNID numeric(18,0), iCatDiscPer float DEFAULT 0, ImanDiscPer float DEFAULT 0, IntLocal numeric(18,0) DEFAULT 0, IntNoOrWeight numeric(18,0), IPGDiscPer float DEFAULT 0,
  ItemCode varchar(100), ItemCodeUniCode nvarchar(50), ItemName varchar(100), ItemNameUniCode nvarchar(100), LastUpdateDate datetime,
- LastUpdateTime datetime, LedgerID numeric(18,0), Manufacturer numeric(18,0), MaxQty float, MaxRate float, MinQty float, MinRate float,
+ LastUpdateTime datetime, LedgerID numeric(18,0) DEFAULT 0, Manufacturer numeric(18,0), MaxQty float, MaxRate float, MinQty float, MinRate float,
  MNFID numeric(18,0), MRP float, Notes varchar(max), PGID numeric(18,0), PLUNo varchar(500), ProductType varchar(500), ProductTypeID numeric(18,0),
  Qty float, Rack varchar(500), ROL float, SystemName varchar(50), Unit varchar(500), UNITID numeric(18,0), UPC varchar(500), UserID numeric(18,0))
 GO
@@ -20,7 +20,7 @@ CREATE TABLE tblItemStock (ItemStockID numeric(18,0) IDENTITY(1,1) NOT NULL PRIM
  PieceQty float, Prate float, Qty float, SerialNo1 varchar(500), SerialNo2 varchar(500), SerialNo3 varchar(500), Srate1 float, Srate1Per float,
  Srate2 float, Srate2Per float, Srate3 float, Srate3Per float, Srate4 float, Srate4Per float, Srate5 float, Srate5Per float, Unit1 varchar(500),
  Unit1Conv float, Unit2 varchar(500), Unit2BatchUnique varchar(500), Unit2Conv float, Unit3 varchar(500), Unit3BatchUnique varchar(500),
- Unit3Conv float, UnitConversion float, UnitConvID numeric(18,0), UnitID numeric(18,0))
+ Unit3Conv float, UnitConversion float DEFAULT 0, UnitConvID numeric(18,0) DEFAULT 0, UnitID numeric(18,0))
 GO
 CREATE TABLE tblLedger (LID numeric(18,0) NOT NULL PRIMARY KEY, AccountGroupID numeric(18,0), ActiveStatus numeric(18,0), address varchar(max),
  AppearIn varchar(500), Area varchar(500), AreaID numeric(18,0), BankAccountNo varchar(500), BankIFSCCode varchar(500), BankNote varchar(500),
@@ -53,46 +53,48 @@ CREATE TABLE tblVchType (VchTypeID numeric(18,0) NOT NULL PRIMARY KEY, ActiveSta
  UserID numeric(18,0), VchType varchar(500), Windowbackcolor varchar(50),
  DefaultGodownID numeric(18,0) CONSTRAINT DF_tblVchType_DefaultGodownID DEFAULT 0)
 GO
+-- The Transaction Transformation export reads every column of a voucher, its lines, item, stock and HSN rows (numbers with
+-- Val): the ones no save writes start at 0 or ''.
 CREATE TABLE tblSales (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
- AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
- CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
- ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
+ AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0) DEFAULT 0,
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0) DEFAULT 0, Cancelled numeric(18,0),
+ CardPaid float DEFAULT 0, CashDiscount float, CashPaid float DEFAULT 0, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
+ ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0) DEFAULT 0, ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
- DespatchDetails varchar(max), DestCCID numeric(18,0), Discount float, DiscPer float, DPerType_ManualCalc_Customer varchar(500),
+ DespatchDetails varchar(max), DestCCID numeric(18,0), Discount float, DiscPer float, DPerType_ManualCalc_Customer varchar(500) DEFAULT '',
  EffectiveDate datetime, Email varchar(500), ExtraCharges float, FloodCessTot float, GiftVoucherAmount float, GiftVoucherNo varchar(50),
  GrossAmt float, GrossAmtraw float, GrossAmtScrap float, GSTTotal float, GSTTotalraw float, GSTTotalScrap float, GSTType varchar(500),
- IGSTTotal float, ImplementingStateCode varchar(500), IntegrityStatus varchar(50), InvDate datetime, InvNo varchar(500), ItemDiscountTotal float,
+ IGSTTotal float, ImplementingStateCode varchar(500) DEFAULT '', IntegrityStatus varchar(50) DEFAULT '', InvDate datetime, InvNo varchar(500), ItemDiscountTotal float,
  LastUpdateDate datetime, LastUpdateTime datetime, LedgerId numeric(18,0), MobileNo varchar(500), MOP varchar(500), NetAmount float,
  NetAmountraw float, NetAmountScrap float, NonTaxable float, NonTaxableraw float, NonTaxableScrap float, OrderDetails varchar(500),
- originalsalesinvid numeric(18,0), OtherExpense float, Party varchar(500), PartyAddress varchar(max), partyCode varchar(500),
- PARTYGSTIN varchar(500), Prefix varchar(500), PriceListID numeric(18,0), processed numeric(18,0), PurchaseManID numeric(18,0),
- QtyCompCessAmount float, QtyTotal float, RefNo varchar(500), retuninvid numeric(18,0), returnamount float, RoundOFF float, SalesManID numeric(18,0),
+ originalsalesinvid numeric(18,0) DEFAULT 0, OtherExpense float, Party varchar(500), PartyAddress varchar(max), partyCode varchar(500),
+ PARTYGSTIN varchar(500), Prefix varchar(500), PriceListID numeric(18,0), processed numeric(18,0) DEFAULT 0, PurchaseManID numeric(18,0),
+ QtyCompCessAmount float, QtyTotal float DEFAULT 0, RefNo varchar(500), retuninvid numeric(18,0) DEFAULT 0, returnamount float DEFAULT 0, RoundOFF float, SalesManID numeric(18,0),
  SGSTTotal float, Sortnumber numeric(18,0), StateID numeric(18,0), SystemName varchar(50), Taxable float, Taxableraw float, TaxableScrap float,
- TaxAmt float, TaxModeID numeric(18,0), TaxType varchar(500), TermsOfDelivery varchar(max), UserID numeric(18,0), UserIDAuth numeric(18,0),
- UserNarration varchar(max), VchType varchar(500), VchTypeID numeric(18,0))
+ TaxAmt float, TaxModeID numeric(18,0), TaxType varchar(500) DEFAULT '', TermsOfDelivery varchar(max), UserID numeric(18,0), UserIDAuth numeric(18,0) DEFAULT 0,
+ UserNarration varchar(max), VchType varchar(500) DEFAULT '', VchTypeID numeric(18,0))
 GO
 -- In tblPurchase, tblStockJournal and tblAccVoucher, EffectiveDate is text (the voucher windows test it against '' when they reopen
 -- a voucher); their blnconverted, and DiscMode and srate1per..srate5per of their item lines, start at 0 (no save
 -- writes them; the reopening reads them with Val).
 CREATE TABLE tblPurchase (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
- AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
- blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0), Cancelled numeric(18,0),
- CardPaid float, CashDiscount float, CashPaid float, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
- ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0), ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
+ AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0) DEFAULT 0,
+ blnconverted numeric(18,0) DEFAULT 0, blnHold numeric(18,0), BlnStockInsert numeric(18,0), blnWaitforAuthorisation numeric(18,0) DEFAULT 0, Cancelled numeric(18,0),
+ CardPaid float DEFAULT 0, CashDiscount float, CashPaid float DEFAULT 0, CCID numeric(18,0), CessAmountTot float, CGSTTotal float,
+ ConvertedParentVchTypeID numeric(18,0), ConvertedVchID numeric(18,0) DEFAULT 0, ConvertedVchNo varchar(50), ConvertedVchTypeID numeric(18,0),
  CounterID numeric(18,0), CurrencyID numeric(18,0), CustomerpointsSettled float, DeliveryDetails varchar(max), DeliveryNoteDetails varchar(500),
- DespatchDetails varchar(max), DestCCID numeric(18,0), Discount float, DiscPer float, DPerType_ManualCalc_Customer varchar(500),
+ DespatchDetails varchar(max), DestCCID numeric(18,0), Discount float, DiscPer float, DPerType_ManualCalc_Customer varchar(500) DEFAULT '',
  EffectiveDate varchar(50), Email varchar(500), ExtraCharges float, FloodCessTot float, GiftVoucherAmount float, GiftVoucherNo varchar(50),
  GrossAmt float, GrossAmtraw float, GrossAmtScrap float, GSTTotal float, GSTTotalraw float, GSTTotalScrap float, GSTType varchar(500),
- IGSTTotal float, ImplementingStateCode varchar(500), IntegrityStatus varchar(50), InvDate datetime, InvNo varchar(500), ItemDiscountTotal float,
+ IGSTTotal float, ImplementingStateCode varchar(500) DEFAULT '', IntegrityStatus varchar(50) DEFAULT '', InvDate datetime, InvNo varchar(500), ItemDiscountTotal float,
  LastUpdateDate datetime, LastUpdateTime datetime, LedgerId numeric(18,0), MobileNo varchar(500), MOP varchar(500), NetAmount float,
  NetAmountraw float, NetAmountScrap float, NonTaxable float, NonTaxableraw float, NonTaxableScrap float, OrderDetails varchar(500),
- originalsalesinvid numeric(18,0), OtherExpense float, Party varchar(500), PartyAddress varchar(max), partyCode varchar(500),
- PARTYGSTIN varchar(500), Prefix varchar(500), PriceListID numeric(18,0), processed numeric(18,0), PurchaseManID numeric(18,0),
- QtyCompCessAmount float, QtyTotal float, RefNo varchar(500), retuninvid numeric(18,0), returnamount float, RoundOFF float, SalesManID numeric(18,0),
+ originalsalesinvid numeric(18,0) DEFAULT 0, OtherExpense float, Party varchar(500), PartyAddress varchar(max), partyCode varchar(500),
+ PARTYGSTIN varchar(500), Prefix varchar(500), PriceListID numeric(18,0), processed numeric(18,0) DEFAULT 0, PurchaseManID numeric(18,0),
+ QtyCompCessAmount float, QtyTotal float DEFAULT 0, RefNo varchar(500), retuninvid numeric(18,0) DEFAULT 0, returnamount float DEFAULT 0, RoundOFF float, SalesManID numeric(18,0),
  SGSTTotal float, Sortnumber numeric(18,0), StateID numeric(18,0), SystemName varchar(50), Taxable float, Taxableraw float, TaxableScrap float,
- TaxAmt float, TaxModeID numeric(18,0), TaxType varchar(500), TermsOfDelivery varchar(max), UserID numeric(18,0), UserIDAuth numeric(18,0),
- UserNarration varchar(max), VchType varchar(500), VchTypeID numeric(18,0))
+ TaxAmt float, TaxModeID numeric(18,0), TaxType varchar(500) DEFAULT '', TermsOfDelivery varchar(max), UserID numeric(18,0), UserIDAuth numeric(18,0) DEFAULT 0,
+ UserNarration varchar(max), VchType varchar(500) DEFAULT '', VchTypeID numeric(18,0))
 GO
 CREATE TABLE tblStockJournal (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount float, AgentCommMode varchar(500), AgentID numeric(18,0),
  AgentLID numeric(18,0), AutoNum numeric(18,0), BillAmt float, BillTime datetime, BillType varchar(500), blnCashpaid numeric(18,0),
@@ -133,28 +135,28 @@ CREATE TABLE tblOrder (InvId numeric(18,0) NOT NULL PRIMARY KEY, AgentCommAmount
  UserNarration varchar(max), VchType varchar(500), VchTypeID numeric(18,0))
 GO
 CREATE TABLE tblSalesItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float, BaseCRate float, Batch varchar(50), BatchCode varchar(500),
- BatchUnique varchar(500), blnCessOnTax numeric(18,0), blndelete numeric(18,0), BlnOfferItem numeric(18,0), blnQtyIN numeric(18,0), cgsttaxamt float,
- CGSTTaxPer float, Costrate float, CostValue float, CRate float, CRateTaxInclusive float, DiscMode float, Discount float, EnteredQty float,
+ BatchUnique varchar(500), blnCessOnTax numeric(18,0) DEFAULT 0, blndelete numeric(18,0), BlnOfferItem numeric(18,0), blnQtyIN numeric(18,0), cgsttaxamt float,
+ CGSTTaxPer float, Costrate float DEFAULT 0, CostValue float DEFAULT 0, CRate float, CRateTaxInclusive float, DiscMode float DEFAULT 0, Discount float, EnteredQty float,
  Expiry datetime, FinishedItemID numeric(18,0), FinishedItemStockID numeric(18,0), Free float, GrossAmount float, GroupItemID numeric(18,0),
- GSTTaxAmt float, GSTTaxPer float, IAgentCommPercent float, iCessAmt float, iCessOnTax float, IcessPercent float,
+ GSTTaxAmt float, GSTTaxPer float, IAgentCommPercent float, iCessAmt float, iCessOnTax float DEFAULT 0, IcessPercent float,
  Id numeric(18,0) IDENTITY(1,1) NOT NULL, iFloodCessAmt float, IFloodCessPer float, igsttaxamt float, IGSTTaxPer float, INetAmount float,
  InonTaxableAmount float, intItemType numeric(18,0), IQtyCompCessAmt float, IQtyCompCessPer float, iRateDiscount float, iRateDiscPer float,
  ITaxableAmount float, ItemDiscount float, ItemDiscountPer float, ItemId numeric(18,0), ItemStockID numeric(18,0), MRP float, Prate float,
- Profit float, ProfitPer float, Qty float, Rate float, RateInclusive numeric(18,0), SerialNos varchar(500), sgsttaxamt float, SGSTTaxPer float,
- srate1 float, srate1per float, srate2 float, srate2per float, srate3 float, srate3per float, srate4 float, srate4per float, srate5 float,
- srate5per float, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
+ Profit float DEFAULT 0, ProfitPer float DEFAULT 0, Qty float, Rate float, RateInclusive numeric(18,0), SerialNos varchar(500), sgsttaxamt float, SGSTTaxPer float,
+ srate1 float DEFAULT 0, srate1per float DEFAULT 0, srate2 float DEFAULT 0, srate2per float DEFAULT 0, srate3 float DEFAULT 0, srate3per float DEFAULT 0, srate4 float DEFAULT 0, srate4per float DEFAULT 0, srate5 float DEFAULT 0,
+ srate5per float DEFAULT 0, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
  UnitId numeric(18,0))
 GO
 CREATE TABLE tblPurchaseItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float, BaseCRate float, Batch varchar(50), BatchCode varchar(500),
- BatchUnique varchar(500), blnCessOnTax numeric(18,0), blndelete numeric(18,0), BlnOfferItem numeric(18,0), blnQtyIN numeric(18,0), cgsttaxamt float,
- CGSTTaxPer float, Costrate float, CostValue float, CRate float, CRateTaxInclusive float, DiscMode float DEFAULT 0, Discount float, EnteredQty float,
+ BatchUnique varchar(500), blnCessOnTax numeric(18,0) DEFAULT 0, blndelete numeric(18,0), BlnOfferItem numeric(18,0), blnQtyIN numeric(18,0), cgsttaxamt float,
+ CGSTTaxPer float, Costrate float DEFAULT 0, CostValue float DEFAULT 0, CRate float, CRateTaxInclusive float, DiscMode float DEFAULT 0, Discount float, EnteredQty float,
  Expiry datetime, FinishedItemID numeric(18,0), FinishedItemStockID numeric(18,0), Free float, GrossAmount float, GroupItemID numeric(18,0),
- GSTTaxAmt float, GSTTaxPer float, IAgentCommPercent float, iCessAmt float, iCessOnTax float, IcessPercent float,
+ GSTTaxAmt float, GSTTaxPer float, IAgentCommPercent float, iCessAmt float, iCessOnTax float DEFAULT 0, IcessPercent float,
  Id numeric(18,0) IDENTITY(1,1) NOT NULL, iFloodCessAmt float, IFloodCessPer float, igsttaxamt float, IGSTTaxPer float, INetAmount float,
  InonTaxableAmount float, intItemType numeric(18,0), IQtyCompCessAmt float, IQtyCompCessPer float, iRateDiscount float, iRateDiscPer float,
  ITaxableAmount float, ItemDiscount float, ItemDiscountPer float, ItemId numeric(18,0), ItemStockID numeric(18,0), MRP float, Prate float,
- Profit float, ProfitPer float, Qty float, Rate float, RateInclusive numeric(18,0), SerialNos varchar(500), sgsttaxamt float, SGSTTaxPer float,
- srate1 float, srate1per float DEFAULT 0, srate2 float, srate2per float DEFAULT 0, srate3 float, srate3per float DEFAULT 0, srate4 float, srate4per float DEFAULT 0, srate5 float,
+ Profit float DEFAULT 0, ProfitPer float DEFAULT 0, Qty float, Rate float, RateInclusive numeric(18,0), SerialNos varchar(500), sgsttaxamt float, SGSTTaxPer float,
+ srate1 float DEFAULT 0, srate1per float DEFAULT 0, srate2 float DEFAULT 0, srate2per float DEFAULT 0, srate3 float DEFAULT 0, srate3per float DEFAULT 0, srate4 float DEFAULT 0, srate4per float DEFAULT 0, srate5 float DEFAULT 0,
  srate5per float DEFAULT 0, StockMRP float, StockQty float, StrOfferDetails varchar(max), TaxAmount float, TaxPer float, Unit varchar(500),
  UnitId numeric(18,0))
 GO
@@ -186,9 +188,9 @@ CREATE TABLE tblOrderItem (invid numeric(18,0), SlNo numeric(18,0), BalQty float
 GO
 CREATE TABLE tblHSNCode (HSNID numeric(18,0) NOT NULL PRIMARY KEY, blnSlabSystem numeric(18,0), DEMOHSNID numeric(18,0), HSNCODE varchar(500),
  HSNCodeUnique varchar(500), HSNDECRIPTION varchar(500), LastUpdateDate datetime, LastUpdateTime datetime, NoofTaxClass float,
- slabtaxString varchar(max), StockOrService varchar(500), SystemName varchar(50), TaxClassID numeric(18,0), TaxClassID1 float, TaxClassID2 float,
- TaxClassID3 float, TaxClassID4 float, UserID numeric(18,0), ValueEndSB1 float, ValueEndSB2 float, ValueEndSB3 float, ValueEndSB4 float,
- ValueStartSB1 float, ValueStartSB2 float, ValueStartSB3 float, ValueStartSB4 float)
+ slabtaxString varchar(max), StockOrService varchar(500), SystemName varchar(50), TaxClassID numeric(18,0), TaxClassID1 float DEFAULT 0, TaxClassID2 float DEFAULT 0,
+ TaxClassID3 float DEFAULT 0, TaxClassID4 float DEFAULT 0, UserID numeric(18,0), ValueEndSB1 float DEFAULT 0, ValueEndSB2 float DEFAULT 0, ValueEndSB3 float DEFAULT 0, ValueEndSB4 float DEFAULT 0,
+ ValueStartSB1 float DEFAULT 0, ValueStartSB2 float DEFAULT 0, ValueStartSB3 float DEFAULT 0, ValueStartSB4 float DEFAULT 0)
 GO
 CREATE TABLE tblHSNCodeDetail (BlnEffectiveDate numeric(18,0), blnSlabSystem numeric(18,0), EffectiveDate datetime, HSNID numeric(18,0),
  slabtaxString varchar(max), TaxClass varchar(500), TaxClassID numeric(18,0), TaxClassID1 float, TaxClassID2 float, TaxClassID3 float,
