@@ -249,6 +249,12 @@ FROM      " & MasterTablename & "  as     tblStockJournal INNER JOIN
                 EffectiveDate = Mastercon("EffectiveDate")
                 partyCode = Mastercon("partyCode")
                 LedgerID = Mastercon("LedgerID")
+                ' The party ledger goes with the voucher, from the tblLedger columns of its row, so the import finds or makes it.
+                Ledger = New clsLedger
+                For f As Integer = 0 To Mastercon.FieldCount - 1
+                    Dim p = GetType(clsLedger).GetProperty(Mastercon.FieldName(f), Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+                    If p IsNot Nothing AndAlso Not IsDBNull(Mastercon(f)) Then p.SetValue(Ledger, CTypeDynamic(Mastercon(f), p.PropertyType))
+                Next
                 MobileNo = Mastercon("MobileNo")
 
                 Email = Mastercon("Email")

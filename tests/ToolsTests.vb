@@ -418,7 +418,7 @@ Public Class ToolsTests
     ''' <summary>The voucher of a master table with a line of the item: its type, party, amounts and line.</summary>
     Private Shared Function Voucher(master As String, item As String) As Object()
         Dim rs As New sqlControl
-        rs.Open("select m.VchTypeID, m.LedgerId, m.Party, m.GrossAmt, m.BillAmt, i.Qty, i.Rate from " & master & " m inner join " & master & "Item i on i.InvID=m.InvID inner join tblItemMaster im on im.ItemID=i.ItemID where im.ItemCode='" & item & "'")
+        rs.Open("select m.VchTypeID, l.LName, m.Party, m.GrossAmt, m.BillAmt, i.Qty, i.Rate from " & master & " m inner join tblLedger l on l.LID=m.LedgerId inner join " & master & "Item i on i.InvID=m.InvID inner join tblItemMaster im on im.ItemID=i.ItemID where im.ItemCode='" & item & "'")
         Assert.Equal(1, rs.RecordCount)
         Return rs.sqlDT.Rows(0).ItemArray
     End Function
@@ -430,12 +430,14 @@ Public Class ToolsTests
         ' A company is a copy of the first: made before the item and its vouchers, it has none of them.
         Dim code = CreateCompany("Transform Co")
         Dim item = "TT" & Now.Ticks Mod 100000000, id = NewItem(item, "100")
-        ' A sale of 2 (type 1) and a purchase of 5 (type 2) of the item, each exported in its own file.
+        ' A sale of 2 (type 1) to a customer and a purchase of 5 (type 2) from a supplier of the item, each exported in its own file.
         Dim files As New List(Of String)
         For Each t In {1, 2}
+            SchemaTests.NewLedger(item & t, If(t = 1, "10KEY", "11KEY"))
             Dim w = UI.Run(Function()
                                LoadForm("", False, 0, False, t, t)
                                Dim f = Opened(Of frmtransaction)()
+                               FocusTests.ClickAndType(f.txtpartySearch, item & t & vbCr)
                                Enter(f, item, CStr(3 * t - 1))
                                Return f
                            End Function)
