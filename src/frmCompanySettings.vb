@@ -1,8 +1,8 @@
 ''' <summary>
-''' Creates a company: a new company database named by its code, copied from the template company
-''' (company 101 in dcsStartup.tblCompany) with Transferdatabase, given its name and financial
-''' year in tblCompanyMaster, and registered in dcsStartup.tblCompany as a restore registers one,
-''' so the login lists it.
+''' Creates a company: a new company database named by its code, made as the server window makes
+''' one on an empty server (the program's company script, then the command window's database
+''' update), given its name and financial year in tblCompanyMaster, and registered in
+''' dcsStartup.tblCompany as a restore registers one, so the login lists it.
 ''' </summary>
 Public Class frmCompanySettings
 
@@ -47,7 +47,6 @@ Public Class frmCompanySettings
                 txtCompanyCode.Focus()
                 Exit Sub
             End If
-            Dim strTemplate As String
             Using rs As New sqlControl
                 For Each strSQL As String In {"Select CompanyCode From dcsStartup.dbo.tblCompany Where CompanyCode=@Code", "Select name From sys.databases Where name=@Code"}
                     rs.AddParam("@Code", strCode)
@@ -58,25 +57,23 @@ Public Class frmCompanySettings
                         Exit Sub
                     End If
                 Next
-                rs.Open("Select CompanyCode From dcsStartup.dbo.tblCompany Where CompanyID=101")
-                If rs.eof Then
-                    MessageBox.Show("The template company (101) is not registered in dcsStartup.")
-                    Exit Sub
-                End If
-                strTemplate = rs("CompanyCode") & ""
             End Using
 
             Me.Cursor = Cursors.WaitCursor
-            Using cn As New sqlControl
-                Transferdatabase(cn, strTemplate, strCode, "")
-                cn.AddParam("@Code", strCode)
-                cn.Open("Select name From sys.databases Where name=@Code")
-                If cn.eof Then Throw New Exception("The company database could not be created." & vbCrLf & cn.Exception)
-            End Using
-
-            ' The new company's own profile: name, code and financial year.
             Dim csb As New SqlConnectionStringBuilder(My.Settings.ConnectionString)
             csb.InitialCatalog = strCode
+            Dim strError As String = CreateDatabaseFromScript(csb.ConnectionString, "Company.sql")
+            If strError <> "" Then Throw New Exception(strError)
+            ' The database update works on the program's connection, pointed at the new database meanwhile.
+            Dim strOpen As String = My.Settings.ConnectionString
+            My.Settings.ConnectionString = csb.ConnectionString
+            Try
+                frmCommandWindow.UpgradeDatabaseToThisVersion()
+            Finally
+                My.Settings.ConnectionString = strOpen
+            End Try
+
+            ' The new company's own profile: name, code and financial year.
             Using cnNew As New sqlControl(csb.ConnectionString)
                 For Each strSQL As String In {"Update tblCompanyMaster Set CompanyName=@Name, CompanyCode=@Code, FystartDate=@Start, FyEndDate=@End",
                                               "Insert Into tblCompanyMaster (CompanyId, CompanyName, CompanyCode, FystartDate, FyEndDate) Values (1, @Name, @Code, @Start, @End)"}

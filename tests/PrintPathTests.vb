@@ -51,7 +51,7 @@ Public Class PrintPathTests
     End Function
 
     ''' <summary>A voucher of the seeded type vt, in the window it opens, of qty of the item code, saved.</summary>
-    Private Shared Sub Save(vt As Integer, code As String, qty As String)
+    Friend Shared Sub Save(vt As Integer, code As String, qty As String)
         Dim f = UI.Run(Function()
                            LoadForm("", False, 0, False, vt, vt)
                            Dim w = Opened(Of frmtransaction)()

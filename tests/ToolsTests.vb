@@ -102,6 +102,11 @@ Public Class ToolsTests
     Public Sub A_Company_Created_Is_Listed_And_Opens_And_A_Taken_Code_Is_Refused()
         Session.Login()
         Dim home = DCSApp.CompanyCode
+        ' The company open holds an item, a customer and a sale when the new one is made.
+        Dim item = "CC" & Now.Ticks Mod 100000000
+        NewItem(item, "50")
+        SchemaTests.NewLedger(item, "10KEY")
+        PrintPathTests.Save(1, item, "1")
         Dim code = CreateCompany("Created Co")
         Assert.Contains("Company Created Co created.", UI.TakeMessages())
         Try
@@ -109,6 +114,14 @@ Public Class ToolsTests
             Assert.Equal(code, DCSApp.CompanyCode)
             Assert.Equal("Created Co", DCSApp.CompanyName)
             Assert.Equal("Created Co", Session.Scalar("Select CompanyName From tblCompanyMaster"))
+            ' It starts empty: no items, parties beyond the seeded ones, or vouchers; a sale, a purchase and a receipt save there.
+            For Each t In {"tblItemMaster", "tblLedger Where AccountGroupID In (10,11) And LID Not In (100,101)", "tblSales", "tblPurchase", "tblVoucher"}
+                Assert.Equal(0, CInt(Session.Scalar("Select Count(*) From " & t)))
+            Next
+            NewItem(item, "50")
+            PrintPathTests.Save(1, item, "2")
+            PrintPathTests.Save(2, item, "5")
+            Assert.True(AccountsTests.SaveVoucher(7, 3, "CashDiscount Received", 500) > 0, UI.TakeMessages())
             CreateCompany("Again", code)
             CreateCompany("Bad code", "1A-")
             Assert.Equal("Company Code Exists." & vbLf & "Please Enter a Company Code of letters, digits and _ , starting with a letter.", UI.TakeMessages())
@@ -149,7 +162,7 @@ Public Class ToolsTests
         Try
             OpenCompany(code)
             Dim oldEnd = DCSApp.FyEndDate.Date
-            Dim dr = CLng(Session.Scalar("Select Min(LID) From tblLedger Where LID Not In (Select DrLID From tblVoucher)")) ' a ledger of its own: the company is a copy of one other tests post to
+            Dim dr = CLng(Session.Scalar("Select Min(LID) From tblLedger Where LID Not In (Select DrLID From tblVoucher)"))
             Dim cr = CLng(Session.Scalar("Select Max(LID) From tblLedger"))
             Dim drName = CStr(Session.Scalar("Select LName From tblLedger Where LID=" & dr))
             UI.Run(Sub() VoucherInsert(1, 6, oldEnd.AddDays(-10), Now, dr, cr, 1, "1", "", 500, 0, 0, 0, 0, 0))
@@ -427,7 +440,7 @@ Public Class ToolsTests
     Public Sub A_Sale_And_A_Purchase_Exported_In_Transaction_Transformation_Import_Into_Another_Company()
         Session.Login()
         Dim home = DCSApp.CompanyCode
-        ' A company is a copy of the first: made before the item and its vouchers, it has none of them.
+        ' A new company has none of the first's items and vouchers.
         Dim code = CreateCompany("Transform Co")
         Dim item = "TT" & Now.Ticks Mod 100000000, id = NewItem(item, "100")
         ' A sale of 2 (type 1) to a customer and a purchase of 5 (type 2) from a supplier of the item, each exported in its own file.

@@ -1,5 +1,5 @@
--- Company.sql: the template company database (the demo company IBizNexeraDemo; new companies are
--- copies of it through Transferdatabase). Run inside an empty company database, then let the
+-- Company.sql: the template company database (the demo company IBizNexeraDemo, and each company
+-- Create Company makes). Run inside an empty company database, then let the
 -- program's own upgrade code finish it: frmCommandWindow BtnSp_Click, btnVoucher_Click,
 -- cmdUpdateDatabase_Click, btnViews_Click (with CreatingReportViews), cmdUpdateDatabase_Click once
 -- more and btnCriticalupdate_Click. Those create every table, view, procedure, function and seed
