@@ -283,6 +283,8 @@ l1:
                 .Height = frmMDIParent.Height - 110
                 .Show()
                 .Focus()
+                ' Under Mono an open MDI child comes to the front only when activated, not by taking the focus.
+                .Activate()
                 .txtSearch.Text = "InvNo"
                 .txtSearch.Focus()
             End With

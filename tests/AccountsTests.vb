@@ -8,7 +8,7 @@ Public Class AccountsTests
     Private Const Cash As Integer = 3, Bank As Integer = 4
 
     ''' <summary>Opens an account voucher window as the menu does (or reopens the voucher edit), enters one ledger line (search, pick, amount, fill) and saves it; returns the saved InvId (0 when nothing was saved).</summary>
-    Private Shared Function SaveVoucher(vchTypeID As Integer, account As Integer, ledger As String, amount As Double, Optional fill As Action(Of frmReceiptGST) = Nothing, Optional edit As Long = 0) As Long
+    Friend Shared Function SaveVoucher(vchTypeID As Integer, account As Integer, ledger As String, amount As Double, Optional fill As Action(Of frmReceiptGST) = Nothing, Optional edit As Long = 0) As Long
         Dim narration = "T" & Guid.NewGuid.ToString("N").Substring(0, 12)
         UI.Run(Sub()
                    LoadForm("", edit > 0, edit, False, vchTypeID, vchTypeID)

@@ -22,7 +22,7 @@ Public Class FocusTests
         Next
     End Sub
 
-    Private Shared Sub Post(c As Control, msg As Integer, wParam As Integer, Optional x As Integer = 0, Optional y As Integer = 0)
+    Friend Shared Sub Post(c As Control, msg As Integer, wParam As Integer, Optional x As Integer = 0, Optional y As Integer = 0)
         Dim m = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(BindingFlags.NonPublic Or BindingFlags.Static).First(Function(p) p.Name = "PostMessage")
         m.Invoke(Nothing, {c.Handle, [Enum].ToObject(m.GetParameters()(1).ParameterType, msg), New IntPtr(wParam), New IntPtr(y << 16 Or x)})
     End Sub

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Windows opened one after another from the menus (issue 23): the one opened last is on top of the main window's
-''' others on the display (the X server's stacking of the MDI client's windows, which is what the user sees and clicks).
+''' others on the display (the X server's stacking of the MDI client's windows, which is what the user sees and clicks);
+''' so is the search F3 opens again from a voucher window (issue 38).
 ''' </summary>
 Public Class WindowOrderTests
     <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(name As IntPtr) As IntPtr
@@ -44,6 +45,39 @@ Public Class WindowOrderTests
                            f.Close()
                        Next
                        Assert.True(opened Is top, pair(0) & " then " & pair(1) & ": " & top.Name & " is on top of " & opened.Name)
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub F3_Pressed_Again_In_A_Voucher_Window_Brings_Its_Search_To_The_Front()
+        Session.Login()
+        Dim code = "WO" & Now.Ticks Mod 100000000
+        NewItem(code, "10")
+        Dim sale = UI.Run(Function()
+                              LoadForm("", False, 0, False, 1, 1)
+                              Enter(Opened(Of frmtransaction)(), code, "1")
+                              Return Opened(Of frmtransaction)()
+                          End Function)
+        SalesTests.Save(sale)
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSales"))
+        Dim rec = AccountsTests.SaveVoucher(7, 3, "CashDiscount Received", 5)
+        ' A Sales and a Receipt window: F3, Edit of the saved voucher, then F3 and Edit again in the voucher's window.
+        For Each v In {({1, inv, Session.Scalar("select InvNo from tblSales where InvID=" & inv)}), ({7, rec, Session.Scalar("select InvNo from tblAccVoucher where InvID=" & rec)})}
+            UI.Run(Sub()
+                       Dim main = Global.ZensaNo.My.MyProject.Forms.frmMDIParent, s = Global.ZensaNo.My.MyProject.Forms.frmSearchFast
+                       LoadForm("", False, 0, False, v(0), v(0))
+                       For i = 1 To 2
+                           Dim w = main.ActiveMdiChild
+                           FocusTests.Post(w.ActiveControl, &H100, Keys.F3) : FocusTests.Post(w.ActiveControl, &H101, Keys.F3)
+                           Application.DoEvents()
+                           Assert.True(OnDisplay.First Is s, v(0) & ", F3 " & i & ": " & OnDisplay.First.Text & " is on top of the search")
+                           Dim r = s.DGVsearch.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells(0).Value) = CLng(v(1)))
+                           s.DGVsearch.CurrentCell = r.Cells(1)
+                           r.Selected = True
+                           s.btnEdit.PerformClick()
+                           Assert.Equal(CStr(v(2)), main.ActiveMdiChild.Controls.Find("txtVchNo", True).First.Text)
+                       Next
                    End Sub)
         Next
     End Sub
