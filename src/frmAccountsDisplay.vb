@@ -287,16 +287,16 @@ Public Class frmAccountsDisplay
         AddLine(v, Nature, ID, 0, Style)
     End Sub
 
-    ''' <summary>Writes a group's Kind value times Sign in main column Col (3 debit, 4 credit; 0 the side of its balance) and, when Detailed is on, its sub-groups and ledgers indented below with their amounts in the sub columns. Zero amounts are left out.</summary>
+    ''' <summary>Writes a group's Kind value times Sign in main column Col (3 debit, 4 credit; 0 the side of its balance) and, when Detailed is on, its sub-groups and ledgers indented below with their amounts in the sub columns. Zero amounts are left out; with Detailed, a group of 0 writes no line and its sub-groups and ledgers take its place.</summary>
     Private Sub AddGroup(ByVal GroupID As Long, ByVal Kind As Integer, ByVal Col As Integer, ByVal Sign As Integer, Optional ByVal Depth As Integer = 0)
         Dim v As Double = Math.Round(GroupValue(GroupID, Kind), 2)
-        If v = 0 Then Exit Sub
-        SideLine(Space(Depth * 4) & MasterName(True, GroupID), SideOf(Col, v, Depth), If(Col = 0, Math.Abs(v), Sign * v), "ACCOUNTGROUP", GroupID, If(Depth = 0, 2, 1))
+        If v = 0 AndAlso Not chkDetailed.Checked Then Exit Sub
+        If v = 0 Then Depth -= 1 Else SideLine(Space(Depth * 4) & MasterName(True, GroupID), SideOf(Col, v, Depth), If(Col = 0, Math.Abs(v), Sign * v), "ACCOUNTGROUP", GroupID, If(Depth = 0, 2, 1))
         If Not chkDetailed.Checked Then Exit Sub
         For Each g As DataRow In SubGroups(GroupID) : AddGroup(CLng(g("AccountGroupID")), Kind, Col, Sign, Depth + 1) : Next
         For Each l As DataRow In mLedgers.Select("AccountGroupID = " & GroupID)
             v = Math.Round(LedgerValue(CLng(l("LedgerID")), Kind), 2)
-            If v <> 0 Then SideLine(Space(Depth * 4 + 4) & "○ " & l("LedgerName"), SideOf(Col, v, 1), If(Col = 0, Math.Abs(v), Sign * v), "LEDGER", CLng(l("LedgerID")))
+            If v <> 0 Then SideLine(Space(Depth * 4 + 4) & "○ " & l("LedgerName"), SideOf(Col, v, Depth + 1), If(Col = 0, Math.Abs(v), Sign * v), "LEDGER", CLng(l("LedgerID")))
         Next
     End Sub
 

@@ -115,6 +115,11 @@ Public Class AccountsTests
         Return CDbl(cell.Replace(" Dr", "").Replace(" Cr", "")) * If(cell.EndsWith(" Cr"), -1, 1)
     End Function
 
+    ''' <summary>A ledger's amount in the sub columns of the detailed trial balance (debit positive), or 0.</summary>
+    Private Shared Function TbLedger(tb As List(Of String), name As String) As Double
+        Return tb.Select(Function(x) x.Split("|"c)).Where(Function(c) c(0).Trim = "○ " & name).Sum(Function(c) Val(c(1)) - Val(c(2)))
+    End Function
+
     <Fact>
     Public Sub Accounts_Statements_Agree_With_The_Posted_Vouchers()
         Session.Login()
@@ -168,12 +173,26 @@ Public Class AccountsTests
                                Return s
                            End Function)
         Dim tb = Statement("TRIALBALANCE", True)
-        Dim tbLedger = Function(name As String) tb.Select(Function(x) x.Split("|"c)).Where(Function(c) c(0).Trim = "○ " & name).Sum(Function(c) Val(c(1)) - Val(c(2)))
         Dim drCr = Function(s As String) If(s.StartsWith("Dr"), 1, -1) * Val(s.Substring(3))
-        Assert.Equal(tbLedger("CASH"), drCr(shown(0)))
-        Assert.Equal(tbLedger(Party), drCr(shown(1)))
-        Assert.Equal(tbLedger(Party), Val(shown(2)))
+        Assert.Equal(TbLedger(tb, "CASH"), drCr(shown(0)))
+        Assert.Equal(TbLedger(tb, Party), drCr(shown(1)))
+        Assert.Equal(TbLedger(tb, Party), Val(shown(2)))
         Assert.Contains("Are you sure you want to delete this Voucher", UI.TakeMessages())
+    End Sub
+    <Fact>
+    Public Sub Detailed_Trial_Balance_Lists_The_Ledgers_Of_A_Group_That_Nets_To_Zero()
+        Session.Login()
+        ' Two customers pay in cash: cash and the customers are all current assets, which can net to 0.
+        Dim gamma = "GAMMA " & Now.Ticks Mod 1000000, delta = "DELTA " & Now.Ticks Mod 1000000
+        SchemaTests.NewLedger(gamma, "10KEY") : SchemaTests.NewLedger(delta, "10KEY")
+        SaveVoucher(7, Cash, gamma, 1800) : SaveVoucher(7, Cash, delta, 700)
+        Dim tb = Statement("TRIALBALANCE", True)
+        Assert.Equal(CDbl(Session.Scalar("select sum(AmountD - AmountC) from tblVoucher where DrLID=" & Cash & " and isnull(Optional, 0)=0")), TbLedger(tb, "CASH"))
+        Assert.Equal(-1800.0, TbLedger(tb, gamma))
+        Assert.Equal(-700.0, TbLedger(tb, delta))
+        Dim total = tb.Last.Split("|"c)
+        Assert.Equal({"Total", total(3)}, {total(0), total(4)})
+        Assert.True(Val(total(3)) > 0, tb.Last)
     End Sub
     <Fact>
     Public Sub Gift_Voucher_View_Lists_Issued_Vouchers_With_Their_Status()
