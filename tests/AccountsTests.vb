@@ -182,7 +182,10 @@ Public Class AccountsTests
     <Fact>
     Public Sub Detailed_Trial_Balance_Lists_The_Ledgers_Of_A_Group_That_Nets_To_Zero()
         Session.Login()
-        ' Two customers pay in cash: cash and the customers are all current assets, which can net to 0.
+        ' Two customers pay in cash: cash and the customers are all current assets, brought to 0 first by cash paid to or
+        ' received from a ledger outside them, whatever other tests posted.
+        Dim ca = Statement("TRIALBALANCE").Select(Function(x) x.Split("|"c)).FirstOrDefault(Function(c) c(0).Trim = "CURRENT ASSETS")
+        If ca IsNot Nothing Then SaveVoucher(If(Val(ca(1)) > 0, 8, 7), Cash, "Agent Commission", Math.Abs(Val(ca(1)) - Val(ca(2))))
         Dim gamma = "GAMMA " & Now.Ticks Mod 1000000, delta = "DELTA " & Now.Ticks Mod 1000000
         SchemaTests.NewLedger(gamma, "10KEY") : SchemaTests.NewLedger(delta, "10KEY")
         SaveVoucher(7, Cash, gamma, 1800) : SaveVoucher(7, Cash, delta, 700)
