@@ -460,7 +460,7 @@ TryagainforMax:
 
                 prg.lblStatus.Text = "Print Start"
                 Application.DoEvents()
-                Await BtnPrint_Click(Nothing, Nothing)
+                If mytrans.BLNImportOnly = False Then Await BtnPrint_Click(Nothing, Nothing)
                 Application.DoEvents()
                 prg.lblStatus.Text = "Printed bill "
                 mytrans.BlnPreserveOriginalInvNo = False

@@ -25,7 +25,7 @@ Partial Public Class frmTouchEntry
                         Await objStreamWriter.WriteLineAsync(strDateTime & "   " & strLog & Environment.NewLine)
                         Await objStreamWriter.WriteLineAsync("**********Error Line Ends***************")
                     Else
-                        Await objStreamWriter.WriteLineAsync(strDateTime & "   " & strLog & Environment.NewLine)
+                        objStreamWriter.WriteLine(strDateTime & "   " & strLog & Environment.NewLine)
                     End If
                 End If
             End If

@@ -423,6 +423,36 @@ Public Class ToolsTests
         Return rs.sqlDT.Rows(0).ItemArray
     End Function
 
+    ''' <summary>A voucher of type t (1 a sale of 2, 2 a purchase of 5) of the item on credit to a new party of its kind, saved and exported in the Transaction Transformation window; the file.</summary>
+    Private Shared Function Exported(t As Integer, item As String, id As Long) As String
+        SchemaTests.NewLedger(item & t, If(t = 1, "10KEY", "11KEY"))
+        Dim w = UI.Run(Function()
+                           LoadForm("", False, 0, False, t, t)
+                           Dim f = Opened(Of frmtransaction)()
+                           FocusTests.ClickAndType(f.txtpartySearch, item & t & vbCr)
+                           Enter(f, item, CStr(3 * t - 1))
+                           f.cmbMOP.SelectedIndex = 1 ' on credit
+                           Return f
+                       End Function)
+        SalesTests.Save(w)
+        Dim inv = Session.Scalar("select max(InvID) from " & If(t = 1, "tblSalesItem", "tblPurchaseItem") & " where ItemID=" & id)
+        Thread.Sleep(1100) ' the file is named to the second
+        UI.TakeMessages()
+        Dim file = UI.Run(Function()
+                              LoadForm("TRANSACTION TRANSFORMATION")
+                              Dim x = Opened(Of frmTransactionTransformation)()
+                              x.cboVchtype.SelectItem(t)
+                              x.dtpFrom.Value = Today.AddYears(-5) : x.dtpTo.Value = Today.AddYears(5)
+                              x.btnRefresh.PerformClick()
+                              x.dgvTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(1).Value) = Val(inv)).Cells(0).Value = True
+                              x.btnSyncAll.PerformClick()
+                              x.Close()
+                              Return IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "ExportImport"), "*.exim").OrderBy(Function(n) IO.File.GetLastWriteTime(n)).Last
+                          End Function)
+        Assert.Equal("Done", UI.TakeMessages())
+        Return file
+    End Function
+
     <Fact>
     Public Sub A_Sale_And_A_Purchase_Exported_In_Transaction_Transformation_Import_Into_Another_Company()
         Session.Login()
@@ -431,33 +461,7 @@ Public Class ToolsTests
         Dim code = CreateCompany("Transform Co")
         Dim item = "TT" & Now.Ticks Mod 100000000, id = NewItem(item, "100")
         ' A sale of 2 (type 1) to a customer and a purchase of 5 (type 2) from a supplier of the item, each exported in its own file.
-        Dim files As New List(Of String)
-        For Each t In {1, 2}
-            SchemaTests.NewLedger(item & t, If(t = 1, "10KEY", "11KEY"))
-            Dim w = UI.Run(Function()
-                               LoadForm("", False, 0, False, t, t)
-                               Dim f = Opened(Of frmtransaction)()
-                               FocusTests.ClickAndType(f.txtpartySearch, item & t & vbCr)
-                               Enter(f, item, CStr(3 * t - 1))
-                               Return f
-                           End Function)
-            SalesTests.Save(w)
-            Dim inv = Session.Scalar("select max(InvID) from " & If(t = 1, "tblSalesItem", "tblPurchaseItem") & " where ItemID=" & id)
-            Thread.Sleep(1100) ' the file is named to the second
-            UI.TakeMessages()
-            files.Add(UI.Run(Function()
-                                 LoadForm("TRANSACTION TRANSFORMATION")
-                                 Dim x = Opened(Of frmTransactionTransformation)()
-                                 x.cboVchtype.SelectItem(t)
-                                 x.dtpFrom.Value = Today.AddYears(-5) : x.dtpTo.Value = Today.AddYears(5)
-                                 x.btnRefresh.PerformClick()
-                                 x.dgvTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(1).Value) = Val(inv)).Cells(0).Value = True
-                                 x.btnSyncAll.PerformClick()
-                                 x.Close()
-                                 Return IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "ExportImport"), "*.exim").OrderBy(Function(n) IO.File.GetLastWriteTime(n)).Last
-                             End Function))
-            Assert.Equal("Done", UI.TakeMessages())
-        Next
+        Dim files = {1, 2}.Select(Function(t) Exported(t, item, id)).ToList
         Dim sent = {"tblSales", "tblPurchase"}.ToDictionary(Function(m) m, Function(m) Voucher(m, item))
         Try
             OpenCompany(code)
@@ -478,6 +482,46 @@ Public Class ToolsTests
             Next
         Finally
             OpenCompany(home)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_Sale_Imported_Into_A_Touch_Mode_Sales_Type_Is_Posted_To_The_Ledgers()
+        Session.Login()
+        Dim home = DCSApp.CompanyCode
+        Dim code = CreateCompany("Touch Co")
+        Dim item = "TU" & Now.Ticks Mod 100000000, file = Exported(1, item, NewItem(item, "100"))
+        Dim sent = Voucher("tblSales", item), import As Task = Nothing
+        Try
+            OpenCompany(code)
+            ' Its Sales type is turned to touch mode in the Voucher Type window.
+            UI.Run(Sub()
+                       LoadForm("VOUCHERTYPE", True, 1)
+                       Dim v = Opened(Of frmVouchertype)()
+                       v.chkTouchMode.Checked = True
+                       v.btnSave.PerformClick()
+                       v.Close()
+                   End Sub)
+            UI.TakeMessages()
+            import = Task.Run(Sub() UI.Run(Sub()
+                                               LoadForm("TRANSACTION TRANSFORMATION")
+                                               Dim x = Opened(Of frmTransactionTransformation)()
+                                               x.tabMain.SelectedTab = x.tabImport
+                                               x.txtJSONFileName.Text = file
+                                               x.btnImportAllTransactions.PerformClick()
+                                               x.Close()
+                                           End Sub))
+            Assert.True(import.Wait(120000), "the import hangs")
+            Assert.Equal("Done", UI.TakeMessages())
+            ' The sale, its line and its stock are there, and its postings: the customer owes the bill.
+            Assert.Equal(sent, Voucher("tblSales", item))
+            Dim inv = Session.Scalar("select InvID from tblSales where Party='" & item & "1'")
+            Assert.Equal(-2D, CDec(Session.Scalar("select s.Qty from tblItemStock s inner join tblItemMaster i on i.ItemID=s.ItemID where i.ItemCode='" & item & "'")))
+            Assert.Equal(sent(4), Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=1 and RefID=" & inv & " and DrLID=(select LID from tblLedger where LName='" & item & "1')"))
+            Assert.Equal(CDec(sent(4)), CDec(Session.Scalar("select CurrentBalance from tblLedger where LName='" & item & "1'")))
+        Finally
+            ' A hung import holds the program's screen thread for good.
+            If import Is Nothing OrElse import.IsCompleted Then OpenCompany(home)
         End Try
     End Sub
 End Class
