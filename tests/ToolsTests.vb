@@ -466,6 +466,18 @@ Public Class ToolsTests
         Return file
     End Function
 
+    ''' <summary>Imports the files one by one on the Import tab of the Transaction Transformation window (on the UI thread).</summary>
+    Private Shared Sub ImportAll(files As IEnumerable(Of String))
+        LoadForm("TRANSACTION TRANSFORMATION")
+        Dim x = Opened(Of frmTransactionTransformation)()
+        x.tabMain.SelectedTab = x.tabImport
+        For Each file In files
+            x.txtJSONFileName.Text = file
+            x.btnImportAllTransactions.PerformClick()
+        Next
+        x.Close()
+    End Sub
+
     <Fact>
     Public Sub A_Sale_And_A_Purchase_Exported_In_Transaction_Transformation_Import_Into_Another_Company()
         Session.Login()
@@ -478,16 +490,7 @@ Public Class ToolsTests
         Dim sent = {"tblSales", "tblPurchase"}.ToDictionary(Function(m) m, Function(m) Voucher(m, item))
         Try
             OpenCompany(code)
-            UI.Run(Sub()
-                       LoadForm("TRANSACTION TRANSFORMATION")
-                       Dim x = Opened(Of frmTransactionTransformation)()
-                       x.tabMain.SelectedTab = x.tabImport
-                       For Each file In files
-                           x.txtJSONFileName.Text = file
-                           x.btnImportAllTransactions.PerformClick()
-                       Next
-                       x.Close()
-                   End Sub)
+            UI.Run(Sub() ImportAll(files))
             Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
             ' Each arrives with its type, party, amounts and line.
             For Each m In {"tblSales", "tblPurchase"}
@@ -516,14 +519,7 @@ Public Class ToolsTests
                        v.Close()
                    End Sub)
             UI.TakeMessages()
-            import = Task.Run(Sub() UI.Run(Sub()
-                                               LoadForm("TRANSACTION TRANSFORMATION")
-                                               Dim x = Opened(Of frmTransactionTransformation)()
-                                               x.tabMain.SelectedTab = x.tabImport
-                                               x.txtJSONFileName.Text = file
-                                               x.btnImportAllTransactions.PerformClick()
-                                               x.Close()
-                                           End Sub))
+            import = Task.Run(Sub() UI.Run(Sub() ImportAll({file})))
             Assert.True(import.Wait(120000), "the import hangs")
             Assert.Equal("Done", UI.TakeMessages())
             ' The sale, its line and its stock are there, and its postings: the customer owes the bill.
