@@ -8,7 +8,23 @@ Public Module Session
     Public StartMessages As String
 
     Public Sub Login()
-        If mLoggedIn Then Return
+        If mLoggedIn Then
+            ' Each test starts at the main window: the windows, answers, dialog handler and messages earlier tests left go.
+            UI.Answers.Clear() : UI.OnDialog = Nothing
+            ' What their windows still have under way (a save that prints, then clears the window) ends first.
+            For i = 1 To 5
+                Threading.Thread.Sleep(100)
+                UI.Run(Sub() Application.DoEvents())
+            Next
+            UI.Run(Sub()
+                       For Each f In Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren
+                           If Not TypeOf f Is frmExplorer Then f.Close()
+                       Next
+                       Application.DoEvents()
+                   End Sub)
+            UI.TakeMessages()
+            Return
+        End If
         ' The program keeps its files in Resources beside its exe; here that is the test host's folder.
         Dim res = IO.Path.Combine(Application.StartupPath, "Resources")
         If Not IO.Directory.Exists(res) Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources"), res)
