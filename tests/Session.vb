@@ -11,17 +11,16 @@ Public Module Session
         If mLoggedIn Then
             ' Each test starts at the main window: the windows, answers, dialog handler and messages earlier tests left go.
             UI.Answers.Clear() : UI.OnDialog = Nothing
-            ' What their windows still have under way (a save that prints, then clears the window) ends first.
-            For i = 1 To 5
-                Threading.Thread.Sleep(100)
-                UI.Run(Sub() Application.DoEvents())
-            Next
+            ' What their windows still have under way (a save that prints, then clears the window) ends first, on the
+            ' program's own message loop: under Mono, Application.DoEvents never returns while a grid keeps repainting itself.
+            Threading.Thread.Sleep(500)
             UI.Run(Sub()
                        For Each f In Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren
                            If Not TypeOf f Is frmExplorer Then f.Close()
                        Next
-                       Application.DoEvents()
                    End Sub)
+            ' Queued after what the closing posted.
+            UI.Run(Sub() Exit Sub)
             UI.TakeMessages()
             Return
         End If

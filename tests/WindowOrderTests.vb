@@ -64,21 +64,29 @@ Public Class WindowOrderTests
         Dim rec = AccountsTests.SaveVoucher(7, 3, "CashDiscount Received", 5)
         ' A Sales and a Receipt window: F3, Edit of the saved voucher, then F3 and Edit again in the voucher's window.
         For Each v In {({1, inv, Session.Scalar("select InvNo from tblSales where InvID=" & inv)}), ({7, rec, Session.Scalar("select InvNo from tblAccVoucher where InvID=" & rec)})}
+            Dim main = UI.Run(Function() Global.ZensaNo.My.MyProject.Forms.frmMDIParent), s = UI.Run(Function() Global.ZensaNo.My.MyProject.Forms.frmSearchFast)
+            ' F3 is posted to the voucher window; the program's own message loop takes it before the next call (Application.DoEvents
+            ' may never return under Mono while a grid keeps repainting itself).
+            Dim f3 = Sub()
+                         Dim w = main.ActiveMdiChild
+                         FocusTests.Post(w.ActiveControl, &H100, Keys.F3) : FocusTests.Post(w.ActiveControl, &H101, Keys.F3)
+                     End Sub
             UI.Run(Sub()
-                       Dim main = Global.ZensaNo.My.MyProject.Forms.frmMDIParent, s = Global.ZensaNo.My.MyProject.Forms.frmSearchFast
                        LoadForm("", False, 0, False, v(0), v(0))
-                       For i = 1 To 2
-                           Dim w = main.ActiveMdiChild
-                           FocusTests.Post(w.ActiveControl, &H100, Keys.F3) : FocusTests.Post(w.ActiveControl, &H101, Keys.F3)
-                           Application.DoEvents()
-                           Assert.True(OnDisplay.First Is s, v(0) & ", F3 " & i & ": " & OnDisplay.First.Text & " is on top of the search")
+                       f3()
+                   End Sub)
+            For i = 1 To 2
+                Dim n = i
+                UI.Run(Sub()
+                           Assert.True(OnDisplay.First Is s, v(0) & ", F3 " & n & ": " & OnDisplay.First.Text & " is on top of the search")
                            Dim r = s.DGVsearch.Rows.Cast(Of DataGridViewRow).First(Function(x) CLng(x.Cells(0).Value) = CLng(v(1)))
                            s.DGVsearch.CurrentCell = r.Cells(1)
                            r.Selected = True
                            s.btnEdit.PerformClick()
                            Assert.Equal(CStr(v(2)), main.ActiveMdiChild.Controls.Find("txtVchNo", True).First.Text)
-                       Next
-                   End Sub)
+                           If n = 1 Then f3()
+                       End Sub)
+            Next
         Next
     End Sub
 End Class
