@@ -313,6 +313,9 @@ Public Class frmSearchFast
                 End If
                 ' Fill is set after sizing to content, so columns then stretch to the grid width.
                 DGVsearch.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                ' Filled columns need no horizontal bar. Under Mono they can come out a pixel wider than the grid, and its
+                ' two bars then show and hide each other without end: the program hangs.
+                DGVsearch.ScrollBars = ScrollBars.Vertical
 
                 Me.Cursor = Cursors.Default
             End With
