@@ -79,7 +79,12 @@ Namespace Microsoft.Reporting.WinForms
             If pages.Count = 0 Then Exit Sub
             current = Math.Max(0, Math.Min(pages.Count - 1, n))
             pageLabel.Text = (current + 1) & " of " & pages.Count
-            Dim dpi As Single = sheet.CreateGraphics().DpiX
+            ' Disposed here, on the screen thread: left to the finalizer, libgdiplus would free it on another thread while
+            ' this one draws.
+            Dim dpi As Single
+            Using g = sheet.CreateGraphics()
+                dpi = g.DpiX
+            End Using
             sheet.Size = New Size(CInt(pages(current).Width * zoom * dpi / 72), CInt(pages(current).Height * zoom * dpi / 72))
             sheet.Invalidate()
         End Sub
