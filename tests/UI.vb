@@ -46,6 +46,9 @@ Public Module UI
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
         Dim startError As Exception = Nothing
+        ' No X input method: Mono's XIM is a known cause of crashes with windows on a thread other than the main one (one
+        ' was seen here in XCreateIC), and it keeps an input context for every window it made; typing needs none.
+        Environment.SetEnvironmentVariable("MONO_WINFORMS_XIM_STYLE", "disabled")
         Dim t As New Thread(Sub()
                                 Try
                                     mInvoker = New Control
@@ -77,6 +80,18 @@ Public Module UI
             mInvoker = Nothing
             Throw New Exception("The UI thread did not start.", startError)
         End If
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() StopWindows(t)
+    End Sub
+
+    ''' <summary>
+    ''' Ends the windows' thread, its windows disposed, before the test domain unloads: Mono then finalizes every object
+    ''' of the domain, fonts the windows still use among them, and libgdiplus must not free those while the windows draw
+    ''' (a double free in GdipDeleteFont was seen there).
+    ''' </summary>
+    Private Sub StopWindows(t As Thread)
+        mInvoker.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+        t.Join(30000)
+        GC.Collect() : GC.WaitForPendingFinalizers()
     End Sub
 
     Private ReadOnly mSeen As New HashSet(Of Form)
