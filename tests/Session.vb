@@ -14,11 +14,19 @@ Public Module Session
             ' What their windows still have under way (a save that prints, then clears the window) ends first, on the
             ' program's own message loop: under Mono, Application.DoEvents never returns while a grid keeps repainting itself.
             Threading.Thread.Sleep(500)
-            UI.Run(Sub()
-                       For Each f In Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren
-                           If Not TypeOf f Is frmExplorer Then f.Close()
-                       Next
-                   End Sub)
+            ' Nor do they close from within a window's own DoEvents, where such a save waits: the save would go on in a closed window
+            ' and its messages come in a later test. That DoEvents returns once nothing is queued, so the closing is tried again (10 s at most).
+            Dim tries = 0
+            Do Until UI.Run(Function()
+                                tries += 1
+                                If tries < 100 AndAlso New Diagnostics.StackTrace().GetFrames().Any(Function(s) s.GetMethod()?.Name = "DoEvents") Then Return False
+                                For Each f In Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren
+                                    If Not TypeOf f Is frmExplorer Then f.Close()
+                                Next
+                                Return True
+                            End Function)
+                Threading.Thread.Sleep(100)
+            Loop
             ' Queued after what the closing posted.
             UI.Run(Sub() Exit Sub)
             UI.TakeMessages()
