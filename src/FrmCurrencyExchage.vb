@@ -29,10 +29,10 @@ Public Class FrmCurrencyExchage
                     ' The ID is fetched inside the loop, after the previous row's insert has run,
                     ' so every row asks for its ID once earlier rows are stored.
                     lngID = GetMaxID("tblCurrencyDetail", "CurrencyDetailID", "")
-                    ' The conversion goes through Val and the invariant culture so the SQL always
-                    ' carries a dot decimal separator, e.g. "82.5" stays 82.5 on any regional
-                    ' setting.
-                    strSQL = "Insert into tblCurrencyDetail (CurrencyDetailID,CurrencyID,VchDate,Conversion,UserID,SystemName,LastUpdateDate,LastUpdateTime) values(" & lngID & "," & lngCurrencyID & ",'" & DtpDate.Value & "'," & Val(dgvExchange.Rows(i).Cells(1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
+                    ' The conversion is read with the current culture and written with the invariant culture so the SQL always
+                    ' carries a dot decimal separator, e.g. "82,5" typed on a comma setting is
+                    ' stored as 82.5.
+                    strSQL = "Insert into tblCurrencyDetail (CurrencyDetailID,CurrencyID,VchDate,Conversion,UserID,SystemName,LastUpdateDate,LastUpdateTime) values(" & lngID & "," & lngCurrencyID & ",'" & DtpDate.Value & "'," & ToRate(dgvExchange.Rows(i).Cells(1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
                     cn.Execute(strSQL)
                 Next
             Else
@@ -49,7 +49,7 @@ Public Class FrmCurrencyExchage
                     ' ID. Loaded rows keep their old one.
                     If Val(dgvExchange(1, i).Tag) = 0 Then dgvExchange(1, i).Tag = GetMaxID("tblCurrencyDetail", "CurrencyDetailID", "")
                     lngCurrencyID = GetTableValue("tblCurrency", "CurrencyID", "where FormalName ='" & Replace(dgvExchange(0, i).Value & "", "'", "''") & "'")
-                    strSQL = "Insert into tblCurrencyDetail (CurrencyDetailID,CurrencyID,VchDate,Conversion,UserID,SystemName,LastUpdateDate,LastUpdateTime) values(" & Val(dgvExchange(1, i).Tag) & "," & lngCurrencyID & ",'" & DtpDate.Value & "'," & Val(dgvExchange.Rows(i).Cells(1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
+                    strSQL = "Insert into tblCurrencyDetail (CurrencyDetailID,CurrencyID,VchDate,Conversion,UserID,SystemName,LastUpdateDate,LastUpdateTime) values(" & Val(dgvExchange(1, i).Tag) & "," & lngCurrencyID & ",'" & DtpDate.Value & "'," & ToRate(dgvExchange.Rows(i).Cells(1).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
                     cn.Execute(strSQL)
                 Next
             End If
@@ -80,6 +80,7 @@ Public Class FrmCurrencyExchage
                     With dgvExchange
                         ' A row is added before the loop and after each record, so the grid always
                         ' ends with one blank row, as the save loops expect.
+                        .Rows.Clear()
                         .Rows.Add()
                         Do While Not rs.eof
                             .Item(1, .RowCount - 1).Tag = rs.fields("CurrencyDetailID")
@@ -109,6 +110,12 @@ Public Class FrmCurrencyExchage
         End Try
 
     End Sub
+
+    Private Function ToRate(ByVal v As Object) As Double
+        Dim d As Double
+        Double.TryParse(v & "", d)
+        Return d
+    End Function
 
     Private Sub ClearControl()
         Try
@@ -151,8 +158,8 @@ Public Class FrmCurrencyExchage
                     rs.MoveNext()
                 Loop
             End If
-            Dim blnedit As Boolean = True
-            Call Loadwindow(blnedit, 24)
+            Dim blnedit As Boolean = False
+            Call Loadwindow(blnedit)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -229,7 +236,7 @@ Public Class FrmCurrencyExchage
             Select Case e.ColumnIndex
                 Case 1
                     dgvExchange.Columns(2).DefaultCellStyle.Format = "#.#####"
-                    If Val(dgvExchange.Item(1, e.RowIndex).Value) > 0 Then
+                    If ToRate(dgvExchange.Item(1, e.RowIndex).Value) > 0 Then
                         ' A value that is not a positive number leaves the rate at 0 instead of
                         ' dividing by zero.
                         dgvExchange(2, e.RowIndex).Value = Format(1 / dgvExchange.Item(1, e.RowIndex).Value, "#.#####")
@@ -240,7 +247,7 @@ Public Class FrmCurrencyExchage
                     dgvExchange.Columns(2).DefaultCellStyle.Format = "##.####"
                     ' The reverse direction, e.g. a rate of 0.0125 gives a conversion of 1 /
                     ' 0.0125 = 80.
-                    If Val(dgvExchange.Item(2, e.RowIndex).Value) > 0 Then
+                    If ToRate(dgvExchange.Item(2, e.RowIndex).Value) > 0 Then
                         dgvExchange(1, e.RowIndex).Value = Format(1 / dgvExchange.Item(2, e.RowIndex).Value, "#.#####")
                     Else
                         dgvExchange(1, e.RowIndex).Value = 0
