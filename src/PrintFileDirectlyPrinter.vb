@@ -39,6 +39,10 @@ Module PrintFileDirectlyPrinter
     ''' </summary>
     Public Sub PreparePrinter(ByVal PrinterName)
         level = 1
+        If lhPrinter <> 0 Then
+            ClosePrinter(New IntPtr(lhPrinter))
+            lhPrinter = 0
+        End If
         lReturn = OpenPrinter(PrinterName, lhPrinter, 0)
 
         If lReturn = False Then
@@ -105,9 +109,11 @@ Module PrintFileDirectlyPrinter
     ''' </summary>
     Public Function SendFileToPrinter(ByVal printerName As String, ByVal fileName As String) As Boolean
         ' Open the file.
+        Dim fileStream As FileStream = Nothing
+        Dim binaryReader As BinaryReader = Nothing
         Try
-            Dim fileStream As New FileStream(fileName, FileMode.Open)
-            Dim binaryReader As New BinaryReader(fileStream)
+            fileStream = New FileStream(fileName, FileMode.Open, FileAccess.Read)
+            binaryReader = New BinaryReader(fileStream)
             Dim myrval As Boolean = False
 
             ' Create an array to hold the bytes of the file.
@@ -120,6 +126,7 @@ Module PrintFileDirectlyPrinter
             oFS = oFSO.OpenTextFile(fileName)
 
             ' ReadAll reads to the end of the file, so this loop runs at most once.
+            sWrittenData = ""
             Do While Not oFS.AtEndOfStream
                 sWrittenData = oFS.ReadAll
             Loop
@@ -139,6 +146,14 @@ Module PrintFileDirectlyPrinter
         Catch ex As Exception
             MsgBox(ex.Message)
 
+        Finally
+            If oFS IsNot Nothing Then
+                oFS.close()
+                oFS = Nothing
+            End If
+            oFSO = Nothing
+            If binaryReader IsNot Nothing Then binaryReader.Close()
+            If fileStream IsNot Nothing Then fileStream.Close()
         End Try
 
 
