@@ -87,9 +87,9 @@ Partial Public Class frmInwardtransaction
                                 Wp.btnprint_Click(sender, e)
                             End If
                             ' This differs from the print-designer path: with preview off the form
-                            ' is hidden whether or not the user chose to print.
+                            ' is closed whether or not the user chose to print.
                             If mytrans.BLNSHOWPREVIEW = False Then
-                                Wp.Hide()
+                                Wp.Close()
                             Else
                                 Wp.Show()
                                 Wp.Visible = True
@@ -101,7 +101,7 @@ Partial Public Class frmInwardtransaction
                         Else
                             Wp.btnprint_Click(sender, e)
                             If mytrans.BLNSHOWPREVIEW = False Then
-                                Wp.Hide()
+                                Wp.Close()
                             End If
 
                         End If
