@@ -23,7 +23,7 @@ Public Class clsCalculationGrid
         Try
             Dim I As Integer
             Dim mRow As New MyDataGridRow
-            If dgv.ColumnCount < 4 Then dgv.ColumnCount = 4
+            If dgv.ColumnCount < 5 Then dgv.ColumnCount = 5
             ' Field names must be unique. If a name is already in column 0, AddField returns False
             ' and adds no row.
             For I = 0 To dgv.RowCount - 1
