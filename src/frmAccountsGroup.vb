@@ -149,6 +149,13 @@ Public Class frmAccountsGroup
             ' HID is the parent's HID with the parent id put in front, so a parent 12 whose HID is
             ' ",5" gives ",12,5".
             Hid = "," & intParentID & Hid
+            ' A group cannot be its own parent; when its own node is selected, its stored
+            ' parent, HID and nature are kept.
+            If MblnEditMode = True And intParentID = Val(Me.txtAccountGroup.Tag.ToString) Then
+                accGroup = GetTableValue("tblaccountGroup", "Nature", " where Accountgroupid = " & intParentID)
+                Hid = GetTableValue("tblaccountGroup", "HID", " where Accountgroupid = " & intParentID)
+                intParentID = Val(GetTableValue("tblaccountGroup", "ParentID", " where Accountgroupid = " & intParentID))
+            End If
             If MblnEditMode = False Then
                 Dim intMaxid As Integer = GetMaxID("tblaccountGroup", "AccountGroupID", "")
                 ' The date and the time are written as separate text values in the dd/MMM/yyyy and
