@@ -53,10 +53,11 @@ Public Class frmArea
                     ControlPassed.SelectItem(CInt(Val(lngMax)))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
                     Me.Close()
+                Else
+                    ' With no calling combo, the form stays open and clears for the next entry.
+                    Loadwindow(False)
+                    If txtArea.Enabled = True And txtArea.Visible = True Then txtArea.Focus()
                 End If
-                ' With no calling combo, the form stays open and clears for the next entry.
-                Loadwindow(False)
-                If txtArea.Enabled = True And txtArea.Visible = True Then txtArea.Focus()
             Else
                 If ControlPassed IsNot Nothing Then
                     ' The whole list is reloaded because the edited name may have changed, and the
