@@ -157,7 +157,7 @@ Public Class frmBatchDeactivator
 
         Try
 
-            If Not CheckUserPermission(UserActivity.DisplayWindow, "BatchDecativator") Then
+            If Not CheckUserPermission(UserActivity.DisplayWindow, "BatchDeactivator") Then
                 Exit Sub
             End If
 
