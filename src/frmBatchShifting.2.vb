@@ -25,7 +25,7 @@ Partial Public Class frmBatchShifting
         DGVBatch.Columns(1).Visible = False
 
         Me.batchDisplay.Width = Me.Width - 20
-        Me.batchDisplay.Height = Me.Height - txtSearch.Top + txtSearch.Height + 20
+        Me.batchDisplay.Height = Me.Height - (txtSearch.Top + txtSearch.Height + 20)
         Me.batchDisplay.Top = txtSearch.Top + txtSearch.Height + 20
         Dim firstColumn As New DataGridViewButtonColumn
 
@@ -105,7 +105,8 @@ Partial Public Class frmBatchShifting
 
                 ElseIf mytrans.IntSmartSearchBehavourMode = 1 Then
                     If Me.panelsearch.Visible Then
-                        txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     End If
 
                     If FillItem(txtSearch.Text, 0, Val(txtSearch.Tag), "") Then
@@ -200,9 +201,9 @@ Partial Public Class frmBatchShifting
                     e.Handled = True
                 End If
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
-                ' On the last row, Rows(Index + 1) does not exist and throws. The catch below
-                ' drops any error whose message contains "Index", so that key press ends here.
-                If dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
+                ' On the last row there is no Rows(Index + 1), so the scroll check is skipped
+                ' there.
+                If dgvSubMenu.SelectedRows(0).Index < dgvSubMenu.RowCount - 1 AndAlso dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
                 If e.KeyCode = Keys.PageDown Then
@@ -216,7 +217,7 @@ Partial Public Class frmBatchShifting
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
 
                 End If
@@ -434,7 +435,7 @@ Partial Public Class frmBatchShifting
     End Sub
     Private Function CheckBatchDuplicate() As Boolean
         Try
-            Dim uniq As String = getbatchunique(txtBatchCode.Text, txtMRP.Text, dtpExpiryDate.Value)
+            Dim uniq As String = getbatchunique(txtBatchCode.Text, Val(txtMRP.Text), dtpExpiryDate.Value)
             Dim rs As New sqlControl
             rs.Open("Select * from tblItemstock,tblItemMaster where tblItemstock.itemID=tblItemMaster.itemID" _
                     & " and BatchCode='" & txtBatchCode.Text.Replace("'", "''") & "'")
@@ -455,8 +456,9 @@ Partial Public Class frmBatchShifting
             lblNewBatchHelp.Text = "Valid Batch Code. you can proceed"
             Return False
         Catch ex As Exception
-            ' Any error here reports the code as not duplicated.
-            Return False
+            ' Any error here is shown and the code is reported as duplicated.
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            Return True
         End Try
     End Function
     Private Function getbatchunique(ByVal batchcode As String, ByVal MRP As Double, ByVal expiry As DateTime) As String
