@@ -475,7 +475,7 @@ L0:
 
         txtItemName.Text = ""
         txtBatchCode.Text = ""
-        txtOldMRP.Text = ""
+        txtMRP.Text = ""
         txtPrate.Text = ""
         txtCrate.Text = ""
         txtSRate1.Text = ""
