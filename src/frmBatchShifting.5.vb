@@ -8,7 +8,7 @@ Partial Public Class frmBatchShifting
     Friend WithEvents txtOldBarcode As DCSCustomControls.TextBoxDCS
     Friend WithEvents txtPrate As DCSCustomControls.TextBoxDCS
 
-    Private Sub splitStrToThree(ByVal StringVal As String, ByVal address1 As String, ByVal address2 As String, ByVal address3 As String)
+    Private Sub splitStrToThree(ByVal StringVal As String, ByRef address1 As String, ByRef address2 As String, ByRef address3 As String)
         Dim X As Long
         Dim arr() As String
         ' Splitting on CR alone leaves the LF of each CRLF at the start of every later piece,
@@ -69,7 +69,7 @@ Partial Public Class frmBatchShifting
             frmBarCode.txtSearchBarcode_TButtonClick(sender, e)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
