@@ -40,7 +40,7 @@ Partial Public Class frmBatchShifting
                 lngInvID = GetMaxID(StrMastertableName, "InvID", "")
                 txtVchNo.Tag = lngInvID
                 If lngInvID > 1 Then
-                    txtVchNo.Text = GetMaxID(StrMastertableName, "InvID", " VchTypeID=" & MVchTypeID & " ")
+                    txtVchNo.Text = GetMaxID(StrMastertableName, "AutoNum", " VchTypeID=" & MVchTypeID & " ")
                 End If
             End If
 
@@ -72,6 +72,9 @@ Partial Public Class frmBatchShifting
                 lngTotalRecordsAffected = lngTotalRecordsAffected + lngRecordsAffected
             End If
             If lngTotalRecordsAffected = 0 Then
+                If rs.BeginTrans = True Then
+                    rs.RollbackTrans = True
+                End If
                 MsgBox("Please Save again", MsgBoxStyle.Critical)
                 Return False
             End If
