@@ -170,19 +170,19 @@ Partial Public Class frmBatchShifting
                             dgvItemMaster.Rows.Add(New Object() {"PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), DCSApp.Gdecimal), rs("RateInclusivePurchase")})
                     End Select
 
-                    dgvItemMaster.Rows.Add(New Object() {"CRATE" & FormatAmt(Val(rs("CRate")), DCSApp.Gdecimal), rs("CRate")})
+                    Dim intCRateRow As Integer = dgvItemMaster.Rows.Add(New Object() {"CRATE" & FormatAmt(Val(rs("CRate")), DCSApp.Gdecimal), rs("CRate")})
                     dgvItemMaster.Rows.Add(New Object() {"PRATE" & FormatAmt(Val(rs("PRate")), DCSApp.Gdecimal), rs("PRate")})
                     dgvItemMaster.Rows.Add(New Object() {"UnitID" & FormatAmt(Val(rs("UNITID")), DCSApp.Gdecimal), rs("UNITID")})
 
                     dgvItemMaster.Rows.Add(New Object() {"CessPer", 0})
                     dgvItemMaster.Rows.Add(New Object() {"CompCessPer", 0})
-                    ' Hiding rows by index assumes the rate row was added. Example with it: 0
+                    ' Rows are hidden relative to the CRATE row, so the rate row may be absent. Example with it: 0
                     ' name, 1 code, 2 batch unique, 3 expiry, 4 rate, 5 MRP, 6 unit, 7 TaxPer, 8
-                    ' inclusive, 9 CRATE, 10 PRATE, 11 UnitID. Without it, rows 9 to 11 become
-                    ' PRATE, UnitID and CessPer.
-                    dgvItemMaster.Rows.Item(11).Visible = False
-                    dgvItemMaster.Rows.Item(10).Visible = False
-                    dgvItemMaster.Rows.Item(9).Visible = False
+                    ' inclusive, 9 CRATE, 10 PRATE, 11 UnitID. Without it, CRATE, PRATE and
+                    ' UnitID are rows 8 to 10.
+                    dgvItemMaster.Rows.Item(intCRateRow + 2).Visible = False
+                    dgvItemMaster.Rows.Item(intCRateRow + 1).Visible = False
+                    dgvItemMaster.Rows.Item(intCRateRow).Visible = False
                     txtItemName.Tag = rs("ItemID")
                     txtItemName.Text = rs("ItemName")
 
