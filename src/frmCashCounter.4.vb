@@ -158,14 +158,13 @@ Partial Public Class frmCashCounter
                     If (rep1.DataSources.Count <> 0 And rep1.ReportPath <> Nothing) Then
                         Dim i As Long = 0
                         Dim intAttempts As Long
-                        ' This retries until PrintReport succeeds. After 9,999,999 failures it
-                        ' asks; a yes raises the limit to 19,999,998. A later yes keeps that
-                        ' limit, so every further failure asks again.
+                        ' This retries until PrintReport succeeds. After each failure it asks
+                        ' whether to try again.
                         While Not rptBill.PrintReport()
                             intAttempts = intAttempts + 1
-                            If Not intAttempts < 9999999 + i Then
+                            If intAttempts > i Then
                                 If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", vbQuestion + vbYesNo) = vbYes Then
-                                    i = 9999999
+                                    i = intAttempts
                                 Else
                                     Exit While
                                 End If
@@ -180,9 +179,9 @@ Partial Public Class frmCashCounter
                         Dim intAttempts As Long
                         While Not rptBill.ExportToFile(strOutputFile, strExportType)
                             intAttempts = intAttempts + 1
-                            If Not intAttempts < 9999999 + i Then
+                            If intAttempts > i Then
                                 If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", vbQuestion + vbYesNo) = vbYes Then
-                                    i = 9999999
+                                    i = intAttempts
                                 Else
                                     Exit While
                                 End If
@@ -219,6 +218,7 @@ Partial Public Class frmCashCounter
                 Await ShowWindowsPrint(True)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
