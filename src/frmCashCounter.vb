@@ -155,18 +155,18 @@ Partial Public Class frmCashCounter
         FillVchTypeClass(mytrans.MVchTypeID, mytrans)
         txtVchNo.Enabled = False
         loadcontrol(cmbPrintScheme1, "SELECT  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & " and ReportName ='DOS' order by ReportName", False, False, False, False)
-        ' "<NONE>" is added before the schemes load, giving the second print scheme an empty
-        ' choice.
-        cmbPrintScheme2.AddItem("<NONE>", 0, 0, -1)
-        loadcontrol(cmbPrintScheme2, "SELECT  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & " and ReportName ='DOS' order by ReportName", False, True, False, False)
-        loadcontrol(cmbCardLedger, "select lid,laliasname from tblledger where blnBank=1  order by laliasname", False, False, True, False)
-        loadcontrol(cmbWalletsLedger, "select lid,laliasname from tblledger where blnWallet=1 and activestatus=1  order by laliasname", False, False, True, False)
         ' When no DOS print scheme exists for this voucher type, a default one is created and the
         ' list is loaded again.
         If cmbPrintScheme1.Items.Count < 1 Then
             createDeaultPrint(mytrans.MVchTypeID)
             loadcontrol(cmbPrintScheme1, "SELECT  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & " and ReportName ='DOS' order by ReportName", False, False, False, False)
         End If
+        ' "<NONE>" is added before the schemes load, giving the second print scheme an empty
+        ' choice.
+        cmbPrintScheme2.AddItem("<NONE>", 0, 0, -1)
+        loadcontrol(cmbPrintScheme2, "SELECT  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & " and ReportName ='DOS' order by ReportName", False, True, False, False)
+        loadcontrol(cmbCardLedger, "select lid,laliasname from tblledger where blnBank=1  order by laliasname", False, False, True, False)
+        loadcontrol(cmbWalletsLedger, "select lid,laliasname from tblledger where blnWallet=1 and activestatus=1  order by laliasname", False, False, True, False)
         ' The date can be changed only with the DateChange permission for this voucher type.
         dtpVchDate.Enabled = CheckUserPermission(UserActivity.DateChange, MVchTypeID & "Key", False, "")
         Exit Sub
@@ -233,7 +233,7 @@ L0:
             End If
             ' Return amounts are negated (BillAmt*-1), so a return of 250 appears as -250 beside
             ' the sales.
-            loadcontrol(dgvreturn, "Select  top 100 invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,(BillAmt*-1) as BillAmt,LedgerId, tblsales.VchType  from tblsales,Tblvchtype   where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 3 and MOP ='Counter' and  Isnull(blnCashpaid,0) = 1 " + StrInvIds + "  and invdate = '" & dtpVchDate.Value & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType", False, False, True, False)
+            loadcontrol(dgvreturn, "Select  top 100 invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,(BillAmt*-1) as BillAmt,LedgerId, tblsales.VchType  from tblsales,Tblvchtype   where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 3 and MOP ='Counter' and  Isnull(blnCashpaid,0) = 1 " + StrInvIds + "  and invdate = '" & Format(dtpVchDate.Value, "dd-MMM-yyyy") & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType", False, False, True, False)
             If dgvreturn.ColumnCount <> 0 Then
                 Dim chkBoxColumn As New DataGridViewCheckBoxColumn
                 dgvreturn.Columns.Insert(0, chkBoxColumn)
@@ -323,7 +323,7 @@ L0:
             If dvgSelectedBill.Rows.Count >= 2 Then dvgSelectedBill.Rows.Clear()
             ' New settlements list only bills not yet marked cash-paid (blnCashpaid 0) for the
             ' voucher date and, when set, the chosen cost centre.
-            loadcontrol(dgvSales, "Select  top 100 invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,BillAmt,LedgerId, tblsales.VchType  from tblsales,Tblvchtype   where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 1 and  MOP ='Counter' and  Isnull(blnCashpaid,0) = 0 " + StrCCID + "  and invdate = '" & dtpVchDate.Value & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType", False, False, True, False)
+            loadcontrol(dgvSales, "Select  top 100 invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,BillAmt,LedgerId, tblsales.VchType  from tblsales,Tblvchtype   where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 1 and  MOP ='Counter' and  Isnull(blnCashpaid,0) = 0 " + StrCCID + "  and invdate = '" & Format(dtpVchDate.Value, "dd-MMM-yyyy") & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType", False, False, True, False)
             If dgvSales.ColumnCount <> 0 Then
                 Dim chkBoxColumn As New DataGridViewCheckBoxColumn
                 dgvSales.Columns.Insert(0, chkBoxColumn)
@@ -334,7 +334,7 @@ L0:
                 dgvSales.Columns(dgvSales.ColumnCount - 1).Visible = False
                 dgvSales.Columns(dgvSales.ColumnCount - 2).Visible = False
             End If
-            loadcontrol(dgvreturn, "Select  top 100 invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,(BillAmt*-1) as BillAmt ,LedgerId, tblsales.VchType  from tblsales,Tblvchtype   where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 3 and MOP ='Counter' and  Isnull(blnCashpaid,0) = 0 " + StrCCID + "  and invdate = '" & dtpVchDate.Value & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType", False, False, True, False)
+            loadcontrol(dgvreturn, "Select  top 100 invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,(BillAmt*-1) as BillAmt ,LedgerId, tblsales.VchType  from tblsales,Tblvchtype   where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 3 and MOP ='Counter' and  Isnull(blnCashpaid,0) = 0 " + StrCCID + "  and invdate = '" & Format(dtpVchDate.Value, "dd-MMM-yyyy") & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType", False, False, True, False)
             If dgvreturn.ColumnCount <> 0 Then
                 Dim chkBoxColumn As New DataGridViewCheckBoxColumn
                 dgvreturn.Columns.Insert(0, chkBoxColumn)
