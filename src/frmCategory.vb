@@ -71,6 +71,7 @@ Public Class frmCategory
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
         End Try
     End Sub
