@@ -59,12 +59,15 @@ Public Class frmChangePassword
                     Exit Sub
                 End If
             End If
-            If DCSApp.UserName.ToUpper = "DCS" Then
-                If mOldPassword <> txtOldPassword.Text.ToString Then
-                    MessageBox.Show("Old Password is Invalid")
-                    txtOldPassword.Focus()
-                    Exit Sub
-                End If
+            If mOldPassword <> txtOldPassword.Text.ToString Then
+                MessageBox.Show("Old Password is Invalid")
+                txtOldPassword.Focus()
+                Exit Sub
+            End If
+            If txtConfirmPassword.Text <> txtNewPassword.Text Then
+                MessageBox.Show("These Password Don't Match.Try Again")
+                txtConfirmPassword.Focus()
+                Exit Sub
             End If
 
             Dim pwd As String
@@ -72,6 +75,7 @@ Public Class frmChangePassword
             Dim sqlString As String
             sqlString = "Update tblUserMaster set PWD = '" + Replace(pwd, "'", "''") + "' , ID  = " & Val(DCSApp.strUserID) & ",SystemName ='" + Replace(DCSApp.StrComputerName, "'", "''") + "',LastUpdateDate ='" + Format(Now(), "dd/MMM/yyyy") + "' ,LastUpdateTime ='" + Format(Now(), "HH:mm:ss") + "' where UserID =" & Val(DCSApp.strUserID)
             rs.Execute(sqlString)
+            mOldPassword = txtNewPassword.Text.ToString
             Call ClearControl()
 
         Catch ex As Exception
