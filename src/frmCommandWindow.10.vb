@@ -179,6 +179,14 @@ Partial Public Class frmCommandWindow
                               "        END " & vbNewLine &
                               "      ELSE IF @TypeAction = 'Update' " & vbNewLine &
                               "        BEGIN " & vbNewLine &
+                              "            DECLARE @OldLID TABLE (lid NUMERIC(18, 0)) " & vbNewLine &
+                              vbNewLine &
+                              "            INSERT INTO @OldLID " & vbNewLine &
+                              "            SELECT DISTINCT drlid " & vbNewLine &
+                              "            FROM   tblvoucher " & vbNewLine &
+                              "            WHERE  vchtypeid = @VchTypeID " & vbNewLine &
+                              "                   AND refid = @RefId " & vbNewLine &
+                              vbNewLine &
                               "            DELETE FROM tblvoucher " & vbNewLine &
                               "            WHERE  vchtypeid = @VchTypeID " & vbNewLine &
                               "                   AND refid = @RefId " & vbNewLine &
@@ -271,6 +279,13 @@ Partial Public Class frmCommandWindow
                               "                        @VchTypeID, " & vbNewLine &
                               "                        @CCID, " & vbNewLine &
                               "                        @mynarration) " & vbNewLine &
+                              vbNewLine &
+                              "            UPDATE tblledger " & vbNewLine &
+                              "            SET    currentbalance = Isnull(Round((SELECT Sum(Isnull(amountd, 0)) - " & vbNewLine &
+                              "                                                  Sum(Isnull(amountc, 0)) " & vbNewLine &
+                              "                                           FROM   tblvoucher " & vbNewLine &
+                              "                                           WHERE  drlid = tblledger.lid), 3), 0) " & vbNewLine &
+                              "            WHERE  lid IN (SELECT lid FROM @OldLID) " & vbNewLine &
                               vbNewLine &
                               "            SET @ActionDone = 1 " & vbNewLine &
                               "        END " & vbNewLine &
