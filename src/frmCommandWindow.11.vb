@@ -51,9 +51,10 @@ Partial Public Class frmCommandWindow
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
-            ' An error stops the remaining inserts and only restores the cursor. Rows inserted
+            ' An error stops the remaining inserts, restores the cursor and shows the error. Rows inserted
             ' before the error stay in place.
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
