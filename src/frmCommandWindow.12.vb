@@ -264,7 +264,7 @@ Partial Public Class frmCommandWindow
             cn.Execute("delete from tblmobileSyncStatus where tableName<>'SolbedexUpload'")
             cn.Execute("Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, Action ,VchTypeId,RefId,SyncStatus) values ('Clear All','Changed',getdate(),getdate(),'3Delete',0 ,0, 1) ")
             Me.Cursor = Cursors.Default
-            MsgBox("Done", MsgBoxStyle.Critical, Nothing)
+            MsgBox("Done", MsgBoxStyle.Information, Nothing)
             ClearMasters = True
 
         Catch ex As Exception
@@ -335,6 +335,7 @@ Partial Public Class frmCommandWindow
             Catch ex As Exception
 
             End Try
+            cn.ShowExceptionAutomatically = True
 
 
             ' The subquery must yield at most one distinct group per batchunique, or SQL Server
@@ -351,7 +352,8 @@ Partial Public Class frmCommandWindow
             Me.Cursor = Cursors.Default
             MsgBox("Done")
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
         End Try
 
         Try
