@@ -45,7 +45,7 @@ Partial Class frmCommandWindow
         ' Indexes are dropped before the column type changes below, because ALTER COLUMN fails on
         ' a column an index depends on.
         _sqlcontrol.Execute("drop index CIDX_tblSales on tblSales ")
-        _sqlcontrol.Execute("drop index PK_tblUserMaster on tbluserMaster")
+        _sqlcontrol.Execute("ALTER TABLE [dbo].[tbluserMaster] DROP CONSTRAINT [PK_tblUserMaster]")
         _sqlcontrol.Execute("drop index PK_tblStates on tblStates")
         _sqlcontrol.Execute("DROP INDEX IX_tblSales_InvDate_ClIndex ON tblSales")
 
@@ -72,6 +72,7 @@ Partial Class frmCommandWindow
 
         ' The user key becomes int to match tblSales.UserID, which is changed to int just above.
         _sqlcontrol.Execute(" ALTER TABLE [dbo].[tbluserMaster] alter column [UserID] int")
+        _sqlcontrol.Execute("ALTER TABLE [dbo].[tbluserMaster]  WITH CHECK ADD  CONSTRAINT [PK_tblUserMaster] PRIMARY KEY NONCLUSTERED ([UserID] Asc)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]")
         _sqlcontrol.Execute(" ALTER TABLE [dbo].[tblSales] alter column [StateID] numeric(18,0) ")
 
         ' Each default applies only to rows inserted later; existing rows keep their values. If
@@ -110,7 +111,7 @@ Partial Class frmCommandWindow
         _sqlcontrol.Execute("ALTER TABLE [dbo].[tblSales]  WITH CHECK ADD  CONSTRAINT [FK_tblSales_tblUSERid] FOREIGN KEY([USERID]) REFERENCES [dbo].[tblUserMaster]([USERID]) ON UPDATE CASCADE")
         _sqlcontrol.Execute("ALTER TABLE [dbo].[tblSales] CHECK CONSTRAINT [FK_tblSales_tblUSERid]")
 
-        _sqlcontrol.Execute(" CREATE NONCLUSTERED INDEX IX_tblSales_InvDate_ClIndex ON tblSales	(InvDate,InvId,InvNo,CCID,UserID()) WITH( STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]")
+        _sqlcontrol.Execute(" CREATE NONCLUSTERED INDEX IX_tblSales_InvDate_ClIndex ON tblSales	(InvDate,InvId,InvNo,CCID,UserID) WITH( STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]")
 
         ' This key can only be created if tblSales.InvId is a primary key or has a unique
         ' constraint.
@@ -119,8 +120,7 @@ Partial Class frmCommandWindow
         _sqlcontrol.Execute("ALTER TABLE [dbo].[tblSalesItem]  WITH CHECK ADD  CONSTRAINT [FK_tblSalesItem_tblitenmaster] FOREIGN KEY([ItemId]) REFERENCES [dbo].[tblItemMaster]([ItemID]) ON UPDATE CASCADE")
         _sqlcontrol.Execute("ALTER TABLE [dbo].[tblSalesItem] CHECK CONSTRAINT [FK_tblSalesItem_tblitenmaster]")
 
-        _sqlcontrol.Execute("ALTER TABLE [dbo].[tbluserMaster]  WITH CHECK ADD  CONSTRAINT [PK_tblStates] PRIMARY KEY CLUSTERED ( [StateId] Asc)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]")
-        _sqlcontrol.Execute("ALTER TABLE [dbo].[tbluserMaster]  WITH CHECK ADD  CONSTRAINT [PK_tblUserMaster] PRIMARY KEY NONCLUSTERED ([UserID] Asc)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]")
+        _sqlcontrol.Execute("ALTER TABLE [dbo].[tblStates]  WITH CHECK ADD  CONSTRAINT [PK_tblStates] PRIMARY KEY CLUSTERED ( [StateId] Asc)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]")
 
 
         _sqlcontrol.Execute("alter table tblitemmaster add Qty float")
@@ -129,7 +129,7 @@ Partial Class frmCommandWindow
 
         ' The item-to-unit key must go before tblUnit's primary key can be dropped. The unit key
         ' column then changes type and the key is rebuilt.
-        _sqlcontrol.Execute(" ALTER TABLE [dbo].[tblItemMaster]  WITH CHECK drop  CONSTRAINT [FK_tblItemMaster_tblUnit]")
+        _sqlcontrol.Execute(" ALTER TABLE [dbo].[tblItemMaster]  drop  CONSTRAINT [FK_tblItemMaster_tblUnit]")
         _sqlcontrol.Execute(" ALTER TABLE [dbo].[tblUnit] Drop CONSTRAINT [PK_tblUnit]")
         _sqlcontrol.Execute(" ALTER TABLE [dbo].[tblUnit] Drop CONSTRAINT [IX_tblUnit] ")
         ' A primary key column must be NOT NULL, so this runs before the key is added again.
