@@ -577,11 +577,11 @@ Partial Public Class frmCommandWindow
     "			if @Action = 'I'   " & _
     "			begin          " & _
     "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@TaxClassName   , @Lastdate ,@LastTime " & _
-    " ,'Insert','Insert New Tax Class ' + @TaxClassName    ,505,505,'Tax class ' + @TaxClassName   + ' ' + cast(@CGSTTaxPer as Varchar(10)) + ' ' +cast( @SGSTTaxPer as Varchar(10))  + ' ' + cast( @IGSTTaxPer as Varchar(10)) + ' ' + cast( @VAT as Varchar(10)),@ID , @UserID ,@Systemname,'Taxclass',@Username)   " & _
+    " ,'Insert','Insert New Tax Class ' + @TaxClassName    ,505,505,'Tax class ' + @TaxClassName   + ' ' + cast(@CGSTTaxPer as Varchar(10)) + ' ' +cast( @SGSTTaxPer as Varchar(10))  + ' ' + cast( @IGSTTaxPer as Varchar(10)) + ' ' + cast( @VAT as Varchar(10)),@TaxClassID , @UserID ,@Systemname,'Taxclass',@Username)   " & _
     "			end  " & _
     "			if @Action = 'U'   " & _
     "			begin           " & _
-    "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@TaxClassName    ,  @Lastdate ,@LastTime ,'Update','Updated Tax Class ' + @TaxClassName   ,505,505,'Tax class ' + @TaxClassName   + ' ' + cast(@CGSTTaxPer as Varchar(10)) + ' ' +cast( @SGSTTaxPer as Varchar(10))  + ' ' + cast( @IGSTTaxPer as Varchar(10)) + ' ' + cast( @VAT as Varchar(10)) ,@ID  , @UserID ,@Systemname,'Taxclass',@Username)   " & _
+    "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@TaxClassName    ,  @Lastdate ,@LastTime ,'Update','Updated Tax Class ' + @TaxClassName   ,505,505,'Tax class ' + @TaxClassName   + ' ' + cast(@CGSTTaxPer as Varchar(10)) + ' ' +cast( @SGSTTaxPer as Varchar(10))  + ' ' + cast( @IGSTTaxPer as Varchar(10)) + ' ' + cast( @VAT as Varchar(10)) ,@TaxClassID  , @UserID ,@Systemname,'Taxclass',@Username)   " & _
     "			end  ")
 
         cmd.Execute("Drop trigger [dbo].[Trg_CurrencyDetailUserLog]")
@@ -615,16 +615,16 @@ Partial Public Class frmCommandWindow
                "			 Select @CurrencyDetailID = CurrencyDetailID   , @CurrencyID =CurrencyID ,@Conversion=Conversion, @VchDate = VchDate,@UserID=UserID   , @Systemname = SystemName , @Lastdate = LastUpdateDate , @Lasttime = LastUpdateTime   from  Deleted  " & _
                "			  select @Username = username from tbluserMaster where userID = @UserId " & _
                "			   Select @CurrencyName=FormalName  from tblCurrency where CurrencyID = @CurrencyID " & _
-               "			  Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId,SystemName,WindowName,Username) values (@CurrencyName + ' ' + cast(@CurrencyDetailID as Varchar(10))  , @Lastdate ,@LastTime ,'Delete','Deleted Currency details  ' + @CurrencyName    , 505 , 505, 'Currency Details ' + @CurrencyName   + ' ' + cast(@vchDate as Varchar(10)) + ' ' +cast( @conversion as Varchar(10))   ,@CurrencyDetailID , @UserID ,@Systemname,'CURRENCY EXCHANGE' ,@Username )  " & _
+               "			  Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId,SystemName,WindowName,Username) values (@CurrencyName + ' ' + cast(@CurrencyDetailID as Varchar(10))  , @Lastdate ,@LastTime ,'Delete','Deleted Currency details  ' + @CurrencyName    , 505 , 505, 'Currency Details ' + @CurrencyName   + ' ' + convert(Varchar(10), @vchDate, 120) + ' ' +cast( @conversion as Varchar(10))   ,@CurrencyDetailID , @UserID ,@Systemname,'CURRENCY EXCHANGE' ,@Username )  " & _
                "			end" & _
                "			if @Action = 'I'  " & _
                "			begin         " & _
                "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@CurrencyName + ' ' + cast(@CurrencyDetailID as Varchar(10))   , @Lastdate ,@LastTime " & _
-               " ,'Insert','Insert New Currency details ' + @CurrencyName    ,505,505,'Currency Details ' + @CurrencyName   + ' ' + cast(@vchDate as Varchar(10)) + ' ' +cast( @conversion as Varchar(10)),@CurrencyDetailID , @UserID ,@Systemname,'CURRENCY EXCHANGE',@Username)  " & _
+               " ,'Insert','Insert New Currency details ' + @CurrencyName    ,505,505,'Currency Details ' + @CurrencyName   + ' ' + convert(Varchar(10), @vchDate, 120) + ' ' +cast( @conversion as Varchar(10)),@CurrencyDetailID , @UserID ,@Systemname,'CURRENCY EXCHANGE',@Username)  " & _
                "			end" & _
                "			if @Action = 'U'  " & _
                "			begin         " & _
-               "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@CurrencyName + ' ' + cast(@CurrencyDetailID as Varchar(10))     ,  @Lastdate ,@LastTime ,'Update','Updated Currency details ' + @CurrencyName   ,505,505,'Currency Details ' + @CurrencyName   + ' ' + cast(@vchDate as Varchar(10)) + ' ' +cast( @conversion as Varchar(10)) ,@CurrencyDetailID  , @UserID ,@Systemname,'CURRENCY EXCHANGE',@Username)  " & _
+               "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@CurrencyName + ' ' + cast(@CurrencyDetailID as Varchar(10))     ,  @Lastdate ,@LastTime ,'Update','Updated Currency details ' + @CurrencyName   ,505,505,'Currency Details ' + @CurrencyName   + ' ' + convert(Varchar(10), @vchDate, 120) + ' ' +cast( @conversion as Varchar(10)) ,@CurrencyDetailID  , @UserID ,@Systemname,'CURRENCY EXCHANGE',@Username)  " & _
                "			end ")
 
         cmd.Execute("Drop trigger [dbo].[Trg_PayCategoriesUserLog] ")
@@ -695,12 +695,12 @@ Partial Public Class frmCommandWindow
                "			end  " & _
                "			if @Action = 'I'   " & _
                "			begin          " & _
-               "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@HSNDECR + ' ' + @HSNDECR   , @Lastdate ,@LastTime " & _
+               "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@HSNCODE + ' ' + @HSNDECR   , @Lastdate ,@LastTime " & _
                " ,'Insert','Insert New HSNCODE DETAILS ' + @HSNCODE + ' ' +  @HSNDECR    ,516,516, @HSNCODE   ,@HSNId , @UserID ,@Systemname,'HSNCODE',@Username)   " & _
                "			end  " & _
                "			if @Action = 'U'   " & _
                "			begin          " & _
-               "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@HSNDECR + ' ' + @HSNDECR     ,  @Lastdate ,@LastTime ,'Update','Updated HSNCODE DETAILS ' + @HSNCODE + ' ' +  @HSNDECR   ,516,516, @HSNCODE   ,@HSNId  , @UserID ,@Systemname,'HSNCODE',@Username)   " & _
+               "			Insert into tbluserLog (NewData,DateOf,Timeof,[Action],ActionDescription,VchtypeId , parentVchtypeId,UniqueFiledValue,RefId,UserId , SystemName,WindowName,Username) values (@HSNCODE + ' ' + @HSNDECR     ,  @Lastdate ,@LastTime ,'Update','Updated HSNCODE DETAILS ' + @HSNCODE + ' ' +  @HSNDECR   ,516,516, @HSNCODE   ,@HSNId  , @UserID ,@Systemname,'HSNCODE',@Username)   " & _
                "			end  ")
 
         cmd.Execute("Drop trigger [dbo].[Trg_LedgerUserLog]")
