@@ -212,7 +212,7 @@ Partial Public Class frmCounterMaster
 
                 Me.MstrIssueDeno = rst!IssueDenominations & ""
                 Me.MstrRecieptDeno = rst!ReceiptDenominations & ""
-                lblStatus.Text = "Hi " & GetTableValue("tblUserMaster", "UserName", " where UserID=" & rst!userId) & " You have an open Work session : " & Format(CDate(rst!IssueDate), "dd/MMM/yyyy") & " " & Format(CDate(rst!IssueTime), "HH:mm:ss") & " " & rst!SystemName
+                lblStatus.Text = "Hi " & GetTableValue("tblUserMaster", "UserName", " where UserID=" & rst!userId) & " You have " & IIf(Val(rst!BLNOpen) = 1, "an open", "a closed") & " Work session : " & Format(CDate(rst!IssueDate), "dd/MMM/yyyy") & " " & Format(CDate(rst!IssueTime), "HH:mm:ss") & " " & rst!SystemName
 
                 If Not IsDBNull(rst!ReceiptTime) Then
 
