@@ -169,9 +169,9 @@ Public Class frmCurrency
         cboInwords.AddItem("Millions && Billions", 1, "", -1)
         cboInwords.AddItem("Millions && Billions Middle East Country", 2, "", -1)
 
-        ' Items must be filled first so the stored blnMillion can be selected. The form always
-        ' opens in edit mode on CurrencyID 4, so Save updates that row.
-        Loadwindow(True, 4)
+        ' Items must be filled first so the stored blnMillion can be selected. The form
+        ' opens empty for a new entry, so Save inserts a new row.
+        Loadwindow(False)
 
         Dim clrwindow As New WindowStyles
         clrwindow.changewindowColor(Me)
