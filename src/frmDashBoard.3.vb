@@ -171,7 +171,7 @@ Partial Public Class frmDashBoard
             Dim SqlcashOPBalance As New sqlControl
             Dim SQLTransVariables As New sqlControl
             ' The zero defaults stay on screen when a query returns no rows or an error is
-            ' swallowed below.
+            ' reported below.
             txtCashInflow.Text = "0.000"
             txtCashOutflow.Text = "0.000"
             txtCashClosingBalance.Text = "0.000"
@@ -181,14 +181,14 @@ Partial Public Class frmDashBoard
             Sqlcashinflow.Open("SELECT        dbo.tblAccountGroup.AccountGroup, SUM(dbo.tblVoucher.AmountD) AS CashInflow, SUM(dbo.tblVoucher.AmountC) AS cashOutFlow, " & _
                       "dbo.tblAccountGroup.AccountGroupID FROM            dbo.tblVoucher INNER JOIN                         " & _
                       "dbo.tblLedger ON dbo.tblVoucher.DrLID = dbo.tblLedger.LID INNER JOIN                          " & _
-                      "dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE        ( optional=0 and dbo.tblVoucher.VchDate BETWEEN CONVERT(DATETIME, '" & mfromdate & "', 102) AND CONVERT(DATETIME, '" & MTodate & "', 102)) " & mstrCCIDsql & " AND (dbo.tblAccountGroup.AccountGroupID = 17) GROUP BY " & _
+                      "dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE        ( optional=0 and dbo.tblVoucher.VchDate BETWEEN CONVERT(DATETIME, '" & Format(mfromdate, "yyyy.MM.dd") & "', 102) AND CONVERT(DATETIME, '" & Format(MTodate, "yyyy.MM.dd") & "', 102)) " & mstrCCIDsql & " AND (dbo.tblAccountGroup.AccountGroupID = 17) GROUP BY " & _
                       "dbo.tblAccountGroup.AccountGroup, dbo.tblAccountGroup.AccountGroupID")
             ' Opening cash is debits minus credits on every voucher dated before mfromdate. With
             ' inflow and outflow for the period, it yields the closing figure below.
             SqlcashOPBalance.Open("SELECT        dbo.tblAccountGroup.AccountGroup, SUM(dbo.tblVoucher.AmountD) - SUM(dbo.tblVoucher.AmountC) AS OpeningCash, " & _
                       "dbo.tblAccountGroup.AccountGroupID FROM            dbo.tblVoucher INNER JOIN                         " & _
                       "dbo.tblLedger ON dbo.tblVoucher.DrLID = dbo.tblLedger.LID INNER JOIN                          " & _
-                      "dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE        ( optional=0 and dbo.tblVoucher.VchDate < CONVERT(DATETIME, '" & mfromdate & "', 102) ) " & mstrCCIDsql & " AND (dbo.tblAccountGroup.AccountGroupID = 17) GROUP BY " & _
+                      "dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE        ( optional=0 and dbo.tblVoucher.VchDate < CONVERT(DATETIME, '" & Format(mfromdate, "yyyy.MM.dd") & "', 102) ) " & mstrCCIDsql & " AND (dbo.tblAccountGroup.AccountGroupID = 17) GROUP BY " & _
                       "dbo.tblAccountGroup.AccountGroup, dbo.tblAccountGroup.AccountGroupID")
             If Not SqlcashOPBalance.eof Then
                 txtCashOpBalance.Text = FormatAmt(SqlcashOPBalance("OpeningCash"), "")
@@ -202,14 +202,15 @@ Partial Public Class frmDashBoard
             ' Example: opening 100, inflow 50, outflow 30 gives a closing balance of 120.
             txtCashClosingBalance.Text = Val(txtCashOpBalance.Text) + Val(txtCashInflow.Text) - Val(txtCashOutflow.Text)
             Sqlcashinflow.Close()
-            ' Rows are grouped per InvDate, and only the current row is read.
-            Sqlcashinflow.Open("  SELECT        SUM(BillAmt) AS BillAmt, SUM(profit) AS profit, InvDate " & _
-                                "FROM dbo.ProfitStatement  GROUP BY InvDate             HAVING InvDate  BETWEEN CONVERT(DATETIME, '" & mfromdate & "', 102) AND CONVERT(DATETIME, '" & MTodate & "', 102) " & mstrCCIDsql)
+            ' Sale value and profit are summed over the whole period.
+            Sqlcashinflow.Open("  SELECT        ISNULL(SUM(BillAmt), 0) AS BillAmt, ISNULL(SUM(profit), 0) AS profit " & _
+                                "FROM dbo.ProfitStatement  WHERE InvDate  BETWEEN CONVERT(DATETIME, '" & Format(mfromdate, "yyyy.MM.dd") & "', 102) AND CONVERT(DATETIME, '" & Format(MTodate, "yyyy.MM.dd") & "', 102) " & mstrCCIDsql)
             If Not Sqlcashinflow.eof Then
                 txtSaleValue.Text = FormatAmt(Sqlcashinflow("BillAmt"), "#0.00")
                 txtProfitAmount.Text = FormatAmt(Sqlcashinflow("Profit"), "#0.00")
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -249,7 +250,7 @@ Partial Public Class frmDashBoard
             strsql = " SELECT        TOP (100) PERCENT tblSales.InvId, CAST(tblSales.InvNo AS varchar(50)) AS InvNo, CAST(tblSales.InvDate AS varchar(11)) AS InvDate, tblSales.BillAmt, dbo.tblUserMaster.UserName, tblSales.BillTime, tblSales.MobileNo, " & _
                         "                         tblSales.partyCode, dbo.tblVchType.ParentID FROM            dbo.tblSales AS tblSales INNER JOIN " & _
                         "                         dbo.tblUserMaster ON tblSales.UserID = dbo.tblUserMaster.UserID INNER JOIN " & _
-                        "                         dbo.tblVchType ON tblSales.VchTypeID = dbo.tblVchType.VchTypeID WHERE        (ISNULL(tblSales.BlnConverted, 0) = 0) AND (tblSales.Cancelled = 0) AND (tblSales.blnHold = 1) AND (tblSales.InvDate BETWEEN '" & mfromdate & "' AND '" & MTodate & "') " & _
+                        "                         dbo.tblVchType ON tblSales.VchTypeID = dbo.tblVchType.VchTypeID WHERE        (ISNULL(tblSales.BlnConverted, 0) = 0) AND (tblSales.Cancelled = 0) AND (tblSales.blnHold = 1) AND (tblSales.InvDate BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "') " & _
                         "AND (tblSales.blnHold = 1) AND (dbo.tblVchType.ParentID = 1) ORDER BY tblSales.SortNumber DESC"
             loadcontrol(dgvDisplay, strsql, False, False, True, True)
             dgvDisplay.ColumnHeadersVisible = True
@@ -261,7 +262,7 @@ Partial Public Class frmDashBoard
             strsql = "SELECT        TOP (100) PERCENT SUM(tblSales.BillAmt) AS Value, dbo.tblUserMaster.UserName " &
                 "FROM            dbo.tblSales AS tblSales INNER JOIN dbo.tblUserMaster ON tblSales.UserID = dbo.tblUserMaster.UserID INNER JOIN  " &
                 " dbo.tblVchType ON tblSales.VchTypeID = dbo.tblVchType.VchTypeID WHERE        (ISNULL(tblSales.BlnConverted, 0) = 0) AND (tblSales.Cancelled = 0) " &
-                "AND (tblSales.blnHold = 1) AND (tblSales.InvDate BETWEEN '" & mfromdate & "' AND '" & MTodate & "') " &
+                "AND (tblSales.blnHold = 1) AND (tblSales.InvDate BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "') " &
                 "AND (tblSales.blnHold = 1) AND (dbo.tblVchType.ParentID = 1) GROUP BY dbo.tblUserMaster.UserName"
             FillGraph(chartDisplay, strsql, "RangeColumn", "User Wise bills on hold", "UserName", "Value")
 
@@ -286,13 +287,14 @@ Partial Public Class frmDashBoard
             txtFooter1.Text = ""
 
             lblFooter4.Text = "Total Order"
-            txtFooter4.Text = FooterSales("Value")
+            txtFooter4.Text = FooterSales("Value") & ""
             lblFooter3.Text = "Number Of Orders"
             txtFooter3.Text = FooterSales("Count")
             ' The tab is switched only after grid, chart and footer are filled. An earlier error
             ' leaves the current tab in place.
             tbDataDisplay.SelectedIndex = 2
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -338,11 +340,12 @@ Partial Public Class frmDashBoard
             txtFooter1.Text = ""
 
             lblFooter4.Text = "Total Order"
-            txtFooter4.Text = FooterSales("Value")
+            txtFooter4.Text = FooterSales("Value") & ""
             lblFooter3.Text = "Number Of Orders"
             txtFooter3.Text = FooterSales("Count")
             tbDataDisplay.SelectedIndex = 2
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 End Class
