@@ -38,7 +38,8 @@ Partial Public Class frmDashBoard
                      "FROM            dbo.tblIssuereceiptTracking INNER JOIN " &
                      "                         dbo.tblLedger ON dbo.tblIssuereceiptTracking.IssueLedgerID = dbo.tblLedger.LID INNER JOIN " &
                      "                         dbo.tblCostCentre AS tblCostCentre_1 ON dbo.tblIssuereceiptTracking.SourceCCID = tblCostCentre_1.CCID INNER JOIN " &
-                     "                         dbo.tblCostCentre ON dbo.tblIssuereceiptTracking.DestCCID = dbo.tblCostCentre.CCID"
+                     "                         dbo.tblCostCentre ON dbo.tblIssuereceiptTracking.DestCCID = dbo.tblCostCentre.CCID " &
+                     "WHERE        (dbo.tblIssuereceiptTracking.ReceiptVchtypeID = 0)"
             FillGraph(chartDisplay, strGraphQuery, "RangeColumn", "CostCentre Wise Pending", "Destination", "PendingDays")
 
             Dim cnt As New sqlControl
@@ -47,7 +48,8 @@ Partial Public Class frmDashBoard
                     "FROM            dbo.tblIssuereceiptTracking INNER JOIN " & _
                     "                         dbo.tblLedger ON dbo.tblIssuereceiptTracking.IssueLedgerID = dbo.tblLedger.LID INNER JOIN " &
                     "                         dbo.tblCostCentre AS tblCostCentre_1 ON dbo.tblIssuereceiptTracking.SourceCCID = tblCostCentre_1.CCID INNER JOIN " & _
-                    "                         dbo.tblCostCentre ON dbo.tblIssuereceiptTracking.DestCCID = dbo.tblCostCentre.CCID")
+                    "                         dbo.tblCostCentre ON dbo.tblIssuereceiptTracking.DestCCID = dbo.tblCostCentre.CCID " & _
+                    "WHERE        (dbo.tblIssuereceiptTracking.ReceiptVchtypeID = 0)")
             ' All footers are cleared first so values left from another display do not remain
             ' beside the new ones.
             lblFooter4.Text = "" : txtFooter4.Text = ""
@@ -126,6 +128,7 @@ Partial Public Class frmDashBoard
             tbDataDisplay.SelectedIndex = 2
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
 
         End Try
     End Sub
@@ -194,15 +197,14 @@ Partial Public Class frmDashBoard
             FillGraph(ChartnewCustomers, strGraphQuery, "RangeColumn", "Date Wise new Customer", "EntryDate", "MyCount")
 
             ' Returning customers are those with sales in the window whose ledger EntryDate falls
-            ' outside it. Grouping by InvDate gives one row per date, and only the first row
-            ' returned is shown below.
+            ' outside it. Grouping by ParentID alone gives one row covering the whole window.
             strSQLquery = " SELECT        SUM(dbo.tblSales.BillAmt) AS BillAmt, dbo.tblVchType.ParentID, COUNT(dbo.tblSales.InvId) AS MyCount" & _
                 " FROM            dbo.tblSales INNER JOIN dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" & _
                 " WHERE        (dbo.tblSales.Cancelled = 0) AND (dbo.tblSales.blnHold = 0) AND (dbo.tblSales.InvDate BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "' ) AND " & _
                 " (dbo.tblSales.LedgerId IN (SELECT        LID" & _
                 " FROM dbo.tblLedger" & _
                 " WHERE        (CONVERT(date, EntryDate, 102) NOT BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "')))" & _
-                " GROUP BY dbo.tblVchType.ParentID, dbo.tblSales.InvDate" & _
+                " GROUP BY dbo.tblVchType.ParentID" & _
                 " HAVING        (dbo.tblVchType.ParentID = 1) "
             cnt.Open(strSQLquery)
             If Not cnt.eof And Val(cnt("Mycount")) > 0 Then
@@ -212,9 +214,15 @@ Partial Public Class frmDashBoard
             End If
 
 
-            strGraphQuery = "SELECT        COUNT(LID) AS Mycount, EntryDate" &
-                            "             FROM dbo.tblLedger WHERE        (AccountGroupID = 10) AND (CONVERT(date, EntryDate, 102) BETWEEN '" & DateAdd(DateInterval.Day, -7, mfromdate) & "' AND '" & MTodate & "') GROUP BY EntryDate"
-            FillGraph(chartRepeatcustomer, strGraphQuery, "RangeColumn", "Date Wise new Customer", "EntryDate", "MyCount")
+            strGraphQuery = "SELECT        COUNT(dbo.tblSales.InvId) AS MyCount, dbo.tblSales.InvDate" & _
+                " FROM            dbo.tblSales INNER JOIN dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" & _
+                " WHERE        (dbo.tblSales.Cancelled = 0) AND (dbo.tblSales.blnHold = 0) AND (dbo.tblSales.InvDate BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "' ) AND " & _
+                " (dbo.tblSales.LedgerId IN (SELECT        LID" & _
+                " FROM dbo.tblLedger" & _
+                " WHERE        (CONVERT(date, EntryDate, 102) NOT BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "')))" & _
+                " GROUP BY dbo.tblVchType.ParentID, dbo.tblSales.InvDate" & _
+                " HAVING        (dbo.tblVchType.ParentID = 1) "
+            FillGraph(chartRepeatcustomer, strGraphQuery, "RangeColumn", "Date Wise Recurring Customer", "InvDate", "MyCount")
 
 
             Dim Avrg As Double = 0
@@ -338,7 +346,7 @@ Partial Public Class frmDashBoard
                     myyear = cnt("MyYear")
                     yy1.HeaderText = cnt("MyYear")
                 Else
-                    If myyear <> Val(cnt("MyYear")) Then
+                    If myyear <> Val(cnt("MyYear")) AndAlso yy2.HeaderText = "Year2" Then
                         myyear = cnt("MyYear")
                         yy2.HeaderText = cnt("MyYear")
                     End If
