@@ -132,7 +132,7 @@ Partial Public Class frmDashBoard
 
             ' MAX picks the last invoice date that is not after the application date. Because of
             ' this, a day without sales still shows the previous trading day.
-            msql = "Select max(InvDate)  as InvDate from tblSales where Invdate<='" & DCSApp.AppDate & "'"
+            msql = "Select max(InvDate)  as InvDate from tblSales where Invdate<='" & Format(DCSApp.AppDate, "dd/MMM/yyyy") & "'"
 
             Dim mobjsql As New sqlControl
             mobjsql.Open(msql)
@@ -207,7 +207,8 @@ Partial Public Class frmDashBoard
             & "                         dbo.tblCategories ON dbo.tblCategories.CategoryID = dbo.tblItemMaster.CategoryID INNER JOIN" _
             & "                         dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" _
             & " WHERE        (dbo.tblSales.Cancelled = 0) " & mstrCCIDsql & " AND (dbo.tblSales.blnHold = 0) AND (Invdate  = '" & Format(mSalesDate, "dd-MMM-yyyy") & "')" _
-            & " AND (dbo.tblVchType.ParentID = 1) GROUP BY dbo.tblCategories.Category"
+            & " AND (dbo.tblVchType.ParentID = 1) GROUP BY dbo.tblCategories.Category" _
+            & " ORDER BY SUM(dbo.tblSalesItem.INetAmount) DESC"
 
             mscrGrouping = "category"
             mscrOrderBy = "InetAmount"
@@ -227,7 +228,8 @@ Partial Public Class frmDashBoard
   & " dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" _
   & " WHERE        (dbo.tblSales.Cancelled = 0) " & mstrCCIDsql & " AND (dbo.tblSales.blnHold = 0) AND (dbo.tblSales.InvDate = '" & Format(mSalesDate, "dd-MMM-yyyy") & "')" _
   & " GROUP BY dbo.tblManufacturer.MnfName, dbo.tblVchType.ParentID" _
-  & "             HAVING(dbo.tblVchType.ParentID = 1)"
+  & "             HAVING(dbo.tblVchType.ParentID = 1)" _
+  & " ORDER BY SUM(dbo.tblSalesItem.INetAmount) DESC"
 
             mscrGrouping = "MnfName"
             mscrOrderBy = "InetAmount"
@@ -296,8 +298,8 @@ Partial Public Class frmDashBoard
 
             Dim x1 = From p1 In dataTable.AsEnumerable()
                      Where p1.Field(Of String)("Category") = Category
-                     Order By p1.Field(Of Int32)("InvDate")
-                     Select p1.Field(Of Int32)("profit")
+                     Order By p1.Field(Of Date)("InvDate")
+                     Select p1.Field(Of Date)("InvDate")
             Dim Quantity = x1.ToArray()
 
             Dim x2 = From p2 In dataTable.AsEnumerable()
