@@ -175,7 +175,7 @@ Partial Public Class frmDataMigration
                         ' A null or non-numeric tax class throws here, and the row handler logs
                         ' the row as failed.
                         TaxClassID = CLng(RsMigrate.FieldValue("TaxClassId"))
-                        hsnID = Val(GetTableValue("tblHsnCode", "HSNID", " Where HsnCode='" + Replace(RsMigrate.FieldValue("HSNCODE"), "'", "''") + "'"))
+                        hsnID = Val(GetTableValue("tblHsnCode", "HSNID", " Where HsnCode='" + Replace(RsMigrate.FieldValue("HSNCODE"), "'", "''") + "' and TaxClassID = " & TaxClassID))
 
                         If hsnID <= 0 Then
 
