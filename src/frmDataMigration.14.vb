@@ -40,6 +40,7 @@ Partial Public Class frmDataMigration
                                 cn.Execute(strSQL)
                                 If cn.Exception <> "" Then
                                     Await AddLog(cn.Exception & " [" & Replace(mcn("ItemCode"), "'", "''") & "]", True)
+                                    Throw New Exception(cn.Exception)
                                 End If
                             End If
                             cn.Execute("Update migratedata set ItemId = " & lItemID & " where ItemCode =N'" & mcn("ItemCode").Replace("'", "''") & "'  and  ItemName =N'" & mcn("IteMName").Replace("'", "''") & "'")
