@@ -33,9 +33,7 @@ Partial Public Class frmDataMigration
                     ' otherwise the Catch skips them and both buttons stay disabled.
                     btnNext.Enabled = True
                     btnOpenMigration.Enabled = True
-                Case "IBIZ ERP 2.7"
-                Case "IBIZ PRO"
-                Case "IBIZ ERP 4.5"
+                Case "IBIZ ERP 2.7", "IBIZ PRO", "IBIZ ERP 4.5"
                     Await AddLog("Staring " & mMigrationType & " migration", False)
                     Application.DoEvents()
                     ImportFromStd54()
@@ -74,6 +72,7 @@ Partial Public Class frmDataMigration
             ' Also logged after Case Else, so this line alone does not mean data was staged.
             Await AddLog("Import to temp table completed", False)
         Catch ex As Exception
+            MsgBox("Import to temp table failed: " & ex.Message, vbCritical)
         End Try
     End Sub
 
