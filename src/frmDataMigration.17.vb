@@ -66,9 +66,9 @@ Partial Public Class frmDataMigration
                     End If
                     ' A row whose code and name are both empty is logged as failed and skipped,
                     ' with no insert attempted.
-                    If dgvrow.Cells(0).Value.ToString & dgvrow.Cells(1).Value.ToString = "" Then
+                    If Convert.ToString(dgvrow.Cells(0).Value) & Convert.ToString(dgvrow.Cells(1).Value) = "" Then
                         pbTemp.Value += 1
-                        lblImportStatus.Text = "Import failed for row number " & dgvrow.Index & " of item code : " & dgvrow.Cells("ItemCode").Value.ToString & " ; item name : " & dgvrow.Cells("ItemName").Value.ToString & " ; batch code : " & dgvrow.Cells("BatchCode").Value.ToString
+                        lblImportStatus.Text = "Import failed for row number " & dgvrow.Index & " of item code : " & Convert.ToString(dgvrow.Cells("ItemCode").Value) & " ; item name : " & Convert.ToString(dgvrow.Cells("ItemName").Value) & " ; batch code : " & Convert.ToString(dgvrow.Cells("BatchCode").Value)
 
                         strText = " 'WITH ERRORS'"
 
@@ -152,10 +152,14 @@ Partial Public Class frmDataMigration
                     Catch ex2 As Exception
                         pbTemp.Value += 1
                         strText = " 'WITH ERRORS'"
-                        lblImportStatus.Text = "Imported failed for row number " & dgvrow.Index & " of item code : " & dgvrow.Cells("ItemCode").Value.ToString & " ; item name : " & dgvrow.Cells("ItemName").Value.ToString & " ; batch code : " & dgvrow.Cells("BatchCode").Value.ToString
-                        AddLog(lblImportStatus.Text, True)
+                        lblImportStatus.Text = "Imported failed for row number " & dgvrow.Index & " of item code : " & Convert.ToString(dgvrow.Cells("ItemCode").Value) & " ; item name : " & Convert.ToString(dgvrow.Cells("ItemName").Value) & " ; batch code : " & Convert.ToString(dgvrow.Cells("BatchCode").Value)
+                        strFailedReason = lblImportStatus.Text & " : " & ex2.Message
                         Application.DoEvents()
                     End Try
+                    If strFailedReason <> "" Then
+                        Await AddLog(strFailedReason, True)
+                        strFailedReason = ""
+                    End If
                 Else
                     ' A row whose first cell is Nothing counts as failed but writes no log entry.
                     pbTemp.Value += 1
