@@ -33,6 +33,7 @@ Partial Public Class frmDataMigration
             ' A cancelled dialog leaves fileName empty, which also takes this branch.
             If Path.GetExtension(fileName).ToLower <> ".xls" Then
                 MessageBox.Show("Please select xls file for migration process", My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
             End If
 
             txtExcelFile.Text = fileName
