@@ -24,11 +24,11 @@ Partial Public Class frmDataMigration
     End Sub
 
     ''' <summary>
-    ''' Escape disposes the form directly rather than calling Close.
+    ''' Escape closes the form, so FormClosing runs, and then disposes it.
     ''' </summary>
     Private Sub frmDataMigration_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-
+            Me.Close()
             Me.Dispose()
         End If
     End Sub
