@@ -282,6 +282,8 @@ Partial Public Class frmDataMigration
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            AddLog(ex.Message, True)
         End Try
     End Sub
 End Class
