@@ -193,7 +193,7 @@ Partial Public Class frmDataMigration
 
         System.Windows.Forms.Application.DoEvents()
         Try
-            cn.Execute("alter table migratedata add HSNID numeric(18 0) ")
+            cn.Execute("alter table migratedata add HSNID numeric(18, 0) ")
         Catch ex As Exception
 
         End Try
@@ -211,7 +211,7 @@ Partial Public Class frmDataMigration
         End Try
 
         Try
-            cn.Execute("alter table migratedata add TaxClassID numeric(18 0) ")
+            cn.Execute("alter table migratedata add TaxClassID numeric(18, 0) ")
         Catch ex As Exception
 
         End Try
@@ -223,75 +223,75 @@ Partial Public Class frmDataMigration
         End Try
 
         Try
-            cn.Execute("alter table migratedata add TaxClassID1 numeric(18 0) ")
+            cn.Execute("alter table migratedata add TaxClassID1 numeric(18, 0) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add TaxClassID2 numeric(18 0) ")
+            cn.Execute("alter table migratedata add TaxClassID2 numeric(18, 0) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add TaxClassID3 numeric(18 0) ")
+            cn.Execute("alter table migratedata add TaxClassID3 numeric(18, 0) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add TaxClassID4 numeric(18 0) ")
+            cn.Execute("alter table migratedata add TaxClassID4 numeric(18, 0) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add ValueStartSB1 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueStartSB1 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add ValueStartSB2 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueStartSB2 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add ValueStartSB3 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueStartSB3 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add ValueStartSB4 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueStartSB4 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
 
         Try
-            cn.Execute("alter table migratedata add ValueEndSB1 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueEndSB1 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
         Try
-            cn.Execute("alter table migratedata add ValueEndSB2 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueEndSB2 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
         Try
-            cn.Execute("alter table migratedata add ValueEndSB3 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueEndSB3 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
         Try
-            cn.Execute("alter table migratedata add ValueEndSB4 decimal(18 2) ")
+            cn.Execute("alter table migratedata add ValueEndSB4 decimal(18, 2) ")
         Catch ex As Exception
 
         End Try
         Try
-            cn.Execute("alter table migratedata add blnSlabSystem numeric(18 2) ")
+            cn.Execute("alter table migratedata add blnSlabSystem numeric(18, 2) ")
         Catch ex As Exception
 
         End Try
