@@ -32,11 +32,14 @@ Partial Public Class frmDataMigration
         Catch ex As Exception
             AddLog("Connection could not be established to server. " & ex.Message, True)
             MsgBox("Connection could not be established to server. " & ex.Message)
+        Finally
+            If mServerDB.connection IsNot Nothing Then
+                mServerDB.connection.Close()
+            End If
         End Try
     End Sub
 
     Private Async Function SetDefaultMigrationCellStyle() As Task
-        mMigrationType = ""
         If dgvMigrationType.SelectedCells.Count > 0 Then
             If mMigrationType <> dgvMigrationType.SelectedCells(0).Value Then
                 Await AddLog("Changed migration type", False)
@@ -49,6 +52,8 @@ Partial Public Class frmDataMigration
             ' MoveForward and LoadDataFromCompany branch on this stored type.
             mMigrationType = dgvMigrationType.SelectedCells(0).Value
 
+        Else
+            mMigrationType = ""
         End If
     End Function
 
