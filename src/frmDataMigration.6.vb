@@ -131,6 +131,7 @@ Partial Public Class frmDataMigration
 
             For i As Integer = 0 To dgvExcel.Rows.Count - 1
                 dgvExcel.Rows(i).Tag = ""
+                MarkRecord = False
                 ' "/" divides as floating point. With 100 rows: rows 0-19 leave the bar as it was,
                 ' 20-24 set 60, 25-33 set 70, 34-49 set 80, and 50 onward set 90.
                 If i >= dgvExcel.Rows.Count / 2 Then pbTemp.Value = 90 _
