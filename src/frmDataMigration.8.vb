@@ -3,15 +3,16 @@ Partial Public Class frmDataMigration
 
     Private Async Function ImportFromExcel(ByVal strpath As String, ByVal tableName As String, ByVal Query As String, ByVal protectedColNames As String, ByVal PKColNames As String, ByVal PkUpdateField As String) As Task
 
+        Dim app As Object = Nothing
+        Dim wb As Object = Nothing
         Try
 
             If Query.Trim = "" Then Exit Function
 
-            Dim app As Object
             app = CreateObject("Excel.Application")
             app.Visible = True
             Dim strinsert As String
-            Dim wb As Object, ws As Object
+            Dim ws As Object
 
             Dim dt As DataTable
 
@@ -46,7 +47,7 @@ Partial Public Class frmDataMigration
 
             For Each cl As DataColumn In dt.Columns
                 colTypeArray(l) = cl.DataType.ToString
-                compColName += cl.ColumnName + ","
+                If Not (cl.DataType.ToString.ToUpper = "SYSTEM.DECIMAL" AndAlso PKColNames.ToUpper.Trim = ColTypes(l).ToUpper.Trim) Then compColName += cl.ColumnName + ","
 
                 If PkUpdateField.ToUpper = cl.ColumnName.ToUpper Then updatePK = l
 
@@ -100,8 +101,8 @@ Partial Public Class frmDataMigration
                             End If
                         End If
                     ElseIf UCase(colTypeArray(n)) = "SYSTEM.BOOLEAN" Then
-                        uField = uField & ColTypes(n) & "=" & Val(IIf(UCase(ws.Cells(i, n).value) = "FALSE", 0, 1)) & ","
-                        iFieldVal = iFieldVal & Val(IIf(ws.Cells(i, n).value.ToString.ToUpper = "FALSE", 0, 1)) & ","
+                        uField = uField & ColTypes(n) & "=" & Val(IIf(UCase(ws.Cells(i, n).value) = "FALSE" OrElse ws.Cells(i, n).value.ToString.Trim = "", 0, 1)) & ","
+                        iFieldVal = iFieldVal & Val(IIf(ws.Cells(i, n).value.ToString.ToUpper = "FALSE" OrElse ws.Cells(i, n).value.ToString.Trim = "", 0, 1)) & ","
                     Else
                         uField = uField & ColTypes(n) & "=" & Val(ws.Cells(i, n).value.ToString) & ","
                         iFieldVal = iFieldVal.ToString & Val(ws.Cells(i, n).value.ToString) & ","
@@ -114,7 +115,7 @@ Partial Public Class frmDataMigration
 
                 Try
                     stradd = "Insert into " + tablestr + " (" + compColName + ") values (" + Replace(iFieldVal, """", "") + ")"
-                    strupdate = "update  " + tablestr + " set " + uField + " where ItemCode='" + updatePkValue + "'"
+                    strupdate = "update  " + tablestr + " set " + uField + " where " + PkUpdateField + "='" + updatePkValue + "'"
                     con.Execute(strupdate)
 
                     If con.RecordCount = 0 Then
@@ -126,7 +127,7 @@ Partial Public Class frmDataMigration
 
 
                 Catch ex As Exception
-                    AddLog("Insert / Update failed for item from " & i & "-th row with details : " & Replace(iFieldVal, """", ""), False)
+                    AddLog("Insert / Update failed for item from " & i & "-th row with details : " & Replace(iFieldVal, """", "") & " : " & ex.Message, True)
                 End Try
                 iFieldVal = """"
                 uField = ""
@@ -134,7 +135,10 @@ Partial Public Class frmDataMigration
             Next
 
         Catch ex As Exception
-
+            AddLog("Import failed : " & ex.Message, True)
+        Finally
+            If wb IsNot Nothing Then wb.Close(False)
+            If app IsNot Nothing Then app.Quit()
         End Try
 
         Exit Function
