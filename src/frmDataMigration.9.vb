@@ -24,7 +24,7 @@ Partial Public Class frmDataMigration
             Dim dt As DataTable = sql.sqlDT
             ' The name is the table name plus the short time with colons removed, so two exports
             ' of one table in the same minute get the same name and trigger the replace prompt.
-            Dim FilePath As String = "C:\GalbeDor\" & tableName & Replace(TimeOfDay.ToShortTimeString, ":", "") & ".xlsx"
+            Dim FilePath As String = frmBackupManager.LocalPath("C:\GalbeDor\") & tableName & Replace(TimeOfDay.ToShortTimeString, ":", "") & ".xlsx"
             If File.Exists(FilePath) Then
                 ' No is the default button, so pressing Enter keeps the existing file.
                 Dim opt As DialogResult =
@@ -72,20 +72,22 @@ Partial Public Class frmDataMigration
                     celln = celln + 1
                     If cell.ColumnName = "BlnExpiry" Or cell.ColumnName = "RateInclusive" Or cell.ColumnName = "RateInclusivePurchase" Then
                         ' Only a value equal to 1 shows as "Yes"; any other value shows as "No".
-                        oSheet.Cells((RowIndex + 1), celln) = IIf(row(cell.ColumnName) = 1, "Yes", "No")
+                        oSheet.Cells((RowIndex + 1), celln) = IIf(Not IsDBNull(row(cell.ColumnName)) AndAlso row(cell.ColumnName) = 1, "Yes", "No")
                     Else
                         oSheet.Cells((RowIndex + 1), celln) = row(cell.ColumnName)
                     End If
-                    ' Contains is a substring match on the comma-separated list, so a column whose
-                    ' name is part of a listed name is also coloured.
-                    If protectedColNames.Contains(cell.ColumnName) Then oSheet.Cells((RowIndex + 1), celln).Interior.Color = Color.IndianRed
+                    ' The comma-separated list is split and each name compared whole, so only
+                    ' listed columns are coloured.
+                    If Array.Exists(protectedColNames.Split(","c), Function(n) n.Trim() = cell.ColumnName) Then oSheet.Cells((RowIndex + 1), celln).Interior.Color = Color.IndianRed
                     ' This runs after the protected colour, so a column in both lists ends up
                     ' green.
-                    If FKColNames.Contains(cell.ColumnName) Then oSheet.Cells((RowIndex + 1), celln).Interior.Color = Color.DarkSeaGreen
+                    If Array.Exists(FKColNames.Split(","c), Function(n) n.Trim() = cell.ColumnName) Then oSheet.Cells((RowIndex + 1), celln).Interior.Color = Color.DarkSeaGreen
                 Next
             Next
 
             oSheet.Columns().AutoFit()
+            Directory.CreateDirectory(frmBackupManager.LocalPath("C:\GalbeDor"))
+            oBook.SaveAs(FilePath)
 
             Await AddLog("Excel migration completed. File : " & FilePath, False)
         Catch ex As Exception
