@@ -36,15 +36,17 @@ Public Class frmDepartment
                     ControlPassed.SelectItem(CInt(Val(newid)))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
                     Me.Close()
+                Else
+                    Loadwindow(False)
+                    If txtDepartmentName.Enabled = True And txtDepartmentName.Visible = True Then txtDepartmentName.Focus()
                 End If
-                Loadwindow(False)
-                If txtDepartmentName.Enabled = True And txtDepartmentName.Visible = True Then txtDepartmentName.Focus()
             Else
                 Me.Close()
             End If
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
         End Try
     End Sub
