@@ -31,10 +31,10 @@ Partial Public Class frmDeviceIntegration
                     cmbSixthfeildvalueandlength.Text = rs.Item("SixthFieldVal") & ""
 
                     'old database no need to make combobox blank, to set default value
-                    cmbSecondfeildnameandlength.Text = "Batch"
-                    cmbthirdfeildnameandlenghth.Text = "Weight"
-                    cmbfourthfeildvalueandlength.Text = "Rate"
-                    cmbSixthfeildvalueandlength.Text = "RateDecimal"
+                    If cmbSecondfeildnameandlength.Text = "" Then cmbSecondfeildnameandlength.Text = "Batch"
+                    If cmbthirdfeildnameandlenghth.Text = "" Then cmbthirdfeildnameandlenghth.Text = "Weight"
+                    If cmbfourthfeildvalueandlength.Text = "" Then cmbfourthfeildvalueandlength.Text = "Rate"
+                    If cmbSixthfeildvalueandlength.Text = "" Then cmbSixthfeildvalueandlength.Text = "RateDecimal"
                     ' Val turns blank or non-numeric stored values into 0, so the numeric boxes
                     ' never show text.
                     txtconversionfactor.Text = Val(rs.Item("ConversionFactor"))
@@ -86,10 +86,10 @@ Partial Public Class frmDeviceIntegration
                     cmbSixthfeildvalueandlengthQR.Text = rs.Item("SixthFieldValQR") & ""
 
                     'old database no need to make combobox blank, to set default value
-                    cmbSecondfeildnameandlengthQR.Text = "Batch"
-                    cmbthirdfeildnameandlenghthQR.Text = "Weight"
-                    cmbfourthfeildvalueandlengthQR.Text = "Rate"
-                    cmbSixthfeildvalueandlengthQR.Text = "RateDecimal"
+                    If cmbSecondfeildnameandlengthQR.Text = "" Then cmbSecondfeildnameandlengthQR.Text = "Batch"
+                    If cmbthirdfeildnameandlenghthQR.Text = "" Then cmbthirdfeildnameandlenghthQR.Text = "Weight"
+                    If cmbfourthfeildvalueandlengthQR.Text = "" Then cmbfourthfeildvalueandlengthQR.Text = "Rate"
+                    If cmbSixthfeildvalueandlengthQR.Text = "" Then cmbSixthfeildvalueandlengthQR.Text = "RateDecimal"
                     txtconversionfactorQR.Text = Val(rs.Item("ConversionFactorQR"))
                     txtSecondFeidlenghtQR.Text = Val(rs.Item("SecondFieldLenQR"))
                     txtthirdfeildlenghQR.Text = Val(rs.Item("ThirdFieldLenQR"))
