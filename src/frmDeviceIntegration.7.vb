@@ -93,7 +93,7 @@ Partial Public Class frmDeviceIntegration
                 SerialPort2.BaudRate = cmbBitsPersecond.Text
                 SerialPort2.Parity = Parity.None
                 ' Val turns an empty box into 0. SerialPort accepts only 5 to 8 data bits, so 0
-                ' throws, and the empty Catch leaves the button as it was.
+                ' throws, and the Catch shows the message and leaves the button as it was.
                 SerialPort2.DataBits = Val(cmbdatabits.Text)
                 SerialPort2.StopBits = StopBits.One
                 SerialPort2.Open()
@@ -111,6 +111,7 @@ Partial Public Class frmDeviceIntegration
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -143,9 +144,9 @@ Partial Public Class frmDeviceIntegration
     End Sub
     Private Sub lstComputerName_KeyDown(sender As Object, e As KeyEventArgs) Handles lstComputerName.KeyDown
         If e.KeyCode = Keys.Delete Then
-            ' Removes the selected computer's rows for this voucher type by the name shown in
-            ' lblComputer. FillControls then reloads the list.
-            rs.Execute("Delete from tblDeviceConfig where  vchtypeid =" & VchTyeId & "  and ComputerName = '" & Replace(lblComputer.Text, "'", "''") & "'")
+            ' Removes the selected computer's rows for this voucher type, using the same
+            ' empty-name rule as the save. FillControls then reloads the list.
+            rs.Execute("Delete from tblDeviceConfig where  vchtypeid =" & VchTyeId & "  and ComputerName = '" & Replace(If(Val(lblComputer.Tag) = 0, lblComputer.Text, ""), "'", "''") & "'")
             FillControls()
             MessageBox.Show(lblComputer.Text & "  Device Configration Deleted", My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
