@@ -324,8 +324,8 @@ Public Class frmEditWindow
                 trvMain.BackColor = Color.White
             Else
                 For Each cNode In tNode.Nodes
-                    ' Contains is case-sensitive, so "unit" does not find "Unit".
-                    If cNode.Text.Contains(txtSearchTree.Text) Then
+                    ' The match ignores case, so "unit" also finds "Unit".
+                    If cNode.Text.IndexOf(txtSearchTree.Text, StringComparison.CurrentCultureIgnoreCase) >= 0 Then
                         cNode.BackColor = Color.Yellow
                         cNode.EnsureVisible()
                     End If
