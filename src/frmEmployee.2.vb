@@ -136,7 +136,7 @@ Partial Public Class frmEmployee
                                         Format(Date.Now, "dd-MMM-yyyy") & "','00:00:00','','')"
                     End If
 
-                    If Not pbEmployee.Image Is My.Resources.man Then
+                    If Not IsDefaultEmployeeImage(pbEmployee.Image) Then
                         ImageSave.SaveImageBinary(intEmpID, txtEmpCode.Text.ToString(), "Employee", pbEmployee)
                     End If
 
@@ -195,8 +195,10 @@ Partial Public Class frmEmployee
                         ",LastUpdateTime ='" & Format(Now, "HH:mm:ss") & "'" &
                         " where EmpID=" & Val(txtName.Tag.ToString())
 
-                If Not pbEmployee.Image Is My.Resources.man Then
-                    ImageSave.UpdateImageBinary(Val(txtName.Tag.ToString()), txtEmpCode.Text.ToString(), "Employee", pbEmployee)
+                If Not IsDefaultEmployeeImage(pbEmployee.Image) Then
+                    If Not ImageSave.UpdateImageBinary(Val(txtName.Tag.ToString()), txtEmpCode.Text.ToString(), "Employee", pbEmployee) > 0 Then
+                        ImageSave.SaveImageBinary(Val(txtName.Tag.ToString()), txtEmpCode.Text.ToString(), "Employee", pbEmployee)
+                    End If
                 End If
             End If
             cn.Execute(StrSQL)
@@ -224,5 +226,15 @@ Partial Public Class frmEmployee
         End Try
 
     End Sub
+
+    Private Function IsDefaultEmployeeImage(ByVal img As System.Drawing.Image) As Boolean
+        If img Is Nothing Then Return False
+        Dim conv As New System.Drawing.ImageConverter()
+        Using def As System.Drawing.Image = My.Resources.man
+            Dim a As Byte() = CType(conv.ConvertTo(img, GetType(Byte())), Byte())
+            Dim b As Byte() = CType(conv.ConvertTo(def, GetType(Byte())), Byte())
+            Return a.SequenceEqual(b)
+        End Using
+    End Function
 
 End Class
