@@ -23,7 +23,10 @@ Partial Public Class frmEmployee
                 ' Image.FromFile keeps the file locked while the image is in use. If the file is
                 ' not a readable image it throws here, before imagepath changes, so the previous
                 ' photo and path stay together.
-                pbEmployee.Image = Image.FromFile(OpenFileDialog1.FileName)
+                Dim newImage As Image = Image.FromFile(OpenFileDialog1.FileName)
+                Dim oldImage As Image = pbEmployee.Image
+                pbEmployee.Image = newImage
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 imagepath = OpenFileDialog1.FileName
             End If
         Catch ex As Exception
@@ -33,7 +36,9 @@ Partial Public Class frmEmployee
 
     Private Sub btnDeletePhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeletePhoto.Click
         ' Clears the picture and its path together so they never disagree.
+        Dim oldImage As Image = pbEmployee.Image
         pbEmployee.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         imagepath = Nothing
     End Sub
 
