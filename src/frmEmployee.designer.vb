@@ -1535,7 +1535,7 @@ Partial Class frmEmployee
         '
         Me.TableLayoutPanelDCS3.SetColumnSpan(Me.txtIncentives, 2)
         Me.txtIncentives.Datatype = DCSCustomControls.TextBoxDCS.mDatatype.IntegerCols
-        Me.txtIncentives.DecimalPlaces = 22
+        Me.txtIncentives.DecimalPlaces = 2
         Me.txtIncentives.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtIncentives.FocusBackColor = System.Drawing.Color.White
         Me.txtIncentives.FocusForeColor = System.Drawing.Color.Black
