@@ -34,6 +34,10 @@ Partial Public Class frmExplorer
         Me.Cursor = Cursors.AppStarting
         On Error Resume Next
         Dim boolReturn As Boolean = False
+        If DGVExplorer.SelectedRows.Count = 0 Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         If FillExplorerMenu(True, True, DGVExplorer.Rows(DGVExplorer.SelectedRows(0).Index).Cells(1).Value.ToString, 0, boolReturn, 0) = False Then
             If lblName.Tag.ToString() Is Nothing Then Exit Sub
             LoadForm(lblName.Tag.ToString(), False, 0, False, VchID, 0, False, False, Nothing, False, Nothing, "")
@@ -56,6 +60,7 @@ Partial Public Class frmExplorer
         Try
             Me.Cursor = Cursors.AppStarting
             If Val(DGVExplorer.Rows.Count.ToString) < 1 Then
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             If DGVExplorer.SelectedRows(0).Cells(1).Value.ToString() Is Nothing Then
@@ -110,6 +115,7 @@ Partial Public Class frmExplorer
             Me.Cursor = Cursors.WaitCursor
             If e.KeyCode = Keys.Enter Then
                 If Val(DGVExplorer.Rows.Count.ToString) < 1 Then
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
                 If DGVExplorer.SelectedRows(0).Cells(1).Value.ToString() Is Nothing Then
@@ -404,6 +410,7 @@ Partial Public Class frmExplorer
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
     Public Sub btnSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch.Click
