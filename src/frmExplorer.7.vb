@@ -53,15 +53,15 @@ Partial Public Class frmExplorer
                 ' A "NEW" entry is keyed by the window name alone. Any other mode appends the name
                 ' attribute, so the example gives the key "frmSales12".
                 If mach = "NEW" Then strAction = strWindow Else strAction = strWindow & nameatt.ToString
-                ' The keys added so far are joined with ";". A window whose name already appears
+                ' The window names added so far are joined with ";". A window whose name already appears
                 ' there is skipped, so only the first entry met for each window is listed.
-                If InStr(strwindowtextArray, (";" & strWindow)) = 0 Then
+                If InStr(strwindowtextArray & ";", (";" & strWindow & ";")) = 0 Then
                     If mach = "NEW" Then
                         lsvOPenedWindows.Items.Add(strAction, strWindow, 0)
                     Else
                         lsvOPenedWindows.Items.Add(strAction, strWindow, 1)
                     End If
-                    strwindowtextArray = strwindowtextArray & ";" & strAction
+                    strwindowtextArray = strwindowtextArray & ";" & strWindow
                     ' The sub-items are added in the order mode, record code, company code, name
                     ' attribute. Code that reads them by position relies on this order.
                     lsvOPenedWindows.Items(lsvOPenedWindows.Items.Count - 1).SubItems.Add(mach)
@@ -76,8 +76,8 @@ Partial Public Class frmExplorer
         Exit Sub
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation)
-        ' Resume runs the failing statement again after the message is shown.
-        Resume
+        ' Resume Next continues after the failing statement once the message is shown.
+        Resume Next
 
     End Sub
 
