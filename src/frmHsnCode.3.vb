@@ -105,9 +105,10 @@ Partial Public Class frmHsnCode
             If cboSlabCheck.SelectedIndex = 1 Then
                 btnSlab_Click(sender, e)
             Else
-                ' cmdCancel_Click also sets CurRowPos back to 0, so the row that btnOK_Click
-                ' writes to is row 0 after this branch.
+                ' cmdCancel_Click also sets CurRowPos back to 0, so it is set to the clicked row
+                ' again for btnOK_Click.
                 cmdCancel_Click(sender, e)
+                CurRowPos = e.RowIndex
             End If
             dtpEffectiveDate.Enabled = True
             ' A row with no effective date shows the application date in the picker. The row keeps
