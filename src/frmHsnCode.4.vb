@@ -23,7 +23,7 @@ Partial Public Class frmHsnCode
                 dgvTaxClass.Columns.Add("Parameters", "Parameters")
                 dgvTaxClass.Columns.Add("Values", "Values")
                 dgvTaxClass.Columns("Parameters").Width = 900
-                dgvTaxClass.Columns("Parameters").Width = 150
+                dgvTaxClass.Columns("Values").Width = 150
                 ' Mode 1 lists VAT fields and mode 2 lists GST fields. Any other mode leaves only
                 ' the two empty columns.
                 If DCSApp.IntTaxmodeNONEVATGST = 1 Then
