@@ -10,6 +10,8 @@ Public Class frmImportExportJson
     Public mVoucherNo As String
     Public MVchDate As String
     Public MBlnExport As Boolean
+    ' Row whose details the labels currently show, or -1 when none.
+    Private MDetailsRowIndex As Integer = -1
     ''' <summary>
     ''' Call this before the form loads, because Load reads MBlnExport to show or hide the Import
     ''' column. Clearing jsonGlobalFileName lets the caller treat an empty name as no file chosen.
@@ -87,7 +89,7 @@ Public Class frmImportExportJson
             ' so the first visible column is used.
             dgvfiles.CurrentCell = dgvfiles.Rows(0).Cells(1)
             dgvfiles.Rows(0).Selected = True
-            dgvfiles_CellClick(Nothing, Nothing)
+            dgvfiles_CellClick(dgvfiles, New DataGridViewCellEventArgs(1, 0))
         Catch ex As Exception
             MsgBox("Please choose a valid folder ..unable to get files " & ex.Message)
         End Try
@@ -242,10 +244,11 @@ Public Class frmImportExportJson
             ' For the button column, UseColumnTextForButtonValue makes the cell's value the column
             ' text "Import".
             Dim Selectedcell As String = dgvfiles.CurrentCell.Value
-            If Selectedcell = "Import" Then
-                ' This checks the snapshot text left by an earlier click, because the block below
-                ' refreshes it only afterwards. Import goes ahead only when no mismatch name has
-                ' been appended.
+            ' An Import click on a row whose details are not shown falls through, so the block
+            ' below loads that row's details first.
+            If Selectedcell = "Import" And MDetailsRowIndex = e.RowIndex Then
+                ' This checks the snapshot text left by the click that showed this row. Import goes
+                ' ahead only when no mismatch name has been appended.
                 If txtWarnings.Text = "READY TO DOWNLOAD" Then
                     ' The caller reads this path after the dialog closes.
                     DCSApp.jsonGlobalFileName = dgvfiles.Item("filefullpath", dgvfiles.CurrentCell.RowIndex).Value
@@ -258,8 +261,11 @@ Public Class frmImportExportJson
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
-        ' Reached only when the click was not on the Import button, or when the block above threw.
+        ' Reached when the click was not on the Import button, when the Import row's details are
+        ' not shown yet, or when the block above threw.
         Try
             Me.Cursor = Cursors.AppStarting
             If dgvfiles.Rows.Count - 1 <= e.RowIndex Then Exit Sub
@@ -271,8 +277,8 @@ Public Class frmImportExportJson
             Dim ReadJson As String = ""
             ReadJson = objClsFileOperation.FileOperation(FileName, True, "", False)
 
-            ' Empty or malformed JSON throws here or at Mysettings. The exception is swallowed and
-            ' the labels keep the previous file's snapshot.
+            ' Empty or malformed JSON throws here or at Mysettings. The exception is caught below,
+            ' which puts its message in the warnings so Import is refused.
             Dim Mtransstockjournal As clstransactionStockJournal = JsonConvert.DeserializeObject(Of clstransactionStockJournal)(ReadJson)
             ' Mismatch names are appended with no separator, for example "READY TO
             ' DOWNLOADBatchTax". Any mismatch makes the exact match above fail.
@@ -310,8 +316,13 @@ Public Class frmImportExportJson
             txtNoOfItems.Text = Mtransstockjournal.transItems.Count
             txtvchValue.Text = Mtransstockjournal.BillAmt
             txtCompatiable.Text = ""
+            MDetailsRowIndex = e.RowIndex
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            txtWarnings.Text = ex.Message
+            MDetailsRowIndex = -1
+            Me.Cursor = Cursors.Default
+        Finally
             Me.Cursor = Cursors.Default
         End Try
 
