@@ -353,10 +353,10 @@ Partial Public Class frmInwardtransaction
                             If Not IsDBNull(Sc("IAgentCommPercent")) Then .Item(cAgentCommPer, .RowCount - 1).Value = Sc("IAgentCommPercent")
                             DGVItem.Item(cStrOfferDetails, .RowCount - 1).Value = IIf(IsDBNull(Sc("StrOfferDetails")), "", Sc("StrOfferDetails"))
                             DGVItem.Item(cBlnOfferItem, .RowCount - 1).Value = IIf(IsDBNull(Sc("BlnOfferItem")), 0, Sc("BlnOfferItem"))
-                            ' This compares the Tag of column 1, which holds ItemStockID, with
+                            ' This compares the Tag of column 2, which holds ItemID, with
                             ' ItemID. With the default ItemID of -1 no row is styled.
                             If ItemID > 0 Then
-                                If Val(.Item(1, .RowCount - 1).Tag) = ItemID Then StyleGridCell(DGVItem, "ItemName", .RowCount - 1, 2)
+                                If Val(.Item(2, .RowCount - 1).Tag) = ItemID Then StyleGridCell(DGVItem, "ItemName", .RowCount - 1, 2)
                             End If
                             Sc.MoveNext()
                         Loop
@@ -398,6 +398,7 @@ Partial Public Class frmInwardtransaction
             Me.Focus()
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Information)
+            frmPrg.Dispose()
             LoadWindow = False
             Me.Enabled = True
             Me.Focus()
