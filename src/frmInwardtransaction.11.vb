@@ -43,13 +43,13 @@ Partial Public Class frmInwardtransaction
                     End If
                 Next
             End If
-            ' The display is told "CLOSED" before the confirmation, so it shows closed even when
-            ' the user answers No.
-            WriteToPoleDisplay("Counter", "CLOSED")
+            ' The display is told "CLOSED" only once the close goes ahead.
+            If Val(lblBalance.Text) <= 0 Then WriteToPoleDisplay("Counter", "CLOSED")
             ' Only a positive balance asks for confirmation. A zero or negative balance closes
             ' without asking.
             If Val(lblBalance.Text) > 0 Then
                 If MsgBox("You Are About To Close The Window.Are You Sure?", vbYesNo + vbQuestion) = vbYes Then
+                    WriteToPoleDisplay("Counter", "CLOSED")
                     Me.Dispose()
 
                 Else
@@ -94,8 +94,8 @@ Partial Public Class frmInwardtransaction
                 DGVItem.RowsDefaultCellStyle.BackColor = Color.FromName(.GridColor)
                 DGVItem.RowsDefaultCellStyle.ForeColor = Color.FromName(.GridFontColor)
                 DGVItem.AlternatingRowsDefaultCellStyle.BackColor = Color.FromName(.GridAlternatCellColor)
-                DGVItem.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromName(.GridHeaderColor)
-                DGVItem.ColumnHeadersDefaultCellStyle.BackColor = Color.FromName(.GridBackColor)
+                DGVItem.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromName(.GridHeaderFont)
+                DGVItem.ColumnHeadersDefaultCellStyle.BackColor = Color.FromName(.GridHeaderColor)
                 DGVItem.BackgroundColor = Color.FromName(.GridBackColor)
                 DGVItem.GridColor = Color.FromName(.GridCellColor)
 
@@ -131,21 +131,21 @@ Partial Public Class frmInwardtransaction
             ' Picks the earliest-starting active offer whose date range covers the voucher date,
             ' whose voucher amount is above zero, and whose threshold is strictly below the
             ' balance. For example, a balance of 1000 qualifies for a threshold of 999 but not for
-            ' 1000. The date is formatted with the current culture's month name.
+            ' 1000. The date and balance are written in the invariant culture.
             mycon.Open(" " &
                       "SELECT        TOP (100) PERCENT dbo.tblOffer.OfferName, dbo.tblOffer.OfferStartDate, dbo.tblOffer.OfferEndDate, dbo.tblOffer.ID, dbo.tblOfferGift.GiftVoucherName, " &
                                                 "dbo.tblOfferGift.GiftWhenBillAmtGreater, dbo.tblOfferGift.GiftVchAmt, dbo.tblOfferGift.EligibilityBillAmount, dbo.tblOfferGift.GiftCategoryWise, " &
                                                 "dbo.tblOfferGift.GiftCategoryID, dbo.tblOfferGift.GiftDescription, dbo.tblOffer.activestatus " &
 "FROM            dbo.tblOffer INNER JOIN " &
                          "dbo.tblOfferGift ON dbo.tblOffer.ID = dbo.tblOfferGift.ID " &
-"WHERE        ('" + Format(dtpVchDate.Value, "dd/MMM/yyyy") + "' BETWEEN dbo.tblOffer.OfferStartDate AND dbo.tblOffer.OfferEndDate) AND (" & Val(lblBalance.Text) & " > dbo.tblOfferGift.GiftWhenBillAmtGreater) " &
+"WHERE        ('" + dtpVchDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) + "' BETWEEN dbo.tblOffer.OfferStartDate AND dbo.tblOffer.OfferEndDate) AND (" & Val(lblBalance.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " > dbo.tblOfferGift.GiftWhenBillAmtGreater) " &
  " GROUP BY dbo.tblOffer.OfferName, dbo.tblOffer.OfferStartDate, dbo.tblOffer.OfferEndDate, dbo.tblOffer.ID, dbo.tblOfferGift.GiftVoucherName, dbo.tblOfferGift.GiftWhenBillAmtGreater, " &
                          "dbo.tblOfferGift.GiftVchAmt, dbo.tblOfferGift.EligibilityBillAmount, dbo.tblOfferGift.GiftCategoryWise, dbo.tblOfferGift.GiftCategoryID, dbo.tblOfferGift.GiftDescription, " &
                          "dbo.tblOffer.activestatus " &
 "HAVING        (dbo.tblOfferGift.GiftVchAmt > 0) AND (dbo.tblOffer.activestatus = 1) " &
  " ORDER BY dbo.tblOffer.OfferStartDate ")
-            ' Offer details are filled only when a row is found. Any error falls through the empty
-            ' catch and returns False.
+            ' Offer details are filled only when a row is found. Any error is shown and the
+            ' function returns False.
             If Not mycon.eof Then
                 MyOfferDetails.OfferName = Trim(mycon("OfferName"))
                 MyOfferDetails.OfferStartDate = mycon("OfferStartDate")
@@ -161,7 +161,7 @@ Partial Public Class frmInwardtransaction
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
     End Function
@@ -208,11 +208,11 @@ Partial Public Class frmInwardtransaction
                 If SearchString <> "" Then
                     Dim cutflag As String = ""
                     Dim givenflag As String = ""
-                    If InStr(SearchString, "%") > 0 Then
-                        ' The wildcard characters are escaped only when the text contains a
-                        ' percent sign.
-                        SearchString = SearchString.Replace("%", "\%")
-                        SearchString = SearchString.Replace("*", "\*")
+                    If InStr(SearchString, "%") > 0 Or InStr(SearchString, "*") > 0 Then
+                        ' The wildcard characters are escaped in brackets when the text contains
+                        ' either one.
+                        SearchString = SearchString.Replace("%", "[%]")
+                        SearchString = SearchString.Replace("*", "[*]")
                     End If
                     ' Index 0 matches anywhere in the combined column. Any other choice uses the
                     ' combo text as the column name and matches a prefix. For example, ab'c
@@ -441,7 +441,7 @@ Partial Public Class frmInwardtransaction
     ''' <summary>
     ''' Only parent voucher types 2 and 1005 re-fix the percentage-based sale rates. The profit
     ''' refresh runs only while the rate box itself has focus. When the text is set from elsewhere,
-    ''' the early exit also skips the amount recalculation at the end.
+    ''' the amount is still recalculated before the early exit.
     ''' </summary>
     Private Sub txtRate_TextChanged(sender As Object, e As EventArgs) Handles txtrate.TextChanged
         On Error Resume Next
@@ -449,6 +449,7 @@ Partial Public Class frmInwardtransaction
             FixRatesOnPercentage()
             If panelProfit.Visible = True Or mytrans.blnShowRateFixer Then
                 If Me.ActiveControl.Name <> txtrate.Name Then
+                    calcItemAmount()
                     Exit Sub
                 End If
                 Dim tt As Double = calcItemAmount()
