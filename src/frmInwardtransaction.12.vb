@@ -91,14 +91,14 @@ Partial Public Class frmInwardtransaction
                 ' GBizAmt.
                 txtprofitAmount.Text = Format(Val(txtItemSaleValue.Text) - Val(txtItemCostValue.Text), mdlMain.DCSApp.GBizAmt)
                 ' The percentage is on cost: cost 200 and sale 250 give profit 50 and 25%.
-                txtprofitPercentage.Text = Format(Val(txtprofitAmount.Text) / Val(txtItemCostValue.Text) * 100, mdlMain.DCSApp.GBizAmt)
+                txtprofitPercentage.Text = Format(If(Val(txtItemCostValue.Text) = 0, 0, Val(txtprofitAmount.Text) / Val(txtItemCostValue.Text) * 100), mdlMain.DCSApp.GBizAmt)
 
 
                 ''With Tax Details
                 txtItemCostValueWithTax.Text = Format(Val(ItemPurchaseValueWithoutTax * Val(txtQty.Text)), mdlMain.DCSApp.GBizAmt)
                 txtItemSaleValueWithTax.Text = Format(ItemSaleValueWithoutTax * Val(txtQty.Text), mdlMain.DCSApp.GBizAmt)
                 txtprofitAmountWithTax.Text = Format(Val(txtItemSaleValueWithTax.Text) - Val(txtItemCostValueWithTax.Text), mdlMain.DCSApp.GBizAmt)
-                txtprofitPercentageWithtax.Text = Format(Val(txtprofitAmountWithTax.Text) / Val(txtItemCostValueWithTax.Text) * 100, mdlMain.DCSApp.GBizAmt)
+                txtprofitPercentageWithtax.Text = Format(If(Val(txtItemCostValueWithTax.Text) = 0, 0, Val(txtprofitAmountWithTax.Text) / Val(txtItemCostValueWithTax.Text) * 100), mdlMain.DCSApp.GBizAmt)
 
 
             ElseIf IntFromItemPartyBill012 = 1 Then
@@ -149,7 +149,7 @@ Partial Public Class frmInwardtransaction
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
     End Function
