@@ -75,6 +75,7 @@ Partial Public Class frmInwardtransaction
                     Else
 
                         bcode = DGVItem(3, ic).Value
+                        batchbarcodeFound = False
 
                     End If
                     ''''''''''''''''''''''''''''''''''''''''''end auto batch''''''''''''''''''''''''''''''''
@@ -125,6 +126,7 @@ Partial Public Class frmInwardtransaction
 
                     End If
 
+                    rsStock.Close()
                     Dim rsMaster As New sqlControl
                     ' The LEFT JOIN returns the item even when it has no stock row. It also
                     ' returns the item's stock rows with UnitID 0 or null.
@@ -179,6 +181,8 @@ Partial Public Class frmInwardtransaction
                                 errorcount += 1
                                 MsgBox("Error occured while saving batchcode. Please try again.")
                                 Me.Cursor = Cursors.Default
+                                rsMaster.Close()
+                                rsSave.Close()
                                 Exit Function
                             End If
 
@@ -200,6 +204,8 @@ Partial Public Class frmInwardtransaction
                                         MsgBox("Could not update batch " & bcode, MsgBoxStyle.Information)
                                         errorcount += 1
                                         Me.Cursor = Cursors.Default
+                                        rsMaster.Close()
+                                        rsSave.Close()
                                         Exit Function
                                     Else
                                         batchgenerated = True
@@ -215,15 +221,22 @@ Partial Public Class frmInwardtransaction
                                         MsgBox("Could not update batch " & bcode, MsgBoxStyle.Information)
                                         Me.Cursor = Cursors.Default
                                         errorcount += 1
+                                        rsMaster.Close()
+                                        rsSave.Close()
                                         Exit Function
                                     Else
                                         batchgenerated = True
                                     End If
 
-                                ' An unrecognised batch mode only shows a message. It does not add
-                                ' to errorcount and does not stop the loop.
+                                ' An unrecognised batch mode shows a message and counts as a
+                                ' failed row, which stops the run.
                                 Case Else
                                     MsgBox("NOT FOUND")
+                                    errorcount += 1
+                                    Me.Cursor = Cursors.Default
+                                    rsMaster.Close()
+                                    rsSave.Close()
+                                    Exit Function
 
                             End Select
                             Me.Cursor = Cursors.Default
