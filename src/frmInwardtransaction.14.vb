@@ -94,14 +94,14 @@ Partial Public Class frmInwardtransaction
                     blnDontAdd = False
                 End If
                 If Not blnDontAdd Then
-                    If Not Val(DGVItem.Item(1, rowindex).Tag) = 0 Then AddRow(DGVItem)
+                    If Not Val(DGVItem.Item(1, rowindex).Tag) = 0 Then AddRow(DGVItem) : rowindex = DGVItem.RowCount - 1
                     DGVItem.Item(0, rowindex).Value = rowindex
                     DGVItem.Item(1, rowindex).Value = txtSearch.Text.ToString
                     DGVItem.Item(1, rowindex).Tag = Val(txtSearch.Tag)
                     DGVItem.Item(2, rowindex).Value = txtItemName.Text.ToString
                     StrLastAddeddItemForPOleDisplay = txtItemName.Text.ToString
 
-                    DGVItem.Item(2, rowindex).Tag = txtItemName.Tag.ToString
+                    DGVItem.Item(2, rowindex).Tag = Convert.ToString(txtItemName.Tag)
                     If txtItemName.Tag IsNot Nothing Then
                         DGVItem.Item(2, rowindex).Tag = txtItemName.Tag 'Stock Item id
                     Else
