@@ -275,6 +275,7 @@ Partial Public Class frmInwardtransaction
 
 
         ' The extra-charges grid gets its columns here. Every column is editable except Total.
+        dgvExtraCharges.Columns.Clear()
         Dim SupplierName As New DataGridViewTextBoxColumn
         SupplierName.HeaderText = "SupplierName"
         SupplierName.DataPropertyName = "SupplierName"
@@ -605,8 +606,8 @@ Partial Public Class frmInwardtransaction
 
             Dim SRate2PerColumn As New DataGridViewTextBoxColumn
             SRate2PerColumn.HeaderText = "% " & DCSApp.Pricelist(1, 0).ToString
-            SRate2PerColumn.DataPropertyName = "SRate1Per"
-            SRate2PerColumn.Name = "SRate1Per"
+            SRate2PerColumn.DataPropertyName = "SRate2Per"
+            SRate2PerColumn.Name = "SRate2Per"
             SRate2PerColumn.SortMode = DataGridViewColumnSortMode.NotSortable
             SRate2PerColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             SRate2PerColumn.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -630,8 +631,8 @@ Partial Public Class frmInwardtransaction
 
             Dim SRate3PerColumn As New DataGridViewTextBoxColumn
             SRate3PerColumn.HeaderText = "% " & DCSApp.Pricelist(2, 0).ToString
-            SRate3PerColumn.DataPropertyName = "SRate1Per"
-            SRate3PerColumn.Name = "SRate1Per"
+            SRate3PerColumn.DataPropertyName = "SRate3Per"
+            SRate3PerColumn.Name = "SRate3Per"
             SRate3PerColumn.SortMode = DataGridViewColumnSortMode.NotSortable
             SRate3PerColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             SRate3PerColumn.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -655,8 +656,8 @@ Partial Public Class frmInwardtransaction
 
             Dim SRate4PerColumn As New DataGridViewTextBoxColumn
             SRate4PerColumn.HeaderText = "% " & DCSApp.Pricelist(3, 0).ToString
-            SRate4PerColumn.DataPropertyName = "SRate1Per"
-            SRate4PerColumn.Name = "SRate1Per"
+            SRate4PerColumn.DataPropertyName = "SRate4Per"
+            SRate4PerColumn.Name = "SRate4Per"
             SRate4PerColumn.SortMode = DataGridViewColumnSortMode.NotSortable
             SRate4PerColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             SRate4PerColumn.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -680,8 +681,8 @@ Partial Public Class frmInwardtransaction
 
             Dim SRate5PerColumn As New DataGridViewTextBoxColumn
             SRate5PerColumn.HeaderText = "% " & DCSApp.Pricelist(4, 0).ToString
-            SRate5PerColumn.DataPropertyName = "SRate1Per"
-            SRate5PerColumn.Name = "SRate1Per"
+            SRate5PerColumn.DataPropertyName = "SRate5Per"
+            SRate5PerColumn.Name = "SRate5Per"
             SRate5PerColumn.SortMode = DataGridViewColumnSortMode.NotSortable
             SRate5PerColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             SRate5PerColumn.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -994,9 +995,9 @@ Partial Public Class frmInwardtransaction
         dgvItemMaster.Rows(11).Visible = DCSApp.IntTaxmodeNONEVATGST <> 0
         dgvItemMaster.Rows(12).Visible = DCSApp.IntTaxmodeNONEVATGST <> 0
         dgvItemMaster.Rows(3).Visible = DCSApp.BlnExpiry
-        ' This replaces the visibility set earlier from the item amount discount flag. The serial
-        ' number setting decides the final state.
-        lblItemDiscAmount.Visible = DCSApp.BlnSerialNo
+        ' This matches the visibility set earlier from the item amount discount flag, so the
+        ' label follows its input box.
+        lblItemDiscAmount.Visible = mytrans.BlnItemWiseAmtDisc
         DGVItem.Columns(3).Visible = DCSApp.blnBatchCode
         DGVItem.Columns(5).Visible = DCSApp.blnunit
         DGVItem.Columns(6).Visible = DCSApp.BlnSerialNo
@@ -1074,16 +1075,17 @@ Partial Public Class frmInwardtransaction
         End Select
 
         loadcontrol(cmbPrintScheme1, "Select  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & "" & strNoneVatGstStock & " order by ReportName", False, False, False, False)
-        ' The second print scheme list starts with "<NONE>" (ID 0) so that a second print can be
-        ' left unselected. Its load passes True where the first load passes False.
-        cmbPrintScheme2.AddItem("<NONE>", 0, 0, -1)
-        loadcontrol(cmbPrintScheme2, "Select  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & "" & strNoneVatGstStock & " order by ReportName", False, True, False, False)
         ' When the first list has fewer than three layouts, default layouts are created for this
-        ' voucher type and the first list is loaded again. The second list is not reloaded here.
+        ' voucher type and the first list is loaded again. The second list is loaded after this,
+        ' so it includes them.
         If cmbPrintScheme1.Items.Count < 3 Then
             createDeaultPrint(mytrans.MVchTypeID)
             loadcontrol(cmbPrintScheme1, "Select  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & "" & strNoneVatGstStock & " order by ReportName", False, False, False, False)
         End If
+        ' The second print scheme list starts with "<NONE>" (ID 0) so that a second print can be
+        ' left unselected. Its load passes True where the first load passes False.
+        cmbPrintScheme2.AddItem("<NONE>", 0, 0, -1)
+        loadcontrol(cmbPrintScheme2, "Select  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID=" & mytrans.MVchTypeID & "" & strNoneVatGstStock & " order by ReportName", False, True, False, False)
 
         txtpartySearch.BackColor = Color.White
         txtSearch.BackColor = Color.White
