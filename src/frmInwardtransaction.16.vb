@@ -357,6 +357,7 @@ Partial Public Class frmInwardtransaction
             ShowSearch(Me, "", mytrans.MVchType, mytrans.MVchTypeID, "", CStr(IIf(mytrans.blnSearchButtonDisplayTodaysEntryOnly, " And InvDate='" & Format(DCSApp.AppDate, "dd/MMM/yyyy") & "' and counterID=" & DCSApp.CounterID, "")), Nothing, Nothing)
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
@@ -410,11 +411,13 @@ Partial Public Class frmInwardtransaction
             btnSearch.Enabled = True
             Application.DoEvents()
         Catch ex As Exception
+            Cursor = Cursors.Default
             Enabled = True
             btnNext.Enabled = True
             btnPrevious.Enabled = True
             btnSearch.Enabled = True
             Application.DoEvents()
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
     End Sub
