@@ -139,7 +139,7 @@ Partial Public Class frmInwardtransaction
                                 ' code gives empty strings.
                                 txtpartySearch.Text = IIf(IsDBNull(rs("customercode")), "", rs("customercode"))
                                 txtpartySearch.Tag = IIf(IsDBNull(rs("customercode")), "", rs("customercode"))
-                                txtGSTNo.Text = rs("taxNo")
+                                txtGSTNo.Text = IIf(IsDBNull(rs("taxNo")), "", rs("taxNo"))
                             End If
                         End If
                     
@@ -196,6 +196,7 @@ Partial Public Class frmInwardtransaction
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -227,6 +228,8 @@ Partial Public Class frmInwardtransaction
 
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
