@@ -79,7 +79,7 @@ Partial Public Class frmInwardtransaction
                                         BigCents = 50
                                     ElseIf AmtReminder < 25 Then
                                         BigCents = 0
-                                    ElseIf AmtReminder > 50 Then
+                                    ElseIf AmtReminder > 75 Then
                                         BigCents = 0
                                     ElseIf AmtReminder < 75 Then
                                         BigCents = 75
@@ -88,7 +88,7 @@ Partial Public Class frmInwardtransaction
                                     End If
                                     RoundOffStr = Format(0.0 + BigCents, "0#")
                                     If AmtReminder > 75 Then
-                                        AmtWholeQtn = AmtWholeQtn + 100
+                                        WholeDigits = WholeDigits + 1
                                     End If
                                     RoundOffStr = WholeDigits & "." & (AmtWholeQtn + RoundOffStr)
                                 Else
@@ -127,7 +127,7 @@ Partial Public Class frmInwardtransaction
                             ' A limit of 1 or less adds either the limit or twice the limit to the
                             ' whole part. For example, 12.30 with limit 0.5 gives 12.50, and 12.70
                             ' gives 13.00. If the quotient text has no point, nothing is assigned.
-                            If InStr(1, AmtQuotient, ".", vbTextCompare) > 0 Then RoundOffStr = Format(WholeDigits + IIf(("0." & RemAmt) < MinRndLimit, MinRndLimit, (MinRndLimit * 2)), NumLimit)
+                            If InStr(1, AmtQuotient, ".", vbTextCompare) > 0 Then RoundOffStr = Format(WholeDigits + IIf((Val(RemAmt) / 10 ^ DecPlc) < MinRndLimit, MinRndLimit, (MinRndLimit * 2)), NumLimit)
                         End If
                     Case 3      'Round Off Down
                         Dim AmtQuotient As String
@@ -159,7 +159,7 @@ Partial Public Class frmInwardtransaction
                         Else
                             AmtQuotient = Format(Amount / MinRndLimit, NumLimit)
                             BigAmtReminder = "0." & Mid(Val(AmtQuotient), InStr(CStr(Val(AmtQuotient)), ".", vbBinaryCompare) + 1, Len(AmtQuotient) - InStr(CStr(Val(AmtQuotient)), ".", vbBinaryCompare))
-                            If InStr(1, AmtQuotient, ".", vbTextCompare) > 0 Then RoundOffStr = Format(WholeDigits - IIf((Val("0." & RemAmt) <= MinRndLimit), 0, (-MinRndLimit)), NumLimit)
+                            If InStr(1, AmtQuotient, ".", vbTextCompare) > 0 Then RoundOffStr = Format(WholeDigits - IIf(((Val(RemAmt) / 10 ^ DecPlc) <= MinRndLimit), 0, (-MinRndLimit)), NumLimit)
                         End If
                     Case 4      'Do Nothing
                 End Select
