@@ -120,7 +120,7 @@ Partial Public Class frmInwardtransaction
                     If Vchids = "" Then
                         Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate, Party, BillAmt, Cancelled, blnHold,blnconverted,tblVchType.VchType, ConvertedParentVchTypeID, ConvertedVchTypeID, ConvertedVchNo, ConvertedVchID  FROM     tblStockJournal AS        tblSales LEFT OUTER JOIN dbo.tblVchType ON tblSales.ConvertedVchTypeID = dbo.tblVchType.VchTypeID   where " &
                        "isnull(blnconverted,0)=0 " &
-                        " and Cancelled=0 and blnHold =0 and  invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & " tblsales.VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
+                        " and Cancelled=0 and blnHold =0 and  invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & " tblsales.VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
                     Else
                         ' Restricts the list to the given ids and does not check dates or the
                         ' converted flag.
@@ -137,7 +137,7 @@ Partial Public Class frmInwardtransaction
                     If Vchids = "" Then
                         Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblOrder AS        tblorder  where " &
                        "isnull(blnconverted,0)=0 " &
-                        " and Cancelled=0 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
+                        " and Cancelled=0 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
                     Else
                         Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblOrder AS        tblorder  where " &
                         " Cancelled=0 and blnHold =0  and invid in(" & Vchids & ") and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
@@ -153,7 +153,7 @@ Partial Public Class frmInwardtransaction
                         If Vchids = "" Then
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblOrder AS        tblorder  where " &
                        "isnull(blnconverted,0)=0 " &
-                        " and Cancelled=0 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
+                        " and Cancelled=0 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
                         Else
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblOrder AS        tblorder  where " &
                               " Cancelled=0 and blnHold =0  and invid in(" & Vchids & ") and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
@@ -163,7 +163,7 @@ Partial Public Class frmInwardtransaction
                         If Vchids = "" Then
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblsales AS        tblSales  where " &
                        "isnull(blnconverted,0)=0 " &
-                        " and Cancelled=0 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
+                        " and Cancelled=0 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
                         Else
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblsales AS        tblSales  where " &
                               " Cancelled=0 and blnHold =0 and invid in(" & Vchids & ") and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strContactledger & strsearchfield & "  Order by Sortnumber Desc "
@@ -181,15 +181,15 @@ Partial Public Class frmInwardtransaction
                         Case 1, 3, 0, 18
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblsales AS        tblSales  where isnull(blnconverted,0)" &
                                             "=0 " &
-                                            " and Cancelled=0 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strsearchfield & "  Order by Sortnumber Desc "
+                                            " and Cancelled=0 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strsearchfield & "  Order by Sortnumber Desc "
                         Case 2, 4
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblPurchase AS        tblPurchase  where isnull(blnconverted,0" &
                             ")=0 " &
-                            " and Cancelled=0 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strsearchfield & "  Order by Sortnumber Desc "
+                            " and Cancelled=0 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strsearchfield & "  Order by Sortnumber Desc "
 
                         Case 5, 6, 16
                             Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate,Party, BillAmt, Cancelled, blnHold,blnconverted FROM     tblStockJournal AS        tblStockJournal  where isnull(blnconverted,0)=0 " &
-                        " and Cancelled=0 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strsearchfield & "  Order by Sortnumber Desc "
+                        " and Cancelled=0 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & cmbVchtype.ItemData(cmbVchtype.SelectedIndex) & strsearchfield & "  Order by Sortnumber Desc "
                     End Select
                     cancelled.Visible = False
                     blnhold.Visible = False
@@ -202,7 +202,7 @@ Partial Public Class frmInwardtransaction
                     ' queries, but fields are read by name below.
                     Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate, BillAmt, Party,Cancelled, blnHold,blnconverted FROM     " & StrMastertableName & " AS        tblSales  where " &
                      "isnull(blnconverted,0)=0 " &
-                        " and Cancelled=0 and blnHold =1 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and  " & strdefaultdatefield & "  VchtypeID=" & mytrans.MVchTypeID & strsearchfield & " and BlnHold=1  Order by Sortnumber Desc "
+                        " and Cancelled=0 and blnHold =1 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and  " & strdefaultdatefield & "  VchtypeID=" & mytrans.MVchTypeID & strsearchfield & " and BlnHold=1  Order by Sortnumber Desc "
                     cancelled.Visible = False
                     blnhold.Visible = True
                     txtDeliveryNoteDetails.Visible = False
@@ -210,14 +210,14 @@ Partial Public Class frmInwardtransaction
                 ElseIf btnCancelledShow.Checked Then
                     Strinvnocsl3 = "  SELECT  InvId, cast(InvNo as varchar(50)) as InvNo, InvDate, BillAmt, Party,Cancelled, blnHold,blnconverted FROM    " & StrMastertableName & " AS        tblSales  where " &
                      "isnull(blnconverted,0)=0 " &
-                        " and Cancelled=1 and blnHold =0 and invdate between '" & Format(dtpFromDate.Value, "dd/MMM/yyyy") & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy") & "' and " & strdefaultdatefield & "  VchtypeID=" & mytrans.MVchTypeID & strsearchfield & " and cancelled=1  Order by Sortnumber Desc "
+                        " and Cancelled=1 and blnHold =0 and invdate between '" & dtpFromDate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtptodate.Value.ToString("dd/MMM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' and " & strdefaultdatefield & "  VchtypeID=" & mytrans.MVchTypeID & strsearchfield & " and cancelled=1  Order by Sortnumber Desc "
                     cancelled.Visible = True
                     blnhold.Visible = False
                     txtDeliveryNoteDetails.Visible = False
                     txtOrderDetails.Visible = False
                 End If
                 ' Dates are sent as dd/MMM/yyyy text. The month is written as a name, so day and
-                ' month cannot swap, and that name follows the current culture.
+                ' month cannot swap, and that name always uses the invariant culture.
                 sqlcon.Open(Strinvnocsl3)
                 Dim movetolast As Boolean = False
                 ' A blank row is added first and another after each record. Each record is written
@@ -318,8 +318,12 @@ Partial Public Class frmInwardtransaction
                     Dim strVoucherName As String = cmbVchtype.Text
 
                     ' Opens the clicked voucher, using the combo text as the voucher name and the
-                    ' combo's type values.
-                    LoadForm(strVoucherName, True, cellindex, False, Val(cmbVchtype.ItemData(cmbVchtype.SelectedIndex)), Val(cmbVchtype.ItemDataString(cmbVchtype.SelectedIndex)), False, False, Nothing, False, Nothing, "")
+                    ' combo's type values, or the form's own type in the held and cancelled modes.
+                    If btnholdshow.Checked = True Or btnCancelledShow.Checked Then
+                        LoadForm(strVoucherName, True, cellindex, False, Val(mytrans.MVchTypeID), Val(mytrans.MParentVchTypeID), False, False, Nothing, False, Nothing, "")
+                    Else
+                        LoadForm(strVoucherName, True, cellindex, False, Val(cmbVchtype.ItemData(cmbVchtype.SelectedIndex)), Val(cmbVchtype.ItemDataString(cmbVchtype.SelectedIndex)), False, False, Nothing, False, Nothing, "")
+                    End If
                 End If
                 If DGVBillSearch.CurrentCell.ColumnIndex = DGVBillSearch.Columns("Processed").Index Then
                     Dim PROCESSED As Long = IIf(IsDBNull(DGVBillSearch.Rows(rowindex).Cells(DGVBillSearch.Columns("Processed").Index).Value), 0, DGVBillSearch.Rows(rowindex).Cells(DGVBillSearch.Columns("Processed").Index).Value)
