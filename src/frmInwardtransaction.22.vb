@@ -88,9 +88,9 @@ Partial Public Class frmInwardtransaction
 
 
             gobjprint.TAXTYPE = dgv.GetValue(cSRate3Per).ToString()
-            ' This needs a selected state code. With SelectedIndex at -1 the call throws, and the
-            ' rest of the header is skipped.
-            gobjprint.PlaceOfSale = cmbStateCode.ItemData(cmbStateCode.SelectedIndex).ToString & "-" & cmbStateCode.Text
+            ' The state code ID is added only when a state code is selected. Otherwise only the
+            ' combo box text is used.
+            If cmbStateCode.SelectedIndex >= 0 Then gobjprint.PlaceOfSale = cmbStateCode.ItemData(cmbStateCode.SelectedIndex).ToString & "-" & cmbStateCode.Text Else gobjprint.PlaceOfSale = cmbStateCode.Text
             gobjprint.PartyGSTIN = txtGSTNo.Text
 
             Dim rsTemp As New sqlControl
@@ -102,10 +102,10 @@ Partial Public Class frmInwardtransaction
                     ' When Phone is null, PhoneNo keeps the text box value set earlier.
                     If Not IsDBNull(rsTemp("Phone")) Then gobjprint.PhoneNo = rsTemp("Phone") & " " & rsTemp("MobileNo")
                     If Not IsDBNull(rsTemp("fax")) Then gobjprint.TinNo = rsTemp("fax")
-                    gobjprint.PartyName = rsTemp("LName")
-                    gobjprint.PartyCode = rsTemp("LAliasName")
-                    gobjprint.emailID = rsTemp("EmailAddress")
-                    gobjprint.PartyAddress = rsTemp("Address")
+                    gobjprint.PartyName = rsTemp("LName") & ""
+                    gobjprint.PartyCode = rsTemp("LAliasName") & ""
+                    gobjprint.emailID = rsTemp("EmailAddress") & ""
+                    gobjprint.PartyAddress = rsTemp("Address") & ""
                 End If
             Else
                 gobjprint.PhoneNo = txtMobileNo.Text
@@ -244,7 +244,7 @@ Partial Public Class frmInwardtransaction
             Do While Not rsTemp1.eof
                 With gobjprint
                     .SlNo(slcount) = slcount
-                .ScheduleNo(slcount) = rsTemp1("HSNCODE")
+                .ScheduleNo(slcount) = rsTemp1("HSNCODE") & ""
                 .Mnf(slcount) = rsTemp1("MnfName")
                 .ItemName(slcount) = rsTemp1("ItemName")
                     .ItemCode(slcount) = rsTemp1("ItemCode")
