@@ -78,12 +78,12 @@ Partial Public Class frmInwardtransaction
                     End Select
                     sq.MoveNext()
                 Loop
-                ' Balance is Prev + Cur - Adjusted; with Prev 120, Cur 15 and Adjusted 10 it shows
-                ' 125.
+                ' Balance is Prev + Cur, as Cur is already net of Adjusted; with Prev 120 and Cur 15
+                ' it shows 135.
                 Return "Prev   Points :" & Format(Val(PrevPoint), DCSApp.GBizAmt) &
                        vbCrLf & "Cur    Points :" & Format(Val(CurPoint), DCSApp.GBizAmt) &
                        vbCrLf & "AdjustdPoints :" & Format(Val(RedeemPoint), DCSApp.GBizAmt) &
-                    vbCrLf & "BalancePoints :" & Format(Val(PrevPoint + CurPoint - RedeemPoint), DCSApp.GBizAmt)
+                    vbCrLf & "BalancePoints :" & Format(Val(PrevPoint + CurPoint), DCSApp.GBizAmt)
             Else
                 Return ""
             End If
@@ -92,7 +92,7 @@ Partial Public Class frmInwardtransaction
         End Try
 
     End Function
-    Private Sub splitStrToThree(ByVal StringVal As String, ByVal address1 As String, ByVal address2 As String, ByVal address3 As String)
+    Private Sub splitStrToThree(ByVal StringVal As String, ByRef address1 As String, ByRef address2 As String, ByRef address3 As String)
         Dim str1() As String
         Dim i As Long
         Try
@@ -191,7 +191,7 @@ Partial Public Class frmInwardtransaction
                         If S(j, colTaxPer) <> "" And Val(S(j, colTaxPer)) = dblTaxPer Then
                             S(j, colTaxable) = Val(S(j, colTaxable)) + Val(DGVItem(ctaxable, i).Value.ToString)
                             If cmbTaxMode.Text = "VAT" Then
-                                S(j, colTax) = Val(S(j, colTax)) + Val(DGVItem(ctax, i).Tag.ToString)
+                                S(j, colTax) = Val(S(j, colTax)) + Val(DGVItem(ctax, i).Value.ToString)
                             Else
                                 S(j, colSGST) = Val(S(j, colSGST)) + Val(DGVItem(cSGST, i).Value.ToString)
                                 S(j, colCGST) = Val(S(j, colCGST)) + Val(DGVItem(cCGST, i).Value.ToString)
@@ -307,10 +307,9 @@ Partial Public Class frmInwardtransaction
             If dgvSubMenu.CurrentCell Is Nothing Then Exit Sub
             frmBarCode.Show()
             Try
-                ' The stock id comes from column 0 of the first selected row, while the row check
-                ' below uses the current cell; the barcode form is already shown and loaded before
-                ' either.
-                Dim stockid As Integer = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                ' The stock id comes from column 0 of the current cell's row, the same row the check
+                ' below uses; the barcode form is already shown and loaded before either.
+                Dim stockid As Integer = Val(Convert.ToString(dgvSubMenu.Rows(dgvSubMenu.CurrentCell.RowIndex).Cells(0).Value))
                 frmBarCode.loadwindow(2, 0, 0, "")
                 Dim barcode As String = GetTableValue("tblItemStock", "BatchCode", "where ItemStockID=" & stockid)
                 Dim currentRow As Integer = Convert.ToInt64(dgvSubMenu.CurrentCell.RowIndex)
