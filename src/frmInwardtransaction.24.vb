@@ -89,7 +89,7 @@ Partial Public Class frmInwardtransaction
             Dim tmprate As String
             tmprate = Mid(batchcode, MWM_IdentifierLen + intQtyPos + intRatePos + 1, intMatCodePos)
             getBatchCodeFromWeighingMachine = Qty
-            retWeight = Val(tmpstring)
+            retWeight = CDbl(tmpstring)
             retrate = Val(tmprate)
         End If
         Exit Function
