@@ -49,7 +49,7 @@ Partial Public Class frmInwardtransaction
         ' The batch list is cached per item and unit as "item-unit" in cboBatch.Tag, so
         ' revalidating the same pair skips the database reload. The whole handler runs under On
         ' Error Resume Next, so a failing line is skipped rather than stopping the method.
-        If cboBatch.Tag.ToString = txtItemName.Tag & "-" & cmbUnit.ItemData(cmbUnit.SelectedIndex).ToString Then
+        If cboBatch.Tag IsNot Nothing AndAlso cmbUnit.SelectedIndex >= 0 AndAlso cboBatch.Tag.ToString = txtItemName.Tag & "-" & cmbUnit.ItemData(cmbUnit.SelectedIndex).ToString Then
             Exit Sub
         End If
         ' A zero item Tag means no item is chosen, so there is nothing to load.
@@ -110,6 +110,8 @@ Partial Public Class frmInwardtransaction
 
             ' Suggestion lists are filled from ledgers in account group 11 for suppliers and group
             ' 9 for expenses.
+            MACSCSupplierName.Clear()
+            MACSCExpenseLedger.Clear()
             addAutocomplete(MACSCSupplierName, " Select dbo.tblLedger.LName FROM            dbo.tblLedger INNER JOIN dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE(dbo.tblAccountGroup.AccountGroupID = 11) Order by dbo.tblLedger.LName")
             addAutocomplete(MACSCExpenseLedger, " Select dbo.tblLedger.LName FROM            dbo.tblLedger INNER JOIN dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE(dbo.tblAccountGroup.AccountGroupID = 9) Order by dbo.tblLedger.LName")
 
