@@ -66,11 +66,11 @@ Partial Public Class frmInwardtransaction
                     .SelectionMode = DataGridViewSelectionMode.FullRowSelect
                     .AllowUserToAddRows = True
                     'update total to form.Prevent user input
-                    Dim intLastRow As Integer = .RowCount - 1
-
-                    txtECtax.Text = Format(Val(txtECtax.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Tax").Index, intLastRow).Value), DCSApp.GBizAmt)
-                    txtECtaxable.Text = Format(Val(txtECtaxable.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Taxable").Index, intLastRow).Value), DCSApp.GBizAmt)
-                    txtECtotal.Text = Format(Val(txtECtotal.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Total").Index, intLastRow).Value), DCSApp.GBizAmt)
+                    For intLastRow As Integer = 0 To .RowCount - 2
+                        txtECtax.Text = Format(Val(txtECtax.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Tax").Index, intLastRow).Value), DCSApp.GBizAmt)
+                        txtECtaxable.Text = Format(Val(txtECtaxable.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Taxable").Index, intLastRow).Value), DCSApp.GBizAmt)
+                        txtECtotal.Text = Format(Val(txtECtotal.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Total").Index, intLastRow).Value), DCSApp.GBizAmt)
+                    Next
 
                 End With
                 Exit Sub
@@ -320,9 +320,8 @@ Partial Public Class frmInwardtransaction
 
 
             If rs.eof = False Then
-                ' The GST percentage is read only when dgvItemMaster has more than 8 rows.
-                ' Otherwise it stays 0 for every GetRateExclusive call below.
-                If dgvItemMaster.Rows.Count > 8 Then dblGSTPer = Val(rs.Item("IGSTTaxPer"))
+                ' The GST percentage is used by every GetRateExclusive call below.
+                dblGSTPer = Val(rs.Item("IGSTTaxPer"))
                 If Val(rs.Item("RateInclusivePurchase") & "") > 0 Then
                     'rate is Incl of tax at purchase
                     dblRateEx = GetRateExclusive(Val(txtrate.Text), dblGSTPer, 0, 0, 0, 0)
