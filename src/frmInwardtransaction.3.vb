@@ -8,9 +8,9 @@ Partial Public Class frmInwardtransaction
     ''' </summary>
     Private Sub headingPanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles headingPanel.MouseDown, mecaption.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ' Mouse capture has to be released first, or the panel keeps the mouse and the drag
+            ' Mouse capture has to be released first, or the pressed control keeps the mouse and the drag
             ' never starts.
-            headingPanel.Capture = False
+            CType(sender, Control).Capture = False
             Dim wmg As Message = Message.Create(Me.Handle, &HA1, New IntPtr(2), IntPtr.Zero)
             Me.DefWndProc(wmg)
         End If
@@ -51,7 +51,7 @@ Partial Public Class frmInwardtransaction
                 End If
                 txtpartySearch.Text = rs("LaliasName") : txtpartySearch.Tag = rs("LaliasName")
                 lblLedgerBalance.Text = Format(Val(IIf(IsDBNull(rs("CurrentBalance")), 0, rs("CurrentBalance"))), DCSApp.GBizAmt)
-                txtMobileNo.Tag = rs("LID") : txtGSTNo.Text = rs("FaX") : txtMobileNo.Text = rs("MobileNo")
+                txtMobileNo.Tag = rs("LID") : txtGSTNo.Text = IIf(IsDBNull(rs("FaX")), "", rs("FaX")) : txtMobileNo.Text = IIf(IsDBNull(rs("MobileNo")), "", rs("MobileNo"))
 
 
                 ' The discount is filled only in this mode and only while the box is editable. A
