@@ -41,7 +41,7 @@ Partial Public Class frmInwardtransaction
                         Dim TotalSalesrate As Double = calcItemAmount()
                         txtSrate4.Text = Format(Val(TotalSalesrate) + (Val(TotalSalesrate) * Val(txtSrate4Per.Text) / 100), DCSApp.GBizAmtClc)
                     Case 2
-                        txtSrate4.Text = Val(txtMRP.Text) - (Val(txtMRP.Text) * Val(txtSrate4Per.Text) / 100)
+                        txtSrate4.Text = Format(Val(txtMRP.Text) - (Val(txtMRP.Text) * Val(txtSrate4Per.Text) / 100), DCSApp.GBizAmtClc)
                 End Select
             End If
             RestrictRates()
@@ -93,7 +93,7 @@ Partial Public Class frmInwardtransaction
                         Dim TotalSalesrate As Double = calcItemAmount()
                         txtSrate1Per.Text = Format(((Val(txtSrate1.Text) - Val(TotalSalesrate)) / Val(TotalSalesrate)) * 100, DCSApp.GBizAmtClc)
                     Case 2
-                        txtSrate1Per.Text = ((Val(txtMRP.Text) - Val(txtSrate1.Text)) / Val(txtMRP.Text)) * 100
+                        txtSrate1Per.Text = Format(((Val(txtMRP.Text) - Val(txtSrate1.Text)) / Val(txtMRP.Text)) * 100, DCSApp.GBizAmtClc)
                 End Select
             End If
             RestrictRates()
@@ -115,7 +115,7 @@ Partial Public Class frmInwardtransaction
                         Dim TotalSalesrate As Double = calcItemAmount()
                         txtSrate2Per.Text = Format(((Val(txtSrate2.Text) - Val(TotalSalesrate)) / Val(TotalSalesrate)) * 100, DCSApp.GBizAmtClc)
                     Case 2
-                        txtSrate2Per.Text = Val((Val(txtMRP.Text) - Val(txtSrate2.Text))) / Val(txtMRP.Text) * 100
+                        txtSrate2Per.Text = Format(Val((Val(txtMRP.Text) - Val(txtSrate2.Text))) / Val(txtMRP.Text) * 100, DCSApp.GBizAmtClc)
                 End Select
             End If
             RestrictRates()
@@ -155,7 +155,7 @@ Partial Public Class frmInwardtransaction
                         Dim TotalSalesrate As Double = calcItemAmount()
                         txtSrate4Per.Text = Format(((Val(txtSrate4.Text) - Val(TotalSalesrate)) / Val(TotalSalesrate)) * 100, DCSApp.GBizAmtClc)
                     Case 2
-                        txtSrate4Per.Text = ((Val(txtMRP.Text) - Val(txtSrate4.Text)) / Val(txtMRP.Text)) * 100
+                        txtSrate4Per.Text = Format(((Val(txtMRP.Text) - Val(txtSrate4.Text)) / Val(txtMRP.Text)) * 100, DCSApp.GBizAmtClc)
                 End Select
             End If
             RestrictRates()
