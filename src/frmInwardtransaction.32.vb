@@ -282,11 +282,11 @@ Partial Public Class frmInwardtransaction
                 If blnsaveSucess = True Then
                     ' On success the screen is cleared and reloaded for the next voucher. Only
                     ' then does the number box get focus.
+                    WriteToPoleDisplay("Inv# " & txtvchnoPrefix.Text & txtVchNo.Text, lblBalance.Text)
                     clearControl()
                     If BlnrefreshItemSearchWindow = True Then
                         BindSubwindow()
                     End If
-                    WriteToPoleDisplay("Inv# " & txtvchnoPrefix.Text & txtVchNo.Text, lblBalance.Text)
                     LoadWindow(MVchType, False, -1, "", False, MVchTypeID, MParentVchTypeID, -1, False)
                     If txtVchNo.Enabled = True And txtVchNo.Visible = True Then
                         txtVchNo.Focus()
