@@ -136,14 +136,15 @@ Partial Public Class frmInwardtransaction
                                 ' reloads.
                                 rs.Execute("Update " & StrMastertableName & " set cancelled=1 where InvID=" & Val(txtVchNo.Tag))
                                 MSTRhold = "Cancel"
-                                Await SaveToDatabase("Cancel", False)
+                                If Not Await SaveToDatabase("Cancel", False) Then Exit Sub
                                 rs.Execute("Delete from tblvoucher where refid=" & Val(txtVchNo.Tag) & " and vchtypeID=" & mytrans.MVchTypeID)
                                 LoadWindow(mytrans.MVchType, False, 0, "", False, mytrans.MVchTypeID, mytrans.MParentVchTypeID, -1, False)
                             Catch ex As Exception
                                 MsgBox(ex.Message, MsgBoxStyle.Critical)
+                                Exit Sub
                             End Try
-                            ' This runs after the inner Catch, so it also runs when a step above
-                            ' failed. It depends only on rs.RecordCount.
+                            ' This runs only when every step above succeeded. It depends only on
+                            ' rs.RecordCount.
                             If rs.RecordCount > 0 Then NotifyIcon("Voucher Cancel", "Voucher cancelled", 5000)
                         End If
 
@@ -167,7 +168,6 @@ Partial Public Class frmInwardtransaction
             Dim strPrintReportPath As String
             Dim BlnPrintDefault As Boolean, StrSchemeName As String, drp As DataRow
             Dim str As String
-            Dim sw As System.IO.StreamWriter
             BlnPrintDefault = False
             strPrintReportPath = frmBackupManager.LocalPath("C:\DCSData\Report1.rdlc")
             StrSchemeName = cmbPrintScheme1.Text
@@ -179,9 +179,9 @@ Partial Public Class frmInwardtransaction
                 drp = rs.sqlDT.Rows(0)
                 str = IIf(IsDBNull(drp("ReportData")) = True, "", drp("ReportData"))
                 If str <> "" Then
-                    sw = New StreamWriter(strPrintReportPath)
-                    Await sw.WriteLineAsync(str)
-                    sw.Close()
+                    Using sw As New StreamWriter(strPrintReportPath)
+                        Await sw.WriteLineAsync(str)
+                    End Using
                 Else
                     BlnPrintDefault = True
                 End If
