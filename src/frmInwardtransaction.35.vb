@@ -260,17 +260,14 @@ AutoPrintAgain:
                             If rv.ExportToFile(strOutputFile, strExportType) Then
                             Else
                                 intcount = intcount + 1
-                                ' Retry limit: the first round retries until intcount reaches
-                                ' 9999999. A Yes sets blnReporttoprinter to 9999999, raising the
-                                ' limit to 19999999, and intcount carries on from where it
-                                ' stopped. A second Yes sets the same value again, so the limit
-                                ' stays at 19999999 and the next failure goes straight back to the
-                                ' prompt.
-                                If intcount < 9999999 + blnReporttoprinter Then
+                                ' Each failure asks the user. A Yes sets blnReporttoprinter one
+                                ' above intcount, so exactly one more attempt is made before the
+                                ' prompt is shown again.
+                                If intcount < blnReporttoprinter Then
                                     GoTo AutoPrintAgain
                                 Else
                                     If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                        blnReporttoprinter = 9999999
+                                        blnReporttoprinter = intcount + 1
                                         GoTo AutoPrintAgain
                                     End If
                                 End If
@@ -296,13 +293,13 @@ AutoPrintRetry:
                             If rv.PrintReport() Then
                             Else
                                 intcount = intcount + 1
-                                ' Same counting as the export loop: 9999999 tries, then 19999999
-                                ' in total after a Yes. intcount is never reset between rounds.
-                                If intcount < 9999999 + blnReporttoprinter Then
+                                ' Same counting as the export loop: each failure asks the user,
+                                ' and a Yes allows one more attempt.
+                                If intcount < blnReporttoprinter Then
                                     GoTo AutoPrintRetry
                                 Else
                                     If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                        blnReporttoprinter = 9999999
+                                        blnReporttoprinter = intcount + 1
                                         GoTo AutoPrintRetry
                                     End If
                                 End If
