@@ -47,7 +47,7 @@ Inherits System.Windows.Forms.Form
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -127,11 +127,12 @@ Inherits System.Windows.Forms.Form
     Async Function getresponse(ByVal url As String) As Task
         Try
             Dim response As System.Net.HttpWebResponse = Nothing
-            url = url.ToLower
             Dim request As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(url)
             response = request.GetResponse()
             Dim sr As StreamReader = New StreamReader(response.GetResponseStream())
             Dim newstream As String = sr.ReadToEnd()
+            sr.Close()
+            response.Close()
             Dim serializer As JavaScriptSerializer = New JavaScriptSerializer()
             Dim data As Dictionary(Of String, String) = serializer.Deserialize(Of Dictionary(Of String, String))(newstream)
             ' A reply without a "success" key throws and is reported through the catch. Only the
