@@ -41,7 +41,7 @@ Partial Public Class frmInwardtransaction
                     ' used as the prefix list.
                     Bc = getBatchCodeFromWeighingMachine(Trim(splitarray(x)), weight, Rate, Replace(mytrans.QRCodeString, mytrans.QRCodeSplitChar & ",", ""), BdecimalPoints)
                     If weight > 0 Then BlnmultiItems = True
-                    fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, BlnmultiItems, Bc, False)
+                    If fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, BlnmultiItems, Bc, False) = False Then Continue For
                     If Rate <> 0 Then txtrate.Text = Rate
                     If weight <> 0 Then txtQty.Text = weight
 
