@@ -75,7 +75,7 @@ Partial Public Class frmInwardtransaction
                     End If
                     cmbUnit.Enabled = False
                     loadcontrol(cmbUnit, " Select ID,UnitName from VwUnitMaster   where unitID=" & Val(rs("ItemUnitID")) & " Order by ID ", False, False, True, False)
-                    cmbUnit.SelectedIndex = Val(rs("UnitID"))
+                    cmbUnit.SelectItem(Val(rs("UnitID")))
                     Dim blnExpiry As Boolean = Not Val(rs("BlnExpiry")) = 0
                     Dim strUnitSettingcondition As String = ""
                     cmbUnit.Enabled = False
