@@ -47,7 +47,7 @@ Partial Public Class frmInwardtransaction
                     If Val(rs("BlnExpiry")) = 1 And IsDate(rs("ExpiryDate")) Then
                         dgvItemMaster.Rows.Add("Expiry" & FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate))
                     Else
-                        dgvItemMaster.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                        dgvItemMaster.Rows.Add("Expiry", "")
                     End If
 
                     Dim blnFlagReplaceMRP As Boolean
@@ -148,7 +148,7 @@ Partial Public Class frmInwardtransaction
                         Case Else
                             dgvItemMaster.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), Gdecimal), rs("RateInclusivePurchase"))
                     End Select
-                    dgvItemMaster.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), Gdecimal), rs("CRate"))
+                    Dim iCRateRow As Integer = dgvItemMaster.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), Gdecimal), rs("CRate"))
                     dgvItemMaster.Rows.Add("PRATE" & FormatAmt(Val(rs("PRate")), Gdecimal), rs("PRate"))
                     dgvItemMaster.Rows.Add("UnitID" & FormatAmt(Val(rs("UNITID")), Gdecimal), rs("UNITID"))
 
@@ -166,12 +166,11 @@ Partial Public Class frmInwardtransaction
 
                     dgvItemMaster.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), Gdecimal), rs("Coolie"))
 
-                    ' These indices count rows from the top. They fall on CRATE, PRATE and UnitID
-                    ' only when five rate rows were added above. Adding or removing any row above
-                    ' shifts which rows get hidden.
-                    dgvItemMaster.Rows(15).Visible = False
-                    dgvItemMaster.Rows(14).Visible = False
-                    dgvItemMaster.Rows(13).Visible = False
+                    ' These indices count rows from the CRATE row, so they fall on CRATE, PRATE
+                    ' and UnitID however many rate rows were added above.
+                    dgvItemMaster.Rows(iCRateRow + 2).Visible = False
+                    dgvItemMaster.Rows(iCRateRow + 1).Visible = False
+                    dgvItemMaster.Rows(iCRateRow).Visible = False
                 End If
             End If
         Catch ex As Exception
