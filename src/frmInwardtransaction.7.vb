@@ -77,7 +77,8 @@ Partial Public Class frmInwardtransaction
                     panelsearch.Visible = False
                 ElseIf Me.mytrans.IntSmartSearchBehavourMode = 1 Then
                     If panelsearch.Visible = True Then
-                        txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     End If
                     If FillItem(txtSearch.Text, 0, Val(txtSearch.Tag), "") Then
                         panelsearch.Visible = False
@@ -206,7 +207,7 @@ Partial Public Class frmInwardtransaction
                 Me.lblSelected.Text = Me.dgvSubMenu.SelectedRows(0).Cells(1).Value
                 ' When the row after the selection is off screen, the grid scrolls so the selected
                 ' row is at the top.
-                If Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 ' PageDown steps forward through the search types and wraps to the first.
                 If e.KeyCode = Keys.PageDown Then
                     If Me.cboSearchType.SelectedIndex < Me.cboSearchType.Items.Count - 1 Then
@@ -218,7 +219,7 @@ Partial Public Class frmInwardtransaction
                     If Me.cboSearchType.SelectedIndex > 0 Then
                         Me.cboSearchType.SelectedIndex = Me.cboSearchType.SelectedIndex - 1
                     Else
-                        Me.cboSearchType.SelectedIndex = 1
+                        Me.cboSearchType.SelectedIndex = Me.cboSearchType.Items.Count - 1
                     End If
                 End If
             End If
