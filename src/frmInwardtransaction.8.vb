@@ -48,17 +48,6 @@ Partial Public Class frmInwardtransaction
                 dgv.SetValue(cSRate3, "INTERSTATE")
             End If
 
-            ' lblBalance has not been recomputed at this point, so the B2CL test compares against
-            ' the balance left by the previous call. A GSTIN of 5 or more characters always yields
-            ' B2B, whatever the state.
-            If Val(Len(txtGSTNo.Text)) >= 5 Then
-                dgv.SetValue(cSRate3Per, "GSTR1 B2B")
-            ElseIf dgv.GetValue(cSRate3) = "INTERSTATE" And Val(lblBalance.Text) > 250000 Then
-                dgv.SetValue(cSRate3Per, "GSTR1 B2CL")
-            Else
-                dgv.SetValue(cSRate3Per, "GSTR1 B2CS")
-            End If
-
 
             Dim mrate As Double = 0
             Dim mdisper As Double = 0
@@ -260,7 +249,7 @@ Partial Public Class frmInwardtransaction
             ' cleared first so an empty input leaves it blank.
             If mytrans.BlnBillDiscAmtEntry Then
                 txtDiscper.Text = ""
-                If Val(txtDiscAmount.Text) > 0 Then txtDiscper.Text = FormatAmt(Val(txtDiscAmount.Text) / mGrossTotal * 100, DCSApp.Gdecimal)
+                If Val(txtDiscAmount.Text) > 0 AndAlso mGrossTotal <> 0 Then txtDiscper.Text = FormatAmt(Val(txtDiscAmount.Text) / mGrossTotal * 100, DCSApp.Gdecimal)
             Else
                 txtDiscAmount.Text = ""
                 If Val(txtDiscper.Text) > 0 Then txtDiscAmount.Text = FormatAmt(mGrossTotal * Val(txtDiscper.Text) / 100, DCSApp.Gdecimal)
@@ -292,7 +281,7 @@ Partial Public Class frmInwardtransaction
                     ' zero gross, every share stays 0.
                     If mGrossTotal > 0 Then DGVItem(14, i).Value = mBillDiscAmt / mGrossTotal * mNettotal
 
-                    If Val(DGVItem(ctaxPer, i).Value.ToString) > 0 Then
+                    If Val(DGVItem(ctaxPer, i).Value.ToString) > 0 AndAlso cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
                         mTaxableAfterDisc = Val(DGVItem(ctaxable, i).Value) - Val(DGVItem(14, i).Value)
                         mnontaxable = 0
                     Else
@@ -404,23 +393,6 @@ Partial Public Class frmInwardtransaction
             Next
 
 
-            Dim cargs() As String
-            ' The totals-row cSRate4 cell holds the commission mode and is not cleared by the
-            ' reset above. ITEM keeps the sum of line commissions. NONE writes 0. Any text
-            ' containing BILL with an "@" part takes that percent of lblBalance, which also still
-            ' holds the previous call's balance; "BILL@2" on 50000 gives 1000. Without the "@"
-            ' part, the line sum is kept. Any other text leaves column 2 at "00".
-            If dgv.GetValue(cSRate4) = "ITEM" Then
-                dgv.SetValue(2, CStr(mcommqty))
-            ElseIf dgv.GetValue(cSRate4) = "NONE" Then
-                dgv.SetValue(2, CStr(0))
-            ElseIf InStr(dgv.GetValue(cSRate4), "BILL", vbTextCompare) > 0 Then
-                cargs = Split(dgv.GetValue(cSRate4), "@", , vbBinaryCompare)
-                If UBound(cargs) > 0 Then
-                    mcommqty = Val(lblBalance.Text) * Val(cargs(1)) / 100
-                End If
-                dgv.SetValue(2, CStr(mcommqty))
-            End If
             dgv.SetValue(20, FormatAmt(Val(Val(mClval)), DCSApp.Gdecimal))
             dgv.SetValue(4, FormatAmt(Val(mgnamount), DCSApp.Gdecimal))
             dgv.SetValue(5, FormatAmt(Val(minetaxamount), DCSApp.Gdecimal))
@@ -461,6 +433,34 @@ Partial Public Class frmInwardtransaction
             End If
             lblBalance.Text = FormatAmt(Val(lblBalance.Text), "")
 
+            ' lblBalance now holds this call's balance, so the B2CL test compares against it.
+            ' A GSTIN of 5 or more characters always yields B2B, whatever the state.
+            If Val(Len(txtGSTNo.Text)) >= 5 Then
+                dgv.SetValue(cSRate3Per, "GSTR1 B2B")
+            ElseIf dgv.GetValue(cSRate3) = "INTERSTATE" And Val(lblBalance.Text) > 250000 Then
+                dgv.SetValue(cSRate3Per, "GSTR1 B2CL")
+            Else
+                dgv.SetValue(cSRate3Per, "GSTR1 B2CS")
+            End If
+
+            Dim cargs() As String
+            ' The totals-row cSRate4 cell holds the commission mode and is not cleared by the
+            ' reset above. ITEM keeps the sum of line commissions. NONE writes 0. Any text
+            ' containing BILL with an "@" part takes that percent of lblBalance, which holds
+            ' the balance computed above; "BILL@2" on 50000 gives 1000. Without the "@"
+            ' part, the line sum is kept. Any other text leaves column 2 at "00".
+            If dgv.GetValue(cSRate4) = "ITEM" Then
+                dgv.SetValue(2, CStr(mcommqty))
+            ElseIf dgv.GetValue(cSRate4) = "NONE" Then
+                dgv.SetValue(2, CStr(0))
+            ElseIf InStr(dgv.GetValue(cSRate4), "BILL", vbTextCompare) > 0 Then
+                cargs = Split(dgv.GetValue(cSRate4), "@", , vbBinaryCompare)
+                If UBound(cargs) > 0 Then
+                    mcommqty = Val(lblBalance.Text) * Val(cargs(1)) / 100
+                End If
+                dgv.SetValue(2, CStr(mcommqty))
+            End If
+
             Dim mremaining As Double
             ' These bill-level costs and credits are spread into landed cost. They are other
             ' expense less cash discount, plus round-off and cost allocation.
@@ -482,7 +482,7 @@ Partial Public Class frmInwardtransaction
                         msumvalue = 0
                         mgstv = 0
                         mRowQty = Val(DGVItem(7, i).Value) + Val(DGVItem(8, i).Value)
-                        If mRowQty > 0 Then
+                        If mRowQty > 0 AndAlso Val(DGVItem(7, i).Value) <> 0 AndAlso (mTaxableval + mNonTaxableval) <> 0 Then
                             ' Per-unit landed-cost share is the line's proportion of the total
                             ' value, applied to mremaining and divided by the column 7 quantity.
                             ' For example, 200 spread over 10000, a 2000 line and quantity 10
