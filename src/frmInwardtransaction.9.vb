@@ -104,7 +104,7 @@ Partial Public Class frmInwardtransaction
             End If
             ' Only the label (0) and value (1) columns are kept.
             dgvItemMaster.ColumnCount = 2
-            If dgvItemMaster.Rows.Count > 8 Then
+            If dgvItemMaster.Rows.Count > 11 Then
                 ' Without a row 11, dblTaxPer keeps whatever value the previous call left.
                 dblTaxPer = Val(dgvItemMaster.Item(1, 11).Value)
             End If
@@ -115,16 +115,16 @@ Partial Public Class frmInwardtransaction
             DblRate = Val(txtrate.Text)
             dblGrossValue = Val(txtQty.Text) * Val(txtrate.Text)
             DblRateAfterRDiscount = DblRate - Val(DblRate) * Val(txtRateDiscPer.Text) / 100
-            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
             ' A value of 1 in row 12 marks the rate as tax-inclusive, so tax is taken out before
             ' the discounts and the tax below.
-            If Val(dgvItemMaster.Item(1, 12).Value) = 1 Then
+            If dgvItemMaster.Rows.Count > 12 AndAlso Val(dgvItemMaster.Item(1, 12).Value) = 1 Then
                 DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
             Else
                 DblRateExclusive = DblRateAfterRDiscount
             End If
             dblGrossValueExclusive = DblRateExclusive * dblQty
+            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
             ' A percentage discount takes precedence. The fixed amount applies only when no
             ' percentage is given.
             If dblItemDiscper > 0 Then
