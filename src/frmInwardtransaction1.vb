@@ -184,7 +184,7 @@ Partial Public Class frmInwardtransaction
                             & "," & Val(txtVchNo.Text) & "" _
                             & "," & Blnholdint & ",'" & Format(DtpEffectiveDate.Value, "dd/MMM/yyyy") & "','" & Replace(txtRefNo.Text.ToString(), "'", "''") & "'" _
                             & "," & Val(lblBalance.Text) & "" _
-                            & ",0," & DCSApp.strUserID & ",'" & dgv.GetValue(cSRate3Per).ToString().Replace("'", "''") & "" _
+                            & "," & Blncancelint & "," & DCSApp.strUserID & ",'" & dgv.GetValue(cSRate3Per).ToString().Replace("'", "''") & "" _
                             & "','" & txtpartySearch.Text.Replace("'", "''") & "','" & txtMobileNo.Text.Replace("'", "''") & "','',0,'" & dgv.GetValue(cSRate4).ToString().Replace("'", "''") & "'" _
                             & "," & Val(dgv.GetValue(2).ToString()) & "," & Val(0) & "," & BalQty _
                             & ",'" & txtDeliveryNoteDetails.Text.Replace(" ", "").Replace("'", "''") & "','" & txtOrderDetails.Text.Replace(" ", "").Replace("'", "''") _
@@ -253,10 +253,11 @@ Partial Public Class frmInwardtransaction
                 System.Windows.Forms.Application.DoEvents()
 
                 If SaveCount < 3 Then
-                    ' The outer call returns False whatever the retried call returns. Only
+                    ' The outer call returns what the retried call returns. Only
                     ' SaveCount below 3 allows the retry.
-                    Await SaveToDatabase(HoldorCancel)
+                    Dim blnRetrySaved As Boolean = Await SaveToDatabase(HoldorCancel, BlockMessages)
                     rs.writeErrorLogText(LonTranID.ToString, "Sales Not Saved.. retrying ")
+                    Return blnRetrySaved
                 Else
                     MsgBox("Please save again", MsgBoxStyle.Critical)
                 End If
@@ -310,7 +311,8 @@ Partial Public Class frmInwardtransaction
                                  & " and m.batchunique ='" & BatchCode.Replace("'", "''") & "'" _
                                  & " or m.Unit2Batchunique ='" & BatchCode.Replace("'", "''") & "'" _
                                  & " or m.Unit3BatchUnique = '" & BatchCode.Replace("'", "''") & "'" _
-                                 & " )  and Itemid = " & Val(Me.DGVItem.Item(cItemID, I).Value.ToString).ToString)
+                                 & " )  and Itemid = " & Val(Me.DGVItem.Item(cItemID, I).Value.ToString).ToString _
+                                 & " order by vchdate desc")
                         ' Only the first returned row's WACrate is used.
                         If Not rsStockdaily.eof Then
                             MtransalationCrate = rsStockdaily!WACrate
