@@ -227,7 +227,7 @@ Partial Public Class frmItemBatch
                     If MblnEditMode = True Then btnDelete.Enabled = True
                 Else
                     Select Case lblbatchMode.Tag
-                        Case "Normal Item Single Barcode", "Batch With Single MRP", "BoardRate Product Single Barcode"
+                        Case "Normal Item Single Barcode", "BoardRate Product Single Barcode"
                             ' In single-code modes the batch code can be typed only when batch
                             ' codes are switched on application-wide.
                             If DCSApp.blnBatchCode = True Then
