@@ -177,10 +177,10 @@ Partial Public Class frmItemBatch
                             txtBoxMRPPer.Text = tb.Rows(i)("MRpPER")
                     End Select
                 Next
-                ' In edit mode the packet and box conversions are disabled whether or not the
-                ' history lookup below finds a match.
-                txtPacketConversion.Enabled = False
-                txtBoxConversion.Enabled = False
+                ' In edit mode the packet and box conversions start enabled and are disabled only
+                ' when the history lookup below finds a match.
+                txtPacketConversion.Enabled = True
+                txtBoxConversion.Enabled = True
                 ' A fresh sqlControl replaces rs, so the tblItemStock result is no longer
                 ' reachable through rs after this point.
                 rs = New sqlControl
@@ -291,6 +291,8 @@ Partial Public Class frmItemBatch
             txtBatchCode.Enabled = True
             txtPacketBatchCode.Enabled = True
             txtBoxBatchCode.Enabled = True
+            txtPacketConversion.Enabled = True
+            txtBoxConversion.Enabled = True
             If cmbPacketUnit.Items.Count > 0 Then cmbPacketUnit.SelectedIndex = 0
             If cmbBoxUnit.Items.Count > 0 Then cmbBoxUnit.SelectedIndex = 0
             ' These two combos have no item count check. An empty list throws here, the Catch
