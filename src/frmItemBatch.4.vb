@@ -84,6 +84,7 @@ Partial Public Class frmItemBatch
             lblSRate1.Text = DCSApp.Pricelist(0, 0).ToString
             lblSRate1.Visible = Not (Val(DCSApp.Pricelist(0, 2)) = 0)
             txtSRate1.Visible = Not (Val(DCSApp.Pricelist(0, 2)) = 0)
+            txtSRatePer1.Visible = Not (Val(DCSApp.Pricelist(0, 2)) = 0)
 
 
             lblSRate2.Text = DCSApp.Pricelist(1, 0).ToString
@@ -110,6 +111,7 @@ Partial Public Class frmItemBatch
             lblPacketSRate1.Text = DCSApp.Pricelist(0, 0).ToString
             lblPacketSRate1.Visible = Not (Val(DCSApp.Pricelist(0, 2)) = 0)
             txtPacketSrate1.Visible = Not (Val(DCSApp.Pricelist(0, 2)) = 0)
+            txtPacketSrate1Per.Visible = Not (Val(DCSApp.Pricelist(0, 2)) = 0)
 
 
             lblPacketSarte2.Text = DCSApp.Pricelist(1, 0).ToString
@@ -209,6 +211,7 @@ Partial Public Class frmItemBatch
                 If isDuplicateBatchExists(Trim(BatchUniquePiece), StrItemName) = True Then
                     MessageBox.Show("Batchcode already Exist for item : " & StrItemName, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     ' Selects the whole code so the user can retype it at once.
+                    txtBatchCode.SelectionStart = 0
                     txtBatchCode.SelectionLength = Len(txtBatchCode.Text)
                     Return False
                 End If
@@ -217,6 +220,7 @@ Partial Public Class frmItemBatch
             If Trim(BatchUniqueBox.ToString) <> "" Then
                 If isDuplicateBatchExists(Trim(BatchUniqueBox), StrItemName) = True Then
                     MessageBox.Show("Batchcode already Exist for item : " & StrItemName, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    txtBoxBatchCode.SelectionStart = 0
                     txtBoxBatchCode.SelectionLength = Len(txtBoxBatchCode.Text)
                     Return False
                 End If
@@ -226,6 +230,7 @@ Partial Public Class frmItemBatch
             If Trim(BatchUniquePacket.ToString) <> "" Then
                 If isDuplicateBatchExists(Trim(BatchUniquePacket), StrItemName) = True Then
                     MessageBox.Show("Batchcode already Exist for item : " & StrItemName, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    txtPacketBatchCode.SelectionStart = 0
                     txtPacketBatchCode.SelectionLength = Len(txtPacketBatchCode.Text)
                     Return False
                 End If
