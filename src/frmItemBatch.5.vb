@@ -65,10 +65,12 @@ Partial Public Class frmItemBatch
             End If
 
             ' When an MRP change calls for a new batch, clearing the edit flag sends the save
-            ' below down the insert path. The flag is a form field, so it stays False for any
-            ' later save from this form, even if this one exits early.
-            If MblnEditMode And blnNewBatch Then
-                MblnEditMode = False
+            ' below down the insert path. The flag is local to this save, so a later save from
+            ' this form starts again from the form's edit mode.
+            Dim blnEditMode As Boolean = MblnEditMode
+            If blnEditMode And blnNewBatch Then
+                blnEditMode = False
+                If Not CheckUserPermission(UserActivity.new_Entry, "ItemMaster", False, "") Then Exit Sub
             End If
             ' An empty conversion is written back as 1, so the single level is saved with a factor
             ' of 1 rather than the 0 Val would give.
@@ -165,7 +167,7 @@ Partial Public Class frmItemBatch
             Dim lngID As Long
             Dim MstrSQL As String
 
-            If MblnEditMode = False Then
+            If blnEditMode = False Then
 
                 ' All rows of a new batch share the one ItemStockGroupId taken here, which ties
                 ' the single, packet and box rows together. Any insert failing rolls back the
