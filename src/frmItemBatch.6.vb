@@ -66,7 +66,7 @@ Partial Public Class frmItemBatch
                         If OnErrorFocusTabpage.Visible Then TabControl1.SelectedTab = OnErrorFocusTabpage
                         If OnErrorFocusTxtMrp.Enabled And OnErrorFocusTxtMrp.Visible Then OnErrorFocusTxtMrp.Focus()
                         Return 0
-                    ElseIf expiry < Now And chkDeactive.Checked = 1 Then
+                    ElseIf expiry < Now And chkDeactive.Checked = True Then
                         MessageBox.Show("Enter a  valid Expiry", My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         If OnErrorFocusTabpage.Visible Then TabControl1.SelectedTab = OnErrorFocusTabpage
                         If dtpExpiry.Enabled And dtpExpiry.Visible Then dtpExpiry.Focus()
