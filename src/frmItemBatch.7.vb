@@ -1,6 +1,10 @@
 Partial Public Class frmItemBatch
     Inherits System.Windows.Forms.Form
 
+    ' The packet MRP entered before the MRP-based discount, and the text that the discount last wrote.
+    Private dblPacketMRPBase As Double = 0
+    Private strPacketMRPLast As String = Nothing
+
     ''' <summary>
     ''' Fills the cost rate and the tax-inclusive rate from the purchase rate, then fills the unit
     ''' sale rates from the base chosen in cmbPrate.
@@ -161,21 +165,21 @@ Partial Public Class frmItemBatch
                     txtPacketSrate4.Text = Format(Val(txtPacketCrate.Text) + (Val(txtPacketCrate.Text) * Val(txtPacketSrate4Per.Text) / 100), "#0.00")
                     txtPacketSrate5.Text = Format(Val(txtPacketCrate.Text) + (Val(txtPacketCrate.Text) * Val(txtPacketSrate5Per.Text) / 100), "#0.00")
                     If Val(txtPacketPer.Text) <> 0 Then txtPacketMRP.Text = Format(Val(txtPacketCrate.Text) + (Val(txtPacketCrate.Text) * Val(txtPacketPer.Text) / 100), "#0.00")
-                ' txtPacketMRP is both the base and a target here. The five rates are taken from
-                ' the MRP before the MRP itself is discounted, so moving the MRP line first would
-                ' discount twice. For example, an MRP of 200 with rate percentage 10 and
+                ' txtPacketMRP is both the base and a target here. The five rates and the new MRP
+                ' are all taken from dblPacketMRPBase, the MRP as last entered. For example, an MRP of 200 with rate percentage 10 and
                 ' txtPacketPer 10 gives a rate of 180.00 and a new MRP of 180.00. A second run
-                ' then starts from 180.
+                ' starts from 200 again unless the MRP has been edited.
                 Case 2
                     ''MRP
-                    txtPacketSrate1.Text = Format(Val(txtPacketMRP.Text) - (Val(txtPacketMRP.Text) * Val(txtPacketSrate1Per.Text) / 100), "#0.00")
-                    txtPacketSrate2.Text = Format(Val(txtPacketMRP.Text) - (Val(txtPacketMRP.Text) * Val(txtPacketSrate2Per.Text) / 100), "#0.00")
-                    txtPacketSrate3.Text = Format(Val(txtPacketMRP.Text) - (Val(txtPacketMRP.Text) * Val(txtPacketSrate3Per.Text) / 100), "#0.00")
-                    txtPacketSrate4.Text = Format(Val(txtPacketMRP.Text) - (Val(txtPacketMRP.Text) * Val(txtPacketSrate4Per.Text) / 100), "#0.00")
-                    txtPacketSrate5.Text = Format(Val(txtPacketMRP.Text) - (Val(txtPacketMRP.Text) * Val(txtPacketSrate5Per.Text) / 100), "#0.00")
-                    ' Each run of this line discounts the current MRP again, so repeated calls
-                    ' keep lowering it.
-                    If Val(txtPacketPer.Text) <> 0 Then txtPacketMRP.Text = Format(Val(txtPacketMRP.Text) - (Val(txtPacketMRP.Text) * Val(txtPacketPer.Text) / 100), "#0.00")
+                    If txtPacketMRP.Text <> strPacketMRPLast Then dblPacketMRPBase = Val(txtPacketMRP.Text)
+                    txtPacketSrate1.Text = Format(dblPacketMRPBase - (dblPacketMRPBase * Val(txtPacketSrate1Per.Text) / 100), "#0.00")
+                    txtPacketSrate2.Text = Format(dblPacketMRPBase - (dblPacketMRPBase * Val(txtPacketSrate2Per.Text) / 100), "#0.00")
+                    txtPacketSrate3.Text = Format(dblPacketMRPBase - (dblPacketMRPBase * Val(txtPacketSrate3Per.Text) / 100), "#0.00")
+                    txtPacketSrate4.Text = Format(dblPacketMRPBase - (dblPacketMRPBase * Val(txtPacketSrate4Per.Text) / 100), "#0.00")
+                    txtPacketSrate5.Text = Format(dblPacketMRPBase - (dblPacketMRPBase * Val(txtPacketSrate5Per.Text) / 100), "#0.00")
+                    ' This line discounts the MRP base, so repeated calls give the same MRP.
+                    If Val(txtPacketPer.Text) <> 0 Then txtPacketMRP.Text = Format(dblPacketMRPBase - (dblPacketMRPBase * Val(txtPacketPer.Text) / 100), "#0.00")
+                    strPacketMRPLast = txtPacketMRP.Text
                 Case 1
                     ''list price
                     txtPacketSrate1.Text = Format(Val(dblCost) + ((Val(dblCost) * Val(txtPacketSrate1Per.Text)) / 100), "#0.00")
