@@ -179,11 +179,13 @@ Partial Public Class frmItemBatch
         ' The conversion must be a whole number.
         If InStr(1, txtBoxConversion.Text, ".") > 0 Then
           MessageBox.Show("Please correct Conversion3 value to txtAlterUnitConversion.")
+          e.Cancel = True
           Exit Sub
         End If
         ' Values below 1 are rejected, including an empty field, which Val reads as 0.
         If Val(txtBoxConversion.Text) < 1 And Val(txtBoxConversion.Text) <> 1 Then
           MessageBox.Show("Please correct Conversion3 value to txtAlterUnitConversion.")
+          e.Cancel = True
           Exit Sub
         End If
       End If
