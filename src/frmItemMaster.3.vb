@@ -256,8 +256,8 @@ Partial Public Class frmItemMaster
                  ",HSNID= " & cmbHSN.ItemData(cmbHSN.SelectedIndex) &
                   ",Unit = '" & Replace(cmbUnit.SelectedItem.ToString, "'", "''") &
                    "',UNITID=" & cmbUnit.ItemData(cmbUnit.SelectedIndex) &
-                  ",ROL= '" & Replace(txtROL.Text.ToString, "'", "''") &
-                   "',MinQty=" & Val(txtMinQty.Text.ToString) &
+                  ",ROL= " & Val(txtROL.Text.ToString) &
+                   ",MinQty=" & Val(txtMinQty.Text.ToString) &
                   ",MaxQty=" & Val(txtMaxQty.Text.ToString) &
                   ",MinRate=" & Val(txtMinRate.Text.ToString) &
                   ",MaxRate=" & Val(txtMaxRate.Text.ToString) &
