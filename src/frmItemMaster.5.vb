@@ -192,8 +192,8 @@ Partial Public Class frmItemMaster
                 lblUniItemCode.Text = DCSApp.Strlanguage + "ItemCode"
             End If
             Try
-            Catch ex As Exception
                 mc.SetLanguageinForm(Me)
+            Catch ex As Exception
             End Try
 
 
@@ -313,7 +313,9 @@ Partial Public Class frmItemMaster
             PtbPhoto.Tag = "NOIMAGE"
             If (OFD.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 ' Image.FromFile keeps the file open until the image is disposed.
+                Dim oldImage As Image = PtbPhoto.Image
                 PtbPhoto.Image = Image.FromFile(OFD.FileName)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 PtbPhoto.Tag = "YESIMAGE"
                 txtImagePath.Text = OFD.FileName
             End If
