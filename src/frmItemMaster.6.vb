@@ -44,7 +44,7 @@ Partial Public Class frmItemMaster
                         txtItemCodeUniCode.Text = ltranslator.translate(txtItemCode.Text, "English", DCSApp.StrAlternatelanguage, True)
                     End If
                 End If
-                txtItemCode.Text.Trim()
+                txtItemCode.Text = txtItemCode.Text.Trim()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -99,6 +99,7 @@ Partial Public Class frmItemMaster
                 dgvTaxClass.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -237,8 +238,8 @@ Partial Public Class frmItemMaster
             frm.Show()
             frm.Focus()
             ' The from date becomes the first day of the to date's month; a to date of 17 March
-            ' gives 01-3-<year>.
-            frm.dtpFromDate.Value = "01-" & Month(frm.dtpToDate.Value) & "-" & Year(frm.dtpToDate.Value)
+            ' gives 1 March of the same year.
+            frm.dtpFromDate.Value = New Date(Year(frm.dtpToDate.Value), Month(frm.dtpToDate.Value), 1)
             ' Both dates are set before the grid is filled, so the first load uses this range.
             frm.fillItemGrid(txtItemCode.Tag)
             frm.Loadwindow(txtItemCode.Tag, "", 0, "", "", "")
