@@ -223,7 +223,7 @@ L1:
     End Sub
     ''' <summary>
     ''' Inserts a new batch row, or, in batch edit mode, updates the row whose ItemStockID is in
-    ''' txtBatchCode.Tag. Any exception is ignored without a message, so nothing is saved if, for
+    ''' txtBatchCode.Tag. Any exception is shown in a message, and nothing is saved if, for
     ''' example, cmbUnit.Tag is Nothing.
     ''' </summary>
     Private Sub simplestockinsert()
@@ -262,6 +262,7 @@ L1:
                 cn.Execute(Mstrud)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
