@@ -62,8 +62,10 @@ Partial Public Class frmLedger
             Loop
             frmProgress.Close()
         Catch ex As Exception
-            ' After an exception, the "Finished." message below still appears.
-            MsgBox("--")
+            ' After an exception, the error is shown and the "Finished." message below is skipped.
+            frmProgress.Close()
+            MsgBox(ex.Message)
+            Exit Sub
 
 
         End Try
@@ -296,6 +298,7 @@ Partial Public Class frmLedger
                 cboHNSCODE.SelectedIndex = 0
             End If
             txtIGSTPer.Text = ""
+            txtCGSTPer.Text = ""
             txtSGSTPer.Text = ""
             tgsblnBank.Checked = False
 
