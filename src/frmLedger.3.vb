@@ -21,11 +21,13 @@ Partial Public Class frmLedger
                         MBlnBlockDuplicateMobileNo = True
                     End If
 
-                    If InStr(GS, "BlnBlockDuplicateMobileNo") > 0 Then
+                    If InStr(GS, "BlnWarnDuplicateMobileNo") > 0 Then
                         mBlnWarnDuplicateMobileNo = True
                     End If
-                    lblUnicodename.Visible = False
-                    txtLedgerNameUnicode.Visible = False
+                    If InStr(GS, "blnUnicodeName") <= 0 Then
+                        lblUnicodename.Visible = False
+                        txtLedgerNameUnicode.Visible = False
+                    End If
                     If InStr(GS, "blnUnicodeAliasName") <= 0 Then
                         lblunicodeAliasename.Visible = False
                         txtLedgerAliasNameUnicode.Visible = False
@@ -314,7 +316,7 @@ Partial Public Class frmLedger
     End Sub
     ''' <summary>
     ''' Fills the tax percentage boxes from the tax class linked to the selected HSN code. Any error
-    ''' is swallowed, and the boxes keep their previous values.
+    ''' is swallowed, and the boxes are reset to 0.
     ''' </summary>
     Public Sub loadtaxgrid()
         Try
@@ -348,6 +350,9 @@ Partial Public Class frmLedger
             End If
 
         Catch ex As Exception
+            txtIGSTPer.Text = 0
+            txtSGSTPer.Text = 0
+            txtCGSTPer.Text = 0
         End Try
     End Sub
 End Class
