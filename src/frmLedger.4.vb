@@ -233,6 +233,8 @@ Partial Public Class frmLedger
             If DCSApp.BlnCostCentre = True And dgvOpening.RowCount > 0 Then
                 For i As Integer = 0 To dgvOpening.RowCount - 1
                     If dgvOpening.Rows(i).Cells("CostCentre").Value <> "" Then
+                        dblCr = 0
+                        dblDr = 0
 
                         ' Credit is checked first, so a row with both Credit and Debit above zero
                         ' posts only the credit. Math.Abs posts a negative entry as its positive
