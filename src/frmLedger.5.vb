@@ -160,6 +160,7 @@ Partial Public Class frmLedger
 
     Private Sub cmbState_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbState.KeyDown
         Try
+            If e.KeyCode <> Keys.F3 And e.KeyCode <> Keys.F4 Then Exit Sub
             Dim FRM As New frmStates
             FRM.MdiParent = frmMDIParent
             FRM.ControlPassed = cmbState
@@ -330,8 +331,8 @@ Partial Public Class frmLedger
             Dim navig As String = ""
             navig = dgvOpening.CurrentCell.Value
 
-            ' Row 0 is never handled by this click logic.
-            If e.RowIndex > 0 Then
+            ' Header clicks (row -1) are never handled by this click logic.
+            If e.RowIndex >= 0 Then
 
                 ' A click on an empty cell in the first column reloads the opening details.
                 If navig = Nothing And e.ColumnIndex = 0 And e.RowIndex > 0 Then
