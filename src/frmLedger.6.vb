@@ -19,7 +19,7 @@ Partial Public Class frmLedger
                 ' The limit is the day before DCSApp.FyStartDate, formatted as a short date. For
                 ' example, a year starting 1 April gives 31 March as the latest date accepted.
                 ' Exit Sub also skips the total recalculation.
-                If dgvOpening.Rows(e.RowIndex).Cells(1).Value > FormatDateTime(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), DateFormat.ShortDate) Then
+                If IsDate(dgvOpening.Rows(e.RowIndex).Cells(1).Value) AndAlso CDate(dgvOpening.Rows(e.RowIndex).Cells(1).Value).Date > DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate).Date Then
                     MsgBox("Invalid Opening Date, Please select on or before FinYear Start Date.", MsgBoxStyle.Information)
                     Exit Sub
                 End If
@@ -119,7 +119,7 @@ Partial Public Class frmLedger
                     End If
                 End If
 
-                txtLedgerNameUnicode.Text.Trim()
+                txtLedgerNameUnicode.Text = txtLedgerNameUnicode.Text.Trim()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -150,7 +150,7 @@ Partial Public Class frmLedger
                     End If
                 End If
 
-                txtLedgerAliasNameUnicode.Text.Trim()
+                txtLedgerAliasNameUnicode.Text = txtLedgerAliasNameUnicode.Text.Trim()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
