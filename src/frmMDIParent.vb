@@ -77,6 +77,7 @@ Public Class frmMDIParent
             mnuUserAdmin.DropDownItems.Clear()
             mnuTools.DropDownItems.Clear()
             mnuWindow.DropDownItems.Clear()
+            mnuHelp.DropDownItems.Clear()
 
             For z As Integer = 0 To gStrTransMenu.GetUpperBound(0)
                 If Not (gStrTransMenu(z) = "") Then
@@ -395,7 +396,7 @@ Public Class frmMDIParent
 
             ' gStrTransMenuID runs parallel to gStrTransMenu, so the index of the matching caption
             ' gives the transaction ID. The comparison ignores case.
-            For intLoop = 0 To UBound(gStrTransMenu) - 1
+            For intLoop = 0 To UBound(gStrTransMenu)
                 If gStrTransMenu(intLoop) IsNot Nothing Then
                     If gStrTransMenu(intLoop).ToUpper = sender.ToString.ToUpper Then
                         ' Val yields 0 for text that is not a number. intTransID also stays 0 when
@@ -545,14 +546,16 @@ Public Class frmMDIParent
                 Next
             ElseIf sender.ToString() = "Close All Windows" Then
                 Dim b As Boolean = True
+                Dim tried As New Generic.List(Of Form)
 
                 ' Closing a form changes Application.OpenForms and breaks a running For Each. So
-                ' each pass closes one form and starts over, until a pass finds nothing left to
-                ' close.
+                ' each pass closes one form not yet tried and starts over, until a pass finds no
+                ' such form left.
                 Do While b
                     b = False
                     For Each CurForm As Form In Application.OpenForms
-                        If Not CurForm.Name = Me.Name And Not CurForm.Name = frmExplorer.Name Then
+                        If Not CurForm.Name = Me.Name And Not CurForm.Name = frmExplorer.Name And Not tried.Contains(CurForm) Then
+                            tried.Add(CurForm)
                             CurForm.Close()
                             b = True
                             Exit For
