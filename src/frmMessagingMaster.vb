@@ -8,8 +8,20 @@ Public Class frmMessagingMaster
 
     Public Sub Loadwindow(ByRef blnEditMode As Boolean, Optional ByVal RefId As Int32 = 0)
         Dim RowCnt As String = 0
+        Dim StrAPI As String = txtSMSAPI.Text
+        Dim blnSMS As Boolean = rbtnSMS.Checked
+        Dim blnEmail As Boolean = rbtnEmail.Checked
         MblnEditMode = blnEditMode
         ClearControl()
+        If MblnEditMode = True Then
+            txtSMSAPI.Text = StrAPI
+            rbtnWhatsapp.Tag = RefId
+            If blnSMS Then
+                rbtnSMS.Checked = True
+            ElseIf blnEmail Then
+                rbtnEmail.Checked = True
+            End If
+        End If
         Try
 
 
@@ -108,6 +120,7 @@ Public Class frmMessagingMaster
             cbowhentosendsms.AddItem("On Making Transaction", 1)
             cbowhentosendsms.AddItem("On Deleting Transaction", 2)
             cbowhentosendsms.AddItem("On Creation of Customer", 3)
+            cbowhentosendsms.AddItem("On Selecting Customer for sales", 4)
             rbtnEmail.Checked = False
             rbtnSMS.Checked = False
             rbtnWhatsapp.Checked = True
@@ -325,6 +338,7 @@ Public Class frmMessagingMaster
     Private Sub dgvSMSTemplates_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSMSTemplates.CellContentClick
         Try
 
+            If e.ColumnIndex = 4 Then Exit Sub
             btnaddSMStoGrid.Text = "Update"
             CurRowPos = e.RowIndex
 
@@ -490,10 +504,11 @@ Public Class frmMessagingMaster
     End Sub
 
     Private Sub rbtnWhatsapp_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnWhatsapp.CheckedChanged
-        txtUserName.Visible = False
-        txtpassword.Visible = False
-        LabelDCS9.Visible = False
-        LabelDCS10.Visible = False
+        Dim blnShow As Boolean = Not rbtnWhatsapp.Checked AndAlso rbtnEmail.Checked
+        txtUserName.Visible = blnShow
+        txtpassword.Visible = blnShow
+        LabelDCS9.Visible = blnShow
+        LabelDCS10.Visible = blnShow
     End Sub
 
     Private Sub LabelDCS9_Click(sender As Object, e As EventArgs) Handles LabelDCS9.Click
