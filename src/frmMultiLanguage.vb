@@ -116,7 +116,7 @@ Public Class frmMultiLanguage
                 ' Enabled text (4) goes to LEnabledText (11) and disabled text (5) goes to
                 ' LdisabledText (12). Columns 9 and 10 are not filled here and are left for manual
                 ' editing.
-                If Trim(dgv.Item(4, i).Value) <> "" Then
+                If Trim("" & dgv.Item(4, i).Value) <> "" Then
                     Translatedtext = t.translate(dgv.Item(4, i).Value, "English", cmbLanguage.Text, False)
                 End If
 
@@ -127,7 +127,7 @@ Public Class frmMultiLanguage
                 End If
 
                 Translatedtext = ""
-                If Trim(dgv.Item(5, i).Value) <> "" Then
+                If Trim("" & dgv.Item(5, i).Value) <> "" Then
                     Translatedtext = t.translate(dgv.Item(5, i).Value, "English", cmbLanguage.Text, False)
                 End If
                 If t.Error Is Nothing Then
@@ -181,6 +181,7 @@ Public Class frmMultiLanguage
             MsgBox("done")
         Catch ex As Exception
             Cursor = Cursors.Default
+            Button1.Enabled = True
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
@@ -217,7 +218,7 @@ Public Class frmMultiLanguage
                         MessageBox.Show(t.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                     Translatedtext = ""
-                    If Trim(dgv.Item(4, i).Value) <> "" Then
+                    If Trim("" & dgv.Item(4, i).Value) <> "" Then
                         Translatedtext = t.translate1(dgv.Item(4, i).Value, "English", cmbLanguage.Text, False)
                     End If
 
@@ -227,7 +228,7 @@ Public Class frmMultiLanguage
                         MessageBox.Show(t.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                     Translatedtext = ""
-                    If Trim(dgv.Item(5, i).Value) <> "" Then
+                    If Trim("" & dgv.Item(5, i).Value) <> "" Then
                         Translatedtext = t.translate1(dgv.Item(5, i).Value, "English", cmbLanguage.Text, False)
                     End If
                     If t.Error Is Nothing Then
