@@ -106,7 +106,7 @@ Partial Public Class frmMyreports
                 " ( case when (round(sum(isnull(TotalPieceQtyIn,0 )) - sum(isnull(totalPieceQtyOut,0)),3)) = 0 then 0 else  sum(round(isnull(TotalPieceQtyIn,0),3) * round( Isnull(BaseWACrate,0),3)) - Sum(round(isnull(TotalPieceQtyOut,0),3) * round(Isnull(BaseWACrate,0),3)) end )  AS [vALUE]  " & _
                 "   from MyStockHistory inner join tblitemmaster on  tblitemmaster.ItemId = MyStockHistory.ItemId" & _
                 " inner join tblcostcentre on tblcostcentre.ccid = MyStockHistory.ccid" & _
-                " inner join tblitemstock on tblitemstock.ItemId = MyStockHistory.ItemId and MyStockHistory.BasebatchUnique = tblitemstock.batchunique AND tblitemstock.uNITid = 0 and MyStockHistory.vchdate< ='" & DtpDate & "'" & _
+                " inner join tblitemstock on tblitemstock.ItemId = MyStockHistory.ItemId and MyStockHistory.BasebatchUnique = tblitemstock.batchunique AND tblitemstock.uNITid = 0 and MyStockHistory.vchdate< ='" & DtpDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'" & _
                 "	group by " & _
                 " TblItemmaster.CategoryId ,tblitemmaster.MNFID,tblitemmaster.PGID ,tblitemmaster.ProductType ,   TblItemmaster.ItemId, ItemCode ,Itemname ,Srate1,Srate2,Srate3,Srate4,Srate5,   basebatchunique  ,MyStockHistory.ccid, CCName having (round(sum(isnull(TotalPieceQtyIn,0 )) - sum(isnull(totalPieceQtyOut,0)),3)) <>0"
 
@@ -147,7 +147,7 @@ Partial Public Class frmMyreports
                 "   sum(isnull(TotalPieceQtyIn,0) * Isnull(BaseWACrate,0)) - Sum(isnull(TotalPieceQtyOut,0) * Isnull(BaseWACrate,0))  AS [vALUE]  " & _
                 "   from MyStockHistory inner join tblitemmaster on  tblitemmaster.ItemId = MyStockHistory.ItemId" & _
                 " inner join tblcostcentre on tblcostcentre.ccid = MyStockHistory.ccid" & _
-                " inner join tblitemstock on tblitemstock.ItemId = MyStockHistory.ItemId and MyStockHistory.BasebatchUnique = tblitemstock.batchunique AND tblitemstock.uNITid = 0 and tblitemstock.expirydate< ='" & DtpDate & "' and tblitemstock.expirydate> ='" & frmDate & "'" & _
+                " inner join tblitemstock on tblitemstock.ItemId = MyStockHistory.ItemId and MyStockHistory.BasebatchUnique = tblitemstock.batchunique AND tblitemstock.uNITid = 0 and tblitemstock.expirydate< ='" & DtpDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' and tblitemstock.expirydate> ='" & frmDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'" & _
                 "	group by " & _
                 " TblItemmaster.CategoryId ,tblitemmaster.MNFID,tblitemmaster.PGID ,tblitemmaster.ProductType ,   TblItemmaster.ItemId, ItemCode ,Itemname ,Srate1,Srate2,Srate3,Srate4,Srate5, tblitemstock.ExpiryDate,  basebatchunique  ,MyStockHistory.ccid, CCName having sum(isnull(TotalPieceQtyIn,0)) - sum(isnull(totalPieceQtyOut,0)) <>0 "
 
@@ -187,7 +187,8 @@ Partial Public Class frmMyreports
                         "FROM    dbo.tblVoucher INNER JOIN dbo.tblLedger ON dbo.tblVoucher.DrLID = dbo.tblLedger.LID " & vbCrLf & _
                         "		INNER JOIN tblAccountGroup ON tblLedger.AccountGroupID = tblAccountGroup.AccountGroupID " & vbCrLf & _
                         "		LEFT OUTER JOIN  dbo.tblArea ON dbo.tblLedger.AreaID = dbo.tblArea.AreaID " & vbCrLf & _
-                        "		LEFT OUTER JOIN dbo.tblStates ON dbo.tblLedger.StateID = dbo.tblStates.StateId and tblVoucher.Optional = 0 " & vbCrLf & _
+                        "		LEFT OUTER JOIN dbo.tblStates ON dbo.tblLedger.StateID = dbo.tblStates.StateId " & vbCrLf & _
+                        "WHERE tblVoucher.Optional = 0 " & vbCrLf & _
                         "GROUP BY 	tblAccountGroup.AccountGroupID, dbo.tblAccountGroup.HID, tblAccountGroup.ParentID, dbo.tblLedger.LID , dbo.tblLedger.LAliasName , " & vbCrLf & _
                         "	dbo.tblLedger.Address , dbo.tblLedger.Phone , dbo.tblLedger.ContactPerson , dbo.tblLedger.LedgerNameUnicode ,	" & vbCrLf & _
                         "	dbo.tblLedger.LedgerAliasNameUnicode , dbo.tblLedger.MobileNo , dbo.tblLedger.Notes , dbo.tblArea.Area , " & vbCrLf & _
@@ -275,7 +276,7 @@ Partial Public Class frmMyreports
                         "- round(ISNULL(dbo.MyStockHistory.TotalPieceQtyOut, 0),3) AS TotalQty, round(ISNULL(dbo.MyStockHistory.TotalPieceQtyIn, 0),3) * ISNULL(dbo.MyStockHistory.BaseWACrate, 0) AS QtyIn,                                                                              " & _
                         "round( ISNULL(dbo.MyStockHistory.TotalPieceQtyOut, 0),3) * ISNULL(dbo.MyStockHistory.BaseWACrate, 0) AS QtyOut, dbo.tblItemMaster.ROL                                                    " & _
                         "FROM            dbo.MyStockHistory INNER JOIN                                                                              dbo.tblItemMaster ON dbo.tblItemMaster.ItemID = dbo.MyStockHistory.ItemID INNER JOIN                                                                              " & _
-                        "dbo.tblCostCentre ON dbo.tblCostCentre.CCID = dbo.MyStockHistory.CCID AND dbo.MyStockHistory.VchDate <= '" & DtpDate & "') AS Y INNER JOIN                                                    dbo.tblItemStock ON dbo.tblItemStock.ItemID = Y.ItemID AND Y.BaseBatch = dbo.tblItemStock.BatchUnique AND dbo.tblItemStock.UnitID = 0) AS X INNER JOIN                         dbo.tblCategories ON X.CID = dbo.tblCategories.CategoryID INNER JOIN                         dbo.tblManufacturer ON X.MNFID = dbo.tblManufacturer.MnfID " & _
+                        "dbo.tblCostCentre ON dbo.tblCostCentre.CCID = dbo.MyStockHistory.CCID AND dbo.MyStockHistory.VchDate <= '" & DtpDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "') AS Y INNER JOIN                                                    dbo.tblItemStock ON dbo.tblItemStock.ItemID = Y.ItemID AND Y.BaseBatch = dbo.tblItemStock.BatchUnique AND dbo.tblItemStock.UnitID = 0) AS X INNER JOIN                         dbo.tblCategories ON X.CID = dbo.tblCategories.CategoryID INNER JOIN                         dbo.tblManufacturer ON X.MNFID = dbo.tblManufacturer.MnfID " & _
                         "GROUP BY X.OpenType, X.CID, X.MNFID, X.PGID, X.ProductType, X.ItemID, X.ItemCode, X.ItemName, X.Srate1, X.Srate2, X.Srate3, X.Srate4, X.Srate5, X.BaseBatch, X.CCID, X.CostCentre, X.UnitConve1, X.UnitConve2, X.Unit3, X.Unit2,                          " & _
                         "X.Unit1, dbo.tblCategories.Category, dbo.tblManufacturer.MnfName"
 
@@ -316,7 +317,7 @@ Partial Public Class frmMyreports
             " -Sum((round(Isnull(tblitemhistory.TotalPieceQtyOut,0),3) *Isnull(tblitemhistory. Prate,0))) end ) as [Value] " & _
             " from tblitemhistory inner join tblItemStock  on tblitemhistory.ItemID = tblItemStock.ItemID and tblItemHistory.BaseBatchUnique = tblItemStock.BatchUnique  and tblItemStock.UnitId = 0 " & _
             " inner join tblitemmaster on  tblitemmaster.ItemId = tblitemhistory.ItemId" & _
-            " inner join tblcostcentre on tblcostcentre.ccid = tblitemhistory.ccid  AND tblitemstock.uNITid = 0 and tblitemhistory.vchdate < = '" & DtpDate & "' and isnull(blncancel, 0 )  = 0 " & " group by " & _
+            " inner join tblcostcentre on tblcostcentre.ccid = tblitemhistory.ccid  AND tblitemstock.uNITid = 0 and tblitemhistory.vchdate < = '" & DtpDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' and isnull(blncancel, 0 )  = 0 " & " group by " & _
             "TblItemmaster.CategoryId  ,tblitemmaster.MNFID ,tblitemmaster.PGID,tblitemmaster.ProductType , " & _
             " TblItemmaster.ItemId, ItemCode ,Itemname ,basebatchunique ,tblitemhistory.CCID ,CCNAME , tblitemstock.prate,tblitemstock.mrp,Srate1,Srate2,Srate3,Srate4,Srate5"
 
