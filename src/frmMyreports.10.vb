@@ -96,7 +96,7 @@ Partial Public Class frmMyreports
                 If MobileNUmber <> "" Then
                     MobjclsBLLParty.Open("Select top 1 LaliasName,PLID,LID,LName,address,address,FaX,eMAILADDRESS,MobileNo,isnull(StateID,32)as StateID from tblLedger where MobileNo='" & MobileNUmber.Replace("'", "") & "' Order by LaliasName")
                 Else
-                    MobjclsBLLParty.Open("Select LaliasName,PLID,LID,LName,address,address,FaX,eMAILADDRESS,MobileNo,isnull(StateID,32)as StateID from tblLedger where LaliasName='" & SearchString.Replace("'", "") & "'")
+                    MobjclsBLLParty.Open("Select LaliasName,PLID,LID,LName,address,address,FaX,eMAILADDRESS,MobileNo,isnull(StateID,32)as StateID from tblLedger where LaliasName='" & SearchString.Replace("'", "''") & "'")
                 End If
                 If Not MobjclsBLLParty.eof Then
                     txtParty.Text = MobjclsBLLParty("LaliasName")
