@@ -31,9 +31,9 @@ Partial Public Class frmMyreports
                 Else
                     ' Every report overwrites this one file, so it only ever holds the layout
                     ' loaded last.
-                    Dim objWriter As New System.IO.StreamWriter(reportp)
-                    Await objWriter.WriteLineAsync(abc)
-                    objWriter.Close()
+                    Using objWriter As New System.IO.StreamWriter(reportp)
+                        Await objWriter.WriteLineAsync(abc)
+                    End Using
                 End If
 
             End If
