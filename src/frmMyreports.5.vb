@@ -229,7 +229,7 @@ Partial Public Class frmMyreports
                     strProductGroup = ""
                 End If
             End If
-            If LstProductgroup.Enabled = True Then
+            If LstProductType.Enabled = True Then
                 Dim stt As String = LstProductType.GetCheckedItemString.Replace(",", "','")
                 If stt <> "" Then
                     strProductType = "and ProductType in('" & stt & "')"
@@ -350,7 +350,7 @@ Partial Public Class frmMyreports
             End If
             If txtParty.Enabled = True Then
                 If Val(txtParty.Tag) <> 0 Or txtParty.Text <> "" Then
-                    If strReportKey = "Ledger" And strReportKey = "Ledger Details" Then
+                    If strReportKey = "Ledger" Or strReportKey = "Ledger Details" Then
                         strLedgerID = "and DRLID =" & Val(txtParty.Tag)
                         strPartyNamestring = "Ledger : " + txtParty.Text
 
