@@ -979,9 +979,8 @@ Partial Public Class frmMyreports
 
                     StrGroupBy = "Category order by CATEGORY "
                     ' RATE is the value-weighted average, so 20 units worth 500 give 25. A
-                    ' category whose quantities sum to zero makes the division fail for the whole
-                    ' query under default server settings.
-                    StrFields = "CATEGORY,sum(totalqty) AS QTY,(sum(value))/(sum(totalqty)) as RATE,sum([value]) as VALUE "
+                    ' category whose quantities sum to zero shows a RATE of 0.
+                    StrFields = "CATEGORY,sum(totalqty) AS QTY,(case when sum(totalqty)=0 then 0 else (sum(value))/(sum(totalqty)) end) as RATE,sum([value]) as VALUE "
                     sqlQuery = "SELECT 'STOCK' as OpenType ,  '' as column1, '' as column2, '' as column3 , '' as column4, <SQLFIELDS>  FROM " & MStrInstantView & " inner join tblcategories s on " & MStrInstantView & ".CID=s.CategoryID"
                     SqlSumFields = "QTY,RATE,MRP,VALUE"
                     strReportname = "Base Stock"
@@ -1001,7 +1000,7 @@ Partial Public Class frmMyreports
                     StrGroupBy = "mnfName"
                     ' The manufacturer RATE follows the same rule, including the zero-quantity
                     ' case.
-                    StrFields = "mnfName as MANUFACTURER,sum(totalqty) AS QTY,(sum(value))/(sum(totalqty)) as RATE,sum([value]) as VALUE "
+                    StrFields = "mnfName as MANUFACTURER,sum(totalqty) AS QTY,(case when sum(totalqty)=0 then 0 else (sum(value))/(sum(totalqty)) end) as RATE,sum([value]) as VALUE "
                     sqlQuery = "SELECT 'STOCK' as OpenType ,  '' as column1, '' as column2, '' as column3 , '' as column4, <SQLFIELDS>  FROM " & MStrInstantView & " "
                     SqlSumFields = "QTY,RATE,VALUE"
                     strReportname = "Base Stock"
