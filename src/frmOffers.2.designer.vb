@@ -542,8 +542,8 @@ Partial Class frmOffers
         Me.TableLayoutPanelDCS9.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanelDCS9.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanelDCS9.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 73.0!))
-        Me.TableLayoutPanelDCS9.Controls.Add(Me.RbtnCategory, 0, 0)
-        Me.TableLayoutPanelDCS9.Controls.Add(Me.RbtnItemCate, 1, 0)
+        Me.TableLayoutPanelDCS9.Controls.Add(Me.RbtnCategory, 1, 0)
+        Me.TableLayoutPanelDCS9.Controls.Add(Me.RbtnItemCate, 2, 0)
         Me.TableLayoutPanelDCS9.Controls.Add(Me.RbtnSalesValue, 0, 0)
         Me.TableLayoutPanelDCS9.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanelDCS9.Location = New System.Drawing.Point(3, 3)
