@@ -386,7 +386,7 @@ Partial Public Class frmOffers
                     txtEligibilityBillAmount.Text = rs3("EligibilityBillAmount")
                     txtGiftDescription.Text = rs3("GiftDescription")
                     txtOfferStartDaysFromInvdate.Text = rs3("OfferStartDaysFromInvdate")
-                    txtOfferStartDaysFromInvdate.Text = rs3("OfferEndDaysFromInvdate")
+                    txtOfferEndDaysFromInvdate.Text = rs3("OfferEndDaysFromInvdate")
                     If Val(rs3.fields("GiftCategoryWise").ToString()) = 1 Then
                         DGVGiftVoucher.Rows.Add()
                         DGVGiftVoucher.Rows(i).Cells("CategoryName").Value = GetTableValue("tblCategories", "Category", "Where CategoryId =" & Val(rs3.fields("GiftCategoryID").ToString()))
