@@ -443,7 +443,7 @@ Partial Public Class frmOffers
         Me.LabelDCS20.SecondaryText = Nothing
         Me.LabelDCS20.Size = New System.Drawing.Size(190, 36)
         Me.LabelDCS20.TabIndex = 45
-        Me.LabelDCS20.Text = "Day Boundary"
+        Me.LabelDCS20.Text = "Time Boundary"
         Me.LabelDCS20.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'LabelDCS19
@@ -456,7 +456,7 @@ Partial Public Class frmOffers
         Me.LabelDCS19.SecondaryText = Nothing
         Me.LabelDCS19.Size = New System.Drawing.Size(190, 36)
         Me.LabelDCS19.TabIndex = 44
-        Me.LabelDCS19.Text = "Time Boundary"
+        Me.LabelDCS19.Text = "Day Boundary"
         Me.LabelDCS19.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'btnDayBoundary
