@@ -61,9 +61,10 @@ Public Class frmCategory
                     ControlPassed.SelectItem(Val(mIntMaxId))
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
                     Me.Close()
+                Else
+                    Loadwindow(False)
+                    If txtCategoryName.Enabled = True And txtCategoryName.Visible = True Then txtCategoryName.Focus()
                 End If
-                Loadwindow(False)
-                If txtCategoryName.Enabled = True And txtCategoryName.Visible = True Then txtCategoryName.Focus()
             Else
                 Me.Close()
             End If
