@@ -180,11 +180,12 @@ Public Class frmAccountsGroup
                 If ControlPassed IsNot Nothing Then
                     If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
                     Me.Close()
-                End If
-                ' Loadwindow(False) clears the fields and reloads the tree for the next entry.
-                Call Loadwindow(False)
+                Else
+                    ' Loadwindow(False) clears the fields and reloads the tree for the next entry.
+                    Call Loadwindow(False)
 
-                If Me.txtAccountGroup.Enabled = True And Me.txtAccountGroup.Visible = True Then Me.txtAccountGroup.Focus()
+                    If Me.txtAccountGroup.Enabled = True And Me.txtAccountGroup.Visible = True Then Me.txtAccountGroup.Focus()
+                End If
             Else
 
                 ' An edit always closes the form after a successful save.
