@@ -77,9 +77,9 @@ Public Class frmTaxClass
                         ControlPassed.Focus()
                     End If
                     Me.Close()
+                Else
+                    Loadwindow(False, 0)
                 End If
-
-                Loadwindow(False, 0)
             Else
                 Me.Close()
             End If
