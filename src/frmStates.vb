@@ -79,8 +79,9 @@ Public Class frmStates
                         ControlPassed.Focus()
                     End If
                     Me.Close()
+                Else
+                    Loadwindow(False, 0)
                 End If
-                Loadwindow(False, 0)
             Else
                 If Not ControlPassed Is Nothing Then
                     loadcontrol(ControlPassed, "select StateID,State from tblStates order by State", False, False, True, False)
