@@ -109,10 +109,11 @@ Partial Public Class frmHsnCode
                         ControlPassed.Focus()
                     End If
                     Me.Close()
-                End If
-                Call Loadwindow(False, 0)
-                If txtHSNCode.Enabled = True And txtHSNCode.Visible = True Then
-                    txtHSNCode.Focus()
+                Else
+                    Call Loadwindow(False, 0)
+                    If txtHSNCode.Enabled = True And txtHSNCode.Visible = True Then
+                        txtHSNCode.Focus()
+                    End If
                 End If
             Else ''<<if edit mode then >>
                 Me.Close()
