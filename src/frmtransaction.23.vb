@@ -150,7 +150,7 @@ Partial Public Class frmtransaction
         End Try
     End Function
 
-    Private Sub splitStrToThree(ByVal StringVal As String, ByVal address1 As String, ByVal address2 As String, ByVal address3 As String)
+    Private Sub splitStrToThree(ByVal StringVal As String, ByRef address1 As String, ByRef address2 As String, ByRef address3 As String)
         Dim splitstr() As String
         Dim x As Long
         splitstr = Split(StringVal, vbCr)
