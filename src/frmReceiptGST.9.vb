@@ -226,8 +226,8 @@ Partial Public Class frmReceiptGST
         End Try
 
     End Sub
-    Private Function splitStrToThree(ByVal StringVal As String, ByVal address1 As String,
-                                 ByVal address2 As String, ByVal address3 As String)
+    Private Function splitStrToThree(ByVal StringVal As String, ByRef address1 As String,
+                                 ByRef address2 As String, ByRef address3 As String)
         Dim i As Long
         Dim str() As String
         str = Split(StringVal, vbCr)
