@@ -233,20 +233,18 @@ Partial Public Class frmtransaction
                         Dim intAdditionCounter As Long = 0
                         Dim intPntCounter As Long
 
-                        ' This retries on the UI thread until PrintReport returns True. The form
-                        ' does not respond while it is failing.
+                        ' This retries until PrintReport returns True. After each failure it asks
+                        ' whether to try again.
                         While rv.PrintReport = False
 
 
                             intPntCounter += 1
 
-                            ' The first prompt appears after 9,999,999 failed attempts. Answering
-                            ' Yes raises the limit to 19,999,998, giving another 9,999,999 tries.
-                            If intPntCounter >= 9999999 + intAdditionCounter Then
+                            If intPntCounter > intAdditionCounter Then
 
                                 If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbYes Then
 
-                                    intAdditionCounter = 9999999
+                                    intAdditionCounter = intPntCounter
 
                                 Else
 
@@ -281,11 +279,11 @@ Partial Public Class frmtransaction
 
                             intPntCounter += 1
 
-                            If intPntCounter >= 9999999 + intAdditionCounter Then
+                            If intPntCounter > intAdditionCounter Then
 
                                 If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbYes Then
 
-                                    intAdditionCounter = 9999999
+                                    intAdditionCounter = intPntCounter
 
                                 Else
 
