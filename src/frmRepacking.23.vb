@@ -203,15 +203,13 @@ Partial Public Class frmRepacking
                         If myRpt.DataSources.Count <> 0 And myRpt.ReportPath <> Nothing Then
                             Dim lngPrintRetries As Long = 0
                             Dim lngPrintAttempts As Long
-                            ' Export is retried while it fails. The first prompt appears after
-                            ' 999999 failures. Answering Yes raises the limit to 1999999, and
-                            ' after that every further failure prompts again, because the retry
-                            ' offset is set to the same value each time.
+                            ' Export is retried while it fails, asking after each failure whether
+                            ' to try again.
                             While frmReportViewer.ExportToFile(strOutputFile, strExportType) = False
                                 lngPrintAttempts = lngPrintAttempts + 1
-                                If lngPrintAttempts >= (999999 + lngPrintRetries) Then
+                                If lngPrintAttempts > lngPrintRetries Then
                                     If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                                        lngPrintRetries = 999999
+                                        lngPrintRetries = lngPrintAttempts
                                     Else
                                         Exit While
                                     End If
@@ -229,9 +227,9 @@ Partial Public Class frmRepacking
                         While frmReportViewer.PrintReport = False
 
                             lngPrintAttempts = lngPrintAttempts + 1
-                            If lngPrintAttempts >= (999999 + lngPrintRetries) Then
+                            If lngPrintAttempts > lngPrintRetries Then
                                 If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                                    lngPrintRetries = 999999
+                                    lngPrintRetries = lngPrintAttempts
                                 Else
                                     Exit While
                                 End If
