@@ -171,10 +171,11 @@ Partial Public Class frmReceiptGST
                 frmReportViewer.Focus()
 
                 Dim cnt As Long = 0
-                ' Waits until PrintReport returns True, with no limit on attempts; cnt only counts
-                ' them.
+                ' Retries until PrintReport returns True, asking after each failure whether to
+                ' try again; cnt only counts the attempts.
                 Do While frmReportViewer.PrintReport() = False
                     cnt = cnt + 1
+                    If MsgBox("Auto print attempts failed. Do you like to try for some more attempts.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Do
                 Loop
 
             End If
