@@ -88,7 +88,7 @@ Partial Public Class frmCashCounter
                     i = dvgSelectedBill.Rows.Count - 2
                     rs.Open("Select  invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,BillAmt,LedgerId, tblsales.VchType  from tblsales,Tblvchtype  " _
                & " where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 1 and  MOP ='Counter' " & StrblnCashpaid & "  and InvId = " & dgvSales.Rows(j).Cells(2).Value & " " _
-               & " and invdate = '" & dtpVchDate.Value & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType")
+               & " and invdate = '" & Format(dtpVchDate.Value, "dd-MMM-yyyy") & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType")
                     If Not rs.eof Then
                         For k = 0 To 13
                             dvgSelectedBill.Rows(i).Cells(k).Value = rs.fields(k)
@@ -103,7 +103,7 @@ Partial Public Class frmCashCounter
                     i = dvgSelectedBill.Rows.Count - 2
                     rs.Open("Select  invid , InvNo , InvDate ,Party , MOP , UserNarration,tblsales.SystemName,CashDiscount,Discount,ItemDiscounttotal,OtherExpense,(BillAmt*-1) as BillAmt,LedgerId, tblsales.VchType  from tblsales,Tblvchtype  " _
                          & " where tblsales.vchtypeId =Tblvchtype.vchtypeId and  Tblvchtype.ParentId = 3 and  MOP ='Counter' " & StrblnCashpaid & "  and InvId = " & dgvreturn.Rows(j).Cells(2).Value & " " _
-                         & " and invdate = '" & dtpVchDate.Value & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType")
+                         & " and invdate = '" & Format(dtpVchDate.Value, "dd-MMM-yyyy") & "' and isnull(Cancelled,0) = 0   order  by tblsales.VchType")
                     If Not rs.eof Then
                         For k = 0 To 13
                             dvgSelectedBill.Rows(i).Cells(k).Value = rs.fields(k)
