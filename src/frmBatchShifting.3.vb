@@ -67,10 +67,12 @@ Partial Public Class frmBatchShifting
             txtBatchCode.Text = txtOldBarcode.Text
             cmbUnit.Items.Clear()
             ' Grid column 1 holds the values: row 6 is the unit name and row 11 its ID, so the
-            ' unit list gets exactly one entry.
-            cmbUnit.AddItem(dgvItemMaster.Item(1, 6).Value, Val(dgvItemMaster.Item(1, 11).Value), "", -1)
-            cmbUnit.Tag = CInt(Val(dgvItemMaster.Item(1, 11).Value))
-            cmbUnit.Text = (dgvItemMaster.Item(1, 6).Value)
+            ' unit list gets exactly one entry. Without the rate row (14 rows with it) both are
+            ' one row up.
+            Dim intRow As Integer = dgvItemMaster.Rows.Count - 14
+            cmbUnit.AddItem(dgvItemMaster.Item(1, 6 + intRow).Value, Val(dgvItemMaster.Item(1, 11 + intRow).Value), "", -1)
+            cmbUnit.Tag = CInt(Val(dgvItemMaster.Item(1, 11 + intRow).Value))
+            cmbUnit.Text = (dgvItemMaster.Item(1, 6 + intRow).Value)
             cmbUnit.SelectedIndex = 0
 
             ' Old and new expiry both start at the current batch's expiry, so only a deliberate
