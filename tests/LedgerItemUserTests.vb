@@ -218,6 +218,34 @@ Public Class LedgerItemUserTests
     End Sub
 
     <Fact>
+    Public Sub A_Password_Change_Needs_The_Old_Password_And_A_Matching_Confirmation()
+        Session.Login()
+        Dim name = "Q" & Now.Ticks Mod 10000000
+        NewUser(name, "old1", {"CHANGEPASSWORD", "BlnDisplay"})
+        Try
+            LoginAs(name, "old1")
+            UI.TakeMessages()
+            UI.Run(Sub()
+                       Assert.True(LoadForm("CHANGE PASSWORD", False, 0))
+                       Dim f = Opened(Of frmChangePassword)()
+                       f.txtOldPassword.Text = "old9"
+                       f.txtNewPassword.Text = "new2"
+                       f.txtConfirmPassword.Text = "new2"
+                       f.btnSave.PerformClick()
+                       f.txtOldPassword.Text = "old1"
+                       f.txtConfirmPassword.Text = "new3"
+                       f.btnSave.PerformClick()
+                   End Sub)
+            Assert.Equal("Old Password is Invalid" & vbLf & "These Password Don't Match.Try Again", UI.TakeMessages())
+            LoginAs(name, "old1")
+            Assert.DoesNotContain("password is wrong", UI.TakeMessages())
+            Assert.Equal(name, DCSApp.UserName)
+        Finally
+            LoginAs("admin", "admin")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Software_Features_Of_The_Chosen_Version_Are_Listed_And_Loaded()
         Session.Login()
         UI.Run(Sub()
