@@ -150,6 +150,24 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub A_Top_Level_Account_Group_Saved_In_Edit_Stays_At_The_Top()
+        Session.Login()
+        Dim name = "Top" & Now.Ticks Mod 100000000
+        Dim id = CLng(Session.Scalar("select max(AccountGroupID)+1 from tblAccountGroup"))
+        Call New sqlControl().Execute("insert into tblAccountGroup (AccountGroupID,AccountGroup,ParentID,HID,Nature,SortOrder,MaintainBudget,ACTIVESTATUS) values (" & id & ",'" & name & "',0,',0,','Capital',12,0,1)")
+        ' Edit opens with the group's own node selected; saved without a click on the tree.
+        Dim f = Open(Of frmAccountsGroup)("AccountGroup", id)
+        UI.Run(Sub()
+                   f.txtAccountGroup.Text = name & "E"
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(name & "E", Session.Scalar("select AccountGroup from tblAccountGroup where AccountGroupID=" & id))
+        Assert.Equal(0.0, CDbl(Session.Scalar("select ParentID from tblAccountGroup where AccountGroupID=" & id)))
+        Assert.Equal(",0, Capital", Session.Scalar("select HID + ' ' + Nature from tblAccountGroup where AccountGroupID=" & id))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
     Public Sub Currency_Value_Gives_Its_Exchange_Rate_And_Saves()
         Session.Login()
         Dim f = Open(Of frmCurrencyConversion)("Currency")
