@@ -311,6 +311,19 @@ Public Class MastersTests
                    f.btnSave.PerformClick()
                End Sub)
         Assert.Equal(80.0, CDbl(Session.Scalar("select Conversion from tblCurrencyDetail where CurrencyID=" & cid)))
+        ' Reopened and changed, only that rate is saved: an earlier day's rate stored as row 24 stays.
+        Dim cn As New sqlControl
+        If CInt(Session.Scalar("select count(*) from tblCurrencyDetail where CurrencyDetailID=24")) = 0 Then cn.Execute("insert into tblCurrencyDetail (CurrencyDetailID,CurrencyID,VchDate,Conversion) values (24," & cid & ",'01-Jan-2020',70)")
+        Dim before = Session.Scalar("select VchDate from tblCurrencyDetail where CurrencyDetailID=24")
+        Dim id = CLng(Session.Scalar("select CurrencyDetailID from tblCurrencyDetail where CurrencyID=" & cid & " and Conversion=80"))
+        f = Open(Of FrmCurrencyExchage)("CurrencyExchange", id)
+        UI.Run(Sub()
+                   Assert.Equal(name, f.dgvExchange(0, 0).Value)
+                   f.dgvExchange(1, 0).Value = "82.5"
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(82.5, CDbl(Session.Scalar("select Conversion from tblCurrencyDetail where CurrencyID=" & cid & " and CurrencyDetailID=" & id)))
+        Assert.Equal(before, Session.Scalar("select VchDate from tblCurrencyDetail where CurrencyDetailID=24"))
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
