@@ -181,7 +181,7 @@ Partial Public Class frmDashBoard
             MstrDisplayType = "Analyse Me"
             lblAnalysisheading.Text = "Smart Business Analyser"
             Dim strSQLquery As String = " SELECT        COUNT(LID) AS Mycount" &
-                                        "             FROM dbo.tblLedger WHERE        (AccountGroupID = 10) AND (CONVERT(date, EntryDate, 102) BETWEEN '" & mfromdate & "' AND '" & MTodate & "')  "
+                                        "             FROM dbo.tblLedger WHERE        (AccountGroupID = 10) AND (CONVERT(date, EntryDate, 102) BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "')  "
             cnt.Open(strSQLquery)
             If Not cnt.eof And Val(cnt("Mycount")) > 0 Then
                 LBLnEWcUSTOMER.Text = "You have Got " & cnt("MyCount") & " new Customers. "
@@ -193,7 +193,7 @@ Partial Public Class frmDashBoard
             ' The chart starts 7 days before mfromdate, so it shows a week of entries ahead of the
             ' counted window.
             strGraphQuery = "SELECT        COUNT(LID) AS Mycount, EntryDate" &
-                            "             FROM dbo.tblLedger WHERE        (AccountGroupID = 10) AND (CONVERT(date, EntryDate, 102) BETWEEN '" & DateAdd(DateInterval.Day, -7, mfromdate) & "' AND '" & MTodate & "') GROUP BY EntryDate"
+                            "             FROM dbo.tblLedger WHERE        (AccountGroupID = 10) AND (CONVERT(date, EntryDate, 102) BETWEEN '" & Format(DateAdd(DateInterval.Day, -7, mfromdate), "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "') GROUP BY EntryDate"
             FillGraph(ChartnewCustomers, strGraphQuery, "RangeColumn", "Date Wise new Customer", "EntryDate", "MyCount")
 
             ' Returning customers are those with sales in the window whose ledger EntryDate falls
@@ -401,7 +401,7 @@ Partial Public Class frmDashBoard
                    "                          dbo.tblVchType ON tblSalesMerged_1.VchTypeID = dbo.tblVchType.VchTypeID" &
                    " WHERE        ((SELECT        MAX(InvDate) AS Expr1" & _
                      "                             FROM            dbo.tblSalesMerged AS tblSalesMerged_2" & _
-                     "                    WHERE        (partyCode = tblSalesMerged_1.partyCode)) < '" & mfromdate.AddMonths(-1) & "')" &
+                     "                    WHERE        (partyCode = tblSalesMerged_1.partyCode)) < '" & Format(mfromdate.AddMonths(-1), "dd/MMM/yyyy") & "')" &
                    " GROUP BY tblSalesMerged_1.Party, tblSalesMerged_1.MobileNo, tblSalesMerged_1.partyCode," &
                    " dbo.tblVchType.ParentID, tblSalesMerged_1.blnHold, tblSalesMerged_1.Cancelled" &
                    " HAVING        (tblSalesMerged_1.Party <> '') AND (dbo.tblVchType.ParentID = 1) AND (tblSalesMerged_1.blnHold = 0) AND (tblSalesMerged_1.Cancelled = 0)" &
