@@ -125,6 +125,8 @@ Public Class MastersTests
                    f.cmdSave.PerformClick()
                End Sub)
         Assert.Equal("9 9 1", Session.Scalar("select cast(CGSTTaxPer as varchar(9)) + ' ' + cast(SGSTTaxPer as varchar(9)) + ' ' + cast(RateInclusive as varchar(9)) from tblTaxClass where IGSTTaxPer=18 and TaxName='" & name & "'"))
+        ' Its user log row refers to the tax class.
+        Assert.Equal(CLng(Session.Scalar("select TaxClassID from tblTaxClass where TaxName='" & name & "'")), CLng(Session.Scalar("select RefId from tblUserLog where WindowName='Taxclass' and Action='Insert' and NewData='" & name & "'")))
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
