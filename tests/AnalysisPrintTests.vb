@@ -63,6 +63,25 @@ Public Class AnalysisPrintTests
     End Sub
 
     <Fact>
+    Public Sub DashBoard_Orders_And_Bills_On_Hold_Show_Their_View()
+        Session.Login()
+        Dim got = UI.Run(Function()
+                             LoadForm("DASHBOARD", False, 0)
+                             Dim d = Opened(Of frmDashBoard)()
+                             UI.TakeMessages()
+                             d.btnOrders.PerformClick()
+                             Dim orders = d.tbDataDisplay.SelectedIndex
+                             d.tbDataDisplay.SelectedIndex = 0
+                             d.BtnBillsonHold.PerformClick()
+                             Dim r = {orders, d.tbDataDisplay.SelectedIndex}
+                             d.Close()
+                             Return r
+                         End Function)
+        Assert.Equal("", UI.TakeMessages())
+        Assert.Equal({2, 2}, got)
+    End Sub
+
+    <Fact>
     Public Sub Item_Analysis_Charts_Todays_Sale()
         EnsureSale()
         Dim rows = UI.Run(Function()
