@@ -328,6 +328,8 @@ Public Class ToolsTests
             Assert.Equal("OleDb is not implemented." & vbLf & "OleDb is not implemented." & vbLf & "Imported to temporary table", UI.TakeMessages())
             ' Rows an import left in the temporary table are opened and migrated, amending the company.
             Session.Scalar("Insert into migratedata (ItemCode,ItemName,ItemCodeUniCode,ItemNameUniCode,Category,MnfName,Description,BlnExpiry,PLUNo,HSNCODE,VAT,CGSTTaxPer,SGSTTaxPer,IGSTTaxPer,CessPer,BatchCode,Expirydate,RateInclusive,RateInclusivePurchase,QOH,MRP,Prate,Crate,Srate1,Srate2,Srate3,Srate4,Srate5,rack,unit,ccname) values ('MIG1','Migrated Soap','','','Mig Cat','Mig Mnf','',0,7001,'3401',18,9,9,18,0,'B1','31-Dec-2030',0,0,12,50,30,30,45,45,50,50,50,'R1','PCS','')")
+            ' A second item of the same HSN code at another tax rate.
+            Session.Scalar("Insert into migratedata (ItemCode,ItemName,ItemCodeUniCode,ItemNameUniCode,Category,MnfName,Description,BlnExpiry,PLUNo,HSNCODE,VAT,CGSTTaxPer,SGSTTaxPer,IGSTTaxPer,CessPer,BatchCode,Expirydate,RateInclusive,RateInclusivePurchase,QOH,MRP,Prate,Crate,Srate1,Srate2,Srate3,Srate4,Srate5,rack,unit,ccname) values ('MIG2','Migrated Soap 5','','','Mig Cat','Mig Mnf','',0,7002,'3401',5,2.5,2.5,5,0,'B1','31-Dec-2030',0,0,12,50,30,30,45,45,50,50,50,'R1','PCS','')")
             UI.Run(Sub() w.Close())
             chooseExcel()
             clickTo(w.btnNext, w.tpgExcel)
@@ -343,6 +345,9 @@ Public Class ToolsTests
             Assert.Equal("Migrated Soap", Session.Scalar("Select ItemName From tblItemMaster Where ItemCode='MIG1'"))
             Assert.Equal("Mig Cat", Session.Scalar("Select c.Category From tblItemMaster i Join tblCategories c On c.CategoryID=i.CategoryID Where i.ItemCode='MIG1'"))
             Assert.Equal(50.0, CDbl(Session.Scalar("Select s.MRP From tblItemStock s Join tblItemMaster i On i.ItemID=s.ItemID Where i.ItemCode='MIG1' And s.BatchCode='B1'")))
+            ' Each item's HSN code carries the item's own tax rate.
+            Dim rate = Function(item As String) CDbl(Session.Scalar("Select t.IGSTTaxPer From tblItemMaster i Join tblHSNCode h On h.HSNID=i.HSNID Join tblTaxClass t On t.TaxClassID=h.TaxClassID Where i.ItemCode='" & item & "'"))
+            Assert.Equal({18.0, 5.0}, {rate("MIG1"), rate("MIG2")})
         Finally
             OpenCompany(home)
         End Try
