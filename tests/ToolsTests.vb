@@ -433,6 +433,34 @@ Public Class ToolsTests
         Assert.Equal({"True", "COM3", "Welcome", "True", "COM5", "7"}, {t.PD_BlnPoleDisplayEnabled.ToString, t.PD_Port, t.PD_TestMessage, t.WM_BlnWeighingMachineEnabled.ToString, t.WM_Port, t.WM_DataBit.ToString})
     End Sub
 
+    <Fact>
+    Public Sub Barcode_Field_Names_Saved_For_A_Voucher_Type_Show_Again()
+        Session.Login()
+        UI.TakeMessages()
+        Dim id = NewSalesVoucherType(False, 1, "DB")
+        ' The Voucher Type window's terminal device button opens the weighing scale barcode settings of that type.
+        Dim open = Function() UI.Run(Function()
+                                         LoadForm("VOUCHERTYPE", True, id)
+                                         Dim vt = Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmVouchertype).Last
+                                         vt.tabVchTYpe.SelectedTab = vt.TabPage3
+                                         vt.btnTErminalDevice.PerformClick()
+                                         vt.Close()
+                                         Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of frmDeviceIntegration).Last
+                                     End Function)
+        Dim d = open()
+        UI.Run(Sub()
+                   d.tgsBarcodeScaning.Checked = True
+                   d.txtBDevicemodelNo.Text = "SCALE1"
+                   d.cmbSecondfeildnameandlength.Text = "Weight"
+                   d.cmbthirdfeildnameandlenghth.Text = "Batch"
+                   d.BtnSaveWMWBarCode.PerformClick()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+        ' Opened again, it shows the field names as saved.
+        d = open()
+        UI.Run(Sub() Assert.Equal({"Weight", "Batch"}, {d.cmbSecondfeildnameandlength.Text, d.cmbthirdfeildnameandlenghth.Text}))
+    End Sub
+
     ''' <summary>The voucher of a master table with a line of the item: its type, party, amounts and line.</summary>
     Private Shared Function Voucher(master As String, item As String) As Object()
         Dim rs As New sqlControl
