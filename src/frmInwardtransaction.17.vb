@@ -80,11 +80,13 @@ Partial Public Class frmInwardtransaction
             btnSearch.Enabled = True
             Application.DoEvents()
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Me.Enabled = True
             btnNext.Enabled = True
             btnPrevious.Enabled = True
             btnSearch.Enabled = True
             Application.DoEvents()
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
    
