@@ -255,8 +255,9 @@ Partial Public Class frmTouchEntry
             If SearchString = "" Then bsdata.Filter(String.Format("ANYWHERE like  '%{0}%' ", ""))
             If SearchString <> "" Then
 
-                If InStr(SearchString, "%") > 0 Then
-                    SearchString = SearchString.Replace("%", "\%")
+                If InStr(SearchString, "%") > 0 Or InStr(SearchString, "*") > 0 Then
+                    SearchString = SearchString.Replace("%", "[%]")
+                    SearchString = SearchString.Replace("*", "[*]")
                 End If
                 Dim strPrimary As String = ""
                 Dim strSecondary As String = ""

@@ -136,7 +136,7 @@ Partial Public Class frmtransaction
         Try
             If SearchString = "" Then bsData.Filter(String.Format("ANYWHERE  like  '%{0}%' ", ""))
             If SearchString <> "" Then
-                If InStr(SearchString, "%") > 0 Then SearchString = SearchString.Replace("%", "\%")
+                If InStr(SearchString, "%") > 0 Or InStr(SearchString, "*") > 0 Then SearchString = SearchString.Replace("%", "[%]").Replace("*", "[*]")
                 Dim FirstLetter As String = ""
                 Dim LastLetter As String = ""
                 If cboSearchType.SelectedIndex = 0 Then
