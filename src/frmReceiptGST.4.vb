@@ -228,8 +228,8 @@ Partial Public Class frmReceiptGST
                 DGVItem.RowsDefaultCellStyle.ForeColor = Color.FromName(.GridFontColor)
                 DGVItem.AlternatingRowsDefaultCellStyle.BackColor = Color.FromName(.GridAlternatCellColor)
 
-                DGVItem.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromName(.GridHeaderColor)
-                DGVItem.ColumnHeadersDefaultCellStyle.BackColor = Color.FromName(.GridBackColor)
+                DGVItem.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromName(.GridHeaderFont)
+                DGVItem.ColumnHeadersDefaultCellStyle.BackColor = Color.FromName(.GridHeaderColor)
                 DGVItem.BackgroundColor = Color.FromName(.GridBackColor)
                 DGVItem.GridColor = Color.FromName(.GridCellColor)
             End With
