@@ -957,7 +957,7 @@ Partial Public Class frmtransaction
         dgvItemMaster.Rows(3).Visible = DCSApp.BlnExpiry
         txtSerialNo.Visible = DCSApp.BlnSerialNo
         tlpSerialNo.Visible = DCSApp.BlnSerialNo
-        lblItemDiscAmount.Visible = DCSApp.BlnSerialNo
+        lblItemDiscAmount.Visible = mytrans.BlnItemWiseAmtDisc
 
         ' These indexes follow the add order of the item grid: 3 is Barcode, 5 is Unit, 6 is
         ' SerialNo and 4 is Expiry. This is the last setting for them, so it overrides the Barcode
@@ -1088,17 +1088,17 @@ Partial Public Class frmtransaction
         End Select
         loadcontrol(cmbPrintScheme1, "SELECT  ReportID, ReportName,isBarcode" _
                     & " FROM tblReportXML where vchtypeID" & "=" & mytrans.MVchTypeID & strIsBarcode & " order by ReportName", False, False, False, False)
+        ' When the first layout list holds fewer than three entries, default layouts are created
+        ' for this voucher type and that list is loaded again, before the second list is loaded.
+        If cmbPrintScheme1.Items.Count < 3 Then
+            createDeaultPrint(mytrans.MVchTypeID)
+            loadcontrol(cmbPrintScheme1, "SELECT  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID" & "=" & mytrans.MVchTypeID & strIsBarcode & " order by ReportName", False, False, False, False)
+        End If
         ' The "<NONE>" entry with value 0 is added to the second layout list before its layouts
         ' are loaded. The load differs from the first list's load only in its third flag.
         cmbPrintScheme2.AddItem("<NONE>", 0, 0, -1)
         loadcontrol(cmbPrintScheme2, "SELECT  ReportID, ReportName,isBarcode" _
                     & " FROM tblReportXML where vchtypeID" & "=" & mytrans.MVchTypeID & strIsBarcode & " order by ReportName", False, True, False, False)
-        ' When the first layout list holds fewer than three entries, default layouts are created
-        ' for this voucher type and that list is loaded again.
-        If cmbPrintScheme1.Items.Count < 3 Then
-            createDeaultPrint(mytrans.MVchTypeID)
-            loadcontrol(cmbPrintScheme1, "SELECT  ReportID, ReportName,isBarcode FROM tblReportXML where vchtypeID" & "=" & mytrans.MVchTypeID & strIsBarcode & " order by ReportName", False, False, False, False)
-        End If
 
         txtpartySearch.BackColor = Color.White
         txtSearch.BackColor = Color.White
