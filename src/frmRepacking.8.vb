@@ -348,7 +348,6 @@ Partial Public Class frmRepacking
             dblGrossValue = Val(txtQty.Text) * Val(txtrate.Text)
 
             DblRateAfterRDiscount = DblRate
-            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
             ' A value of 1 in row 8 marks the rate as tax-inclusive, so the rate is converted to
             ' exclusive before it is multiplied by the quantity.
@@ -359,6 +358,7 @@ Partial Public Class frmRepacking
             End If
 
             dblGrossValueExclusive = DblRateExclusive * dblQty
+            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
 
             dbltaxableValueAfterItemDiscount = dblGrossValueExclusive
@@ -401,7 +401,6 @@ Partial Public Class frmRepacking
             dblGrossValue = Val(txtQtyScrap.Text) * Val(txtRateScrap.Text)
 
             DblRateAfterRDiscount = DblRate
-            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
             ' A value of 1 in row 8 of the scrap item grid marks the scrap rate as tax-inclusive.
             If Val(dgvItemMasterScrap.Item(1, 8).Value) = 1 Then
@@ -411,6 +410,7 @@ Partial Public Class frmRepacking
             End If
 
             dblGrossValueExclusive = DblRateExclusive * dblQty
+            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
 
             dbltaxableValueAfterItemDiscount = dblGrossValueExclusive
@@ -449,7 +449,6 @@ Partial Public Class frmRepacking
             dblGrossValue = Val(txtQtyRaw.Text) * Val(txtRateRaw.Text)
 
             DblRateAfterRDiscount = DblRate
-            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
             If Val(dgvItemMasterRaw.Item(1, 8).Value) = 1 Then
                 DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
@@ -458,6 +457,7 @@ Partial Public Class frmRepacking
             End If
 
             dblGrossValueExclusive = DblRateExclusive * dblQty
+            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
 
 
             dbltaxableValueAfterItemDiscount = dblGrossValueExclusive

@@ -115,7 +115,6 @@ Partial Public Class frmtransaction
             dblGrossValue = (Val(txtQty.Text) * Val(txtrate.Text))
             ' Example: a rate of 200 with a 10% rate discount gives 180.
             DblRateAfterRDiscount = DblRate - (Val(DblRate) * Val(txtRateDiscPer.Text) / 100)
-            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
             ' A 1 in row 9 sends the discounted rate through GetRateExclusive with the tax
             ' percent. Any other value uses the rate as it stands.
             If Val(dgvItemMaster.Item(1, 9).Value) = 1 Then
@@ -124,6 +123,7 @@ Partial Public Class frmtransaction
                 DblRateExclusive = DblRateAfterRDiscount
             End If
             dblGrossValueExclusive = ((DblRateExclusive) * dblQty)
+            dblGrossValueAfterRateDiscount = dblGrossValueExclusive
             ' A percent discount wins over an amount discount. The amount is used only when the
             ' percent is 0 or less. Example: 1000 at 5% gives 950.
             If dblItemDiscper > 0 Then
