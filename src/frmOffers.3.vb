@@ -281,10 +281,8 @@ errHandle:
                     e.Handled = True
                 End If
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
-                ' On the last row Rows(Index + 1) is past the end. The catch below drops any
-                ' message containing "Index", so the PageUp/PageDown handling after this line is
-                ' skipped for that keystroke.
-                If dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
+                ' On the last row there is no next row to check, so the scroll check is skipped.
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
                 ' PageDown steps to the next search type and wraps to the first after the last.
@@ -298,7 +296,7 @@ errHandle:
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
             End If

@@ -518,10 +518,8 @@ Partial Public Class frmOffers
                     e.Handled = True
                 End If
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
-                ' When the last row is selected, Rows(Index + 1) is past the end. That exception
-                ' reaches the Catch below, where messages containing "Index" are dropped without a
-                ' prompt.
-                If dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
+                ' On the last row there is no next row to check, so the scroll check is skipped.
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
                 ' Page keys cycle the search column while the list is open. Moving past the last
@@ -536,7 +534,7 @@ Partial Public Class frmOffers
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
 

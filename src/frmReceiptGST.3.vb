@@ -104,10 +104,8 @@ Partial Public Class frmReceiptGST
                     e.Handled = True
                 End If
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
-                ' On the last row, Rows(index + 1) is out of range. The Catch below drops errors
-                ' whose message contains "Index", and the PageUp/PageDown handling is skipped for
-                ' that key.
-                If dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
+                ' On the last row there is no next row to check, so the scroll check is skipped.
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
 
                 If e.KeyCode = Keys.PageDown Then
                     If cboSearchType.SelectedIndex < cboSearchType.Items.Count - 1 Then
@@ -119,9 +117,9 @@ Partial Public Class frmReceiptGST
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        ' PageUp from the first search type goes to index 1, while PageDown from
+                        ' PageUp from the first search type wraps to the last, as PageDown from
                         ' the last wraps to 0.
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
 
                     End If
                 End If

@@ -339,9 +339,8 @@ Partial Public Class frmRepacking
 
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
 
-                ' On the last row, index + 1 is out of range. The resulting exception is
-                ' swallowed below, because messages that contain "Index" are not shown.
-                If Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then
+                ' On the last row there is no next row to check, so the scroll check is skipped.
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then
 
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
@@ -359,7 +358,7 @@ Partial Public Class frmRepacking
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
 

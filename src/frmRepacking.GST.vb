@@ -345,7 +345,7 @@ Partial Public Class frmRepacking
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
                 ' When the row below the selection is off screen, this scrolls so the selected row
                 ' becomes the top visible row.
-                If Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
                 If e.KeyCode = Keys.PageDown Then
@@ -358,9 +358,9 @@ Partial Public Class frmRepacking
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        ' PageDown wraps from the last search type to index 0, but PageUp from
-                        ' index 0 goes to index 1, not to the last entry.
-                        cboSearchType.SelectedIndex = 1
+                        ' PageDown wraps from the last search type to index 0, and PageUp from
+                        ' index 0 to the last entry.
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
             End If
@@ -533,7 +533,7 @@ Partial Public Class frmRepacking
                     e.Handled = True
                 End If
                 lblSelected.Text = dgvSubMenu.SelectedRows(0).Cells(1).Value
-                If Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso Not dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
                 If e.KeyCode = Keys.PageDown Then
@@ -546,7 +546,7 @@ Partial Public Class frmRepacking
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
             End If

@@ -461,14 +461,13 @@ Partial Public Class frmTouchEntry
 
 
                 End If
-                ' On the last row the next-row lookup throws. The catch drops messages containing
-                ' "Index", so the handler ends quietly and the page keys below are not processed.
-                If dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
+                ' On the last row there is no next row to check, so the scroll check is skipped.
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
 
                 ' Page Down cycles forward through search types and wraps to 0. Page Up from index
-                ' 0 goes to 1, not to the last entry.
+                ' 0 wraps to the last entry.
                 If e.KeyCode = Keys.Next Then
                     If cboSearchType.SelectedIndex < cboSearchType.Items.Count - 1 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex + 1
@@ -479,7 +478,7 @@ Partial Public Class frmTouchEntry
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        cboSearchType.SelectedIndex = 1
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
             End If

@@ -181,9 +181,8 @@ Partial Public Class frmtransaction
                     lblQoh.Text = lblQty.Text
                 Else
                 End If
-                ' On the last row Rows(Index + 1) is out of range. That exception carries "Index"
-                ' in its message and is dropped below, so Page Up/Down are not handled there.
-                If (dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False) Then
+                ' On the last row there is no next row to check, so the scroll check is skipped.
+                If dgvSubMenu.SelectedRows(0).Index + 1 < dgvSubMenu.Rows.Count AndAlso (dgvSubMenu.Rows(dgvSubMenu.SelectedRows(0).Index + 1).Displayed = False) Then
                     dgvSubMenu.FirstDisplayedScrollingRowIndex = dgvSubMenu.SelectedRows(0).Index
                 End If
                 If e.KeyCode = Keys.Next Then
@@ -197,8 +196,8 @@ Partial Public Class frmtransaction
                     If cboSearchType.SelectedIndex > 0 Then
                         cboSearchType.SelectedIndex = cboSearchType.SelectedIndex - 1
                     Else
-                        ' Page Up from the first search type goes to index 1, not to the last.
-                        cboSearchType.SelectedIndex = 1
+                        ' Page Up from the first search type wraps to the last.
+                        cboSearchType.SelectedIndex = cboSearchType.Items.Count - 1
                     End If
                 End If
             End If
