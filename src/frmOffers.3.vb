@@ -211,7 +211,8 @@ errHandle:
                     ElseIf mytrans.IntSmartSearchBehavourMode = 1 Then
                         'search button should click
                         If Panelsearch.Visible Then
-                            txtSellingitem.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString) 'ItemID ID should Capture from Mouse click or ENTER Key on grid
+                            If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                            If dgvSubMenu.SelectedRows.Count > 0 Then txtSellingitem.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString) 'ItemID ID should Capture from Mouse click or ENTER Key on grid
                         End If
                         ' In mode 1 the typed text is tried as an item code, but a positive Tag is
                         ' used first because FillItem prefers the stock ID.

@@ -450,7 +450,8 @@ Partial Public Class frmOffers
                     panelsearch.Visible = False
                 ElseIf mytrans.IntSmartSearchBehavourMode = 1 Then
                     If panelsearch.Visible = True Then
-                        txtofferitem.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If dgvSubMenu.SelectedRows.Count > 0 Then txtofferitem.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     End If
                     If FillItemOffer(txtofferitem.Text, 0, CInt(Val(txtofferitem.Tag)), "") = True Then
                         panelsearch.Visible = False

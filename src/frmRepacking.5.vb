@@ -240,7 +240,8 @@ Partial Public Class frmRepacking
                         End If
                         panelsearch.Visible = False
                     ElseIf mytrans.IntSmartSearchBehavourMode = 1 Then
-                        If panelsearch.Visible = True Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        If panelsearch.Visible = True AndAlso dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If panelsearch.Visible = True AndAlso dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
 
                         ' Mode 1 tries to match the typed text first and opens the search list
                         ' only when nothing matches.

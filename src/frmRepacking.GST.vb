@@ -264,7 +264,8 @@ Partial Public Class frmRepacking
                     ' Mode 1 passes the typed text as well. The pop-up row id replaces the Tag
                     ' only while the pop-up is visible, otherwise the id from an earlier pick is
                     ' reused. If FillItem fails, the search is reopened.
-                    If panelsearch.Visible Then txtSearchRaw.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                    If panelsearch.Visible AndAlso dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                    If panelsearch.Visible AndAlso dgvSubMenu.SelectedRows.Count > 0 Then txtSearchRaw.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     If FillItem(txtSearchRaw.Text, 0, Val(txtSearchRaw.Tag), "") = True Then
                         panelsearch.Visible = False
                         txtQtyRaw.Focus()
@@ -467,7 +468,8 @@ Partial Public Class frmRepacking
                     panelsearch.Visible = False
 
                 ElseIf mytrans.IntSmartSearchBehavourMode = 1 Then
-                    If panelsearch.Visible Then txtSearchScrap.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                    If panelsearch.Visible AndAlso dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                    If panelsearch.Visible AndAlso dgvSubMenu.SelectedRows.Count > 0 Then txtSearchScrap.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     If FillItem(txtSearchScrap.Text, 0, Val(txtSearchScrap.Tag), "") = True Then
                         panelsearch.Visible = False
                         txtQtyScrap.Focus()
