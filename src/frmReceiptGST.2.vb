@@ -48,8 +48,8 @@ Partial Public Class frmReceiptGST
                 If Not rs.eof Then
                     txtpartySearch.Text = rs("LaliasName")
                     txtMobileNo.Tag = rs("LID")
-                    txtGSTNo.Text = rs("FaX")
-                    txtMobileNo.Text = rs("MobileNo")
+                    txtGSTNo.Text = IIf(IsDBNull(rs("FaX")), "", rs("FaX"))
+                    txtMobileNo.Text = IIf(IsDBNull(rs("MobileNo")), "", rs("MobileNo"))
                     ' StateID falls back to 32 in SQL when it is null, so the combo always gets a
                     ' value.
                     cmbStateCode.SelectItem(CInt(Val(rs("StateID"))))

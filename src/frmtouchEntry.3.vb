@@ -27,7 +27,7 @@ Partial Public Class frmTouchEntry
                 If SearchString <> "" Then rs.Open("Select top 1 CustomerCardID,LaliasName,PLID,LID,LName,address,address,FaX,eMAILADDRESS,MobileNo,isnull(StateID,32)as StateID,DiscPer from tblLedger where FaX='" & SearchString.Replace("'", "''") & "' Order by LaliasName")
             End If
             If Not rs.eof Then
-                txtpartySearch.Text = rs("LaliasName") : txtpartySearch.Tag = rs("LaliasName") : txtpartyName.Text = rs("LName") : txtpartyName.Tag = rs("LID") : txtpartyAddress.Text = rs("address") : txtGSTNo.Text = rs("FaX") : txtMobileNo.Text = rs("MobileNo") : txtEmail.Text = rs("eMAILADDRESS")
+                txtpartySearch.Text = rs("LaliasName") : txtpartySearch.Tag = rs("LaliasName") : txtpartyName.Text = rs("LName") : txtpartyName.Tag = rs("LID") : txtpartyAddress.Text = rs("address") : txtGSTNo.Text = IIf(IsDBNull(rs("FaX")), "", rs("FaX")) : txtMobileNo.Text = IIf(IsDBNull(rs("MobileNo")), "", rs("MobileNo")) : txtEmail.Text = rs("eMAILADDRESS")
                 If mytrans.IntFillBillDiscountNoneCA = 1 Then
                     If txtDiscper.Enabled Then
                         ' A null or non-positive ledger discount puts 0 in the box rather than

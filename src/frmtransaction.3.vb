@@ -57,8 +57,8 @@ Partial Public Class frmtransaction
                     Me.txtpartyName.Text = rs("LName")
                     txtpartyName.Tag = rs("LID")
                     Me.txtpartyAddress.Text = rs("address")
-                    Me.txtGSTNo.Text = rs("FaX")
-                    Me.txtMobileNo.Text = rs("MobileNo")
+                    Me.txtGSTNo.Text = IIf(IsDBNull(rs("FaX")), "", rs("FaX"))
+                    Me.txtMobileNo.Text = IIf(IsDBNull(rs("MobileNo")), "", rs("MobileNo"))
                     Me.txtEmail.Text = rs("eMAILADDRESS")
                     ' A NULL balance is shown as 0 in the app amount format.
                     Me.lblLedgerBalance.Text = Format(Val(IIf(IsDBNull(rs("CurrentBalance")), 0, rs("CurrentBalance") & "")), DCSApp.GBizAmt)
