@@ -400,7 +400,7 @@ Partial Public Class frmtransaction
 
                 txtprofitAmount.Text = Format(Val(txtItemSaleValue.Text) - Val(txtItemCostValue.Text), mdlMain.DCSApp.GBizAmt)
                 ' The percentage is taken on cost, not on sale value.
-                txtprofitPercentage.Text = Format(Val(txtprofitAmount.Text) / Val(txtItemCostValue.Text) * 100, mdlMain.DCSApp.GBizAmt)
+                txtprofitPercentage.Text = Format(If(Val(txtItemCostValue.Text) = 0, 0, Val(txtprofitAmount.Text) / Val(txtItemCostValue.Text) * 100), mdlMain.DCSApp.GBizAmt)
             ElseIf IntFromItemPartyBill012 = 1 Then
                 Dim strgvToQuery As String = "SELECT        dbo.tblPurchase.InvDate, dbo.tblPurchase.Party, dbo.tblPurchaseItem.Qty, dbo.tblPurchaseItem.Free, dbo.tblPurchaseItem.Prate, dbo.tblPurchaseItem.CRate, dbo.tblPurchaseItem.BatchUnique, dbo.tblPurchaseItem.Discount, dbo.tblPurchaseItem.ItemDiscount, dbo.tblPurchaseItem.Rate, dbo.tblPurchaseItem.MRP FROM       dbo.tblPurchase INNER JOIN                             dbo.tblPurchaseItem ON dbo.tblPurchase.InvId = dbo.tblPurchaseItem.InvID"
                 Select Case mytrans.MParentVchTypeID
