@@ -85,7 +85,7 @@ Partial Public Class frmRepacking
                 DGVItem.Item(1, DGVItem.Rows.Count - 1).Tag = Val(txtSearch.Tag)
                 DGVItem.Item(2, DGVItem.Rows.Count - 1).Value = txtItemName.Text.ToString
 
-                DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = txtItemName.Tag.ToString
+                DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = Convert.ToString(txtItemName.Tag)
                 If Not txtItemName.Tag Is Nothing Then
                     DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = txtItemName.Tag
                 Else

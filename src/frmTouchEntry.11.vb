@@ -104,7 +104,7 @@ Partial Public Class frmTouchEntry
                 dgvItem(1, intRowIndex).Tag = Val(txtSearch.Tag)
                 dgvItem(2, intRowIndex).Value = txtItemName.Text.ToString()
                 StrLastAddeddItemForPOleDisplay = txtItemName.Text.ToString()
-                dgvItem(2, intRowIndex).Tag = txtItemName.Tag.ToString()
+                dgvItem(2, intRowIndex).Tag = Convert.ToString(txtItemName.Tag)
                 dgvItem(cItemID, intRowIndex).Value = Val(txtItemName.Tag)
                 dgvItem(cItemID, intRowIndex).Tag = 0
                 If txtItemName.Tag IsNot Nothing Then

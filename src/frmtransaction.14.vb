@@ -143,7 +143,7 @@ Partial Public Class frmtransaction
                 '*******Entered######'
                 DGVItem.Item(2, intRowIndexOnAWB).Value = txtItemName.Text.ToString
                 StrLastAddeddItemForPOleDisplay = txtItemName.Text.ToString
-                DGVItem.Item(2, intRowIndexOnAWB).Tag = txtItemName.Tag.ToString
+                DGVItem.Item(2, intRowIndexOnAWB).Tag = Convert.ToString(txtItemName.Tag)
                 If Not txtItemName.Tag Is Nothing Then
                     DGVItem.Item(2, intRowIndexOnAWB).Tag = txtItemName.Tag
                 Else
