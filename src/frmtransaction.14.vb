@@ -132,7 +132,7 @@ Partial Public Class frmtransaction
 
 
             If blnItemEntered = False Then
-                If Not Val(DGVItem.Item(1, intRowIndexOnAWB).Tag) = 0 Then AddRow(DGVItem)
+                If Not Val(DGVItem.Item(1, intRowIndexOnAWB).Tag) = 0 Then AddRow(DGVItem) : intRowIndexOnAWB = DGVItem.RowCount - 1
 
                 ' Column 0 gets the zero-based row index.
                 DGVItem.Item(0, intRowIndexOnAWB).Value = intRowIndexOnAWB
