@@ -274,7 +274,7 @@ Partial Public Class frmInwardtransaction
                             dgvItemMaster.Rows.Add("PRI:" & FormatAmt(Val(Val(rs("RateInclusivePurchase"))), DCSApp.Gdecimal), rs("RateInclusivePurchase"))
                             cboTaxInclusive.Text = IIf(Val(rs("RateInclusivePurchase")) = 1, "Inclusive", "Exclusive")
                     End Select
-                    dgvItemMaster.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), DCSApp.Gdecimal), rs("CRate"))
+                    Dim iCRateRow As Integer = dgvItemMaster.Rows.Add("CRATE" & FormatAmt(Val(rs("CRate")), DCSApp.Gdecimal), rs("CRate"))
                     dgvItemMaster.Rows.Add("PRATE" & FormatAmt(Val(rs("PRate")), DCSApp.Gdecimal), rs("PRate"))
                     dgvItemMaster.Rows.Add("UnitID" & FormatAmt(Val(rs("UNITID")), DCSApp.Gdecimal), rs("UNITID"))
                     If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
@@ -295,14 +295,11 @@ Partial Public Class frmInwardtransaction
                     Else
                         dgvItemMaster.Rows.Add("FloodCessPer:" & FormatAmt(Val(0), DCSApp.Gdecimal), 0)
                     End If
-                    ' Rows are added in a fixed order, so these indexes mean different rows
-                    ' depending on voucher type. With the five sale-rate rows there are 21 rows,
-                    ' and 13 to 15 are CRATE, PRATE and UnitID. Without them there are 16 rows,
-                    ' and 13 to 15 are AgentCom, Coolie and FloodCess. Every path adds at least 16
-                    ' rows, so these indexes always exist.
-                    dgvItemMaster.Rows(15).Visible = False
-                    dgvItemMaster.Rows(14).Visible = False
-                    dgvItemMaster.Rows(13).Visible = False
+                    ' These indices count rows from the CRATE row, so they fall on CRATE, PRATE
+                    ' and UnitID however many rate rows were added above.
+                    dgvItemMaster.Rows(iCRateRow + 2).Visible = False
+                    dgvItemMaster.Rows(iCRateRow + 1).Visible = False
+                    dgvItemMaster.Rows(iCRateRow).Visible = False
                     If CalledFromBatchCode = False Then txtSearch.Text = rs("Itemcode")
                     txtItemName.Tag = Val(rs("ItemID"))
                     ' The stock ID stored here is what a later "<AutoBatch>" search reads back.
