@@ -94,9 +94,9 @@ Partial Public Class frmTouchEntry
 
     Private Sub frmTouchEntry_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' This runs before any check, so the pole display shows closed even if the close is
-            ' cancelled.
-            WriteToPoleDisplay("Counter", "CLOSED")
+            ' With no open balance the close goes ahead without a question, so the display is
+            ' told "CLOSED" here. With an open balance it is told so only after Yes below.
+            If Val(lblBalance.Text) <= 0 Then WriteToPoleDisplay("Counter", "CLOSED")
             If mytrans.blnDontCloseSalesWithItems Then
                 For i As Integer = 0 To dgvItem.RowCount - 1
                     ' A row with an item ID in the column 1 Tag but 0 in COldItem was added in
@@ -112,6 +112,7 @@ Partial Public Class frmTouchEntry
             ' Closing with an open balance needs confirmation. No answer keeps the form open.
             If Val(lblBalance.Text) > 0 Then
                 If MsgBox("You Are About To Close The Window.Are You Sure?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    WriteToPoleDisplay("Counter", "CLOSED")
                     If mytrans.blnShowSecondScreen = True Then
                         ShowSecondScreen("Closed")
                     End If

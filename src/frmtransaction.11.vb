@@ -70,11 +70,13 @@ Partial Public Class frmtransaction
                     End If
                 Next
             End If
-            WriteToPoleDisplay("Counter", "CLOSED")
+            ' The display is told "CLOSED" only once the close goes ahead.
+            If Val(lblBalance.Text) <= 0 Then WriteToPoleDisplay("Counter", "CLOSED")
             ' A positive balance means a bill is open, so closing needs confirmation. Answering No
             ' cancels the close.
             If Val(lblBalance.Text) > 0 Then
                 If MsgBox("You Are About To Close The Window.Are You Sure?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    WriteToPoleDisplay("Counter", "CLOSED")
                     If mytrans.blnShowSecondScreen Then
                         ShowSecondScreen("Closed")
                     End If
