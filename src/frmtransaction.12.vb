@@ -316,11 +316,11 @@ Partial Public Class frmtransaction
     Private Sub txtRate_TextChanged(sender As Object, e As System.EventArgs) Handles txtrate.TextChanged
         On Error Resume Next
         ' For parent type 2 with the panel or rate fixer shown, a rate set while another control
-        ' is active exits before calcItemAmount. Only typing in the rate box recalculates the
-        ' amount then.
+        ' is active recalculates the amount but skips the profit. Only typing in the rate box
+        ' shows the profit then.
         If mytrans.MParentVchTypeID = 2 Then
             If panelProfit.Visible = True Or mytrans.blnShowRateFixer = True Then
-                If Me.ActiveControl.Name <> txtrate.Name Then Exit Sub
+                If Me.ActiveControl.Name <> txtrate.Name Then calcItemAmount() : Exit Sub
                 Call ShowItemProfit(Val(txtSearch.Tag), Val(txtrate.Text), 0)
             End If
         End If
