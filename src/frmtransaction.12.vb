@@ -430,7 +430,7 @@ Partial Public Class frmtransaction
                 calculateBillProfit()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Function
 
