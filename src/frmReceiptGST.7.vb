@@ -450,7 +450,7 @@ Partial Public Class frmReceiptGST
             objLedger.Focus()
             objLedger.formpassed = Nothing
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -484,7 +484,7 @@ Partial Public Class frmReceiptGST
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 

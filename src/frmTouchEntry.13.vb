@@ -474,7 +474,6 @@ Partial Public Class frmTouchEntry
 
                 frmLedger.MdiParent = frmMDIParent
                 ' The ledger form is shown inside the main MDI window before it loads the record.
-                ' Errors here are dropped silently.
                 frmLedger.Show()
 
                 frmLedger.Loadwindow(True, LedID, "Customer")
@@ -488,7 +487,7 @@ Partial Public Class frmTouchEntry
                 MsgBox("Select ParyName And Edit", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
 

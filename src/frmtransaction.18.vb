@@ -239,6 +239,7 @@ Partial Public Class frmtransaction
             Cursor = Cursors.Default
         Catch Ex As Exception
             Cursor = Cursors.Default
+            MsgBox(Ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -273,7 +274,9 @@ Partial Public Class frmtransaction
                 MsgBox("Select PartyName And Edit", MsgBoxStyle.Information)
             End If
 
-        Catch
+        Catch ex As Exception
+            Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
