@@ -66,15 +66,6 @@ Partial Public Class frmtransaction
             Else
                 dgv.SetValue(cCGST, "INTERSTATE")
             End If
-            ' A GST number of five or more characters marks the bill as B2B before the interstate
-            ' check is reached.
-            If Val(Len(txtGSTNo.Text)) >= 5 Then
-                dgv.SetValue(cSGST, "GSTR1 B2B")
-            ElseIf dgv.GetValue(cCGST) = "INTERSTATE" And Val(BalanceAmt) > 250000 Then
-                dgv.SetValue(cSGST, "GSTR1 B2CL")
-            Else
-                dgv.SetValue(cSGST, "GSTR1 B2CS")
-            End If
             DBLGROSSAMOUNT = 0
             DBLITEMDISCTOTAL = 0
             dblDisctotalAmount = 0
@@ -485,6 +476,15 @@ Partial Public Class frmtransaction
                 End If
             End If
             BalanceAmt = FormatAmt(Val(BalanceAmt), "")
+            ' BalanceAmt now holds this bill's balance, so the B2CL test compares against it. A GST
+            ' number of five or more characters marks the bill as B2B before the interstate check.
+            If Val(Len(txtGSTNo.Text)) >= 5 Then
+                dgv.SetValue(cSGST, "GSTR1 B2B")
+            ElseIf dgv.GetValue(cCGST) = "INTERSTATE" And Val(BalanceAmt) > 250000 Then
+                dgv.SetValue(cSGST, "GSTR1 B2CL")
+            Else
+                dgv.SetValue(cSGST, "GSTR1 B2CS")
+            End If
             If dgv.GetValue(cItemID) = "ITEM" Then
                 dgv.SetValue(2, dblCommissionAmt)
 
