@@ -157,17 +157,6 @@ Partial Public Class frmReceiptGST
                 dgv.SetValue(14, "INTERSTATE")
             End If
 
-            ' A GSTIN of five or more characters makes the invoice B2B regardless of state or
-            ' amount.
-            If Val(Len(txtGSTNo.Text)) >= 5 Then
-
-                dgv.SetValue(13, "GSTR1 B2B")
-            ElseIf dgv.GetValue(14) = "INTERSTATE" And Val(lblBalance.Text) > 250000 Then
-                dgv.SetValue(13, "GSTR1 B2CL")
-            Else
-                dgv.SetValue(13, "GSTR1 B2CS")
-
-            End If
 
 
             Dim dblDisamt As Double = 0
@@ -322,6 +311,17 @@ Partial Public Class frmReceiptGST
             dgv.SetValue(1, FormatAmt(Val(Val(dBlGrossAmt)), DCSApp.Gdecimal))
             Dim cs As Double = FormatAmt(Val(dblNetAmount), "")
             lblBalance.Text = Format(Val(cs), DCSApp.GBizAmt)
+            ' lblBalance now holds this voucher's balance, so the B2CL test compares against it. A
+            ' GSTIN of five or more characters makes the invoice B2B regardless of state or amount.
+            If Val(Len(txtGSTNo.Text)) >= 5 Then
+
+                dgv.SetValue(13, "GSTR1 B2B")
+            ElseIf dgv.GetValue(14) = "INTERSTATE" And Val(lblBalance.Text) > 250000 Then
+                dgv.SetValue(13, "GSTR1 B2CL")
+            Else
+                dgv.SetValue(13, "GSTR1 B2CS")
+
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
