@@ -44,16 +44,6 @@ Partial Public Class frmTouchEntry
             Else
                 dgv.SetValue(cCGST, "INTERSTATE")
             End If
-            ' A GST number of five or more characters makes the bill B2B. Otherwise, interstate
-            ' bills over 250000 are B2CL. lblBalance still holds the previous calculation's
-            ' balance at this point, because it is recomputed further down.
-            If Val(Len(txtGSTNo.Text)) >= 5 Then
-                dgv.SetValue(cSGST, "GSTR1 B2B")
-            ElseIf dgv.GetValue(cCGST) = "INTERSTATE" And Val(lblBalance.Text) > 250000 Then
-                dgv.SetValue(cSGST, "GSTR1 B2CL")
-            Else
-                dgv.SetValue(cSGST, "GSTR1 B2CS")
-            End If
             Dim dblblrate3 As Double = 0, dblCGSTAmount As Double = 0, dblSGSTAmount As Double = 0,
            dblIGSTAmount As Double = 0,
            dblTotalSalesAmt As Double = 0, dblNonTaxable As Double = 0,
@@ -442,6 +432,15 @@ Partial Public Class frmTouchEntry
                 End If
             End If
             lblBalance.Text = FormatAmt(Val(lblBalance.Text), "")
+            ' A GST number of five or more characters makes the bill B2B. Otherwise, interstate
+            ' bills over 250000 are B2CL, judged on the balance just computed.
+            If Val(Len(txtGSTNo.Text)) >= 5 Then
+                dgv.SetValue(cSGST, "GSTR1 B2B")
+            ElseIf dgv.GetValue(cCGST) = "INTERSTATE" And Val(lblBalance.Text) > 250000 Then
+                dgv.SetValue(cSGST, "GSTR1 B2CL")
+            Else
+                dgv.SetValue(cSGST, "GSTR1 B2CS")
+            End If
             If mytrans.blnShowSecondScreen Then
                 ' The customer screen was cleared at the start and is redrawn only for a positive
                 ' balance.
