@@ -301,4 +301,17 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Purchase_Item_Search_Takes_A_Percent_Sign()
+        Session.Login()
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   w.txtSearch.Text = "5%off"
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+               End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
 End Class
