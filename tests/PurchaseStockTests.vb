@@ -314,4 +314,24 @@ Public Class PurchaseStockTests
         Assert.True(m = "", m)
     End Sub
 
+    <Fact>
+    Public Sub Opening_Stock_Line_Of_An_Item_In_Stock_Shows_Its_Details_When_Clicked()
+        Session.Login()
+        Dim c = Code("OL")
+        NewItem(c, "100")
+        Dim w = OpenInward(2)
+        UI.Run(Sub()
+                   AddLine(w, c, 10, 80)
+                   w.btnSave.PerformClick()
+               End Sub)
+        UI.TakeMessages()
+        w = OpenInward(1005)
+        UI.Run(Sub()
+                   AddLine(w, c, 3, 50)
+                   ClickCell(w.DGVItem, "ItemName", 0)
+               End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+        Assert.Equal(c & " ITEM", UI.Run(Function() w.dgvItemMaster(1, 0).Value & ""))
+    End Sub
 End Class
