@@ -78,6 +78,7 @@ Partial Public Class frmItemBatch
       If MblnEditMode = False Then
         If isDuplicateBatchExists(Trim(txtBoxBatchCode.Text.ToString), StrItemCode) Then
           MessageBox.Show("Batchcode already Exist for item : " & StrItemCode, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+          txtBoxBatchCode.SelectionStart = 0
           txtBoxBatchCode.SelectionLength = Len(txtBoxBatchCode.Text)
           lblBoxBatchCode.Focus()
           ' Cancelling keeps the user in the batch code field until the duplicate is changed.
@@ -104,6 +105,7 @@ Partial Public Class frmItemBatch
       If MblnEditMode = False Then
         If isDuplicateBatchExists(Trim(txtPacketBatchCode.Text.ToString), StrItemCode) Then
           MessageBox.Show("Batchcode already Exist for item : " & StrItemCode, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+          txtPacketBatchCode.SelectionStart = 0
           txtPacketBatchCode.SelectionLength = Len(txtPacketBatchCode.Text)
           lblPacketbatchCode.Focus()
           e.Cancel = True
@@ -131,6 +133,7 @@ Partial Public Class frmItemBatch
       If MblnEditMode = False Then
         If isDuplicateBatchExists(Trim(txtBatchCode.Text.ToString), StrItemCode) Then
           MessageBox.Show("Batchcode already Exist for item : " & StrItemCode, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+          txtBatchCode.SelectionStart = 0
           txtBatchCode.SelectionLength = Len(txtBatchCode.Text)
           e.Cancel = True
           Exit Sub
