@@ -989,7 +989,7 @@ Public Class frmSearchFast
                         finfo.Focus()
                         ' Sets the start to day 1 of the to-date's month, so the analysis opens on
                         ' that month up to the to-date.
-                        finfo.dtpFromDate.Value = CDate("01-" & Month(finfo.dtpToDate.Value) & "-" & Year(finfo.dtpToDate.Value))
+                        finfo.dtpFromDate.Value = New Date(Year(finfo.dtpToDate.Value), Month(finfo.dtpToDate.Value), 1)
 
                         finfo.fillItemGrid(Convert.ToInt32(DGVsearch.CurrentRow.Cells(0).Value.ToString))
                         ' The button name, not its caption, picks the analysis mode: btn1 gives 0,
