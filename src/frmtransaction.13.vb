@@ -21,9 +21,8 @@ Partial Public Class frmtransaction
                     Dim obj As New frmItemAnalysis
                     obj.Show()
                     obj.Focus()
-                    ' Sets the from-date to the first day of the to-date's month. The string is
-                    ' converted by the current culture, so day-first order is assumed.
-                    obj.dtpFromDate.Value = "01-" & Month(obj.dtpToDate.Value) & "-" & Year(obj.dtpToDate.Value)
+                    ' Sets the from-date to the first day of the to-date's month.
+                    obj.dtpFromDate.Value = New Date(Year(obj.dtpToDate.Value), Month(obj.dtpToDate.Value), 1)
                     obj.fillItemGrid(lItemID)
 
                     obj.Loadwindow(lItemID, "", 0, "", "", "")
