@@ -1,5 +1,9 @@
 Partial Public Class frmItemBatch
     Inherits System.Windows.Forms.Form
+
+    ' The box MRP entered before the MRP-based discount, and the text that the discount last wrote.
+    Private dblBoxMRPBase As Double = 0
+    Private strBoxMRPLast As String = Nothing
 #Region "User Functions..."
 
 
@@ -84,16 +88,18 @@ Partial Public Class frmItemBatch
                 ' Price list 2 discounts down from the MRP. For example, an MRP of 500 at 10%
                 ' gives 450.00.
                 Case 2  'MRP
-                    txtBoxSrate1.Text = Format(Val(txtBoxMRP.Text) - (Val(txtBoxMRP.Text) * Val(txtBoxSrate1Per.Text) / 100), "#0.00")
-                    txtBoxSrate2.Text = Format(Val(txtBoxMRP.Text) - (Val(txtBoxMRP.Text) * Val(txtBoxSrate2Per.Text) / 100), "#0.00")
-                    txtBoxSrate3.Text = Format(Val(txtBoxMRP.Text) - (Val(txtBoxMRP.Text) * Val(txtBoxSrate3Per.Text) / 100), "#0.00")
-                    txtBoxSrate4.Text = Format(Val(txtBoxMRP.Text) - (Val(txtBoxMRP.Text) * Val(txtBoxSrate4Per.Text) / 100), "#0.00")
-                    txtBoxSrate5.Text = Format(Val(txtBoxMRP.Text) - (Val(txtBoxMRP.Text) * Val(txtBoxSrate5Per.Text) / 100), "#0.00")
+                    If txtBoxMRP.Text <> strBoxMRPLast Then dblBoxMRPBase = Val(txtBoxMRP.Text)
+                    txtBoxSrate1.Text = Format(dblBoxMRPBase - (dblBoxMRPBase * Val(txtBoxSrate1Per.Text) / 100), "#0.00")
+                    txtBoxSrate2.Text = Format(dblBoxMRPBase - (dblBoxMRPBase * Val(txtBoxSrate2Per.Text) / 100), "#0.00")
+                    txtBoxSrate3.Text = Format(dblBoxMRPBase - (dblBoxMRPBase * Val(txtBoxSrate3Per.Text) / 100), "#0.00")
+                    txtBoxSrate4.Text = Format(dblBoxMRPBase - (dblBoxMRPBase * Val(txtBoxSrate4Per.Text) / 100), "#0.00")
+                    txtBoxSrate5.Text = Format(dblBoxMRPBase - (dblBoxMRPBase * Val(txtBoxSrate5Per.Text) / 100), "#0.00")
                     If Val(txtBoxMRPPer.Text) <> 0 Then
-                        ' The selling rates above were computed from the MRP as it was before this
-                        ' line changes it.
-                        txtBoxMRP.Text = Format(Val(txtBoxMRP.Text) - (Val(txtBoxMRP.Text) * Val(txtBoxMRPPer.Text) / 100), "#0.00")
+                        ' The rates and the MRP are taken from the MRP base, so repeated calls
+                        ' give the same MRP.
+                        txtBoxMRP.Text = Format(dblBoxMRPBase - (dblBoxMRPBase * Val(txtBoxMRPPer.Text) / 100), "#0.00")
                     End If
+                    strBoxMRPLast = txtBoxMRP.Text
                 ' Price list 1 marks up from the tax-inclusive rate. Only rates with a positive
                 ' percentage are rewritten, so the others keep what was typed.
                 Case 1
