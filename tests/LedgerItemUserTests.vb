@@ -62,12 +62,10 @@ Public Class LedgerItemUserTests
         Assert.True(m = "", m)
     End Sub
 
-    <Fact>
-    Public Sub Batch_Created_For_An_Item()
-        Session.Login()
-        Dim code = "BT" & Now.Ticks Mod 100000000
+    ''' <summary>Saves a new item of a batch mode (and unit, when given) in the item master. The batch window opens as a dialog
+    ''' once the item is saved; it is filled after the dialog watcher returns: batch B1 at rate 40, MRP 60, sale rate 55.</summary>
+    Private Shared Function SaveBatchItem(code As String, name As String, mode As String, Optional unit As Integer = -1) As Boolean
         Dim shown As Boolean
-        ' The batch window opens as a dialog once the item is saved; it is filled after the dialog watcher returns.
         UI.OnDialog = Sub(d)
                           Dim b = TryCast(d, frmItemBatch)
                           If b Is Nothing Then Return
@@ -85,18 +83,67 @@ Public Class LedgerItemUserTests
                        LoadForm("ITEMMASTER", False, 0)
                        Dim f = Opened(Of frmItemMaster)()
                        f.txtItemCode.Text = code
-                       f.txtItemName.Text = code & " RICE"
-                       f.cmbBatchMode.SelectItem(clsBatchModes.BatchWithSingleMRP)
+                       f.txtItemName.Text = name
+                       f.cmbBatchMode.SelectItem(mode)
+                       If unit >= 0 Then f.cmbUnit.SelectItem(unit)
                        f.btnSave.PerformClick()
                    End Sub)
         Finally
             UI.OnDialog = Nothing
         End Try
-        Assert.True(shown, UI.TakeMessages())
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub Batch_Created_For_An_Item()
+        Session.Login()
+        Dim code = "BT" & Now.Ticks Mod 100000000
+        Assert.True(SaveBatchItem(code, code & " RICE", clsBatchModes.BatchWithSingleMRP), UI.TakeMessages())
         Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
         Assert.Equal(55D, CDec(Session.Scalar("select Srate1 from tblItemStock where BatchCode='" & code & "B1' and ItemID=" & id)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Batch_Saved_Again_After_A_Save_Refused_For_A_Blank_MRP_Updates_The_Batch()
+        Session.Login()
+        Dim code = "BM" & Now.Ticks Mod 100000000
+        ' The batch window at the item's save makes batch B1 at MRP 60.
+        SaveBatchItem(code, code & " OIL", clsBatchModes.BatchWithMultiMRP, 1)
+        Dim id = Session.Scalar("select ItemID from tblItemMaster where ItemCode='" & code & "'")
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblItemStock where ItemID=" & id)))
+        UI.TakeMessages()
+        ' Edit in the item's batch grid: a save with the MRP blanked is refused, then the MRP is put back and the rate changed.
+        Dim edited = False
+        UI.OnDialog = Sub(d)
+                          Dim b = TryCast(d, frmItemBatch)
+                          If b Is Nothing Then Return
+                          b.BeginInvoke(New MethodInvoker(Sub()
+                                                              b.txtMRP.Text = ""
+                                                              b.cmdSave.PerformClick()
+                                                              b.txtMRP.Text = "60" : b.txtSRate1.Text = "58"
+                                                              b.cmdSave.PerformClick()
+                                                              edited = True
+                                                              ' A save refused leaves the window open.
+                                                              If b.Visible Then b.DialogResult = DialogResult.Cancel
+                                                          End Sub))
+                      End Sub
+        Try
+            UI.Run(Sub()
+                       LoadForm("ITEMMASTER", True, CLng(id))
+                       Dim g = Opened(Of frmItemMaster)().dgvBatchDetails
+                       g.CurrentCell = g(g.ColumnCount - 1, 0)
+                       GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(g.ColumnCount - 1, 0)})
+                   End Sub)
+        Finally
+            UI.OnDialog = Nothing
+        End Try
+        Dim m = UI.TakeMessages()
+        Assert.True(edited, m)
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblItemStock where ItemID=" & id)))
+        Assert.Equal(58D, CDec(Session.Scalar("select Srate1 from tblItemStock where ItemID=" & id)))
+        Assert.Contains("Enter MRP", m)
     End Sub
 
     <Fact>
