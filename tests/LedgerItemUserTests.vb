@@ -147,6 +147,22 @@ Public Class LedgerItemUserTests
     End Sub
 
     <Fact>
+    Public Sub Item_History_From_The_Item_Master_Opens_On_The_First_Of_The_Month()
+        Session.Login()
+        Dim code = "IH" & Now.Ticks Mod 100000000
+        Dim id = NewItem(code, "30")
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", True, id)
+                   Opened(Of frmItemMaster)().BtnItemHistory.PerformClick()
+                   Dim h = Application.OpenForms.OfType(Of frmItemAnalysis).Last
+                   Dim upTo = h.dtpToDate.Value
+                   Dim from = h.dtpFromDate.Value
+                   h.Close()
+                   Assert.Equal(New Date(upTo.Year, upTo.Month, 1), from.Date)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Offer_Items_Add_To_Its_Grid_And_The_Offer_Is_Saved()
         Session.Login()
         Dim code = "OF" & Now.Ticks Mod 100000000
