@@ -188,9 +188,9 @@ Partial Public Class frmReceiptGST
                 Else
                     ' StreamWriter with a path overwrites the file, so each print replaces the
                     ' previous layout.
-                    Dim writer As New StreamWriter(strReportFile)
-                    Await writer.WriteLineAsync(strReportData)
-                    writer.Close()
+                    Using writer As New StreamWriter(strReportFile)
+                        Await writer.WriteLineAsync(strReportData)
+                    End Using
                 End If
             End If
 
