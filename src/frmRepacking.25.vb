@@ -112,9 +112,9 @@ Partial Public Class frmRepacking
                 If strReportData = "" Then
                     blnReportSchemeNotExist = True
                 Else
-                    Dim writer As New System.IO.StreamWriter(strReportFile)
-                    Await writer.WriteLineAsync(strReportData)
-                    writer.Close()
+                    Using writer As New System.IO.StreamWriter(strReportFile)
+                        Await writer.WriteLineAsync(strReportData)
+                    End Using
                 End If
             End If
             If mytrans.BLNPRINTCONFIRMATION Or mytrans.BLNPRINTIMMEDIATELY Or BlnTestPrint Or mytrans.BLNSHOWPREVIEW Then
