@@ -26,12 +26,11 @@ Partial Public Class frmtransaction
                 If StrReportData = "" Then
                     BlnNoData = True
                 Else
-                    Dim fs As System.IO.StreamWriter
                     ' This overwrites the report file; with no layout it is not rewritten and the
                     ' previous file remains.
-                    fs = New System.IO.StreamWriter(StrReportPath)
-                    Await fs.WriteLineAsync(StrReportData)
-                    fs.Close()
+                    Using fs As New System.IO.StreamWriter(StrReportPath)
+                        Await fs.WriteLineAsync(StrReportData)
+                    End Using
                 End If
             End If
 
