@@ -133,9 +133,9 @@ Partial Public Class frmReportDesigner
 
     Private Async Function WriteTextAsync(filePath As String, text As String) As Task
         Try
-            Dim sourceWriter As New StreamWriter(filePath)
-            Await sourceWriter.WriteLineAsync(text)
-            sourceWriter.Close()
+            Using sourceWriter As New StreamWriter(filePath)
+                Await sourceWriter.WriteLineAsync(text)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
