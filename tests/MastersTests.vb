@@ -299,6 +299,26 @@ Public Class MastersTests
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
+    ''' <summary>Picking SMS with no SMS settings stored yet and saving a template stores it as SMS (id 3), not over the WhatsApp settings (id 1).</summary>
+    <Fact>
+    Public Sub Messaging_Sms_Template_Saves_Apart_From_The_WhatsApp_Settings()
+        Session.Login()
+        Dim body = "Sms " & Now.Ticks Mod 100000000
+        Call New sqlControl().Execute("delete from tblMessagingMaster where UniQueID=3")
+        Dim f = Open(Of frmMessagingMaster)("MessagingMaster")
+        UI.Run(Sub()
+                   f.rbtnSMS.PerformClick()
+                   f.cbowhentosendsms.SelectedIndex = 0
+                   f.lstVchtypes.SetItemChecked(1, True)
+                   f.txtTemplate.Text = body
+                   f.btnaddSMStoGrid.PerformClick()
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal("SMS ( Short Messaging Service) API", Session.Scalar("select MessagingAppName from tblMessagingMaster where UniQueID=3 and MessageBody='" & body & "'"))
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblMessagingMaster where UniQueID=1 and MessageBody='" & body & "'")))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
     <Fact>
     Public Sub Currency_Exchange_Rate_Saves_For_Its_Currency()
         Session.Login()
