@@ -30,6 +30,39 @@ Public Class LedgerItemUserTests
         Assert.True(m = "", m)
     End Sub
 
+    ''' <summary>With cost centres on, an opening-balance row that names a cost centre but has no amount posts no voucher.</summary>
+    <Fact>
+    Public Sub Cost_Centre_Opening_Row_Without_An_Amount_Posts_No_Voucher()
+        Session.Login()
+        Dim name = "CCOP" & Now.Ticks Mod 100000000
+        Dim cc = CStr(Session.Scalar("select top 1 CCName from tblCostCentre order by CCID"))
+        Dim before = DCSApp.BlnCostCentre
+        Try
+            UI.Run(Sub()
+                       DCSApp.BlnCostCentre = True
+                       Assert.True(LoadForm("LEDGER", False, 0), UI.TakeMessages())
+                       Dim f = Opened(Of frmLedger)()
+                       f.txtName.Text = name
+                       f.txtAliasName.Text = name
+                       f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                       f.dgvOpening.Rows.Add(2)
+                       f.loadOpeningdetails()
+                       f.dgvOpening.Rows(0).Cells("CostCentre").Value = cc
+                       f.dgvOpening.Rows(0).Cells("Credit").Value = "300"
+                       f.dgvOpening.Rows(1).Cells("CostCentre").Value = cc
+                       f.btnOkOpen.PerformClick()
+                       f.btnSave.PerformClick()
+                   End Sub)
+        Finally
+            DCSApp.BlnCostCentre = before
+        End Try
+        Dim lid = Session.Scalar("select LID from tblLedger where LName='" & name & "'")
+        Assert.True(lid IsNot Nothing, UI.TakeMessages())
+        Assert.Equal(300D, CDec(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=1005 and RefID=" & lid)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
     <Fact>
     Public Sub Item_Saved_With_Its_Rates_And_Reopened()
         Session.Login()
