@@ -436,7 +436,7 @@ Partial Public Class frmInwardtransaction
         If cmbUnit.SelectedIndex < 0 Then Exit Sub
         ' The Tag holds "itemID-unitID" for the list that is already loaded, and an unchanged pair
         ' skips the reload.
-        If (cboBatch.Tag.ToString = (txtItemName.Tag & "-" & cmbUnit.ItemData(cmbUnit.SelectedIndex).ToString)) Then Exit Sub
+        If cboBatch.Tag IsNot Nothing AndAlso (cboBatch.Tag.ToString = (txtItemName.Tag & "-" & cmbUnit.ItemData(cmbUnit.SelectedIndex).ToString)) Then Exit Sub
         If Val(txtItemName.Tag) = 0 Then Exit Sub
         Dim strQy As String = ""
         Dim blnUnitExists As Boolean
