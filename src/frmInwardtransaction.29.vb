@@ -227,8 +227,7 @@ Partial Public Class frmInwardtransaction
                         Dim strIncludingPrice As Double = calcItemAmount()
                         txtSrate1.Text = Format(Val(strIncludingPrice) + (Val(strIncludingPrice) * Val(txtSrate1Per.Text) / 100), DCSApp.GBizAmtClc)
                     Case 2 'MRP Margin
-                        ' This case is not passed through Format, so it shows full precision.
-                        txtSrate1.Text = (Val(txtMRP.Text) - (Val(txtMRP.Text) * Val(txtSrate1Per.Text) / 100))
+                        txtSrate1.Text = Format(Val(txtMRP.Text) - (Val(txtMRP.Text) * Val(txtSrate1Per.Text) / 100), DCSApp.GBizAmtClc)
                 End Select
             End If
             'validate entry
@@ -421,8 +420,8 @@ Partial Public Class frmInwardtransaction
                         Dim strIncludingPrice As Double = calcItemAmount()
                         txtSrate2.Text = Format(Val(strIncludingPrice) + (Val(strIncludingPrice) * Val(txtSrate2Per.Text) / 100), DCSApp.GBizAmtClc)
                     Case 2 'MRP Margin
-                        ' MRP 200 at 10% gives 180. As in rate 1, the result is not formatted.
-                        txtSrate2.Text = (Val(txtMRP.Text) - (Val(txtMRP.Text) * Val(txtSrate2Per.Text) / 100))
+                        ' MRP 200 at 10% gives 180.
+                        txtSrate2.Text = Format(Val(txtMRP.Text) - (Val(txtMRP.Text) * Val(txtSrate2Per.Text) / 100), DCSApp.GBizAmtClc)
                 End Select
             End If
 
