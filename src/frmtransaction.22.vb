@@ -108,7 +108,7 @@ Partial Public Class frmtransaction
             gobjprint.PartyName = txtpartyName.Text
             gobjprint.PartyCode = txtpartySearch.Text
             gobjprint.TAXTYPE = dgv.GetValue(cSGST).ToString
-            gobjprint.PlaceOfSale = cmbStateCode.ItemData(cmbStateCode.SelectedIndex).ToString & "-" & cmbStateCode.Text
+            If cmbStateCode.SelectedIndex >= 0 Then gobjprint.PlaceOfSale = cmbStateCode.ItemData(cmbStateCode.SelectedIndex).ToString & "-" & cmbStateCode.Text Else gobjprint.PlaceOfSale = cmbStateCode.Text
             gobjprint.PartyGSTIN = txtGSTNo.Text
             gobjprint.PriceList = cmbPriceList.Text
 
@@ -125,10 +125,10 @@ Partial Public Class frmtransaction
 
                     If IsDBNull(rspartyObj("Phone")) = False Then gobjprint.PhoneNo = rspartyObj("Phone") & " " & rspartyObj("MobileNo")
                     If IsDBNull(rspartyObj("fax")) = False Then gobjprint.TinNo = rspartyObj("fax")
-                    gobjprint.PartyName = rspartyObj("LName")
-                    gobjprint.PartyCode = rspartyObj("LAliasName")
-                    gobjprint.emailID = rspartyObj("EmailAddress")
-                    gobjprint.PartyAddress = rspartyObj("address")
+                    gobjprint.PartyName = rspartyObj("LName") & ""
+                    gobjprint.PartyCode = rspartyObj("LAliasName") & ""
+                    gobjprint.emailID = rspartyObj("EmailAddress") & ""
+                    gobjprint.PartyAddress = rspartyObj("address") & ""
                 End If
             Else
                 gobjprint.PartyAddress = Trim(txtpartyAddress.Text)
@@ -332,7 +332,7 @@ Partial Public Class frmtransaction
             Do While Not RSItems.eof()
                 With gobjprint
                     .SlNo(lngItemCounts) = lngOrgItemCounts
-                    .ScheduleNo(lngItemCounts) = RSItems("HSNCODE")
+                    .ScheduleNo(lngItemCounts) = RSItems("HSNCODE") & ""
                     .Mnf(lngItemCounts) = RSItems("MnfName")
                     If Blntestprint = True Then
                         .ItemName(lngItemCounts) = "Test Item Name"
