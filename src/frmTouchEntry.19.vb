@@ -133,9 +133,9 @@ Partial Public Class frmTouchEntry
                         If Not IsDBNull(rsParty("Address")) Then .PartyAddress = IIf(Trim(txtpartyAddress.Text) <> "", txtpartyAddress.Text, rsParty("Address"))
                         If Not IsDBNull(rsParty("Phone")) Then .PhoneNo = rsParty("MobileNo")
                         If Not IsDBNull(rsParty("fax")) Then .TinNo = rsParty("fax")
-                        .PartyName = rsParty("LName")
-                        .PartyCode = rsParty("LAliasName")
-                        .emailID = rsParty("EmailAddress")
+                        .PartyName = rsParty("LName") & ""
+                        .PartyCode = rsParty("LAliasName") & ""
+                        .emailID = rsParty("EmailAddress") & ""
                     End If
                 Else
                     .PartyAddress = Trim(txtpartyAddress.Text)
@@ -332,7 +332,7 @@ Partial Public Class frmTouchEntry
                     ' keep the cleared value from the ReDim, and that is what the SlNo <= 0
                     ' checks below rely on.
                     .SlNo(i) = k
-                    .ScheduleNo(i) = rsPrint("HSNCODE")
+                    .ScheduleNo(i) = rsPrint("HSNCODE") & ""
                     .Mnf(i) = rsPrint("MnfName")
                     ' In a test print, splitting works on the fixed 14-character name, not the
                     ' real one.
