@@ -84,9 +84,9 @@ Partial Public Class frmReceiptGST
                         End If
                         If IsDBNull(rsledger.Item("Phone")) = False Then .PhoneNo = rsledger.Item("Phone") & " " & rsledger.Item("MobileNo")
                         If IsDBNull(rsledger.Item("fax")) = False Then .TinNo = rsledger.Item("fax")
-                        .PartyName = rsledger.Item("LName")
-                        .PartyCode = rsledger.Item("LAliasName")
-                        .emailID = rsledger.Item("EmailAddress")
+                        .PartyName = rsledger.Item("LName") & ""
+                        .PartyCode = rsledger.Item("LAliasName") & ""
+                        .emailID = rsledger.Item("EmailAddress") & ""
                     End If
                 Else
                     .PartyAddress = ""
@@ -212,10 +212,10 @@ Partial Public Class frmReceiptGST
 
                         If IsDBNull(rsledger.Item("Phone")) = False Then .PhoneNo = rsledger.Item("Phone") & " " & rsledger.Item("MobileNo")
                         If IsDBNull(rsledger.Item("fax")) = False Then .TinNo = rsledger.Item("fax")
-                        .PartyName = rsledger.Item("LName")
-                        .PartyCode = rsledger.Item("LAliasName")
+                        .PartyName = rsledger.Item("LName") & ""
+                        .PartyCode = rsledger.Item("LAliasName") & ""
 
-                        .emailID = rsledger.Item("EmailAddress")
+                        .emailID = rsledger.Item("EmailAddress") & ""
                     End If
 
                 End If
