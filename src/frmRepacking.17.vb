@@ -285,7 +285,7 @@ Partial Public Class frmRepacking
                     ' Printed serial numbers are renumbered 1, 2, 3 in read order, not taken from
                     ' the stored SlNo.
                     .SlNo(lngRow) = CStr(lngRow)
-                    .ScheduleNo(lngRow) = rsItems.Item("HSNCODE")
+                    .ScheduleNo(lngRow) = rsItems.Item("HSNCODE") & ""
                     .Mnf(lngRow) = rsItems.Item("MnfName")
                     .ItemName(lngRow) = rsItems.Item("ItemName")
                     .ItemCode(lngRow) = rsItems.Item("ItemCode")
