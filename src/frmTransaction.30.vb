@@ -45,11 +45,11 @@ Partial Public Class frmtransaction
                 If Me.mytrans.blnAutoSendSMS Then
                     btnSMS_Click(Nothing, Nothing)
                 End If
+                WriteToPoleDisplay("Inv# " & txtvchnoPrefix.Text + txtVchNo.Text, lblBalance.Text)
                 Me.clearControl()
                 If Me.BlnrefreshItemSearchWindow Then
                     BindSubwindow()
                 End If
-                WriteToPoleDisplay("Inv# " & txtvchnoPrefix.Text + txtVchNo.Text, lblBalance.Text)
                 Me.LoadWindow(MVchType, False, -1, "", False, MVchTypeID, MParentVchTypeID, -1, False)
                 If txtVchNo.Enabled = True And txtVchNo.Visible = True Then
                     txtVchNo.Focus()
