@@ -188,9 +188,6 @@ Partial Public Class frmtransaction
         Dim response As System.Net.HttpWebResponse = Nothing
         Try
 
-            ' Lowercases the whole URL, query values included.
-            url = url.ToLower
-
             Dim request As System.Net.HttpWebRequest =
        DirectCast(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
             response = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
@@ -198,6 +195,8 @@ Partial Public Class frmtransaction
 
             'Return the text of the response.
             Dim json As String = reader.ReadToEnd()
+            reader.Close()
+            response.Close()
 
             Dim js As New System.Web.Script.Serialization.JavaScriptSerializer()
             Dim dict As Dictionary(Of String, String) =
