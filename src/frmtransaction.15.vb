@@ -23,7 +23,7 @@ Partial Public Class frmtransaction
                         ' Quotes in the batch key are doubled before being placed in the SQL text.
                         ' The cost is the average rate from the day-wise stock table, for entries
                         ' on or before the voucher date.
-                        sql.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select top 1 m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & BatchUnique.Replace("'", "''") & "' or m.Unit2Batchunique ='" & BatchUnique.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & BatchUnique.Replace("'", "''") & "' )  and Itemid = " & Val(DGVItem.Item(cItemID, mIndx).Value.ToString).ToString)
+                        sql.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select top 1 m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & BatchUnique.Replace("'", "''") & "' or m.Unit2Batchunique ='" & BatchUnique.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & BatchUnique.Replace("'", "''") & "' )  and Itemid = " & Val(DGVItem.Item(cItemID, mIndx).Value.ToString).ToString & " order by vchdate desc")
                         ' When no average-rate row is found, the cost rate already held in the
                         ' grid's own cost column is used instead.
                         If Not sql.eof Then
