@@ -186,7 +186,7 @@ Partial Public Class frmRepacking
                         Dim rs As New sqlControl
                         ' This rs is a separate sqlControl declared inside the Case block. The
                         ' transactional rs used for the writes is not touched by this lookup.
-                        rs.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strbatch.Replace("'", "''") & "' )  and Itemid = " & Val(DGVItem.Item(18, intCntr2).Value.ToString).ToString)
+                        rs.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strbatch.Replace("'", "''") & "' )  and Itemid = " & Val(DGVItem.Item(18, intCntr2).Value.ToString).ToString & " order by vchdate desc")
                         If Not rs.eof Then
                             WeightedAvgrate = rs("WACrate")
                         Else
@@ -292,7 +292,7 @@ Partial Public Class frmRepacking
                         Case 1, 3
                             'WITH subquery
                             Dim rs As New sqlControl
-                            rs.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strbatch.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItemRaw.Item(16, intCntr2).Value.ToString).ToString)
+                            rs.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strbatch.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItemRaw.Item(16, intCntr2).Value.ToString).ToString & " order by vchdate desc")
                             If Not rs.eof Then
                                 WeightedAvgrate = rs("WACrate")
                             Else
@@ -379,7 +379,7 @@ Partial Public Class frmRepacking
                             Case 1, 3
                                 'WITH subquery
                                 Dim rs As New sqlControl
-                                rs.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strbatch.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItemScrap.Item(16, intCntr2).Value.ToString).ToString)
+                                rs.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strbatch.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strbatch.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItemScrap.Item(16, intCntr2).Value.ToString).ToString & " order by vchdate desc")
                                 If Not rs.eof Then
                                     WeightedAvgrate = rs("WACrate")
                                 Else
