@@ -287,7 +287,7 @@ TryagainforMax:
                             Await AddLog("Check Stock Average Perday for weighted average Cost rate", False)
                             Dim rswaCRate As New sqlControl
 
-                            rswaCRate.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit2Batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & Batchuni.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItem(cItemID, n).Value.ToString).ToString)
+                            rswaCRate.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit2Batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & Batchuni.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItem(cItemID, n).Value.ToString).ToString & " order by vchdate desc")
 
                             If Not rswaCRate.eof Then
 
