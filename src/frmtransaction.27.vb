@@ -426,8 +426,7 @@ Partial Public Class frmtransaction
 
     ''' <summary>
     ''' The panel is 400 px narrower than the form and centred, which leaves 200 px on each side.
-    ''' The names are added to both autocomplete collections on every click, and nothing here clears
-    ''' them first.
+    ''' Both autocomplete collections are cleared and filled again on every click.
     ''' </summary>
     Private Sub btnLandingCost_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLandingCost.Click
         panelExtraCharges.Show()
@@ -442,6 +441,8 @@ Partial Public Class frmtransaction
 
         lblEcCharges.BackColor = My.Settings.MyContrastColor
 
+        MACSCSupplierName.Clear()
+        MACSCExpenseLedger.Clear()
         addAutocomplete(MACSCSupplierName, " Select dbo.tblLedger.LName FROM            dbo.tblLedger INNER JOIN dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE(dbo.tblAccountGroup.AccountGroupID = 11) Order by dbo.tblLedger.LName")
         addAutocomplete(MACSCExpenseLedger, " Select dbo.tblLedger.LName FROM            dbo.tblLedger INNER JOIN dbo.tblAccountGroup ON dbo.tblLedger.AccountGroupID = dbo.tblAccountGroup.AccountGroupID WHERE(dbo.tblAccountGroup.AccountGroupID = 9) Order by dbo.tblLedger.LName")
         dgvExtraCharges.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
