@@ -237,7 +237,7 @@ Partial Public Class frmtransaction
         ' it stays open without a search.
         frmBarCode.Show()
         Try
-            Dim ID As Integer = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+            Dim ID As Integer = Val(Convert.ToString(dgvSubMenu.Rows(dgvSubMenu.CurrentCell.RowIndex).Cells(0).Value))
 
 
             frmBarCode.loadwindow(2, 0, 0, "")
