@@ -144,6 +144,7 @@ Partial Public Class frmtransaction
                         Me.LoadWindow(mytrans.MVchType, False, 0, "", False, mytrans.MVchTypeID, mytrans.MParentVchTypeID, -1, False)
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
 
                     If rs.RecordCount > 0 Then
