@@ -35,8 +35,10 @@ Partial Public Class frmTouchEntry
                 Catch ex As Exception
                     Me.Cursor = Cursors.Default
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
-                ' This runs after the Try/Catch, so the notice depends only on rs.RecordCount.
+                ' This runs only when every step above succeeded. It depends only on
+                ' rs.RecordCount.
                 If rs.RecordCount > 0 Then
                     NotifyIcon("Voucher Cancel", "Voucher cancelled", 5000)
                 End If
