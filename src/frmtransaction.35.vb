@@ -37,7 +37,7 @@ Partial Public Class frmtransaction
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
