@@ -82,6 +82,7 @@ Partial Public Class frmRepacking
                 Await ShowWindowsPrint(True)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
