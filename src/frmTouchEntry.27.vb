@@ -2,8 +2,8 @@ Partial Public Class frmTouchEntry
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Errors from every branch, including the awaited print, are swallowed; the cursor is reset on
-    ''' both paths.
+    ''' Errors from every branch, including the awaited print, are shown in a message; the cursor is
+    ''' reset on both paths.
     ''' </summary>
     Private Async Sub btnTestPrint1_Click(sender As Object, e As EventArgs) Handles btnTestPrint1.Click
         Dim f As frmPrintDesigner
@@ -46,6 +46,7 @@ Partial Public Class frmTouchEntry
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
