@@ -148,7 +148,7 @@ fail:
 
         getBatchCodeFromWeighingMachine = ItemCode
 
-        retWeight = Val(Qty)
+        retWeight = CDbl(Qty)
         ' The rate is returned as printed, with no scaling.
         retrate = Val(rate)
 
