@@ -392,7 +392,7 @@ Partial Public Class frmtransaction
             Dim strRate As String = Val(Mid(batchcode, Lenstr1 + pos2 + lenstr3 + 1, pos3))
 
             getBatchCodeFromWeighingMachine = final2Index
-            retWeight = Val(strWeight)
+            retWeight = CDbl(strWeight)
             retrate = Val(strRate)
             retRateDecimal = Val(Mid(batchcode, Lenstr1 + pos2 + lenstr3 + pos3 + 1, lenstr4))
 
