@@ -266,7 +266,7 @@ Partial Public Class frmRepacking
         ' The result is the weight field text. retWeight receives the rate value and retrate the
         ' trailing field.
         getBatchCodeFromWeighingMachine = TBWeight
-        retWeight = Val(TBRate)
+        retWeight = CDbl(TBRate)
         retrate = Val(TBMRP)
         Exit Function
 ' On any error the message is shown and the function returns Nothing.
