@@ -334,4 +334,38 @@ Public Class PurchaseStockTests
         Assert.True(m = "", m)
         Assert.Equal(c & " ITEM", UI.Run(Function() w.dgvItemMaster(1, 0).Value & ""))
     End Sub
+
+    <Fact>
+    Public Sub Purchase_Bill_Rounded_Up_To_The_Half_And_To_Quarters_In_A_Middle_East_Currency()
+        Session.Login()
+        Dim c = Code("RO")
+        Dim id = NewItem(c, "200")
+        Dim mode = Num("select RoundOffMode from tblVchType where VchTypeID=2"), block = Num("select RoundOffBlock from tblVchType where VchTypeID=2")
+        Dim middleEast = DCSApp.BlnMiddleEastCurrency
+        Dim cn As New sqlControl
+        ' The bill saved for one piece at rate, as the window rounds it.
+        Dim bill = Function(rate As Double) As Double
+                       Dim w = OpenInward(2)
+                       UI.Run(Sub()
+                                  AddLine(w, c, 1, rate)
+                                  w.btnSave.PerformClick()
+                              End Sub)
+                       Return Num("select BillAmt from tblPurchase where InvId=(select max(InvId) from tblPurchaseItem where ItemId=" & id & ")")
+                   End Function
+        Try
+            ' Round up, block 0.50: 100.05 goes up to the half, not to the next whole unit.
+            cn.Execute("update tblVchType set RoundOffMode=2, RoundOffBlock=0.5 where VchTypeID=2")
+            Assert.Equal(100.5, bill(100.05))
+            ' Normal rounding in a Middle-East currency goes to quarters: 100.60 to 100.75, 100.80 to 101.
+            cn.Execute("update tblVchType set RoundOffMode=1 where VchTypeID=2")
+            ' The Middle-East currency setting, as the login reads it.
+            DCSApp.BlnMiddleEastCurrency = True
+            Assert.Equal({100.75, 101.0}, {bill(100.6), bill(100.8)})
+        Finally
+            cn.Execute("update tblVchType set RoundOffMode=" & mode & ", RoundOffBlock=" & block & " where VchTypeID=2")
+            DCSApp.BlnMiddleEastCurrency = middleEast
+        End Try
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class
