@@ -136,7 +136,7 @@ Partial Public Class frmtransaction
                         ' loaded.
                         rs.Execute("Update " & StrMastertableName & " set cancelled=1 where InvID=" & Val(txtVchNo.Tag))
                         Me.Hold = "Cancel"
-                        Await SaveToDatabase(False)
+                        If Not Await SaveToDatabase(False) Then Exit Sub
                         rs.Execute("Delete from tblvoucher where refid=" & Val(txtVchNo.Tag) & " and vchtypeID=" & mytrans.MVchTypeID)
                         If Val(txtGiftVoucherNo.Text) > 0 Then
                             rs.Execute("Update tblGiftVoucher Set STATUS='BILLCANCELLED',RedeemSalesID=0 where GiftVoucherNo=" & Val(txtGiftVoucherNo.Text) & " ")
