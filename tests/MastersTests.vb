@@ -217,6 +217,26 @@ Public Class MastersTests
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
+    <Fact>
+    Public Sub HSN_Tax_Row_Clicked_Below_The_First_Is_The_Row_Updated()
+        Session.Login()
+        Dim f = Open(Of frmHsnCode)("HSNCode")
+        Dim rows = UI.Run(Function()
+                              For i = 0 To 1
+                                  f.cboTaxClass.SelectedIndex = i
+                                  f.btnaddtoGrid.PerformClick()
+                              Next
+                              Dim before = f.dgvTaxDetails(0, 0).Value & ", " & f.dgvTaxDetails(0, 1).Value
+                              ' A click on the second row (beside its text), then Update as it is.
+                              f.dgvTaxDetails.CurrentCell = f.dgvTaxDetails(0, 1)
+                              GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgvTaxDetails, {New DataGridViewCellEventArgs(0, 1)})
+                              f.btnaddtoGrid.PerformClick()
+                              Return {before, f.dgvTaxDetails(0, 0).Value & ", " & f.dgvTaxDetails(0, 1).Value}
+                          End Function)
+        Assert.Equal("", UI.TakeMessages())
+        Assert.Equal(rows(0), rows(1))
+    End Sub
+
     ''' <summary>An item with one stock row (as the item master leaves it), code and name alike; gives its ItemID.</summary>
     Private Shared Function NewItem(code As String) As Long
         Dim id = CLng(Session.Scalar("select isnull(max(ItemID),0)+1 from tblItemMaster"))
