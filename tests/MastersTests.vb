@@ -301,6 +301,34 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub Employee_Photo_Is_Stored_Only_Once_One_Is_Chosen()
+        Session.Login()
+        Dim code = "P" & Now.Ticks Mod 100000000
+        Dim photos = "select count(*) from tblImageData where SourceWindow='Employee' and ImageName='" & code & "'"
+        Dim f = Open(Of frmEmployee)("Employee")
+        UI.Run(Sub()
+                   f.txtName.Text = "Photo " & code
+                   f.txtEmpCode.Text = code
+                   f.btnSave.PerformClick()
+               End Sub)
+        Dim id = Session.Scalar("select EmpID from tblEmployee where EmpCode='" & code & "'")
+        Assert.NotNull(id)
+        ' The placeholder picture is no photo.
+        Assert.Equal(0, CInt(Session.Scalar(photos)))
+        f = Open(Of frmEmployee)("Employee", CLng(id))
+        UI.Run(Sub()
+                   f.pbEmployee.Image = New Drawing.Bitmap(8, 8)
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(1, CInt(Session.Scalar(photos)))
+        ' Reopened with its photo, the employee saves again.
+        f = Open(Of frmEmployee)("Employee", CLng(id))
+        UI.Run(Sub() f.btnSave.PerformClick())
+        Assert.Equal(1, CInt(Session.Scalar(photos)))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
     Public Sub Messaging_Template_Saves_With_Its_Vouchers()
         Session.Login()
         Dim body = "Thanks " & Now.Ticks Mod 100000000
