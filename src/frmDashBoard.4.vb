@@ -198,12 +198,12 @@ Partial Public Class frmDashBoard
 
             ' Returning customers are those with sales in the window whose ledger EntryDate falls
             ' outside it. Grouping by ParentID alone gives one row covering the whole window.
-            strSQLquery = " SELECT        SUM(dbo.tblSales.BillAmt) AS BillAmt, dbo.tblVchType.ParentID, COUNT(dbo.tblSales.InvId) AS MyCount" & _
-                " FROM            dbo.tblSales INNER JOIN dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" & _
+            Dim strRecurring As String = " FROM            dbo.tblSales INNER JOIN dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" & _
                 " WHERE        (dbo.tblSales.Cancelled = 0) AND (dbo.tblSales.blnHold = 0) AND (dbo.tblSales.InvDate BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "' ) AND " & _
                 " (dbo.tblSales.LedgerId IN (SELECT        LID" & _
                 " FROM dbo.tblLedger" & _
-                " WHERE        (CONVERT(date, EntryDate, 102) NOT BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "')))" & _
+                " WHERE        (CONVERT(date, EntryDate, 102) NOT BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "')))"
+            strSQLquery = " SELECT        SUM(dbo.tblSales.BillAmt) AS BillAmt, dbo.tblVchType.ParentID, COUNT(dbo.tblSales.InvId) AS MyCount" & strRecurring & _
                 " GROUP BY dbo.tblVchType.ParentID" & _
                 " HAVING        (dbo.tblVchType.ParentID = 1) "
             cnt.Open(strSQLquery)
@@ -214,12 +214,8 @@ Partial Public Class frmDashBoard
             End If
 
 
-            strGraphQuery = "SELECT        COUNT(dbo.tblSales.InvId) AS MyCount, dbo.tblSales.InvDate" & _
-                " FROM            dbo.tblSales INNER JOIN dbo.tblVchType ON dbo.tblSales.VchTypeID = dbo.tblVchType.VchTypeID" & _
-                " WHERE        (dbo.tblSales.Cancelled = 0) AND (dbo.tblSales.blnHold = 0) AND (dbo.tblSales.InvDate BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "' ) AND " & _
-                " (dbo.tblSales.LedgerId IN (SELECT        LID" & _
-                " FROM dbo.tblLedger" & _
-                " WHERE        (CONVERT(date, EntryDate, 102) NOT BETWEEN '" & Format(mfromdate, "dd/MMM/yyyy") & "' AND '" & Format(MTodate, "dd/MMM/yyyy") & "')))" & _
+            ' The chart counts the same sales per day.
+            strGraphQuery = "SELECT        COUNT(dbo.tblSales.InvId) AS MyCount, dbo.tblSales.InvDate" & strRecurring & _
                 " GROUP BY dbo.tblVchType.ParentID, dbo.tblSales.InvDate" & _
                 " HAVING        (dbo.tblVchType.ParentID = 1) "
             FillGraph(chartRepeatcustomer, strGraphQuery, "RangeColumn", "Date Wise Recurring Customer", "InvDate", "MyCount")

@@ -321,7 +321,6 @@ Public Class frmImportExportJson
         Catch ex As Exception
             txtWarnings.Text = ex.Message
             MDetailsRowIndex = -1
-            Me.Cursor = Cursors.Default
         Finally
             Me.Cursor = Cursors.Default
         End Try
