@@ -591,7 +591,7 @@ Partial Class frmOffers
         '
         'dtpBoundaryToTime
         '
-        Me.dtpBoundaryToTime.CustomFormat = "HH:mm:sss"
+        Me.dtpBoundaryToTime.CustomFormat = "HH:mm:ss"
         Me.dtpBoundaryToTime.FocusBackColor = System.Drawing.Color.White
         Me.dtpBoundaryToTime.FocusForeColor = System.Drawing.Color.Black
         Me.dtpBoundaryToTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
@@ -611,7 +611,7 @@ Partial Class frmOffers
         Me.dtpBoundaryFromTime.CalendarTitleBackColor = System.Drawing.Color.White
         Me.dtpBoundaryFromTime.CalendarTitleForeColor = System.Drawing.Color.Black
         Me.dtpBoundaryFromTime.CalendarTrailingForeColor = System.Drawing.Color.Black
-        Me.dtpBoundaryFromTime.CustomFormat = "HH:mm:sss"
+        Me.dtpBoundaryFromTime.CustomFormat = "HH:mm:ss"
         Me.dtpBoundaryFromTime.FocusBackColor = System.Drawing.Color.White
         Me.dtpBoundaryFromTime.FocusForeColor = System.Drawing.Color.Black
         Me.dtpBoundaryFromTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
