@@ -375,7 +375,6 @@ Partial Public Class frmOffers
                     ShowSubWindow(s.Text)
                 End If
             End If
-            ShowSubWindow(s.Text)
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
