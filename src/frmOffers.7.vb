@@ -97,7 +97,7 @@ Partial Public Class frmOffers
 
             BtnAddCate.Text = "Update"
             CurRowPos = e.RowIndex
-            cboCategory.SelectItem(Val(Me.DGVCategoryWiseLaw.Item("CateName", e.RowIndex).Value))
+            cboCategory.SelectItem(Val(Me.DGVCategoryWiseLaw.Item("CateName", e.RowIndex).Tag))
             Me.txtSalesValueCate.Text = Val(Me.DGVCategoryWiseLaw.Item("CateSaleValue", e.RowIndex).Value)
             Me.txtSaleQtyCate.Text = Val(Me.DGVCategoryWiseLaw.Item("CateQty", e.RowIndex).Value)
             Me.txtPointsCate.Text = Val(Me.DGVCategoryWiseLaw.Item("CatePoint", e.RowIndex).Value)
