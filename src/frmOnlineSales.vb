@@ -118,10 +118,10 @@ Public Class frmOnlineSales
             lblError.Text = ex.Message
         End Try
         Dim cmd = New SqlCommand(sql, cn)
-        ' The date goes in as day/short month name/year text, and SQL Server converts it to
-        ' compare with VchDate. The parameter is added even for the undated item query, which
+        ' The date goes in as a date value with no time of day and is compared with VchDate.
+        ' The parameter is added even for the undated item query, which
         ' never refers to it.
-        cmd.Parameters.AddWithValue("@VchDate", Format(dtpdate.Value, "dd/MMM/yyyy"))
+        cmd.Parameters.AddWithValue("@VchDate", dtpdate.Value.Date)
         Dim dr As SqlDataReader = cmd.ExecuteReader()
         Try
         Dim data As New List(Of ClsItems)
@@ -172,20 +172,23 @@ Public Class frmOnlineSales
 
         Dim json_data As String = JsonConvert.SerializeObject(data)
         ' Adding "items"
+            If TextBoxDCS1.Text = "" Then Throw New InvalidOperationException(lblError.Text)
             TextBoxDCS1.Text = TextBoxDCS1.Text & ",""Items"":" & json_data & "}"
 
             cn.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             lblError.Text = ex.Message
+            cn.Dispose()
             Me.Cursor = Cursors.Default
+            If sender Is Timer1 Then Throw
         End Try
     End Sub
     Private Sub categoriesJson()
         Try
             Dim data As New List(Of ClsCategory)
             Dim data1 As New ClsCategory
-            Dim cn As New SqlConnection
+            Using cn As New SqlConnection
             cn.ConnectionString = My.Settings.ConnectionString
             cn.Open()
             Dim sql As String = ""
@@ -205,11 +208,11 @@ Public Class frmOnlineSales
             End If
 
             Dim cmd = New SqlCommand(sql, cn)
-            cmd.Parameters.AddWithValue("@VchDate", Format(dtpdate.Value, "dd/MMM/yyyy"))
+            cmd.Parameters.AddWithValue("@VchDate", dtpdate.Value.Date)
             Dim dr As SqlDataReader = cmd.ExecuteReader()
             While dr.Read()
                 Dim data2 As New ClsCategory
-                ' CInt fails on a NULL CategoryID. That failure is swallowed along with any other
+                ' CInt fails on a NULL CategoryID. That failure is reported along with any other
                 ' error here.
                 data2.CategoryID = CInt(dr("CategoryID"))
                 data2.CategoryName = CType(dr("Category"), String)
@@ -218,9 +221,11 @@ Public Class frmOnlineSales
             End While
             Dim json_data As String = JsonConvert.SerializeObject(data)
             TextBoxDCS1.Text = "{""categories"":" & json_data
+            End Using
 
         Catch ex As Exception
-
+            lblError.Text = ex.Message
+            TextBoxDCS1.Text = ""
         End Try
     End Sub
 
@@ -238,7 +243,7 @@ Public Class frmOnlineSales
             ' afterwards makes the interval count from the end of this sync.
             Timer1.Enabled = False
 
-            Call rptShowJson_click(Nothing, Nothing)
+            Call rptShowJson_click(Timer1, e)
             Call btnUploadToweb_Click(sender, e)
             Me.Cursor = Cursors.Default
             Timer1.Enabled = True
