@@ -20,7 +20,7 @@ Partial Public Class frmPrintDesigner
         Dim sPostfix As String
         Dim PrintStr As String
         Dim PrintStr2 As String
-        Dim strReplace() As String
+        Dim strReplace() As String = Split(" <ROW1> ", "<ROW1>")
         Dim sPreview As String
 
         Buffer = ""
