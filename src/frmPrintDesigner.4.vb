@@ -56,7 +56,7 @@ Partial Public Class frmPrintDesigner
             Case "VchDate"
                 Str1 = StrFillVariable & gobjprint.InvDate
             Case "VchTime"
-                Str1 = StrFillVariable & gobjprint.InvDate
+                Str1 = StrFillVariable & gobjprint.InvTime
             Case "PrintCopy"
                 Str1 = StrFillVariable & gobjprint.PrintCopy
             Case "PageNo"
