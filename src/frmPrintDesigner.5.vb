@@ -15,8 +15,10 @@ Partial Public Class frmPrintDesigner
     End Function
 
     Private Sub frmPrintDesigner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmPrintDesigner_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -67,7 +69,7 @@ Partial Public Class frmPrintDesigner
         Dim strDefaultDesign
 
         ' This depends on the item order in cboprintType. It reads whatever type is selected when
-        ' called, which is before SetformType applies the default printerType setting.
+        ' called; for a new scheme SetformType applies the default printerType before calling this.
         If cboprintType.SelectedIndex = 0 Then
             strDefaultDesign = "         <BIG>DEMO COMPANY</BIG>" & vbNewLine & _
                   "                 ADDRESS" & vbNewLine & _
@@ -99,7 +101,7 @@ Partial Public Class frmPrintDesigner
             "<CUTPAPER>"
         Else
             strDefaultDesign = _
-           "      <BIG>DEMO COMPANY/BIG>                       <PageNo>" & vbNewLine & _
+           "      <BIG>DEMO COMPANY</BIG>                      <PageNo>" & vbNewLine & _
             "                                      MOBILE NO., EMAIL ID" & vbNewLine & _
                                 "                                     <BIG>RETAIL INVOICE</BIG>  " & vbNewLine &
                                 "                                              <MOP>                                 " & vbNewLine & _
@@ -132,7 +134,7 @@ Partial Public Class frmPrintDesigner
             ' Overwrites the template chosen above, whatever the print type.
             Case 7, 8, 9, 10
                 strDefaultDesign = _
-                                     "                                       <BIG>DEMO COMPANY/BIG>                     " & vbNewLine & _
+                                     "                                       <BIG>DEMO COMPANY</BIG>                    " & vbNewLine & _
                                      "                      MOBILE NO., EMAIL ID" & vbNewLine & _
                                      "                     <BIG>RETAIL INVOICE</BIG>" & vbNewLine &
                                      "                                              <MOP>                                 " & vbNewLine & _
@@ -172,11 +174,13 @@ Partial Public Class frmPrintDesigner
             Dim RS As New sqlControl()
             RS.Open("Select * from tblReportXML where ReportID=" & PrintSchemeID)
             Dim ReportData As String = ""
-            ' Only the first matching row is read. With no row, txtDesign keeps the text from the
-            ' previous use of this hidden form.
+            ' Only the first matching row is read. With no row, txtDesign is cleared so the
+            ' defaults below apply.
             If Not RS.eof Then
                 txtDesign.Text = RS.Item("DesignData")
                 ReportData = RS.Item("ReportData")
+            Else
+                txtDesign.Text = ""
             End If
             txtDesign.Font = New Font("Courier New", 8, FontStyle.Regular)
             ' Defaults apply only when both the design text and the settings are empty. A row with
@@ -186,6 +190,7 @@ Partial Public Class frmPrintDesigner
                 ' here.
                 ReportData = "BLNDescription=False//BLNSLNOUNDER=False//LeftMargin=0//ColumnWidth=1//ItemLine=22//FooterLInes=2//reverseFeed=2//" &
                       "ForwardFeed=2//printCopies=2//CharWidth=2//FontName=DRAFT//FontSize=8//BlnNormal=CONDENSED//printerType=DOTMATRIX//ActivePrinter=//"
+                cboprintType.Text = "DOTMATRIX"
                 txtDesign.Text = GetDefaultSchemes()
 
             End If
@@ -193,6 +198,7 @@ Partial Public Class frmPrintDesigner
             Dim lineStr1() As String = Split(ReportData, "//")
             Dim linedata() As String
             Dim labelone As String = ""
+            Dim strStoredPrinter As String = ""
             Dim i As Long
             ' The trailing "//" makes Split return a final empty element, so the loop stops one
             ' short. For example, "A=1//B=2//" splits into 3 parts, UBound is 2, and only i = 0
@@ -238,6 +244,7 @@ Partial Public Class frmPrintDesigner
                         cboprintType.Text = linedata(1)
                     Case "ActivePrinter"
                         cboActivePrinter.Text = (linedata(1))
+                        strStoredPrinter = Replace(linedata(1), "<SystemDefaultPrinter>", "")
                 End Select
             Next i
 
@@ -246,6 +253,7 @@ Partial Public Class frmPrintDesigner
             'Code to add and select the Default Active Printer name in the list
             Dim strDefaultPrinter As String
             Dim DefaultPrinterIndex As Integer = -1
+            cboActivePrinter.Items.Clear()
             For i = 0 To Drawing.Printing.PrinterSettings.InstalledPrinters.Count - 1
                 strDefaultPrinter = Drawing.Printing.PrinterSettings.InstalledPrinters(i)
                 cboActivePrinter.AddItem(strDefaultPrinter, 0, strDefaultPrinter, -1)
@@ -259,7 +267,11 @@ Partial Public Class frmPrintDesigner
                 End If
             Next i
             cboActivePrinter.AddItem("<SystemDefaultPrinter>", 0, 1, -1)
-            If cboActivePrinter.Items.Count > 0 And DefaultPrinterIndex >= 0 Then cboActivePrinter.SelectedIndex = DefaultPrinterIndex
+            If strStoredPrinter <> "" Then
+                cboActivePrinter.Text = strStoredPrinter
+            ElseIf cboActivePrinter.Items.Count > 0 And DefaultPrinterIndex >= 0 Then
+                cboActivePrinter.SelectedIndex = DefaultPrinterIndex
+            End If
 
             If Blnshowpreview Then
                 ShowPreview()
