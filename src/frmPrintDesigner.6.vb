@@ -388,7 +388,7 @@ PROC_ERR:
             Dim ObjEntry1 As New sqlControl()
             qrystr = "Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, " & _
                 "BlnShowSerialNo,blnShowDescription) " & _
-                "Values ('mReportName'," & mVchtypeID & "," & 2 & ",'" & SaveString.Replace("'", "''") & "','" & txtDesign.Text.Replace("'", "''") & "'," & Val(txtCharwidth.Text) & "," & _
+                "Values ('mReportName'," & mVchtypeID & "," & 2 & ",'" & SaveString.Replace("'", "''") & "',N'" & txtDesign.Text.Replace("'", "''") & "'," & Val(txtCharwidth.Text) & "," & _
                 IIf(chkShowSerialNo.Checked, 1, 0) & "," & IIf(chkShowDescription.Checked, 1, 0) & ")"
             ObjEntry1.Execute(qrystr)
         End If
