@@ -51,10 +51,11 @@ Public Class frmProductGroup
                     ControlPassed.SelectItem(Val(mRefID))
                     If ControlPassed.Enabled And ControlPassed.Visible Then ControlPassed.Focus()
                     Me.Close()
-                End If
+                Else
                 ' Without a calling combo box, the form is cleared for another new entry.
                 Dim blnEditMode As Boolean = False
                 Loadwindow(blnEditMode)
+                End If
             Else
                 Me.Close()
             End If
