@@ -324,6 +324,7 @@ Public Class frmQuickSearch
                 Else
 
                 End If
+                Cursor = Cursors.Default
             Else
                 ' In data rows, column 1 is VchtypeID and column 2 is UniqueID.
                 iType = Trim(DGVSearch.Rows(e.RowIndex).Cells(1).Value.ToString)
