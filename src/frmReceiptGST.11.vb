@@ -76,6 +76,9 @@ Partial Public Class frmReceiptGST
                     If Not conTax.eof Then
                         taxLaliasName = conTax("LaliasName")
                         taxlid = conTax("lid")
+                    Else
+                        taxLaliasName = ""
+                        taxlid = 0
                     End If
                     arrstring = {"VATTax", Taxper, con("TaxAmount"), con("debitID"), con("DebitLedger"), taxlid, taxLaliasName}
                     dgvAccounts.Rows.Add(arrstring)
@@ -198,6 +201,7 @@ Partial Public Class frmReceiptGST
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub btnExcel_Click(sender As Object, e As EventArgs)
@@ -344,7 +348,7 @@ Partial Public Class frmReceiptGST
     End Sub
 
     Private Sub btnFill_MouseHover(sender As Object, e As EventArgs) Handles btnFill.MouseHover
-        ToolTip1.SetToolTip(btnTestPrint1, "Click here")
+        ToolTip1.SetToolTip(btnFill, "Click here")
     End Sub
 
     Private Function GetOutstandingAmount() As String
