@@ -69,7 +69,7 @@ Partial Public Class frmReceiptGST
                     "BillType,blnHold,EffectiveDate,partyCode,MobileNo,Email,TaxType,REconciled, Status,ChequeNo,AccLedgerID,DebitCredit,BankName,TransType,SalesTaxtype,CounterID,AdavancedMode,ChequeDate) " & _
                     " values(" & VchID & ",'" & Replace(txtvchnoPrefix.Text.ToString & txtVchNo.Text.ToString, "'", "''") & "'," & Val(txtVchNo.Text.ToString) & ",'" & Replace(Trim(txtvchnoPrefix.Text), "'", "''") & "','" & _
                         Format(dtpVchDate.Value, "dd/MMM/yyyy") & "','" & mytrans.MVchTypeID & "','" & cmbTaxMode.ItemData(cmbTaxMode.SelectedIndex) & "'," & MySalman & ",'" & _
-                        Replace("", "'", "''") & "'," & Val(dgv.GetValue(5).ToString) & "," & Val(dgv.GetValue(2).ToString) & ", " & Val(lblBalance.Text) & "," & PAYMode & "," & _
+                        Replace(txtpartySearch.Text.ToString, "'", "''") & "'," & Val(dgv.GetValue(5).ToString) & "," & Val(dgv.GetValue(2).ToString) & ", " & Val(lblBalance.Text) & "," & PAYMode & "," & _
                         cmbStaff.ItemData(cmbStaff.SelectedIndex) & "," & Val(dgv.GetValue(3).ToString) & "," & Val(dgv.GetValue(4).ToString) & ",'" & Replace(txtNarration.Text.ToString, "'", "''") & "'," & Val(txtVchNo.Text.ToString) & "," & _
                         Val(mytrans.MVchTypeID) & "," & cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex) & ",''," & DCSApp.strUserID & "," & Val(0) & "," & Val(dgv.GetValue(cLedgerid).ToString) & _
                         ",'" & Replace(txtRefNo.Text.ToString, "'", "''") & "','" & Format(dtpVchTime.Value, "HH:mm:ss") & "'," & cmbStateCode.ItemData(cmbStateCode.SelectedIndex) & ",'" & Replace(dgv.GetValue(13).ToString, "'", "''") & "'," & _
@@ -97,6 +97,7 @@ Partial Public Class frmReceiptGST
             End If
 
             If totalrowsaffected = 0 Then
+                If rs.BeginTrans = True Then rs.RollbackTrans = True
                 MsgBox("Please Save again", MsgBoxStyle.Critical)
                 Return False
             End If
