@@ -73,14 +73,13 @@ Partial Public Class frmReceiptGST
                     rs.Execute("Update tblAccVoucher set cancelled=1 where InvID=" & Val(txtVchNo.Tag))
 
                     MSTRhold = "Cancel"
-                    Await SaveToDatabase("Cancel")
+                    If Not Await SaveToDatabase("Cancel") Then Exit Sub
                     LoadWindow(mytrans.MVchType, False, 0, "", False, mytrans.MVchTypeID, mytrans.MParentVchTypeID, -1, False)
+                    ' This sits inside the Try, so it is reached only after the cancel and save succeed.
+                    NotifyIcon("Voucher Cancel", "Voucher cancelled", 5000)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
-                ' This sits outside the Try, so it is reached even after an error was shown, and
-                ' it depends only on rs having rows.
-                If rs.RecordCount > 0 Then NotifyIcon("Voucher Cancel", "Voucher cancelled", 5000)
             End If
 
         Else
@@ -160,8 +159,9 @@ Partial Public Class frmReceiptGST
             End If
 
         Catch ex As Exception
-            ' Print errors are not reported; only the cursor is restored.
+            ' Print errors are shown after the cursor is restored.
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Function
 
