@@ -31,7 +31,7 @@ Partial Public Class frmReceiptGST
             DGVItem.Item(1, DGVItem.Rows.Count - 1).Value = txtSearch.Text.ToString
             DGVItem.Item(1, DGVItem.Rows.Count - 1).Tag = Val(txtSearch.Tag)
             DGVItem.Item(2, DGVItem.Rows.Count - 1).Value = txtLedgerName.Text.ToString
-            DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = txtLedgerName.Tag.ToString
+            DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = Convert.ToString(txtLedgerName.Tag)
             If txtLedgerName.Tag IsNot Nothing Then
                 DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = txtLedgerName.Tag
             Else
