@@ -492,10 +492,10 @@ Partial Public Class frmRepacking
             myGroupItemID.Visible = False
             dgvItemRaw.Columns.Add(myGroupItemID)
             Dim myRateDummy As New DataGridViewTextBoxColumn
-            myRateInclusive.HeaderText = "RateDummy"
-            myRateInclusive.DataPropertyName = "RateDummy"
-            myRateInclusive.HeaderText = "RateDummy"
-            myRateInclusive.Name = "RateDummy"
+            myRateDummy.HeaderText = "RateDummy"
+            myRateDummy.DataPropertyName = "RateDummy"
+            myRateDummy.HeaderText = "RateDummy"
+            myRateDummy.Name = "RateDummy"
             myRateDummy.Visible = False
             Me.DGVItem.Columns.Add(myRateDummy)
 
@@ -813,10 +813,10 @@ Partial Public Class frmRepacking
             MyRawIColieAmount.Visible = False
             dgvItemRaw.Columns.Add(MyRawIColieAmount)
 
-            MyRawRateInclusive.HeaderText = "RateDummy"
-            MyRawRateInclusive.DataPropertyName = "RateDummy"
-            MyRawRateInclusive.HeaderText = "RateDummy"
-            MyRawRateInclusive.Name = "RateDummy"
+            MyRawDummy.HeaderText = "RateDummy"
+            MyRawDummy.DataPropertyName = "RateDummy"
+            MyRawDummy.HeaderText = "RateDummy"
+            MyRawDummy.Name = "RateDummy"
             MyRawDummy.Visible = False
             dgvItemRaw.Columns.Add(MyRawDummy)
 
@@ -1143,10 +1143,10 @@ Partial Public Class frmRepacking
                 MyScrapIColieAmount.Visible = False
                 Me.dgvItemScrap.Columns.Add(MyScrapIColieAmount)
 
-                MyScrapRateInclusive.HeaderText = "RateDummy"
-                MyScrapRateInclusive.DataPropertyName = "RateDummy"
-                MyScrapRateInclusive.HeaderText = "RateDummy"
-                MyScrapRateInclusive.Name = "RateDummy"
+                MyScrapDummy.HeaderText = "RateDummy"
+                MyScrapDummy.DataPropertyName = "RateDummy"
+                MyScrapDummy.HeaderText = "RateDummy"
+                MyScrapDummy.Name = "RateDummy"
                 MyScrapDummy.Visible = False
                 Me.dgvItemScrap.Columns.Add(MyScrapDummy)
                 dgvItemScrap.Refresh()
