@@ -50,11 +50,6 @@ Partial Public Class frmRepacking
             If InStr(mytrans.strsmartsearchQuery.ToUpper, "QTY", CompareMethod.Text) > 0 Then
                 BlnrefreshItemSearchWindow = True
             End If
-            ' The data source is assigned further down, so this column count comes from whatever
-            ' the grid was bound to before.
-            If dgvSubMenu.Columns.Count > 2 Then
-                dgvSubMenu.Columns(0).Visible = False
-            End If
             panelsearch.BackColor = dgvSubMenu.AlternatingRowsDefaultCellStyle.BackColor
 
 
@@ -84,6 +79,9 @@ Partial Public Class frmRepacking
                 cboSearchType.Text = mytrans.defaultcriteria
             End If
             dgvSubMenu.DataSource = bsdata.bsData
+            If dgvSubMenu.Columns.Count > 2 Then
+                dgvSubMenu.Columns(0).Visible = False
+            End If
             ' The loop starts at 1 because column 0 is the ID column handled above. Column names
             ' follow the query aliases, so they are compared in uppercase.
             For I = 1 To dgvSubMenu.Columns.Count - 1
