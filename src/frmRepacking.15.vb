@@ -16,7 +16,7 @@ Partial Public Class frmRepacking
         Try
             ' With no rows there is nothing selected, so nothing happens.
             If Val(dgvSubMenu.Rows.Count.ToString) < 1 Then Exit Sub
-            If dgvSubMenu.CurrentRow.Cells(1).Value.ToString Is Nothing Then Exit Sub
+            If dgvSubMenu.CurrentRow.Cells(1).Value Is Nothing OrElse dgvSubMenu.CurrentRow.Cells(1).Value.ToString = "" Then Exit Sub
             Dim icode As Long
             ' Cell 0 holds an ItemStockID, which is mapped to its ItemID before the item master
             ' opens.
@@ -38,6 +38,7 @@ Partial Public Class frmRepacking
             Dim ItemId As Integer = GetTableValue("tblItemStock", "ItemID", "where ItemStockID=" & StockID)
             LoadForm("ITEMANALYSIS", True, ItemId, False, 0, 0, False, False, Nothing, False, Nothing, "")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
 
