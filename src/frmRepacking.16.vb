@@ -345,10 +345,10 @@ EndRoundOfProcess:
                 dgv.SetValue(7, IIf(IsDBNull(rsSource("GrossAmt")), "0.00", rsSource("GrossAmt")))
                 dgv.SetValue(10, IIf(IsDBNull(rsSource("Taxable")), "0.00", rsSource("Taxable")))
                 dgv.SetValue(13, IIf(IsDBNull(rsSource("NonTaxable")), "0.00", rsSource("NonTaxable")))
-                dgv.SetValue(19, IIf(IsDBNull(rsSource("CGSTTotal")), "0.00", rsSource("CGSTTotal")))
+                dgv.SetValue(19, IIf(IsDBNull(rsSource("GSTTotal")), "0.00", rsSource("GSTTotal")))
 
                 dgv.SetValue(31, IIf(IsDBNull(rsSource("NetAmount")), "0.00", rsSource("NetAmount")))
-                txtNarration.Text = rsSource("UserNarration")
+                txtNarration.Text = IIf(IsDBNull(rsSource("UserNarration")), "", rsSource("UserNarration"))
                 lblBalance.Text = rsSource("NetAmount")
             End If
 
