@@ -354,13 +354,13 @@ Partial Public Class frmRepacking
             If e.KeyCode = Keys.Delete Then
                 If MsgBox("Do you want to remove this print scheme", vbQuestion + vbYesNo) = vbYes Then
                     ' The database row is deleted before the list entry is removed. Any error,
-                    ' including no selection, is dropped without a message.
+                    ' including no selection, is shown in a message.
                     rs.Execute("Delete from tblReportXML where reportID=" & cmbPrintScheme1.ItemData(cmbPrintScheme1.SelectedIndex))
                     Me.cmbPrintScheme1.Items.RemoveAt(cmbPrintScheme1.SelectedIndex)
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -377,7 +377,7 @@ Partial Public Class frmRepacking
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 End Class
