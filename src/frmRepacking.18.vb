@@ -174,7 +174,7 @@ Partial Public Class frmRepacking
                 End If
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Information)
             End Try
         End If
     End Sub
@@ -226,7 +226,7 @@ Partial Public Class frmRepacking
             MsgBox("Old Weighing machine format detected. please change to new with qty Field also", MsgBoxStyle.Critical)
 
             batchlen = Len(StrArr(0))
-
+            qtyArr = New String() {StrArr(0), ""}
         End If
         Arr = Split(StrArr(1), "=")
         weightLen = Val(Arr(1))
