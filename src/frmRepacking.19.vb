@@ -171,7 +171,7 @@ Partial Public Class frmRepacking
             End If
 
 
-            iStockID = Val(txtSearch.Tag)
+            iStockID = Val(txtSearchRaw.Tag)
             ' A value of -1 means no existing line for this stock ID, so a new line is filled.
             rowIndex = getrowIndexOnItemStockID(iStockID, dgvItemRaw)
 
@@ -204,7 +204,7 @@ Partial Public Class frmRepacking
                 dgvItemRaw(1, dgvItemRaw.Rows.Count - 1).Value = txtSearchRaw.Text.ToString
                 dgvItemRaw(1, dgvItemRaw.Rows.Count - 1).Tag = Val(txtSearchRaw.Tag)
                 dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Value = txtItemNameRaw.Text.ToString
-                dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Tag = txtItemNameRaw.Tag.ToString
+                dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Tag = txtItemNameRaw.Tag
 
                 ' A missing item Tag is stored as 0 instead of Nothing.
                 If txtItemNameRaw.Tag IsNot Nothing Then
@@ -257,9 +257,11 @@ Partial Public Class frmRepacking
         End Try
 
         ' This block runs even after an error in the block above, so a blank entry row is still
-        ' appended.
+        ' present at the end.
         Try
-            Call AddRow(dgvItemRaw)
+            If dgvItemRaw.RowCount = 0 OrElse Val(dgvItemRaw(1, dgvItemRaw.RowCount - 1).Tag) <> 0 Then
+                Call AddRow(dgvItemRaw)
+            End If
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information)
             Exit Sub
