@@ -95,7 +95,7 @@ Partial Public Class frmRepacking
                     Else
                         ' A fixed text fills the expiry slot when there is no expiry, so the rows
                         ' below keep their positions.
-                        dgvItemMaster.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                        dgvItemMaster.Rows.Add("ExpiryNA", "20-Jun-2025")
                     End If
                     Dim MRP As Double = rs("MRP")
                     Select Case MParentVchTypeID
