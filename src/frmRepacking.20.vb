@@ -2,8 +2,8 @@ Partial Public Class frmRepacking
     Inherits System.Windows.Forms.Form
 
     Private Sub btnFillScrap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFillScrap.Click
+        Dim blnaddlocation As Boolean
         Try
-            Dim blnaddlocation As Boolean
             Dim rowindex As Integer
             If txtItemNameScrap.Text.ToString = "" Then
                 mdlMain.NotifyIcon("ButtonFill", "Please enter Item details.", 5000)
@@ -65,7 +65,7 @@ Partial Public Class frmRepacking
                 dgvItemScrap.Item(1, dgvItemScrap.Rows.Count - 1).Value = txtSearchScrap.Text.ToString
                 dgvItemScrap.Item(1, dgvItemScrap.Rows.Count - 1).Tag = Val(txtSearchScrap.Tag)
                 dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Value = txtItemNameScrap.Text.ToString
-                dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag.ToString
+                dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag
                 If txtItemNameScrap.Tag IsNot Nothing Then
                     dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag
                 Else
@@ -119,7 +119,7 @@ Partial Public Class frmRepacking
         ' appended. Reaching the batch dialog or failing validation returns before this point, so
         ' no row is added then.
         Try 'to add next row for entry
-            Call AddRow(dgvItemScrap)
+            If Not blnaddlocation Then Call AddRow(dgvItemScrap)
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information)
             Exit Sub
