@@ -61,7 +61,7 @@ Partial Public Class frmRepacking
                     If Val(drTemp("BlnExpiry")) = 1 And IsDate(drTemp("ExpiryDate")) = True Then
                         DGVItem(4, DGVItem.Rows.Count - 1).Value = FormatDateTime(drTemp("ExpiryDate"), DateFormat.ShortDate)
                     Else
-                        dgvItemMaster.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                        DGVItem(4, DGVItem.Rows.Count - 1).Value = ""
                     End If
                     DGVItem(5, DGVItem.Rows.Count - 1).Value = drTemp("Unitname")
 
@@ -94,7 +94,6 @@ Partial Public Class frmRepacking
 
 
                     DGVItem(12, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowGrossValue), DCSApp.Gdecimal)
-                    DGVItem(13, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
 
                     ' Tax mode 0 means no tax. Mode 1 applies the single percent typed in
                     ' txtTaxPer to every row. Mode 2 uses each item's own rate. Any other mode
@@ -154,7 +153,6 @@ Partial Public Class frmRepacking
                         DGVItem(24, DGVItem.Rows.Count - 1).Value = 0
                         DGVItem(25, DGVItem.Rows.Count - 1).Value = 0
                     End If
-                    DGVItem(25, DGVItem.Rows.Count - 1).Value = 0
                     DGVItem(27, DGVItem.Rows.Count - 1).Value = 0
 
                     Added = True
@@ -176,6 +174,7 @@ Partial Public Class frmRepacking
                     dblGrossValueExclusive = DblRateExclusive * dblQty
 
                     dbltaxableValueAfterItemDiscount = dblGrossValueExclusive
+                    DGVItem(13, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
                     ' Tax is charged on the exclusive value. For example, 100 at 18% gives 18 tax
                     ' and a net of 118.
                     dbltaxAmount = dbltaxableValueAfterItemDiscount * dblTaxPer / 100
