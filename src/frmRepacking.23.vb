@@ -46,7 +46,7 @@ Partial Public Class frmRepacking
                 & "dbo.tblItemMaster.ItemCode, dbo.tblItemMaster.ItemName, dbo.tblItemMaster.ItemNameUniCode, " _
                 & "dbo.tblItemMaster.ItemCodeUniCode, tblSalesItem.BatchCode, tblSalesItem.Expiry, " _
                 & "dbo.tblCategories.Category, dbo.tblManufacturer.MnfName, SUM(tblSalesItem.Qty) " _
-                & "AS Qty, 0 AS Qty, tblSalesItem.Unit, " _
+                & "AS Qty, SUM(tblSalesItem.Free) AS Free, tblSalesItem.Unit, " _
                 & "tblSalesItem.Rate AS Rate, tblSalesItem.TaxPer, " _
                 & " " & FormatSQL("SUM(tblSalesItem.TaxAmount)") & " AS TaxAmount," & Format(0, DCSApp.GBizAmt) & " AS Discount," & FormatSQL(" tblSalesItem.MRP") _
                 & " as MRP," & Format(0, DCSApp.GBizAmt) & " as ItemDiscountPer," & Format(0, DCSApp.GBizAmt) & " AS ItemDiscount," & FormatSQL("SUM(tblSalesItem.ITaxableAmount)") & " AS ITaxableAmount," & FormatSQL(" SUM(tblSalesItem.INetAmount)") & " AS INetAmount, 0 as CGSTTaxPer," & Format(0, DCSApp.GBizAmt) & " AS CGSTTaxAmt, 0 as SGSTTaxPer," & Format(0, DCSApp.GBizAmt) & " AS SGSTTaxAmt, " _
