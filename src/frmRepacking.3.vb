@@ -184,14 +184,15 @@ Partial Public Class frmRepacking
                     dgvItemMasterRaw.Rows.Add("AgentCom" & ":" & FormatAmt(Val(rs.fields("agentCommPer")), DCSApp.Gdecimal), rs.fields("agentCommPer"))
                     dgvItemMasterRaw.Rows.Add("Coolie" & ":" & FormatAmt(Val(rs.fields("Coolie")), DCSApp.Gdecimal), rs.fields("Coolie"))
 
-                    ' Rows 9 to 11 are hidden by position, so what they hide depends on the rows
-                    ' above. With voucher type 20 the Prate row exists, and rows 9 to 11 are
-                    ' CRATE, PRATE and UnitID. Without it, every later row moves up one, and the
-                    ' hidden rows become PRATE, UnitID and CessPer. Adding or removing any earlier
+                    ' The CRATE, PRATE and UnitID rows are hidden by position. With voucher type
+                    ' 20 the Prate row exists, and they are rows 9 to 11. Without it, every later
+                    ' row moves up one, and they are rows 8 to 10. Adding or removing any earlier
                     ' row changes which rows are hidden.
-                    dgvItemMasterRaw.Rows(11).Visible = False
-                    dgvItemMasterRaw.Rows(10).Visible = False
-                    dgvItemMasterRaw.Rows(9).Visible = False
+                    Dim hideFromRaw As Integer = 9
+                    If MParentVchTypeID <> 20 Then hideFromRaw = 8
+                    dgvItemMasterRaw.Rows(hideFromRaw + 2).Visible = False
+                    dgvItemMasterRaw.Rows(hideFromRaw + 1).Visible = False
+                    dgvItemMasterRaw.Rows(hideFromRaw).Visible = False
 
                     txtSearchRaw.Text = rs.fields("Itemcode")
 
@@ -369,11 +370,13 @@ Partial Public Class frmRepacking
                     dgvItemMasterScrap.Rows.Add("AgentCom" & ":" & FormatAmt(Val(rs.fields("agentCommPer")), DCSApp.Gdecimal), rs.fields("agentCommPer"))
                     dgvItemMasterScrap.Rows.Add("Coolie" & ":" & FormatAmt(Val(rs.fields("Coolie")), DCSApp.Gdecimal), rs.fields("Coolie"))
 
-                    ' These are hidden by position, with the same shift as the raw grid when the
-                    ' Prate row is absent.
-                    dgvItemMasterScrap.Rows(11).Visible = False
-                    dgvItemMasterScrap.Rows(10).Visible = False
-                    dgvItemMasterScrap.Rows(9).Visible = False
+                    ' These are hidden by position, following the raw grid: rows 9 to 11, or 8 to
+                    ' 10 when the Prate row is absent.
+                    Dim hideFromScrap As Integer = 9
+                    If MParentVchTypeID <> 20 Then hideFromScrap = 8
+                    dgvItemMasterScrap.Rows(hideFromScrap + 2).Visible = False
+                    dgvItemMasterScrap.Rows(hideFromScrap + 1).Visible = False
+                    dgvItemMasterScrap.Rows(hideFromScrap).Visible = False
 
                     txtSearchScrap.Text = rs.fields("Itemcode")
 
