@@ -35,7 +35,7 @@ Partial Public Class frmRepacking
                 If Val(rs("BlnExpiry")) = 1 And IsDate(rs("ExpiryDate")) Then
                     dgvItemMaster.Rows.Add("Expiry" & FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate))
                 Else
-                    dgvItemMaster.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                    dgvItemMaster.Rows.Add("ExpiryNA", "20-Jun-2025")
 
                 End If
                 ' A null MRP cannot convert to Double, so it throws into the Catch and leaves the
@@ -112,7 +112,7 @@ Partial Public Class frmRepacking
                 ' rows would throw here.
                 dgvItemMaster.Rows(11).Visible = False : dgvItemMaster.Rows(10).Visible = False : dgvItemMaster.Rows(9).Visible = False
 
-                Exit Function
+                Return True
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
