@@ -179,8 +179,8 @@ Partial Public Class frmRepacking
                     rowAmountWithoutSchemeDiscount = Val(DGVItem.Item(22, i).Value)
 
                     ' Each row keeps either a taxable amount (column 13) or an exempt amount
-                    ' (column 23), never both. Column 14 > 0 decides which.
-                    If Val(DGVItem.Item(14, i).Value.ToString) > 0 Then
+                    ' (column 23), never both. Column 14 > 0 outside tax mode 0 decides which.
+                    If Val(DGVItem.Item(14, i).Value.ToString) > 0 And cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
                         rowTaxableVal = Val(DGVItem.Item(13, i).Value)
                         rowNonTaxableVal = 0
                     Else
