@@ -190,10 +190,10 @@ Partial Public Class frmRepacking
                     catdisc2 = Val(dgvItemRaw.Item(23, vcntRow).Value.ToString)
                     amount = Val(dgvItemRaw.Item(20, vcntRow).Value)
                     Dim taxable, tax As Double
-                    ' If column 12 is above zero, the row keeps its column 11 amount; otherwise it
-                    ' keeps its column 21 amount. The other column is zeroed, so each row holds
-                    ' only one of the two.
-                    If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 Then
+                    ' If column 12 is above zero and the tax mode is not 0, the row keeps its
+                    ' column 11 amount; otherwise it keeps its column 21 amount. The other column
+                    ' is zeroed, so each row holds only one of the two.
+                    If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 AndAlso CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) <> 0 Then
                         taxable = Val(dgvItemRaw.Item(11, vcntRow).Value)
                         tax = 0
                     Else
@@ -307,9 +307,8 @@ Partial Public Class frmRepacking
                 Dim dblprofit As Double = Val(dgvItemRaw.Item(9, vcnt).Value) * dblRowQty - Val(dgvItemRaw.Item(8, vcnt).Value) * dblRowQty
             Next
 
-            ' Val stops at the first comma, so a label reading "1,500,000,000" gives 1 and passes
-            ' this check.
-            If Val(lblBalance.Text) > 1000000000 Then
+            ' The check uses the balance computed above rather than the label text.
+            If dblBalance > 1000000000 Then
                 NotifyIcon("Sales Value Calculation", "Software is unable to calculate higher values than 100000000. Kindly limit the values or correct if given by mistake", 5000)
                 lblBalance.Text = "000"
             End If
