@@ -339,10 +339,10 @@ Partial Public Class frmRepacking
             ' as row 7 shows.
             dgvItemMaster.ColumnCount = 2
 
-            ' The tax% is read only when there are more than eight rows. Otherwise dblTaxPer keeps
+            ' The tax% is read only when there are more than seven rows. Otherwise dblTaxPer keeps
             ' its last value, which may have been set by the raw or scrap calculation because they
             ' share this field.
-            If dgvItemMaster.Rows.Count > 8 Then dblTaxPer = Val(dgvItemMaster.Item(1, 7).Value)
+            If dgvItemMaster.Rows.Count > 7 Then dblTaxPer = Val(dgvItemMaster.Item(1, 7).Value)
             dblQty = Val(txtQty.Text)
             DblRate = Val(txtrate.Text)
             dblGrossValue = Val(txtQty.Text) * Val(txtrate.Text)
@@ -351,7 +351,7 @@ Partial Public Class frmRepacking
 
             ' A value of 1 in row 8 marks the rate as tax-inclusive, so the rate is converted to
             ' exclusive before it is multiplied by the quantity.
-            If Val(dgvItemMaster.Item(1, 8).Value) = 1 Then
+            If dgvItemMaster.Rows.Count > 8 AndAlso Val(dgvItemMaster.Item(1, 8).Value) = 1 Then
                 DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
             Else
                 DblRateExclusive = DblRateAfterRDiscount
@@ -371,12 +371,16 @@ Partial Public Class frmRepacking
             txtNetAmount.Text = FormatAmt(dblInetamount, "")
             Dim _itemValueExclusiveOfTax = DblRateExclusive
 
-            ' The slab rate is looked up from the exclusive unit rate after the net amount has
-            ' already been computed. The new rate in row 7 only takes effect on the next run.
+            ' The slab rate is looked up from the exclusive unit rate, and the tax and net amount
+            ' are then recomputed with the new rate in row 7.
             If txtTaxPer.Tag <> "" Then
                 txtTaxPer.Text = getSlabbasedTaxRate(txtTaxPer.Tag.ToString, Val(_itemValueExclusiveOfTax))
                 dgvItemMaster.Item(1, 7).Value = txtTaxPer.Text.ToString
                 dgvItemMaster.Item(0, 7).Value = "Tax%:" & txtTaxPer.Text.ToString
+                dblTaxPer = Val(txtTaxPer.Text)
+                dbltaxAmount = dbltaxableValueAfterItemDiscount * dblTaxPer / 100
+                dblInetamount = dbltaxAmount + dbltaxableValueAfterItemDiscount
+                txtNetAmount.Text = FormatAmt(dblInetamount, "")
             End If
 
             CALCTOTAL()
@@ -427,7 +431,7 @@ Partial Public Class frmRepacking
                 dgvItemMasterScrap.Item(0, 7).Value = "Tax%:" & txtTaxPerScrap.Text.ToString
             End If
 
-            CALCTOTAL()
+            CALCTOTALScrap()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
