@@ -442,11 +442,11 @@ Partial Public Class frmReportDesigner
 
             If rList.Count > 0 Then
                 lastColPos = -1
-                ' The first row's Top is taken from the first item but never placed below 0. A
-                ' first item at Top 3 still starts the row at 0, while a negative Top is kept.
+                ' The first row's Top is taken from the first item but never placed above 0. A
+                ' first item at Top 3 starts the row at 3, while a negative Top becomes 0.
                 lastRowPos = rList(0).Top
 
-                If lastRowPos > 0 Then lastRowPos = 0
+                If lastRowPos < 0 Then lastRowPos = 0
 
                 lastHeight = rList(0).Height
                 For i As Integer = 0 To rList.Count - 1
