@@ -28,7 +28,7 @@ Partial Public Class frmReportDesigner
 
             Dim ob As New OpenFileDialog
 
-            ob.InitialDirectory = Application.ExecutablePath
+            ob.InitialDirectory = Application.StartupPath
             ob.CheckPathExists = True
             ob.AddExtension = True
             ob.SupportMultiDottedExtensions = False
@@ -44,7 +44,11 @@ Partial Public Class frmReportDesigner
                     Dim cell As DataGridViewImageCell
                     cell = CType(dgvSettings(e.ColumnIndex, e.RowIndex), DataGridViewImageCell)
                     Try
-                        cell.Value = Image.FromFile(ob.FileName)
+                        Dim oldImage As Image = TryCast(cell.Value, Image)
+                        Using img As Image = Image.FromFile(ob.FileName)
+                            cell.Value = New Bitmap(img)
+                        End Using
+                        If oldImage IsNot Nothing Then oldImage.Dispose()
                         cell.ToolTipText = ob.FileName
                     Catch ex As Exception
                         MsgBox("Invalid image " & ex.Message)
