@@ -23,6 +23,7 @@ Partial Public Class frmReportDesigner
             Next
             If hdr = False Then MsgBox("Atleast one header tag should be added. Please add a header tag and try again.") : Exit Function
 
+            hdr = False
             For Each obj In Me.pnlBody.Controls
                 If TypeOf (obj) Is ReportItemTextBoxDCS Then
                     If obj.name <> "" And obj.visible = True Then hdr = True : Exit For
@@ -30,6 +31,7 @@ Partial Public Class frmReportDesigner
             Next
             If hdr = False Then MsgBox("Atleast one header tag should be added. Please add a header tag and try again.") : Exit Function
 
+            hdr = False
             For Each obj In Me.pnlPageFooter.Controls
                 If TypeOf (obj) Is ReportTextBoxDCS Then
                     If obj.name <> "" And obj.visible = True Then hdr = True : Exit For
