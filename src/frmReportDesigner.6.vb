@@ -59,7 +59,7 @@ Partial Public Class frmReportDesigner
                             ' The row index keeps parameter names unique; for example, row 5 gives
                             ' @Field5.
                             Dim vParamName As String = "@Field" & i
-                            Dim vParamValue As String = dgvSettings.Item(1, i).Value.ToString
+                            Dim vParamValue As String = Convert.ToString(dgvSettings.Item(1, i).Value)
                             vFieldPart1 = "," & vColumn
                             vFieldPart2 = "," & vParamName
                             ' For example, column Title on row 3 adds ",[Title]=@Field3".
@@ -164,7 +164,7 @@ Partial Public Class frmReportDesigner
             Return vStringBuilder.ToString
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
-            Return ""
+            Throw
         End Try
     End Function
 
