@@ -76,7 +76,7 @@ Partial Class frmSearchFast
         Me.tblBottomPanel.Controls.Add(Me.btnprint, 4, 0)
         Me.tblBottomPanel.Controls.Add(Me.btnClose, 6, 0)
         Me.tblBottomPanel.Controls.Add(Me.btnDelete, 5, 0)
-        Me.tblBottomPanel.Controls.Add(Me.DGVsearch, 1, 3)
+        Me.tblBottomPanel.Controls.Add(Me.DGVsearch, 0, 4)
         Me.tblBottomPanel.Controls.Add(Me.txtSearch2, 1, 1)
         Me.tblBottomPanel.Controls.Add(Me.tlpBottomPanel, 0, 5)
         Me.tblBottomPanel.Controls.Add(Me.LabelDCS2, 0, 2)
