@@ -188,7 +188,7 @@ Public Class frmSoftwareFEatures
                 If CStr(UCase(dgvfeatures.Rows.Item(iRow).Cells(0).Value)).Contains(UCase(txtSearch.Text)) And txtSearch.Text <> "" Then
                     dgvfeatures.Rows(iRow).DefaultCellStyle.BackColor = Color.Red
                     dgvfeatures.Rows(iRow).Selected = True
-                    count = iRow
+                    If dgvfeatures.Rows(iRow).Visible Then count = iRow
                 ElseIf txtSearch.Text = "" Then
                     dgvfeatures.Rows(iRow).DefaultCellStyle.BackColor = Color.FromArgb(CType(CType(162, Byte), Integer), CType(CType(212, Byte), Integer), CType(CType(180, Byte), Integer))
 
@@ -199,7 +199,7 @@ Public Class frmSoftwareFEatures
                     dgvfeatures.Rows(iRow).Selected = False
                 End If
             Next
-            dgvfeatures.CurrentCell = dgvfeatures.Rows(count).Cells(0)
+            If dgvfeatures.Rows(count).Visible Then dgvfeatures.CurrentCell = dgvfeatures.Rows(count).Cells(0)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
