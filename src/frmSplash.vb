@@ -13,7 +13,7 @@ Public NotInheritable Class frmSplash
 
         ' A drawing error is swallowed, so the frame is skipped and the next tick tries again.
         Try
-            Dim myBrush As _
+            Using myBrush As _
                     New System.Drawing.Drawing2D.LinearGradientBrush _
                         (New Point(0, 0), _
                          New Point(Me.ClientSize.Width, 0), _
@@ -29,7 +29,7 @@ Public NotInheritable Class frmSplash
             e.Graphics.FillRectangle _
                 (myBrush, Me.ClientRectangle)
 
-            myBrush.Dispose()
+            End Using
 
 
             ' The stop moves 0.1 per paint and turns back once it passes either end, sweeping the
@@ -39,11 +39,13 @@ Public NotInheritable Class frmSplash
             If m_Middle > 1.0F OrElse _
                m_Middle < 0.0F Then
                 m_Delta = -m_Delta
+                m_Middle += m_Delta
             End If
-            Dim format As New StringFormat
+            Using format As New StringFormat
             format.Alignment = StringAlignment.Center
             format.LineAlignment = StringAlignment.Center
             e.Graphics.DrawString("", Font, Brushes.Black, Me.picCanvas.ClientSize.Width \ 2, Me.picCanvas.ClientSize.Height \ 2, format)
+            End Using
 
         Catch ex As Exception
 
