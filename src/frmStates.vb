@@ -56,7 +56,7 @@ Public Class frmStates
                 Exit Sub
             End If
             If cmbStateType.SelectedIndex < 0 Then cmbStateType.SelectedIndex = 0
-            If cmbCountry.SelectedIndex < 0 Then cmbCountry.SelectedIndex = 100
+            If cmbCountry.SelectedIndex < 0 Then cmbCountry.SelectItem(DCSApp.CountryID)
             Me.Cursor = Cursors.WaitCursor
             If MblnEditMode = False Then
                 insertedid = CInt(GetMaxID("tblStates", "StateId", ""))
@@ -154,7 +154,7 @@ Public Class frmStates
     End Sub
 
     Private Sub cmbCountry_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbCountry.SelectionChangeCommitted
-        If cmbCountry.SelectedText <> "India" Then
+        If cmbCountry.GetItemText(cmbCountry.SelectedItem) <> "India" Then
             MsgBox("Default country got changed", MsgBoxStyle.Information)
         End If
     End Sub
