@@ -88,7 +88,7 @@ Partial Public Class frmTaxReport
             ' The date range and list filters sit in HAVING. This works because InvDate, VchTypeID
             ' and CCID are all grouping columns. InvNo shows the lowest to highest bill number in
             ' each group. The month-name date format stops the server from swapping day and month.
-            SQL2.Open("Select  '' AS INvID, Prefix + cast(Min(AutoNum) as varchar) + '<->' + Prefix + cast(Max(AutoNum) as varchar)  AS InvNo, '' AS AutoNum, InvDate, GSTType, '' AS party, 'NA' AS PartyGSTIN, BillType, StateID, SUM(Taxable) AS Taxable, SUM(NonTaxable) AS NonTaxable, SUM(TaxAmt) AS TaxAmt, SUM(CGSTTotal) AS CGSTTotal, SUM(SGSTTotal) AS SGSTTotal, SUM(IGSTTotal) AS IGSTTotal,Sum(FloodCessTot) as FloodCessTot, SUM(BillAmt) AS BillAmt FROM " & TblMaster & " as tblSales WHERE(Cancelled = 0) And (blnHold = 0) GROUP BY CCID,VchTYpeID,InvDate, GSTType, BillType,Taxtype ,StateID,prefix HAVING        invdate between '" & Format(dtpfrom.Value, "dd/MMM/yyyy") & "' and '" & Format(dtpto.Value, "dd/MMM/yyyy") & "'" & Cond1 & Cond2 & " Order by InvDate ")
+            SQL2.Open("Select  '' AS INvID, Prefix + cast(Min(AutoNum) as varchar) + '<->' + Prefix + cast(Max(AutoNum) as varchar)  AS InvNo, '' AS AutoNum, InvDate, GSTType, '' AS party, 'NA' AS PartyGSTIN, BillType, StateID, SUM(Taxable) AS Taxable, SUM(NonTaxable) AS NonTaxable, SUM(TaxAmt) AS TaxAmt, SUM(CGSTTotal) AS CGSTTotal, SUM(SGSTTotal) AS SGSTTotal, SUM(IGSTTotal) AS IGSTTotal,Sum(FloodCessTot) as FloodCessTot, SUM(BillAmt) AS BillAmt, CCID, VchTYpeID AS VchTypeID, Prefix, Taxtype AS TaxType FROM " & TblMaster & " as tblSales WHERE(Cancelled = 0) And (blnHold = 0) GROUP BY CCID,VchTYpeID,InvDate, GSTType, BillType,Taxtype ,StateID,prefix HAVING        invdate between '" & Format(dtpfrom.Value, "dd/MMM/yyyy") & "' and '" & Format(dtpto.Value, "dd/MMM/yyyy") & "'" & Cond1 & Cond2 & " Order by InvDate ")
             frmProgress.Show()
             ' The extra 100 keeps the value below Maximum, because it goes up once per record.
             frmProgress.prg.Maximum = SQL2.RecordCount + 100
@@ -114,7 +114,9 @@ Partial Public Class frmTaxReport
                 dgvTax("BillType", dgvTax.Rows.Count - 1).Value = SQL2("BillType")
                 dgvTax("StateID", dgvTax.Rows.Count - 1).Value = SQL2("StateID")
                 dgvTax("Taxable", dgvTax.Rows.Count - 1).Value = SQL2("Taxable")
+                dgvTax("Taxable", 0).Value = Format(Val(dgvTax("Taxable", 0).Value) + Val(SQL2("Taxable")), DCSApp.GBizAmt)
                 dgvTax("NonTaxable", dgvTax.Rows.Count - 1).Value = SQL2("NonTaxable")
+                dgvTax("NonTaxable", 0).Value = Format(Val(dgvTax("NonTaxable", 0).Value) + Val(SQL2("NonTaxable")), DCSApp.GBizAmt)
                 dgvTax("TaxAmt", dgvTax.Rows.Count - 1).Value = SQL2("TaxAmt")
                 dgvTax("TaxAmt", 0).Value = Format(Val(dgvTax("TaxAmt", 0).Value) + Val(SQL2("TaxAmt")), DCSApp.GBizAmt)
                 dgvTax("CGSTTotal", dgvTax.Rows.Count - 1).Value = SQL2("CGSTTotal")
@@ -143,6 +145,7 @@ Partial Public Class frmTaxReport
                                             " FROM  " & tblDetail & "  AS tblSalesItem INNER JOIN tblHSNCode INNER JOIN tblItemMaster ON tblHSNCode.HSNID = tblItemMaster.HSNID ON tblSalesItem.ItemId = tblItemMaster.ItemID INNER JOIN " & TblMaster & " as tblSales ON tblSalesItem.InvID = tblSales.InvId  " &
                                             "WHERE (Cancelled = 0) And (blnHold = 0) and GSttype='" & Replace(GstTYpe, "'", "''") & "' and StateID=" & StateID & "" &
                                             " and BillTYpe='" & Replace(BillType, "'", "''") & "' and (tblSales.invdate= '" & Format(CDate(SQL2("InvDate")), "dd/MMM/yyyy") & "') " & Cond1 & Cond2 &
+                                            " and tblSales.CCID=" & Val(SQL2("CCID")) & " and tblSales.VchTypeID=" & Val(SQL2("VchTypeID")) & " and isnull(tblSales.Prefix,'')='" & Replace(SQL2("Prefix") & "", "'", "''") & "' and isnull(tblSales.TaxType,'')='" & Replace(SQL2("TaxType") & "", "'", "''") & "' " &
                                             " GROUP BY tblHSNCode.HSNCODE, tblSalesItem.TaxPer, tblSalesItem.CGSTTaxPer, tblSalesItem.SGSTTaxPer, tblSalesItem.IGSTTaxPer " &
                                             " ORDER BY tblHSNCode.HSNCODE")
                 Do While Not SQL3.eof
@@ -218,6 +221,7 @@ Partial Public Class frmTaxReport
             frmProgress.Close()
 
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Function
