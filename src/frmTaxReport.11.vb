@@ -82,7 +82,7 @@ Partial Public Class frmTaxReport
             ' Each summary row covers one day and series within one voucher type and cost centre.
             ' InvNo shows the range of numbers, e.g. "A12<->A40". The date filter can sit in
             ' HAVING because InvDate is a grouping column.
-            Con.Open("Select  '' AS INvID,Prefix, Prefix + cast(Min(AutoNum) as varchar) + '<->' + Prefix + cast(Max(AutoNum) as varchar)  AS InvNo , '' AS AutoNum, InvDate, GSTType, '' AS party, 'NA' AS PartyGSTIN, BillType, StateID, " & _
+            Con.Open("Select  '' AS INvID,Prefix, vchtypeID, CCID, Prefix + cast(Min(AutoNum) as varchar) + '<->' + Prefix + cast(Max(AutoNum) as varchar)  AS InvNo , '' AS AutoNum, InvDate, GSTType, '' AS party, 'NA' AS PartyGSTIN, BillType, StateID, " & _
                      "SUM(Taxable) AS Taxable, SUM(NonTaxable) AS NonTaxable, SUM(TaxAmt) AS TaxAmt, SUM(CGSTTotal) AS CGSTTotal, " & _
                      "SUM(SGSTTotal) AS SGSTTotal, SUM(IGSTTotal) AS IGSTTotal,sum(FloodCessTot)  as FloodCessTot,SUM(BillAmt) AS BillAmt " & _
                      "FROM " & SCOn & " as tblSales " & _
@@ -145,10 +145,10 @@ Partial Public Class frmTaxReport
                                                "AS IGSTTaxAmt, SUM(tblSalesItem.ITaxableAmount) AS ITaxableAmount,  SUM(tblSalesItem.InonTaxableAmount) AS InonTaxableAmount " & _
                                                " FROM  " & mSon & "  AS tblSalesItem INNER JOIN tblHSNCode INNER JOIN tblItemMaster ON tblHSNCode.HSNID = tblItemMaster.HSNID ON tblSalesItem.ItemId = tblItemMaster.ItemID INNER JOIN " & _
                                                " " & SCOn & " as tblSales ON tblSalesItem.InvID = tblSales.InvId " & _
-                                               " WHERE (Cancelled = 0) And (blnHold = 0) and prefix='" & Replace(Con("Prefix"), "'", "''") & "' and GSttype='" & Replace(vGstType, "'", "''") & "' and StateID=" & vStateID & " and BillTYpe='" & Replace(vBillType, "'", "''") & "' and (tblSales.invdate= '" & Format(CDate(Con("InvDate")), "dd/MMM/yyyy") & "') " & vchtypeOn & cc & " " & _
+                                               " WHERE (Cancelled = 0) And (blnHold = 0) and prefix='" & Replace(Con("Prefix"), "'", "''") & "' and GSttype='" & Replace(vGstType, "'", "''") & "' and StateID=" & vStateID & " and BillTYpe='" & Replace(vBillType, "'", "''") & "' and (tblSales.invdate= '" & Format(CDate(Con("InvDate")), "dd/MMM/yyyy") & "') and tblSales.VchtypeID=" & Val(Con("vchtypeID")) & " and tblSales.CCID=" & Val(Con("CCID")) & " " & vchtypeOn & cc & " " & _
                                                "GROUP BY  CCID,VchtypeID,tblSalesItem.TaxPer, tblSalesItem.CGSTTaxPer, tblSalesItem.SGSTTaxPer, tblSalesItem.IGSTTaxPer ORDER BY tblSalesItem.TaxPer")
                 While Not CmP.eof
-                    dgvTax(16, dgvTax.Rows.Count - 1).Value = "ALL HSNCODES"
+                    dgvTax("HSNCODE", dgvTax.Rows.Count - 1).Value = "ALL HSNCODES"
                     ' The loop runs from column 16 ("Taxable-0") through the BillAmt column. X
                     ' starts at 2 and grows by 5 per rate, so with n rates it ends at 17 + 5n,
                     ' which is BillAmt. BillAmt has no "-" in its header and is skipped at the
@@ -221,6 +221,7 @@ Partial Public Class frmTaxReport
 
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Function
