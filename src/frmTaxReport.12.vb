@@ -125,7 +125,9 @@ Partial Public Class frmTaxReport
                 dgvTax.Item("GSTType", dgvTax.Rows.Count - 1).Value = MainSql("GSTType")
                 dgvTax.Item("Party", dgvTax.Rows.Count - 1).Value = MainSql("Party")
                 dgvTax.Item("CashDiscount", dgvTax.Rows.Count - 1).Value = MainSql("CashDiscount")
+                dgvTax.Item("CashDiscount", 0).Value = Format(Val(dgvTax.Item("CashDiscount", 0).Value) + Val(MainSql("CashDiscount")), mdlMain.DCSApp.GBizAmt)
                 dgvTax.Item("OtherExpense", dgvTax.Rows.Count - 1).Value = MainSql("OtherExpense")
+                dgvTax.Item("OtherExpense", 0).Value = Format(Val(dgvTax.Item("OtherExpense", 0).Value) + Val(MainSql("OtherExpense")), mdlMain.DCSApp.GBizAmt)
                 dgvTax.Item("PartyGSTIN", dgvTax.Rows.Count - 1).Value = MainSql("PartyGSTIN")
                 dgvTax.Item("BillType", dgvTax.Rows.Count - 1).Value = MainSql("BillType")
                 dgvTax.Item("StateID", dgvTax.Rows.Count - 1).Value = MainSql("StateID")
@@ -231,6 +233,7 @@ Partial Public Class frmTaxReport
             dgvTax.Columns(1).Visible = True
             My.Forms.frmProgress.Close()
         Catch ex As Exception
+            My.Forms.frmProgress.Close()
             MsgBox(ex.Message)
         End Try
 
