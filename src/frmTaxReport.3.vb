@@ -104,10 +104,9 @@ Partial Public Class frmTaxReport
                 Dim dtt As New sqlControl
                 dtt = Nothing
                 dtt = New sqlControl
-                ' This query does not depend on the state, so one standard-rated sales row with
-                ' the same figures is written for every state row returned. With no state rows, no
-                ' standard-rated row is written.
-                dtt.Open("select Isnull(stateid,0) as StateId ,State  from  tblstates   where CountryID = 5 ")
+                ' The sales query below does not depend on the state. This lookup is aggregated so
+                ' it returns exactly one row, and one standard-rated sales row is written.
+                dtt.Open("select Isnull(max(stateid),0) as StateId ,max(State) as State  from  tblstates   where CountryID = 5 ")
 
                 .Rows.Add()
                 .Item(1, .Rows.Count - 1).Value = "VAT ON SALES/VAT COLLECTED"
@@ -122,7 +121,7 @@ Partial Public Class frmTaxReport
                     ' An aggregate with no GROUP BY returns exactly one row even when nothing
                     ' matches, and Isnull turns the empty sums into 0. Each part is rounded to 2
                     ' places before adding, so 10.004 + 1.0004 gives 10.00 + 1.00 = 11.00.
-                    dt.Open("select  round(Isnull(sum(salesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalSales from sales inner join salesitem on sales.Invid = salesitem.invid   where  sales.cancelled = 0 and isnull(sales.blnhold,0)=0  and sales.ParentID=1 and salesitem.taxper <> 0 and sales.invdate between '" & dtfrom & "' and '" & dtto & "'")
+                    dt.Open("select  round(Isnull(sum(salesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalSales from sales inner join salesitem on sales.Invid = salesitem.invid   where  sales.cancelled = 0 and isnull(sales.blnhold,0)=0  and sales.ParentID=1 and salesitem.taxper <> 0 and sales.invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                     .Rows.Add()
                     ' Cn numbers the rows in column 0 and is incremented after each written row,
@@ -172,9 +171,9 @@ Partial Public Class frmTaxReport
                 Cn = Cn + 1
                 dt = Nothing
                 dt = New sqlControl
-                ' Exempt sales are items with taxper = 0. This query filters only on cancelled,
-                ' not on blnhold or ParentID like the standard-rated and total queries do.
-                dt.Open("select  round(Isnull(sum(salesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalSales from sales inner join salesitem on sales.Invid = salesitem.invid   where sales.cancelled = 0 and salesitem.taxper = 0 and sales.invdate between '" & dtfrom & "' and '" & dtto & "'")
+                ' Exempt sales are items with taxper = 0. This query filters on cancelled,
+                ' blnhold and ParentID like the standard-rated and total queries do.
+                dt.Open("select  round(Isnull(sum(salesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalSales from sales inner join salesitem on sales.Invid = salesitem.invid   where sales.cancelled = 0 and isnull(sales.blnhold,0)=0  and sales.ParentID=1 and salesitem.taxper = 0 and sales.invdate between '" & dtfrom & "' and '" & dtto & "'")
                 .Item(0, .Rows.Count - 1).Value = Cn
                 .Item(1, .Rows.Count - 1).Value = "EXEMPTED VAT SALES"
 
