@@ -110,7 +110,7 @@ Partial Public Class frmTaxReport
                     ' Sales for one state only, limited to invoices that are not cancelled, not on
                     ' hold (a null hold flag counts as not held) and have ParentID=1. BETWEEN
                     ' includes both the from and the to date.
-                    RS.Open("select Isnull(stateid,0) as StateId , State,  round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales  where  stateid = " & Val(RScurrency("stateID")) & " and cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1  and invdate between '" & MDtmfrom & "' and '" & MDtmto & "' group by stateid , State")
+                    RS.Open("select Isnull(stateid,0) as StateId , State,  round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales  where  stateid = " & Val(RScurrency("stateID")) & " and cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1  and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' group by stateid , State")
                     .Rows.Add()
                     ' When a state has no qualifying sales, a zero line is still written under the
                     ' state's name, so every listed state appears on the return.
@@ -226,6 +226,7 @@ Partial Public Class frmTaxReport
                 End While
                 .Item(0, .Rows.Count - 1).Value = "Supplies subject to the reverse charge provisions"
                 .Item(1, .Rows.Count - 1).Value = "0.00"
+                .Rows.Add()
 
                 .Item(0, .Rows.Count - 1).Value = "VAT FOR PAYMENT "
                 .Item(1, .Rows.Count - 1).Value = "Amount (" & DCSApp.MajorCurrency & ")"
