@@ -103,7 +103,7 @@ Partial Public Class frmTaxReport
                 VP1.Open("select  round(Isnull(sum(tblsalesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt  from tblsales inner join tblsalesitem on tblsales.Invid = tblsalesitem.invid   where cancelled = 0 and tblsalesitem.taxper = 0 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
 
 
-                .Item(1, .Rows.Count - 1).Value = "Exempt supplies"
+                .Item(0, .Rows.Count - 1).Value = "Exempt supplies"
 
                 While Not VP1.eof
                     .Item(1, .Rows.Count - 1).Value = FormatAmt(Val(VP1("BillAmt")), DCSApp.Gdecimal)
