@@ -34,7 +34,7 @@ Partial Public Class frmTaxReport
 
             With dvgOUTWARDSUPPLY
                 .Rows.Clear()
-                tabMain.TabIndex = 0
+                tabMain.SelectedIndex = 0
                 ' Columns are created only on the first call. Later calls keep them and clear only
                 ' the rows.
                 If .Columns.Count = 0 Then
@@ -274,10 +274,10 @@ Partial Public Class frmTaxReport
                 ' start blank and read as 0 through Val.
                 .Rows.Add()
                 .Rows.Add()
-                ' The loop reads rows by fixed index 3 to 7 and adds them into the last row.
+                ' The loop reads rows by fixed index 1 to 5 and adds them into the last row.
                 ' Adding, removing or reordering a section row or the numbering row changes which
                 ' rows are totalled.
-                For j As Integer = 3 To 7 Step 1
+                For j As Integer = 1 To 5 Step 1
                     .Item(1, .Rows.Count - 1).Value = Format(Val(.Item(1, .Rows.Count - 1).Value & "") + Val(.Item(1, j).Value), DCSApp.GBizAmt)
                     .Item(2, .Rows.Count - 1).Value = Format(Val(.Item(2, .Rows.Count - 1).Value & "") + Val(.Item(2, j).Value), DCSApp.GBizAmt)
                     .Item(3, .Rows.Count - 1).Value = Format(Val(.Item(3, .Rows.Count - 1).Value & "") + Val(.Item(3, j).Value), DCSApp.GBizAmt)
@@ -287,7 +287,7 @@ Partial Public Class frmTaxReport
 
             End With
             ' Label rows are added in a fixed order, and the amounts below are written by fixed
-            ' row index (3 to 7 and 11). The label order here and those indices must change
+            ' row index (2 to 6 and 10). The label order here and those indices must change
             ' together.
             With dvgeligibleITC
                 .Rows.Clear()
@@ -372,17 +372,17 @@ Partial Public Class frmTaxReport
                 If Not oDB.eof() Then
 
                     .Rows.Add()
-                    .Item(1, 3).Value = Format(oDB.Item("IGSTTaxAmt") & "", DCSApp.GBizAmt)
-                    .Item(2, 3).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(3, 3).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(4, 3).Value = Format(oDB.Item("CessAmount") & "", DCSApp.GBizAmt)
+                    .Item(1, 2).Value = Format(oDB.Item("IGSTTaxAmt") & "", DCSApp.GBizAmt)
+                    .Item(2, 2).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(3, 2).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(4, 2).Value = Format(oDB.Item("CessAmount") & "", DCSApp.GBizAmt)
                 End If
 
                 If Not iDB.eof() Then
-                    .Item(1, 3).Value = Format(Val(.Item(1, 3).Value & "") - Val(iDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(2, 3).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(3, 3).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(4, 3).Value = Format(Val(.Item(4, 3).Value & "") - Val(iDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
+                    .Item(1, 2).Value = Format(Val(.Item(1, 2).Value & "") - Val(iDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(2, 2).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(3, 2).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(4, 2).Value = Format(Val(.Item(4, 2).Value & "") - Val(iDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
 
                 End If
 
@@ -401,15 +401,15 @@ Partial Public Class frmTaxReport
 
                 If Not oDB.eof() Then
 
-                    .Item(1, 3).Value = Format(Val(.Item(1, 3).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(2, 3).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(3, 3).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(4, 3).Value = Format(Val(.Item(4, 3).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
+                    .Item(1, 2).Value = Format(Val(.Item(1, 2).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(2, 2).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(3, 2).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(4, 2).Value = Format(Val(.Item(4, 2).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
 
                 End If
 
                 ' Import of services comes only from accounting vouchers; no purchase-invoice
-                ' query feeds row 4. The row starts blank, and Val reads blank as 0.
+                ' query feeds row 3. The row starts blank, and Val reads blank as 0.
                 StrSql = "Select sum(s.sgsttotal) as sgsttaxamt,sum(s.cgsttotal) as cgsttaxamt,sum(s.igsttotal) as igsttaxamt,sum(0) as CessAmount " _
                          & "From tblAccVoucher as s, tblStates as st, tblVchtype as v " _
                          & "Where s.vchtypeid=v.vchtypeid and s.stateid=st.stateid and v.ParentID=8 and UPPER(ISNULL(s.gsttype,'REGULAR SALES')) in ('IMPS (IMPORT of Service)') and isnull(s.cancelled,0)=0 " & LedgerCondition & CCCondition & " " _
@@ -420,25 +420,25 @@ Partial Public Class frmTaxReport
 
                 If Not oDB.eof() Then
                     .Rows.Add()
-                    .Item(1, 4).Value = Format(Val(.Item(1, 4).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(2, 4).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(3, 4).Value = Format(0, DCSApp.GBizAmt)
-                    .Item(4, 4).Value = Format(Val(.Item(4, 4).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
+                    .Item(1, 3).Value = Format(Val(.Item(1, 3).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(2, 3).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(3, 3).Value = Format(0, DCSApp.GBizAmt)
+                    .Item(4, 3).Value = Format(Val(.Item(4, 3).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
                 End If
 
-                ' Rows 5 and 6 are fixed at zero; no query feeds them.
+                ' Rows 4 and 5 are fixed at zero; no query feeds them.
+                .Rows.Add()
+                .Item(1, 4).Value = Format(0, DCSApp.GBizAmt)
+                .Item(2, 4).Value = Format(0, DCSApp.GBizAmt)
+                .Item(3, 4).Value = Format(0, DCSApp.GBizAmt)
+                .Item(4, 4).Value = Format(0, DCSApp.GBizAmt)
+
+
                 .Rows.Add()
                 .Item(1, 5).Value = Format(0, DCSApp.GBizAmt)
                 .Item(2, 5).Value = Format(0, DCSApp.GBizAmt)
                 .Item(3, 5).Value = Format(0, DCSApp.GBizAmt)
                 .Item(4, 5).Value = Format(0, DCSApp.GBizAmt)
-
-
-                .Rows.Add()
-                .Item(1, 6).Value = Format(0, DCSApp.GBizAmt)
-                .Item(2, 6).Value = Format(0, DCSApp.GBizAmt)
-                .Item(3, 6).Value = Format(0, DCSApp.GBizAmt)
-                .Item(4, 6).Value = Format(0, DCSApp.GBizAmt)
 
                 ' All other ITC covers GST purchases outside the import and SEZ bill types with
                 ' ParentID other than 4, less those with ParentID 4. A null BillType reads as
@@ -454,10 +454,10 @@ Partial Public Class frmTaxReport
 
                 If Not oDB.eof() Then
                     .Rows.Add()
-                    .Item(1, 7).Value = Format(Val(.Item(1, 7).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(2, 7).Value = Format(Val(.Item(2, 7).Value & "") + Val(oDB.Item("cGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(3, 7).Value = Format(Val(.Item(3, 7).Value & "") + Val(oDB.Item("sGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(4, 7).Value = Format(Val(.Item(4, 7).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
+                    .Item(1, 6).Value = Format(Val(.Item(1, 6).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(2, 6).Value = Format(Val(.Item(2, 6).Value & "") + Val(oDB.Item("cGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(3, 6).Value = Format(Val(.Item(3, 6).Value & "") + Val(oDB.Item("sGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(4, 6).Value = Format(Val(.Item(4, 6).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
                 End If
 
                 StrSql = "Select sum(si.ITaxableAmount) as TaxableValue,sum(si.sgsttaxamt) as sgsttaxamt,sum(si.cgsttaxamt) as cgsttaxamt,sum(si.igsttaxamt) as igsttaxamt,sum(si.iCessOnTax) as CessAmount " _
@@ -470,10 +470,10 @@ Partial Public Class frmTaxReport
                 oDB.Open(StrSql)
 
                 If Not oDB.eof() Then
-                    .Item(1, 7).Value = Format(Val(.Item(1, 7).Value & "") - Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(2, 7).Value = Format(Val(.Item(2, 7).Value & "") - Val(oDB.Item("cGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(3, 7).Value = Format(Val(.Item(3, 7).Value & "") - Val(oDB.Item("sGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(4, 7).Value = Format(Val(.Item(4, 7).Value & "") - Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
+                    .Item(1, 6).Value = Format(Val(.Item(1, 6).Value & "") - Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(2, 6).Value = Format(Val(.Item(2, 6).Value & "") - Val(oDB.Item("cGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(3, 6).Value = Format(Val(.Item(3, 6).Value & "") - Val(oDB.Item("sGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(4, 6).Value = Format(Val(.Item(4, 6).Value & "") - Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
                 End If
                 'accounting voucher add
                 StrSql = "Select sum(s.sgsttotal) as sgsttaxamt,sum(s.cgsttotal) as cgsttaxamt,sum(s.igsttotal) as igsttaxamt,sum(0) as CessAmount " _
@@ -487,19 +487,19 @@ Partial Public Class frmTaxReport
                 oDB.Open(StrSql)
 
                 If Not oDB.eof() Then
-                    .Item(1, 7).Value = Format(Val(.Item(1, 7).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(2, 7).Value = Format(Val(.Item(2, 7).Value & "") + Val(oDB.Item("cGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(3, 7).Value = Format(Val(.Item(3, 7).Value & "") + Val(oDB.Item("sGSTTaxAmt") & ""), DCSApp.GBizAmt)
-                    .Item(4, 7).Value = Format(Val(.Item(4, 7).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
+                    .Item(1, 6).Value = Format(Val(.Item(1, 6).Value & "") + Val(oDB.Item("IGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(2, 6).Value = Format(Val(.Item(2, 6).Value & "") + Val(oDB.Item("cGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(3, 6).Value = Format(Val(.Item(3, 6).Value & "") + Val(oDB.Item("sGSTTaxAmt") & ""), DCSApp.GBizAmt)
+                    .Item(4, 6).Value = Format(Val(.Item(4, 6).Value & "") + Val(oDB.Item("CessAmount") & ""), DCSApp.GBizAmt)
                 End If
 
-                ' Row 11 accumulates rows 3 to 7. It starts blank after Rows.Clear, and Val reads
+                ' Row 10 accumulates rows 2 to 6. It starts blank after Rows.Clear, and Val reads
                 ' blank as 0.
-                For k As Integer = 3 To 7 Step 1
-                    .Item(1, 11).Value = Format(Val(.Item(1, 11).Value & "") + Val(.Item(1, k).Value), DCSApp.GBizAmt)
-                    .Item(2, 11).Value = Format(Val(.Item(2, 11).Value & "") + Val(.Item(2, k).Value), DCSApp.GBizAmt)
-                    .Item(3, 11).Value = Format(Val(.Item(3, 11).Value & "") + Val(.Item(3, k).Value), DCSApp.GBizAmt)
-                    .Item(4, 11).Value = Format(Val(.Item(4, 11).Value & "") + Val(.Item(4, k).Value), DCSApp.GBizAmt)
+                For k As Integer = 2 To 6 Step 1
+                    .Item(1, 10).Value = Format(Val(.Item(1, 10).Value & "") + Val(.Item(1, k).Value), DCSApp.GBizAmt)
+                    .Item(2, 10).Value = Format(Val(.Item(2, 10).Value & "") + Val(.Item(2, k).Value), DCSApp.GBizAmt)
+                    .Item(3, 10).Value = Format(Val(.Item(3, 10).Value & "") + Val(.Item(3, k).Value), DCSApp.GBizAmt)
+                    .Item(4, 10).Value = Format(Val(.Item(4, 10).Value & "") + Val(.Item(4, k).Value), DCSApp.GBizAmt)
                 Next
 
 
