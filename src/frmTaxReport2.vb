@@ -108,7 +108,9 @@ Partial Public Class frmTaxReport
                 dgvTax.Item("BillType", dgvTax.Rows.Count - 1).Value = Rs("BillType")
                 dgvTax.Item("StateID", dgvTax.Rows.Count - 1).Value = Rs("StateID")
                 dgvTax.Item("Taxable", dgvTax.Rows.Count - 1).Value = Rs("Taxable")
+                dgvTax.Item("Taxable", 0).Value = Format(Val(dgvTax.Item("Taxable", 0).Value) + Val(Rs("Taxable")), DCSApp.GBizAmt)
                 dgvTax.Item("NonTaxable", dgvTax.Rows.Count - 1).Value = Rs("NonTaxable")
+                dgvTax.Item("NonTaxable", 0).Value = Format(Val(dgvTax.Item("NonTaxable", 0).Value) + Val(Rs("NonTaxable")), DCSApp.GBizAmt)
                 dgvTax.Item("TaxAmt", dgvTax.Rows.Count - 1).Value = Rs("TaxAmt")
                 ' Totals are stored as formatted text and read back with Val. Val stops at the
                 ' first character that cannot be part of a number.
@@ -220,6 +222,8 @@ Partial Public Class frmTaxReport
             frmProgress.Close()
 
         Catch ex As Exception
+            frmProgress.Close()
+            dgvTax.Rows.Clear()
             MsgBox(ex.Message)
         End Try
     End Function
