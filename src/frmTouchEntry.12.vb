@@ -717,10 +717,10 @@ Partial Public Class frmTouchEntry
             dgvItem.Columns.Add(CCATEGORY)
 
             Dim DGCMCPRATE As New DataGridViewTextBoxColumn
-            DGCMRateInclusive.HeaderText = "RateDummy"
-            DGCMRateInclusive.DataPropertyName = "RateDummy"
-            DGCMRateInclusive.HeaderText = "RateDummy"
-            DGCMRateInclusive.Name = "RateDummy"
+            DGCMCPRATE.HeaderText = "RateDummy"
+            DGCMCPRATE.DataPropertyName = "RateDummy"
+            DGCMCPRATE.HeaderText = "RateDummy"
+            DGCMCPRATE.Name = "RateDummy"
             DGCMCPRATE.Visible = False
             dgvItem.Columns.Add(DGCMCPRATE)
             dgvItem.Refresh()
@@ -740,7 +740,7 @@ Partial Public Class frmTouchEntry
             CustomsEdit.Visible = True
             CustomsEdit.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             Dim CustomsMinus As New DataGridViewButtonColumn()
-            CustomsEdit.FlatStyle = FlatStyle.Flat
+            CustomsMinus.FlatStyle = FlatStyle.Flat
             CustomsMinus.Width = 50
             CustomsMinus.UseColumnTextForButtonValue = True
             CustomsMinus.Text = "-"
