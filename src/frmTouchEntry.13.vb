@@ -240,7 +240,8 @@ Partial Public Class frmTouchEntry
         MyOfferDetails.OfferID = 0
         MyOfferDetails.OfferGiftID = 0
         MyOfferDetails.EligibilityBillAmount = 0
-        MyOfferDetails.GiftDescription = MyOfferDetails.CustomerPoints = 0
+        MyOfferDetails.GiftDescription = ""
+        MyOfferDetails.CustomerPoints = 0
         cmbCostCentre.SelectedIndex = 0
         cmbStateCode.SelectItem(DCSApp.stateID)
         ' After clearing, one empty row is left for item entry.
