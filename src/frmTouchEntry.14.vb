@@ -13,7 +13,7 @@ Partial Public Class frmTouchEntry
 
             ' By default the voucher in the current row is used. If any row is ticked in
             ' Processed, the first column of the last ticked row replaces it.
-            Dim InvID As Integer = Val(DGVBillSearch.Rows(RowIndex).Cells(1).Value)
+            Dim InvID As Integer = Val(DGVBillSearch.Rows(RowIndex).Cells(0).Value)
             For Each myrow In DGVBillSearch.Rows
                 If myrow.Cells(DGVBillSearch.Columns("Processed").Index).Value = True Then
                     InvID = Val(myrow.Cells(0).Value.ToString())
