@@ -41,7 +41,7 @@ Partial Class frmTouchEntry
             btnBatchCode.Checked = True
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -146,10 +146,11 @@ Partial Class frmTouchEntry
     End Sub
 
 
-    Private Sub DGVItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvItem.CellValidated
+    Private Sub DGVItem_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvItem.CurrentCellChanged
 
-        ' This is the row the keypad writes to in EDIT ITEMRATE mode. It is only updated when a
-        ' cell is validated.
+        ' This is the row the keypad writes to in EDIT ITEMRATE mode. It is updated whenever the
+        ' current cell changes.
+        If dgvItem.CurrentCell Is Nothing Then Exit Sub
         Mrowindex = dgvItem.CurrentCell.RowIndex
 
 
@@ -311,7 +312,7 @@ Partial Class frmTouchEntry
                     Exit Sub
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
