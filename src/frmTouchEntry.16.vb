@@ -5,7 +5,7 @@ Partial Public Class frmTouchEntry
     Inherits System.Windows.Forms.Form
 
     Private Sub frmTouchEntry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Errors in the load steps are swallowed silently. A failure partway leaves the later
+        ' Errors in the load steps are reported in a message. A failure partway leaves the later
         ' fonts, the second screen and the tooltips unset.
         Try
             Me.Icon = frmMDIParent.Icon
@@ -127,6 +127,7 @@ Partial Public Class frmTouchEntry
             tlp1.SetToolTip(txtpartySearch, "Enter Mobile Number and hit Enter Key to search. ")
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
