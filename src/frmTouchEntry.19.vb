@@ -131,7 +131,7 @@ Partial Public Class frmTouchEntry
                     If Not rsParty.eof Then
                         ' An address typed on screen takes precedence over the ledger address.
                         If Not IsDBNull(rsParty("Address")) Then .PartyAddress = IIf(Trim(txtpartyAddress.Text) <> "", txtpartyAddress.Text, rsParty("Address"))
-                        If Not IsDBNull(rsParty("Phone")) Then .PhoneNo = rsParty("MobileNo")
+                        If Not IsDBNull(rsParty("MobileNo")) Then .PhoneNo = rsParty("MobileNo")
                         If Not IsDBNull(rsParty("fax")) Then .TinNo = rsParty("fax")
                         .PartyName = rsParty("LName") & ""
                         .PartyCode = rsParty("LAliasName") & ""
@@ -418,6 +418,7 @@ Partial Public Class frmTouchEntry
                         If blnDontsplitToNext Then
                             If Trim(strSplitArr(0)) <> "" Then
                                 .ItemName(i) = Trim(strSplitArr(0))
+                                blnAddedItemAlready = True
                                 If Val(gobjprint.SlNo(i)) <= 0 Then
                                     ' This runs only for rows without a serial number, which
                                     ' are the continuation rows a split name spills onto.
