@@ -108,7 +108,7 @@ Partial Public Class frmTouchEntry
     End Sub
 
     Private Sub btnCloseParty_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseParty.MouseHover
-        ToolTip1.Show("Click here to close party details", btnClose)
+        ToolTip1.Show("Click here to close party details", btnCloseParty)
     End Sub
 
 
@@ -370,7 +370,10 @@ Partial Public Class frmTouchEntry
     ''' </summary>
     Private Sub SerialPort2_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort2.DataReceived
         Try
-            Q.Enqueue(SerialPort2.ReadExisting())
+            Dim StrChunk As String = SerialPort2.ReadExisting()
+            SyncLock Q
+                Q.Enqueue(StrChunk)
+            End SyncLock
 
         Catch ex As Exception
 
