@@ -72,7 +72,7 @@ Partial Public Class frmTouchEntry
                                 TaxSplit(lCntr2, CtaxableVal) = FormatAmt(Val(TaxSplit(lCntr2, CtaxableVal)) + Val(dgvItem.Item(17, LCntr1).Value), "")
                             End If
                             If cmbTaxMode.Text = "VAT" Then
-                                TaxSplit(lCntr2, ctaxVat) = Val(TaxSplit(lCntr2, ctaxVat)) + (Val(dgvItem.Item(ctax, LCntr1).Tag))
+                                TaxSplit(lCntr2, ctaxVat) = Val(TaxSplit(lCntr2, ctaxVat)) + (Val(dgvItem.Item(ctax, LCntr1).Value))
                             Else
                                 TaxSplit(lCntr2, ctaxSGST) = Val(TaxSplit(lCntr2, ctaxSGST)) + Val(dgvItem.Item(cSGST, LCntr1).Value)
                                 TaxSplit(lCntr2, ctaxCGST) = Val(TaxSplit(lCntr2, ctaxCGST)) + Val(dgvItem.Item(cCGST, LCntr1).Value)
