@@ -293,6 +293,7 @@ removeoffer:
                 MsgBox("You have entered Zero Qty. Kindly enter a qty to proceed ", MsgBoxStyle.Critical)
                 Return False
             End If
+            Return True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Validate Save")
         End Try
