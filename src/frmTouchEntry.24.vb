@@ -50,7 +50,7 @@ Partial Public Class frmTouchEntry
 
                 ' Sales-return path: the voucher details must be copied before clearControl
                 ' empties the controls they are read from.
-                If frmPassedForm Is Nothing = False Or Val(lblReturnDetails.Tag) > 0 Then
+                If frmPassedForm Is Nothing = False Then
                     myMIgrationdata.SalesReturnVchNo = txtvchnoPrefix.Text & txtVchNo.Text
                     myMIgrationdata.SalesReturnVchID = txtVchNo.Tag
                     myMIgrationdata.SalesReturnAmount = Val(lblBalance.Text)
