@@ -106,8 +106,9 @@ Partial Public Class frmTouchEntry
             writeuserlog(UserActivity.Printinvoice, "PrintPOS", " " & txtvchnoPrefix.Text.ToString & txtVchNo.Text.ToString & " has been printed", mytrans.MVchTypeID, mytrans.MParentVchTypeID, txtpartySearch.Text, Val(txtVchNo.Tag), "SalesPOS")
             Me.Cursor = Cursors.Default
         Catch ex As Exception
-            ' An error ends printing with only the cursor restored and no message.
+            ' An error ends printing with the cursor restored and the error shown.
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
