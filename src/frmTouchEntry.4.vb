@@ -109,10 +109,10 @@ Partial Public Class frmTouchEntry
                                 dgvItemMaster.Rows.Add("Expiry" & FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate))
                             End If
                         Else
-                            dgvItemMaster.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                            dgvItemMaster.Rows.Add("Expiry" & If(IsDate(rs.Item("ExpiryDate")), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), ""), If(IsDate(rs.Item("ExpiryDate")), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), "20-Jun-2025"))
                         End If
                     Else
-                        dgvItemMaster.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                        dgvItemMaster.Rows.Add("Expiry" & If(IsDate(rs.Item("ExpiryDate")), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), ""), If(IsDate(rs.Item("ExpiryDate")), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), "20-Jun-2025"))
                     End If
                     Dim blnVal As Boolean
                     blnVal = False
@@ -129,16 +129,16 @@ Partial Public Class frmTouchEntry
                                         dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate1")), DCSApp.Gdecimal), Val(rs.Item("Srate1")))
                                     Case 2
                                         txtRate.Text = rs.Item("Srate2")
-                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate1")), DCSApp.Gdecimal), Val(rs.Item("Srate1")))
+                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate2")), DCSApp.Gdecimal), Val(rs.Item("Srate2")))
                                     Case 3
                                         txtRate.Text = rs.Item("Srate3")
-                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate1")), DCSApp.Gdecimal), Val(rs.Item("Srate1")))
+                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate3")), DCSApp.Gdecimal), Val(rs.Item("Srate3")))
                                     Case 4
                                         txtRate.Text = rs.Item("Srate4")
-                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate1")), DCSApp.Gdecimal), Val(rs.Item("Srate1")))
+                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate4")), DCSApp.Gdecimal), Val(rs.Item("Srate4")))
                                     Case 5
                                         txtRate.Text = rs.Item("Srate5")
-                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate1")), DCSApp.Gdecimal), Val(rs.Item("Srate1")))
+                                        dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("Srate5")), DCSApp.Gdecimal), Val(rs.Item("Srate5")))
                                     Case 6
                                         txtRate.Text = rs.Item("MRP")
                                         dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(rs.Item("MRP")), DCSApp.Gdecimal), Val(rs.Item("MRP")))
@@ -196,6 +196,9 @@ Partial Public Class frmTouchEntry
                         Case Else
 
                     End Select
+                    ' Without a rate row above, one is added for txtRate, because the line reads
+                    ' these rows by position.
+                    If dgvItemMaster.Rows.Count = 4 Then dgvItemMaster.Rows.Add("SRate" & FormatAmt(Val(txtRate.Text), DCSApp.Gdecimal), Val(txtRate.Text))
                     dgvItemMaster.Rows.Add("MRP" & FormatAmt(Val(cn), DCSApp.Gdecimal), Val(cn))
                     dgvItemMaster.Rows.Add("Unit " & rs.Item("Unit1"), rs.Item("Unit1"))
                     ' Tax mode 0 means no tax and mode 1 takes the VAT column. Mode 2 takes the
@@ -288,8 +291,7 @@ Partial Public Class frmTouchEntry
                     dgvItemMaster.Rows.Add("CategoryID:" & FormatAmt(Val(rs.Item("CategoryID")), DCSApp.Gdecimal), Val(rs.Item("CategoryID")))
 
 
-                    ' These indices hit CRATE, PRATE and UnitID only when a rate row was added as
-                    ' row 4. Without that row every later index moves up by one.
+                    ' A rate row is always row 4, so these indices hit CRATE, PRATE and UnitID.
                     dgvItemMaster.Rows(11).Visible = False
                     dgvItemMaster.Rows(10).Visible = False
                     dgvItemMaster.Rows(9).Visible = False
@@ -323,6 +325,7 @@ Partial Public Class frmTouchEntry
             End If
             fillItemSub = True
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Function
