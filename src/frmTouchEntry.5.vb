@@ -72,7 +72,7 @@ FROM            dbo.JHMA_Logs INNER JOIN
             TXTqTY.Text = Format(Val(rsTmp("Qty")), DCSApp.GBizQty)
             fillItemSub(rsTmp("ItemCode"), Val(rsTmp("ItemID")), Val(rsTmp("ItemStockID")), rsTmp("BatchUnique"), True, rsTmp("BatchUnique"))
             txtRate.Text = Format(Val(rsTmp("price")), DCSApp.GBizAmt)
-            txtItemName.Text = rs("ItemName")
+            txtItemName.Text = rsTmp("ItemName")
             btnFill_Click(Nothing, Nothing)
             rsTmp.MoveNext()
         End While
@@ -110,6 +110,7 @@ fail:
             MsgBox("Old Weighing machine format detected. please change to new with qty Field also", MsgBoxStyle.Critical)
             MWM_IdentifierLenstr = Len(patterns(0))
             MWM_IdentifierLen = 0
+            t = New String() {patterns(0), patterns(0)}
         End If
         Dim t2() As String = Split(patterns(1), "=")
         Dim IDItemCodeLen As Long = Val(t2(1))
