@@ -142,7 +142,7 @@ Partial Public Class frmTouchEntry
                     ' Val checks see no return.
                     If Val(lblReturnDetails.Tag) > 0 Then
                         Dim Sql1 As New sqlControl
-                        Sql1.Open("SELECT   InvID,InvNo, InvDate, Party, MobileNo, Email, BillAmt, QtyTotal FROM  dbo.tblSales  where INVNO='" & txtSearchReturn.Text.Replace("'", "''") & "'")
+                        Sql1.Open("SELECT   InvID,InvNo, InvDate, Party, MobileNo, Email, BillAmt, QtyTotal FROM  dbo.tblSales  where InvID=" & Val(lblReturnDetails.Tag))
                         If Not Sql1.eof() Then
                             ' BillAmt goes through Val and "#0.00", so 1234.5 is shown as
                             ' "1234.50".
