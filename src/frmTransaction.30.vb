@@ -82,7 +82,8 @@ Partial Public Class frmtransaction
                     Wp.Hide()
                 End If
             End If
-            Return ""
+            If blnstatus Then Return ""
+            Return "Prefix : " & txtvchnoPrefix.Text & "; VchNo : " & txtVchNo.Text
         Catch ex As Exception
             ' An exception may skip the re-enable and cursor reset above, so both are repeated
             ' here.
