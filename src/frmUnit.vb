@@ -219,6 +219,9 @@ Public Class frmUnit
                     If Not cn.eof() Then
                         txtAlterUnitConversion.Enabled = False
                         txtAlterUnitConversion2.Enabled = False
+                    Else
+                        txtAlterUnitConversion.Enabled = True
+                        txtAlterUnitConversion2.Enabled = True
                     End If
                 End If
             End If
