@@ -123,6 +123,17 @@ Public Class frmUser
                     "'," & cboUserLedger.ItemData(cboUserLedger.SelectedIndex) & "," & CostCenterID & ")"
 
                 Else
+                    Dim Dt As New sqlControl
+                    Dt.AddParam("@UserName", txtName.Text.ToString)
+                    Dt.AddParam("@UserID", Val(txtName.Tag.ToString))
+                    Dt.Open("Select UserID from tblUserMaster Where UserName=@UserName and UserID<>@UserID")
+                    If Not Dt.eof Then
+                        MessageBox.Show("UserName Exists.")
+                        txtName.Focus()
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
+
                     strQry = "Update tblUserMaster set " & _
                     "UserName = '" & Replace(txtName.Text.ToString, "'", "''") & "',Pwd='" & passwordDEncrypted & "',GroupID =" & cmbGroup.ItemData(cmbGroup.SelectedIndex) & ",Status=" & IIf(tgsAccessStatus.Checked = True, 1, 0) & _
                     ",changepwdonlogon=" & IIf(tgsChangePassword.Checked = True, 1, 0) & ",CostCentre='" & CostCentres & "',HintQuestion='" & Replace(txtHintQuestion.Text.ToString, "'", "''") & _
