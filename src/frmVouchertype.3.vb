@@ -166,7 +166,7 @@ Dim intRowCounts as integer
 intRowCounts=DGVConfig.Rows.Count - 1
         Select Case Val(cboParentVchType.ItemData(cboParentVchType.SelectedIndex))
             Case 7, 8, 9, 10
-                strChkCriteria = strChkCriteria + ",LedgerId"
+                strChkCriteria = strChkCriteria + If(strChkCriteria = "", "", ",") + "LedgerId"
                 If strCriteria <> "" Then
                     strQuery = "Select " & strCriteria & ",LedgerId from  VwLedgerBalance  order by " & strChkCriteria
                 Else
@@ -181,7 +181,7 @@ intRowCounts=DGVConfig.Rows.Count - 1
                 End If
             Case Else
 
-                strChkCriteria = strChkCriteria + ",ItemId,itemStockID"
+                strChkCriteria = strChkCriteria + If(strChkCriteria = "", "", ",") + "ItemId,itemStockID"
                 If strCriteria <> "" Then
                     strQuery = "Select " & strCriteria & ",ItemId,itemStockID from  vwsmartSearch order by " & strChkCriteria
                 Else
@@ -284,7 +284,7 @@ intRowCounts=DGVConfig.Rows.Count - 1
                 MblnEditMode = False
             End If
 
-            strQuery = " insert into tblVchType(VchTypeID,VchType,ParentID,ActiveStatus,SortOrder,ShortKey,EasyKey,numberingCode,Prefix,Sufix,DebitGroupIDs," & _
+            strQuery = " insert into tblVchType(VchTypeID,ReturnVchtypeID,VchType,ParentID,ActiveStatus,SortOrder,ShortKey,EasyKey,numberingCode,Prefix,Sufix,DebitGroupIDs," & _
              "CreditGroupIDs, ItemClassIDS,BlnBillWiseDisc,BlnItemWisePerDisc,BlnItemWiseAmtDisc,NegativeBalance,RoundOffBlock, " & _
              "RoundOffMode , ItemClassIDS2, SecondaryCCIDS, PrimaryCCIDS, DEFMOPID, BLNLOCKMOP,DEFTAXMODEID,BLNLOCKTAXMODE,DEFAGENTID," & _
                "BLNLOCKAGENT,DEFPRICELISTID,BLNLOCKPRICELIST,DEFSALESMANID,BLNLOCKSALESMAN,DEFPRINTID, DEFPRINTID2,BLNLOCKPRINT," & _
@@ -296,7 +296,7 @@ intRowCounts=DGVConfig.Rows.Count - 1
                "BLNLOCKPRINT2,OrderVchTypeIds,NoteVchTypeIds,QuotationVchTypeIds,BillDiscountFrom,Windowbackcolor,contrastbackcolor," & _
                "printcopies,UserID,SystemName,LastUpdateDate,LastUpdateTime,BlnEnableCustomFormColor,blnMobileVoucher," & _
                "AdvancedSearchSQLEnabled,BlnHideZeroQtyFromVirtuaSearch,CounterOpen,CounterClosed,CounterBilling) " & _
-               "values (" & lngVouchertypeID & ",'" & Trim(Replace(txtVchType.Text, "'", "''")) & "'," & Val(cboParentVchType.ItemData(cboParentVchType.SelectedIndex)) & " ," & _
+               "values (" & lngVouchertypeID & "," & Val(cboReturnVchtypeID.ItemData(cboReturnVchtypeID.SelectedIndex)) & ",'" & Trim(Replace(txtVchType.Text, "'", "''")) & "'," & Val(cboParentVchType.ItemData(cboParentVchType.SelectedIndex)) & " ," & _
 IIf(TgsActive.Checked = False, 0, 1) & "," & Val(txtSortOrder.Text) & ",'" & Replace(cboShortKey.Text, "'", "''") & "','" & Replace(txtEasyKey.Text, "'", "''") & "'," & cboNumbering.SelectedIndex & ",'" & Replace(txtPrefix.Text.ToString().Trim(), "'", "''") & "','" & Replace("", "'", "''") & "','" & strDrAcGroup & "','" & strCrAcGroup & "','" & LstItemClass.GetCheckedItemdata() & "'," & _
  IIf(TGSBillWiseDiscount.Checked = True, 1, 0) & "," & _
 IIf(TgsItemWisePercentageDiscount.Checked = True, 1, 0) & " ," & IIf(TgsItemWiseAmountDiscount.Checked = True, 1, 0) & "," & cboNegative.SelectedIndex & "," & Val(txtRoundOffBlock.Text) & "," & Val(cboRoundoff.SelectedIndex) & ",'" & LstItemClass2.GetCheckedItemdata() & "','" & lstSecondaryCostCentre.GetCheckedItemdata() & "','" & lstPrimaryCostCentre.GetCheckedItemdata() & "'," & CboMOP.SelectedIndex & "," & IIf(TgsBlnMOP.Checked = False, 0, 1) & "," & cboTaxMode.ItemData(cboTaxMode.SelectedIndex) & "," & IIf(TgsBlnTax.Checked = False, 0, 1) & "," & cboAgent.ItemData(cboAgent.SelectedIndex) & "," & IIf(TgsBlnAgent.Checked = False, 0, 1) & "," & cboPriceList.ItemData(cboPriceList.SelectedIndex) & "," & IIf(TgsBlnPricelist.Checked = False, 0, 1) & "," & cboSalesMan.ItemData(cboSalesMan.SelectedIndex) & "," & IIf(TgsBlnSalesMan.Checked = False, 0, 1) & "," & cboPrintScheme.ItemData(cboPrintScheme.SelectedIndex) & "," & cboPrintScheme2.ItemData(cboPrintScheme2.SelectedIndex) & "," & IIf(TgsBlnPrintScheme.Checked = False, 0, 1) & ",'" & strColWidthStr & "','" & LblShowGridColor.BackColor.Name.ToString() & "'," & 0 & ",'" & LblShowHeaderGrid.BackColor.Name.ToString() & "','" & lblselectedRowColor.BackColor.Name.ToString() & "','" & lblHeaderfontColor.BackColor.Name.ToString() & "','" & lblshowbackcolor.BackColor.Name.ToString() & "','" & lblAlternateCellcolor.BackColor.Name.ToString() & "','" & lblGridCellColor.BackColor.Name.ToString() & "','" & lblFontColor.BackColor.Name.ToString() & "','" & Replace(cboDefaultCriteria.Text, "'", "''") & "','" & StrSearchSQlSettings & "','" & Trim(strQuery) & "'," & cbobehavourMode.ItemData(cbobehavourMode.SelectedIndex) & "," & lngBillDiscAmtEntry & "," & Val(cboenterbehavour.ItemData(cboenterbehavour.SelectedIndex)) & "," & IIf(tgsRateDiscount.Checked = True, 1, 0) & "," & Val(cboCursorFocus.ItemData(cboCursorFocus.SelectedIndex)) & "," & IIf(chkTouchMode.Checked = True, 1, 0) & ",'" & chkLstTochSettings.GetCheckedItemdata & "','" & chkLstCalculation.GetCheckedItemdata & "'," & 0 & "," & cmbMMRPSortOrder.SelectedIndex & "," & cmbItemDiscountFrom.SelectedIndex & "," & IIf(tgsPrintScheme2.Checked = False, 0, 1) & ",'" & LstOrderVoucherType.GetCheckedItemdata() & "','" & LstDeliveryNote.GetCheckedItemdata() & "','" & LstQuotationVoucherType.GetCheckedItemdata() & "'," & cboBillDiscAutoFill.SelectedIndex & ",'" & lblWindowBackColor.BackColor.Name.ToString() & "','" & lblContrastBackColor.BackColor.Name.ToString() & "'," & Val(txtPrintCopies.Text) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "'," & IIf(tgsEnableCustColor.Checked = True, 1, 0) & "," & IIf(chkMobileVoucher.Checked = True, 1, 0) & "," & Val(chkAdvanceSmart.Checked) & "," & IIf(chkHideZeroQtyFromVirtuaSearch.CheckState = CheckState.Checked, 1, 0) & ",'" & Replace(txtCounterOpen.Text.ToString().Trim(), "'", "''") & "','" & Replace(txtCounterClosed.Text.ToString().Trim(), "'", "''") & "','" & Replace(txtCounterBilling.Text.ToString().Trim(), "'", "''") & "')"
