@@ -422,7 +422,8 @@ Partial Public Class frmVouchertype
             Select Case IntPVchtypeID
                 Case 1, 3, 4, 14, 15, 16, 18 'Purchase,Purchase Order,GRN,Sales,SalesOrder,Quotation,Challan
                     chkTouchMode.Enabled = True : chkTouchMode.Text = "Enable Touch/Advanced Mode Entry."
-                Case 2, 1005, 5, 6, chkTouchMode.Text = "Enable Advanced mode Entry"
+                Case 2, 1005, 5, 6
+                    chkTouchMode.Text = "Enable Advanced mode Entry"
                     Me.Refresh()
                     Me.Visible = True
                 ' For these types touch mode is switched off and cannot be turned on.
