@@ -261,6 +261,7 @@ L1:
         tlpVirtuaSearch.Visible = True
         tlpGridColumnWidth.Visible = True
         tlpWindowFields.Visible = True
+        tlpDefaultSettings.Visible = True
 
         txtPrefix.Visible = True
         lblPrefix.Visible = True
