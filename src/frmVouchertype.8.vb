@@ -95,10 +95,10 @@ Partial Public Class frmVouchertype
         ' a caption.
         If tgsEnableCustColor.Checked = True Then
             DcsColurPanel.BackColor = Color.FromName(lblWindowBackColor.Text)
-            DgvColWidth.BackColor = Color.FromName(lblHeaderfontColor.Text)
+            DgvColWidth.BackColor = Color.FromName(lblshowbackcolor.Text)
             DgvColWidth.ForeColor = Color.FromName(lblFontColor.Text)
             For Each H In DgvColWidth.Columns
-                H.HeaderCell.Style.BackColor = Color.FromName(lblGridHeaderColor.Text)
+                H.HeaderCell.Style.BackColor = Color.FromName(LblShowHeaderGrid.Text)
                 H.HeaderCell.Style.ForeColor = Color.FromName(lblHeaderfontColor.Text)
             Next
             DgvColWidth.DefaultCellStyle.SelectionBackColor = Color.FromName(lblselectedRowColor.Text)
