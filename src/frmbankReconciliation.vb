@@ -201,11 +201,10 @@ Public Class frmbankReconciliation
                 ' number in the Tag is non-zero. An account number starting with a letter gives 0
                 ' and skips the call.
                 If Val(lblIFSCCode.Tag) <> 0 Then
-                    ' Shell returns without waiting for the gateway, so the
-                    ' tblICICIAccountStatement query below can run before the gateway has written
-                    ' new rows. The arguments are joined with "æ" and use dd/MM/yyyy dates, unlike
-                    ' the dd/MMM/yyyy used in the SQL.
-                    Shell(Application.StartupPath & "\ICICIGATEWAY.EXE " & DCSApp.SqlServerName & "æ" & DCSApp.CompanyCode & "æ" & "STATEMENTDATAæ" & 0 & "æ" & 0 & "æ" & 7 & "æ" & lblIFSCCode.Tag & "æ" & Format(dtpfrom.Value, "dd/MM/yyyy") & "æ" & Format(dtpto.Value, "dd/MM/yyyy"), AppWinStyle.NormalFocus)
+                    ' Shell waits for the gateway to exit, so the tblICICIAccountStatement query
+                    ' below reads the rows it has written. The arguments are joined with "æ" and
+                    ' use dd/MM/yyyy dates, unlike the dd/MMM/yyyy used in the SQL.
+                    Shell(Application.StartupPath & "\ICICIGATEWAY.EXE " & DCSApp.SqlServerName & "æ" & DCSApp.CompanyCode & "æ" & "STATEMENTDATAæ" & 0 & "æ" & 0 & "æ" & 7 & "æ" & lblIFSCCode.Tag & "æ" & Format(dtpfrom.Value, "dd/MM/yyyy") & "æ" & Format(dtpto.Value, "dd/MM/yyyy"), AppWinStyle.NormalFocus, True)
                 End If
             End If
             FillLedger(cboLedger.ItemData(cboLedger.SelectedIndex), Format(dtpfrom.Value, "dd/MMM/yyyy"), Format(dtpto.Value, "dd/MMM/yyyy"))
@@ -276,9 +275,9 @@ Public Class frmbankReconciliation
                 ' matching.
                 If IsDate(dgvDetails.Item("Date", J).Value) Then
                     If CDate(dgvICICI("VALUEDATE", I).Value) = CDate(dgvDetails.Item("Date", J).Value) And Val(dgvICICI.Item("AMOUNT", I).Value) = Val(dgvDetails.Item("DebitSub", J).Value) + Val(dgvDetails.Item("CreditSub", J).Value) Then
-                        ' An empty VchNo, as on the Opening row, makes InStr return 1 against any
-                        ' non-empty remark, so such a pair gets the full LightGreen match.
-                        If InStr(dgvICICI.Item("REMARKS", I).Value.ToString, dgvDetails.Item("VchNo", J).Value) > 0 Then
+                        ' An empty VchNo, as on the Opening row, would make InStr return 1 against
+                        ' any non-empty remark, so such a pair gets only the PaleGreen match.
+                        If Convert.ToString(dgvDetails.Item("VchNo", J).Value) <> "" AndAlso InStr(dgvICICI.Item("REMARKS", I).Value.ToString, dgvDetails.Item("VchNo", J).Value) > 0 Then
                             dgvICICI.Rows(I).Cells("REMARKS").Style.BackColor = Color.LightGreen
                             dgvDetails.Rows(J).Cells("VchNo").Style.BackColor = Color.LightGreen
                         Else
@@ -411,7 +410,8 @@ Public Class frmbankReconciliation
         sqlcon.Open("SELECT        TOP (100) PERCENT SUM(dbo.tblVoucher.AmountD - dbo.tblVoucher.AmountC) AS AmountD FROM            dbo.tblVoucher INNER JOIN dbo.tblLedger ON dbo.tblVoucher.DrLID = dbo.tblLedger.LID " & _
       "WHERE        (dbo.tblVoucher.CrLID = " & LedgerID & ") AND (dbo.tblVoucher.VchDate <'" & Format(dtpfrom.Value, "dd/MMM/yyyy") & "')")
 
-        ' A zero sum adds no Opening row and leaves txtSWOpeningBalance showing its previous text.
+        ' A zero sum adds no Opening row and leaves txtSWOpeningBalance showing zero.
+        txtSWOpeningBalance.Text = Format(0, DCSApp.gBizAmt)
         If Not sqlcon.eof Then
             If Val(sqlcon!AmountD) <> 0 Then
                 dgvDetails.Rows.Add("")
@@ -437,7 +437,7 @@ Public Class frmbankReconciliation
             End If
         End If
 
-        Dim StrOrderBy As String = ""
+        Dim StrOrderBy As String = "ORDER BY dbo.tblVoucher.VchDate, dbo.tblVoucher.vchTime, dbo.tblVoucher.VchNo"
         Dim strfilterCri As String = ""
         ' The cases must match, character for character, the item texts added in Load. Text that
         ' matches no case leaves strfilterCri empty, so all vouchers are listed.
@@ -476,7 +476,7 @@ Public Class frmbankReconciliation
       "dbo.tblVchType ON dbo.tblVoucher.VchTypeID = dbo.tblVchType.VchTypeID " & _
       "WHERE(dbo.tblVoucher.drLID = " & LedgerID & ") " & _
       StrCriteriaDateRange & strfilterCri & " GROUP BY dbo.tblAccountGroup.AccountGroup,dbo.tblAccountGroup.AccountGroupID, dbo.tblVoucher.VchDate, dbo.tblVoucher.VchNo, dbo.tblVoucher.RefID, dbo.tblVoucher.vchTime, dbo.tblVoucher.VchTypeID, dbo.tblVchType.VchType, dbo.tblVoucher.UserNarration, dbo.tblLedger.LAliasName, dbo.tblVoucher.Reconciled, dbo.tblVoucher.ReconcileDate  " & _
-      " ORDER BY dbo.tblVoucher.VchDate, dbo.tblVoucher.vchTime, dbo.tblVoucher.VchNo ")
+      " " & StrOrderBy & " ")
 
         Dim CumuDebit, CumuCredit As Double
         CumuDebit = 0
