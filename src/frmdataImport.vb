@@ -231,7 +231,7 @@ Public Class frmdataImport
                 UpdateStatement = ""
             Next
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -241,7 +241,7 @@ Public Class frmdataImport
             Dim Rs As New sqlControl
             Rs.Open(Query)
             Dim dt As DataTable = Rs.sqlDT
-            Dim temppath As String = "C:\GalbeDor\" & tableName & Replace(TimeOfDay.ToShortTimeString, ":", "") & ".xlsx"
+            Dim temppath As String = frmBackupManager.LocalPath("C:\GalbeDor\") & tableName & Replace(TimeOfDay.ToShortTimeString, ":", "") & ".xlsx"
             If File.Exists(temppath) Then
                 If MessageBox.Show("Do you want to replace from the existing file?", "Export to Excel", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     File.Delete(temppath)
@@ -276,13 +276,15 @@ Public Class frmdataImport
                     If protectedColNames.Contains(col.ColumnName) Then
                         excelWorksheet.Cells(rowCount + 1, colCount).Interior.Color = ColorTranslator.ToOle(System.Drawing.Color.IndianRed)
                     End If
-                    If protectedColNames.Contains(col.ColumnName) Then
+                    If FKColNames.Contains(col.ColumnName) Then
                         excelWorksheet.Cells(rowCount + 1, colCount).Interior.Color = ColorTranslator.ToOle(System.Drawing.Color.DarkSeaGreen)
                     End If
 
                 Next
             Next
             excelWorksheet.Columns.AutoFit()
+            Directory.CreateDirectory(frmBackupManager.LocalPath("C:\GalbeDor"))
+            excelWorkbook.SaveAs(temppath)
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -506,7 +508,7 @@ Public Class frmdataImport
 
                 While Not CnHO.eof
                     If Trim(CnHO("batchcode")) <> "" And Val(CnHO("ItemID")) > 0 Then
-                        Dim Unique As String = CnHO("batchcode").Replace("'", "''") & "@" & Format(Val(CnHO("MRP")), "#0.000")
+                        Dim Unique As String = CnHO("batchcode") & "@" & Format(Val(CnHO("MRP")), "#0.000")
                         Dim ItemName As String
 
                         If isDuplicateBatchExists(Trim(Unique), ItemName) = True Then
