@@ -418,9 +418,9 @@ Public Class frmreportDisplay
         Try
             mRow = 0
             newpage = True
-            PrintPreviewDialog1.PrintPreviewControl.StartPage = 0
-            PrintPreviewDialog1.PrintPreviewControl.Zoom = 1.0 ' 1 zoom page
             Dim pd As New PrintPreviewDialog
+            pd.PrintPreviewControl.StartPage = 0
+            pd.PrintPreviewControl.Zoom = 1.0 ' 1 zoom page
             If MsgBox("Do you want to change printer orientation to land scape", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 PrintDocument1.DefaultPageSettings.Landscape = True
             Else
@@ -430,6 +430,7 @@ Public Class frmreportDisplay
             pd.WindowState = FormWindowState.Maximized
             frmAccountsDisplay.JoinPreviewPrint(pd)
             pd.ShowDialog()
+            pd.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
@@ -453,14 +454,18 @@ Public Class frmreportDisplay
         Dim printFormatFirstRow As New StringFormat(StringFormatFlags.NoClip)
         printFormatFirstRow.Alignment = StringAlignment.Center
         printFormatFirstRow.LineAlignment = StringAlignment.Center
-        e.Graphics.DrawString(DCSApp.CompanyName, New Font("Times New Roman", 18, FontStyle.Bold), Brushes.Black, _
-                              shRectHead, printFormatFirstRow)
+        Using headFont As New Font("Times New Roman", 18, FontStyle.Bold)
+            e.Graphics.DrawString(DCSApp.CompanyName, headFont, Brushes.Black, _
+                                  shRectHead, printFormatFirstRow)
+        End Using
         shRectHead = New Rectangle(40, 70, CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Width), lblCriteria.Height * 4)
 
         printFormatFirstRow.Alignment = StringAlignment.Center
         printFormatFirstRow.LineAlignment = StringAlignment.Center
-        e.Graphics.DrawString(lblCriteria.Text, New Font("Times New Roman", 10, FontStyle.Italic), Brushes.Black, _
-                              shRectHead, printFormatFirstRow)
+        Using criteriaFont As New Font("Times New Roman", 10, FontStyle.Italic)
+            e.Graphics.DrawString(lblCriteria.Text, criteriaFont, Brushes.Black, _
+                                  shRectHead, printFormatFirstRow)
+        End Using
         printFormatFirstRow.Alignment = StringAlignment.Near
         Dim top As Integer = e.MarginBounds.Top + 30
         Dim Left As Integer
@@ -506,7 +511,7 @@ Public Class frmreportDisplay
         'Print the detail;
         Dim i As Integer
         For i = mRow To DGVsearch.RowCount - 1
-            If DGVsearch.Rows(i).IsNewRow Then Exit Sub
+            If DGVsearch.Rows(i).IsNewRow Then Exit For
             Dim CurrentRow As DataGridViewRow = DGVsearch.Rows(i)
 
             Left = e.MarginBounds.Left - 30
@@ -546,6 +551,8 @@ Public Class frmreportDisplay
                 Exit For
             End If
         Next
+        myFormat.Dispose()
+        printFormatFirstRow.Dispose()
 
 
     End Sub
@@ -655,19 +662,19 @@ Public Class frmreportDisplay
     Private Sub TabControl1_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabControl1.Selected
         Try
             cboGraphStyle.Visible = False
-            If e.TabPageIndex = 1 Then
+            If e.TabPage Is mTabpage1 Then
                 GraphGenerated(Graph1, Graph1Query)
                 cboGraphStyle.Visible = True
-            ElseIf e.TabPageIndex = 2 Then
+            ElseIf e.TabPage Is mTabpage2 Then
                 GraphGenerated(Graph2, Graph2Query)
                 cboGraphStyle.Visible = True
-            ElseIf e.TabPageIndex = 3 Then
+            ElseIf e.TabPage Is mTabpage3 Then
                 GraphGenerated(Graph3, Graph3Query)
                 cboGraphStyle.Visible = True
-            ElseIf e.TabPageIndex = 4 Then
+            ElseIf e.TabPage Is mTabpage4 Then
                 GraphGenerated(Graph4, Graph4Query)
                 cboGraphStyle.Visible = True
-            ElseIf e.TabPageIndex = 5 Then
+            ElseIf e.TabPage Is mTabpage5 Then
                 GraphGenerated(Graph5, Graph5Query)
                 cboGraphStyle.Visible = True
             End If
@@ -716,19 +723,19 @@ Public Class frmreportDisplay
 
     Private Sub cboGraphStyle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboGraphStyle.SelectedIndexChanged
         Try
-            If TabControl1.SelectedIndex = 1 Then
+            If TabControl1.SelectedTab Is mTabpage1 Then
                 GraphGenerated(Graph1, Graph1Query)
                 cboGraphStyle.Visible = True
-            ElseIf TabControl1.SelectedIndex = 2 Then
+            ElseIf TabControl1.SelectedTab Is mTabpage2 Then
                 Me.GraphGenerated(Graph2, Graph2Query)
                 cboGraphStyle.Visible = True
-            ElseIf TabControl1.SelectedIndex = 3 Then
+            ElseIf TabControl1.SelectedTab Is mTabpage3 Then
                 Me.GraphGenerated(Graph3, Graph3Query)
                 cboGraphStyle.Visible = True
-            ElseIf TabControl1.SelectedIndex = 4 Then
+            ElseIf TabControl1.SelectedTab Is mTabpage4 Then
                 Me.GraphGenerated(Graph4, Graph4Query)
                 cboGraphStyle.Visible = True
-            ElseIf TabControl1.SelectedIndex = 5 Then
+            ElseIf TabControl1.SelectedTab Is mTabpage5 Then
                 Me.GraphGenerated(Graph5, Graph5Query)
                 cboGraphStyle.Visible = True
             End If
@@ -741,9 +748,9 @@ Public Class frmreportDisplay
     Private Sub DGVsearch_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVsearch.CellDoubleClick
         Try
             If e.RowIndex < 0 Then Exit Sub
-            Dim nletMode As String = DGVsearch.Rows(e.RowIndex).Cells(0).Value.ToString
-            Dim mAutoId As Integer = Val(DGVsearch.Rows(e.RowIndex).Cells(1).Value.ToString)
-            Dim mAutoId2 As Integer = Val(DGVsearch.Rows(e.RowIndex).Cells(2).Value.ToString)
+            Dim nletMode As String = Convert.ToString(DGVsearch.Rows(e.RowIndex).Cells(0).Value)
+            Dim mAutoId As Integer = Val(Convert.ToString(DGVsearch.Rows(e.RowIndex).Cells(1).Value))
+            Dim mAutoId2 As Integer = Val(Convert.ToString(DGVsearch.Rows(e.RowIndex).Cells(2).Value))
 
             Dim mParentAutoID As Integer = 0
             Dim mstrwhere As String = String.Empty
@@ -762,16 +769,16 @@ Public Class frmreportDisplay
 
                         mstrwhere = "and " & DGVsearch.Columns(1).HeaderText & "=" & ToSqlValue(DGVsearch.Rows(e.RowIndex).Cells(1).Value)
                         mFilterText += mstrwhere
-                        mstrTotalField = "GrossAmt,Itemdiscount,Discount,OtherExpense,BillAmt"
+                        mstrTotalField = "GrossAmt,ItemDiscountTotal,Discount,OtherExpense,BillAmt"
                     ElseIf DGVsearch.Columns(5).HeaderText = "Date" Then
                         Dim mInvDate As Date = DGVsearch.Rows(e.RowIndex).Cells(5).Value
-                        mInvDate = Format(mInvDate, "dd-MMM-yyyy")
-                        mstrDateFilter = "and InvDate='" & mInvDate & "'"
+                        Dim mInvText As String = mInvDate.ToString("dd-MMM-yyyy", Globalization.CultureInfo.InvariantCulture)
+                        mstrDateFilter = "and InvDate='" & mInvText & "'"
                     Else
                         Dim mColName = DGVsearch.Columns(5).HeaderText
                         mstrwhere = "and " & mColName & "= " & ToSqlText(DGVsearch.Rows(e.RowIndex).Cells(5).Value)
                         mFilterText += mstrwhere
-                        mstrTotalField = "GrossAmt,Itemdiscount,Discount,OtherExpense,BillAmt"
+                        mstrTotalField = "GrossAmt,ItemDiscountTotal,Discount,OtherExpense,BillAmt"
                     End If
 
                     Dim mstrSearchQuery = "SELECT      'VoucherOpen' as OpenType,InvId as UniqueId,VchTypeID as VchTypeID,CCID,0 as Column5,InvNo,InvDate,InvTime,Party,MobileNo,MOP,State,Email,GrossAmt,ItemDiscountTotal,Discount,OtherExpense,BillAmt FROM   " & mstrReportType & " " & mFilterText & mstrDateFilter & " order  by InvId"
