@@ -21,6 +21,7 @@ Partial Public Class frmsettings
             End If
 
             ' Clears every row first so the table never holds more than one company profile.
+            cn.BeginTrans = True
             cn.Execute("delete from tblcompanyMAster")
             ' Single quotes are doubled so text containing an apostrophe stays inside its SQL
             ' string literal. Dates use a month abbreviation from the current culture, so day and
@@ -35,11 +36,13 @@ Partial Public Class frmsettings
                 sql = "insert into tblcompanyMAster (CompanyId,CompanyName,Address,City,StateOrProvince,PostalCode,Country,PhoneNumber,MobileNumber,FaxNumber,Email_id,cst,kgst,CompanyCode,FystartDate,FyEndDate,RegNo,ContactPersonName,ContactPersonUnicodeName) " & " values('" & Val(1) & "','" & Replace(txtCompanyName.Text.ToString, "'", "''") & "','" & Replace(txtaddress.Text.ToString, "'", "''") & "','" & Replace(txtCity.Text.ToString, "'", "''") & "','" & Replace(cmbState.Text, "'", "''") & "','" & Replace(txtPostalCode.Text.ToString, "'", "''") & "','" & Replace(cmbCountry.Text.ToString, "'", "''") & "','" & Replace(txtLandPhoneNumber.Text.ToString, "'", "''") & "','" & Replace(txtMobileNumbers.Text.ToString, "'", "''") & "','" & Replace(txtFax.Text.ToString, "'", "''") & "','" & Replace(txtEmail.Text.ToString, "'", "''") & "','" & Replace(txtCStNum.Text.ToString, "'", "''") & "','" & Replace(txtGStNumber.Text.ToString, "'", "''") & "','" & Replace(DCSApp.CompanyName, "'", "''") & "','" & Format(dtpfyStart.Value, "dd-MMM-yyyy") & "','" & Format(dtpfyEnd.Value, "dd-MMM-yyyy") & "','" & Replace(txtRegistrationNumbers.Text.ToString, "'", "''") & "','" & Replace(txtcontactPersonName.Text.ToString, "'", "''") & "','" & Replace(txtContactPersonUnicodeName.Text.ToString, "'", "''") & "')"
                 cn.Execute(sql)
             End If
+            If cn.Exception <> "" Then cn.RollbackTrans = True Else cn.CommitTrans = True
             ' The company name is also written to the shared startup database, matched on the
             ' current company code.
             cn.Execute("update DCSStartup.dbo.tblcompany set CompanyName='" & txtCompanyName.Text.Replace("'", "''") & "' where CompanyCode='" & DCSApp.CompanyCode & "'")
 
         Catch ex As Exception
+            cn.RollbackTrans = True
             MessageBox.Show(ex.Message)
             ' Resets the cursor in case a wait cursor was set before the save failed.
             Me.Cursor = Cursors.Default
