@@ -277,6 +277,7 @@ MyErrorHandler:
             '''' create db only IF DB not exists
             If rs2.eof() Then rs2.Execute("CREATE DATABASE " & dbnameIdentifier & " ON  PRIMARY  ( NAME = N'" & dbnameLiteral & "_data', FILENAME = N'c:\Program Files (x86)\Microsoft SQL Server\MSSQL11.DCSSQL12\MSSQL\DATA\" & dbnameLiteral & ".mdf' , SIZE =5048KB , MAXSIZE = UNLIMITED, FILEGROWTH = 1024KB )" & _
                                     "LOG ON  ( NAME = N'" & dbnameLiteral & "_log', FILENAME = N'c:\Program Files (x86)\Microsoft SQL Server\MSSQL11.DCSSQL12\MSSQL\DATA\" & dbnameLiteral & "_log.ldf' , SIZE = 1024KB , MAXSIZE = 2048GB , FILEGROWTH = 10%)  ")
+            If rs2.Exception <> "" Then Exit Sub
             '' insert into login details table
             rs2.Execute("  Update tblLoginDetail set CompanyCode ='" & dbnameLiteral & "',CompanyNAme='" & txtCompanyName.Text.Replace("'", "''") & "' where CompanyCode ='" & dbnameLiteral & "' AND  ID=" & ID)
             ' A RecordCount of 0 after the update is taken to mean no detail row exists for this
@@ -316,10 +317,8 @@ MyErrorHandler:
 
         End If
         Exit Sub
-' Resume Next continues at the statement after the one that failed, so one failed step does not
-' stop the steps after it.
+' A failed step shows its error and stops the steps after it.
 MyErrorHandler:
-        Resume Next
         MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
