@@ -62,30 +62,23 @@ Partial Public Class frmsettings
             " WHEN EXISTS(SELECT * FROM DELETED)        " &
             " THEN '3Delete'  " &
             "	    END) " &
+            " Declare @Keys table (RefId int, VchTypeId int) " &
             "  if @Action = '2Update' or @Action = '1Insert'" &
              " begin" &
-            " Select @refId = InvID , @VchTypeID = VchTypeId from Inserted " &
+            " Insert into @Keys (RefId, VchTypeId) Select distinct InvID , VchTypeId from Inserted " &
              " End " &
              " if @Action = '3Delete'   " &
             " begin " &
-            " Select @refId = InvID , @VchTypeID = VchTypeId from DELETED " &
+            " Insert into @Keys (RefId, VchTypeId) Select distinct InvID , VchTypeId from DELETED " &
              " End " &
             " if @Action = '2Update'  " &
             " begin " &
-            " select  @rows = count(*) from tblmobileSyncStatus where TableName = 'Order' " &
-            " and refid = @refId and  VchTypeID = @VchTypeId and Action = @Action  " &
-            " if @rows = 0  " &
-             " begin " &
-            " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, Action ,VchTypeId,RefId,SyncStatus ) values ('Order','Changed',getdate(),getdate(),@Action,@VchtypeId , @RefId ,1) " &
-             " end " &
-             " else " &
-                 " begin " &
-             " Update tblmobileSyncStatus set  Status='Changed', ActionDate=getdate(), ActionTime=getdate(),SyncStatus= 1 where TableName='Order' and refid = @refId and  VchTypeID = @VchTypeId and Action = @Action " &
-             " end" &
+             " Update s set  Status='Changed', ActionDate=getdate(), ActionTime=getdate(),SyncStatus= 1 from tblmobileSyncStatus s join @Keys k on s.refid = k.RefId and s.VchTypeID = k.VchTypeId where s.TableName='Order' and s.Action = @Action " &
+            " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, Action ,VchTypeId,RefId,SyncStatus ) Select 'Order','Changed',getdate(),getdate(),@Action,k.VchTypeId , k.RefId ,1 from @Keys k where not exists (Select * from tblmobileSyncStatus s where s.TableName = 'Order' and s.refid = k.RefId and s.VchTypeID = k.VchTypeId and s.Action = @Action) " &
              " end" &
              " if  @Action = '1Insert' or  @Action = '3Delete'  " &
              " begin " &
-             " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, Action ,VchTypeId,RefId,SyncStatus ) values ('Order','Changed',getdate(),getdate(),@Action,@VchtypeId , @RefId ,1) " &
+             " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, Action ,VchTypeId,RefId,SyncStatus ) Select 'Order','Changed',getdate(),getdate(),@Action,VchTypeId , RefId ,1 from @Keys " &
              " end ")
 
             sqlConn.Execute("drop trigger [TrgMobileSyncStatusLedger]")
@@ -147,38 +140,18 @@ Partial Public Class frmsettings
             " WHEN EXISTS(SELECT * FROM DELETED)        " &
             " THEN '3Delete'  " &
             "	    END) " &
+            " Declare @Lids table (Lid int) " &
             "  if @Action = '2Update' or @Action = '1Insert'" &
              " begin" &
-            " Select @DRLid = DrLid , @CRLid = CRLid from Inserted " &
+            " Insert into @Lids (Lid) Select DrLid from Inserted union Select CRLid from Inserted " &
              " End " &
-             " if @Action = '3Delete'   " &
+             " if @Action = '3Delete' or @Action = '2Update'  " &
             " begin " &
-            " Select @DRLid = DrLid , @CRLid = CRLid  from DELETED " &
+            " Insert into @Lids (Lid) Select DrLid from DELETED union Select CRLid from DELETED " &
              " End  " &
-             " if @drLid <>''or  @drLid <>0  " &
-             " begin " &
-             " select  @rows = count(*) from tblmobileSyncStatus where TableName = 'Accounts' and refId =@drLid" &
-             " if @rows = 0  " &
-            " begin" &
-            " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime,Action , RefId,SyncStatus ) values ('Accounts','Changed',getdate(),getdate(),'2Update',@drLid,1)" &
-             "end" &
-             " else" &
-             " begin" &
-             " Update tblmobileSyncStatus set  Status='Changed', ActionDate=getdate(), ActionTime=getdate() ,SyncStatus = 1 ,Action='2Update'    where TableName='Accounts' and refId =@drLid " &
-             " end" &
-             " End " &
-              " if @crLid <>'' or  @crLid <>0   " &
-             " begin " &
-             " select  @rows1 = count(*) from tblmobileSyncStatus where TableName = 'Accounts' and refId =@CrLid" &
-             " if @rows1 = 0  " &
-           " begin" &
-           " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime,Action , RefId,SyncStatus ) values ('Accounts','Changed',getdate(),getdate(),'2Update',@crLid,1)" &
-             "end" &
-             " else" &
-             " begin" &
-             " Update tblmobileSyncStatus set  Status='Changed', ActionDate=getdate(), ActionTime=getdate() ,SyncStatus = 1 ,Action='2Update'    where TableName='Accounts' and refId =@crLid " &
-             " end " &
-             " End ")
+             " Update tblmobileSyncStatus set  Status='Changed', ActionDate=getdate(), ActionTime=getdate() ,SyncStatus = 1 ,Action='2Update'    where TableName='Accounts' and refId in (Select Lid from @Lids where Lid <> 0) " &
+             " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime,Action , RefId,SyncStatus ) Select distinct 'Accounts','Changed',getdate(),getdate(),'2Update',l.Lid,1 from @Lids l where l.Lid <> 0 and not exists (Select * from tblmobileSyncStatus s where s.TableName = 'Accounts' and s.refId = l.Lid) " &
+             " ")
 
             sqlConn.Execute("drop trigger [TrgMobileSyncStatusStock]")
             ' Each change is filed as Sales (parent 1 or 3), Purchase (2, 4, 13) or StockJournal
@@ -196,6 +169,7 @@ Partial Public Class frmsettings
             " Declare @VchTypeID as Int " &
             " Declare @ItemID as Int " &
             " Declare @ParentID as Int " &
+            " Declare @Items table (ItemID int) " &
             " DECLARE @Action as char(10)               " &
             " SET @Action = (CASE WHEN EXISTS(SELECT *  FROM INSERTED)       " &
             " AND EXISTS(SELECT * FROM DELETED)        " &
@@ -208,10 +182,12 @@ Partial Public Class frmsettings
             "  if @Action = '2Update' or @Action = '1Insert'" &
              " begin" &
             " Select @refId = refID , @VchTypeID = VchTypeId, @ItemID =ItemID  from Inserted " &
+            " Insert into @Items (ItemID) Select ItemID from Inserted " &
              " End " &
              " if @Action = '3Delete'   " &
             " begin " &
             " Select @refId = refID , @VchTypeID = VchTypeId, @ItemID =ItemID from DELETED " &
+            " Insert into @Items (ItemID) Select ItemID from DELETED " &
              " End " &
              " Select @ParentID = parentid from tblvchtype  where vchtypeid =@vchtypeid " &
              " If @ParentId = 1 or  @ParentId = 3 " &
@@ -271,18 +247,9 @@ Partial Public Class frmsettings
               "    Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, Action ,VchTypeId,RefId,SyncStatus) values ('StockJournal','Changed',getdate(),getdate(),@Action,@VchtypeId , @RefId , 1) " &
               "     End " &
               " End " &
-              " if  @ItemId <> 0 and @ItemId <> ''   " &
-              " Begin " &
-            " select  @rows1 = count(*) from tblmobileSyncStatus where TableName = 'Stock'  and ItemId = @ItemId    " &
-            " if @rows1 = 0  " &
-            "  begin " &
-            "     Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, SyncStatus,Itemid) values ('Stock','Changed',getdate(),getdate(), 1,@Itemid) " &
-            "     End " &
-            "     Else        " &
-            "         begin " &
-            "     Update tblmobileSyncStatus set  Status='Changed',SyncStatus = 1 ,  ActionDate=getdate(), ActionTime=getdate()  where TableName='Stock'  and ItemId = @Itemid       " &
-            "     End      " &
-            " End")
+            "     Update tblmobileSyncStatus set  Status='Changed',SyncStatus = 1 ,  ActionDate=getdate(), ActionTime=getdate()  where TableName='Stock'  and ItemId in (Select ItemID from @Items where ItemID <> 0)       " &
+            "     Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime, SyncStatus,Itemid) Select distinct 'Stock','Changed',getdate(),getdate(), 1,i.ItemID from @Items i where i.ItemID <> 0 and not exists (Select * from tblmobileSyncStatus s where s.TableName = 'Stock' and s.ItemId = i.ItemID) " &
+            " ")
         Else
             ' Removal order does not matter. A drop for a trigger that was never installed fails
             ' and is skipped.
