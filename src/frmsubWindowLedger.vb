@@ -207,7 +207,10 @@ Public Class frmsubWindowLedger
 
             MSearchFields = ""
             For i As Integer = 1 To UBound(arrFields) - 1
-                cboSearchType.Items.Add(arrFields(i))
+                Dim fieldName As String = arrFields(i)
+                Dim aliasPos As Integer = fieldName.LastIndexOf(" as ", StringComparison.OrdinalIgnoreCase)
+                If aliasPos >= 0 Then fieldName = fieldName.Substring(aliasPos + 4).Trim()
+                If Not fieldName Like "*[( ]*" Then cboSearchType.Items.Add(fieldName)
                 MSearchFields = MSearchFields & arrFields(i) & " + ' ' +  "
             Next
             If MSearchFields.Length > 0 Then MSearchFields = Strings.Left(MSearchFields, MSearchFields.Length - 4)
@@ -473,6 +476,7 @@ Public Class frmsubWindowLedger
             Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -486,7 +490,7 @@ Public Class frmsubWindowLedger
             If DGVsearch.CurrentRow IsNot Nothing Then
                 lblItemCode.Text = DGVsearch.Rows(DGVsearch.CurrentRow.Index).Cells(1).Value
 
-                lblItemName.Text = DGVsearch.Rows(DGVsearch.CurrentRow.Index).Cells(1).Value & " - " & DGVsearch.Rows(DGVsearch.CurrentRow.Index).Cells(3).Value
+                lblItemName.Text = DGVsearch.Rows(DGVsearch.CurrentRow.Index).Cells(2).Value & " - " & DGVsearch.Rows(DGVsearch.CurrentRow.Index).Cells(4).Value
                 lblItemCode.Tag = Val(DGVsearch.Rows(DGVsearch.CurrentRow.Index).Cells(0).Value)
             End If
 
