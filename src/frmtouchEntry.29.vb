@@ -9,7 +9,7 @@ Partial Public Class frmTouchEntry
             Dim strDateTime As String
             ' The timestamp takes its date from the application date and its time from the system
             ' clock.
-            strDateTime = Format$(DCSApp.AppDate, "dd-MMM-yyyy").ToString & " " & Format$(TimeOfDay, "hh:mm:ss").ToString
+            strDateTime = Format$(DCSApp.AppDate, "dd-MMM-yyyy").ToString & " " & Format$(TimeOfDay, "HH:mm:ss").ToString
             ' If the log file still does not exist after CreateLogFile, nothing is written.
             If Not File.Exists(LogFileName) Then
                 CreateLogFile()
