@@ -56,7 +56,8 @@ Partial Public Class frmTouchEntry
                         Dim rs As New sqlControl
                         'if a customer has something to redeem logic is there in reports--> report--> rptCustomerReadyToSettleOffer
                         rs.open("SELECT   dbo.tblOfferGift.ID AS oFFERgIFTid,     dbo.tblOffer.TargetPoints, dbo.tblOffer.DiscountAmount, dbo.tblOffer.WhatToDoOntarget, dbo.tblLedger.LID, dbo.tblOffer.OfferName, dbo.tblOffer.OfferStartDate, dbo.tblOffer.OfferEndDate, dbo.tblOfferGift.GiftVoucherName, dbo.tblOfferGift.GiftWhenBillAmtGreater, dbo.tblOfferGift.GiftVchAmt, GiftDescription,dbo.tblOfferGift.EligibilityBillAmount, dbo.tblOffer.ID, (SELECT        SUM(DrPoint) - SUM(CrPoint) AS Expr1    FROM dbo.tblCCardLedger WHERE        (CustomerID = dbo.tblLedger.LID)) AS CustomerPoints FROM            dbo.tblOffer INNER JOIN  dbo.tblOfferGift ON dbo.tblOffer.ID = dbo.tblOfferGift.ID RIGHT OUTER JOIN  dbo.tblLedger ON dbo.tblOffer.ID = dbo.tblLedger.CustomerCardID GROUP BY dbo.tblOffer.TargetPoints, dbo.tblOffer.DiscountAmount, dbo.tblOffer.WhatToDoOntarget, dbo.tblLedger.LID, dbo.tblOffer.OfferName, dbo.tblOffer.OfferStartDate, dbo.tblOffer.OfferEndDate, dbo.tblOfferGift.GiftVoucherName,   dbo.tblOfferGift.GiftWhenBillAmtGreater, dbo.tblOfferGift.ID , dbo.tblOfferGift.GiftVchAmt, dbo.tblOfferGift.EligibilityBillAmount, dbo.tblOffer.ID,GiftDescription HAVING(dbo.tblLedger.LID = " & Val(txtpartyName.Tag) & ") ")
-                        If Not rs.eof Then
+                        ' An offer without a gift row comes back as nulls through the outer join.
+                        If Not rs.eof AndAlso Not IsDBNull(rs("ID")) Then
                             MyOfferDetails.OfferID = Val(rs("ID")) : MyOfferDetails.OfferGiftID = 0
                             MyOfferDetails.TargetPoints = Val(rs("targetPoints"))
                             MyOfferDetails.DiscountAmount = Val(rs("DiscountAmount"))
@@ -140,11 +141,12 @@ Partial Public Class frmTouchEntry
                     Dim myn() As String = BatchCode.Split(CChar(mytrans.QRCodeSplitChar))
                     For i = 1 To UBound(myn)
                         If myn(i) <> "" Then
+                            mycodeOnly = 0 : myRateOnly = 0
                             ' The "split character plus comma" entry is removed from the QR format
                             ' before it is used as the layout for each segment.
                             mybarcode = getBatchCodeFromWeighingMachine(Trim(myn(i)), mycodeOnly, myRateOnly, Replace(mytrans.QRCodeString, mytrans.QRCodeSplitChar & ",", ""), mybarcode_IdentifierForBarcode)
-                            If mycodeOnly > 0 Then myblnWeighingMachineCode = True
-                            fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, myblnWeighingMachineCode, mybarcode)
+                            myblnWeighingMachineCode = (mycodeOnly > 0)
+                            If fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, myblnWeighingMachineCode, mybarcode) = False Then Continue For
                             ' Parsed rate and quantity override what fillItemSub filled, and are
                             ' set before the line is added.
                             If Not myRateOnly = 0 Then txtRate.Text = myRateOnly
