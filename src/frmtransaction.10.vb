@@ -55,9 +55,10 @@ Partial Public Class frmtransaction
                 dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
             Else
                 ' Other types run from the fiscal start to one day past the fiscal end. AppDate
-                ' has to fall inside that range, or the Value setter throws.
-                dtpVchDate.MinDate = DCSApp.FyStartDate
+                ' has to fall inside that range, or the Value setter throws. MaxDate is set
+                ' first, so MinDate never goes above a range left before the fiscal start.
                 dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, 1, DCSApp.FyEndDate), "dd/MMM/yyyy")
+                dtpVchDate.MinDate = DCSApp.FyStartDate
                 dtpVchDate.Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
             End If
 
@@ -134,8 +135,8 @@ Partial Public Class frmtransaction
                     ' start, so the saved InvDate below can be assigned. DateTimePicker throws if
                     ' Value falls outside MinDate to MaxDate, and the catch then returns False.
                     If mytrans.MParentVchTypeID = 1005 Then
-                        dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                         dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
+                        dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                         dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                     End If
 
@@ -556,6 +557,7 @@ Partial Public Class frmtransaction
         Catch ex As Exception
             ' Any exception is shown to the user. The form is re-enabled and the function returns
             ' False.
+            frmPrgs.Dispose()
             MsgBox(ex.Message.ToString, MsgBoxStyle.Information)
             retAnswer = False
             Me.Enabled = True
