@@ -44,7 +44,7 @@ Partial Public Class frmtransaction
             ' The fallback query skips the upper-casing and rewriting above, so its options keep
             ' their original casing.
             If bsdata.RecordCount = 0 Then
-                mytrans.strsmartsearchQuery = " select ItemStockID as ID, ItemCode,ItemName,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,MRP,ItemId,itemStockID"
+                mytrans.strsmartsearchQuery = " select ItemStockID as ID,ItemCode,ItemName,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,MRP,ItemId,itemStockID"
                 bsdata.Open(mytrans.strsmartsearchQuery)
             End If
             ' The match ignores case. A query that mentions QTY sets the refresh flag.
