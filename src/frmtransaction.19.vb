@@ -365,7 +365,7 @@ tblitemstock.ItemId =tblitemmaster.ItemId
                 i = 1
             Loop
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
     End Sub
