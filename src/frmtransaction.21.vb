@@ -31,7 +31,7 @@ Partial Public Class frmtransaction
             If MRowIndex >= DGVBillSearch.Rows.Count - 1 Then
                 Return
             End If
-            Dim mVchId As Integer = Val(DGVBillSearch.Rows(MRowIndex).Cells(1).Value)
+            Dim mVchId As Integer = Val(DGVBillSearch.Rows(MRowIndex).Cells(0).Value)
             ' A ticked row overrides the current row's id. When several rows are ticked, the last
             ' one in grid order wins.
             For Each row As Object In DGVBillSearch.Rows
