@@ -128,7 +128,7 @@ Partial Public Class frmtransaction
                     gobjprint.PartyName = rspartyObj("LName") & ""
                     gobjprint.PartyCode = rspartyObj("LAliasName") & ""
                     gobjprint.emailID = rspartyObj("EmailAddress") & ""
-                    gobjprint.PartyAddress = rspartyObj("address") & ""
+                    gobjprint.PartyAddress = IIf(Trim(txtpartyAddress.Text) <> "", txtpartyAddress.Text, rspartyObj("address").ToString) & ""
                 End If
             Else
                 gobjprint.PartyAddress = Trim(txtpartyAddress.Text)
@@ -246,11 +246,12 @@ Partial Public Class frmtransaction
 
                 End If
             End If
-            gobjprint.PaymentType = strpaytype
-            If strpaytype = "" Then
+            If strpaytype = "" Then strpaytype = cmbMOP.Text
+            If Trim(strpaytype) = "" Then
 
                 strpaytype = "Cash"
             End If
+            gobjprint.PaymentType = strpaytype
 
 
             ' Cleared for the same reason as the payment fields, so an invoice with no vouchers
