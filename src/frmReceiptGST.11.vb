@@ -99,6 +99,9 @@ Partial Public Class frmReceiptGST
                         If Not conTax.eof Then
                             taxLaliasName = conTax("LaliasName")
                             taxlid = conTax("lid")
+                        Else
+                            taxLaliasName = ""
+                            taxlid = 0
                         End If
                         arrstring = {"IGSTTax", Taxper, con("TaxAmount"), con("debitID"), con("DebitLedger"), taxlid, taxLaliasName}
                         dgvAccounts.Rows.Add(arrstring)
@@ -107,6 +110,9 @@ Partial Public Class frmReceiptGST
                         If Not conTax.eof Then
                             taxLaliasName = conTax("LaliasName")
                             taxlid = conTax("lid")
+                        Else
+                            taxLaliasName = ""
+                            taxlid = 0
                         End If
                         ' The tax total is split evenly between SGST and CGST, so 180 of tax posts
                         ' 90 to each. Both ledger lookups use the SGST rate, so CGST ledgers must
@@ -117,6 +123,9 @@ Partial Public Class frmReceiptGST
                         If Not conTax.eof Then
                             taxLaliasName = conTax("LaliasName")
                             taxlid = conTax("lid")
+                        Else
+                            taxLaliasName = ""
+                            taxlid = 0
                         End If
                         arrstring = {"CGSTTax", Taxper, con("TaxAmount") * 0.5, con("debitID"), con("DebitLedger"), taxlid, taxLaliasName}
                         dgvAccounts.Rows.Add(arrstring)
