@@ -212,9 +212,10 @@ Partial Public Class frmReceiptGST
                         End If
 
 
-                        ' In this mode only the cells are cleared. dblTaxAmt computed above is
-                        ' still added to the row net and to the tax total.
+                        ' In this mode the cells are cleared and the row carries no tax in the
+                        ' row net or the tax total.
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = TaxModes.NoTax Then
+                            dblTaxAmt = 0
                             DGVItem.Item(5, i).Value = dblCESS
                             DGVItem.Item(7, i).Value = 0
                             DGVItem.Item(cCGST, i).Value = 0
