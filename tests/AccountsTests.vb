@@ -68,6 +68,24 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub Receipt_Without_Tax_Keeps_Its_Amount_And_Stores_Its_Party()
+        Session.Login()
+        ' Tax mode NONE, a party picked by name and a line of 100 to a 5% ledger.
+        Dim id = SaveVoucher(7, Cash, "", 0, Sub(f)
+                                                 f.cmbTaxMode.SelectItem(3)
+                                                 f.txtpartySearch.Text = "<GENERAL CUSTOMER>"
+                                                 f.txtpartySearch_KeyDown(f.txtpartySearch, New KeyEventArgs(Keys.Enter))
+                                                 f.txtSearch.Text = "SALES 5%"
+                                                 f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Enter))
+                                                 f.txtAmount.Text = "100"
+                                                 f.btnFill.PerformClick()
+                                             End Sub)
+        Assert.True(id > 0, UI.TakeMessages())
+        Assert.Equal(100.0, CDbl(Session.Scalar("select BillAmt from tblAccVoucher where InvId=" & id)))
+        Assert.Equal("<GENERAL CUSTOMER>", Session.Scalar("select Party from tblAccVoucher where InvId=" & id))
+    End Sub
+
+    <Fact>
     Public Sub Cheque_Receipts_Post_Only_When_Collected_And_The_Register_Lists_Them()
         Session.Login()
         Dim cheque = Sub(no As String, status As String) SaveVoucher(7, Bank, "CashDiscount Received", 750,
