@@ -80,7 +80,7 @@ Partial Public Class frmReceiptGST
                     rsledger.Open("Select LAliasname,address,Phone,Fax,Lname,MobileNo,EmailAddress from tblLedger where LID=" & Val(txtpartySearch.Tag))
                     If Not rsledger.eof() Then
                         If IsDBNull(rsledger.Item("Address")) = False Then
-                            .PartyAddress = ""
+                            .PartyAddress = rsledger.Item("Address")
                         End If
                         If IsDBNull(rsledger.Item("Phone")) = False Then .PhoneNo = rsledger.Item("Phone") & " " & rsledger.Item("MobileNo")
                         If IsDBNull(rsledger.Item("fax")) = False Then .TinNo = rsledger.Item("fax")
