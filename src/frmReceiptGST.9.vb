@@ -248,13 +248,13 @@ Partial Public Class frmReceiptGST
                 ' Nothing is deleted unless the user answers Yes.
                 If MsgBox("Do you want to remove this print scheme", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ' The row is deleted before the list entry is removed, and both use the same
-                    ' SelectedIndex. Any error is swallowed without a message.
+                    ' SelectedIndex. Any error is shown in a message box.
                     rs.Execute("Delete from tblReportXML where reportID=" & cmbPrintScheme1.ItemData(cmbPrintScheme1.SelectedIndex))
                     cmbPrintScheme1.Items.RemoveAt(cmbPrintScheme1.SelectedIndex)
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -269,7 +269,7 @@ Partial Public Class frmReceiptGST
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
