@@ -228,6 +228,7 @@ Partial Public Class frmReceiptGST
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
 
 
