@@ -36,6 +36,7 @@ Partial Public Class frmInwardtransaction
 
             Else
                 MsgBox("Old Weighing machine format detected. please change to new with qty Field also", MsgBoxStyle.Critical)
+                SPlitMatCode = New String() {arrs(0), ""}
                 strLen = Len(arrs(0))
                 MWM_IdentifierLen = strLen
             End If

@@ -334,6 +334,7 @@ Partial Public Class frmtransaction
                 MWM_IdentifierLen = Lenstr1
             Else
                 MsgBox("Old Weighing machine format detected. please change to new with qty Field also", MsgBoxStyle.Critical)
+                CurWMIdentifierField = New String() {Pattern(0), ""}
                 Lenstr1 = Len(Pattern(0))
                 MWM_IdentifierLen = Lenstr1
             End If
