@@ -223,7 +223,6 @@ L0:
                         dgvItemRaw.Item(4, dgvItemRaw.Rows.Count - 1).Value = FormatDateTime(CDate(rs.Item("ExpiryDate")), DateFormat.ShortDate)
                     Else
                         dgvItemRaw.Item(4, dgvItemRaw.Rows.Count - 1).Value = FormatDateTime(CDate("20-Jun-2025"), DateFormat.ShortDate)
-                            dgvItemMasterRaw.Rows.Add("20-Jun-2025", "20-Jun-2025")
                         End If
 
                         dgvItemRaw.Item(5, dgvItemRaw.Rows.Count - 1).Value = rs.Item("grpUnit")

@@ -87,7 +87,7 @@ Partial Public Class frmRepacking
                     Else
                         ' Items without an expiry still get a row here, so every later row keeps
                         ' its position.
-                        dgvItemMasterRaw.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                        dgvItemMasterRaw.Rows.Add("ExpiryNA", "20-Jun-2025")
                     End If
                     Dim mrp As Double
                     mrp = rs.fields("MRP")
@@ -290,7 +290,7 @@ Partial Public Class frmRepacking
                     If Val(rs.fields("BlnExpiry")) = 1 And (IsDate(rs.fields("ExpiryDate"))) Then
                         dgvItemMasterScrap.Rows.Add("Expiry" & FormatDateTime(CDate(rs.fields("ExpiryDate")), DateFormat.ShortDate), FormatDateTime(CDate(rs.fields("ExpiryDate")), DateFormat.ShortDate))
                     Else
-                        dgvItemMasterScrap.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                        dgvItemMasterScrap.Rows.Add("ExpiryNA", "20-Jun-2025")
                     End If
                     Dim mrp As Double
                     mrp = rs.fields("MRP")

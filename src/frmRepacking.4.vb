@@ -148,7 +148,7 @@ Partial Public Class frmRepacking
                 If Val(rs("BlnExpiry")) = 1 And IsDate(rs("ExpiryDate")) Then
                     dgvItemMasterRaw.Rows.Add("Expiry" & FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate))
                 Else
-                    dgvItemMasterRaw.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                    dgvItemMasterRaw.Rows.Add("ExpiryNA", "20-Jun-2025")
 
                 End If
                 Dim dblMrp As Double = rs("MRP")

@@ -35,7 +35,7 @@ Partial Public Class frmRepacking
                 If Val(rs("BlnExpiry")) = 1 And IsDate(rs("ExpiryDate")) Then
                     dgvItemMasterScrap.Rows.Add("Expiry" & FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate))
                 Else
-                    dgvItemMasterScrap.Rows.Add("20-Jun-2025", "20-Jun-2025")
+                    dgvItemMasterScrap.Rows.Add("ExpiryNA", "20-Jun-2025")
                 End If
                 OldMRP = rs("MRP")
                 ' The Prate row exists only for parent voucher type 20, and its presence
