@@ -106,11 +106,11 @@ Partial Public Class frmRepacking
                 End If
                 dgvItemMaster.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), DCSApp.Gdecimal), rs("agentCommPer"))
                 dgvItemMaster.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), DCSApp.Gdecimal), rs("Coolie"))
-                ' Without the Prate row, rows 9 to 11 are PRATE, UnitID and CessPer. With it
-                ' (voucher type 20), they are CRATE, PRATE and UnitID. Adding or removing a row
-                ' above this point changes which rows are hidden, and a grid with fewer than 12
-                ' rows would throw here.
-                dgvItemMaster.Rows(11).Visible = False : dgvItemMaster.Rows(10).Visible = False : dgvItemMaster.Rows(9).Visible = False
+                ' The CRATE, PRATE and UnitID rows are hidden by position: rows 9 to 11 with the
+                ' Prate row (voucher type 20), rows 8 to 10 without it. Adding or removing a row
+                ' above this point changes which rows are hidden.
+                Dim hideFrom As Integer = If(MParentVchTypeID = 20, 9, 8)
+                dgvItemMaster.Rows(hideFrom + 2).Visible = False : dgvItemMaster.Rows(hideFrom + 1).Visible = False : dgvItemMaster.Rows(hideFrom).Visible = False
 
                 Return True
             End If
@@ -210,8 +210,9 @@ Partial Public Class frmRepacking
                 dgvItemMasterRaw.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), DCSApp.Gdecimal), rs("agentCommPer"))
                 dgvItemMasterRaw.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), DCSApp.Gdecimal), rs("Coolie"))
                 ' These are the same index rules as the packed grid: the Prate row for voucher
-                ' type 20 shifts which three rows are hidden.
-                dgvItemMasterRaw.Rows(11).Visible = False : dgvItemMasterRaw.Rows(10).Visible = False : dgvItemMasterRaw.Rows(9).Visible = False
+                ' type 20 shifts the three hidden rows down by one.
+                Dim hideFrom As Integer = If(MParentVchTypeID = 20, 9, 8)
+                dgvItemMasterRaw.Rows(hideFrom + 2).Visible = False : dgvItemMasterRaw.Rows(hideFrom + 1).Visible = False : dgvItemMasterRaw.Rows(hideFrom).Visible = False
 
             End If
             Return True

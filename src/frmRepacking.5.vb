@@ -108,14 +108,13 @@ Partial Public Class frmRepacking
                 dgvItemMasterScrap.Rows.Add("AgentCom:" & FormatAmt(Val(rs("agentCommPer")), DCSApp.Gdecimal), rs("agentCommPer"))
                 dgvItemMasterScrap.Rows.Add("Coolie:" & FormatAmt(Val(rs("Coolie")), DCSApp.Gdecimal), rs("Coolie"))
 
-                ' Rows are hidden by position, so which fields disappear depends on how many
-                ' rows were added before. Without the Prate row, rows 9, 10 and 11 are PRATE,
-                ' UnitID and CessPer. When MParentVchTypeID is 20 everything shifts down by
-                ' one, so rows 9, 10 and 11 become CRATE, PRATE and UnitID instead. Adding or
-                ' removing any earlier row changes what gets hidden.
-                dgvItemMasterScrap.Rows(11).Visible = False
-                dgvItemMasterScrap.Rows(10).Visible = False
-                dgvItemMasterScrap.Rows(9).Visible = False
+                ' The CRATE, PRATE and UnitID rows are hidden by position: rows 9, 10 and 11
+                ' when MParentVchTypeID is 20 and the Prate row is there, rows 8, 9 and 10
+                ' without it. Adding or removing any earlier row changes what gets hidden.
+                Dim hideFrom As Integer = If(MParentVchTypeID = 20, 9, 8)
+                dgvItemMasterScrap.Rows(hideFrom + 2).Visible = False
+                dgvItemMasterScrap.Rows(hideFrom + 1).Visible = False
+                dgvItemMasterScrap.Rows(hideFrom).Visible = False
 
             End If
             Return True
