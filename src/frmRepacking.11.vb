@@ -114,7 +114,7 @@ Partial Public Class frmRepacking
                 DGVItem.Item(11, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 5).Value)), DCSApp.Gdecimal)
                 DGVItem.Item(26, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 5).Value)), DCSApp.Gdecimal)
                 DGVItem.Item(12, DGVItem.Rows.Count - 1).Value = FormatAmt((Val(dblGrossValueAfterRateDiscount)), DCSApp.Gdecimal)
-                DGVItem.Item(13, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
+                DGVItem.Item(13, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
 
                 DGVItem.Item(14, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 7).Value)), DCSApp.Gdecimal)
                 DGVItem.Item(14, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
@@ -237,7 +237,6 @@ L0:
                         dgvItemRaw.Item(9, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossVal), DCSApp.Gdecimal)
                         dgvItemRaw.Item(24, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossVal), DCSApp.Gdecimal)
                         dgvItemRaw.Item(10, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblDiscAmt), DCSApp.Gdecimal)
-                        dgvItemRaw.Item(11, dgvItemRaw.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
                         ' Tax mode 0 and unknown modes give 0%, mode 1 uses txtTaxPer, and mode 2
                         ' takes the rate per item.
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
@@ -326,6 +325,7 @@ L0:
                         End If
                         dblGrossValueExclusive = DblRateExclusive * dblQty
                         dbltaxableValueAfterItemDiscount = dblGrossValueExclusive
+                        dgvItemRaw.Item(11, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
                         ' Tax is added on top of the exclusive value. For example, 100 at 5% gives
                         ' 5, so 105 goes to column 15.
                         dbltaxAmount = (dbltaxableValueAfterItemDiscount * dblTaxPer / 100)
