@@ -397,9 +397,9 @@ Partial Public Class frmRepacking
             End If
             dgvItemMasterScrap.ColumnCount = 2
 
-            ' When there are eight or fewer rows, dblTaxPer keeps whatever value the finished or
+            ' When there are seven or fewer rows, dblTaxPer keeps whatever value the finished or
             ' raw calculation last left in it.
-            If dgvItemMasterScrap.Rows.Count > 8 Then dblTaxPer = Val(dgvItemMasterScrap.Item(1, 7).Value)
+            If dgvItemMasterScrap.Rows.Count > 7 Then dblTaxPer = Val(dgvItemMasterScrap.Item(1, 7).Value)
             dblQty = Val(txtQtyScrap.Text)
             DblRate = Val(txtRateScrap.Text)
             dblGrossValue = Val(txtQtyScrap.Text) * Val(txtRateScrap.Text)
@@ -407,7 +407,7 @@ Partial Public Class frmRepacking
             DblRateAfterRDiscount = DblRate
 
             ' A value of 1 in row 8 of the scrap item grid marks the scrap rate as tax-inclusive.
-            If Val(dgvItemMasterScrap.Item(1, 8).Value) = 1 Then
+            If dgvItemMasterScrap.Rows.Count > 8 AndAlso Val(dgvItemMasterScrap.Item(1, 8).Value) = 1 Then
                 DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
             Else
                 DblRateExclusive = DblRateAfterRDiscount
@@ -429,6 +429,10 @@ Partial Public Class frmRepacking
                 txtTaxPerScrap.Text = getSlabbasedTaxRate(txtTaxPerScrap.Tag.ToString, Val(_itemValueExclusiveOfTax))
                 dgvItemMasterScrap.Item(1, 7).Value = txtTaxPerScrap.Text.ToString
                 dgvItemMasterScrap.Item(0, 7).Value = "Tax%:" & txtTaxPerScrap.Text.ToString
+                dblTaxPer = Val(txtTaxPerScrap.Text)
+                dbltaxAmount = dbltaxableValueAfterItemDiscount * dblTaxPer / 100
+                dblInetamount = dbltaxAmount + dbltaxableValueAfterItemDiscount
+                txtNetAmountScrap.Text = FormatAmt(dblInetamount, "")
             End If
 
             CALCTOTALScrap()
@@ -445,16 +449,16 @@ Partial Public Class frmRepacking
             End If
             dgvItemMasterRaw.ColumnCount = 2
 
-            ' When there are eight or fewer rows, dblTaxPer keeps whatever value the finished or
+            ' When there are seven or fewer rows, dblTaxPer keeps whatever value the finished or
             ' scrap calculation last left in it.
-            If dgvItemMasterRaw.Rows.Count > 8 Then dblTaxPer = Val(dgvItemMasterRaw.Item(1, 7).Value)
+            If dgvItemMasterRaw.Rows.Count > 7 Then dblTaxPer = Val(dgvItemMasterRaw.Item(1, 7).Value)
             dblQty = Val(txtQtyRaw.Text)
             DblRate = Val(txtRateRaw.Text)
             dblGrossValue = Val(txtQtyRaw.Text) * Val(txtRateRaw.Text)
 
             DblRateAfterRDiscount = DblRate
 
-            If Val(dgvItemMasterRaw.Item(1, 8).Value) = 1 Then
+            If dgvItemMasterRaw.Rows.Count > 8 AndAlso Val(dgvItemMasterRaw.Item(1, 8).Value) = 1 Then
                 DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
             Else
                 DblRateExclusive = DblRateAfterRDiscount
@@ -476,6 +480,10 @@ Partial Public Class frmRepacking
                 txtTaxPerRaw.Text = getSlabbasedTaxRate(txtTaxPerRaw.Tag.ToString, Val(_itemValueExclusiveOfTax))
                 dgvItemMasterRaw.Item(1, 7).Value = txtTaxPerRaw.Text.ToString
                 dgvItemMasterRaw.Item(0, 7).Value = "Tax%:" & txtTaxPerRaw.Text.ToString
+                dblTaxPer = Val(txtTaxPerRaw.Text)
+                dbltaxAmount = dbltaxableValueAfterItemDiscount * dblTaxPer / 100
+                dblInetamount = dbltaxAmount + dbltaxableValueAfterItemDiscount
+                txtNetAmountRaw.Text = FormatAmt(dblInetamount, "")
             End If
 
             CALCTOTALRaw()
