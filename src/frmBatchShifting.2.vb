@@ -117,7 +117,8 @@ Partial Public Class frmBatchShifting
 
                 ElseIf mytrans.IntSmartSearchBehavourMode = 2 Then
                     If Me.panelsearch.Visible Then
-                        txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     End If
                     If mytrans.BCString = "" Then
 

@@ -254,7 +254,8 @@ Partial Public Class frmRepacking
                             ShowSubWindow(txtSearch.Text)
                         End If
                     ElseIf mytrans.IntSmartSearchBehavourMode = 2 Then
-                        If panelsearch.Visible = True Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        If panelsearch.Visible = True AndAlso dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If panelsearch.Visible = True AndAlso dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                         If mytrans.BCString = "" Then
                         End If
                         ' Mode 2 passes the typed text as the fourth argument instead of the

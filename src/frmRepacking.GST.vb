@@ -276,7 +276,8 @@ Partial Public Class frmRepacking
                 ElseIf mytrans.IntSmartSearchBehavourMode = 2 Then
                     ' Mode 2 passes the typed text as FillItem's fourth argument. If FillItem
                     ' fails, the search is reopened only when the batch grid is not showing.
-                    If panelsearch.Visible Then txtSearchRaw.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                    If panelsearch.Visible AndAlso dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                    If panelsearch.Visible AndAlso dgvSubMenu.SelectedRows.Count > 0 Then txtSearchRaw.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     If mytrans.BCString = "" Then
                     End If
                     If FillItem("", 0, Val(txtSearchRaw.Tag), txtSearchRaw.Text) = True Then
@@ -478,7 +479,8 @@ Partial Public Class frmRepacking
                     End If
 
                 ElseIf mytrans.IntSmartSearchBehavourMode = 2 Then
-                    If panelsearch.Visible Then txtSearchScrap.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                    If panelsearch.Visible AndAlso dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                    If panelsearch.Visible AndAlso dgvSubMenu.SelectedRows.Count > 0 Then txtSearchScrap.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     If mytrans.BCString = "" Then
                     End If
                     If FillItem("", 0, Val(txtSearchScrap.Tag), txtSearchScrap.Text) = True Then
