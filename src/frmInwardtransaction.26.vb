@@ -300,11 +300,10 @@ Partial Public Class frmInwardtransaction
             taxSql.Open("select  * from tbltaxclass where TaxClassID=" & Val(taxClassID))
             If Not taxSql.eof Then
                 getSlabbasedTaxRate = Val(taxSql("IGSTTaxPer"))
-                Return Val(taxSql("IGSTTaxPer"))
             Else
                 getSlabbasedTaxRate = 0
-                Return 0
             End If
+            taxSql.Close()
 
         Catch ex As Exception
 

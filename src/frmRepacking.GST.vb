@@ -125,6 +125,7 @@ Partial Public Class frmRepacking
             Else
                 getSlabbasedTaxRate = 0
             End If
+            sqlc.Close()
         Catch ex As Exception
 
         End Try

@@ -278,6 +278,7 @@ Partial Public Class frmtransaction
             Else
                 getSlabbasedTaxRate = 0
             End If
+            sqlControl.Close()
         Catch ex As Exception
 
         End Try
