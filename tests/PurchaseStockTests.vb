@@ -170,6 +170,34 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Repacking_Raw_Material_Entered_Twice_Adds_To_Its_Line()
+        Session.Login()
+        Dim fin = Code("RG"), raw = Code("RS")
+        NewItem(fin, "100")
+        Dim rawId = NewItem(raw, "100")
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 20)
+                   Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   w.txtSearch.Text = fin
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQty.Text = "2" : w.txtrate.Text = "80"
+                   w.btnFill.PerformClick()
+                   w.tabItems.SelectedTab = w.tpgRawMaterials
+                   For Each q In {"5", "3"}
+                       w.txtSearchRaw.Text = raw
+                       w.txtSearchRaw_KeyDown(w.txtSearchRaw, New KeyEventArgs(Keys.Enter))
+                       w.txtQtyRaw.Text = q : w.txtRateRaw.Text = "80"
+                       w.btnFillRaw.PerformClick()
+                   Next
+                   w.btnSave.PerformClick()
+               End Sub)
+        ' The second entry of the raw material adds to its line, not a line of its own.
+        Assert.Equal("1 8", Session.Scalar("select cast(count(*) as varchar) + ' ' + cast(sum(Qty) as varchar) from tblRepackingItem where ItemId=" & rawId))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Batch_Shifted_To_A_New_Barcode_Keeps_Its_Stock_And_An_Unchanged_One_Is_Refused()
         Session.Login()
         Dim c = Code("BS")
