@@ -243,9 +243,9 @@ Partial Public Class frmBatchShifting
                 ' The last grid row is never used. Enter on that row does nothing.
                 Dim r As Integer = Convert.ToInt64(DGVBatch.CurrentCell.RowIndex)
                 If r < DGVBatch.Rows.Count - 1 Then
-                    ' Cell 1 is read as the item stock id. That is why column 1 is hidden rather
-                    ' than removed.
-                    Dim ItemStockid As Integer = DGVBatch.Rows(r).Cells(1).Value
+                    ' The item stock id is read from its column by name, as the list shows
+                    ' every column of the stock view.
+                    Dim ItemStockid As Integer = DGVBatch.Rows(r).Cells("ItemStockID").Value
                     If Me.FillItem("", 0, ItemStockid, "") Then
                         Me.batchDisplay.Visible = False
                         If mytrans.IntSmartSearchBehavourMode = 0 Then

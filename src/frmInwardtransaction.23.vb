@@ -350,8 +350,8 @@ Partial Public Class frmInwardtransaction
             If CurValue = "Enter" Then
                 dgvrow = Convert.ToInt64(DGVBatch.CurrentCell.RowIndex)
                 If dgvrow >= DGVBatch.Rows.Count - 1 Then Exit Sub
-                ' Column 1 holds the stock position handed to FillItem.
-                stockpos = CInt(DGVBatch.Rows(dgvrow).Cells(1).Value)
+                ' Column 0 holds the stock position handed to FillItem.
+                stockpos = CInt(DGVBatch.Rows(dgvrow).Cells(0).Value)
                 If FillItem("", 0, stockpos, "") Then
                     batchDisplay.Visible = False
                     ' Search mode 0 fills the line at once; any other mode leaves the cursor on

@@ -271,8 +271,8 @@ Partial Public Class frmInwardtransaction
                     ' The last grid row is never taken as a batch.
                     If myIndex >= DGVBatch.Rows.Count - 1 Then Exit Sub
 
-                    ' The batch id is read from the second column.
-                    Dim myBatchID As Integer = Me.DGVBatch.Rows(myIndex).Cells(1).Value
+                    ' The batch id is read from the first column.
+                    Dim myBatchID As Integer = Me.DGVBatch.Rows(myIndex).Cells(0).Value
                     If FillItem("", 0, myBatchID, "") Then
                         batchDisplay.Visible = False
                         ' In mode 0 the line is filled at once. In other modes the clerk goes on

@@ -391,7 +391,7 @@ Partial Public Class frmRepacking
                 ' The last row is skipped, because it is the grid's new-row placeholder when
                 ' adding rows is allowed.
                 If rowIndex < (DGVBatch.Rows.Count - 1) Then
-                    Dim id As Integer = DGVBatch.Rows(rowIndex).Cells(1).Value
+                    Dim id As Integer = DGVBatch.Rows(rowIndex).Cells(0).Value
                     If FillItem("", 0, id, "") Then
 
                         batchDisplay.Visible = False

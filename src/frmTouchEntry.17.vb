@@ -264,10 +264,10 @@ Partial Public Class frmTouchEntry
     Private Sub DGVBatch_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVBatch.CellClick
         Try
 
-            ' The last grid row is never taken. Cell 1 carries the ID passed to FillItem.
+            ' The last grid row is never taken. Cell 0 carries the ID passed to FillItem.
             Dim iRowIndex As Integer = Convert.ToInt64(DGVBatch.CurrentCell.RowIndex)
             If iRowIndex < DGVBatch.Rows.Count - 1 Then
-                Dim SelID As Integer = DGVBatch.Rows(iRowIndex).Cells(1).Value
+                Dim SelID As Integer = DGVBatch.Rows(iRowIndex).Cells(0).Value
 
 
                 If FillItem("", 0, SelID, "", False) Then
@@ -294,7 +294,7 @@ Partial Public Class frmTouchEntry
 
                 Dim iRowIndex As Integer = Convert.ToInt64(DGVBatch.CurrentCell.RowIndex)
                 If iRowIndex < DGVBatch.Rows.Count - 1 Then
-                    Dim SelID As Integer = DGVBatch.Rows(iRowIndex).Cells(1).Value
+                    Dim SelID As Integer = DGVBatch.Rows(iRowIndex).Cells(0).Value
 
 
                     If FillItem("", 0, SelID, "", False) Then

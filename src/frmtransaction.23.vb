@@ -279,8 +279,8 @@ Partial Public Class frmtransaction
                     Exit Sub
                 End If
 
-                ' Column 1 holds the stock ID passed to FillItem.
-                Dim id As Integer = DGVBatch.Rows(currentRow).Cells(1).Value
+                ' Column 0 holds the stock ID passed to FillItem.
+                Dim id As Integer = DGVBatch.Rows(currentRow).Cells(0).Value
                 If FillItem("", 0, id, "", False) Then
                     batchDisplay.Visible = False
                     ' Both modes fill the line; any mode other than 0 also returns focus to the

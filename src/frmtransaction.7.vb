@@ -224,8 +224,8 @@ Partial Public Class frmtransaction
                 lngindex = CLng(DGVBatch.CurrentCell.RowIndex)
                 ' The last grid row is never taken, so Enter on it does nothing.
                 If lngindex < DGVBatch.Rows.Count - 1 Then
-                    ' Column 1 holds the id passed to FillItem.
-                    Dim row As Integer = CInt(DGVBatch.Rows(lngindex).Cells(1).Value)
+                    ' Column 0 holds the id passed to FillItem.
+                    Dim row As Integer = CInt(DGVBatch.Rows(lngindex).Cells(0).Value)
                     If FillItem("", 0, row, "", False) = True Then
                         batchDisplay.Visible = False
                         ' Both modes fill the line, only the other modes send focus back to the
