@@ -195,8 +195,8 @@ Partial Public Class frmRepacking
                     _lineValue = Val(dgvItemScrap.Item(20, grdrow).Value)
 
                     ' Only one of column 11 and column 21 stays non-zero: column 11 when the row's
-                    ' tax% is positive, column 21 otherwise.
-                    If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 Then
+                    ' tax% is positive outside tax mode 0, column 21 otherwise.
+                    If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 AndAlso cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
                         _tempTaxPer = Val(dgvItemScrap.Item(11, grdrow).Value)
                         _taxableAmount = 0
                     Else
