@@ -312,9 +312,9 @@ Partial Public Class frmRepacking
                 Dim _difference As Double = Val(dgvItemScrap.Item(9, grdrow).Value) * _qty - Val(dgvItemScrap.Item(8, grdrow).Value) * _qty
             Next
 
-            ' When the balance label exceeds 1,000,000,000, a notice is shown and the label is
-            ' reset to "000".
-            If Val(lblBalance.Text) > 1000000000 Then
+            ' When the scrap net total exceeds 1,000,000,000, a notice is shown and the balance
+            ' label is reset to "000".
+            If tempInetRoundOff > 1000000000 Then
                 NotifyIcon("Sales Value Calculation", "Software is unable to calculate higher values than 100000000. Kindly limit the values or correct if given by mistake", 5000)
                 lblBalance.Text = "000"
                 Exit Sub
