@@ -99,26 +99,17 @@ Partial Public Class frmsettings
             " WHEN EXISTS(SELECT * FROM DELETED)        " &
             " THEN '3Delete'  " &
             "	    END) " &
+            " Declare @Lids table (Lid int) " &
             "  if @Action = '2Update' or @Action = '1Insert'" &
              " begin" &
-            " Select @Lid = Lid  from Inserted " &
+            " Insert into @Lids (Lid) Select Lid from Inserted " &
              " End " &
              " if @Action = '3Delete'   " &
             " begin " &
-            " Select @Lid = Lid  from DELETED " &
+            " Insert into @Lids (Lid) Select Lid from DELETED " &
              " End  " &
-             " if @lid <>''  or @lid <>0 " &
-             " begin " &
-             " select  @rows = count(*) from tblmobileSyncStatus where TableName = 'Accounts' and refId =@Lid" &
-             " if @rows = 0  " &
-            " begin" &
-            " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime,Action , RefId,SyncStatus ) values ('Accounts','Changed',getdate(),getdate(),'2Update',@Lid,1)" &
-             "end" &
-             " else" &
-             " begin" &
-             " Update tblmobileSyncStatus set  Status='Changed', ActionDate=getdate(), ActionTime=getdate() ,SyncStatus = 1 ,Action='2Update'    where TableName='Accounts' and refId =@Lid " &
-             " end" &
-             " End ")
+             " Update tblmobileSyncStatus set  Status='Changed', ActionDate=getdate(), ActionTime=getdate() ,SyncStatus = 1 ,Action='2Update'    where TableName='Accounts' and refId in (Select Lid from @Lids where Lid <> 0) " &
+             " Insert into tblmobileSyncStatus (TableName, Status, ActionDate, ActionTime,Action , RefId,SyncStatus ) Select distinct 'Accounts','Changed',getdate(),getdate(),'2Update',l.Lid,1 from @Lids l where l.Lid <> 0 and not exists (Select * from tblmobileSyncStatus s where s.TableName = 'Accounts' and s.refId = l.Lid) ")
 
             sqlConn.Execute("drop trigger [TrgMobileSyncStatusVoucher]")
             ' A voucher touches two accounts, so both the debit and the credit ledger get their
