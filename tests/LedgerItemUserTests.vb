@@ -342,6 +342,25 @@ Public Class LedgerItemUserTests
     End Sub
 
     <Fact>
+    Public Sub A_User_Renamed_To_Another_Users_Name_Is_Refused()
+        Session.Login()
+        Dim name = "R" & Now.Ticks Mod 10000000
+        NewUser(name, "pw1")
+        NewUser(name & "B", "pw1")
+        Dim id = CLng(Session.Scalar("select UserID from tblUserMaster where UserName='" & name & "B'"))
+        UI.TakeMessages()
+        UI.Run(Sub()
+                   LoadForm("USER", True, id)
+                   Dim u = Opened(Of frmUser)()
+                   u.txtName.Text = name
+                   u.btnSave.PerformClick()
+                   u.Close()
+               End Sub)
+        Assert.Equal("UserName Exists.", UI.TakeMessages())
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblUserMaster where UserName='" & name & "'")))
+    End Sub
+
+    <Fact>
     Public Sub Software_Features_Of_The_Chosen_Version_Are_Listed_And_Loaded()
         Session.Login()
         UI.Run(Sub()
