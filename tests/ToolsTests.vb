@@ -251,6 +251,16 @@ Public Class ToolsTests
             ' A user changed is marked for the mobile app.
             Session.Scalar("Update tblUserMaster Set Status=Status")
             Assert.Equal("Changed", Session.Scalar("Select Status From tblmobileSyncStatus Where TableName='User'"))
+            ' One statement changing several rows marks each: the ledger a voucher leaves and the one it takes, both items
+            ' of two lines saved at once, every ledger.
+            Session.Scalar("Insert Into tblVoucherMaster (VchID, DrLID, CrLID) Values (1, 91, 92)")
+            Session.Scalar("Delete From tblmobileSyncStatus Where TableName='Accounts'")
+            Session.Scalar("Update tblVoucherMaster Set DrLID=93 Where VchID=1")
+            Session.Scalar("Insert Into tblItemHistory (ItemID, RefId, VchTypeID) Values (81, 1, 0), (82, 1, 0)")
+            Session.Scalar("Update tblLedger Set OpBalance=OpBalance")
+            Assert.Equal(3, CInt(Session.Scalar("Select Count(*) From tblmobileSyncStatus Where TableName='Accounts' And RefId In (91, 92, 93)")))
+            Assert.Equal(2, CInt(Session.Scalar("Select Count(*) From tblmobileSyncStatus Where TableName='Stock' And ItemID In (81, 82)")))
+            Assert.Equal(0, CInt(Session.Scalar("Select Count(*) From tblLedger l Where LID <> 0 And Not Exists (Select * From tblmobileSyncStatus s Where s.TableName='Accounts' And s.RefId=l.LID)")))
             UI.Run(Sub() cw.btnDisableMobileSync.PerformClick())
             Assert.True(IsDBNull(Session.Scalar("Select OBJECT_ID('TrgMobileSyncStatusUser')")))
             Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
