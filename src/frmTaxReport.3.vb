@@ -173,7 +173,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' Exempt sales are items with taxper = 0. This query filters on cancelled,
                 ' blnhold and ParentID like the standard-rated and total queries do.
-                dt.Open("select  round(Isnull(sum(salesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalSales from sales inner join salesitem on sales.Invid = salesitem.invid   where sales.cancelled = 0 and isnull(sales.blnhold,0)=0  and sales.ParentID=1 and salesitem.taxper = 0 and sales.invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select  round(Isnull(sum(salesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalSales from sales inner join salesitem on sales.Invid = salesitem.invid   where sales.cancelled = 0 and isnull(sales.blnhold,0)=0  and sales.ParentID=1 and salesitem.taxper = 0 and sales.invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Item(0, .Rows.Count - 1).Value = Cn
                 .Item(1, .Rows.Count - 1).Value = "EXEMPTED VAT SALES"
 
@@ -197,7 +197,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' The total covers every tax rate for ParentID = 1. Its three values are kept for
                 ' the net VAT rows below, so it must run before them.
-                dt.Open("Select  round(Isnull(sum(salesitem.ItaxableAmount), 0), 2) As billamt , round( isnull(Sum(Taxamount),0),2) As taxamount ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) As TotalSales from sales inner join salesitem On sales.Invid = salesitem.invid   where  sales.cancelled = 0 And isnull(sales.blnhold,0)=0  And sales.ParentID=1  And sales.invdate between '" & dtfrom & "' and '" & dtto & "' ")
+                dt.Open("Select  round(Isnull(sum(salesitem.ItaxableAmount), 0), 2) As billamt , round( isnull(Sum(Taxamount),0),2) As taxamount ,(round(Isnull(sum(salesitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) As TotalSales from sales inner join salesitem On sales.Invid = salesitem.invid   where  sales.cancelled = 0 And isnull(sales.blnhold,0)=0  And sales.ParentID=1  And sales.invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
                 .Item(1, .Rows.Count - 1).Value = "TOTAL BHD"
                 While Not dt.eof
                     .Item(2, .Rows.Count - 1).Value = FormatAmt(Val(dt.Item("BillAmt")), DCSApp.Gdecimal)
@@ -230,7 +230,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' Standard-rated purchases are ParentID = 2 items with a non-zero Taxper. The
                 ' aggregate always returns one row, so the Else branch is the one that runs.
-                dt.Open("select  round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(purchaseitem.Taxamount),0),2) as taxamount ,(round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalPurchase from Purchase inner join Purchaseitem on Purchase.Invid = Purchaseitem.invid   where Taxper <> 0  and Purchase.cancelled = 0 and isnull(Purchase.blnhold,0)=0  and Purchase.ParentID=2 and Purchase.invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select  round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(purchaseitem.Taxamount),0),2) as taxamount ,(round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalPurchase from Purchase inner join Purchaseitem on Purchase.Invid = Purchaseitem.invid   where Taxper <> 0  and Purchase.cancelled = 0 and isnull(Purchase.blnhold,0)=0  and Purchase.ParentID=2 and Purchase.invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Rows.Add()
                 .Item(0, .Rows.Count - 1).Value = Cn
                 .Item(1, .Rows.Count - 1).Value = "STANDARD RATED PURCHASE/EXPENSES"
@@ -274,7 +274,7 @@ Partial Public Class frmTaxReport
 
                 dt = Nothing
                 dt = New sqlControl
-                dt.Open("select  round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalPurchase from Purchase inner join Purchaseitem on Purchase.Invid = Purchaseitem.invid   where Taxper = 0  and Purchase.cancelled = 0 and isnull(Purchase.blnhold,0)=0  and Purchase.ParentID=2 and Purchase.invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select  round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt ,(round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalPurchase from Purchase inner join Purchaseitem on Purchase.Invid = Purchaseitem.invid   where Taxper = 0  and Purchase.cancelled = 0 and isnull(Purchase.blnhold,0)=0  and Purchase.ParentID=2 and Purchase.invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                 .Item(0, .Rows.Count - 1).Value = Cn
                 .Item(1, .Rows.Count - 1).Value = "EXEMPTED VAT PURCHASE"
@@ -312,7 +312,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' This is the all-rate purchase total for ParentID = 2. Its values feed the
                 ' purchase and net VAT rows below.
-                dt.Open("select  round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as taxamount ,(round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalPurchase from Purchase inner join Purchaseitem on Purchase.Invid = Purchaseitem.invid   where Purchase.cancelled = 0 and isnull(Purchase.blnhold,0)=0  and Purchase.ParentID=2 and Purchase.invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select  round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as taxamount ,(round(Isnull(sum(purchaseitem.ItaxableAmount),0),2) + round( isnull(Sum(Taxamount),0),2)) as TotalPurchase from Purchase inner join Purchaseitem on Purchase.Invid = Purchaseitem.invid   where Purchase.cancelled = 0 and isnull(Purchase.blnhold,0)=0  and Purchase.ParentID=2 and Purchase.invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                 .Rows.Add()
 
@@ -337,7 +337,7 @@ Partial Public Class frmTaxReport
                 ' Sales returns are ParentID = 3 and are read from the sales header columns
                 ' Taxable and taxAmt, not from item rows. With no row, the three return values
                 ' stay 0.
-                dt.Open("select   round(isnull(sum(Taxable),0),2) as Billamt , round( isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2)+ round( isnull(sum(taxAmt),0),2) ) as TotalSalesReturn  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select   round(isnull(sum(Taxable),0),2) as Billamt , round( isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2)+ round( isnull(sum(taxAmt),0),2) ) as TotalSalesReturn  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 If Not dt.eof Then
 
                     dbtotSalvat = FormatAmt(Val(dt.Item("taxamount")), DCSApp.Gdecimal)
@@ -354,7 +354,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' Purchase returns are ParentID = 4 and are read from the Purchase header columns.
                 ' They are subtracted from the purchase totals below.
-                dt.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2) + round(isnull(sum(taxAmt),0),2) ) as TotalPurchaseReturn  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2) + round(isnull(sum(taxAmt),0),2) ) as TotalPurchaseReturn  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                 If Not dt.eof Then
 
@@ -416,7 +416,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' This repeats the sales return query only for display. It always yields one
                 ' aggregate row, so the section shows zeros when there are no returns.
-                dt.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2) + round(isnull(sum(taxAmt),0),2) ) AS TotalSalesReturn  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2) + round(isnull(sum(taxAmt),0),2) ) AS TotalSalesReturn  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
 
                 If dt.RecordCount > 0 Then
@@ -445,7 +445,7 @@ Partial Public Class frmTaxReport
                 dt = New sqlControl
                 ' This repeats the purchase return query for display and follows the same one-row
                 ' rule as the sales return section.
-                dt.Open("select  round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2) + round(isnull(sum(taxAmt),0),2) ) AS TotalPurchaseReturn  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & dtfrom & "' and '" & dtto & "'")
+                dt.Open("select  round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, ( round(isnull(sum(Taxable),0),2) + round(isnull(sum(taxAmt),0),2) ) AS TotalPurchaseReturn  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & dtfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & dtto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                 If dt.RecordCount > 0 Then
                     .Rows.Add()

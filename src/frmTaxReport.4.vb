@@ -161,7 +161,7 @@ Partial Public Class frmTaxReport
                 RS = New sqlControl
                 ' This sums item-level taxable amounts of zero-percent lines from tblsales. Unlike
                 ' the other sales figures, it has no hold or ParentID filter.
-                RS.Open("select  round(Isnull(sum(tblsalesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt  from tblsales inner join tblsalesitem on tblsales.Invid = tblsalesitem.invid   where cancelled = 0 and tblsalesitem.taxper = 0 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select  round(Isnull(sum(tblsalesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt  from tblsales inner join tblsalesitem on tblsales.Invid = tblsalesitem.invid   where cancelled = 0 and tblsalesitem.taxper = 0 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Item(0, .Rows.Count - 1).Value = "Exempt supplies"
                 While Not RS.eof
                     .Item(1, .Rows.Count - 1).Value = FormatAmt(Val(RS("BillAmt")), DCSApp.Gdecimal)
@@ -192,7 +192,7 @@ Partial Public Class frmTaxReport
                 RS = New sqlControl
                 ' This total has no state filter, so it also counts sales in states outside the
                 ' listed countries. The per-state rows above need not add up to it.
-                RS.Open("select   round(Isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "' ")
+                RS.Open("select   round(Isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
                 .Rows.Add()
                 While Not RS.eof
                     .Item(1, .Rows.Count - 1).Value = FormatAmt(Val(RS("BillAmt")), DCSApp.Gdecimal)
@@ -215,7 +215,7 @@ Partial Public Class frmTaxReport
                 RS = New sqlControl
 
 
-                RS.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Rows.Add()
                 While Not RS.eof
                     .Item(1, .Rows.Count - 1).Value = FormatAmt(Val(RS("BillAmt")), DCSApp.Gdecimal)
@@ -238,7 +238,7 @@ Partial Public Class frmTaxReport
 
                 ' Vouchers whose type has ParentID=8 and that carry non-zero tax are included.
                 ' Their gross amount and VAT are kept so they can be added to the input totals.
-                RS.Open("select   round(isnull(sum(GrossAmt),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from tblaccVoucher  inner join  tblVchType on tblaccVoucher.VchTypeId =tblVchType.VchtypeId   where cancelled = 0  and tblVchType.ParentID=8 and taxAmt <> 0 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select   round(isnull(sum(GrossAmt),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from tblaccVoucher  inner join  tblVchType on tblaccVoucher.VchTypeId =tblVchType.VchtypeId   where cancelled = 0  and tblVchType.ParentID=8 and taxAmt <> 0 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Rows.Add()
                 While Not RS.eof
                     .Item(1, .Rows.Count - 1).Value = FormatAmt(Val(RS("BillAmt")), DCSApp.Gdecimal)
@@ -259,7 +259,7 @@ Partial Public Class frmTaxReport
                 .Item(3, .Rows.Count - 1).Value = "Adjustment (" & DCSApp.MajorCurrency & ")"
                 RS = Nothing
                 RS = New sqlControl
-                RS.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "' ")
+                RS.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
                 .Rows.Add()
                 While Not RS.eof
                     ' Input totals add the voucher figures to the purchase figures. For example,
@@ -278,7 +278,7 @@ Partial Public Class frmTaxReport
                 RS = New sqlControl
                 ' ParentID=3 sales are deducted from output figures in the Net VAT section. Only
                 ' the totals are kept, and nothing is written to the grid here.
-                RS.Open("select   round(isnull(sum(Taxable),0),2) as Billamt , round( isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select   round(isnull(sum(Taxable),0),2) as Billamt , round( isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                 If RS.RecordCount > 0 Then
                     MDblTouristrefundstandaradrated1 = FormatAmt(Val(RS("taxamount")), DCSApp.Gdecimal)
@@ -289,7 +289,7 @@ Partial Public Class frmTaxReport
                 RS = New sqlControl
                 ' ParentID=4 purchases are deducted from recoverable figures in the Net VAT
                 ' section.
-                RS.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 If RS.RecordCount > 0 Then
                     MDblGLbaddebtrecovery1 = FormatAmt(Val(RS("taxamount")), DCSApp.Gdecimal)
                     MDblGLbaddebtrecovery2 = FormatAmt(Val(RS("Billamt")), DCSApp.Gdecimal)
@@ -325,7 +325,7 @@ Partial Public Class frmTaxReport
                 RS = New sqlControl
                 ' Queries the same ParentID=3 totals again, this time for the sales return
                 ' section. The section is only added when the query yields a row.
-                RS.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from sales   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 If RS.RecordCount > 0 Then
 
                     ' The first Rows.Add moves off the "Payable tax" row. The second leaves a
@@ -345,7 +345,7 @@ Partial Public Class frmTaxReport
                 End If
                 RS = Nothing
                 RS = New sqlControl
-                RS.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & MDtmfrom & "' and '" & MDtmto & "'")
+                RS.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from Purchase   where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & MDtmfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & MDtmto.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 If RS.RecordCount > 0 Then
 
                     .Rows.Add()

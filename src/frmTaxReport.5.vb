@@ -76,13 +76,12 @@ Partial Public Class frmTaxReport
                 .Item(3, .Rows.Count - 1).Value = "Adjustment (" + DCSApp.MajorCurrency + ")"
                 VP1 = Nothing
                 VP1 = New sqlControl
-                ' The dates are turned into text by the current culture and put into the SQL. If a
-                ' picker carries a time of day, that time goes in too and limits BETWEEN, which
-                ' includes both ends.
+                ' The dates go into the SQL as invariant yyyyMMdd text, whatever the culture. The
+                ' from date starts at midnight, and BETWEEN includes both ends.
                 VP1.Open("select  round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales " &
                           " where  " &
                          " cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1 " &
-                         " and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                         " and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Rows.Add()
 
 
@@ -100,7 +99,7 @@ Partial Public Class frmTaxReport
 
                 VP1 = Nothing
                 VP1 = New sqlControl
-                VP1.Open("select  round(Isnull(sum(tblsalesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt  from tblsales inner join tblsalesitem on tblsales.Invid = tblsalesitem.invid   where cancelled = 0 and tblsalesitem.taxper = 0 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                VP1.Open("select  round(Isnull(sum(tblsalesitem.ItaxableAmount),0),2) as billamt , round( isnull(Sum(Taxamount),0),2) as Taxamt  from tblsales inner join tblsalesitem on tblsales.Invid = tblsalesitem.invid   where cancelled = 0 and tblsalesitem.taxper = 0 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
 
                 .Item(0, .Rows.Count - 1).Value = "Exempt supplies"
@@ -117,7 +116,7 @@ Partial Public Class frmTaxReport
                 VP1 = Nothing
                 VP1 = New sqlControl
                 VP1.Open("select   round(Isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales  " &
-                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "' ")
+                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=1 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
                 .Rows.Add()
 
 
@@ -140,7 +139,7 @@ Partial Public Class frmTaxReport
                 VP1 = Nothing
                 VP1 = New sqlControl
                 VP1.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from Purchase  " &
-                        " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                        " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 .Rows.Add()
 
                 While Not VP1.eof
@@ -161,7 +160,7 @@ Partial Public Class frmTaxReport
                 ' amount is used, not a taxable amount.
                 VP1.Open("select   round(isnull(sum(GrossAmt),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from tblaccVoucher " &
                     " inner join  tblVchType on tblaccVoucher.VchTypeId =tblVchType.VchtypeId  " &
-                    " where cancelled = 0  and tblVchType.ParentID=8 and taxAmt <> 0 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                    " where cancelled = 0  and tblVchType.ParentID=8 and taxAmt <> 0 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 
                 .Rows.Add()
 
@@ -188,7 +187,7 @@ Partial Public Class frmTaxReport
                 VP1 = New sqlControl
 
                 VP1.Open("select   round(isnull(sum(Taxable),0),2) as Billamt ,  round(isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from Purchase  " &
-                        " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "' ")
+                        " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=2 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
                 .Rows.Add()
 
                 While Not VP1.eof
@@ -208,7 +207,7 @@ Partial Public Class frmTaxReport
                 ' ParentID 3 sales returns. They are subtracted from the sales figures in the net
                 ' section, with the tax in VDbltemp5 and the amount in VDbltemp6.
                 VP1.Open("select   round(isnull(sum(Taxable),0),2) as Billamt , round( isnull(sum(taxAmt),0),2) as taxamount, 0 as AdjustAmt  from sales  " &
-                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 ' An aggregate always yields one row, so this branch always runs and the values
                 ' are zero when no returns match.
                 If VP1.RecordCount > 0 Then
@@ -222,7 +221,7 @@ Partial Public Class frmTaxReport
                 ' goes in VDbltemp7 and the amount in VDbltemp8.
                 VP1.Open("select  isnull(sum(Taxable),0) as Billamt ," &
                          " isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from Purchase  " &
-                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 If VP1.RecordCount > 0 Then
                     VDbltemp7 = FormatAmt(Val(VP1("taxamount")), DCSApp.Gdecimal)
                     VDbltemp8 = FormatAmt(Val(VP1("Billamt")), DCSApp.Gdecimal)
@@ -256,7 +255,7 @@ Partial Public Class frmTaxReport
                 ' This re-queries the sales returns without rounding, only to list them. The net
                 ' figures above use the rounded values.
                 VP1.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from sales  " &
-                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=3 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 ' This is always true for an aggregate, so the sales return section always
                 ' appears, with zeros when there are no returns.
                 If VP1.RecordCount > 0 Then
@@ -275,7 +274,7 @@ Partial Public Class frmTaxReport
                 VP1 = Nothing
                 VP1 = New sqlControl
                 VP1.Open("select  isnull(sum(Taxable),0) as Billamt , isnull(sum(taxAmt),0) as taxamount, 0 as AdjustAmt  from Purchase  " &
-                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & PStrFromDate & "' and '" & PStrToDate & "'")
+                         " where cancelled = 0 and isnull(blnhold,0)=0  and ParentID=4 and invdate between '" & PStrFromDate.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & PStrToDate.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
                 ' The purchase return section always appears for the same reason.
                 If VP1.RecordCount > 0 Then
                     .Rows.Add()
