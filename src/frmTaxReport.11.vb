@@ -82,7 +82,7 @@ Partial Public Class frmTaxReport
             ' Each summary row covers one day and series within one voucher type and cost centre.
             ' InvNo shows the range of numbers, e.g. "A12<->A40". The date filter can sit in
             ' HAVING because InvDate is a grouping column.
-            Con.Open("Select  '' AS INvID,Prefix, vchtypeID, CCID, Prefix + cast(Min(AutoNum) as varchar) + '<->' + Prefix + cast(Max(AutoNum) as varchar)  AS InvNo , '' AS AutoNum, InvDate, GSTType, '' AS party, 'NA' AS PartyGSTIN, BillType, StateID, " & _
+            Con.Open("Select  '' AS INvID,Prefix, vchtypeID, CCID, Taxtype, Prefix + cast(Min(AutoNum) as varchar) + '<->' + Prefix + cast(Max(AutoNum) as varchar)  AS InvNo , '' AS AutoNum, InvDate, GSTType, '' AS party, 'NA' AS PartyGSTIN, BillType, StateID, " & _
                      "SUM(Taxable) AS Taxable, SUM(NonTaxable) AS NonTaxable, SUM(TaxAmt) AS TaxAmt, SUM(CGSTTotal) AS CGSTTotal, " & _
                      "SUM(SGSTTotal) AS SGSTTotal, SUM(IGSTTotal) AS IGSTTotal,sum(FloodCessTot)  as FloodCessTot,SUM(BillAmt) AS BillAmt " & _
                      "FROM " & SCOn & " as tblSales " & _
@@ -138,14 +138,13 @@ Partial Public Class frmTaxReport
                 Dim CmP As New sqlControl
                 Dim vTaxPer As Double = 0
                 ' For each summary row this splits its items by rate. It matches on the same
-                ' prefix, GST type, state, bill type and day, with the same voucher type and
-                ' cost-centre filters.
+                ' prefix, GST type, state, bill type, day, voucher type, cost centre and tax type.
                 CmP.Open("SELECT  TOP (100) PERCENT  tblSalesItem.TaxPer, SUM(tblSalesItem.TaxAmount) AS TaxAmount, tblSalesItem.CGSTTaxPer, SUM(tblSalesItem.CGSTTaxAmt) " & _
                                                "AS CGSTTaxAmt, tblSalesItem.SGSTTaxPer, SUM(tblSalesItem.SGSTTaxAmt) AS SGSTTaxAmt, tblSalesItem.IGSTTaxPer, SUM(tblSalesItem.IGSTTaxAmt) " & _
                                                "AS IGSTTaxAmt, SUM(tblSalesItem.ITaxableAmount) AS ITaxableAmount,  SUM(tblSalesItem.InonTaxableAmount) AS InonTaxableAmount " & _
                                                " FROM  " & mSon & "  AS tblSalesItem INNER JOIN tblHSNCode INNER JOIN tblItemMaster ON tblHSNCode.HSNID = tblItemMaster.HSNID ON tblSalesItem.ItemId = tblItemMaster.ItemID INNER JOIN " & _
                                                " " & SCOn & " as tblSales ON tblSalesItem.InvID = tblSales.InvId " & _
-                                               " WHERE (Cancelled = 0) And (blnHold = 0) and prefix='" & Replace(Con("Prefix"), "'", "''") & "' and GSttype='" & Replace(vGstType, "'", "''") & "' and StateID=" & vStateID & " and BillTYpe='" & Replace(vBillType, "'", "''") & "' and (tblSales.invdate= '" & Format(CDate(Con("InvDate")), "dd/MMM/yyyy") & "') and tblSales.VchtypeID=" & Val(Con("vchtypeID")) & " and tblSales.CCID=" & Val(Con("CCID")) & " " & vchtypeOn & cc & " " & _
+                                               " WHERE (Cancelled = 0) And (blnHold = 0) and prefix='" & Replace(Con("Prefix"), "'", "''") & "' and GSttype='" & Replace(vGstType, "'", "''") & "' and StateID=" & vStateID & " and BillTYpe='" & Replace(vBillType, "'", "''") & "' and (tblSales.invdate= '" & Format(CDate(Con("InvDate")), "dd/MMM/yyyy") & "') and tblSales.VchtypeID=" & Val(Con("vchtypeID")) & " and tblSales.CCID=" & Val(Con("CCID")) & " and isnull(tblSales.TaxType,'')='" & Replace(Con("Taxtype") & "", "'", "''") & "' " & vchtypeOn & cc & " " & _
                                                "GROUP BY  CCID,VchtypeID,tblSalesItem.TaxPer, tblSalesItem.CGSTTaxPer, tblSalesItem.SGSTTaxPer, tblSalesItem.IGSTTaxPer ORDER BY tblSalesItem.TaxPer")
                 While Not CmP.eof
                     dgvTax("HSNCODE", dgvTax.Rows.Count - 1).Value = "ALL HSNCODES"
