@@ -222,6 +222,7 @@ Partial Public Class frmTaxReport
 
         Catch ex As Exception
             frmProgress.Close()
+            dgvTax.Rows.Clear()
             MsgBox(ex.Message)
         End Try
     End Function

@@ -221,6 +221,7 @@ Partial Public Class frmTaxReport
             frmProgress.Close()
         Catch ex As Exception
             frmProgress.Close()
+            dgvTax.Rows.Clear()
             MsgBox(ex.Message)
         End Try
     End Function

@@ -234,6 +234,7 @@ Partial Public Class frmTaxReport
             My.Forms.frmProgress.Close()
         Catch ex As Exception
             My.Forms.frmProgress.Close()
+            dgvTax.Rows.Clear()
             MsgBox(ex.Message)
         End Try
 
