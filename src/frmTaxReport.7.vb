@@ -61,7 +61,7 @@ Partial Public Class frmTaxReport
                       "Between '" & Format(dtpfrom.Value, "dd-MMM-yyyy") & "' and '" & Format(dtpto.Value, "dd-MMM-yyyy") & "' Group By l.fax , s.invno , s.invdate , st.StateCode + '-' + st.State , s.billamt , si.SGSTTaxPer+si.CGSTTaxPer+si.IGSTTaxPer," &
                       " UPPER(ISNULL(s.BillType,'REGULAR PURCHASE')) ,sortnumber,producttypeid Order By InvDate,sortnumber,InvNo "
 
-                tabMain.TabIndex = 0
+                tabMain.SelectedIndex = 0
 
                 'Table1
                 If .Columns.Count = 0 Then
