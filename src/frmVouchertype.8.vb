@@ -106,7 +106,7 @@ Partial Public Class frmVouchertype
             DgvColWidth.RowsDefaultCellStyle.BackColor = Color.FromName(LblShowGridColor.Text)
             DgvColWidth.AlternatingRowsDefaultCellStyle.BackColor = Color.FromName(lblAlternateCellcolor.Text)
             DgvColWidth.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromName(lblHeaderfontColor.Text)
-            DgvColWidth.ColumnHeadersDefaultCellStyle.BackColor = Color.FromName(lblGridHeaderColor.Text)
+            DgvColWidth.ColumnHeadersDefaultCellStyle.BackColor = Color.FromName(LblShowHeaderGrid.Text)
             DgvColWidth.BackgroundColor = Color.FromName(LblShowGridColor.Text)
             DgvColWidth.GridColor = Color.FromName(lblGridCellColor.Text)
         Else
