@@ -14,6 +14,7 @@ Public Class VoucherTypeTests
                    w.txtVchType.Text = name
                    w.cboParentVchType.Focus()
                    w.cboParentVchType.SelectItem(1)
+                   w.cboReturnVchtypeID.SelectItem(3)
                    w.txtPrefix.Text = "RV"
                    ' The settings search hides the general settings that do not match.
                    w.txtProperty.Text = "no such setting"
@@ -33,6 +34,8 @@ Public Class VoucherTypeTests
         UI.Run(Sub() FillVchTypeClass(id, t))
         Assert.Equal({True, True, False}, {t.BlnBillWiseDisc, t.BlnItemWiseAmtDisc, t.BlnItemWisePerDisc})
         Assert.Equal(4, t.IntRoundOffMode)
+        ' The return voucher type chosen for a new type is saved with it.
+        Assert.Equal(3, t.returnvchtypeID)
 
         ' Two bills numbered 7 and 9 are numbered again from 1 by Reset Voucher No.
         Dim inv = CLng(Session.Scalar("Select IsNull(Max(InvId),0)+1 From tblSales"))
