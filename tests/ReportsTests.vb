@@ -48,7 +48,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>Opens a report menu, runs one report of its list (or of a sub-list) for the dates, closes the windows and gives the grid's rows.</summary>
-    Friend Shared Function ShowReport(menu As String, report As String, fromDate As Date, toDate As Date, Optional prepare As Action(Of frmMyreports) = Nothing) As List(Of Dictionary(Of String, Object))
+    Friend Shared Function ShowReport(menu As String, report As String, fromDate As Date, toDate As Date, Optional prepare As Action(Of frmMyreports) = Nothing, Optional shown As Action(Of frmreportDisplay) = Nothing) As List(Of Dictionary(Of String, Object))
         Return UI.Run(Function()
                           LoadForm(menu, False, 0)
                           Dim f = Mdi.MdiChildren.OfType(Of frmMyreports).Last
@@ -63,6 +63,7 @@ Public Class ReportsTests
                           For Each r As DataGridViewRow In d.DGVsearch.Rows
                               If Not r.IsNewRow Then rows.Add(d.DGVsearch.Columns.Cast(Of DataGridViewColumn).ToDictionary(Function(c) c.Name, Function(c) r.Cells(c.Index).Value, StringComparer.OrdinalIgnoreCase))
                           Next
+                          shown?.Invoke(d)
                           d.btnClose.PerformClick()
                           f.Close()
                           Return rows
@@ -72,7 +73,8 @@ Public Class ReportsTests
     <Fact>
     Public Sub Sales_Reports_Show_The_Sale_And_A_Date_Range_Leaves_It_Out()
         EnsureSale()
-        Dim book = ShowReport("SALESREPORTS", "Sales Day Book", mDay, mDay)
+        ' A double-click on the totals row opens nothing and shows no error.
+        Dim book = ShowReport("SALESREPORTS", "Sales Day Book", mDay, mDay, shown:=Sub(d) GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d.DGVsearch, {New DataGridViewCellEventArgs(5, d.DGVsearch.Rows.Cast(Of DataGridViewRow).Last(Function(r) Not r.IsNewRow).Index)}))
         Assert.Equal("", UI.TakeMessages())
         Dim bill = book.Single(Function(r) r("InvNo") & "" = mInvNo)
         Assert.Equal(100, Val(bill("BillAmt")))
