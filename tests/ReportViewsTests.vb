@@ -174,4 +174,19 @@ Public Class ReportViewsTests
         Assert.True(m = "", m)
         Assert.Equal(mCode & " 200 1", got)
     End Sub
+
+    <Fact>
+    Public Sub Party_Sub_Window_Searches_On_The_Balance_Entry_Without_An_Error()
+        Session.Login()
+        UI.TakeMessages()
+        UI.Run(Sub()
+                   Dim s As New frmsubWindowLedger With {.MdiParent = Global.ZensaNo.My.MyProject.Forms.frmMDIParent}
+                   s.Show()
+                   s.SetFormType("", "PARTY", 0)
+                   s.cboSearchType.SelectedItem = s.cboSearchType.Items.Cast(Of Object).First(Function(x) x.ToString.Contains("CurrentBalance"))
+                   s.txtSearch.Text = "1"
+                   s.Close()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
