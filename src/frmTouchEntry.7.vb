@@ -239,7 +239,7 @@ Partial Public Class frmTouchEntry
             If mytrans.BlnBillDiscAmtEntry Then
                 '--------------------BILL discount amount Entry----------
                 txtDiscper.Text = ""
-                If Val(txtDiscAmount.Text) > 0 Then
+                If Val(txtDiscAmount.Text) > 0 And dblGrossValueAfterRateDisc <> 0 Then
                     '---------------Then only Bill discout amount per on Details will be Calculated
                     txtDiscper.Text = FormatAmt(((Val(txtDiscAmount.Text) / dblGrossValueAfterRateDisc) * 100), DCSApp.Gdecimal)
                 End If
@@ -469,9 +469,9 @@ Partial Public Class frmTouchEntry
 
                         Dim dblTotalItemQty As Double = 0
                         dblTotalItemQty = Val(dgvItem.Item(7, col).Value) + Val(dgvItem.Item(8, col).Value)
-                        If dblTotalItemQty > 0 Then
-                            ' The share is divided by the column 7 quantity, but the guard above
-                            ' tests columns 7 and 8 together. For example, a balance of 10, bill
+                        If Val(dgvItem.Item(7, col).Value) > 0 Then
+                            ' The share is divided by the column 7 quantity, so the guard above
+                            ' tests column 7. For example, a balance of 10, bill
                             ' base 1000, row 400 and quantity 4 gives 1 per unit.
                             dblBilledValueAfterDisc = dblBalanceDiscount / (dblTaxSubTotal2 + dblTaxSubTotal3) * dblTaxableAfterDiscount / Val(dgvItem.Item(7, col).Value)
                         End If
