@@ -94,9 +94,6 @@ Partial Public Class frmTouchEntry
 
     Private Sub frmTouchEntry_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' With no open balance the close goes ahead without a question, so the display is
-            ' told "CLOSED" here. With an open balance it is told so only after Yes below.
-            If Val(lblBalance.Text) <= 0 Then WriteToPoleDisplay("Counter", "CLOSED")
             If mytrans.blnDontCloseSalesWithItems Then
                 For i As Integer = 0 To dgvItem.RowCount - 1
                     ' A row with an item ID in the column 1 Tag but 0 in COldItem was added in
@@ -109,6 +106,9 @@ Partial Public Class frmTouchEntry
 
                 Next
             End If
+            ' With no open balance the close goes ahead without a question, so the display is
+            ' told "CLOSED" here. With an open balance it is told so only after Yes below.
+            If Val(lblBalance.Text) <= 0 Then WriteToPoleDisplay("Counter", "CLOSED")
             ' Closing with an open balance needs confirmation. No answer keeps the form open.
             If Val(lblBalance.Text) > 0 Then
                 If MsgBox("You Are About To Close The Window.Are You Sure?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -117,19 +117,23 @@ Partial Public Class frmTouchEntry
                         ShowSecondScreen("Closed")
                     End If
                     OpenClosePOledisplay(False)
-                    ' The Yes path returns here, so the weighing-machine close and
-                    ' DisposeMyObjects below run only when the balance is zero or less.
+                    ' The Yes path closes the weighing machine and releases the objects itself
+                    ' before it returns.
+                    If mytrans.WM_BlnWeighingMachineEnabled = True Then
+                        OpenCloseWeighingmachine(False)
+                    End If
+                    DisposeMyObjects()
                     Me.Dispose()
                     Exit Sub
                 Else
                     e.Cancel = True
+                    Exit Sub
                 End If
             End If
-            ' The pole display is closed here only when the second screen is enabled.
             If mytrans.blnShowSecondScreen = True Then
                 ShowSecondScreen("Closed")
-                OpenClosePOledisplay(False)
             End If
+            OpenClosePOledisplay(False)
             If mytrans.WM_BlnWeighingMachineEnabled = True Then
                 OpenCloseWeighingmachine(False)
             End If
@@ -215,6 +219,7 @@ Partial Public Class frmTouchEntry
                 Dim sellingstockid As Long
                 Dim DblReqRateDisone, dblReqQty, dblFixedRate, dblBuyQty, dblFreeQty, dblFreeForOne, dblMaxRationQty, dblWhenBillAmtGreaterThan As Double
                 Dim blnCanApply As Boolean
+                Dim clearedStockIDs As New List(Of Long)
                 While rtOffer.eof = False
                     sellingstockid = Val(rtOffer.Item("SellingStockID"))
                     irow = Val(getrowIndexOnItemStockID(sellingstockid))
@@ -231,9 +236,12 @@ Partial Public Class frmTouchEntry
                     dblMaxRationQty = Val(rtOffer.Item("MaxRationing"))
                     dblWhenBillAmtGreaterThan = Val(rtOffer.Item("WhenBillAmtGreaterThan"))
                     blnCanApply = True
-                    ' Column 8 is cleared for every offer row, so when one stock has several
-                    ' offers, the last row in BatchUnique, BuyQty order decides the free quantity.
-                    dgvItem.Item(8, irow).Value = 0
+                    ' Column 8 is cleared once per stock, so when one stock has several offers, a
+                    ' later tier that is not reached keeps the free quantity already earned.
+                    If Not clearedStockIDs.Contains(sellingstockid) Then
+                        dgvItem.Item(8, irow).Value = 0
+                        clearedStockIDs.Add(sellingstockid)
+                    End If
                     ' A threshold of 0 means the offer has no bill-amount condition. Otherwise the
                     ' balance must be strictly greater than the threshold.
                     If dblWhenBillAmtGreaterThan > 0 Then
@@ -392,9 +400,9 @@ Partial Public Class frmTouchEntry
                                         dgvItem.Item(cBlnOfferItem, dgvItem.Rows.Count - 1).Value = 1
                                         StyleGridRow(dgvItem, dgvItem.Rows.Count - 1, 1)
                                     End If
+                                    ' A blank row is left at the end for the next entry.
+                                    AddRow(dgvItem)
                                 End If
-                                ' A blank row is left at the end for the next entry.
-                                AddRow(dgvItem)
                             End If
 
                     End Select
