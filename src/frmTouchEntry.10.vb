@@ -265,9 +265,9 @@ Partial Public Class frmTouchEntry
                 ' combo text as the column name and matches by prefix, so that text must equal a
                 ' column of the data.
                 If cboSearchType.SelectedIndex = 0 Then
-                    bsdata.Filter(String.Format("ANYWHERE  like  '%{0}%' ", SearchString.ToString))
+                    bsdata.Filter(String.Format("ANYWHERE  like  '%{0}%' ", SearchString.Replace("'", "''")))
                 Else
-                    bsdata.Filter(String.Format(cboSearchType.Text + "  like  '{0}%' ", SearchString.ToString))
+                    bsdata.Filter(String.Format(cboSearchType.Text + "  like  '{0}%' ", SearchString.Replace("'", "''")))
                 End If
                 panelsearch.Visible = True
                 panelsearch.BringToFront()
@@ -334,7 +334,7 @@ Exitsub:
                         ' subtracting, so 2.5 becomes 2 and then 1. "+" keeps the fraction, so 2.5
                         ' becomes 3.5.
                         If Val(dgvItem.Item(7, e.RowIndex).Value) > 0 Then
-                            dgvItem.Item(7, e.RowIndex).Value = Convert.ToInt32(Val(dgvItem.Item(7, e.RowIndex).Value)) - 1
+                            dgvItem.Item(7, e.RowIndex).Value = Math.Max(0, Convert.ToInt32(Val(dgvItem.Item(7, e.RowIndex).Value)) - 1)
                         End If
                         CALCTOTAL()
                         txtSearch.Focus()
