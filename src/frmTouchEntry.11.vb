@@ -167,6 +167,7 @@ Partial Public Class frmTouchEntry
                     Dim dtToTime As Date = CDate(Format(CDate(sqlOffer("BoundaryToTime")), "HH:mm:ss"))
                     Dim blnTimeBoundary As Boolean = Val(sqlOffer("SetTimeBoundary")) <> 0
                     Dim dblMinBillAmt As Double = Val(sqlOffer("WhenBillAmtGreaterThan"))
+                    blnOfferValid = True
 
                     If strDayBoundary <> "" Then
                         ' The weekday name is matched anywhere within DayBoundary, ignoring case.
