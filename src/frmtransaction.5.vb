@@ -69,11 +69,11 @@ Partial Public Class frmtransaction
                     ' Voucher type 4 and the allow-expired setting skip the expiry check entirely.
                     Select Case mytrans.MParentVchTypeID
                         Case 4
-                            AddToSubGrid(3, "20-Jun-2025", "20-Jun-2025")
+                            AddToSubGrid(3, "Expiry" & If(IsDate(rs("ExpiryDate")), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), ""), If(IsDate(rs("ExpiryDate")), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), "20-Jun-2025"))
                             GoTo ex
                     End Select
                     If mytrans.BlnAllowExpiredStock = True Then
-                        AddToSubGrid(3, "20-Jun-2025", "20-Jun-2025")
+                        AddToSubGrid(3, "Expiry" & If(IsDate(rs("ExpiryDate")), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), ""), If(IsDate(rs("ExpiryDate")), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), "20-Jun-2025"))
                         GoTo ex
                     End If
                     ' An expiry earlier than the voucher date stops here with False. Rows 0 to 2
@@ -86,7 +86,7 @@ Partial Public Class frmtransaction
                             AddToSubGrid(3, "Expiry" & FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate))
                         End If
                     Else
-                        AddToSubGrid(3, "20-Jun-2025", "20-Jun-2025")
+                        AddToSubGrid(3, "Expiry" & If(IsDate(rs("ExpiryDate")), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), ""), If(IsDate(rs("ExpiryDate")), FormatDateTime(rs("ExpiryDate"), DateFormat.ShortDate), "20-Jun-2025"))
                     End If
 ex:
                     Dim VBLnRateExist As Boolean

@@ -69,7 +69,7 @@ Partial Public Class frmtransaction
                 If Val(rs.Item("BlnExpiry")) = 1 And IsDate(rs.Item("ExpiryDate")) Then
                     AddToSubGrid(3, "Expiry" & FormatDateTime(CDate(rs.Item("ExpiryDate")), DateFormat.ShortDate), FormatDateTime(CDate(rs.Item("ExpiryDate")), DateFormat.ShortDate))
                 Else
-                    AddToSubGrid(3, "20-Jun-2025", "20-Jun-2025")
+                    AddToSubGrid(3, "Expiry" & If(IsDate(rs.Item("ExpiryDate")), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), ""), If(IsDate(rs.Item("ExpiryDate")), FormatDateTime(rs.Item("ExpiryDate"), DateFormat.ShortDate), "20-Jun-2025"))
 
                 End If
                 ' Starts from the stock row's MRP. For board-rate batches this is replaced by the
