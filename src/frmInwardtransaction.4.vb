@@ -37,10 +37,11 @@ Partial Public Class frmInwardtransaction
                 ' Starts at 1, so the text before the first split character is never read as an
                 ' item.
                 For x = 1 To UBound(splitarray)
+                    weight = 0 : Rate = 0
                     ' The split character and its comma are removed from QRCodeString before it is
                     ' used as the prefix list.
                     Bc = getBatchCodeFromWeighingMachine(Trim(splitarray(x)), weight, Rate, Replace(mytrans.QRCodeString, mytrans.QRCodeSplitChar & ",", ""), BdecimalPoints)
-                    If weight > 0 Then BlnmultiItems = True
+                    BlnmultiItems = (weight > 0)
                     If fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, BlnmultiItems, Bc, False) = False Then Continue For
                     If Rate <> 0 Then txtrate.Text = Rate
                     If weight <> 0 Then txtQty.Text = weight

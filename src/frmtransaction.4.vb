@@ -42,12 +42,13 @@ Partial Public Class frmtransaction
                     ' Starting at 1 skips the text before the first split character.
                     For k = 1 To UBound(b)
                         If b(k) <> "" Then
+                            tempQty = 0 : tempPrice = 0
 
                             ' Each QR part is parsed with the QR layout, after the split character
                             ' and its following comma are removed.
                             scanedBatchCode = getBatchCodeFromWeighingMachine(Trim(b(k)), tempQty, tempPrice, Replace(mytrans.QRCodeString, mytrans.QRCodeSplitChar & ",", ""), qtyDividingFactor, tempRate)
-                            If tempQty > 0 Then IsWeighingQtyFromBarcode = True
-                            fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, IsWeighingQtyFromBarcode, scanedBatchCode)
+                            IsWeighingQtyFromBarcode = (tempQty > 0)
+                            If fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, IsWeighingQtyFromBarcode, scanedBatchCode) = False OrElse rs.eof Then Continue For
                             If tempPrice <> 0 Then txtrate.Text = tempPrice
                             If tempQty <> 0 Then txtQty.Text = tempQty
                             txtItemName.Text = rs("ItemName")
