@@ -140,6 +140,41 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Card_Customer_Whose_Offer_Has_No_Gift_Is_Found()
+        Session.Login()
+        Dim code = "SC" & Now.Ticks Mod 100000000
+        Dim touchType = NewSalesType(True, 0, False, True), vt = NewSalesType(False, 0, False, True)
+        ' A customer holding the card of an offer that has no gift row.
+        Dim offer = CLng(Session.Scalar("select isnull(max(ID),0)+1 from tblOffer"))
+        Session.Scalar("insert into tblOffer (ID,OfferName,activestatus) values (" & offer & ",'" & code & "',1)")
+        Dim lid = SchemaTests.NewLedger(code, "10KEY")
+        Session.Scalar("update tblLedger set CustomerCardID=" & offer & " where LID=" & lid)
+        WithCustomerOffers(
+            Sub()
+                For Each touch In {True, False}
+                    UI.TakeMessages()
+                    Dim party = UI.Run(Function()
+                                           If touch Then
+                                               LoadForm("", False, 0, False, touchType, 1)
+                                               Dim t = Opened(Of frmTouchEntry)()
+                                               t.txtpartySearch.Text = code
+                                               t.txtpartySearch_KeyDown(t.txtpartySearch, New KeyEventArgs(Keys.Return))
+                                               Return t.txtpartyName.Tag
+                                           End If
+                                           LoadForm("", False, 0, False, vt, 1)
+                                           Dim w = Opened(Of frmtransaction)()
+                                           w.txtpartySearch.Text = code
+                                           w.txtpartySearch_KeyDown(w.txtpartySearch, New KeyEventArgs(Keys.Return))
+                                           Return w.txtpartyName.Tag
+                                       End Function)
+                    Assert.Equal(lid, CLng(Val(party)))
+                    Dim m = UI.TakeMessages()
+                    Assert.True(m = "", m)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Sale_Tax_Discount_Round_Off_And_A_Refused_Credit_Sale()
         Session.Login()
         ' An item under an HSN code taxed at GST 5%.
