@@ -107,7 +107,7 @@ Partial Public Class frmTouchEntry
                     txtRefNo.Text = sql("RefNo")
                     ' The effective date is set only when the field is not an empty string.
                     ' Otherwise the picker keeps its current value.
-                    If sql("EffectiveDate") <> "" Then DtpEffectiveDate.Value = sql("EffectiveDate")
+                    If sql("EffectiveDate").ToString <> "" Then DtpEffectiveDate.Value = sql("EffectiveDate")
 
                     ' NULL totals show as "0.00". IIf evaluates both branches, which is harmless
                     ' here because each branch only reads the row.
