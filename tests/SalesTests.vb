@@ -137,6 +137,13 @@ Public Class SalesTests
         Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
+        ' A bill that names the sale it takes back keeps that sale when it is reopened.
+        Session.Scalar("update tblSales set originalsalesinvid=" & inv & " where InvID=" & inv)
+        Dim original = UI.Run(Function()
+                                  LoadForm("", True, CLng(inv), False, vt, 1)
+                                  Return Opened(Of frmTouchEntry)().lblReturnDetails.Tag
+                              End Function)
+        Assert.Equal(CLng(inv), CLng(Val(original)))
     End Sub
 
     <Fact>
