@@ -40,10 +40,10 @@ Partial Public Class frmInwardtransaction
                 dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
                 dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
             Else
-                dtpVchDate.MinDate = DCSApp.FyStartDate
                 ' MaxDate is one day past FyEndDate, so the day after year end can still be
                 ' picked.
                 dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, 1, DCSApp.FyEndDate), "dd/MMM/yyyy")
+                dtpVchDate.MinDate = DCSApp.FyStartDate
                 dtpVchDate.Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
             End If
             Dim Sc As New sqlControl
@@ -112,8 +112,8 @@ Partial Public Class frmInwardtransaction
                     ' sets the stored InvDate. A stored date outside the current Min/Max makes
                     ' DateTimePicker throw, and the Catch ends the load with False.
                     If mytrans.MParentVchTypeID = 1005 Then
-                        dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                         dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
+                        dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                         dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
                     End If
                     dtpVchDate.Value = Format(CDate(Sc("InvDate")), "dd/MMM/yyyy")

@@ -201,8 +201,8 @@ Partial Public Class frmInwardtransaction
                 dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
                 dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
             Else
-                dtpVchDate.MinDate = DCSApp.FyStartDate
                 dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, 1, DCSApp.FyEndDate), "dd/MMM/yyyy")
+                dtpVchDate.MinDate = DCSApp.FyStartDate
                 dtpVchDate.Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
             End If
             MyOfferDetails.TargetPoints = 0

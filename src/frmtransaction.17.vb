@@ -237,9 +237,9 @@ Partial Public Class frmtransaction
                 dtpVchDate.MinDate = Format(DateAdd(DateInterval.Day, -365, DCSApp.FyStartDate), "dd/MMM/yyyy")
                 dtpVchDate.Value = Format(DateAdd(DateInterval.Day, -1, DCSApp.FyStartDate), "dd/MMM/yyyy")
             Else
-                dtpVchDate.MinDate = DCSApp.FyStartDate
                 ' The range runs up to one day past the financial year end.
                 dtpVchDate.MaxDate = Format(DateAdd(DateInterval.Day, 1, DCSApp.FyEndDate), "dd/MMM/yyyy")
+                dtpVchDate.MinDate = DCSApp.FyStartDate
                 dtpVchDate.Value = Format(DCSApp.AppDate, "dd/MMM/yyyy")
             End If
 
