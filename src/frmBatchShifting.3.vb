@@ -305,7 +305,7 @@ L0:
             ' A saved query that returns no rows is replaced by the built-in one, which already
             ' carries the ID column.
             If bsdata.RecordCount = 0 Then
-                mytrans.strsmartsearchQuery = " select ItemStockID as ID, ItemCode,ItemName,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,MRP,ItemId,itemStockID"
+                mytrans.strsmartsearchQuery = " select ItemStockID as ID,ItemCode,ItemName,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,MRP,ItemId,itemStockID"
                 bsdata.Open(mytrans.strsmartsearchQuery)
             End If
             ' A query that returns quantity flags the search list for refreshing, since stock

@@ -32,7 +32,7 @@ Partial Public Class frmOffers
             ' If the stored query returns no rows, a fixed query that already has the ID alias is
             ' stored and opened instead.
             If bsdata.RecordCount = 0 Then
-                mytrans.strsmartsearchQuery = " select ItemStockID as ID, ItemCode,ItemName,Batchunique,Srate1 as Srate,Unit,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) +  cast(Batchunique as varchar(50))+  cast(Srate1 as varchar(50)) +  cast(Unit as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,BatchUnique,Srate1 ,Unit,MRP,ItemId,itemStockID"
+                mytrans.strsmartsearchQuery = " select ItemStockID as ID,ItemCode,ItemName,Batchunique,Srate1 as Srate,Unit,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) +  cast(Batchunique as varchar(50))+  cast(Srate1 as varchar(50)) +  cast(Unit as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,BatchUnique,Srate1 ,Unit,MRP,ItemId,itemStockID"
                 bsdata.Open(mytrans.strsmartsearchQuery)
             End If
             ' Any query mentioning QTY sets BlnrefreshItemSearchWindow, whatever column the text

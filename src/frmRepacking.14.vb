@@ -41,7 +41,7 @@ Partial Public Class frmRepacking
             ' When the stored query returns no rows, a fixed query that already has the ID column
             ' replaces it in mytrans. Later calls then start from that query.
             If bsdata.RecordCount = 0 Then
-                mytrans.strsmartsearchQuery = " select ItemStockID as ID, ItemCode,ItemName,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,MRP,ItemId,itemStockID"
+                mytrans.strsmartsearchQuery = " select ItemStockID as ID,ItemCode,ItemName,MRP, (cast(ItemCode as varchar(50)) + cast(ItemName as varchar(50)) + cast(MRP as varchar(50))) AS Anywhere,ItemId,itemStockID from  vwsmartSearch order by ItemCode,ItemName,MRP,ItemId,itemStockID"
                 bsdata.Open(mytrans.strsmartsearchQuery)
             End If
 
