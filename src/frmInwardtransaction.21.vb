@@ -244,9 +244,9 @@ Partial Public Class frmInwardtransaction
             Dim iRow As Integer = Convert.ToInt64(DGVBillSearch.CurrentCell.RowIndex)
             ' The grid's last row is the blank entry row and holds no voucher.
             If iRow >= DGVBillSearch.Rows.Count - 1 Then Exit Sub
-            ' The current row's column 1 is only a fallback. Any row ticked as Processed replaces
+            ' The current row's column 0 is only a fallback. Any row ticked as Processed replaces
             ' it with that row's column 0, and the last ticked row wins.
-            Dim invid As Integer = Val(DGVBillSearch.Rows(iRow).Cells(1).Value)
+            Dim invid As Integer = Val(DGVBillSearch.Rows(iRow).Cells(0).Value)
 
             For Each dgr In DGVBillSearch.Rows
 

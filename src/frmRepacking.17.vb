@@ -14,9 +14,9 @@ Partial Public Class frmRepacking
             ' Rows at or past Rows.Count - 1 are refused, so the last grid row is never opened.
             ' This fits the blank new-entry row a DataGridView shows when adding rows is allowed.
             If intRow >= (DGVBillSearch.Rows.Count - 1) Then Exit Sub
-            ' Column 1 in both listing queries is InvNo, since InvId at column 0 is hidden. Val
-            ' gives 0 for an empty or non-numeric cell.
-            Dim VchID As Integer = Val(DGVBillSearch.Rows(intRow).Cells(1).Value)
+            ' Column 0 in both listing queries is the hidden InvId. Val gives 0 for an empty or
+            ' non-numeric cell.
+            Dim VchID As Integer = Val(DGVBillSearch.Rows(intRow).Cells(0).Value)
             LoadWindow(mytrans.MVchType, True, VchID, "", False, 1, 1, -1, False)
             panelHold.Visible = False
         Catch ex As Exception
