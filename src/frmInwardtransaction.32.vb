@@ -3,7 +3,7 @@ Partial Public Class frmInwardtransaction
 
 
     ''' <summary>
-    ''' Returns an empty string once the checks pass and the save routine has run. Otherwise it
+    ''' Returns an empty string once the checks pass and the save succeeds. Otherwise it
     ''' returns "Prefix : ...; VchNo : ..." followed by the reason it stopped, so a caller can
     ''' tell which voucher failed.
     ''' </summary>
@@ -334,7 +334,8 @@ Partial Public Class frmInwardtransaction
                         Wp.Hide()
                     End If
                 End If
-                Return ""
+                If blnsaveSucess Then Return ""
+                Return "Prefix : " & txtvchnoPrefix.Text & "; VchNo : " & txtVchNo.Text
 
             Catch ex As Exception
                 Me.Enabled = True

@@ -126,7 +126,8 @@ Partial Public Class frmTouchEntry
             rd.Dispose()
             PD.Dispose()
             Await AddLog("Completed Disposing print objects", False)
-            Return ""
+            If blnResult Then Return ""
+            Return "Prefix : " & txtvchnoPrefix.Text & "; VchNo : " & txtVchNo.Text
         Catch ex As Exception
             err = ex
             ' Re-enabling the window lets the user retry after an error; otherwise it would stay
