@@ -246,9 +246,10 @@ Partial Public Class frmTouchEntry
                     End If
                 End If
             End If
-            ' When there is no cash-desk row, or neither cash nor card is above zero, the
-            ' payment type defaults to "Cash".
-            If strCashType = "" Then
+            ' When there is no cash-desk row, or neither cash nor card is above zero, the mode
+            ' of payment is printed, or "Cash" when none is chosen.
+            If strCashType = "" Then strCashType = cmbMOP.Text
+            If Trim(strCashType) = "" Then
                 strCashType = "Cash"
             End If
             gobjprint.PaymentType = strCashType
