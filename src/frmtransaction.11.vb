@@ -85,6 +85,7 @@ Partial Public Class frmtransaction
                     Return
                 Else
                     e.Cancel = True
+                    Exit Sub
                 End If
             End If
             If mytrans.blnShowSecondScreen Then
