@@ -114,7 +114,7 @@ Partial Public Class frmTouchEntry
             DGVItem_RowsAdded(Nothing, Nothing)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
         Exit Function
 

@@ -7,8 +7,8 @@ Partial Public Class frmtransaction
 
     ''' <summary>
     ''' Copies the item identity of row SourceRowIndex into the last grid row as an offer line.
-    ''' Quantity, rate and rate discount depend on OfferType. Any exception is swallowed, so a
-    ''' failure part-way leaves a partly filled row.
+    ''' Quantity, rate and rate discount depend on OfferType. Any exception is shown in a message
+    ''' box; a failure part-way still leaves a partly filled row.
     ''' </summary>
     Private Function createNewRowForOffer(ByVal SourceRowIndex As Integer, ByVal OfferType As String, ByVal Qty As Double, ByVal Rate As Double, ByVal RateDiscPer As Double)
         Try
@@ -99,6 +99,7 @@ Partial Public Class frmtransaction
             DGVItem_RowsAdded(Nothing, Nothing)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Function
 
