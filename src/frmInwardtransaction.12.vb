@@ -231,7 +231,7 @@ Partial Public Class frmInwardtransaction
                     newfrm.Show()
                     newfrm.Focus()
                     'start of the month
-                    newfrm.dtpFromDate.Value = CDate("01" & "-" & Month(newfrm.dtpToDate.Value) & "-" & Year(newfrm.dtpToDate.Value))
+                    newfrm.dtpFromDate.Value = New Date(Year(newfrm.dtpToDate.Value), Month(newfrm.dtpToDate.Value), 1)
                     newfrm.fillItemGrid(ItemID)
                     newfrm.Loadwindow(ItemID, "", 0, "", "", "")
 
