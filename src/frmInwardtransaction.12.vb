@@ -218,6 +218,7 @@ Partial Public Class frmInwardtransaction
 
     Private Sub DGVItem_CellContentDoubleClick(ByVal sender As Object, e As DataGridViewCellEventArgs) Handles DGVItem.CellContentDoubleClick
         Try
+            If e.RowIndex < 0 Then Exit Try
             Dim ItemID As Integer = Val(DGVItem.Item(cItemID, e.RowIndex).Value)
             Dim ItemStockid As Integer = Val(DGVItem.Item(1, e.RowIndex).Tag)
 
@@ -248,7 +249,7 @@ Partial Public Class frmInwardtransaction
 
             End Select
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 

@@ -10,6 +10,7 @@ Partial Public Class frmtransaction
         Dim lItemID As Integer
         Dim lItemStockID As Integer
         Try
+            If e.RowIndex < 0 Then Exit Try
             lItemID = Val(DGVItem(cItemID, e.RowIndex).Value)
             lItemStockID = Val(DGVItem(1, e.RowIndex).Tag)
 
@@ -40,7 +41,7 @@ Partial Public Class frmtransaction
             End Select
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -197,7 +198,7 @@ Partial Public Class frmtransaction
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 #End Region
