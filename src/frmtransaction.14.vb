@@ -35,6 +35,8 @@ Partial Public Class frmtransaction
                 For i As Integer = 0 To DGVItem.RowCount - 1
                     If Val(DGVItem.Item(cItemID, i).Value) = Val(txtItemName.Tag) Then
                         If MsgBox("This item is already in the list. Do you wish to continue.", MsgBoxStyle.Information + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
+                            txtSearch.Enabled = True
+                            Application.DoEvents()
                             Return False
                         End If
 
