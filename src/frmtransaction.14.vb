@@ -224,6 +224,7 @@ Partial Public Class frmtransaction
                     Dim dtBoundaryToTime As DateTime = Format(CDate(sqlc.Item("BoundaryToTime")), "HH:mm:ss")
                     Dim blnSetBoundaryTime As Boolean = Not (Val(sqlc.Item("SetTimeBoundary")) = 0)
                     Dim dblWhenBillAmtGoesBeyond As Double = Val(sqlc.Item("WhenBillAmtGreaterThan"))
+                    blnOfferApplies = True
                     If Not strWeekDays = "" Then
                         ' InStr does a case-insensitive substring match of the day returned by
                         ' GetDayWeekFromdate against DayBoundary.
