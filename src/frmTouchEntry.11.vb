@@ -317,6 +317,7 @@ Partial Public Class frmTouchEntry
             ' Clearing the search box also clears every party detail, so a new search never
             ' inherits the earlier customer's GST number or address.
             If txtpartySearch.Text.Length = 0 Then
+                txtpartyName.Tag = 0
                 txtGSTNo.Text = ""
                 txtpartyName.Text = ""
                 txtMobileNo.Text = ""

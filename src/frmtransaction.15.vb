@@ -198,9 +198,10 @@ Partial Public Class frmtransaction
 
     Private Sub txtpartySearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtpartySearch.TextChanged
         Try
-            ' Clearing the search box clears the shown party details, but txtpartyName.Tag is left
-            ' as it was, so F4 still opens the previous party.
+            ' Clearing the search box clears the shown party details and sets txtpartyName.Tag
+            ' back to 101, the party of a new voucher.
             If txtpartySearch.Text.Length = 0 Then
+                txtpartyName.Tag = 101
                 txtGSTNo.Text = ""
                 txtpartyName.Text = ""
                 txtMobileNo.Text = ""
