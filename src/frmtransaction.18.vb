@@ -157,6 +157,7 @@ Partial Public Class frmtransaction
             ' FillParty returns False.
             If FillParty("", txtMobileNo.Text.ToString) Then
                 txtSearch.Focus()
+                Exit Sub
             Else
                 Try
                     If txtMobileNo.Text <> "" Then
@@ -181,7 +182,7 @@ Partial Public Class frmtransaction
                     MsgBox(Ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
-            ' TAB is sent in every Enter case, so focus moves on even when no customer was found.
+            ' TAB is sent in every other Enter case, so focus moves on even when no customer was found.
             SendKeys.Send("{TAB}")
         ElseIf e.KeyCode = Keys.Down Then
             ' The Union merges both sources and drops duplicate numbers. Blank ledger numbers are
