@@ -165,15 +165,14 @@ Partial Public Class frmtransaction
                         ' SQL string literal.
                         rs.Open("SELECT CustomerName,customercode,  Email,Address,TaxNo   FROM tblCashCustomerData where MobileNo='" & txtMobileNo.Text.Replace("'", "''") & "'")
                         If Not rs.eof Then
-                            ' Only customercode and taxNo are checked for DBNull. A null in the other
-                            ' columns raises an error, which ends up in the message box below.
+                            ' Null columns are shown as empty text.
                             txtpartySearch.Text = IIf(IsDBNull(rs("customercode")), "", rs("customercode"))
                             txtpartySearch.Tag = IIf(IsDBNull(rs("customercode")), "", rs("customercode"))
 
-                            txtpartyName.Text = rs("customername")
-                            txtpartyAddress.Text = rs("address")
+                            txtpartyName.Text = IIf(IsDBNull(rs("customername")), "", rs("customername"))
+                            txtpartyAddress.Text = IIf(IsDBNull(rs("address")), "", rs("address"))
                             txtGSTNo.Text = IIf(IsDBNull(rs("taxNo")), "", rs("taxNo"))
-                            txtEmail.Text = rs("email")
+                            txtEmail.Text = IIf(IsDBNull(rs("email")), "", rs("email"))
 
 
                         End If
