@@ -117,6 +117,47 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Opening_Stock_Of_Last_Year_In_A_Type_Made_From_It_Opens_For_Editing_And_Saves()
+        Session.Login()
+        Dim c = Code("OY")
+        Dim id = NewItem(c, "100")
+        Dim name = "OS " & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim v = Opened(Of frmVouchertype)()
+                   v.txtVchType.Text = name
+                   v.cboParentVchType.Focus()
+                   v.cboParentVchType.SelectItem(1005)
+                   v.btnSave.Focus()
+                   v.btnSave.PerformClick()
+               End Sub)
+        Dim vt = CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1005)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, c, "3")
+                           Return w
+                       End Function)
+        SalesTests.Save(f)
+        ' Dated in the year before the fiscal start, as an opening stock kept from last year is.
+        Dim inv = CLng(Num("select max(InvID) from tblStockJournalItem where ItemID=" & id)), d = DCSApp.FyStartDate.AddDays(-10)
+        Dim cn As New sqlControl
+        cn.Execute("update tblStockJournal set InvDate='" & Format(d, "dd/MMM/yyyy") & "' where InvID=" & inv)
+        UI.TakeMessages()
+        f = UI.Run(Function()
+                       LoadForm("", True, inv, False, vt, 1005)
+                       Return Opened(Of frmtransaction)()
+                   End Function)
+        Assert.Equal(d, UI.Run(Function() f.dtpVchDate.Value.Date))
+        Assert.Equal(c & " ITEM", UI.Run(Function() CStr(f.DGVItem.Item(2, 0).Value)))
+        ' Saved again, the window is cleared for a new voucher of today.
+        SalesTests.Save(f)
+        Assert.Equal(DCSApp.AppDate.Date, UI.Run(Function() f.dtpVchDate.Value.Date))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Repacking_Turns_Raw_Material_Into_Finished_Goods_And_Prints()
         Session.Login()
         Dim fin = Code("RF"), raw = Code("RR")
