@@ -197,10 +197,14 @@ Public Class SalesTests
                End Sub)
         Dim code = "SI" & Now.Ticks Mod 100000000 : NewItem(code, "101", hsn:=CLng(Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & hsn & " - Oil'")))
         Dim vt = NewSalesType(False, 1)
+        Dim party = "SP" & Now.Ticks Mod 100000000 : SchemaTests.NewLedger(party, "10KEY")
         UI.TakeMessages()
         Dim f = UI.Run(Function()
                            LoadForm("", False, 0, False, vt, 1)
                            Dim w = Opened(Of frmtransaction)()
+                           ' A party chosen and then cleared from the search box leaves the bill without one.
+                           FocusTests.ClickAndType(w.txtpartySearch, party & vbCr)
+                           w.txtpartySearch.Text = ""
                            Enter(w, code, "1")
                            ' 101 less a 10% bill discount is 90.90 taxable, + 5% GST 4.545 = 95.445, rounded to 95.
                            w.ActiveControl = w.txtDiscper
