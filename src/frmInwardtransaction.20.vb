@@ -229,10 +229,10 @@ Partial Public Class frmInwardtransaction
                     DGVBillSearch.Item(DGVBillSearch.Columns("InvNo").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("InvNo").ToString()
                     ' The date is stored as the raw value, not as text, so the grid formats and
                     ' sorts it as a date.
-                    DGVBillSearch.Item(DGVBillSearch.Columns("Invdate").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("INvDate")
+                    DGVBillSearch.Item(DGVBillSearch.Columns("InvDate").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("INvDate")
                     DGVBillSearch.Item(DGVBillSearch.Columns("Party").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("Party").ToString()
                     DGVBillSearch.Item(DGVBillSearch.Columns("BillAmount").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("BillAmt").ToString()
-                    DGVBillSearch.Item(DGVBillSearch.Columns("Cancelled").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("Cancelled").ToString()
+                    DGVBillSearch.Item(DGVBillSearch.Columns("cancelled").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("Cancelled").ToString()
                     DGVBillSearch.Item(DGVBillSearch.Columns("Hold").Index, DGVBillSearch.Rows.Count - 1).Value = sqlcon("BlnHold").ToString()
                     ' Val turns a null blnconverted, which becomes an empty string, into 0, so the
                     ' tick box starts unticked.

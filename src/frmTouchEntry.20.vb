@@ -323,10 +323,10 @@ Partial Public Class frmTouchEntry
 
                 DGVBillSearch.Item(DGVBillSearch.Columns("InvID").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("INvID").ToString
                 DGVBillSearch.Item(DGVBillSearch.Columns("InvNo").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("InvNo").ToString
-                DGVBillSearch.Item(DGVBillSearch.Columns("Invdate").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("INvDate")
+                DGVBillSearch.Item(DGVBillSearch.Columns("InvDate").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("INvDate")
                 DGVBillSearch.Item(DGVBillSearch.Columns("Party").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("Party").ToString
                 DGVBillSearch.Item(DGVBillSearch.Columns("BillAmount").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("BillAmt").ToString
-                DGVBillSearch.Item(DGVBillSearch.Columns("Cancelled").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("Cancelled").ToString
+                DGVBillSearch.Item(DGVBillSearch.Columns("cancelled").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("Cancelled").ToString
                 DGVBillSearch.Item(DGVBillSearch.Columns("Hold").Index, DGVBillSearch.Rows.Count - 1).Value() = mysql("BlnHold").ToString
                 ' Val turns the converted flag into 0 or 1 for the checkbox. A null flag gives an
                 ' empty string and becomes 0.

@@ -351,10 +351,10 @@ tblitemstock.ItemId =tblitemmaster.ItemId
 
                 DGVBillSearch.Item(DGVBillSearch.Columns("InvID").Index, DGVBillSearch.Rows.Count - 1).Value = cn("INvID").ToString
                 DGVBillSearch.Item(DGVBillSearch.Columns("InvNo").Index, DGVBillSearch.Rows.Count - 1).Value = cn("InvNo").ToString
-                DGVBillSearch.Item(DGVBillSearch.Columns("Invdate").Index, DGVBillSearch.Rows.Count - 1).Value = cn("INvDate")
+                DGVBillSearch.Item(DGVBillSearch.Columns("InvDate").Index, DGVBillSearch.Rows.Count - 1).Value = cn("INvDate")
                 DGVBillSearch.Item(DGVBillSearch.Columns("Party").Index, DGVBillSearch.Rows.Count - 1).Value = cn("Party").ToString
                 DGVBillSearch.Item(DGVBillSearch.Columns("BillAmount").Index, DGVBillSearch.Rows.Count - 1).Value = cn("BillAmt").ToString
-                DGVBillSearch.Item(DGVBillSearch.Columns("Cancelled").Index, DGVBillSearch.Rows.Count - 1).Value = cn("Cancelled").ToString
+                DGVBillSearch.Item(DGVBillSearch.Columns("cancelled").Index, DGVBillSearch.Rows.Count - 1).Value = cn("Cancelled").ToString
                 DGVBillSearch.Item(DGVBillSearch.Columns("Hold").Index, DGVBillSearch.Rows.Count - 1).Value = cn("BlnHold").ToString
                 ' blnconverted is run through Val so that a NULL, read as "", becomes 0 and leaves
                 ' the Process box unchecked.
