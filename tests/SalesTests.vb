@@ -93,6 +93,41 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Held_Bill_Reopens_From_The_Hold_List_By_Its_Selected_Row()
+        Session.Login()
+        Dim code = "SH" & Now.Ticks Mod 100000000 : NewItem(code, "40")
+        Dim vt = NewSalesType(False, 0)
+        Dim cn As New sqlControl
+        cn.Execute("update tblVchType set Prefix='H' where VchTypeID=" & vt)
+        UI.TakeMessages()
+        ' Hold saves the bill with its hold flag and clears the window.
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "2")
+                           w.btnHold.PerformClick()
+                           Return w
+                       End Function)
+        Dim held As Object = Nothing
+        For i = 1 To 120
+            held = Session.Scalar("select InvID from tblSales where BlnHold=1 and VchTypeID=" & vt)
+            If held IsNot Nothing AndAlso Val(UI.Run(Function() f.lblBalance.Text)) = 0 Then Exit For
+            Thread.Sleep(500)
+        Next
+        UI.TakeMessages()
+        ' On an empty bill Hold lists the held bills; the bill's row is selected, not ticked, and opened.
+        UI.Run(Sub()
+                   f.btnHold.PerformClick()
+                   f.ActiveControl = f.btnholdshow
+                   f.btnholdshow.PerformClick()
+                   f.DGVBillSearch.CurrentCell = f.DGVBillSearch.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(0).Value & "") = CDbl(held)).Cells(1)
+                   f.btnOKHold.PerformClick()
+               End Sub)
+        Assert.Equal(CDbl(held), UI.Run(Function() Val(f.txtVchNo.Tag & "")))
+        Assert.Equal("This bill is on HOLD.", UI.TakeMessages())
+    End Sub
+
+    <Fact>
     Public Sub Sales_Return_Takes_The_Stock_Back_And_Posts_It()
         Session.Login()
         Dim code = "SI" & Now.Ticks Mod 100000000, id = NewItem(code, "80")
