@@ -154,13 +154,11 @@ Partial Public Class frmTouchEntry
             End If
 
 
-            ' Exits before the final dispose step, so in this path the designer form is not
-            ' disposed here.
+            ' After the prompt this path, too, goes on to the final dispose step.
             If mytrans.BLNPRINTCONFIRMATION = True Then
                 If MsgBox("Do you want to print now", vbQuestion + vbYesNo) = vbYes Then
                     Wp.btnprint_Click(sender, e)
                 End If
-                Exit Sub
             Else
                 If mytrans.BLNPRINTIMMEDIATELY = True Then
                     Wp.btnprint_Click(sender, e)
