@@ -304,7 +304,10 @@ Partial Public Class frmInwardtransaction
     ''' </summary>
     Private Sub SerialPort2_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort2.DataReceived
         Try
-            Q.Enqueue(SerialPort2.ReadExisting())
+            Dim StrChunk As String = SerialPort2.ReadExisting()
+            SyncLock Q
+                Q.Enqueue(StrChunk)
+            End SyncLock
         Catch ex As Exception
         End Try
 
