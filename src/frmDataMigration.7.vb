@@ -8,7 +8,7 @@ Partial Public Class frmDataMigration
 
 	Private Async Function AddLog(ByVal strLog As String, Optional ByVal blnError As Boolean = False) As Task
 		Dim strCurDate As String = Format(mdlMain.DCSApp.AppDate, "dd-MMM-yyyy").ToString _
-			& " " & Format(TimeOfDay, "hh:mm:ss").ToString
+			& " " & Format(TimeOfDay, "HH:mm:ss").ToString
 		' Every failure is swallowed, so logging never throws to callers.
 		Try
 			If Me.dgvLog.ColumnCount < 2 Then
