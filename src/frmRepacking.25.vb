@@ -90,6 +90,7 @@ Partial Public Class frmRepacking
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
