@@ -172,6 +172,20 @@ Public Class SalesTests
         Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
+        ' The next bill, with that bill looked up in the return panel, is saved with its link and the window stays for the bill after it.
+        Dim invNo = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+        t = UI.Run(Function()
+                       f.txtSearchReturn.Text = invNo
+                       GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtSearchReturn, {New KeyEventArgs(Keys.Enter)})
+                       f.txtSearch.Text = code
+                       f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Return))
+                       Return f.SaveThisTransaction()
+                   End Function)
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        m = UI.TakeMessages()
+        Assert.True(m = "", m)
+        Assert.True(CLng(Session.Scalar("select OriginalSalesInvID from tblSales where InvID=(select max(InvID) from tblSalesItem where ItemID=" & id & ")")) > 0)
+        Assert.True(UI.Run(Function() f.Visible))
         ' A bill that names the sale it takes back keeps that sale when it is reopened.
         Session.Scalar("update tblSales set originalsalesinvid=" & inv & " where InvID=" & inv)
         Dim original = UI.Run(Function()
