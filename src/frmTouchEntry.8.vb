@@ -302,7 +302,7 @@ Partial Public Class frmTouchEntry
                         dgvI.Item(9, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("Rate")), DCSApp.Gdecimal)
                         dgvI.Item(cStockMRP, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("MRP")), DCSApp.Gdecimal)
                         dgvI.Item(11, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("MRP")), DCSApp.Gdecimal)
-                        dgvI.Item(12, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("iRateDiscount")), DCSApp.Gdecimal)
+                        dgvI.Item(12, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("iRateDiscper")), DCSApp.Gdecimal)
                         dgvI.Item(14, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("ItemDiscountPer")), DCSApp.Gdecimal)
                         dgvI.Item(15, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("ItemDiscount")), DCSApp.Gdecimal)
                         dgvI.Item(16, dgvI.RowCount - 1).Value = FormatAmt(Val(sql("Discount")), DCSApp.Gdecimal)
