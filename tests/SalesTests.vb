@@ -193,6 +193,8 @@ Public Class SalesTests
                                   Return Opened(Of frmTouchEntry)().lblReturnDetails.Tag
                               End Function)
         Assert.Equal(CLng(inv), CLng(Val(original)))
+        m = UI.TakeMessages()
+        Assert.True(m = "", m)
     End Sub
 
     <Fact>
