@@ -242,6 +242,10 @@ Partial Public Class frmOffers
             txtrate.Text = 0
             lblDcsitemOffered.Text = ""
             lblitemoffer.Text = ""
+            txtSellingitem.Tag = ""
+            txtofferitem.Tag = ""
+            lblDcsitemOffered.Tag = ""
+            lblitemoffer.Tag = ""
             txtWhenBillAmtGreaterThan.Text = ""
             txtSellingitem.Focus()
 
