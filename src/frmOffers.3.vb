@@ -453,7 +453,7 @@ errHandle:
                     If dblQty > 0 Then blnCheckForQty = True
                 End If
             End If
-            If SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString = "" Then Exit Function
+            If Itemstockid <= 0 And ItemID <= 0 And SearchStringItemCode.Trim = "" And strBatchCode.Trim = "" Then Exit Function
             If Itemstockid > 0 Then
                 rs.Open("Select * from vwstockQty where activestatus =1 and StockActiveStatus=1 and ItemstockID=" & Itemstockid & "")
             ElseIf ItemID > 0 Then

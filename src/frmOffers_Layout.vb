@@ -464,7 +464,7 @@ Partial Public Class frmOffers
                         ShowSubWindowSmar(txtofferitem.Text)
                     End If
                 ElseIf mytrans.IntSmartSearchBehavourMode = 2 Then
-                    If panelsearch.Visible = True Then
+                    If panelsearch.Visible = True AndAlso dgvSubMenu.SelectedRows.Count > 0 Then
                         txtofferitem.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     End If
                     If mytrans.BCString = "" Then
