@@ -501,7 +501,7 @@ Partial Public Class frmOffers
                 End If
                 Dim e1 As KeyEventArgs = e
                 If e1.KeyValue = Keys.Down Then
-                    ' Down stops at the last row, and Up is clamped to row 0 at 445.
+                    ' RowNo starts at 0, so Down on the last row wraps to row 0; Up is clamped to row 0.
                     If dgvSubMenu.SelectedRows(0).Index < dgvSubMenu.RowCount - 1 Then
                         RowNo = dgvSubMenu.SelectedRows(0).Index + 1
                     End If
