@@ -320,6 +320,7 @@ Partial Public Class frmLedger
                 ControlPassed.SelectItem(Val(LID))
                 If ControlPassed.Enabled = True And ControlPassed.Visible = True Then ControlPassed.Focus()
                 Close()
+                Exit Sub
             End If
 
             Me.Cursor = Cursors.Default

@@ -74,9 +74,10 @@ Public Class frmManufacturer
                         ControlPassed.Focus()
                     End If
                     Me.Close()
-                End If
+                Else
                 Dim blnEditMode As Boolean = False
                 Loadwindow(blnEditMode)
+                End If
             Else
                 Me.Close()
             End If

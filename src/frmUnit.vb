@@ -159,7 +159,7 @@ Public Class frmUnit
                     End If
                     'Close as it successfuly call from controll
                     Me.Close()
-                End If
+                Else
 
                 ' Passing False clears the form through ClearControl and leaves it in insert mode,
                 ' ready for the next unit.
@@ -167,6 +167,7 @@ Public Class frmUnit
                 Loadwindow(blnEditMode)
                 If (txtUnitName.Enabled And txtUnitName.Visible) Then
                     txtUnitName.Focus()
+                End If
                 End If
             Else
                 Me.Close()
