@@ -206,11 +206,27 @@ Public Class LedgerItemUserTests
                                    f.txtPointSales.Text = "5"
                                    f.btnAddCum.PerformClick()
                                    Assert.Contains(code & " ITEM", f.DGVItemWiseLaw.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ItemName").Value)))
+                                   ' A category rule of 3 points, clicked in its grid and updated to 4. After each add the category
+                                   ' box is left with nothing selected: under Mono its emptied text keeps the old index, and
+                                   ' selecting that index again would not show it.
+                                   Dim addCate = Sub()
+                                                     GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.BtnAddCate, {EventArgs.Empty})
+                                                     f.cboCategory.SelectedIndex = -1
+                                                 End Sub
+                                   f.cboCategory.SelectedIndex = -1
+                                   f.cboCategory.SelectItem(1)
+                                   f.txtSaleQtyCate.Text = "1"
+                                   f.txtPointsCate.Text = "3"
+                                   addCate()
+                                   GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DGVCategoryWiseLaw, {New DataGridViewCellEventArgs(0, 0)})
+                                   f.txtPointsCate.Text = "4"
+                                   addCate()
                                    f.btnSave.PerformClick()
                                End Sub))
         Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
         Assert.True(id IsNot Nothing, UI.TakeMessages())
         Assert.Equal(5D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='ItemWise' and ID=" & id & " and ItemCategoryID=" & item)))
+        Assert.Equal(4D, CDec(Session.Scalar("select PointPerSaleValueQty from tblOfferCumilativeItems where TypeID='CategoryWise' and ID=" & id & " and ItemCategoryID=1")))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
