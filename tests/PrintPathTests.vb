@@ -241,4 +241,27 @@ Public Class PrintPathTests
         Assert.Contains(heads, text)
         Assert.Contains(rows.Single, text)
     End Sub
+
+    <Fact>
+    Public Sub A_Dos_Print_Scheme_Without_A_Stored_Layout_Opens_With_The_Default_Layout()
+        Session.Login()
+        Dim code = "DL" & Now.Ticks Mod 100000000
+        ' A thermal scheme's stored layout (of no voucher type), shown in the designer; then a scheme not stored yet.
+        Call New sqlControl().Execute("insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData) values ('DOS',-7,2,'printerType=THERMAL//','<TABLE> " & code & "')")
+        Dim id = CLng(Session.Scalar("select ReportID from tblReportXML where DesignData='<TABLE> " & code & "'"))
+        Try
+            Dim design = UI.Run(Function()
+                                    Dim d As New frmPrintDesigner
+                                    d.SetformType(1, id, 1, code, False, False)
+                                    d.SetformType(1, id + 1000, 1, code & "N", False, False)
+                                    Dim t = d.txtDesign.Text
+                                    d.Dispose()
+                                    Return t
+                                End Function)
+            ' The default wide (dot matrix) layout, as its settings say, and not the thermal scheme's.
+            Assert.StartsWith("      <BIG>DEMO COMPANY</BIG>", design)
+        Finally
+            Call New sqlControl().Execute("delete from tblReportXML where ReportID=" & id)
+        End Try
+    End Sub
 End Class
