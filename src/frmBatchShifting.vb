@@ -63,7 +63,7 @@ Partial Public Class frmBatchShifting
 
             mytrans.StrBarCodeWeighingMachineValue = ""
 
-            If (SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString = "") Then
+            If (Itemstockid <= 0 And ItemID <= 0 And SearchStringItemCode.Trim = "" And strBatch.Trim = "") Then
             Else
 
 

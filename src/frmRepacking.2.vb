@@ -51,7 +51,7 @@ Partial Public Class frmRepacking
             ''pass condition when 2 digit not match
             'base on setting parameter
             txtTaxPer.Tag = ""
-            If SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString = "" Then
+            If Itemstockid <= 0 And ItemID <= 0 And SearchStringItemCode.Trim = "" And NewBatchCode.Trim = "" Then
                 Return False
             Else
                 ' Lookup priority is stock id, then item id, then item code, then batch code. Only

@@ -36,14 +36,12 @@ Partial Public Class frmRepacking
             ' This is reset on every call, so a slab string from the previously loaded item does
             ' not carry over. Only slab items set it again.
             txtTaxPerRaw.Tag = ""
-            ' Integer ToString always yields at least one digit, so this condition holds on every
-            ' call. The key order below decides what is looked up.
-            If SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString() <> "" Then
+            ' The key order below decides what is looked up.
+            If Itemstockid > 0 Or ItemID > 0 Or SearchStringItemCode.Trim <> "" Or bacode.Trim <> "" Then
 
 
                 ' Only the first key that applies is used: stock id, then item id, then item code,
-                ' then batch code. If none applies, rs is not reopened, and the eof check below
-                ' reads whatever rs last held.
+                ' then batch code.
                 If Itemstockid > 0 Then
                     rs.Open("Select * from vwstockQty where activestatus =1 and StockActiveStatus=1 and ItemstockID=" & Itemstockid & "")
                 ElseIf ItemID > 0 Then
@@ -257,7 +255,7 @@ Partial Public Class frmRepacking
 
 
             txtTaxPerScrap.Tag = ""
-            If SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString() <> "" Then
+            If Itemstockid > 0 Or ItemID > 0 Or SearchStringItemCode.Trim <> "" Or bacode.Trim <> "" Then
 
 
                 If Itemstockid > 0 Then

@@ -16,7 +16,7 @@ Partial Public Class frmTouchEntry
         Try
             ' Cleared first so only slab-taxed items leave a slab string in the tax field's Tag.
             txttaxper.Tag = ""
-            If SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString <> "" Then
+            If Itemstockid > 0 Or ItemID > 0 Or SearchStringItemCode.Trim <> "" Or SearchbatchCode.Trim <> "" Then
 
                 If Itemstockid > 0 Then
                     rs.Open("Select * from vwstockQty where activestatus =1 and StockActiveStatus=1 and ItemstockID=" & Itemstockid & "")

@@ -14,8 +14,7 @@ Partial Public Class frmtransaction
             ' Cleared before any early return, so a slab string left by the previous item never
             ' carries over to an item that is not slab based.
             txtTaxPer.Tag = "" ' clearing for slabbased
-            ' Integer ToString never gives an empty string, so this check always passes.
-            If SearchStringItemCode & Itemstockid.ToString & ItemID.ToString & BatchCode.ToString <> "" Then
+            If Itemstockid > 0 Or ItemID > 0 Or SearchStringItemCode.Trim <> "" Or SearchbatchCode.Trim <> "" Then
                 ' Only the first usable key is queried, in this order: stock id, item id, item
                 ' code, batch code.
                 If Itemstockid > 0 Then
