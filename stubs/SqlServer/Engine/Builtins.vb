@@ -108,6 +108,9 @@ Namespace Engine
             Return If(Double.TryParse(CStr(x).Trim, NumberStyles.Float Or NumberStyles.AllowThousands Or NumberStyles.AllowCurrencySymbol, CultureInfo.InvariantCulture, d), 1, 0)
         End Function
 
+        ''' <summary>GETDATE's value: one for each statement, as SQL Server evaluates it once a statement (set by Executor.Run).</summary>
+        <ThreadStatic> Public StatementNow As Date
+
         Public Sub Register(c As SqliteConnection)
             c.CreateCollation("CI", AddressOf CompareCI)
             c.CreateFunction(Of Object, Object, Object)("like", Function(p, v) SqlLike(v, p), True)
@@ -118,7 +121,7 @@ Namespace Engine
             c.CreateFunction(Of Object, Object, Object, Object)("tsql_replace", AddressOf Replace, True)
             c.CreateFunction(Of Object, Long, Long, Object)("tsql_round", AddressOf Round, True)
             c.CreateFunction(Of Object, Long)("tsql_isnumeric", AddressOf IsNumeric, True)
-            c.CreateFunction(Of String)("tsql_now", Function() Conversions.DateToStorage(Date.Now), False)
+            c.CreateFunction(Of String)("tsql_now", Function() Conversions.DateToStorage(If(StatementNow = Nothing, Date.Now, StatementNow)), False)
             c.CreateFunction(Of String)("tsql_newid", Function() Guid.NewGuid.ToString.ToUpperInvariant, False)
             RaiseEvent Registering(c)
         End Sub

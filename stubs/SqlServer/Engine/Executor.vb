@@ -122,6 +122,7 @@ Namespace Engine
         End Sub
 
         Public Sub Run(st As TSqlStatement)
+            StatementNow = Date.Now
             If RunAsGuest(st) Then Return
             If BeforeStatement.Any(Function(h) h(Me, st)) Then Return
             Select Case True
