@@ -106,30 +106,13 @@ Partial Public Class frmTouchEntry
 
                 Next
             End If
-            ' With no open balance the close goes ahead without a question, so the display is
-            ' told "CLOSED" here. With an open balance it is told so only after Yes below.
-            If Val(lblBalance.Text) <= 0 Then WriteToPoleDisplay("Counter", "CLOSED")
             ' Closing with an open balance needs confirmation. No answer keeps the form open.
-            If Val(lblBalance.Text) > 0 Then
-                If MsgBox("You Are About To Close The Window.Are You Sure?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    WriteToPoleDisplay("Counter", "CLOSED")
-                    If mytrans.blnShowSecondScreen = True Then
-                        ShowSecondScreen("Closed")
-                    End If
-                    OpenClosePOledisplay(False)
-                    ' The Yes path closes the weighing machine and releases the objects itself
-                    ' before it returns.
-                    If mytrans.WM_BlnWeighingMachineEnabled = True Then
-                        OpenCloseWeighingmachine(False)
-                    End If
-                    DisposeMyObjects()
-                    Me.Dispose()
-                    Exit Sub
-                Else
-                    e.Cancel = True
-                    Exit Sub
-                End If
+            If Val(lblBalance.Text) > 0 AndAlso MsgBox("You Are About To Close The Window.Are You Sure?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
+                e.Cancel = True
+                Exit Sub
             End If
+            ' The display is told "CLOSED" once the close goes ahead.
+            WriteToPoleDisplay("Counter", "CLOSED")
             If mytrans.blnShowSecondScreen = True Then
                 ShowSecondScreen("Closed")
             End If
@@ -139,6 +122,8 @@ Partial Public Class frmTouchEntry
             End If
 
             DisposeMyObjects()
+            ' A close confirmed with Yes also disposes the window here.
+            If Val(lblBalance.Text) > 0 Then Me.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
