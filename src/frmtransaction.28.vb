@@ -164,10 +164,11 @@ Partial Public Class frmtransaction
                     End While
                     .SelectionMode = DataGridViewSelectionMode.FullRowSelect
                     .AllowUserToAddRows = True
-                    Dim introws As Integer = .RowCount - 1
-                    txtECtax.Text = Format(Val(txtECtax.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Tax").Index, introws).Value), DCSApp.GBizAmt)
-                    txtECtaxable.Text = Format(Val(txtECtaxable.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Taxable").Index, introws).Value), DCSApp.GBizAmt)
-                    txtECtotal.Text = Format(Val(txtECtotal.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Total").Index, introws).Value), DCSApp.GBizAmt)
+                    For introws As Integer = 0 To .RowCount - 1
+                        txtECtax.Text = Format(Val(txtECtax.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Tax").Index, introws).Value), DCSApp.GBizAmt)
+                        txtECtaxable.Text = Format(Val(txtECtaxable.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Taxable").Index, introws).Value), DCSApp.GBizAmt)
+                        txtECtotal.Text = Format(Val(txtECtotal.Text) + Val(dgvExtraCharges.Item(dgvExtraCharges.Columns("Total").Index, introws).Value), DCSApp.GBizAmt)
+                    Next
 
                 End With
                 Exit Sub
@@ -262,9 +263,9 @@ Partial Public Class frmtransaction
             Buffer = Replace(Itemname, ",", "£")
         Else
             If Len(Itemname) > IntChars Then
-                ' CInt rounds rather than truncates, so the pass count depends on the fraction.
-                ' For example, 25/10 rounds to 2 and p adds 1, giving 3 passes.
-                For i As Integer = 1 To CInt(Len(Itemname) / IntChars) + p
+                ' Integer division truncates, so the pass count is the whole pieces plus p.
+                ' For example, 25\10 gives 2 and p adds 1, giving 3 passes.
+                For i As Integer = 1 To CInt(Len(Itemname) \ IntChars) + p
                     Buffer = Buffer & "£" & Trim(Mid(Itemname, Start, IntChars))
                     Start = i * IntChars + 1
                 Next
@@ -306,7 +307,7 @@ L0:     MsgBox(Err.Description, vbExclamation)
         frmtransaction_Resize(Nothing, Nothing)
     End Sub
     Private Sub btnLandingCost_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLandingCost.MouseHover
-        ToolTip1.SetToolTip(btnNext, "Click here to Enter Extra Landing Cost")
+        ToolTip1.SetToolTip(btnLandingCost, "Click here to Enter Extra Landing Cost")
     End Sub
 
     Private Sub btnmyreport_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnmyreport.MouseHover
@@ -356,11 +357,11 @@ L0:     MsgBox(Err.Description, vbExclamation)
 
                             If FillItem("", 0, Val(SQLCNN("ItemstockID")), "", False) Then
                             End If
+                            txtQty.Text = Val(itemDetails(1))
+                            ' Each suggested item goes through the same fill path as a manually picked
+                            ' item: name, stock line, quantity, then btnFill_Click.
+                            btnFill_Click(Nothing, Nothing)
                         End If
-                        txtQty.Text = Val(itemDetails(1))
-                        ' Each suggested item goes through the same fill path as a manually picked
-                        ' item: name, stock line, quantity, then btnFill_Click.
-                        btnFill_Click(Nothing, Nothing)
                     End If
                     panelsearch.Visible = False
                 Next

@@ -63,7 +63,7 @@ Partial Public Class frmtransaction
             ' Delete the Existing line information in Edit mode
             If mytrans.BlnEditMode = True Then
                 rs.Execute("Delete from tblvoucher where refid=" & VchID & " and vchtypeID=" & mytrans.MVchTypeID)
-                InsertDeleteExtraCosts(True, 0)
+                InsertDeleteExtraCosts(True, VchID)
             End If
 
 
