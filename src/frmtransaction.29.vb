@@ -77,7 +77,7 @@ Partial Public Class frmtransaction
                         End If
 
                         If cmbTaxMode.Text = "VAT" Then
-                            SD(K, Vat) = Val(SD(K, Vat)) + Val(DGVItem.Item(ctax, I).Tag)
+                            SD(K, Vat) = Val(SD(K, Vat)) + Val(DGVItem.Item(ctax, I).Value)
                         Else
                             SD(K, SGst) = Val(SD(K, SGst)) + Val(DGVItem.Item(cSGST, I).Value)
                             SD(K, CGst) = Val(SD(K, CGst)) + Val(DGVItem.Item(cCGST, I).Value)
@@ -276,7 +276,6 @@ errH:
     End Sub
     Private Sub DGVItem_CellStateChanged(sender As Object, e As DataGridViewCellStateChangedEventArgs) Handles DGVItem.CellStateChanged
 
-        MsgBox("")
     End Sub
 
     Private Sub btnSave_Resize(sender As Object, e As EventArgs) Handles btnSave.Resize
