@@ -21,6 +21,7 @@ Partial Public Class frmtransaction
                 ' form closes only when none of these panels is visible.
                 If PanelSettings.Visible = True Then
                     PanelSettings.SendToBack()
+                    PanelSettings.Visible = False
                     txtSearch.Focus()
                 ElseIf panelsearch.Visible = True Then
                     panelsearch.Visible = False
@@ -199,16 +200,18 @@ Partial Public Class frmtransaction
                             If MsgBox("Do you want to print now", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                 PD.btnprint_Click(sender, e)
                                 If mytrans.BLNSHOWPREVIEW = False Then
-                                    PD.Dispose()
+                                    PD.Hide()
                                 End If
                             End If
                         Else
                             PD.btnprint_Click(sender, e)
                             If mytrans.BLNSHOWPREVIEW = False Then
-                                PD.Dispose()
+                                PD.Hide()
                             End If
                         End If
-                        PD.Dispose()
+                        If mytrans.BLNSHOWPREVIEW = False Then
+                            PD.Hide()
+                        End If
                         Exit Select
                     End If
                 Case 3
@@ -222,4 +225,12 @@ Partial Public Class frmtransaction
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Function
+
+    ''' <summary>
+    ''' The designed-layout print window is hidden between prints and shown again by the next,
+    ''' so it is released with this window.
+    ''' </summary>
+    Private Sub frmtransaction_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        PD.Dispose()
+    End Sub
 End Class
