@@ -259,7 +259,7 @@ Partial Public Class frmtransaction
                                         DGVItem.Item(cItemID, DGVItem.Rows.Count - 1).Value = rs.Item("ItemID")
                                         DGVItem.Item(cItemID, DGVItem.Rows.Count - 1).Tag = 0
                                         DGVItem.Item(cRateinclusive, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cRateinclusive, DGVItem.Rows.Count - 1).Value
-                                        DGVItem.Item(cPrate, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cPrate, DGVItem.Rows.Count - 1).Value
+                                        DGVItem.Item(cPrate, DGVItem.Rows.Count - 1).Value = cmbRate
                                         DGVItem.Item(10, DGVItem.Rows.Count - 1).Value = DGVItem.Item(10, DGVItem.Rows.Count - 1).Value
                                         DGVItem.Item(5, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(5, DGVItem.Rows.Count - 1).Tag
                                         DGVItem.Item(cCCessPer, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cCCessPer, DGVItem.Rows.Count - 1).Value
