@@ -84,9 +84,8 @@ Partial Module mdlMain
                         End If
 
                     Case "ITEMMASTER"
-                        ' Items have no protected IDs. Stock rows are removed immediately,
-                        ' whatever the later item delete reports.
-                        cnn.Execute("Delete from tblItemStock where ITEMID=" & (refID))
+                        ' Items have no protected IDs. Stock rows are removed only after the
+                        ' item delete below succeeds, so an item still in use keeps its stock.
                         sqlstr = "Delete from tblitemmaster where ITEMID=" & (refID)
 
                     Case "AGENT"
@@ -205,10 +204,12 @@ Partial Module mdlMain
 
                     Case Else
                 End Select
+                If sqlstr = "" Then Exit Function
                 cnn.Execute(sqlstr)
                 ' Success is judged by the row count from the single statement in sqlstr. When
                 ' nothing is affected, the user is told and the function stays False.
                 If cnn.RecordCount > 0 Then
+                    If UCase(FormName) = "ITEMMASTER" Then cnn.Execute("Delete from tblItemStock where ITEMID=" & (refID))
                     MsgBox("Deleted. Please click refresh to ensure removal.", MsgBoxStyle.Information, My.Settings.MainProductName)
                     DeletemasterTrans = True
                 Else
