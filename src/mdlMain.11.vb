@@ -43,8 +43,8 @@ Partial Module mdlMain
     Public Function GetUserDetailsOnMonth(ByVal StrSQL As String, ByRef DblExcessShort As Double, ByVal DblSWCach As Double) As String
         Try
             Dim rsChild As New sqlControl
-            ' With empty SQL the function returns Nothing. So does any error, because the Catch is
-            ' empty.
+            ' With empty SQL the function returns Nothing. So does any error, after a warning is
+            ' shown.
             If StrSQL = "" Then
                 MsgBox("Please Select Option", MsgBoxStyle.Exclamation)
                 Exit Try
@@ -62,22 +62,22 @@ Partial Module mdlMain
                     If rsChild("TypeOfAmount").ToUpper = "User Name:".ToUpper Then
                         mStr = mStr & Aligntext(rsChild("TypeOfAmount"), 10, 0) & Aligntext(rsChild("amount"), 22, 1) & vbCrLf
                     ElseIf rsChild("TypeOfAmount").ToUpper = "CATEGORY WISE SALES" Or rsChild("TypeOfAmount").ToUpper = "LogOut Time: ".ToUpper Or rsChild("TypeOfAmount").ToUpper = "Login Time: ".ToUpper Or rsChild("TypeOfAmount").ToUpper = "Login Date: ".ToUpper Then
-                        mStr = mStr & Aligntext(rsChild("TypeOfAmount"), 20, 0) & Aligntext(rsChild("amount"), 12, 1) & vbCrLf
+                        mStr = mStr & Aligntext(rsChild("TypeOfAmount"), 20, 0) & Aligntext(rsChild("amount") & "", 12, 1) & vbCrLf
                     ElseIf Trim(rsChild("TypeOfAmount")) = "Excess/Shortage :" Then
                         ' A negative amount prints as Excess with its absolute value, for example
                         ' -50 gives "Excess : 50" and DblExcessShort -50. Zero or positive prints
                         ' as Shortage, for example 30 gives "Shortage : 30" and DblExcessShort
                         ' -30.
-                        If Val(rsChild("amount")) < 0 Then
-                            mStr = mStr & Aligntext("Excess : ", 20, 0) & Aligntext(Format(Math.Abs(Val(rsChild("amount"))), DCSApp.GBizAmt), 10, 1) & vbCrLf
-                            DblExcessShort = Val(rsChild("amount"))
+                        If Val(rsChild("amount") & "") < 0 Then
+                            mStr = mStr & Aligntext("Excess : ", 20, 0) & Aligntext(Format(Math.Abs(Val(rsChild("amount") & "")), DCSApp.GBizAmt), 10, 1) & vbCrLf
+                            DblExcessShort = Val(rsChild("amount") & "")
                         Else
-                            mStr = mStr & Aligntext("Shortage : ", 20, 0) & Aligntext(Format(Val(rsChild("amount")), DCSApp.GBizAmt), 10, 1) & vbCrLf
-                            DblExcessShort = Val(rsChild("amount")) * -1
+                            mStr = mStr & Aligntext("Shortage : ", 20, 0) & Aligntext(Format(Val(rsChild("amount") & ""), DCSApp.GBizAmt), 10, 1) & vbCrLf
+                            DblExcessShort = Val(rsChild("amount") & "") * -1
                         End If
 
                     Else
-                        mStr = mStr & Aligntext(rsChild("TypeOfAmount"), 20, 0) & Aligntext(Format(Val(rsChild("amount")), DCSApp.GBizAmt), 10, 1) & vbCrLf
+                        mStr = mStr & Aligntext(rsChild("TypeOfAmount"), 20, 0) & Aligntext(Format(Val(rsChild("amount") & ""), DCSApp.GBizAmt), 10, 1) & vbCrLf
                     End If
 
                     If rsChild("TypeOfAmount").ToUpper = "CATEGORY WISE SALES" Then
@@ -94,22 +94,21 @@ Partial Module mdlMain
                 Else
                     If Trim(rsChild("TypeOfAmount")) = "Cash" Or Trim(rsChild("TypeOfAmount")) = "Card" Or Trim(rsChild("TypeOfAmount")) = "Wallets" Or Trim(rsChild("TypeOfAmount")) = "Coupons" Or Trim(rsChild("TypeOfAmount")) = "Credit" Or _
                         Trim(rsChild("TypeOfAmount")) = "Cheque" Or Trim(rsChild("TypeOfAmount")) = "Bank" Then
-                        mStr = mStr & Space(3) & Aligntext(rsChild("TypeOfAmount") & "(" & rsChild("NoofInvoice") & ")", 12, 0) & Aligntext(Format(Val(rsChild("amount")), DCSApp.GBizAmt), 10, 1) & vbCrLf
+                        mStr = mStr & Space(3) & Aligntext(rsChild("TypeOfAmount") & "(" & rsChild("NoofInvoice") & ")", 12, 0) & Aligntext(Format(Val(rsChild("amount") & ""), DCSApp.GBizAmt), 10, 1) & vbCrLf
                     Else
-                        mStr = mStr & Aligntext(rsChild("TypeOfAmount") & "(" & rsChild("NoofInvoice") & ")", 20, 0) & Aligntext(Format(Val(rsChild("amount")), DCSApp.GBizAmt), 10, 1) & vbCrLf
+                        mStr = mStr & Aligntext(rsChild("TypeOfAmount") & "(" & rsChild("NoofInvoice") & ")", 20, 0) & Aligntext(Format(Val(rsChild("amount") & ""), DCSApp.GBizAmt), 10, 1) & vbCrLf
                     End If
                 End If
                 rsChild.MoveNext()
             End While
             GetUserDetailsOnMonth = mStr & vbCrLf & Aligntext("--------------END----------------", 30, 0) & vbCrLf & vbCrLf & vbCrLf
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.MainProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Function
     Public Sub SendMailOneAttachment(ByVal FromMail As String, ByVal password As String, ByVal ToMail As String, ByVal Subject As String, ByVal Body As String, Optional ByVal attachmentpath As String = "")
         Try
-            Dim mail = New System.Net.Mail.MailMessage
-            Dim smtpserver As System.Net.Mail.SmtpClient
-            smtpserver = New System.Net.Mail.SmtpClient("smtp.gmail.com")
+            Using mail As New System.Net.Mail.MailMessage, smtpserver As New System.Net.Mail.SmtpClient("smtp.gmail.com")
             mail.From = New System.Net.Mail.MailAddress(FromMail)
             mail.To.Add(ToMail)
             mail.Subject = Subject
@@ -127,6 +126,7 @@ Partial Module mdlMain
 
             smtpserver.EnableSsl = True
             smtpserver.Send(mail)
+            End Using
             ' This is shown only after Send returns without an exception.
             MessageBox.Show("mail Send")
         Catch ex As Exception
