@@ -76,6 +76,7 @@ Partial Module mdlMain
         ' left empty with no header.
         fs = New System.IO.FileStream(strcsvfile, IO.FileMode.Create, IO.FileAccess.Write)
         s = New System.IO.StreamWriter(fs)
+        Try
 
         pstrQrySQLSTRing = SQLSTRing
 
@@ -141,7 +142,7 @@ Partial Module mdlMain
 
 
                     fields_header = fields_header + """"
-                    fields_header = fields_header & rs.fields(intJ)
+                    fields_header = fields_header & ("" & rs.fields(intJ)).Replace("""", """""")
                     fields_header = fields_header + """"
                     fields_header = fields_header + ","
                 Next
@@ -170,11 +171,13 @@ Partial Module mdlMain
         End If
 
 
+        Finally
         rs.Close()
 
         ' Clean up.
         s.Close()
         fs.Close()
+        End Try
 
     End Sub
     Partial Public Class WindowStyles
