@@ -222,9 +222,9 @@ Partial Module mdlMain
                     tgl.GrayWhenDisabled = False
                     tgl.OnFont = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
                     tgl.OffFont = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
-                ElseIf TypeOf CTL Is Label Then
+                ElseIf TypeOf CTL Is Label AndAlso Not TypeOf CTL Is LabelDCS Then
                     CTL.Font = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
-                ElseIf TypeOf CTL Is Label Then
+                ElseIf TypeOf CTL Is Label AndAlso Not TypeOf CTL Is LabelDCS Then
                     Dim lbl As Label = CTL
                     lbl.Font = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
                 ElseIf TypeOf CTL Is LabelDCS Then
@@ -288,7 +288,7 @@ ErrHandler:
                     tgl.GrayWhenDisabled = False
                     tgl.OnFont = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
                     tgl.OffFont = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
-                ElseIf TypeOf CTL Is Label Then
+                ElseIf TypeOf CTL Is Label AndAlso Not TypeOf CTL Is LabelDCS Then
                     CTL.Font = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
                 ElseIf TypeOf CTL Is LabelDCS Then
                     Dim lbl As LabelDCS = CTL
