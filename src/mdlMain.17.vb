@@ -136,8 +136,8 @@ Partial Module mdlMain
             Sql5.Move(0)
             While Not Sql5.eof()
                 If Not Sql5("CH3").ToString() = "" Then
-                    ' If no second-level node matches, tnode keeps whatever node it held from an
-                    ' earlier row or pass.
+                    ' If no second-level node matches, tnode stays Nothing and the row is skipped.
+                    tnode = Nothing
                     For Each Node As Object In trvAccountGroup.Nodes
                         ' The parent for a third-level row is found by comparing the CH2 name with
                         ' the text of second-level nodes, not by ID. Exit For only leaves the
@@ -155,7 +155,7 @@ Partial Module mdlMain
                     ' This duplicate check looks only below the chosen parent, so the same ID can
                     ' still appear under another second-level node. The second pass checks the
                     ' whole tree instead.
-                    If tnode.Nodes.Find(LedgerID & "KEY", True).Length = 0 Then
+                    If tnode IsNot Nothing AndAlso tnode.Nodes.Find(LedgerID & "KEY", True).Length = 0 Then
                         Dim tr1 As TreeNode = tnode.Nodes.Add(LedgerID & "KEY", Itemname)
                     End If
                 End If
