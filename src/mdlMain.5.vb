@@ -260,7 +260,7 @@ L0:
         Try
             If dgv.Rows.Count > 0 Then
                 Dim dr As DataGridViewRow = New DataGridViewRow
-                Dim w As New IO.StreamWriter(fileName)
+                Using w As New IO.StreamWriter(fileName)
                 If Not heading1 = "" Then
                     w.Write(heading1 & "," & vbCrLf)
                 End If
@@ -287,7 +287,7 @@ L0:
                         If dgv.Columns(c).Visible Then
                             Dim val As String = ""
                             If Not IsDBNull(dgv.Rows(r).Cells(c).Value) Then
-                                If Not dgv.Rows(r).Cells(c).Value = Nothing Then
+                                If dgv.Rows(r).Cells(c).Value IsNot Nothing Then
                                     val = dgv.Rows(r).Cells(c).Value.ToString
                                     val = val.Replace(",", " ")
                                     val = val.Replace(Environment.NewLine, " ")
@@ -299,7 +299,7 @@ L0:
                     Next
                 Next
 
-                w.Close()
+                End Using
                 With New System.Diagnostics.Process
                     .StartInfo.FileName = "Excel"
                     .StartInfo.Arguments = fileName
