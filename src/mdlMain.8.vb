@@ -27,7 +27,7 @@ Partial Module mdlMain
     ''' </summary>
     Function GetStockValue(fromDate As Date, blnisOpening As Boolean, StrCCID As String) As Double
         Try
-            Dim value As Long = 0
+            Dim value As Double = 0
             Dim bisOpening As Integer = 0
             If blnisOpening = True Then
                 bisOpening = 1
