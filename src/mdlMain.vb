@@ -153,7 +153,7 @@ Partial Module mdlMain
 
         Try
             'Get the Offers defined for this ledger.
-            MysqlOfferSalesLedger.Open("  Select tblOfferCumilativeItems.SalesValue as ItemSalesValue, *  from tblledger inner Join tblOffer on tblOffer.Id = tblledger.CustomerCardId  inner JOin tblOfferCumilativeItems on tblOfferCumilativeItems.ID =tblOffer.ID    where  BlnSaleCateWise <> 0  and tblLedger.LID = " & IntLedgerId & " and    ( tblOffer.CCID like '%,'+ '" & IntCardID & "' or  tblOffer.CCID like '" & IntCardID & "' + ',%' or  tblOffer.CCID= '" & IntCardID & "' )   and tblOffer.Activestatus = 1 and OfferStartDate < = '" & Format(DtInvDate, "dd/MMM/yyyy") & "' and OfferEndDate > = '" & Format(DtInvDate, "dd/MMM/yyyy") & "'")
+            MysqlOfferSalesLedger.Open("  Select tblOfferCumilativeItems.SalesValue as ItemSalesValue, *  from tblledger inner Join tblOffer on tblOffer.Id = tblledger.CustomerCardId  inner JOin tblOfferCumilativeItems on tblOfferCumilativeItems.ID =tblOffer.ID    where  BlnSaleCateWise <> 0  and tblLedger.LID = " & IntLedgerId & " and    ( tblOffer.CCID like '%,'+ '" & IntCardID & "' or  tblOffer.CCID like '" & IntCardID & "' + ',%' or  tblOffer.CCID like '%,' + '" & IntCardID & "' + ',%' or  tblOffer.CCID= '" & IntCardID & "' )   and tblOffer.Activestatus = 1 and OfferStartDate < = '" & Format(DtInvDate, "dd/MMM/yyyy") & "' and OfferEndDate > = '" & Format(DtInvDate, "dd/MMM/yyyy") & "'")
             While Not MysqlOfferSalesLedger.eof
                 ' Points and bill amount add up across every matching offer, but the ledger row
                 ' keeps only the offer id of the last row read.
