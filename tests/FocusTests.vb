@@ -128,6 +128,49 @@ Public Class FocusTests
     End Sub
 
     <Fact>
+    Public Sub Order_Line_Of_An_Item_Since_Deactivated_Brings_Nothing_Into_The_Invoice_By_The_Order_Assistant()
+        Session.Login()
+        Dim code = "FD" & Now.Ticks Mod 100000000, other = "FE" & Now.Ticks Mod 100000000, picked = "FF" & Now.Ticks Mod 100000000
+        Dim item = NewItem(code, "40"), gone = NewItem(other, "30") : NewItem(picked, "25")
+        SchemaTests.NewLedger(code, "10KEY")
+        UI.TakeMessages()
+        Dim voucher = Function(type As Long) UI.Run(Function()
+                                                        LoadForm("", False, 0, False, type, type)
+                                                        Dim w = Opened(Of frmtransaction)()
+                                                        ClickAndType(w.txtpartySearch, code & vbCr)
+                                                        Return w
+                                                    End Function)
+        ' A sales order of 2 of an item, which is made inactive afterwards, and 3 of another.
+        Dim o = voucher(14)
+        UI.Run(Sub() Enter(o, other, "2"))
+        UI.Run(Sub() Enter(o, code, "3"))
+        SalesTests.Save(o)
+        Session.Scalar("update tblItemMaster set ActiveStatus=0 where ItemID=" & gone)
+        ' The invoice, a third item picked in its entry line, takes both order lines: the inactive item is not found and
+        ' brings nothing (not the picked item with its quantity), the other comes in as ordered.
+        Dim f = voucher(1)
+        UI.OnDialog = Sub(d)
+                          Dim a = CType(d, frmOrderAssist)
+                          If a.dgvOrders.Rows.Count = 0 Then a.btnCancel.PerformClick() : Return
+                          a.btnSelectAll.PerformClick()
+                          a.btnOK.PerformClick()
+                      End Sub
+        UI.Run(Sub()
+                   f.txtSearch.Text = picked
+                   f.txtSearch_KeyDown(f.txtSearch, New KeyEventArgs(Keys.Return))
+                   f.btnsettings.PerformClick()
+                   f.btnOrderAssist.PerformClick()
+               End Sub)
+        SalesTests.Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & item)
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(3.0, CDbl(Session.Scalar("select sum(Qty) from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Easy_Key_And_Search_Opens_The_Window_Typed()
         Session.Login()
         UI.TakeMessages()
