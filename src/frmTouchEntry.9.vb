@@ -371,7 +371,7 @@ Partial Public Class frmTouchEntry
                                         dgvItem.Item(cItemID, dgvItem.Rows.Count - 1).Value = rs("ItemID")
                                         dgvItem.Item(cItemID, dgvItem.Rows.Count - 1).Tag = 0
                                         dgvItem(cRateinclusive, dgvItem.Rows.Count - 1).Value = dgvItem(cRateinclusive, dgvItem.Rows.Count - 1).Value
-                                        dgvItem(cPrate, dgvItem.Rows.Count - 1).Value = dgvItem(cPrate, dgvItem.Rows.Count - 1).Value
+                                        dgvItem(cPrate, dgvItem.Rows.Count - 1).Value = cmbRate
                                         dgvItem(10, dgvItem.Rows.Count - 1).Value = dgvItem(10, dgvItem.Rows.Count - 1).Value
                                         dgvItem(5, dgvItem.Rows.Count - 1).Tag = dgvItem(5, dgvItem.Rows.Count - 1).Tag
                                         dgvItem(cCCessPer, dgvItem.Rows.Count - 1).Value = dgvItem(cCCessPer, dgvItem.Rows.Count - 1).Value
