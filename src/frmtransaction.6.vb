@@ -86,12 +86,12 @@ Partial Public Class frmtransaction
                             If rs.Item("batchmode") = "BoardRate Product Single Barcode" Then
                                 Dim blnBoardRatereco As Boolean = True
                                 ' Takes the newest board-rate entry for this batch at CCId 1,
-                                ' ordered by invdate and then invid, with isnull giving 0 when
-                                ' there is none. If the query returns no row, row 4 is not written
-                                ' and Mrp keeps the stock value.
+                                ' ordered by invdate and then invid, with isnull giving the stock
+                                ' row's own MRP and sale rate when there is none. If the query
+                                ' returns no row, row 4 is not written and Mrp keeps the stock value.
                                 rs1.Open(" Select tblitemmaster.ItemID,ItemCode,ItemName, tblItemStock.BATCHUNIQUE,PluNo as UPAC , " &
-                                    " isnull((Select top 1 mrp from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as MRP, " &
-                                    " isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as SRATE1, " &
+                                    " isnull((Select top 1 mrp from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),tblItemStock.MRP) as MRP, " &
+                                    " isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),tblItemStock.Srate1) as SRATE1, " &
                                     " isnull((Select top 1 Srate2 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE2,  " &
                                     "  isnull((Select top 1 Srate3 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE   and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE3, " &
                                     " isnull((Select top 1 SRATE4 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE4, " &
