@@ -50,8 +50,10 @@ Partial Public Class frmtransaction
                     'need to find exact match.. if no exact match we should show window
                     If panelsearch.Visible = True Then
                         ' Tag is only overwritten while the list is open, otherwise it keeps its
-                        ' earlier value.
-                        txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                        ' earlier value. With no row selected the first row is taken, as in the
+                        ' list mode; an empty list leaves Tag as it was.
+                        If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                        If dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                     End If
                     If FillItem(txtSearch.Text, 0, Val(txtSearch.Tag), "", False) = True Then
                         panelsearch.Visible = False
