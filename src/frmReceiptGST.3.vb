@@ -48,9 +48,10 @@ Partial Public Class frmReceiptGST
                     ElseIf mytrans.IntSmartSearchBehavourMode = SmartSearchBehavourModes.JustSearch Then
 
                         ' When the popup is hidden, the Tag from the previous selection is passed
-                        ' on unchanged.
+                        ' on unchanged. With no row selected the first row is taken.
                         If panelsearch.Visible Then
-                            txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
+                            If dgvSubMenu.Rows.Count > 0 AndAlso dgvSubMenu.SelectedRows.Count = 0 Then dgvSubMenu.Rows(0).Selected = True
+                            If dgvSubMenu.SelectedRows.Count > 0 Then txtSearch.Tag = Val(dgvSubMenu.SelectedRows(0).Cells(0).Value.ToString)
                         End If
                         If FillItem(txtSearch.Text, 0, CInt(Val(txtSearch.Tag)), "") = True Then
                             panelsearch.Visible = False
