@@ -127,16 +127,16 @@ ex:
                                     VBLnRateExist = True
                                     ' Each rate is the latest board-rate row for this BATCHUNIQUE
                                     ' in CCId 1, ordered by invdate and then invid, newest first.
-                                    ' isnull turns a missing row into 0. If the outer query finds
-                                    ' no row, txtrate is left as it was and Dblmrp keeps the MRP
-                                    ' from rs.
+                                    ' isnull takes the stock row's own rate for a batch with no
+                                    ' board rate yet. If the outer query finds no row, txtrate is
+                                    ' left as it was and Dblmrp keeps the MRP from rs.
                                     secondCon.Open(" Select tblitemmaster.ItemID,ItemCode,ItemName, tblItemStock.BATCHUNIQUE,PluNo as UPAC , " _
-                                         & "isnull((Select top 1 mrp from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as MRP," _
-                                         & " isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE1, " _
-                                         & " isnull((Select top 1 Srate2 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE2, " _
-                                         & "  isnull((Select top 1 Srate3 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE   and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE3, " _
-                                         & " isnull((Select top 1 SRATE4 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),0) as SRATE4, " _
-                                         & " isnull((Select top 1 SRATE5 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as SRATE5" _
+                                         & "isnull((Select top 1 mrp from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),tblItemStock.MRP) as MRP," _
+                                         & " isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),tblItemStock.Srate1) as SRATE1, " _
+                                         & " isnull((Select top 1 Srate2 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),tblItemStock.Srate2) as SRATE2, " _
+                                         & "  isnull((Select top 1 Srate3 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE   and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),tblItemStock.Srate3) as SRATE3, " _
+                                         & " isnull((Select top 1 SRATE4 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc  ),tblItemStock.Srate4) as SRATE4, " _
+                                         & " isnull((Select top 1 SRATE5 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),tblItemStock.Srate5) as SRATE5" _
                                          & " from tblitemmaster inner join tblitemstock on tblitemstock.ItemId =tblitemmaster.ItemId  where tblitemmaster.ActiveStatus = 1  and tblItemMaster.BatchMode like 'BoardRate Product%' AND tblItemStock.ItemStockID = " & rs("ItemStockID"))
                                     If Not secondCon.eof Then
                                         ' This MRP replaces the one from rs, so it is what row 6
