@@ -38,7 +38,7 @@ Partial Public Class frmtransaction
 
                             ' For this batch mode the rates come from the newest vwboardratenew
                             ' row for the batch in CCId 1, ordered by invdate then invid, both
-                            ' descending. A batch with no such row gets 0.
+                            ' descending. A batch with no such row takes the stock row's own rates.
                             If cn.Item("batchmode") = "BoardRate Product Single Barcode" Then
                                 Dim cn2 As New sqlControl
                                 cn2.Open(" Select tblitemmaster.ItemID,ItemCode,ItemName,
@@ -50,23 +50,23 @@ desc
 isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate
 desc, pit.invid
 desc
- ),0) as SRATE1,
+ ),tblItemStock.Srate1) as SRATE1,
  isnull((Select top 1 Srate2 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate
 desc, pit.invid
 desc
- ),0) as SRATE2,
+ ),tblItemStock.Srate2) as SRATE2,
   isnull((Select top 1 Srate3 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE   and pit.CCId = 1 order by pit.invdate
 desc, pit.invid
 desc
- ),0) as SRATE3,
+ ),tblItemStock.Srate3) as SRATE3,
  isnull((Select top 1 SRATE4 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate
 desc, pit.invid
 desc
- ),0) as SRATE4,
+ ),tblItemStock.Srate4) as SRATE4,
  isnull((Select top 1 SRATE5 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate
 desc, pit.invid
 desc
-),0) as SRATE5
+),tblItemStock.Srate5) as SRATE5
 from tblitemmaster inner join tblitemstock on
 tblitemstock.ItemId =tblitemmaster.ItemId
  where tblitemmaster.ActiveStatus = 1  and tblItemMaster.BatchMode like 'BoardRate Product%' AND tblItemStock.ItemStockID = " & ItemStockID)
