@@ -170,16 +170,16 @@ Partial Public Class frmTouchEntry
                         Case ZensaNo.eTranType.TaxInvoice, eTranType.CustomerOrder, eTranType.ReceiptNote, eTranType.IssueNote, eTranType.RICB, eTranType.PRDCI, eTranType.PRDCR, eTranType.IMPOS, eTranType.DECOS, eTranType.PURREQ, eTranType.SalesReturns, eTranType.ReceiptNoteForInspection, eTranType.PurchaseSlip, eTranType.WorkOrder
                             ' BoardRate single-barcode items take their rates from the newest
                             ' vwboardratenew row for the batch with CCId 1, ordered by invdate and
-                            ' then invid. If no such row exists, each rate reads 0.
+                            ' then invid. If no such row exists, the stock row's own rates are read.
                             If rs("batchmode") = "BoardRate Product Single Barcode" Then
                                 Dim rss As New sqlControl
                                 rss.Open(" Select tblitemmaster.ItemID,ItemCode,ItemName, tblItemStock.BATCHUNIQUE,PluNo as UPAC , isnull((Select top 1 mrp " &
                                                         "from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as MRP, " &
-                                                        "isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as SRATE1, " &
-                                                        " isnull((Select top 1 Srate2 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as SRATE2, " &
-                                                        "  isnull((Select top 1 Srate3 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE   and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as SRATE3, " &
-                                                        " isnull((Select top 1 SRATE4 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),0) as SRATE4, " &
-                                                        " isnull((Select top 1 SRATE5 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc),0) as SRATE5 " &
+                                                        "isnull( (Select top 1 Srate1 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),tblItemStock.Srate1) as SRATE1, " &
+                                                        " isnull((Select top 1 Srate2 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),tblItemStock.Srate2) as SRATE2, " &
+                                                        "  isnull((Select top 1 Srate3 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE   and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),tblItemStock.Srate3) as SRATE3, " &
+                                                        " isnull((Select top 1 SRATE4 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc ),tblItemStock.Srate4) as SRATE4, " &
+                                                        " isnull((Select top 1 SRATE5 from vwboardratenew as pit where tblItemStock.BATCHUNIQUE=pit.BATCHUNIQUE  and pit.CCId = 1 order by pit.invdate desc, pit.invid desc),tblItemStock.Srate5) as SRATE5 " &
                                                         "from tblitemmaster inner join tblitemstock on tblitemstock.ItemId =tblitemmaster.ItemId  where tblitemmaster.ActiveStatus = 1 " &
                                                         " and tblItemMaster.BatchMode like 'BoardRate Product%' AND tblItemStock.ItemStockID = " & ItemStockID)
                                 ' An inactive item, or one whose BatchMode does not start with
