@@ -327,10 +327,11 @@ Partial Public Class frmtransaction
                         DGVItem.Item(16, Row).Value = (dblDiscAmount / dblTaxableTotal) * dblTaxable
                     End If
 
-                    If Val(DGVItem.Item(18, Row).Value.ToString) > 0 Then
+                    If Val(DGVItem.Item(18, Row).Value.ToString) > 0 AndAlso CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) <> 0 Then
                         ' Column 17 and cNonTaxable must still hold the first-pass values here.
                         ' This step takes the row's discount share off whichever of the two
-                        ' applies.
+                        ' applies; in tax mode 0 the first pass put the whole value in
+                        ' cNonTaxable, whatever the tax percent.
                         dblnewtaxabletot = VAL(DGVItem.Item(17, Row).Value) - Val(DGVItem.Item(16, Row).Value)
                         dblNonTaxAmt = 0
                     Else
@@ -514,7 +515,7 @@ Partial Public Class frmtransaction
                 If DGVItem.Item(8, Row).Value Is Nothing Then DGVItem.Item(8, Row).Value = ""
                 ' Mono's new row keeps no value set in it, so its cells are read as Nothing (0).
                 Dim tmpGr As Double = Val(DGVItem.Item(7, Row).Value) + Val(DGVItem.Item(8, Row).Value)
-                If tmpGr > 0 Then
+                If Val(DGVItem.Item(7, Row).Value) > 0 And (dblGArs + dblNars) <> 0 Then
                     ' The bill-level adjustment (other expense minus cash discount plus round-off
                     ' plus cost allocation) is spread by value share per unit of column 7. For
                     ' example, an adjustment of 50 on a bill value of 1000 gives a row worth 200
