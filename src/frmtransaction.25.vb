@@ -116,9 +116,10 @@ Partial Public Class frmtransaction
             ' still added and then dropped by the zero check in the posting loop.
             Do While Not rsGST.eof
 
-                ' Zero-rate groups book their net amount, not their taxable amount, to the exempt
-                ' ledger for the voucher type. Their cess is booked after that.
-                If rsGST.Item("TaxPer") = 0 Then
+                ' Zero-rate groups, and every group in tax mode 0 (whose rows CALCTOTAL makes
+                ' wholly non-taxable), book their net amount, not their taxable amount, to the
+                ' exempt ledger for the voucher type. Their cess is booked after that.
+                If rsGST.Item("TaxPer") = 0 Or CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 0 Then
                     Select Case mytrans.MParentVchTypeID
                         Case AccountsVchType.Sales
                             taxLid = 40
