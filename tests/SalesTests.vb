@@ -14,7 +14,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
-    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False) As Long
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False, Optional editTaxPer As Boolean = False) As Long
         Dim name = "ST " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
@@ -30,6 +30,7 @@ Public Class SalesTests
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnshowpreview").Cells(admin).Value = preview
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYOFFER").Cells(admin).Value = offer
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYGIFTVOUCHER").Cells(admin).Value = gift
+                   v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnEditTaxPer").Cells(admin).Value = editTaxPer
                    v.btnSave.Focus()
                    v.btnSave.PerformClick()
                End Sub)
@@ -430,6 +431,93 @@ Public Class SalesTests
         Assert.Equal(325.0, CDbl(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
         Assert.Equal("REDEEMED", Session.Scalar("select STATUS from tblGiftVoucher where GiftVoucherNo=" & no))
         Assert.Equal(CDec(inv), CDec(Session.Scalar("select RedeemSalesID from tblGiftVoucher where GiftVoucherNo=" & no)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Board_Rate_Item_With_No_Board_Rate_Yet_Sells_At_Its_Own_Rate()
+        Session.Login()
+        ' A board-rate item whose batch has no board rate saved in the Board Rate window yet.
+        Dim code = "SB" & Now.Ticks Mod 100000000, id = NewItem(code, "90", clsBatchModes.BoardRateProductSingleBarcode)
+        Dim vt = NewSalesType(False, 0)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "2")
+                           Return w
+                       End Function)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(90D, CDec(Session.Scalar("select Rate from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(90D, CDec(Session.Scalar("select MRP from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(180D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Free_Item_Of_Another_Product_Given_By_An_Offer_Is_Saved_With_Its_Purchase_Rate()
+        Session.Login()
+        Dim code = "SF" & Now.Ticks Mod 100000000, item = NewItem(code, "100"), free = NewItem(code & "F", "30")
+        Dim vt = NewSalesType(False, 0, False, True)
+        ' An offer: one of the free item with each one of the item sold.
+        Dim offer = CLng(Session.Scalar("select isnull(max(ID),0)+1 from tblOffer"))
+        Dim sold = CLng(Session.Scalar("select min(ItemStockID) from tblItemStock where ItemID=" & item))
+        Dim given = CLng(Session.Scalar("select min(ItemStockID) from tblItemStock where ItemID=" & free))
+        Session.Scalar("insert into tblOffer (ID,OfferName,OfferStartDate,OfferEndDate,activestatus,SetTimeBoundary,BoundaryFromTime,BoundaryToTime,DayBoundary) values (" & offer & ",'" & code & "','01-Jan-2000','31-Dec-2099',1,0,'00:00:00','23:59:59','')")
+        Session.Scalar("insert into tblOfferItems (ID,BuyQty,MaxRationing,OfferType,FreeQty,RateDisPer,FixedRate,SellingItemId,OfferItemId,SellingStockID,OfferStockID,WhenBillAmtGreaterThan) values (" & offer & ",1,0,'Free Quantity of Different Item',1,0,0," & item & "," & free & "," & sold & "," & given & ",0)")
+        WithCustomerOffers(
+            Sub()
+                UI.TakeMessages()
+                Dim f = UI.Run(Function()
+                                   LoadForm("", False, 0, False, vt, 1)
+                                   Dim w = Opened(Of frmtransaction)()
+                                   Enter(w, code, "1")
+                                   ' The offer button, in the settings panel, adds the free item.
+                                   w.btnsettings.PerformClick()
+                                   w.btnOffer.PerformClick()
+                                   Return w
+                               End Function)
+                Save(f)
+            End Sub)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & item)
+        Assert.Equal(1D, CDec(Session.Scalar("select Free from tblSalesItem where InvID=" & inv & " and ItemID=" & free)))
+        ' The free line keeps the free item's purchase rate (80, as NewItem makes it).
+        Assert.Equal(80D, CDec(Session.Scalar("select Prate from tblSalesItem where InvID=" & inv & " and ItemID=" & free)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
+    Public Sub Tax_Percent_Typed_On_A_Bill_Without_Tax_Keeps_The_Line_In_The_Total()
+        Session.Login()
+        Dim code = "SN" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        ' A sales type whose tax percent can be typed on the line.
+        Dim vt = NewSalesType(False, 0, editTaxPer:=True)
+        UI.TakeMessages()
+        Dim f = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           ' The bill is made without tax: NONE (tax mode 3) chosen in its box.
+                           w.ActiveControl = w.cmbTaxMode
+                           w.cmbTaxMode.SelectItem(3)
+                           w.txtSearch.Text = code
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           ' A tax percent of 5 is typed on the line all the same.
+                           w.txtTaxPer.Text = "5"
+                           w.txtQty.Text = "1"
+                           w.btnFill.PerformClick()
+                           Return w
+                       End Function)
+        Save(f)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        ' No tax on the bill: the line is worth its 100.
+        Assert.Equal(100D, CDec(Session.Scalar("select INetAmount from tblSalesItem where InvID=" & inv)))
+        Assert.Equal(100D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        ' It is posted as a sale without tax (ledger 40).
+        Assert.Equal(100D, CDec(Session.Scalar("select sum(AmountC) from tblVoucher where DrLID=40 and VchTypeID=" & vt & " and RefID=" & inv)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
