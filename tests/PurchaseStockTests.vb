@@ -239,6 +239,44 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Item_Used_In_A_Repacking_Is_Refused_Delete_From_Its_Search_And_Keeps_Its_Stock()
+        Session.Login()
+        Dim fin = Code("RD"), raw = Code("RE")
+        NewItem(fin, "100")
+        Dim rawId = NewItem(raw, "100")
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, 20)
+                   Dim w = Application.OpenForms.OfType(Of frmRepacking).Last
+                   w.txtSearch.Text = fin
+                   w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
+                   w.txtQty.Text = "2" : w.txtrate.Text = "80"
+                   w.btnFill.PerformClick()
+                   w.tabItems.SelectedTab = w.tpgRawMaterials
+                   w.txtSearchRaw.Text = raw
+                   w.txtSearchRaw_KeyDown(w.txtSearchRaw, New KeyEventArgs(Keys.Enter))
+                   w.txtQtyRaw.Text = "5" : w.txtRateRaw.Text = "80"
+                   w.btnFillRaw.PerformClick()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(-5.0, Num("select Qty from tblItemStock where ItemID=" & rawId))
+        ' Its repacking line still names the raw material: the delete is refused, and the item keeps its batch and stock.
+        UI.TakeMessages()
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Application.OpenForms.OfType(Of frmItemMaster).Last.btnSearch.PerformClick()
+                   Dim s = Global.ZensaNo.My.MyProject.Forms.frmSearchFast
+                   s.DGVsearch.CurrentCell = s.DGVsearch.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ItemCode").Value & "") = raw).Cells("ItemCode")
+                   s.btnDelete.PerformClick()
+                   s.btnClose.PerformClick()
+               End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m.Contains("Could Not Delete"), m)
+        Assert.Equal(1.0, Num("select count(*) from tblItemMaster where ItemID=" & rawId))
+        Assert.Equal(-5.0, Num("select Qty from tblItemStock where ItemID=" & rawId))
+    End Sub
+
+    <Fact>
     Public Sub Batch_Shifted_To_A_New_Barcode_Keeps_Its_Stock_And_An_Unchanged_One_Is_Refused()
         Session.Login()
         Dim c = Code("BS")
