@@ -192,7 +192,7 @@ hell:
                     ' Jumping to skip leaves this control unchanged and continues with the next
                     ' one.
                     GoTo skip
-                ElseIf TypeOf Ctrl Is System.Windows.Forms.Label Then
+                ElseIf TypeOf Ctrl Is System.Windows.Forms.Label AndAlso Not TypeOf Ctrl Is DCSCustomControls.LabelDCS Then
                     Ctrl.Font = New Font(My.Settings.FontName, Convert.ToSingle(My.Settings.FontSize), FontStyle.Regular)
                 ElseIf TypeOf Ctrl Is DCSCustomControls.LabelDCS Then
                     With CType(Ctrl, DCSCustomControls.LabelDCS)
