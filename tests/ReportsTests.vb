@@ -175,6 +175,55 @@ Public Class ReportsTests
         Assert.StartsWith("%PDF", IO.File.ReadAllText(file))
     End Sub
 
+    <Fact>
+    Public Sub Csv_Export_Keeps_An_Item_Name_With_A_Quote_In_Its_Own_Column()
+        Session.Login()
+        ' An item sold on a day of its own, named with an inch mark as a shop names its pipes.
+        Dim code = "CSV" & Now.ToString("HHmmss")
+        Dim name = "Pipe 1/2"" " & code
+        Dim day = RunDay(7)
+        UI.Run(Sub()
+                   LoadForm("ITEMMASTER", False, 0)
+                   Dim im = Mdi.MdiChildren.OfType(Of frmItemMaster).Last
+                   im.txtItemName.Text = name
+                   im.txtItemCode.Text = code
+                   im.txtMRP.Text = "60" : im.txtSRate1.Text = "50" : im.txtPrate.Text = "40"
+                   im.btnSave.PerformClick()
+                   im.Close()
+                   LoadForm("", False, 0, False, 1, 1)
+                   Dim s = Mdi.MdiChildren.OfType(Of frmtransaction).Last
+                   s.dtpVchDate.Value = day
+                   Enter(s, code, "2")
+                   s.btnSave.PerformClick()
+               End Sub)
+        Dim sql = "select count(*) from tblSalesItem i inner join tblItemMaster m on m.ItemID = i.ItemId where m.ItemCode = '" & code & "'"
+        For i = 1 To 50
+            UI.Run(Sub() Application.DoEvents())
+            If Val(Session.Scalar(sql) & "") > 0 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        UI.TakeMessages()
+        ' The report as CSV; Excel, which would open the file then, is not here.
+        Dim folder = frmBackupManager.LocalPath("C:\GalbeDor\Report")
+        Dim before = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.csv"), {})
+        ShowReport("SALESREPORTS", "Sales Item Wise", day, day, prepare:=Sub(f) f.cboReportType.SelectedIndex = 2)
+        UI.TakeMessages()
+        Dim file = IO.Directory.GetFiles(folder, "*.csv").Except(before).Single()
+        Dim row As String() = Nothing
+        Using p As New Microsoft.VisualBasic.FileIO.TextFieldParser(file)
+            p.SetDelimiters(",")
+            p.HasFieldsEnclosedInQuotes = True
+            Dim head = p.ReadFields()
+            Do Until p.EndOfData
+                Dim r = p.ReadFields()
+                If r IsNot Nothing AndAlso r.Length > 1 AndAlso r(0) = code Then row = r
+            Loop
+            Assert.NotNull(row)
+            Assert.Equal(name, row(Array.IndexOf(head, "ItemName")))
+            Assert.Equal(2, Val(row(Array.IndexOf(head, "Qty"))))
+        End Using
+    End Sub
+
     Private Shared Function Rows(g As DataGridView) As List(Of Dictionary(Of String, Object))
         Return g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) g.Columns.Cast(Of DataGridViewColumn).ToDictionary(Function(c) c.Name, Function(c) r.Cells(c.Index).Value, StringComparer.OrdinalIgnoreCase)).ToList
     End Function
