@@ -386,6 +386,70 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Points_Are_Earned_On_A_Sale_At_A_Cost_Centre_In_The_Middle_Of_The_Offers_List()
+        Session.Login()
+        Dim code = "SM" & Now.Ticks Mod 100000000, item = NewItem(code, "100")
+        Dim vt = NewSalesType(False, 0, False, True)
+        ' Two cost centres made in the Cost Centre window.
+        Dim cc = {code & "A", code & "B"}.Select(Function(n)
+                                                    UI.Run(Sub()
+                                                               LoadForm("CostCentre", False, 0)
+                                                               Dim c = Opened(Of frmCostCentre)()
+                                                               c.TxtCostCentre.Text = n
+                                                               c.cmdSave.PerformClick()
+                                                           End Sub)
+                                                    Return CLng(Session.Scalar("select CCID from tblCostCentre where CCName='" & n & "'"))
+                                                End Function).ToArray
+        WithCustomerOffers(
+            Sub()
+                Dim before = DCSApp.BlnCostCentre
+                Try
+                    DCSApp.BlnCostCentre = True
+                    ' An offer of 10 points per 100 of the item sold, at cost centres 1 and the two new ones.
+                    UI.Run(Sub()
+                               Dim o = OpenItemOffer(code, item)
+                               o.lstCostCentre.SelectItem("1," & cc(0) & "," & cc(1))
+                               o.txtsales.Text = "100"
+                               o.txtPointSales.Text = "10"
+                               o.btnAddCum.PerformClick()
+                               o.btnSave.PerformClick()
+                           End Sub)
+                    Dim offer = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+                    Assert.True(offer IsNot Nothing, UI.TakeMessages())
+                    Assert.Equal("1," & cc(0) & "," & cc(1), CStr(Session.Scalar("select CCID from tblOffer where ID=" & offer)))
+                    UI.Run(Sub()
+                               LoadForm("LEDGER", False, 0)
+                               Dim l = Opened(Of frmLedger)()
+                               l.txtName.Text = code
+                               l.txtAliasName.Text = code
+                               l.trvAccountGroup.SelectedNode = l.trvAccountGroup.Nodes.Find("10KEY", True)(0)
+                               l.cboCustomerCard.SelectItem(CInt(offer))
+                               l.btnSave.PerformClick()
+                           End Sub)
+                    Dim lid = Session.Scalar("select LID from tblLedger where LName='" & code & "'")
+                    UI.TakeMessages()
+                    ' A sale of 200 at the first new cost centre, the middle one of the offer's list, earns 20 points.
+                    Dim f = UI.Run(Function()
+                                       LoadForm("", False, 0, False, vt, 1)
+                                       Dim w = Opened(Of frmtransaction)()
+                                       w.cmbCostCentre.SelectItem(cc(0))
+                                       w.txtpartySearch.Text = code
+                                       w.txtpartySearch_KeyDown(w.txtpartySearch, New KeyEventArgs(Keys.Return))
+                                       Enter(w, code, "2")
+                                       Return w
+                                   End Function)
+                    Save(f)
+                    Assert.Equal(CDec(cc(0)), CDec(Session.Scalar("select CCID from tblSales where InvID=(select max(InvID) from tblSales where VchTypeID=" & vt & ")")))
+                    Assert.Equal(20.0, CDbl(Val(Session.Scalar("select sum(DrPoint) from tblCCardLedger where CustomerID=" & lid) & "")))
+                Finally
+                    DCSApp.BlnCostCentre = before
+                End Try
+            End Sub)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Gift_Voucher_Issued_On_A_Sale_Is_Typed_Into_The_Next_And_Taken_Off_It()
         Session.Login()
         Dim code = "SG" & Now.Ticks Mod 100000000 : NewItem(code, "5")
