@@ -117,6 +117,23 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Opening_Stock_At_A_Rate_With_Paise_Keeps_Them_In_The_Opening_Stock_Value()
+        Session.Login()
+        Dim c = Code("OP")
+        NewItem(c, "100")
+        Dim before = UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, ""))
+        Dim w = OpenInward(1005)
+        UI.Run(Sub()
+                   AddLine(w, c, 1, 10.25)
+                   w.btnSave.PerformClick()
+               End Sub)
+        ' One piece at 10.25 adds 10.25, not a rounded 10.
+        Assert.Equal(10.25, UI.Run(Function() GetStockValue(DCSApp.FyStartDate, True, "")) - before, 2)
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
+
+    <Fact>
     Public Sub Opening_Stock_Of_Last_Year_In_A_Type_Made_From_It_Opens_For_Editing_And_Saves()
         Session.Login()
         Dim c = Code("OY")
