@@ -304,6 +304,8 @@ Public Class AccountsTests
                    Assert.Equal(counter.ToString, f.txtCounterID.Text)
                    f.txtReceiptAmount.Text = "1250"
                    f.btnSaveReceipt.PerformClick()
+                   ' The closing report is made while the session has no logout time yet.
+                   Assert.Contains("LogOut Time:", f.txtPrintData.Text)
                    f.Close()
                End Sub)
         Assert.Equal("0|1250|1300|-50", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) from tblCounterMaster where CounterID=" & counter))
