@@ -325,6 +325,47 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Bills_Saved_On_The_Dos_Scheme_In_One_Window_Each_Print_The_Bill()
+        Session.Login()
+        Dim code = "SD" & Now.Ticks Mod 100000000 : NewItem(code, "70")
+        Dim vt = NewSalesType(False, 0, True)
+        UI.TakeMessages()
+        Dim layouts = Function() Application.OpenForms.OfType(Of frmPrintDesigner).Where(Function(x) Not x.IsDisposed).ToList
+        ' The new type shows the preview; the seeded Sales type prints on save without it, two bills in its window.
+        For Each t In {vt, 1L}
+            Dim f = UI.Run(Function()
+                               LoadForm("", False, 0, False, t, 1)
+                               Return Opened(Of frmtransaction)()
+                           End Function)
+            Dim before = UI.Run(Function() layouts().Count)
+            Dim first As String = Nothing
+            For Each qty In If(t = vt, {"1"}, {"1", "2"})
+                UI.Run(Sub()
+                           f.cmbPrintScheme1.SelectedIndex = f.cmbPrintScheme1.FindStringExact("DOS")
+                           Enter(f, code, qty)
+                       End Sub)
+                Save(f)
+                Dim m = UI.TakeMessages()
+                ' The second bill goes through the same print as the first.
+                If first Is Nothing Then first = m Else Assert.Equal(first, m)
+                UI.Run(Sub()
+                           ' The window's print layout stays loaded for the next bill, shown only with preview, on the bill just saved.
+                           Dim d = layouts()
+                           Assert.True(d.Count = before + 1, m)
+                           Dim shown = d.Where(Function(x) x.Visible).ToList
+                           If t = vt Then
+                               Assert.True(shown.Count = 1, m)
+                               Assert.Contains(code, shown(0).txtPrintPreview.Text)
+                           Else
+                               Assert.True(shown.Count = 0, m)
+                           End If
+                       End Sub)
+            Next
+            UI.Run(Sub() f.Close())
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Points_Earned_On_A_Sale_Are_Settled_On_The_Next()
         Session.Login()
         Dim code = "SI" & Now.Ticks Mod 100000000, item = NewItem(code, "100")
