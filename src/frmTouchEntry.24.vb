@@ -119,12 +119,12 @@ Partial Public Class frmTouchEntry
 
             End If
 
-            ' This runs whether or not the save succeeded, so every save ends with the print
-            ' objects released.
+            ' This runs whether or not the save succeeded, so every save ends with the report
+            ' objects released. The DOS print window stays for the next bill (its preview stays
+            ' shown) and is released with the window in DisposeMyObjects.
             Await AddLog("Disposing print objects", False)
             rv.Dispose()
             rd.Dispose()
-            PD.Dispose()
             Await AddLog("Completed Disposing print objects", False)
             If blnResult Then Return ""
             Return "Prefix : " & txtvchnoPrefix.Text & "; VchNo : " & txtVchNo.Text
