@@ -199,16 +199,11 @@ Partial Public Class frmtransaction
                         If mytrans.BLNPRINTCONFIRMATION = True Then
                             If MsgBox("Do you want to print now", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                 PD.btnprint_Click(sender, e)
-                                If mytrans.BLNSHOWPREVIEW = False Then
-                                    PD.Hide()
-                                End If
                             End If
                         Else
                             PD.btnprint_Click(sender, e)
-                            If mytrans.BLNSHOWPREVIEW = False Then
-                                PD.Hide()
-                            End If
                         End If
+                        ' Without preview the window is hidden after the print, whether or not it printed.
                         If mytrans.BLNSHOWPREVIEW = False Then
                             PD.Hide()
                         End If
