@@ -8,6 +8,6 @@ CREATE TABLE tblCompany (CompanyID numeric(18,0) NOT NULL PRIMARY KEY, CompanyCo
 GO
 CREATE TABLE tblClientRegn (ClientID varchar(100), SystemName varchar(100), CdKey varchar(100), AUTHCODE varchar(500))
 GO
--- The demo company, the row MakeSureDefaultCompanyExists (mdlMain.4.vb) looks for.
+-- The demo company, the row MakeSureDefaultCompanyExists (mdlMain.LicenseRegistration.vb) looks for.
 INSERT INTO tblCompany (CompanyID, CompanyCode, CompanyName, Lock, Application, ApplicationID) VALUES (101, 'IBizNexeraDemo', 'IBizNexeraDemo', '0', 'Nexra', 101)
 GO
