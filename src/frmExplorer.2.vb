@@ -1,4 +1,0 @@
-Partial Public Class frmExplorer
-    Inherits System.Windows.Forms.Form
-
-End Class

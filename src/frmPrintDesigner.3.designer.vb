@@ -1,4 +1,0 @@
-Partial Class frmPrintDesigner
-    Inherits System.Windows.Forms.Form
-
-End Class
