@@ -1,4 +1,4 @@
-''' <summary>The main window's menus, logins and the windows it opens and closes (issue 24).</summary>
+''' <summary>The main window's menus, logins and the windows it opens and closes.</summary>
 Public Class MainWindowTests
     Private Shared ReadOnly Property Main As frmMDIParent
         Get

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Windows opened one after another from the menus (issue 23): the one opened last is on top of the main window's
+''' Windows opened one after another from the menus: the one opened last is on top of the main window's
 ''' others on the display (the X server's stacking of the MDI client's windows, which is what the user sees and clicks);
-''' so is the search F3 opens again from a voucher window (issue 38).
+''' so is the search F3 opens again from a voucher window.
 ''' </summary>
 Public Class WindowOrderTests
     <Runtime.InteropServices.DllImport("libX11")> Private Shared Function XOpenDisplay(name As IntPtr) As IntPtr
