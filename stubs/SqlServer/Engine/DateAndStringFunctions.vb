@@ -3,7 +3,7 @@
 ' FOR XML PATH('') string aggregation, datetime arithmetic (GETDATE()-1, datetime + datetime) and CONVERT's date styles.
 
 Namespace Engine
-    Public Class Functions2
+    Public Class DateAndStringFunctions
         Private Shared ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
         Private Shared ReadOnly En As CultureInfo = CultureInfo.GetCultureInfo("en-US")
         Private Shared ReadOnly BaseDate As New Date(1900, 1, 1)
