@@ -50,7 +50,7 @@ Partial Public Class frmtransaction
             If mytrans.intnegativeAWB = Is1Alert2Block3Ignore4AllowMinus5Ignore1stVch.Alert Or mytrans.intnegativeAWB = Is1Alert2Block3Ignore4AllowMinus5Ignore1stVch.BlockTransaction Or mytrans.intnegativeAWB = Is1Alert2Block3Ignore4AllowMinus5Ignore1stVch.Ignore1stVoucher Then
                 Dim dblCounts As Double = 0
                 For i As Integer = 0 To DGVItem.RowCount - 1
-                    If Val(DGVItem.Item(cItemID, i).Value) = Val(txtItemName.Tag) Then dblCounts = dblCounts + Val(DGVItem.Item(7, i).Value) + Val(DGVItem.Item(8, i).Value)
+                    If Val(DGVItem.Item(cItemID, i).Value) = Val(txtItemName.Tag) Then dblCounts = dblCounts + Val(DGVItem.Item(cQty, i).Value) + Val(DGVItem.Item(cFree, i).Value)
                 Next
 
                 ' The comparison is strict, so a total exactly equal to stock passes.
@@ -119,8 +119,8 @@ Partial Public Class frmtransaction
                     Else
                         blnItemEntered = True
 
-                        DGVItem.Item(7, intRowIndexOnAWB).Value = Val(DGVItem.Item(7, intRowIndexOnAWB).Value) + Val(txtQty.Text)
-                        DGVItem.Item(8, intRowIndexOnAWB).Value = Val(DGVItem.Item(8, intRowIndexOnAWB).Value) + Val(txtFree.Text)
+                        DGVItem.Item(cQty, intRowIndexOnAWB).Value = Val(DGVItem.Item(cQty, intRowIndexOnAWB).Value) + Val(txtQty.Text)
+                        DGVItem.Item(cFree, intRowIndexOnAWB).Value = Val(DGVItem.Item(cFree, intRowIndexOnAWB).Value) + Val(txtFree.Text)
 
                     End If
                 Else
@@ -134,44 +134,44 @@ Partial Public Class frmtransaction
 
 
             If blnItemEntered = False Then
-                If Not Val(DGVItem.Item(1, intRowIndexOnAWB).Tag) = 0 Then AddRow(DGVItem) : intRowIndexOnAWB = DGVItem.RowCount - 1
+                If Not Val(DGVItem.Item(CItemCode, intRowIndexOnAWB).Tag) = 0 Then AddRow(DGVItem) : intRowIndexOnAWB = DGVItem.RowCount - 1
 
                 ' Column 0 gets the zero-based row index.
-                DGVItem.Item(0, intRowIndexOnAWB).Value = intRowIndexOnAWB
-                DGVItem.Item(1, intRowIndexOnAWB).Value = txtSearch.Text.ToString
+                DGVItem.Item(CSlNo, intRowIndexOnAWB).Value = intRowIndexOnAWB
+                DGVItem.Item(CItemCode, intRowIndexOnAWB).Value = txtSearch.Text.ToString
                 ' The Tag keeps the stock ID, the same value the offer query filters on as
                 ' SellingStockID.
-                DGVItem.Item(1, intRowIndexOnAWB).Tag = Val(txtSearch.Tag)
+                DGVItem.Item(CItemCode, intRowIndexOnAWB).Tag = Val(txtSearch.Tag)
                 '*******Entered######'
-                DGVItem.Item(2, intRowIndexOnAWB).Value = txtItemName.Text.ToString
+                DGVItem.Item(CItemName, intRowIndexOnAWB).Value = txtItemName.Text.ToString
                 StrLastAddeddItemForPOleDisplay = txtItemName.Text.ToString
-                DGVItem.Item(2, intRowIndexOnAWB).Tag = Convert.ToString(txtItemName.Tag)
+                DGVItem.Item(CItemName, intRowIndexOnAWB).Tag = Convert.ToString(txtItemName.Tag)
                 If Not txtItemName.Tag Is Nothing Then
-                    DGVItem.Item(2, intRowIndexOnAWB).Tag = txtItemName.Tag
+                    DGVItem.Item(CItemName, intRowIndexOnAWB).Tag = txtItemName.Tag
                 Else
-                    DGVItem.Item(2, intRowIndexOnAWB).Tag = 0
+                    DGVItem.Item(CItemName, intRowIndexOnAWB).Tag = 0
                 End If
-                DGVItem.Item(3, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 2).Value 'Bill Description
-                DGVItem.Item(4, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 3).Value 'Bill Category
-                DGVItem.Item(5, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 7).Value 'company
-                DGVItem.Item(6, intRowIndexOnAWB).Value = Me.txtSerialNo.Text
-                DGVItem.Item(7, intRowIndexOnAWB).Value = Val(txtQty.Text) '"Qty"
-                DGVItem.Item(8, intRowIndexOnAWB).Value = Val(txtFree.Text)
-                DGVItem.Item(9, intRowIndexOnAWB).Value = FormatAmt(Val(txtrate.Text), "") ' Rate 
+                DGVItem.Item(cBarCode, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 2).Value 'Bill Description
+                DGVItem.Item(CExpiry, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 3).Value 'Bill Category
+                DGVItem.Item(CUnit, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 7).Value 'company
+                DGVItem.Item(CSerialNo, intRowIndexOnAWB).Value = Me.txtSerialNo.Text
+                DGVItem.Item(cQty, intRowIndexOnAWB).Value = Val(txtQty.Text) '"Qty"
+                DGVItem.Item(cFree, intRowIndexOnAWB).Value = Val(txtFree.Text)
+                DGVItem.Item(cRate, intRowIndexOnAWB).Value = FormatAmt(Val(txtrate.Text), "") ' Rate 
                 ' The Tag and cCostRate both keep the rate as formatted when the line was written.
-                DGVItem.Item(9, intRowIndexOnAWB).Tag = DGVItem.Item(9, intRowIndexOnAWB).Value
-                DGVItem.Item(cCostRate, intRowIndexOnAWB).Value = DGVItem.Item(9, intRowIndexOnAWB).Value ' CostRate
+                DGVItem.Item(cRate, intRowIndexOnAWB).Tag = DGVItem.Item(cRate, intRowIndexOnAWB).Value
+                DGVItem.Item(cCostRate, intRowIndexOnAWB).Value = DGVItem.Item(cRate, intRowIndexOnAWB).Value ' CostRate
                 ' Column 11 and cStockMRP both take master row 6.
-                DGVItem.Item(11, intRowIndexOnAWB).Value = FormatAmt(Val(dgvItemMaster.Item(1, 6).Value), DCSApp.Gdecimal) 'BillRate
+                DGVItem.Item(cMRP, intRowIndexOnAWB).Value = FormatAmt(Val(dgvItemMaster.Item(1, 6).Value), DCSApp.Gdecimal) 'BillRate
                 DGVItem.Item(cStockMRP, intRowIndexOnAWB).Value = FormatAmt(Val(dgvItemMaster.Item(1, 6).Value), DCSApp.Gdecimal) 'BillRate
-                DGVItem.Item(12, intRowIndexOnAWB).Value = txtRateDiscPer.Text
-                DGVItem.Item(13, intRowIndexOnAWB).Value = FormatAmt(dblGrossValueAfterRateDiscount, DCSApp.Gdecimal)
-                DGVItem.Item(14, intRowIndexOnAWB).Value = FormatAmt(Val(txtItemDiscPer.Text), DCSApp.Gdecimal) 'DiscPer"
-                DGVItem.Item(15, intRowIndexOnAWB).Value = FormatAmt(Val(txtItemDiscAmount.Text), DCSApp.Gdecimal) 'DiscAmt
-                DGVItem.Item(16, intRowIndexOnAWB).Value = "BillDisc"
-                DGVItem.Item(17, intRowIndexOnAWB).Value = "dbltaxableValueAfterItemDiscount"
-                DGVItem.Item(18, intRowIndexOnAWB).Value = FormatAmt(Val(dgvItemMaster.Item(1, 8).Value), DCSApp.Gdecimal) 'TaxPer"
-                DGVItem.Item(18, intRowIndexOnAWB).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal) 'TaxPer"
+                DGVItem.Item(cRateDiscPer, intRowIndexOnAWB).Value = txtRateDiscPer.Text
+                DGVItem.Item(cGrossAmt, intRowIndexOnAWB).Value = FormatAmt(dblGrossValueAfterRateDiscount, DCSApp.Gdecimal)
+                DGVItem.Item(cDiscPer, intRowIndexOnAWB).Value = FormatAmt(Val(txtItemDiscPer.Text), DCSApp.Gdecimal) 'DiscPer"
+                DGVItem.Item(cDiscAmount, intRowIndexOnAWB).Value = FormatAmt(Val(txtItemDiscAmount.Text), DCSApp.Gdecimal) 'DiscAmt
+                DGVItem.Item(cBillDisc, intRowIndexOnAWB).Value = "BillDisc"
+                DGVItem.Item(ctaxable, intRowIndexOnAWB).Value = "dbltaxableValueAfterItemDiscount"
+                DGVItem.Item(ctaxPer, intRowIndexOnAWB).Value = FormatAmt(Val(dgvItemMaster.Item(1, 8).Value), DCSApp.Gdecimal) 'TaxPer"
+                DGVItem.Item(ctaxPer, intRowIndexOnAWB).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal) 'TaxPer"
                 '******************************
                 DGVItem.Item(ctax, intRowIndexOnAWB).Value = FormatAmt(dbltaxAmount, DCSApp.Gdecimal)
                 ' The GST split columns are set to zero here.
@@ -185,8 +185,8 @@ Partial Public Class frmtransaction
                 ' 0.
                 DGVItem.Item(cRateinclusive, intRowIndexOnAWB).Value = IIf(cboTaxInclusive.Text = "Inclusive", 1, 0)
                 DGVItem.Item(cPrate, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 11).Value  '"PRate"
-                DGVItem.Item(10, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 10).Value  '"Margin"
-                DGVItem.Item(5, intRowIndexOnAWB).Tag = dgvItemMaster.Item(1, 12).Value 'GST Rate Category
+                DGVItem.Item(cCrate, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 10).Value  '"Margin"
+                DGVItem.Item(CUnit, intRowIndexOnAWB).Tag = dgvItemMaster.Item(1, 12).Value 'GST Rate Category
                 DGVItem.Item(cCCessPer, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 13).Value 'CGST Cess Per
                 DGVItem.Item(cCCompCessQty, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 14).Value 'CompCEss Qty
                 DGVItem.Item(cFloodCessPer, intRowIndexOnAWB).Value = dgvItemMaster.Item(1, 17).Value
@@ -249,7 +249,7 @@ Partial Public Class frmtransaction
                     End If
                     If blnOfferApplies Then
                         ' On a merged line this replaces whatever offer text the line already had.
-                        DGVItem.Item(cStrOfferDetails, intRowIndexOnAWB).Value = generateOfferText(sqlc.Item("OfferType"), sqlc.Item("BuyQty"), sqlc.Item("FreeQty"), sqlc.Item("RateDisPer"), sqlc.Item("FixedRate"), sqlc.Item("OfferItemCode"), DGVItem.Item(2, intRowIndexOnAWB).Value, Val(sqlc.Item("MaxRationing")), dtBoundaryFromTime, dtBoundaryToTime, blnSetBoundaryTime, dblWhenBillAmtGoesBeyond)
+                        DGVItem.Item(cStrOfferDetails, intRowIndexOnAWB).Value = generateOfferText(sqlc.Item("OfferType"), sqlc.Item("BuyQty"), sqlc.Item("FreeQty"), sqlc.Item("RateDisPer"), sqlc.Item("FixedRate"), sqlc.Item("OfferItemCode"), DGVItem.Item(CItemName, intRowIndexOnAWB).Value, Val(sqlc.Item("MaxRationing")), dtBoundaryFromTime, dtBoundaryToTime, blnSetBoundaryTime, dblWhenBillAmtGoesBeyond)
                         If mytrans.blnShowOfferinPopup Then
                             ShowMessage("Offer For this Item ", DGVItem.Item(cStrOfferDetails, intRowIndexOnAWB).Value, MsgBoxStyle.OkCancel)
                         Else

@@ -25,7 +25,7 @@ Partial Public Class frmtransaction
         For i = 0 To DGVItem.RowCount - 1
             ' Column 1's Tag carries the ItemStockID. Rows whose tag is empty or 0, such as the
             ' blank entry row, are skipped.
-            ItemStockID = Val(DGVItem(1, i).Tag)
+            ItemStockID = Val(DGVItem(CItemCode, i).Tag)
             If ItemStockID > 0 Then
                 ' The loop writes column 9 once for each row returned, so if the join returns
                 ' several rows, the last one decides the rate.
@@ -81,30 +81,30 @@ tblitemstock.ItemId =tblitemmaster.ItemId
                                         Case 1
                                             ' Column 9 holds the rate, formatted with
                                             ' DCSApp.gBizAmt.
-                                            DGVItem(9, i).Value = Format(Val(cn2.Item("Srate1")), DCSApp.gBizAmt)
+                                            DGVItem(cRate, i).Value = Format(Val(cn2.Item("Srate1")), DCSApp.gBizAmt)
                                         Case 2
-                                            DGVItem(9, i).Value = Format(Val(cn2.Item("Srate2")), DCSApp.gBizAmt)
+                                            DGVItem(cRate, i).Value = Format(Val(cn2.Item("Srate2")), DCSApp.gBizAmt)
                                         Case 3
-                                            DGVItem(9, i).Value = Format(Val(cn2.Item("Srate3")), DCSApp.gBizAmt)
+                                            DGVItem(cRate, i).Value = Format(Val(cn2.Item("Srate3")), DCSApp.gBizAmt)
                                         Case 4
-                                            DGVItem(9, i).Value = Format(Val(cn2.Item("Srate4")), DCSApp.gBizAmt)
+                                            DGVItem(cRate, i).Value = Format(Val(cn2.Item("Srate4")), DCSApp.gBizAmt)
                                         Case 5
-                                            DGVItem(9, i).Value = Format(Val(cn2.Item("Srate5")), DCSApp.gBizAmt)
+                                            DGVItem(cRate, i).Value = Format(Val(cn2.Item("Srate5")), DCSApp.gBizAmt)
 
                                     End Select
                                 End If
                             Else
                                 Select Case DirectCast(cmbPriceList.ItemData(cmbPriceList.SelectedIndex).ToString, String)
                                     Case 1
-                                        DGVItem(9, i).Value = Format(Val(cn.Item("Srate1")), DCSApp.gBizAmt)
+                                        DGVItem(cRate, i).Value = Format(Val(cn.Item("Srate1")), DCSApp.gBizAmt)
                                     Case 2
-                                        DGVItem(9, i).Value = Format(Val(cn.Item("Srate2")), DCSApp.gBizAmt)
+                                        DGVItem(cRate, i).Value = Format(Val(cn.Item("Srate2")), DCSApp.gBizAmt)
                                     Case 3
-                                        DGVItem(9, i).Value = Format(Val(cn.Item("Srate3")), DCSApp.gBizAmt)
+                                        DGVItem(cRate, i).Value = Format(Val(cn.Item("Srate3")), DCSApp.gBizAmt)
                                     Case 4
-                                        DGVItem(9, i).Value = Format(Val(cn.Item("Srate4")), DCSApp.gBizAmt)
+                                        DGVItem(cRate, i).Value = Format(Val(cn.Item("Srate4")), DCSApp.gBizAmt)
                                     Case 5
-                                        DGVItem(9, i).Value = Format(Val(cn.Item("Srate5")), DCSApp.gBizAmt)
+                                        DGVItem(cRate, i).Value = Format(Val(cn.Item("Srate5")), DCSApp.gBizAmt)
 
                                 End Select
                             End If

@@ -109,30 +109,30 @@ Partial Public Class frmtransaction
 
                 ' Rows pass only if column 2 holds a value and the column 1 Tag is above zero.
                 ' Both passes skip all other rows.
-                If Not DGVItem.Item(2, Row).Value Is Nothing And Val(DGVItem.Item(1, Row).Tag) > 0 Then
+                If Not DGVItem.Item(CItemName, Row).Value Is Nothing And Val(DGVItem.Item(CItemCode, Row).Tag) > 0 Then
 
                     'Code Added to avoid null error
-                    If Val(DGVItem.Item(2, Row).Tag.ToString) > 0 Then
-                        If IsDBNull(DGVItem.Item(7, Row).Value) Then DGVItem.Item(7, Row).Value = 0
-                        If IsDBNull(DGVItem.Item(8, Row).Value) Then DGVItem.Item(8, Row).Value = 0
-                        If IsDBNull(DGVItem.Item(7, Row).Value) Then DGVItem.Item(7, Row).Value = 0
-                        If IsDBNull(DGVItem.Item(9, Row).Value) Then DGVItem.Item(9, Row).Value = 0
+                    If Val(DGVItem.Item(CItemName, Row).Tag.ToString) > 0 Then
+                        If IsDBNull(DGVItem.Item(cQty, Row).Value) Then DGVItem.Item(cQty, Row).Value = 0
+                        If IsDBNull(DGVItem.Item(cFree, Row).Value) Then DGVItem.Item(cFree, Row).Value = 0
+                        If IsDBNull(DGVItem.Item(cQty, Row).Value) Then DGVItem.Item(cQty, Row).Value = 0
+                        If IsDBNull(DGVItem.Item(cRate, Row).Value) Then DGVItem.Item(cRate, Row).Value = 0
                         ' In a single-line If, both colon-separated statements run only when the
                         ' condition holds.
-                        If IsDBNull(DGVItem.Item(12, Row).Value) Then DGVItem.Item(12, Row).Value = 0 : DGVItem.Item(12, Row).Tag = 0
-                        If DGVItem.Item(12, Row).Value Is Nothing Then DGVItem.Item(12, Row).Value = 0 : DGVItem.Item(12, Row).Tag = 0
+                        If IsDBNull(DGVItem.Item(cRateDiscPer, Row).Value) Then DGVItem.Item(cRateDiscPer, Row).Value = 0 : DGVItem.Item(cRateDiscPer, Row).Tag = 0
+                        If DGVItem.Item(cRateDiscPer, Row).Value Is Nothing Then DGVItem.Item(cRateDiscPer, Row).Value = 0 : DGVItem.Item(cRateDiscPer, Row).Tag = 0
                         Select Case mytrans.MParentVchTypeID
                             Case 2, 6, 16, 90, 1005
-                                DGVItem.Item(cPrate, Row).Value = DGVItem.Item(9, Row).Value
+                                DGVItem.Item(cPrate, Row).Value = DGVItem.Item(cRate, Row).Value
                         End Select
-                        DBLGROSSAMOUNT = VAL(DGVItem.Item(9, Row).Value.ToString)
-                        dblTotalQty = VAL(DGVItem.Item(7, Row).Value.ToString)
+                        DBLGROSSAMOUNT = VAL(DGVItem.Item(cRate, Row).Value.ToString)
+                        dblTotalQty = VAL(DGVItem.Item(cQty, Row).Value.ToString)
                         ' The quantity total includes column 8 on top of column 7. dblTotalQty is
                         ' the current row's quantity only.
-                        dblTotalQtyF = dblTotalQtyF + dblTotalQty + Val(DGVItem.Item(8, Row).Value)
-                        DGVItem.Item(0, Row).Value = Row + 1
-                        dblRateInclusive = dblRateInclusive + dblTotalQty * Val(DGVItem.Item(11, Row).Value.ToString)
-                        DBLITEMDISCTOTAL = VAL(DGVItem.Item(12, Row).Value.ToString)
+                        dblTotalQtyF = dblTotalQtyF + dblTotalQty + Val(DGVItem.Item(cFree, Row).Value)
+                        DGVItem.Item(CSlNo, Row).Value = Row + 1
+                        dblRateInclusive = dblRateInclusive + dblTotalQty * Val(DGVItem.Item(cMRP, Row).Value.ToString)
+                        DBLITEMDISCTOTAL = VAL(DGVItem.Item(cRateDiscPer, Row).Value.ToString)
                         ' Despite its name, this holds the rate after the item discount
                         ' percentage, not a discount amount. For example, a rate of 100 with 10%
                         ' gives 90.
@@ -140,7 +140,7 @@ Partial Public Class frmtransaction
                         If DGVItem.Item(cCCessPer, Row).Value Is Nothing Then DGVItem.Item(cCCessPer, Row).Value = 0
                         If DGVItem.Item(cCCompCessQty, Row).Value Is Nothing Then DGVItem.Item(cCCompCessQty, Row).Value = 0
                         If DGVItem.Item(cRateinclusive, Row).Value Is Nothing Then DGVItem.Item(cRateinclusive, Row).Value = "YES"
-                        dblVatPer = VAL(DGVItem.Item(18, Row).Value.ToString)
+                        dblVatPer = VAL(DGVItem.Item(ctaxPer, Row).Value.ToString)
                         dblCessPer = VAL(DGVItem.Item(cCCessPer, Row).Value.ToString)
                         dblccqty = VAL(DGVItem.Item(cCCompCessQty, Row).Value.ToString)
                         If DGVItem.Item(cFloodCessPer, Row).Value Is Nothing Then DGVItem.Item(cFloodCessPer, Row).Value = ""
@@ -163,7 +163,7 @@ Partial Public Class frmtransaction
                             dblRateExclusive = Val(intItmDiscount)
                         End If
                         dblItemGross = dblRateExclusive * dblTotalQty
-                        DGVItem.Item(13, Row).Value = dblItemGross
+                        DGVItem.Item(cGrossAmt, Row).Value = dblItemGross
                         dblItemGrossTotal = dblItemGrossTotal + dblItemGross
 
                         dblGrossValueAfterRateDiscount = dblTotalQty * dblRateExclusive
@@ -171,20 +171,20 @@ Partial Public Class frmtransaction
                         ' This is the row's item discount amount. For example, a quantity of 3 at
                         ' (100 - 90) gives 30, kept in the column 12 Tag.
                         dblDisctotalAmount = dblTotalQty * (DBLGROSSAMOUNT - intItmDiscount)
-                        DGVItem.Item(12, Row).Tag = dblDisctotalAmount
+                        DGVItem.Item(cRateDiscPer, Row).Tag = dblDisctotalAmount
                         dblItemDiscAmtTotal = dblItemDiscAmtTotal + dblDisctotalAmount
                         dblGrossValueAfterRateDiscountTotal = dblGrossValueAfterRateDiscountTotal + Val(dblGrossValueAfterRateDiscount)
                         ' A percent in column 14 produces the amount in column 15, for example 2%
                         ' of 1000 gives 20. When column 14 is zero, column 15 is taken as an
                         ' entered amount. Either way it is deducted from the taxable value.
-                        If VAL(DGVItem.Item(14, Row).Value.ToString) > 0 Then
-                            DGVItem.Item(15, Row).Value = dblGrossValueAfterRateDiscount * VAL(VAL(DGVItem.Item(14, Row).Value.ToString)) / 100
-                            dblGCF = dblGCF + VAL(DGVItem.Item(15, Row).Value)
-                        ElseIf VAL(DGVItem.Item(15, Row).Value.ToString) > 0 Then
-                            DGVItem.Item(15, Row).Value = VAL(DGVItem.Item(15, Row).Value.ToString)
-                            dblGCF = dblGCF + VAL(DGVItem.Item(15, Row).Value)
+                        If VAL(DGVItem.Item(cDiscPer, Row).Value.ToString) > 0 Then
+                            DGVItem.Item(cDiscAmount, Row).Value = dblGrossValueAfterRateDiscount * VAL(VAL(DGVItem.Item(cDiscPer, Row).Value.ToString)) / 100
+                            dblGCF = dblGCF + VAL(DGVItem.Item(cDiscAmount, Row).Value)
+                        ElseIf VAL(DGVItem.Item(cDiscAmount, Row).Value.ToString) > 0 Then
+                            DGVItem.Item(cDiscAmount, Row).Value = VAL(DGVItem.Item(cDiscAmount, Row).Value.ToString)
+                            dblGCF = dblGCF + VAL(DGVItem.Item(cDiscAmount, Row).Value)
                         End If
-                        dblTaxable = dblGrossValueAfterRateDiscount - VAL(DGVItem.Item(15, Row).Value)
+                        dblTaxable = dblGrossValueAfterRateDiscount - VAL(DGVItem.Item(cDiscAmount, Row).Value)
                         dblTaxableTotal = dblTaxableTotal + dblTaxable
                         dblVatableAmt = dblTaxable
                         ' The row value is overwritten here with the taxable amount after the
@@ -192,9 +192,9 @@ Partial Public Class frmtransaction
                         ' basis for the bill discount, so it must be written before that pass
                         ' runs.
                         DGVItem.Item(cGrossValueAfterRateDiscount, Row).Value = dblVatableAmt
-                        If Val(DGVItem.Item(18, Row).Value.ToString) > 0 Then
+                        If Val(DGVItem.Item(ctaxPer, Row).Value.ToString) > 0 Then
                             dblNonTaxAmt = 0
-                            dblVATAmt = dblVatableAmt * VAL(Val(DGVItem.Item(18, Row).Value.ToString)) / 100
+                            dblVATAmt = dblVatableAmt * VAL(Val(DGVItem.Item(ctaxPer, Row).Value.ToString)) / 100
                             dblGArs = dblGArs + dblVatableAmt
                         Else
                             dblVATAmt = 0
@@ -207,7 +207,7 @@ Partial Public Class frmtransaction
                         ' and non-taxable by rate, with no GST columns. In mode 2 GST is also
                         ' split into CGST/SGST or IGST.
                         If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 0 Then
-                            DGVItem.Item(17, Row).Value = 0
+                            DGVItem.Item(ctaxable, Row).Value = 0
                             DGVItem.Item(cNonTaxable, Row).Value = dblVatableAmt
                             DGVItem.Item(ctax, Row).Value = 0
                             DGVItem.Item(cCGST, Row).Value = 0
@@ -218,12 +218,12 @@ Partial Public Class frmtransaction
                             DGVItem.Item(cIGST, Row).Tag = 0
                         ElseIf CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1 Then
                             'FOR CALCULATING TAX FOR UN TAXABLE SALE
-                            If Val(DGVItem.Item(18, Row).Value.ToString) > 0 Then
-                                DGVItem.Item(17, Row).Value = dblVatableAmt
+                            If Val(DGVItem.Item(ctaxPer, Row).Value.ToString) > 0 Then
+                                DGVItem.Item(ctaxable, Row).Value = dblVatableAmt
                                 DGVItem.Item(cNonTaxable, Row).Value = 0
                             Else
                                 DGVItem.Item(cNonTaxable, Row).Value = dblVatableAmt
-                                DGVItem.Item(17, Row).Value = 0
+                                DGVItem.Item(ctaxable, Row).Value = 0
                             End If
                             DGVItem.Item(cCGST, Row).Value = 0
                             DGVItem.Item(cSGST, Row).Value = 0
@@ -232,12 +232,12 @@ Partial Public Class frmtransaction
                             DGVItem.Item(cSGST, Row).Tag = 0
                             DGVItem.Item(cIGST, Row).Tag = 0
                         ElseIf CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
-                            If Val(DGVItem.Item(18, Row).Value.ToString) > 0 Then
-                                DGVItem.Item(17, Row).Value = dblVatableAmt
+                            If Val(DGVItem.Item(ctaxPer, Row).Value.ToString) > 0 Then
+                                DGVItem.Item(ctaxable, Row).Value = dblVatableAmt
                                 DGVItem.Item(cNonTaxable, Row).Value = 0
                             Else
                                 DGVItem.Item(cNonTaxable, Row).Value = dblVatableAmt
-                                DGVItem.Item(17, Row).Value = 0
+                                DGVItem.Item(ctaxable, Row).Value = 0
                             End If
                             DGVItem.Item(ctax, Row).Value = dblVATAmt
                             If dgv.GetValue(cCGST).ToString = "INTERSTATE" Then
@@ -246,15 +246,15 @@ Partial Public Class frmtransaction
                                 DGVItem.Item(cIGST, Row).Value = dblVATAmt
                                 DGVItem.Item(cCGST, Row).Tag = 0
                                 DGVItem.Item(cSGST, Row).Tag = 0
-                                DGVItem.Item(cIGST, Row).Tag = Val(DGVItem.Item(18, Row).Value.ToString)
+                                DGVItem.Item(cIGST, Row).Tag = Val(DGVItem.Item(ctaxPer, Row).Value.ToString)
                             Else
                                 DGVItem.Item(cCGST, Row).Value = dblVATAmt * 0.5
                                 DGVItem.Item(cSGST, Row).Value = dblVATAmt * 0.5
                                 DGVItem.Item(cIGST, Row).Value = 0
                                 ' The Tags keep the rate percent. Intrastate halves it, so 18%
                                 ' gives 9 and 9, while interstate keeps the full 18 on IGST.
-                                DGVItem.Item(cCGST, Row).Tag = Val(DGVItem.Item(18, Row).Value.ToString) * 0.5
-                                DGVItem.Item(cSGST, Row).Tag = Val(DGVItem.Item(18, Row).Value.ToString) * 0.5
+                                DGVItem.Item(cCGST, Row).Tag = Val(DGVItem.Item(ctaxPer, Row).Value.ToString) * 0.5
+                                DGVItem.Item(cSGST, Row).Tag = Val(DGVItem.Item(ctaxPer, Row).Value.ToString) * 0.5
                                 DGVItem.Item(cIGST, Row).Tag = 0
 
                             End If
@@ -309,48 +309,48 @@ Partial Public Class frmtransaction
             For Row = 0 To DGVItem.Rows.Count - 1
 
 
-                If Not DGVItem.Item(2, Row).Value Is Nothing And Val(DGVItem.Item(1, Row).Tag) > 0 Then
+                If Not DGVItem.Item(CItemName, Row).Value Is Nothing And Val(DGVItem.Item(CItemCode, Row).Tag) > 0 Then
 
 
-                    dblVatPer = VAL(DGVItem.Item(18, Row).Value.ToString)
+                    dblVatPer = VAL(DGVItem.Item(ctaxPer, Row).Value.ToString)
                     dblCessPer = VAL(DGVItem.Item(cCCessPer, Row).Value.ToString)
                     dblccqty = VAL(DGVItem.Item(cCCompCessQty, Row).Value.ToString)
 
 
                     dblFloodPer = VAL(DGVItem.Item(cFloodCessPer, Row).Value.ToString)
-                    DGVItem.Item(16, Row).Value = 0
+                    DGVItem.Item(cBillDisc, Row).Value = 0
                     dblTaxable = VAL(DGVItem.Item(cGrossValueAfterRateDiscount, Row).Value)
                     If dblTaxableTotal > 0 Then
                         ' The bill discount is spread in proportion to each row's taxable value.
                         ' For example, a discount of 100 on a taxable total of 2000 gives a row
                         ' worth 500 a share of 25 in column 16.
-                        DGVItem.Item(16, Row).Value = (dblDiscAmount / dblTaxableTotal) * dblTaxable
+                        DGVItem.Item(cBillDisc, Row).Value = (dblDiscAmount / dblTaxableTotal) * dblTaxable
                     End If
 
-                    If Val(DGVItem.Item(18, Row).Value.ToString) > 0 AndAlso CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) <> 0 Then
+                    If Val(DGVItem.Item(ctaxPer, Row).Value.ToString) > 0 AndAlso CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) <> 0 Then
                         ' Column 17 and cNonTaxable must still hold the first-pass values here.
                         ' This step takes the row's discount share off whichever of the two
                         ' applies; in tax mode 0 the first pass put the whole value in
                         ' cNonTaxable, whatever the tax percent.
-                        dblnewtaxabletot = VAL(DGVItem.Item(17, Row).Value) - Val(DGVItem.Item(16, Row).Value)
+                        dblnewtaxabletot = VAL(DGVItem.Item(ctaxable, Row).Value) - Val(DGVItem.Item(cBillDisc, Row).Value)
                         dblNonTaxAmt = 0
                     Else
-                        dblNonTaxAmt = VAL(DGVItem.Item(cNonTaxable, Row).Value) - VAL(DGVItem.Item(16, Row).Value)
+                        dblNonTaxAmt = VAL(DGVItem.Item(cNonTaxable, Row).Value) - VAL(DGVItem.Item(cBillDisc, Row).Value)
                         dblnewtaxabletot = 0
                     End If
-                    DGVItem.Item(17, Row).Value = dblnewtaxabletot
+                    DGVItem.Item(ctaxable, Row).Value = dblnewtaxabletot
                     DGVItem.Item(cNonTaxable, Row).Value = dblNonTaxAmt
-                    dblVATAmt = VAL(DGVItem.Item(17, Row).Value) * VAL(DGVItem.Item(18, Row).Value) / 100
-                    dblCessAmt = VAL(DGVItem.Item(17, Row).Value) * VAL(dblCessPer) / 100
+                    dblVATAmt = VAL(DGVItem.Item(ctaxable, Row).Value) * VAL(DGVItem.Item(ctaxPer, Row).Value) / 100
+                    dblCessAmt = VAL(DGVItem.Item(ctaxable, Row).Value) * VAL(dblCessPer) / 100
                     ' The quantity-based cess depends on quantity only. For example, 10 units at
                     ' 1.5 gives 15, whatever the value.
-                    DBLCESST = VAL(DGVItem.Item(7, Row).Value) * VAL(dblccqty)
+                    DBLCESST = VAL(DGVItem.Item(cQty, Row).Value) * VAL(dblccqty)
 
                     If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
                         ' Flood cess is charged only in mode 2 and only when no GST number is
                         ' entered.
                         If txtGSTNo.Text = "" Then
-                            dblFloodAmt = VAL(DGVItem.Item(17, Row).Value) * VAL(dblFloodPer) / 100
+                            dblFloodAmt = VAL(DGVItem.Item(ctaxable, Row).Value) * VAL(dblFloodPer) / 100
                         End If
                     Else
                         dblFloodAmt = 0
@@ -362,19 +362,19 @@ Partial Public Class frmtransaction
                     dblTotalCess = dblTotalCess + dblCessAmt
                     DBLCESSQ = DBLCESSQ + DBLCESST
                     If CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 0 Then
-                        DGVItem.Item(17, Row).Value = 0
+                        DGVItem.Item(ctaxable, Row).Value = 0
                         DGVItem.Item(ctax, Row).Value = 0
                         DGVItem.Item(cCGST, Row).Value = 0
                         DGVItem.Item(cSGST, Row).Value = 0
                         DGVItem.Item(cIGST, Row).Value = 0
                     ElseIf CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1 Then
 
-                        If Val(DGVItem.Item(18, Row).Value.ToString) > 0 Then
-                            DGVItem.Item(17, Row).Value = VAL(DGVItem.Item(17, Row).Value)
+                        If Val(DGVItem.Item(ctaxPer, Row).Value.ToString) > 0 Then
+                            DGVItem.Item(ctaxable, Row).Value = VAL(DGVItem.Item(ctaxable, Row).Value)
                             DGVItem.Item(cNonTaxable, Row).Value = 0
                         Else
                             DGVItem.Item(cNonTaxable, Row).Value = VAL(DGVItem.Item(cNonTaxable, Row).Value)
-                            DGVItem.Item(17, Row).Value = 0
+                            DGVItem.Item(ctaxable, Row).Value = 0
                         End If
                         DGVItem.Item(ctax, Row).Value = dblVATAmt
                         DGVItem.Item(cCGST, Row).Value = 0
@@ -382,12 +382,12 @@ Partial Public Class frmtransaction
                         DGVItem.Item(cIGST, Row).Value = 0
                     ElseIf CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
                         DGVItem.Item(ctax, Row).Value = dblVATAmt
-                        If Val(DGVItem.Item(18, Row).Value.ToString) > 0 Then
-                            DGVItem.Item(17, Row).Value = VAL(DGVItem.Item(17, Row).Value)
+                        If Val(DGVItem.Item(ctaxPer, Row).Value.ToString) > 0 Then
+                            DGVItem.Item(ctaxable, Row).Value = VAL(DGVItem.Item(ctaxable, Row).Value)
                             DGVItem.Item(cNonTaxable, Row).Value = 0
                         Else
                             DGVItem.Item(cNonTaxable, Row).Value = VAL(DGVItem.Item(cNonTaxable, Row).Value)
-                            DGVItem.Item(17, Row).Value = 0
+                            DGVItem.Item(ctaxable, Row).Value = 0
                         End If
                         If dgv.GetValue(cCGST).ToString = "INTERSTATE" Then
                             DGVItem.Item(cCGST, Row).Value = 0
@@ -403,24 +403,24 @@ Partial Public Class frmtransaction
                     dblTotalSGSTF = dblTotalSGSTF + VAL(DGVItem.Item(cSGST, Row).Value)
                     dblTotalCGSTF = dblTotalCGSTF + VAL(DGVItem.Item(cCGST, Row).Value)
                     dblTotalTaxAmt = FormatAmt(VAL(dblTotalTaxAmt) + VAL(Format(VAL(dblVATAmt), DCSApp.GBizAmt)), DCSApp.GBizAmt)
-                    dblGArs = dblGArs + VAL(DGVItem.Item(17, Row).Value)
+                    dblGArs = dblGArs + VAL(DGVItem.Item(ctaxable, Row).Value)
                     dblNars = dblNars + VAL(DGVItem.Item(cNonTaxable, Row).Value)
-                    DGVItem.Item(cNetAmount, Row).Value = FormatAmt(VAL(DGVItem.Item(17, Row).Value) + VAL(DGVItem.Item(cNonTaxable, Row).Value) + VAL(DGVItem.Item(ctax, Row).Value) + VAL(dblCessAmt) + VAL(dblFloodAmt) + VAL(DBLCESST), "")
+                    DGVItem.Item(cNetAmount, Row).Value = FormatAmt(VAL(DGVItem.Item(ctaxable, Row).Value) + VAL(DGVItem.Item(cNonTaxable, Row).Value) + VAL(DGVItem.Item(ctax, Row).Value) + VAL(dblCessAmt) + VAL(dblFloodAmt) + VAL(DBLCESST), "")
                     dblTotalAmt = VAL(dblTotalAmt) + VAL(DGVItem.Item(cNetAmount, Row).Value)
-                    dblTotalQty = VAL(DGVItem.Item(7, Row).Value.ToString)
+                    dblTotalQty = VAL(DGVItem.Item(cQty, Row).Value.ToString)
 
-                    If VAL(DGVItem.Item(8, Row).Value) > 0 Then
+                    If VAL(DGVItem.Item(cFree, Row).Value) > 0 Then
                         ' The per-unit value excludes tax. For example, a net of 1180 less tax of
                         ' 180 over 10 units gives 100, so 2 units in column 8 add 200.
                         Dim SchemeRate As Double = (VAL(DGVItem.Item(cNetAmount, Row).Value.ToString) - VAL(DGVItem.Item(ctax, Row).Value.ToString)) / dblTotalQty
-                        dblSchemeAmountTotal += SchemeRate * VAL(DGVItem.Item(8, Row).Value)
+                        dblSchemeAmountTotal += SchemeRate * VAL(DGVItem.Item(cFree, Row).Value)
                     End If
-                    DGVItem.Item(15, Row).Value = Format(VAL(DGVItem.Item(15, Row).Value), DCSApp.GBizAmt)
-                    DGVItem.Item(16, Row).Value = Format(VAL(DGVItem.Item(16, Row).Value), DCSApp.GBizAmt)
+                    DGVItem.Item(cDiscAmount, Row).Value = Format(VAL(DGVItem.Item(cDiscAmount, Row).Value), DCSApp.GBizAmt)
+                    DGVItem.Item(cBillDisc, Row).Value = Format(VAL(DGVItem.Item(cBillDisc, Row).Value), DCSApp.GBizAmt)
                     ' The Tag keeps six decimals of the taxable value before the visible cell is
                     ' rounded to GBizAmt, so this line must come first.
-                    DGVItem.Item(17, Row).Tag = Format(VAL(DGVItem.Item(17, Row).Value), "#0.000000")
-                    DGVItem.Item(17, Row).Value = Format(VAL(DGVItem.Item(17, Row).Value), DCSApp.GBizAmt)
+                    DGVItem.Item(ctaxable, Row).Tag = Format(VAL(DGVItem.Item(ctaxable, Row).Value), "#0.000000")
+                    DGVItem.Item(ctaxable, Row).Value = Format(VAL(DGVItem.Item(ctaxable, Row).Value), DCSApp.GBizAmt)
                     DGVItem.Item(ctax, Row).Value = Format(VAL(DGVItem.Item(ctax, Row).Value), DCSApp.GBizAmt)
                     DGVItem.Item(cIGST, Row).Value = Format(VAL(DGVItem.Item(cIGST, Row).Value), DCSApp.GBizAmt)
                     DGVItem.Item(cSGST, Row).Value = Format(VAL(DGVItem.Item(cSGST, Row).Value), DCSApp.GBizAmt)
@@ -508,33 +508,33 @@ Partial Public Class frmtransaction
             Dim dblNewGrosswithoutTax1 As Double = 0
             Dim sumGSTBillDiscAmt As Double = 0
             For Row = 0 To DGVItem.Rows.Count - 1
-                dblNewGrosswithoutTax1 = VAL(DGVItem.Item(17, Row).Value) + Val(DGVItem.Item(cNonTaxable, Row).Value)
+                dblNewGrosswithoutTax1 = VAL(DGVItem.Item(ctaxable, Row).Value) + Val(DGVItem.Item(cNonTaxable, Row).Value)
                 sumGSTBillDiscAmt = 0
                 dblNewDiscount = 0
-                If DGVItem.Item(7, Row).Value Is Nothing Then DGVItem.Item(7, Row).Value = ""
-                If DGVItem.Item(8, Row).Value Is Nothing Then DGVItem.Item(8, Row).Value = ""
+                If DGVItem.Item(cQty, Row).Value Is Nothing Then DGVItem.Item(cQty, Row).Value = ""
+                If DGVItem.Item(cFree, Row).Value Is Nothing Then DGVItem.Item(cFree, Row).Value = ""
                 ' Mono's new row keeps no value set in it, so its cells are read as Nothing (0).
-                Dim tmpGr As Double = Val(DGVItem.Item(7, Row).Value) + Val(DGVItem.Item(8, Row).Value)
-                If Val(DGVItem.Item(7, Row).Value) > 0 And (dblGArs + dblNars) <> 0 Then
+                Dim tmpGr As Double = Val(DGVItem.Item(cQty, Row).Value) + Val(DGVItem.Item(cFree, Row).Value)
+                If Val(DGVItem.Item(cQty, Row).Value) > 0 And (dblGArs + dblNars) <> 0 Then
                     ' The bill-level adjustment (other expense minus cash discount plus round-off
                     ' plus cost allocation) is spread by value share per unit of column 7. For
                     ' example, an adjustment of 50 on a bill value of 1000 gives a row worth 200
                     ' with quantity 4 an extra 50/1000*200/4 = 2.5 per unit.
-                    dblNewDiscount = (dblroundoffnew / (dblGArs + dblNars)) * dblNewGrosswithoutTax1 / Val(DGVItem.Item(7, Row).Value)
+                    dblNewDiscount = (dblroundoffnew / (dblGArs + dblNars)) * dblNewGrosswithoutTax1 / Val(DGVItem.Item(cQty, Row).Value)
                 End If
                 If dblNewGrosswithoutTax1 > 0 Then
                     ' The base per-unit value divides by column 7 plus column 8, unlike the
                     ' adjustment above. For example, 200 over 4+1 gives 40, so column 10 becomes
                     ' 40 + 2.5 = 42.5.
-                    sumGSTBillDiscAmt = dblNewGrosswithoutTax1 / (Val(DGVItem.Item(7, Row).Value) + Val(DGVItem.Item(8, Row).Value))
+                    sumGSTBillDiscAmt = dblNewGrosswithoutTax1 / (Val(DGVItem.Item(cQty, Row).Value) + Val(DGVItem.Item(cFree, Row).Value))
                 End If
                 sumGSTBillDiscAmt = sumGSTBillDiscAmt + dblNewDiscount
-                DGVItem.Item(10, Row).Value = sumGSTBillDiscAmt
+                DGVItem.Item(cCrate, Row).Value = sumGSTBillDiscAmt
                 Dim dtemp1 As Double = 0
-                If Val(DGVItem.Item(11, Row).Value) > Val(DGVItem.Item(9, Row).Value) Then
+                If Val(DGVItem.Item(cMRP, Row).Value) > Val(DGVItem.Item(cRate, Row).Value) Then
                     ' This step adds (column 11 - column 9) × total quantity only where column 11
                     ' is the higher value.
-                    dtemp1 = Val(DGVItem.Item(11, Row).Value) * tmpGr - Val(DGVItem.Item(9, Row).Value) * tmpGr
+                    dtemp1 = Val(DGVItem.Item(cMRP, Row).Value) * tmpGr - Val(DGVItem.Item(cRate, Row).Value) * tmpGr
                 End If
                 If tmpGr > 0 Then
                     dbltemp = dbltemp + dtemp1

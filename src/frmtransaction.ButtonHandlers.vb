@@ -45,7 +45,7 @@ Partial Public Class frmtransaction
         ' After the last editable column, an empty item cell (column 2) on the next row sends
         ' focus back to the item search.
         If e.ColumnIndex = 11 Then
-            If DGVItem(2, e.RowIndex + 1).Value = "" Then
+            If DGVItem(CItemName, e.RowIndex + 1).Value = "" Then
                 txtSearch.Focus()
             End If
         End If
@@ -64,7 +64,7 @@ Partial Public Class frmtransaction
                 For i = 0 To DGVItem.RowCount - 1
                     ' A row counts as an unsaved new item when column 1 carries a positive Tag and
                     ' column 41 (COldItem) is zero. One such row is enough to block navigation.
-                    If Val(DGVItem(1, i).Tag) > 0 And Val(DGVItem(COldItem, i).Value) = 0 Then
+                    If Val(DGVItem(CItemCode, i).Tag) > 0 And Val(DGVItem(COldItem, i).Value) = 0 Then
                         MsgBox("You are not able to change the transaction. Permission denied to close the window without saving new items", MsgBoxStyle.Critical)
                         Exit Sub
                     End If

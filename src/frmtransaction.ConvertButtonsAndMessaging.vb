@@ -416,15 +416,15 @@ Partial Public Class frmtransaction
             For j = 0 To DGVItem.RowCount - 1
                 ' The offer ID list gets a leading comma for each row whose column 2 is filled.
                 ' For example, two rows give ",4,9".
-                If Trim(DGVItem(2, j).Value) <> "" Then strOffersIDs = strOffersIDs & "," & DGVItem(1, j).Tag.ToString
+                If Trim(DGVItem(CItemName, j).Value) <> "" Then strOffersIDs = strOffersIDs & "," & DGVItem(CItemCode, j).Tag.ToString
                 ' Column 9 keeps its first value in its Tag, and only while the Tag is 0. Pressing
                 ' the offer button again therefore restores the original figure instead of an
                 ' already offered one.
-                If Val(DGVItem(9, j).Tag) = 0 Then
-                    DGVItem(9, j).Tag = Val(DGVItem(9, j).Value)
-                    DGVItem(cCostRate, j).Value = DGVItem(9, j).Value
+                If Val(DGVItem(cRate, j).Tag) = 0 Then
+                    DGVItem(cRate, j).Tag = Val(DGVItem(cRate, j).Value)
+                    DGVItem(cCostRate, j).Value = DGVItem(cRate, j).Value
                 End If
-                DGVItem(12, j).Value = 0
+                DGVItem(cRateDiscPer, j).Value = 0
 
             Next
 
@@ -437,8 +437,8 @@ Partial Public Class frmtransaction
 
                     GoTo 20
                 ElseIf DGVItem(cStrOfferDetails, i).Value <> "" Then
-                    DGVItem(9, i).Value = Val(DGVItem(9, i).Tag)
-                    If Val(DGVItem(8, i).Tag) > 0 Then DGVItem(7, i).Value = Val(DGVItem(8, i).Tag)
+                    DGVItem(cRate, i).Value = Val(DGVItem(cRate, i).Tag)
+                    If Val(DGVItem(cFree, i).Tag) > 0 Then DGVItem(cQty, i).Value = Val(DGVItem(cFree, i).Tag)
                 End If
             Next i
             fillOffersTogrid(strOffersIDs)

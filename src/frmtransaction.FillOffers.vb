@@ -92,7 +92,7 @@ Partial Public Class frmtransaction
                     RateDisPer = Val(rsOffer("RateDisPer"))
                     ' Grid columns used here are 7 for quantity, 8 for free quantity, 9 for rate
                     ' and 12 for discount percent.
-                    SellingQty = Val(DGVItem.Item(7, rowindex).Value)
+                    SellingQty = Val(DGVItem.Item(cQty, rowindex).Value)
                     BuyQty = Val(rsOffer("BuyQty"))
                     FixedRateAmt = Val(rsOffer("FixedRate"))
                     freeqty = Val(rsOffer("freeqty"))
@@ -105,7 +105,7 @@ Partial Public Class frmtransaction
                     Dim blnBillAmtCheck As Boolean = True
                     ' Column 8 is cleared for each offer row before its rules run, so an offer
                     ' whose conditions fail leaves no free quantity on that row.
-                    DGVItem.Item(8, rowindex).Value = 0
+                    DGVItem.Item(cFree, rowindex).Value = 0
                     'Bill Amt check
                     If whenbillamtgreaterthan > 0 Then
                         ' The test is strictly greater, so a balance equal to
@@ -129,14 +129,14 @@ Partial Public Class frmtransaction
                         Case ("Free Quantity of Same Item").ToUpper
                             If blnBillAmtCheck = True Then
                                 If SellingQty = BuyQty Then
-                                    DGVItem.Item(8, rowindex).Value = freeqty
+                                    DGVItem.Item(cFree, rowindex).Value = freeqty
                                     StyleGridRow(DGVItem, rowindex, 4)
                                 ElseIf SellingQty > BuyQty Then '4QTY
                                     Dim ActualBuyQty As Integer
                                     ' Free quantity grows in proportion and is truncated; for
                                     ' example, 10 sold at 1 free per 3 gives 3 free.
                                     ActualBuyQty = Val(Math.Truncate(Val(SellingQty * feepercentage)).ToString)
-                                    DGVItem.Item(8, rowindex).Value = ActualBuyQty
+                                    DGVItem.Item(cFree, rowindex).Value = ActualBuyQty
                                     StyleGridRow(DGVItem, rowindex, 4)
                                 End If
                                 ' MaxRationing overrides the amount set above by working on the
@@ -145,7 +145,7 @@ Partial Public Class frmtransaction
                                 If maxrationing > 0 And SellingQty > maxrationing Then
                                     Dim ActualBuyQty As Integer
                                     ActualBuyQty = Val(Math.Truncate(Val(maxrationing * feepercentage)).ToString)
-                                    DGVItem.Item(8, rowindex).Value = ActualBuyQty
+                                    DGVItem.Item(cFree, rowindex).Value = ActualBuyQty
                                     StyleGridRow(DGVItem, rowindex, 4)
                                 End If
                             End If
@@ -158,12 +158,12 @@ Partial Public Class frmtransaction
                                     ' rate with the discount. For example, 10 sold with a cap of 6
                                     ' leaves 4 here and 6 on the new row.
                                     If maxrationing > 0 And SellingQty > maxrationing Then
-                                        DGVItem.Item(8, rowindex).Tag = Val(DGVItem.Item(7, rowindex).Value)
-                                        DGVItem.Item(7, rowindex).Value = Val(DGVItem.Item(7, rowindex).Value) - maxrationing
-                                        createNewRowForOffer(rowindex, rsOffer("OfferType").ToUpper, maxrationing, Val(DGVItem.Item(9, rowindex).Value), RateDisPer)
+                                        DGVItem.Item(cFree, rowindex).Tag = Val(DGVItem.Item(cQty, rowindex).Value)
+                                        DGVItem.Item(cQty, rowindex).Value = Val(DGVItem.Item(cQty, rowindex).Value) - maxrationing
+                                        createNewRowForOffer(rowindex, rsOffer("OfferType").ToUpper, maxrationing, Val(DGVItem.Item(cRate, rowindex).Value), RateDisPer)
                                         StyleGridRow(DGVItem, rowindex, 4)
                                     Else
-                                        DGVItem.Item(12, rowindex).Value = RateDisPer
+                                        DGVItem.Item(cRateDiscPer, rowindex).Value = RateDisPer
                                         StyleGridRow(DGVItem, rowindex, 4)
                                     End If
                                 End If
@@ -172,16 +172,16 @@ Partial Public Class frmtransaction
                             If blnBillAmtCheck = True Then
                                 If SellingQty >= BuyQty Then
                                     If maxrationing > 0 And SellingQty > maxrationing Then
-                                        DGVItem.Item(8, rowindex).Tag = Val(DGVItem.Item(7, rowindex).Value)
+                                        DGVItem.Item(cFree, rowindex).Tag = Val(DGVItem.Item(cQty, rowindex).Value)
                                         ' Here createNewRowForOffer runs before column 7 is
                                         ' reduced, the reverse of the rate discount branch. Keep
                                         ' that order if the helper reads column 7.
                                         createNewRowForOffer(rowindex, rsOffer("OfferType").ToUpper, maxrationing, FixedRateAmt, 0)
-                                        DGVItem.Item(7, rowindex).Value = Val(DGVItem.Item(7, rowindex).Value) - maxrationing
+                                        DGVItem.Item(cQty, rowindex).Value = Val(DGVItem.Item(cQty, rowindex).Value) - maxrationing
                                         StyleGridRow(DGVItem, rowindex, 4)
                                     Else
-                                        Dim prate As Double = Val(DGVItem.Item(9, rowindex).Value)
-                                        DGVItem.Item(9, rowindex).Value = FixedRateAmt
+                                        Dim prate As Double = Val(DGVItem.Item(cRate, rowindex).Value)
+                                        DGVItem.Item(cRate, rowindex).Value = FixedRateAmt
                                         StyleGridRow(DGVItem, rowindex, 4)
                                     End If
 
@@ -201,51 +201,51 @@ Partial Public Class frmtransaction
                                         ' A blank last row, with no item ID in the column 1 Tag,
                                         ' is reused; otherwise a new row is appended for the free
                                         ' item.
-                                        If Val(DGVItem.Item(1, DGVItem.RowCount - 1).Tag) <> 0 Then
+                                        If Val(DGVItem.Item(CItemCode, DGVItem.RowCount - 1).Tag) <> 0 Then
                                             AddRow(DGVItem)
                                         End If
 
-                                        DGVItem.Item(0, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
-                                        DGVItem.Item(1, DGVItem.Rows.Count - 1).Value = rs.Item("itemcode")
-                                        DGVItem.Item(1, DGVItem.Rows.Count - 1).Tag = rs.Item("ItemID")
-                                        DGVItem.Item(2, DGVItem.Rows.Count - 1).Value = rs.Item("ItemName")
-                                        DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = rs.Item("ItemStockID")
-                                        DGVItem.Item(3, DGVItem.Rows.Count - 1).Value = rs.Item("BatchUnique")
-                                        DGVItem.Item(4, DGVItem.Rows.Count - 1).Value = rs.Item("ExpiryDate")
+                                        DGVItem.Item(CSlNo, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
+                                        DGVItem.Item(CItemCode, DGVItem.Rows.Count - 1).Value = rs.Item("itemcode")
+                                        DGVItem.Item(CItemCode, DGVItem.Rows.Count - 1).Tag = rs.Item("ItemID")
+                                        DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Value = rs.Item("ItemName")
+                                        DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Tag = rs.Item("ItemStockID")
+                                        DGVItem.Item(cBarCode, DGVItem.Rows.Count - 1).Value = rs.Item("BatchUnique")
+                                        DGVItem.Item(CExpiry, DGVItem.Rows.Count - 1).Value = rs.Item("ExpiryDate")
                                         ' The free item is entered with zero quantity and zero
                                         ' rate, its units go only to column 8, and cBlnOfferItem
                                         ' marks it as an offer row.
-                                        DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = 0
+                                        DGVItem.Item(cQty, DGVItem.Rows.Count - 1).Value = 0
                                         Dim cmbRate As Double = Val(rs.Item("Prate"))
-                                        DGVItem.Item(6, DGVItem.Rows.Count - 1).Value = ""
+                                        DGVItem.Item(CSerialNo, DGVItem.Rows.Count - 1).Value = ""
                                         ' Unlike the same item case, MaxRationing does not cap
                                         ' this free quantity.
                                         If SellingQty = BuyQty Then
-                                            DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = freeqty
+                                            DGVItem.Item(cFree, DGVItem.Rows.Count - 1).Value = freeqty
                                         ElseIf SellingQty > BuyQty Then '4QTY
                                             Dim ActualBuyQty As Integer
                                             ActualBuyQty = Val(Math.Truncate(Val(SellingQty * feepercentage)).ToString)
-                                            DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = ActualBuyQty
+                                            DGVItem.Item(cFree, DGVItem.Rows.Count - 1).Value = ActualBuyQty
                                         End If
 
-                                        DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = 0
-                                        DGVItem.Item(11, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("MRP"))), DCSApp.Gdecimal)
+                                        DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Value = 0
+                                        DGVItem.Item(cMRP, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("MRP"))), DCSApp.Gdecimal)
                                         DGVItem.Item(cStockMRP, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("MRP"))), DCSApp.Gdecimal)
-                                        DGVItem.Item(12, DGVItem.Rows.Count - 1).Value = 0
-                                        DGVItem.Item(13, DGVItem.Rows.Count - 1).Value = 0
-                                        DGVItem.Item(14, DGVItem.Rows.Count - 1).Value = 0
-                                        DGVItem.Item(15, DGVItem.Rows.Count - 1).Value = 0
-                                        DGVItem.Item(16, DGVItem.Rows.Count - 1).Value = "BillDisc"
-                                        DGVItem.Item(17, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
+                                        DGVItem.Item(cRateDiscPer, DGVItem.Rows.Count - 1).Value = 0
+                                        DGVItem.Item(cGrossAmt, DGVItem.Rows.Count - 1).Value = 0
+                                        DGVItem.Item(cDiscPer, DGVItem.Rows.Count - 1).Value = 0
+                                        DGVItem.Item(cDiscAmount, DGVItem.Rows.Count - 1).Value = 0
+                                        DGVItem.Item(cBillDisc, DGVItem.Rows.Count - 1).Value = "BillDisc"
+                                        DGVItem.Item(ctaxable, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
                                         ' Tax percent follows the tax mode: 0 sets none, 1 sets
                                         ' VAT and 2 sets IGST. Any other mode leaves column 18 as
                                         ' it was.
                                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                                            DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = 0
+                                            DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = 0
                                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
-                                            DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("VAT"))), DCSApp.Gdecimal)
+                                            DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("VAT"))), DCSApp.Gdecimal)
                                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                                            DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("IGSTtaxPer"))), DCSApp.Gdecimal)
+                                            DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("IGSTtaxPer"))), DCSApp.Gdecimal)
                                         End If
                                         DGVItem.Item(ctax, DGVItem.Rows.Count - 1).Value = 0
                                         DGVItem.Item(cIGST, DGVItem.Rows.Count - 1).Value = 0
@@ -260,8 +260,8 @@ Partial Public Class frmtransaction
                                         DGVItem.Item(cItemID, DGVItem.Rows.Count - 1).Tag = 0
                                         DGVItem.Item(cRateinclusive, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cRateinclusive, DGVItem.Rows.Count - 1).Value
                                         DGVItem.Item(cPrate, DGVItem.Rows.Count - 1).Value = cmbRate
-                                        DGVItem.Item(10, DGVItem.Rows.Count - 1).Value = DGVItem.Item(10, DGVItem.Rows.Count - 1).Value
-                                        DGVItem.Item(5, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(5, DGVItem.Rows.Count - 1).Tag
+                                        DGVItem.Item(cCrate, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cCrate, DGVItem.Rows.Count - 1).Value
+                                        DGVItem.Item(CUnit, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(CUnit, DGVItem.Rows.Count - 1).Tag
                                         DGVItem.Item(cCCessPer, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cCCessPer, DGVItem.Rows.Count - 1).Value
                                         DGVItem.Item(cCCompCessQty, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cCCompCessQty, DGVItem.Rows.Count - 1).Value
                                         DGVItem.Item(cAgentCommPer, DGVItem.Rows.Count - 1).Value = 0

@@ -63,7 +63,7 @@ Partial Public Class frmtransaction
                 For i As Integer = 0 To DGVItem.RowCount - 1
                     ' A row is a new unsaved item when column 1's Tag is positive and the old-item
                     ' column is zero. The first such row cancels the close.
-                    If Val(DGVItem.Item(1, i).Tag) > 0 And Val(DGVItem.Item(COldItem, i).Value) = 0 Then
+                    If Val(DGVItem.Item(CItemCode, i).Tag) > 0 And Val(DGVItem.Item(COldItem, i).Value) = 0 Then
                         MsgBox("You are not able to close the window. Permission denied to close the window without saving new items", vbCritical)
                         e.Cancel = True
                         Exit Sub

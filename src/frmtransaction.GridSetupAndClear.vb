@@ -479,7 +479,7 @@ Partial Public Class frmtransaction
                 ' A row counts as unsaved when its column-1 cell Tag is positive and its COldItem
                 ' value is zero. Any such row blocks the search.
                 For j = 0 To DGVItem.RowCount - 1
-                    If Val(DGVItem(1, j).Tag) > 0 And Val(DGVItem(COldItem, j).Value) = 0 Then
+                    If Val(DGVItem(CItemCode, j).Tag) > 0 And Val(DGVItem(COldItem, j).Value) = 0 Then
                         MsgBox("You are not able to change the transaction. Permission denied to search without saving new items", vbCritical)
                         Cursor = Cursors.Default
                         Exit Sub

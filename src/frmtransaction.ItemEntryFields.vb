@@ -16,56 +16,56 @@ Partial Public Class frmtransaction
             ' A row whose column 1 Tag is set already holds an item, so a new row is added. An
             ' untagged last row is reused.
             If DGVItem.Rows.Count = 0 Then AddRow(DGVItem)
-            If DGVItem.Item(1, DGVItem.RowCount - 1).Tag <> Nothing Then AddRow(DGVItem)
+            If DGVItem.Item(CItemCode, DGVItem.RowCount - 1).Tag <> Nothing Then AddRow(DGVItem)
 
             ' Serial number is the 1-based row count, e.g. the fourth row gets 4.
-            DGVItem.Item(0, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
-            DGVItem.Item(1, DGVItem.Rows.Count - 1).Value = DGVItem.Item(1, SourceRowIndex).Value
-            DGVItem.Item(1, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(1, SourceRowIndex).Tag
+            DGVItem.Item(CSlNo, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
+            DGVItem.Item(CItemCode, DGVItem.Rows.Count - 1).Value = DGVItem.Item(CItemCode, SourceRowIndex).Value
+            DGVItem.Item(CItemCode, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(CItemCode, SourceRowIndex).Tag
 
-            DGVItem.Item(2, DGVItem.Rows.Count - 1).Value = DGVItem.Item(2, SourceRowIndex).Value
-            DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(2, SourceRowIndex).Tag
-            DGVItem.Item(3, DGVItem.Rows.Count - 1).Value = DGVItem.Item(3, SourceRowIndex).Value
-            DGVItem.Item(4, DGVItem.Rows.Count - 1).Value = DGVItem.Item(4, SourceRowIndex).Value
+            DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Value = DGVItem.Item(CItemName, SourceRowIndex).Value
+            DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(CItemName, SourceRowIndex).Tag
+            DGVItem.Item(cBarCode, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cBarCode, SourceRowIndex).Value
+            DGVItem.Item(CExpiry, DGVItem.Rows.Count - 1).Value = DGVItem.Item(CExpiry, SourceRowIndex).Value
             ' Cases compare against upper-case text and Select Case is case-sensitive, so
             ' OfferType must arrive upper-case. Any other value gives zero quantity and rate.
             Select Case OfferType
                 Case "Fixed Rate".ToUpper
 
-                    DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = Qty
-                    DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = 0
-                    DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = Rate
-                    DGVItem.Item(12, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cQty, DGVItem.Rows.Count - 1).Value = Qty
+                    DGVItem.Item(cFree, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Value = Rate
+                    DGVItem.Item(cRateDiscPer, DGVItem.Rows.Count - 1).Value = 0
 
                 Case "RATE DISCOUNT %".ToUpper
 
-                    DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = Qty
-                    DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = 0
-                    DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = Rate
-                    DGVItem.Item(12, DGVItem.Rows.Count - 1).Value = RateDiscPer
+                    DGVItem.Item(cQty, DGVItem.Rows.Count - 1).Value = Qty
+                    DGVItem.Item(cFree, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Value = Rate
+                    DGVItem.Item(cRateDiscPer, DGVItem.Rows.Count - 1).Value = RateDiscPer
 
                 Case Else
-                    DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = 0
-                    DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = 0
-                    DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = 0
-                    DGVItem.Item(12, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cQty, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cFree, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem.Item(cRateDiscPer, DGVItem.Rows.Count - 1).Value = 0
             End Select
 
-            DGVItem.Item(11, DGVItem.Rows.Count - 1).Value = DGVItem.Item(11, SourceRowIndex).Value
+            DGVItem.Item(cMRP, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cMRP, SourceRowIndex).Value
             DGVItem.Item(cStockMRP, DGVItem.Rows.Count - 1).Value = DGVItem.Item(cStockMRP, SourceRowIndex).Value
-            DGVItem.Item(13, DGVItem.Rows.Count - 1).Value = 0
-            DGVItem.Item(14, DGVItem.Rows.Count - 1).Value = 0
-            DGVItem.Item(15, DGVItem.Rows.Count - 1).Value = 0
-            DGVItem.Item(16, DGVItem.Rows.Count - 1).Value = "BillDisc"
-            DGVItem.Item(17, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
+            DGVItem.Item(cGrossAmt, DGVItem.Rows.Count - 1).Value = 0
+            DGVItem.Item(cDiscPer, DGVItem.Rows.Count - 1).Value = 0
+            DGVItem.Item(cDiscAmount, DGVItem.Rows.Count - 1).Value = 0
+            DGVItem.Item(cBillDisc, DGVItem.Rows.Count - 1).Value = "BillDisc"
+            DGVItem.Item(ctaxable, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
             ' Tax mode 0 clears the tax percentage. Modes 1 and 2 copy it from the source row. Any
             ' other mode leaves column 18 as it was.
             If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = 0
+                DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = 0
             ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
-                DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = DGVItem.Item(18, SourceRowIndex).Value
+                DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = DGVItem.Item(ctaxPer, SourceRowIndex).Value
             ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = DGVItem.Item(18, SourceRowIndex).Value
+                DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = DGVItem.Item(ctaxPer, SourceRowIndex).Value
             End If
 
             ' Tax amounts, their Tags and net amount start at zero for the offer line.
@@ -85,8 +85,8 @@ Partial Public Class frmtransaction
             ' These rates, the unit, cess and compensation cess come from the current record of
             ' rs, not from the source row. rs must therefore already sit on the offer's item.
             DGVItem.Item(cPrate, DGVItem.Rows.Count - 1).Value = rs.Item("Prate")
-            DGVItem.Item(10, DGVItem.Rows.Count - 1).Value = rs.Item("Crate")
-            DGVItem.Item(5, DGVItem.Rows.Count - 1).Tag = rs.Item("Unit1")
+            DGVItem.Item(cCrate, DGVItem.Rows.Count - 1).Value = rs.Item("Crate")
+            DGVItem.Item(CUnit, DGVItem.Rows.Count - 1).Tag = rs.Item("Unit1")
             DGVItem.Item(cCCessPer, DGVItem.Rows.Count - 1).Value = rs.Item("CessPer")
             DGVItem.Item(cCCompCessQty, DGVItem.Rows.Count - 1).Value = rs.Item("CompCessQty")
             DGVItem.Item(cAgentCommPer, DGVItem.Rows.Count - 1).Value = 0
@@ -113,8 +113,8 @@ Partial Public Class frmtransaction
         Dim i As Integer
         Dim myRowindex As Integer = -1
         For i = 0 To DGVItem.RowCount - 1
-            If Trim(DGVItem.Item(2, i).Value) <> "" Then
-                If CInt(Val(DGVItem.Item(1, i).Tag.ToString)) = CInt(Val(ItemStockID)) Then
+            If Trim(DGVItem.Item(CItemName, i).Value) <> "" Then
+                If CInt(Val(DGVItem.Item(CItemCode, i).Tag.ToString)) = CInt(Val(ItemStockID)) Then
                     myRowindex = i
                     Exit For
                 End If

@@ -12,7 +12,7 @@ Partial Public Class frmtransaction
         Try
             If e.RowIndex < 0 Then Exit Try
             lItemID = Val(DGVItem(cItemID, e.RowIndex).Value)
-            lItemStockID = Val(DGVItem(1, e.RowIndex).Tag)
+            lItemStockID = Val(DGVItem(CItemCode, e.RowIndex).Tag)
 
             ' Column 1 opens the item master, column 2 the item analysis, column 3 the batch list.
             Select Case e.ColumnIndex
@@ -70,13 +70,13 @@ Partial Public Class frmtransaction
                 InitSmallGrid()
                 Exit Try
             End If
-            If DGVItem.Item(2, e.RowIndex).Value Is Nothing Then Exit Sub
+            If DGVItem.Item(CItemName, e.RowIndex).Value Is Nothing Then Exit Sub
 
             lblQoh.Text = 0
             lblQoh.BackColor = tlbgrid.BackColor
 
             If Val(DGVItem.Rows.Count - 2) < e.RowIndex Then
-                If DGVItem.Item(2, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
+                If DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
                     AddRow(DGVItem)
                     Exit Try
                 End If
@@ -97,7 +97,7 @@ Partial Public Class frmtransaction
             End If
             If mymsg = "Delete" Then
                 ' DefaultButton2 makes No the default, so pressing Enter does not remove the line.
-                If MsgBox("Do you want to remove this item '" & DGVItem.Item(1, e.RowIndex).Value & "'", MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                If MsgBox("Do you want to remove this item '" & DGVItem.Item(CItemCode, e.RowIndex).Value & "'", MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                     DGVItem.Rows.RemoveAt(e.RowIndex)
                     CALCTOTAL(False)
@@ -108,23 +108,23 @@ Partial Public Class frmtransaction
                 End If
             ElseIf mymsg = "Edit" Then
                 'Second column is Edit
-                txtItemName.Text = DGVItem.Item(2, e.RowIndex).Value.ToString
-                txtQty.Text = DGVItem.Item(7, e.RowIndex).Value.ToString
-                txtFree.Text = DGVItem.Item(8, e.RowIndex).Value.ToString
-                txtrate.Text = DGVItem.Item(9, e.RowIndex).Value.ToString
-                txtRateDiscPer.Text = DGVItem.Item(12, e.RowIndex).Value.ToString
-                txtItemDiscPer.Text = DGVItem.Item(14, e.RowIndex).Value.ToString
-                txtSerialNo.Text = DGVItem.Item(6, e.RowIndex).Value.ToString
+                txtItemName.Text = DGVItem.Item(CItemName, e.RowIndex).Value.ToString
+                txtQty.Text = DGVItem.Item(cQty, e.RowIndex).Value.ToString
+                txtFree.Text = DGVItem.Item(cFree, e.RowIndex).Value.ToString
+                txtrate.Text = DGVItem.Item(cRate, e.RowIndex).Value.ToString
+                txtRateDiscPer.Text = DGVItem.Item(cRateDiscPer, e.RowIndex).Value.ToString
+                txtItemDiscPer.Text = DGVItem.Item(cDiscPer, e.RowIndex).Value.ToString
+                txtSerialNo.Text = DGVItem.Item(CSerialNo, e.RowIndex).Value.ToString
                 txtNetAmount.Text = DGVItem.Item(cNetAmount, e.RowIndex).Value.ToString
-                AddToSubGrid(2, "", DGVItem.Item(3, e.RowIndex).Value.ToString)
+                AddToSubGrid(2, "", DGVItem.Item(cBarCode, e.RowIndex).Value.ToString)
                 txtNetAmount.Text = DGVItem.Item(cNetAmount, e.RowIndex).Value.ToString
-                AddToSubGrid(8, "", DGVItem.Item(18, e.RowIndex).Value.ToString)
-                AddToSubGrid(3, "", DGVItem.Item(4, e.RowIndex).Value.ToString)
+                AddToSubGrid(8, "", DGVItem.Item(ctaxPer, e.RowIndex).Value.ToString)
+                AddToSubGrid(3, "", DGVItem.Item(CExpiry, e.RowIndex).Value.ToString)
                 CALCTOTAL(False)
             Else
                 If e.RowIndex < 0 Then Exit Sub
                 ' Any other cell reloads the line from the item stock ID kept in column 1's Tag.
-                RefilDGVItem(Val(DGVItem.Item(1, e.RowIndex).Tag))
+                RefilDGVItem(Val(DGVItem.Item(CItemCode, e.RowIndex).Tag))
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)

@@ -16,12 +16,12 @@ Partial Public Class frmtransaction
         For icnt = 1 To DGVItem.Rows.Count - 1
             ' Val reads the leading number of the text. Text that does not start with a number
             ' counts as 0.
-            dblItemTotalValue = dblItemTotalValue + Val(DGVItem.Item(7, icnt).Value)
-            dblTotalGrossedValue = dblTotalGrossedValue + Val(DGVItem.Item(7, icnt).Value) + Val(DGVItem.Item(8, icnt).Value)
-            dblTotalPurchaseValue = dblTotalPurchaseValue + Val(dblTotalGrossedValue * Val(DGVItem.Item(11, icnt).Value))
+            dblItemTotalValue = dblItemTotalValue + Val(DGVItem.Item(cQty, icnt).Value)
+            dblTotalGrossedValue = dblTotalGrossedValue + Val(DGVItem.Item(cQty, icnt).Value) + Val(DGVItem.Item(cFree, icnt).Value)
+            dblTotalPurchaseValue = dblTotalPurchaseValue + Val(dblTotalGrossedValue * Val(DGVItem.Item(cMRP, icnt).Value))
             dblTotalCostValue = dblTotalCostValue + Val(dblTotalGrossedValue * Val(DGVItem.Item(cPrate, icnt).Value))
             dblTotalSaleValue = dblTotalSaleValue + Val(dblTotalGrossedValue * Val(DGVItem.Item(cPrate, icnt).Value))
-            dblTotalProfit = dblTotalProfit + Val(dblTotalGrossedValue * Val(DGVItem.Item(9, icnt).Value))
+            dblTotalProfit = dblTotalProfit + Val(dblTotalGrossedValue * Val(DGVItem.Item(cRate, icnt).Value))
         Next
         ' Clearing first means repeated calls replace the three rows instead of adding more.
         dgvBillProfit.Rows.Clear()

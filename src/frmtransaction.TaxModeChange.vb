@@ -65,9 +65,9 @@ Partial Public Class frmtransaction
                         If Val(sql("blnSlabSystem")) > 0 Then
                             If Val(sql("NoofTaxClass")) > 1 Then
                                 sqlDate.Open("Select itemID ,dbo.GetTaxPerSlab(" & Val(sql("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as slabtaxString from tblitemmaster where ItemID=" & sql("ItemID"))
-                                If sqlDate.eof = False Then DGVItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sqlDate("slabtaxString"), Val(DGVItem(9, i).Value)))
+                                If sqlDate.eof = False Then DGVItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sqlDate("slabtaxString"), Val(DGVItem(cRate, i).Value)))
                             Else
-                                DGVItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sql("slabtaxString"), Val(DGVItem(9, i).Value)))
+                                DGVItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sql("slabtaxString"), Val(DGVItem(cRate, i).Value)))
                             End If
                         End If
                     Else

@@ -42,11 +42,11 @@ Partial Public Class frmtransaction
 
             For I As Integer = 0 To DGVItem.RowCount - 1
                 Matched = False
-                If DGVItem.Item(2, I).Tag Is Nothing Then DGVItem.Item(2, I).Tag = ""
+                If DGVItem.Item(CItemName, I).Tag Is Nothing Then DGVItem.Item(CItemName, I).Tag = ""
                 ' Rows whose column 2 tag is empty or zero stay out of the summary.
-                If Val(DGVItem.Item(2, I).Tag) = 0 Then Continue For
+                If Val(DGVItem.Item(CItemName, I).Tag) = 0 Then Continue For
                 ' Rows are grouped by the tax percentage in column 18.
-                Tax = Val(DGVItem.Item(18, I).Value)
+                Tax = Val(DGVItem.Item(ctaxPer, I).Value)
                 ' Unfilled slots compare equal to an empty string, so only slots already given a
                 ' percentage can match.
                 For K As Integer = 0 To UBound(SD) - 1
@@ -73,7 +73,7 @@ Partial Public Class frmtransaction
                         If Val(Tax) = 0 Then
                             SD(K, Taxable) = FormatAmt(Val(SD(K, Taxable)) + Val(DGVItem.Item(cNonTaxable, I).Value))
                         Else
-                            SD(K, Taxable) = FormatAmt(Val(SD(K, Taxable)) + Val(DGVItem.Item(17, I).Value))
+                            SD(K, Taxable) = FormatAmt(Val(SD(K, Taxable)) + Val(DGVItem.Item(ctaxable, I).Value))
                         End If
 
                         If cmbTaxMode.Text = "VAT" Then
@@ -89,12 +89,12 @@ Partial Public Class frmtransaction
                 ' A percentage not seen before takes the next free slot, so lines print in
                 ' first-seen order.
                 If Not Matched Then
-                    If DGVItem.Item(2, I).Value <> "" Then
+                    If DGVItem.Item(CItemName, I).Value <> "" Then
                         SD(BillPrnInd, TaxPct) = FormatAmt(Tax)
                         If Val(Tax) = 0 Then
                             SD(BillPrnInd, Taxable) = FormatAmt(Val(SD(BillPrnInd, Taxable)) + Val(DGVItem.Item(cNonTaxable, I).Value))
                         Else
-                            SD(BillPrnInd, Taxable) = FormatAmt(Val(SD(BillPrnInd, Taxable)) + Val(DGVItem.Item(17, I).Value))
+                            SD(BillPrnInd, Taxable) = FormatAmt(Val(SD(BillPrnInd, Taxable)) + Val(DGVItem.Item(ctaxable, I).Value))
                         End If
 
                         If cmbTaxMode.Text = "VAT" Then

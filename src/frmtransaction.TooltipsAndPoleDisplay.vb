@@ -351,7 +351,7 @@ Partial Public Class frmtransaction
         Try
 
 
-            If DGVItem.Item(2, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
+            If DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
                 AddRow(DGVItem)
             End If
         Catch ex As Exception

@@ -264,11 +264,11 @@ Partial Public Class frmtransaction
             Dim alertstring As String = ""
             For I As Integer = 0 To DGVItem.RowCount - 1
 
-                If Trim(DGVItem.Item(2, I).Value) <> "" Then
+                If Trim(DGVItem.Item(CItemName, I).Value) <> "" Then
 
                     ' Columns 7 and 8 are the two qty parts. A zero total only raises a flag here;
                     ' the message comes later, after offers are reapplied.
-                    If Val(DGVItem.Item(7, I).Value) + Val(DGVItem.Item(8, I).Value) = 0 Then
+                    If Val(DGVItem.Item(cQty, I).Value) + Val(DGVItem.Item(cFree, I).Value) = 0 Then
                         QuantityValidate = True
 
                     End If
@@ -278,13 +278,13 @@ Partial Public Class frmtransaction
                     If Val(DGVItem.Item(cBlnOfferItem, I).Value) = 0 Then 'Not from offer
 
                         If mytrans.blnRejectZeroValueItem Then
-                            If Val(DGVItem.Item(9, I).Value) = 0 Then
-                                MsgBox("Please enter rate for Item " & DGVItem.Item(2, I).Value, MsgBoxStyle.Critical)
+                            If Val(DGVItem.Item(cRate, I).Value) = 0 Then
+                                MsgBox("Please enter rate for Item " & DGVItem.Item(CItemName, I).Value, MsgBoxStyle.Critical)
                                 Return False
 
                             End If
                             If Val(DGVItem.Item(cNetAmount, I).Value) = 0 Then
-                                MsgBox("Unable to save Zero Item value .Reject Zero Item rates is activated." & DGVItem.Item(2, I).Value, MsgBoxStyle.Critical)
+                                MsgBox("Unable to save Zero Item value .Reject Zero Item rates is activated." & DGVItem.Item(CItemName, I).Value, MsgBoxStyle.Critical)
                                 Return False
 
                             End If
@@ -293,7 +293,7 @@ Partial Public Class frmtransaction
                     End If
 
                     'Generate ItemIDs for Checking Offers
-                    strItemIDs &= "," & DGVItem.Item(1, I).Tag.ToString
+                    strItemIDs &= "," & DGVItem.Item(CItemCode, I).Tag.ToString
 
                     If Val(DGVItem.Item(cBlnOfferItem, I).Value) = 1 Then
 
@@ -302,15 +302,15 @@ Partial Public Class frmtransaction
                         ' The tag keeps the first rate seen for the row. Later calls do not
                         ' overwrite it with a rate an offer has already reduced, so the reset
                         ' below always returns to the pre-offer rate.
-                        If Val(DGVItem.Item(9, I).Tag) = 0 Then 'If RateTag Value is not updated
-                            DGVItem.Item(9, I).Tag = Val(DGVItem.Item(9, I).Value) 'Set Old Rate into Tag for Rate Adjusment
-                            DGVItem.Item(cCostRate, I).Value = Val(DGVItem.Item(9, I).Value)  'Set Old Rate into Tag for OfferLogic
+                        If Val(DGVItem.Item(cRate, I).Tag) = 0 Then 'If RateTag Value is not updated
+                            DGVItem.Item(cRate, I).Tag = Val(DGVItem.Item(cRate, I).Value) 'Set Old Rate into Tag for Rate Adjusment
+                            DGVItem.Item(cCostRate, I).Value = Val(DGVItem.Item(cRate, I).Value)  'Set Old Rate into Tag for OfferLogic
                         End If
 
 
                         'Set Offer Discount to Zero, so that new offer discounts can be set
-                        DGVItem.Item(12, I).Value = 0
-                        DGVItem.Item(12, I).Tag = 0
+                        DGVItem.Item(cRateDiscPer, I).Value = 0
+                        DGVItem.Item(cRateDiscPer, I).Tag = 0
                     End If
 
                     ' Only intnegativeAWB 1 (warn) and 2 (block) check stock, and only for new
@@ -336,8 +336,8 @@ Partial Public Class frmtransaction
                             For itmcnt As Integer = rowIndex To DGVItem.RowCount - 1
 
 
-                                If Val(DGVItem.Rows(itmcnt).Cells(1).Tag.ToString()) = Val(DGVItem.Rows(rowIndex).Cells(1).Tag.ToString()) Then
-                                    totalQty += Val(DGVItem.Rows(itmcnt).Cells(7).Value) + Val(DGVItem.Rows(itmcnt).Cells(8).Value)
+                                If Val(DGVItem.Rows(itmcnt).Cells(CItemCode).Tag.ToString()) = Val(DGVItem.Rows(rowIndex).Cells(CItemCode).Tag.ToString()) Then
+                                    totalQty += Val(DGVItem.Rows(itmcnt).Cells(cQty).Value) + Val(DGVItem.Rows(itmcnt).Cells(cFree).Value)
                                     If itmcnt <> rowIndex Then
                                         blnMultipleRow = True
                                     End If
@@ -347,19 +347,19 @@ Partial Public Class frmtransaction
 
                             ' Items whose ProductTypeID is non-zero report 100000 as stock. They
                             ' fail only when the billed qty is above that.
-                            stkcon.Open("Select case WHEN ProductTypeID = 0 THEN ISNULL(tblItemStock.QtyUnitWise , 0) ELSE 100000 END AS QOH, dbo.tblItemMaster.ProductTypeID FROM          tblItemStockCostCentre as  tblItemStock INNER JOIN dbo.tblItemMaster ON tblItemStock.ItemID = dbo.tblItemMaster.ItemID WHERE (tblItemStock.ItemStockID =" & Val(DGVItem.Item(1, I).Tag.ToString()) & " And ccid=" & Me.cmbCostCentre.ItemData(Me.cmbCostCentre.SelectedIndex) & ") ")
+                            stkcon.Open("Select case WHEN ProductTypeID = 0 THEN ISNULL(tblItemStock.QtyUnitWise , 0) ELSE 100000 END AS QOH, dbo.tblItemMaster.ProductTypeID FROM          tblItemStockCostCentre as  tblItemStock INNER JOIN dbo.tblItemMaster ON tblItemStock.ItemID = dbo.tblItemMaster.ItemID WHERE (tblItemStock.ItemStockID =" & Val(DGVItem.Item(CItemCode, I).Tag.ToString()) & " And ccid=" & Me.cmbCostCentre.ItemData(Me.cmbCostCentre.SelectedIndex) & ") ")
                             ' When no stock row exists for this item and cost centre, the item is
                             ' not checked.
                             If Not stkcon.eof Then
                                 If Val(stkcon.item("QOH")) < totalQty Then
-                                    DGVItem.Item(7, I).ToolTipText = "Stock Qty is low " & stkcon.item("QOH")
+                                    DGVItem.Item(cQty, I).ToolTipText = "Stock Qty is low " & stkcon.item("QOH")
                                     ' Mode 1 asks the user only when the item spans several rows.
                                     ' A shortfall on a single row is only added to alertstring,
                                     ' which is shown after offers are recalculated and does not
                                     ' stop the save.
                                     If mytrans.intnegativeAWB = 1 Then
                                         If blnMultipleRow Then
-                                            If MsgBox("The item " & DGVItem.Rows(I).Cells(1).Value & " stock is not available. Do you wish to continue. ", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Negativestock ") = MsgBoxResult.No Then
+                                            If MsgBox("The item " & DGVItem.Rows(I).Cells(CItemCode).Value & " stock is not available. Do you wish to continue. ", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Negativestock ") = MsgBoxResult.No Then
                                                 Return False
                                             End If
 
@@ -370,11 +370,11 @@ Partial Public Class frmtransaction
                                     ' Mode 2 stops at the first item short of stock.
                                     If mytrans.intnegativeAWB = 2 Then
 
-                                        MsgBox("The item " & DGVItem.Rows(I).Cells(1).Value & " stock is not available. Please enter total qty less than or equal to " & Val(stkcon.item("QOH")), MsgBoxStyle.Critical)
+                                        MsgBox("The item " & DGVItem.Rows(I).Cells(CItemCode).Value & " stock is not available. Please enter total qty less than or equal to " & Val(stkcon.item("QOH")), MsgBoxStyle.Critical)
                                         Return False
                                     End If
 
-                                    alertstring &= DGVItem.Rows(I).Cells(1).Value.ToString() & " QOH= " & stkcon.item("QOH") & ",BILLQty= " & Val(Val(DGVItem.Rows(I).Cells(7).Value) + Val(DGVItem.Rows(I).Cells(8).Value)).ToString() & vbNewLine
+                                    alertstring &= DGVItem.Rows(I).Cells(CItemCode).Value.ToString() & " QOH= " & stkcon.item("QOH") & ",BILLQty= " & Val(Val(DGVItem.Rows(I).Cells(cQty).Value) + Val(DGVItem.Rows(I).Cells(cFree).Value)).ToString() & vbNewLine
 
 
                                 End If
@@ -410,8 +410,8 @@ nxt1:
                         GoTo nxt1
                     End If
                     If DGVItem.Item(cStrOfferDetails, cnt).Value <> "" Then 'Next Item with qty
-                        DGVItem.Item(9, cnt).Value = Val(DGVItem.Item(9, cnt).Tag) 'Reset rates to original rates
-                        DGVItem.Item(cCostRate, cnt).Value = Val(DGVItem.Item(9, cnt).Tag) 'Reset rates to original rates
+                        DGVItem.Item(cRate, cnt).Value = Val(DGVItem.Item(cRate, cnt).Tag) 'Reset rates to original rates
+                        DGVItem.Item(cCostRate, cnt).Value = Val(DGVItem.Item(cRate, cnt).Tag) 'Reset rates to original rates
                     End If
                 Next
                 Exit While
@@ -461,21 +461,21 @@ nxt1:
             For cnt As Integer = 0 To DGVItem.RowCount - 1
                 ' A row with any of these cells empty is skipped and does not count as a valid
                 ' item.
-                If Not DGVItem.Item(2, cnt).Value Is Nothing And Not DGVItem.Item(cItemID, cnt).Value Is Nothing And Not DGVItem.Item(7, cnt).Value Is Nothing And Not DGVItem.Item(8, cnt).Value Is Nothing And Not DGVItem.Item(cNetAmount, cnt).Value Is Nothing Then
+                If Not DGVItem.Item(CItemName, cnt).Value Is Nothing And Not DGVItem.Item(cItemID, cnt).Value Is Nothing And Not DGVItem.Item(cQty, cnt).Value Is Nothing And Not DGVItem.Item(cFree, cnt).Value Is Nothing And Not DGVItem.Item(cNetAmount, cnt).Value Is Nothing Then
 
-                    If Trim(DGVItem.Item(2, cnt).Value) <> "" Then
+                    If Trim(DGVItem.Item(CItemName, cnt).Value) <> "" Then
                         If Val(DGVItem.Item(cItemID, cnt).Value) > 0 Then
 
-                            If Val(DGVItem.Item(7, cnt).Value) + Val(DGVItem.Item(8, cnt).Value) <> 0 Then
+                            If Val(DGVItem.Item(cQty, cnt).Value) + Val(DGVItem.Item(cFree, cnt).Value) <> 0 Then
                                 blnvalid = True
                             Else
                                 blnvalid = False
-                                MsgBox("Invalid qty for the item " & Trim(DGVItem.Item(2, cnt).Value) & ". Please correct the entry and try again.", MsgBoxStyle.Critical)
+                                MsgBox("Invalid qty for the item " & Trim(DGVItem.Item(CItemName, cnt).Value) & ". Please correct the entry and try again.", MsgBoxStyle.Critical)
                                 Return False
                             End If
 
                         Else
-                            If Val(DGVItem.Item(7, cnt).Value) + Val(DGVItem.Item(8, cnt).Value) <> 0 Then
+                            If Val(DGVItem.Item(cQty, cnt).Value) + Val(DGVItem.Item(cFree, cnt).Value) <> 0 Then
                                 blnvalid = False
                                 MsgBox("Invalid item on the row " & cnt & ". Please correct the entry and try again.", MsgBoxStyle.Critical)
                                 Return False
@@ -483,7 +483,7 @@ nxt1:
                                 ' This path shows a message but does not return. blnvalid holds
                                 ' the result of the last row that reached these checks.
                                 blnvalid = False
-                                MsgBox("Selected item " & Trim(DGVItem.Item(2, cnt).Value) & " seems to be invalid. Please correct the entry and try again. Remove item from the list and select again.", MsgBoxStyle.Critical)
+                                MsgBox("Selected item " & Trim(DGVItem.Item(CItemName, cnt).Value) & " seems to be invalid. Please correct the entry and try again. Remove item from the list and select again.", MsgBoxStyle.Critical)
                                 blnitemInValid = True
                             End If
                         End If

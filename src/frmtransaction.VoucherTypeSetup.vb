@@ -962,22 +962,22 @@ Partial Public Class frmtransaction
         ' These indexes follow the add order of the item grid: 3 is Barcode, 5 is Unit, 6 is
         ' SerialNo and 4 is Expiry. This is the last setting for them, so it overrides the Barcode
         ' and Expiry visibility set when the columns were created.
-        DGVItem.Columns(3).Visible = DCSApp.blnBatchCode
-        DGVItem.Columns(5).Visible = DCSApp.blnunit
-        DGVItem.Columns(6).Visible = DCSApp.BlnSerialNo
-        DGVItem.Columns(4).Visible = DCSApp.BlnExpiry
+        DGVItem.Columns(cBarCode).Visible = DCSApp.blnBatchCode
+        DGVItem.Columns(CUnit).Visible = DCSApp.blnunit
+        DGVItem.Columns(CSerialNo).Visible = DCSApp.BlnSerialNo
+        DGVItem.Columns(CExpiry).Visible = DCSApp.BlnExpiry
         DGVItem.Columns("ButtonDeleteColumn").Visible = Not mytrans.blnButtonDeleteColumn
         DGVItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         DGVItem.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.None)
         DGVItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         DGVItem.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.None)
 
-        DGVItem.Columns(0).Width = CCategoryID
+        DGVItem.Columns(CSlNo).Width = CCategoryID
         DGVItem.Columns(cItemID).Visible = False
 
         DGVItem.Columns(cRateinclusive).Visible = False
         ' Index 10 is the cRate column in the add order above.
-        DGVItem.Columns(10).Visible = False
+        DGVItem.Columns(cCrate).Visible = False
         DGVItem.Columns(cPrate).Visible = False
 
         dgvItemMaster.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
