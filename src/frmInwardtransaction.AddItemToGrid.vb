@@ -82,8 +82,8 @@ Partial Public Class frmInwardtransaction
                             blnDontAdd = False
                         Else
                             blnDontAdd = True
-                            DGVItem.Item(7, rowindex).Value = Val(DGVItem.Item(7, rowindex).Value) + Val(txtQty.Text)
-                            DGVItem.Item(8, rowindex).Value = Val(DGVItem.Item(8, rowindex).Value) + Val(txtFree.Text)
+                            DGVItem.Item(cQty, rowindex).Value = Val(DGVItem.Item(cQty, rowindex).Value) + Val(txtQty.Text)
+                            DGVItem.Item(cFree, rowindex).Value = Val(DGVItem.Item(cFree, rowindex).Value) + Val(txtFree.Text)
                         End If
                     Else
                         rowindex = DGVItem.RowCount - 1
@@ -94,57 +94,57 @@ Partial Public Class frmInwardtransaction
                     blnDontAdd = False
                 End If
                 If Not blnDontAdd Then
-                    If Not Val(DGVItem.Item(1, rowindex).Tag) = 0 Then AddRow(DGVItem) : rowindex = DGVItem.RowCount - 1
-                    DGVItem.Item(0, rowindex).Value = rowindex
-                    DGVItem.Item(1, rowindex).Value = txtSearch.Text.ToString
-                    DGVItem.Item(1, rowindex).Tag = Val(txtSearch.Tag)
-                    DGVItem.Item(2, rowindex).Value = txtItemName.Text.ToString
+                    If Not Val(DGVItem.Item(CItemCode, rowindex).Tag) = 0 Then AddRow(DGVItem) : rowindex = DGVItem.RowCount - 1
+                    DGVItem.Item(CSlNo, rowindex).Value = rowindex
+                    DGVItem.Item(CItemCode, rowindex).Value = txtSearch.Text.ToString
+                    DGVItem.Item(CItemCode, rowindex).Tag = Val(txtSearch.Tag)
+                    DGVItem.Item(CItemName, rowindex).Value = txtItemName.Text.ToString
                     StrLastAddeddItemForPOleDisplay = txtItemName.Text.ToString
 
-                    DGVItem.Item(2, rowindex).Tag = Convert.ToString(txtItemName.Tag)
+                    DGVItem.Item(CItemName, rowindex).Tag = Convert.ToString(txtItemName.Tag)
                     If txtItemName.Tag IsNot Nothing Then
-                        DGVItem.Item(2, rowindex).Tag = txtItemName.Tag 'Stock Item id
+                        DGVItem.Item(CItemName, rowindex).Tag = txtItemName.Tag 'Stock Item id
                     Else
-                        DGVItem.Item(2, rowindex).Tag = 0
+                        DGVItem.Item(CItemName, rowindex).Tag = 0
                     End If
                     ' When the unit list has more than one entry, batch, expiry and MRP are read
                     ' from the item master grid instead of from the editor fields.
                     If cmbUnit.Items.Count > 1 Then
-                        DGVItem.Item(3, rowindex).Value = dgvItemMaster.Item(1, 2).Value
-                        DGVItem.Item(4, rowindex).Value = dgvItemMaster.Item(1, 3).Value
+                        DGVItem.Item(cBarCode, rowindex).Value = dgvItemMaster.Item(1, 2).Value
+                        DGVItem.Item(CExpiry, rowindex).Value = dgvItemMaster.Item(1, 3).Value
                         DGVItem.Item(cMRP, rowindex).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 9).Value)), DCSApp.Gdecimal)
                         DGVItem.Item(cStockMRP, rowindex).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 9).Value)), DCSApp.Gdecimal)
                     Else
-                        DGVItem.Item(3, rowindex).Value = cboBatch.Text
-                        DGVItem.Item(4, rowindex).Value = dtpexpiry.Text
+                        DGVItem.Item(cBarCode, rowindex).Value = cboBatch.Text
+                        DGVItem.Item(CExpiry, rowindex).Value = dtpexpiry.Text
                         DGVItem.Item(cMRP, rowindex).Value = FormatAmt(Val(txtMRP.Text), DCSApp.Gdecimal)
                         DGVItem.Item(cStockMRP, rowindex).Value = FormatAmt(Val(txtMRP.Text), DCSApp.Gdecimal)
                     End If
-                    DGVItem.Item(5, rowindex).Value = dgvItemMaster.Item(1, 10).Value
+                    DGVItem.Item(CUnit, rowindex).Value = dgvItemMaster.Item(1, 10).Value
                     Dim sconversionratio As Double = Val(dgvItemMaster.Item(1, 14).Value)
-                    DGVItem.Item(6, rowindex).Value = ""
-                    DGVItem.Item(7, rowindex).Value = Val(txtQty.Text)
-                    DGVItem.Item(8, rowindex).Value = Val(txtFree.Text)
+                    DGVItem.Item(CSerialNo, rowindex).Value = ""
+                    DGVItem.Item(cQty, rowindex).Value = Val(txtQty.Text)
+                    DGVItem.Item(cFree, rowindex).Value = Val(txtFree.Text)
 
-                    DGVItem.Item(9, rowindex).Value = FormatAmt(Val(txtrate.Text), "")
-                    DGVItem.Item(9, rowindex).Tag = DGVItem.Item(9, rowindex).Value
-                    DGVItem.Item(18, rowindex).Value = FormatAmt(Val(txtSrate1.Text), "")
-                    DGVItem.Item(20, rowindex).Value = FormatAmt(Val(txtSrate2.Text), "")
+                    DGVItem.Item(cRate, rowindex).Value = FormatAmt(Val(txtrate.Text), "")
+                    DGVItem.Item(cRate, rowindex).Tag = DGVItem.Item(cRate, rowindex).Value
+                    DGVItem.Item(cSRate1, rowindex).Value = FormatAmt(Val(txtSrate1.Text), "")
+                    DGVItem.Item(cSRate2, rowindex).Value = FormatAmt(Val(txtSrate2.Text), "")
                     DGVItem.Item(cSRate3, rowindex).Value = FormatAmt(Val(txtSrate3.Text), "")
                     DGVItem.Item(cSRate4, rowindex).Value = FormatAmt(Val(txtSrate4.Text), "")
                     DGVItem.Item(cSRate5, rowindex).Value = FormatAmt(Val(txtSrate5.Text), "")
-                    DGVItem.Item(17, rowindex).Tag = FormatAmt(Val(txtSrate1Per.Tag), "")
-                    DGVItem.Item(17, rowindex).Value = FormatAmt(Val(txtSrate1Per.Text), "")
-                    DGVItem.Item(19, rowindex).Value = FormatAmt(Val(txtSrate2Per.Text), "")
+                    DGVItem.Item(cSRate1Per, rowindex).Tag = FormatAmt(Val(txtSrate1Per.Tag), "")
+                    DGVItem.Item(cSRate1Per, rowindex).Value = FormatAmt(Val(txtSrate1Per.Text), "")
+                    DGVItem.Item(cSRate2Per, rowindex).Value = FormatAmt(Val(txtSrate2Per.Text), "")
                     DGVItem.Item(cSRate3Per, rowindex).Value = FormatAmt(Val(txtSrate3Per.Text), "")
                     DGVItem.Item(cSRate4Per, rowindex).Value = FormatAmt(Val(txtSrate4Per.Text), "")
                     DGVItem.Item(cSRate5Per, rowindex).Value = FormatAmt(Val(txtSrate5Per.Text), "")
                     DGVItem.Item(cBatchMode, rowindex).Value = lblbatchMode.Text
-                    DGVItem.Item(10, rowindex).Value = txtRateDiscPer.Text
-                    DGVItem.Item(11, rowindex).Value = FormatAmt(Val(dblGrossValueAfterRateDiscount), DCSApp.Gdecimal)
-                    DGVItem.Item(12, rowindex).Value = FormatAmt(Val(txtItemDiscPer.Text), DCSApp.Gdecimal)
-                    DGVItem.Item(13, rowindex).Value = FormatAmt(Val(txtItemDiscAmount.Text), DCSApp.Gdecimal)
-                    DGVItem.Item(14, rowindex).Value = "BillDisc"
+                    DGVItem.Item(cRateDiscPer, rowindex).Value = txtRateDiscPer.Text
+                    DGVItem.Item(cGrossAmt, rowindex).Value = FormatAmt(Val(dblGrossValueAfterRateDiscount), DCSApp.Gdecimal)
+                    DGVItem.Item(cDiscPer, rowindex).Value = FormatAmt(Val(txtItemDiscPer.Text), DCSApp.Gdecimal)
+                    DGVItem.Item(cDiscAmount, rowindex).Value = FormatAmt(Val(txtItemDiscAmount.Text), DCSApp.Gdecimal)
+                    DGVItem.Item(cBillDisc, rowindex).Value = "BillDisc"
                     DGVItem.Item(ctaxable, rowindex).Value = "dbltaxableValueAfterItemDiscount"
                     DGVItem.Item(ctaxPer, rowindex).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 11).Value)), DCSApp.Gdecimal)
                     DGVItem.Item(ctaxPer, rowindex).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
@@ -158,9 +158,9 @@ Partial Public Class frmInwardtransaction
                     DGVItem.Item(cRateinclusive, rowindex).Value = IIf(cboTaxInclusive.Text = "Inclusive", 1, 0)
 
                     DGVItem.Item(cPrate, rowindex).Value = Val(dgvItemMaster.Item(1, 14).Value)
-                    DGVItem.Item(15, rowindex).Value = Val(dgvItemMaster.Item(1, 13).Value)
+                    DGVItem.Item(cCrate, rowindex).Value = Val(dgvItemMaster.Item(1, 13).Value)
 
-                    DGVItem.Item(5, rowindex).Tag = Val(dgvItemMaster.Item(1, 15).Value) 'Conversion Ratio
+                    DGVItem.Item(CUnit, rowindex).Tag = Val(dgvItemMaster.Item(1, 15).Value) 'Conversion Ratio
 
                     DGVItem.Item(cCCessPer, rowindex).Value = Val(dgvItemMaster.Item(1, 16).Value)
                     DGVItem.Item(cCCompCessQty, rowindex).Value = Val(dgvItemMaster.Item(1, 17).Value)

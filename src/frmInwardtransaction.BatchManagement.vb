@@ -39,67 +39,67 @@ Partial Public Class frmInwardtransaction
                 Dim batchID As Long = 0
                 ' The column 2 tag carries the item ID. Rows whose tag reads as 0 are skipped at
                 ' the check below.
-                If DGVItem(2, ic).Tag Is Nothing Then
-                    DGVItem(2, ic).Tag = "" '' no batchUnique
+                If DGVItem(CItemName, ic).Tag Is Nothing Then
+                    DGVItem(CItemName, ic).Tag = "" '' no batchUnique
                 End If
-                If DGVItem(5, ic).Value Is Nothing Then
-                    DGVItem(5, ic).Value = "" ''NO UNIT
+                If DGVItem(CUnit, ic).Value Is Nothing Then
+                    DGVItem(CUnit, ic).Value = "" ''NO UNIT
                 End If
 
-                If DGVItem(4, ic).Value Is Nothing Then
+                If DGVItem(CExpiry, ic).Value Is Nothing Then
                     ' A missing, empty or non-date expiry is replaced by a fixed default, so CDate
                     ' in the SQL below does not throw.
-                    DGVItem(4, ic).Value = "12/Dec/2025" ''NO EXPIRY
+                    DGVItem(CExpiry, ic).Value = "12/Dec/2025" ''NO EXPIRY
                 End If
 
-                If DGVItem(4, ic).Value = "" Then
-                    DGVItem(4, ic).Value = "12/Dec/2025"
+                If DGVItem(CExpiry, ic).Value = "" Then
+                    DGVItem(CExpiry, ic).Value = "12/Dec/2025"
                 End If
-                If Not IsDate(DGVItem(4, ic).Value) Then
-                    DGVItem(4, ic).Value = "12/Dec/2025"
+                If Not IsDate(DGVItem(CExpiry, ic).Value) Then
+                    DGVItem(CExpiry, ic).Value = "12/Dec/2025"
                 End If
 
-                If Val(DGVItem(2, ic).Tag) = 0 Then
+                If Val(DGVItem(CItemName, ic).Tag) = 0 Then
                 Else
 
 
                     ''''''''''''''''''''''''''''''''''''''''begin auto batch '''''''''''''''''
-                    If DGVItem(3, ic).Value.ToString.ToUpper = "<AutoBatch>".ToUpper Then
+                    If DGVItem(cBarCode, ic).Value.ToString.ToUpper = "<AutoBatch>".ToUpper Then
                         ''autobatch
-                        bcode = GetBatchCode(Val(DGVItem(2, ic).Tag), batchID)
+                        bcode = GetBatchCode(Val(DGVItem(CItemName, ic).Tag), batchID)
 
                         ' The generated code is written back to the cell. batchbarcodeFound lets
                         ' the failure paths put the "<AutoBatch>" placeholder back.
-                        DGVItem(3, ic).Value = bcode
+                        DGVItem(cBarCode, ic).Value = bcode
                         batchbarcodeFound = True
                     Else
 
-                        bcode = DGVItem(3, ic).Value
+                        bcode = DGVItem(cBarCode, ic).Value
                         batchbarcodeFound = False
 
                     End If
                     ''''''''''''''''''''''''''''''''''''''''''end auto batch''''''''''''''''''''''''''''''''
 
 
-                    bcode = getbatchunique(bcode, Val(DGVItem(cMRP, ic).Value), DGVItem(4, ic).Value, DGVItem(cBatchMode, ic).Value)
+                    bcode = getbatchunique(bcode, Val(DGVItem(cMRP, ic).Value), DGVItem(CExpiry, ic).Value, DGVItem(cBatchMode, ic).Value)
 
 
                     ' getbatchunique returns "0" on failure. This stops the whole run, not just
                     ' this row.
                     If bcode = "0" Then
                         batchgenerated = False
-                        If batchbarcodeFound Then DGVItem(3, ic).Value = "<AutoBatch>" ''removing autobatch
+                        If batchbarcodeFound Then DGVItem(cBarCode, ic).Value = "<AutoBatch>" ''removing autobatch
                         batchManagement = False
                         Exit Try
                     End If
 
 
-                    DGVItem(3, ic).Value = bcode
+                    DGVItem(cBarCode, ic).Value = bcode
 
                     Dim foundBatchUnique As Boolean = False ''bachuniquefound then update else insert
                     Dim itemstockGroupID As Long = 1
-                    Dim itemstockid As Long = Val(DGVItem(1, ic).Tag())
-                    Dim itemID As Long = Val(DGVItem(2, ic).Tag())
+                    Dim itemstockid As Long = Val(DGVItem(CItemCode, ic).Tag())
+                    Dim itemID As Long = Val(DGVItem(CItemName, ic).Tag())
                     Dim unitID As Boolean = False
 
                     ''''''''''''''''''''''''''''''''''''''''''''''''itemstockgroupID and unit and unitconv''''''''''''''''''''''''''''''''''''''''''''''
@@ -148,7 +148,7 @@ Partial Public Class frmInwardtransaction
                     If isDuplicateBatchExists(bcode, txtItemName.Text, foundBatchUnique, itemID, itemstockGroupID) Then
                         ' A batch code owned by another item aborts the run.
                         MsgBox("the batch " & bcode & " exists for another item", MsgBoxStyle.Critical)
-                        If batchbarcodeFound Then DGVItem(3, ic).Value = "<AutoBatch>" ''removing autobatch
+                        If batchbarcodeFound Then DGVItem(cBarCode, ic).Value = "<AutoBatch>" ''removing autobatch
                         batchManagement = False
                         Exit Try
                     End If
@@ -171,7 +171,7 @@ Partial Public Class frmInwardtransaction
                             ' The conversions are fixed at 1, serial numbers are blank, UnitID is
                             ' 0 and the row is active. Expiry is written as dd-MMM-yyyy text.
                             sql = " INSERT INTO tblItemStock(ItemID,BatchUnique,BatchCode,MRP,Prate,Crate,Srate1,Srate2,Srate3,Srate4,Srate5,Srate1Per,Srate2Per,Srate3Per,Srate4Per,Srate5Per,mrpper,Unit1Conv,Expirydate,SerialNo1,SerialNo2,SerialNo3,UnitID,DiscMode,Unit2Conv,Unit3Conv,Unit2BatchUnique,Unit3BatchUnique,Unit1,Unit2,Unit3,ActiveStatus,itemStockGroupId,BatchID) " & _
-                                                "           VALUES( " & Val(itemID) & ",'" & Replace(bcode, "'", "''") & "','" & Replace(GetbatchCodefrombatchMRP(bcode), "'", "''") & "'," & Val(DGVItem(cMRP, ic).Value) & "," & Val(DGVItem(9, ic).Value) & " ," & Val(DGVItem(15, ic).Value) & "," & Val(Val(DGVItem(18, ic).Value)) & "," & Val(DGVItem(20, ic).Value) & "," & Val(DGVItem(cSRate3, ic).Value) & "," & Val(Val(DGVItem(cSRate4, ic).Value)) & "," & Val(Val(DGVItem(cSRate5, ic).Value)) & "," & Val(Val(DGVItem(17, ic).Value)) & "," & Val(DGVItem(19, ic).Value) & "," & Val(DGVItem(cSRate3Per, ic).Value) & "," & Val(Val(DGVItem(cSRate4Per, ic).Value)) & "," & Val(Val(DGVItem(cSRate5Per, ic).Value)) & "," & Val(0) & " ," & Val(1) & " ,'" & Format(CDate(DGVItem(4, ic).Value), "dd-MMM-yyyy") & "', '" & Replace("", "'", "''") & "' ,'" & Replace("", "'", "''") & "' ,'" & Replace("", "'", "''") & "' ,0," & 0 & "," & Val(1) & "," & Val(1) & ",'','','" & DGVItem(5, ic).Value.ToString.Replace("'", "''") & "','','',1," & Val(itemstockGroupID) & "," & Val(batchID) & ")"
+                                                "           VALUES( " & Val(itemID) & ",'" & Replace(bcode, "'", "''") & "','" & Replace(GetbatchCodefrombatchMRP(bcode), "'", "''") & "'," & Val(DGVItem(cMRP, ic).Value) & "," & Val(DGVItem(cRate, ic).Value) & " ," & Val(DGVItem(cCrate, ic).Value) & "," & Val(Val(DGVItem(cSRate1, ic).Value)) & "," & Val(DGVItem(cSRate2, ic).Value) & "," & Val(DGVItem(cSRate3, ic).Value) & "," & Val(Val(DGVItem(cSRate4, ic).Value)) & "," & Val(Val(DGVItem(cSRate5, ic).Value)) & "," & Val(Val(DGVItem(cSRate1Per, ic).Value)) & "," & Val(DGVItem(cSRate2Per, ic).Value) & "," & Val(DGVItem(cSRate3Per, ic).Value) & "," & Val(Val(DGVItem(cSRate4Per, ic).Value)) & "," & Val(Val(DGVItem(cSRate5Per, ic).Value)) & "," & Val(0) & " ," & Val(1) & " ,'" & Format(CDate(DGVItem(CExpiry, ic).Value), "dd-MMM-yyyy") & "', '" & Replace("", "'", "''") & "' ,'" & Replace("", "'", "''") & "' ,'" & Replace("", "'", "''") & "' ,0," & 0 & "," & Val(1) & "," & Val(1) & ",'','','" & DGVItem(CUnit, ic).Value.ToString.Replace("'", "''") & "','','',1," & Val(itemstockGroupID) & "," & Val(batchID) & ")"
                             rsSave.Execute(sql)
                             ' Success is judged by RecordCount. On failure the function exits
                             ' without setting its result, so it returns False.
@@ -197,7 +197,7 @@ Partial Public Class frmInwardtransaction
                                     ' The single-barcode modes key on ItemStockID and also rewrite
                                     ' BatchUnique, because the row may have been found by a
                                     ' different ID.
-                                    sql = "update tblItemStock set itemstockGroupId =" & Val(itemstockGroupID) & ", BatchUnique='" & bcode.Replace("'", "''") & "',  BatchCode='" & Replace(GetbatchCodefrombatchMRP(bcode), "'", "''") & "',MRP=" & Val(DGVItem(cMRP, ic).Value) & ",Prate=" & Val(DGVItem(cPrate, ic).Value) & ",Crate=" & Val(DGVItem(15, ic).Value) & ",Srate1=" & Val(Val(DGVItem(18, ic).Value)) & ",Srate2=" & Val(DGVItem(20, ic).Value) & ",Srate3=" & Val(DGVItem(cSRate3, ic).Value) & ",Srate4=" & Val(DGVItem(cSRate4, ic).Value) & ",Srate5=" & Val(DGVItem(cSRate5, ic).Value) & ",UnitConvID=" & Val(0) & ",Unit1Conv=1,Unit2Conv=1,Unit3Conv=1,Expirydate='" & Format(CDate(DGVItem(4, ic).Value), "dd-MMM-yyyy") & "',Unit1='" & DGVItem(5, ic).Value.ToString.Replace("'", "''") & "',ActiveStatus=1,BatchID=" & Val(batchID) & " where  UnitID=0 and ItemStockID =" & Val(itemstockid)
+                                    sql = "update tblItemStock set itemstockGroupId =" & Val(itemstockGroupID) & ", BatchUnique='" & bcode.Replace("'", "''") & "',  BatchCode='" & Replace(GetbatchCodefrombatchMRP(bcode), "'", "''") & "',MRP=" & Val(DGVItem(cMRP, ic).Value) & ",Prate=" & Val(DGVItem(cPrate, ic).Value) & ",Crate=" & Val(DGVItem(cCrate, ic).Value) & ",Srate1=" & Val(Val(DGVItem(cSRate1, ic).Value)) & ",Srate2=" & Val(DGVItem(cSRate2, ic).Value) & ",Srate3=" & Val(DGVItem(cSRate3, ic).Value) & ",Srate4=" & Val(DGVItem(cSRate4, ic).Value) & ",Srate5=" & Val(DGVItem(cSRate5, ic).Value) & ",UnitConvID=" & Val(0) & ",Unit1Conv=1,Unit2Conv=1,Unit3Conv=1,Expirydate='" & Format(CDate(DGVItem(CExpiry, ic).Value), "dd-MMM-yyyy") & "',Unit1='" & DGVItem(CUnit, ic).Value.ToString.Replace("'", "''") & "',ActiveStatus=1,BatchID=" & Val(batchID) & " where  UnitID=0 and ItemStockID =" & Val(itemstockid)
 
                                     rsSave.Execute(sql)
                                     If Not rsSave.RecordCount > 0 Then
@@ -214,7 +214,7 @@ Partial Public Class frmInwardtransaction
                                 Case "Batch With Multi MRP", "Batch With Multi MRP & Expiry"
                                     ''''''these 2 modes have batchuniques and explicit unit barcodes
                                     ''''no need to copy the batchunique of unit0 to unit23
-                                    sql = "update tblItemStock set itemstockGroupId =" & Val(itemstockGroupID) & ", BatchCode='" & Replace(GetbatchCodefrombatchMRP(bcode), "'", "''") & "',MRP=" & Val(DGVItem(cMRP, ic).Value) & ",Prate=" & Val(DGVItem(cPrate, ic).Value) & ",Crate=" & Val(DGVItem(15, ic).Value) & ",Srate1=" & Val(Val(DGVItem(18, ic).Value)) & ",Srate2=" & Val(DGVItem(20, ic).Value) & ",Srate3=" & Val(DGVItem(cSRate3, ic).Value) & ",Srate4=" & Val(DGVItem(cSRate4, ic).Value) & ",Srate5=" & Val(DGVItem(cSRate5, ic).Value) & ",UnitConvID=" & Val(0) & ",Unit1Conv=1,Unit2Conv=1,Unit3Conv=1,Expirydate='" & Format(CDate(DGVItem(4, ic).Value), "dd-MMM-yyyy") & "',ActiveStatus=1,Unit2BatchUnique='',Unit3BatchUnique='',BatchID=" & Val(batchID) & ",Unit1='" & DGVItem(5, ic).Value.ToString.Replace("'", "''") & "' where BatchUnique='" & bcode.Replace("'", "''") & "' and UnitID=0"
+                                    sql = "update tblItemStock set itemstockGroupId =" & Val(itemstockGroupID) & ", BatchCode='" & Replace(GetbatchCodefrombatchMRP(bcode), "'", "''") & "',MRP=" & Val(DGVItem(cMRP, ic).Value) & ",Prate=" & Val(DGVItem(cPrate, ic).Value) & ",Crate=" & Val(DGVItem(cCrate, ic).Value) & ",Srate1=" & Val(Val(DGVItem(cSRate1, ic).Value)) & ",Srate2=" & Val(DGVItem(cSRate2, ic).Value) & ",Srate3=" & Val(DGVItem(cSRate3, ic).Value) & ",Srate4=" & Val(DGVItem(cSRate4, ic).Value) & ",Srate5=" & Val(DGVItem(cSRate5, ic).Value) & ",UnitConvID=" & Val(0) & ",Unit1Conv=1,Unit2Conv=1,Unit3Conv=1,Expirydate='" & Format(CDate(DGVItem(CExpiry, ic).Value), "dd-MMM-yyyy") & "',ActiveStatus=1,Unit2BatchUnique='',Unit3BatchUnique='',BatchID=" & Val(batchID) & ",Unit1='" & DGVItem(CUnit, ic).Value.ToString.Replace("'", "''") & "' where BatchUnique='" & bcode.Replace("'", "''") & "' and UnitID=0"
 
                                     rsSave.Execute(sql)
                                     If Not rsSave.RecordCount > 0 Then

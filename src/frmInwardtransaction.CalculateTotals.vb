@@ -92,20 +92,20 @@ Partial Public Class frmInwardtransaction
 
             mClval = dblInetamount
             For i = 0 To DGVItem.Rows.Count - 1
-                If DGVItem(2, i).Value Is Nothing = False Then
-                    If Val(DGVItem(2, i).Tag.ToString) > 0 Then
+                If DGVItem(CItemName, i).Value Is Nothing = False Then
+                    If Val(DGVItem(CItemName, i).Tag.ToString) > 0 Then
 
 
-                        If IsDBNull(DGVItem(7, i).Value) = True Then DGVItem(7, i).Value = 0
-                        If IsDBNull(DGVItem(8, i).Value) = True Then DGVItem(8, i).Value = 0
-                        If IsDBNull(DGVItem(7, i).Value) = True Then DGVItem(7, i).Value = 0
-                        mrate = Val(DGVItem(9, i).Value.ToString)
-                        mQty1 = Val(DGVItem(7, i).Value.ToString)
-                        mQty2 = mQty2 + mQty1 + Val(DGVItem(8, i).Value)
+                        If IsDBNull(DGVItem(cQty, i).Value) = True Then DGVItem(cQty, i).Value = 0
+                        If IsDBNull(DGVItem(cFree, i).Value) = True Then DGVItem(cFree, i).Value = 0
+                        If IsDBNull(DGVItem(cQty, i).Value) = True Then DGVItem(cQty, i).Value = 0
+                        mrate = Val(DGVItem(cRate, i).Value.ToString)
+                        mQty1 = Val(DGVItem(cQty, i).Value.ToString)
+                        mQty2 = mQty2 + mQty1 + Val(DGVItem(cFree, i).Value)
                         ' The sum uses only the column 7 quantity times MRP.
                         bQty += mQty1 * Val(DGVItem(cMRP, i).Value.ToString) 'for sales crate calculation
-                        DGVItem(0, i).Value = i + 1
-                        mdisper = Val(DGVItem(10, i).Value.ToString)
+                        DGVItem(CSlNo, i).Value = i + 1
+                        mdisper = Val(DGVItem(cRateDiscPer, i).Value.ToString)
                         ' For example, rate 100 with 10% off gives 90.
                         mdisinc = mrate - ((mrate * mdisper) / 100)
                         mtaxper = Val(DGVItem(ctaxPer, i).Value.ToString)
@@ -131,7 +131,7 @@ Partial Public Class frmInwardtransaction
                         End If
 
                         mivalue = mdisexc * mQty1
-                        DGVItem(11, i).Value = mivalue
+                        DGVItem(cGrossAmt, i).Value = mivalue
 
                         mgnamount += mivalue
 
@@ -147,19 +147,19 @@ Partial Public Class frmInwardtransaction
                         ' A percent in column 12 takes priority and rewrites the column 13 amount
                         ' from the line value. For example, 5% of 900 gives 45. Otherwise an
                         ' amount typed in column 13 is used as it is.
-                        If Val(DGVItem(12, i).Value.ToString) > 0 Then
-                            DGVItem(13, i).Value = (minetaxval * Val(Val(DGVItem(12, i).Value.ToString)) / 100)
-                            mItemDiscTotal += Val(DGVItem(13, i).Value)
-                        ElseIf Val(DGVItem(13, i).Value.ToString) > 0 Then
-                            DGVItem(13, i).Value = Val(DGVItem(13, i).Value.ToString)
-                            mItemDiscTotal += Val(DGVItem(13, i).Value)
+                        If Val(DGVItem(cDiscPer, i).Value.ToString) > 0 Then
+                            DGVItem(cDiscAmount, i).Value = (minetaxval * Val(Val(DGVItem(cDiscPer, i).Value.ToString)) / 100)
+                            mItemDiscTotal += Val(DGVItem(cDiscAmount, i).Value)
+                        ElseIf Val(DGVItem(cDiscAmount, i).Value.ToString) > 0 Then
+                            DGVItem(cDiscAmount, i).Value = Val(DGVItem(cDiscAmount, i).Value.ToString)
+                            mItemDiscTotal += Val(DGVItem(cDiscAmount, i).Value)
                         End If
 
 
                         ' This overwrites the value stored a few lines up, so the column now holds
                         ' the line value after item discount. The second pass reads it back as the
                         ' weight for sharing the bill discount.
-                        mNettotal = minetaxval - Val(DGVItem(13, i).Value)
+                        mNettotal = minetaxval - Val(DGVItem(cDiscAmount, i).Value)
                         mGrossTotal += mNettotal
                         newval = mNettotal
                         DGVItem(cGrossValueAfterRateDiscount, i).Value = newval
@@ -267,25 +267,25 @@ Partial Public Class frmInwardtransaction
             Dim mTaxableAfterDisc As Double = 0
 
             For i = 0 To DGVItem.Rows.Count - 1
-                If DGVItem(2, i).Value Is Nothing = False Then
+                If DGVItem(CItemName, i).Value Is Nothing = False Then
                     mtaxper = Val(DGVItem(ctaxPer, i).Value.ToString)
                     CCess = Val(DGVItem(cCCessPer, i).Value.ToString)
                     QCess = Val(DGVItem(cCCompCessQty, i).Value.ToString)
                     If chkApplyFloodCess.CheckState = CheckState.Checked Then
                         Addcess = Val(DGVItem(cFloodCessPer, i).Value.ToString)
                     End If
-                    DGVItem(14, i).Value = 0
+                    DGVItem(cBillDisc, i).Value = 0
                     mNettotal = Val(DGVItem(cGrossValueAfterRateDiscount, i).Value)
                     ' The bill discount is shared in proportion to each line's value after item
                     ' discount. For example, 100 off a gross of 2000 puts 25 on a 500 line. With a
                     ' zero gross, every share stays 0.
-                    If mGrossTotal > 0 Then DGVItem(14, i).Value = mBillDiscAmt / mGrossTotal * mNettotal
+                    If mGrossTotal > 0 Then DGVItem(cBillDisc, i).Value = mBillDiscAmt / mGrossTotal * mNettotal
 
                     If Val(DGVItem(ctaxPer, i).Value.ToString) > 0 AndAlso cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
-                        mTaxableAfterDisc = Val(DGVItem(ctaxable, i).Value) - Val(DGVItem(14, i).Value)
+                        mTaxableAfterDisc = Val(DGVItem(ctaxable, i).Value) - Val(DGVItem(cBillDisc, i).Value)
                         mnontaxable = 0
                     Else
-                        mnontaxable = Val(DGVItem(cNonTaxable, i).Value) - Val(DGVItem(14, i).Value)
+                        mnontaxable = Val(DGVItem(cNonTaxable, i).Value) - Val(DGVItem(cBillDisc, i).Value)
                         mTaxableAfterDisc = 0
                     End If
                     DGVItem(ctaxable, i).Value = mTaxableAfterDisc
@@ -296,7 +296,7 @@ Partial Public Class frmInwardtransaction
                     ' taxable 475 at 12% gives 57, and quantity 5 at 2 per unit gives 10.
                     mtax = Val(DGVItem(ctaxable, i).Value) * Val(DGVItem(ctaxPer, i).Value) / 100
                     mcessamount = Val(DGVItem(ctaxable, i).Value) * Val(CCess) / 100
-                    mCompCessAmt = Val(DGVItem(7, i).Value) * Val(QCess)
+                    mCompCessAmt = Val(DGVItem(cQty, i).Value) * Val(QCess)
                     mFloodCessAmt = Val(DGVItem(ctaxable, i).Value) * Val(Addcess) / 100
                     ' Cess and comp-cess amounts are kept in the Tags of their percent columns,
                     ' since those cells show the rates.
@@ -362,15 +362,15 @@ Partial Public Class frmInwardtransaction
                     ' cesses.
                     DGVItem(cNetAmount, i).Value = FormatAmt(Val(DGVItem(ctaxable, i).Value) + Val(DGVItem(cNonTaxable, i).Value) + Val(DGVItem(ctax, i).Value) + Val(mcessamount) + Val(mFloodCessAmt) + Val(mCompCessAmt), "")
                     mClval = Val(mClval) + Val(DGVItem(cNetAmount, i).Value)
-                    mQty1 = Val(DGVItem(7, i).Value.ToString)
-                    If Val(DGVItem(8, i).Value) > 0 Then
+                    mQty1 = Val(DGVItem(cQty, i).Value.ToString)
+                    If Val(DGVItem(cFree, i).Value) > 0 Then
 
                         Dim mFinalamount As Double = (Val(DGVItem(cNetAmount, i).Value.ToString) - Val(DGVItem(ctax, i).Value.ToString)) / mQty1
-                        mPieces += mFinalamount * Val(DGVItem(8, i).Value)
+                        mPieces += mFinalamount * Val(DGVItem(cFree, i).Value)
                     End If
 
-                    DGVItem(13, i).Value = Format(Val(DGVItem(13, i).Value), DCSApp.GBizAmt)
-                    DGVItem(14, i).Value = Format(Val(DGVItem(14, i).Value), DCSApp.GBizAmt)
+                    DGVItem(cDiscAmount, i).Value = Format(Val(DGVItem(cDiscAmount, i).Value), DCSApp.GBizAmt)
+                    DGVItem(cBillDisc, i).Value = Format(Val(DGVItem(cBillDisc, i).Value), DCSApp.GBizAmt)
                     ' The Tag must be written before the Value on the next line is rounded,
                     ' because it keeps the six-decimal taxable figure that the GBizAmt rounding
                     ' would lose.
@@ -470,24 +470,24 @@ Partial Public Class frmInwardtransaction
             Dim mRowQty As Double
             Dim mgstv As Double
             For i = 0 To DGVItem.Rows.Count - 1
-                If DGVItem(2, i).Value Is Nothing = False Then
-                    If Val(DGVItem(2, i).Tag.ToString) > 0 Then
+                If DGVItem(CItemName, i).Value Is Nothing = False Then
+                    If Val(DGVItem(CItemName, i).Tag.ToString) > 0 Then
 
-                        If IsDBNull(DGVItem(7, i).Value) = True Then DGVItem(7, i).Value = 0
-                        If IsDBNull(DGVItem(8, i).Value) = True Then DGVItem(8, i).Value = 0
-                        If IsDBNull(DGVItem(7, i).Value) = True Then DGVItem(7, i).Value = 0
-                        If IsDBNull(DGVItem(9, i).Value) = True Then DGVItem(9, i).Value = 0
+                        If IsDBNull(DGVItem(cQty, i).Value) = True Then DGVItem(cQty, i).Value = 0
+                        If IsDBNull(DGVItem(cFree, i).Value) = True Then DGVItem(cFree, i).Value = 0
+                        If IsDBNull(DGVItem(cQty, i).Value) = True Then DGVItem(cQty, i).Value = 0
+                        If IsDBNull(DGVItem(cRate, i).Value) = True Then DGVItem(cRate, i).Value = 0
 
                         mtaxableAmt = Val(DGVItem(ctaxable, i).Value) + Val(DGVItem(cNonTaxable, i).Value)
                         msumvalue = 0
                         mgstv = 0
-                        mRowQty = Val(DGVItem(7, i).Value) + Val(DGVItem(8, i).Value)
-                        If mRowQty > 0 AndAlso Val(DGVItem(7, i).Value) <> 0 AndAlso (mTaxableval + mNonTaxableval) <> 0 Then
+                        mRowQty = Val(DGVItem(cQty, i).Value) + Val(DGVItem(cFree, i).Value)
+                        If mRowQty > 0 AndAlso Val(DGVItem(cQty, i).Value) <> 0 AndAlso (mTaxableval + mNonTaxableval) <> 0 Then
                             ' Per-unit landed-cost share is the line's proportion of the total
                             ' value, applied to mremaining and divided by the column 7 quantity.
                             ' For example, 200 spread over 10000, a 2000 line and quantity 10
                             ' gives 4 per unit.
-                            mgstv = ((mremaining) / (mTaxableval + mNonTaxableval)) * mtaxableAmt / Val(DGVItem(7, i).Value)
+                            mgstv = ((mremaining) / (mTaxableval + mNonTaxableval)) * mtaxableAmt / Val(DGVItem(cQty, i).Value)
                         End If
 
 
@@ -495,16 +495,16 @@ Partial Public Class frmInwardtransaction
                         If mtaxableAmt > 0 Then
                             ' Both quantity columns divide the value, so any extra quantity lowers
                             ' the per-unit cost. Column 16 adds the line tax to the same figure.
-                            msumvalue = mtaxableAmt / (Val(DGVItem(7, i).Value) + Val(DGVItem(8, i).Value))
-                            mTaxRate = (mtaxableAmt + Val(DGVItem(ctax, i).Value)) / (Val(DGVItem(7, i).Value) + Val(DGVItem(8, i).Value))
+                            msumvalue = mtaxableAmt / (Val(DGVItem(cQty, i).Value) + Val(DGVItem(cFree, i).Value))
+                            mTaxRate = (mtaxableAmt + Val(DGVItem(ctax, i).Value)) / (Val(DGVItem(cQty, i).Value) + Val(DGVItem(cFree, i).Value))
                         End If
-                        DGVItem(cPrate, i).Value = DGVItem(9, i).Value
+                        DGVItem(cPrate, i).Value = DGVItem(cRate, i).Value
                         msumvalue += mgstv
                         mTaxRate += mgstv
 
 
-                        DGVItem(15, i).Value = Format(msumvalue, "#0.000000")
-                        DGVItem(16, i).Value = Format(mTaxRate, "#0.000000")
+                        DGVItem(cCrate, i).Value = Format(msumvalue, "#0.000000")
+                        DGVItem(cCRateWithTax, i).Value = Format(mTaxRate, "#0.000000")
 
                         If mytrans.BLNRECALCULATESalesRatesOnPercentage Then
                             ' The column 17 Tag picks the base for each sale rate. 0 uses the
@@ -513,37 +513,37 @@ Partial Public Class frmInwardtransaction
                             ' MRP instead of adding it. A rate changes only where its percent is
                             ' above 0. For example, base 100 at 20% gives 120, and MRP 150 at 10%
                             ' under case 2 gives 135.
-                            Select Case Val(DGVItem(17, i).Tag)
+                            Select Case Val(DGVItem(cSRate1Per, i).Tag)
                                 Case 0  ' Individual
-                                    If Val(DGVItem(17, i).Value) > 0 Then DGVItem(18, i).Value = Format(Val(DGVItem(9, i).Value) + (Val(DGVItem(9, i).Value) * Val(DGVItem(17, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(19, i).Value) > 0 Then DGVItem(20, i).Value = Format(Val(DGVItem(9, i).Value) + (Val(DGVItem(9, i).Value) * Val(DGVItem(19, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(9, i).Value) + (Val(DGVItem(9, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(9, i).Value) + (Val(DGVItem(9, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(9, i).Value) + (Val(DGVItem(9, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate1Per, i).Value) > 0 Then DGVItem(cSRate1, i).Value = Format(Val(DGVItem(cRate, i).Value) + (Val(DGVItem(cRate, i).Value) * Val(DGVItem(cSRate1Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate2Per, i).Value) > 0 Then DGVItem(cSRate2, i).Value = Format(Val(DGVItem(cRate, i).Value) + (Val(DGVItem(cRate, i).Value) * Val(DGVItem(cSRate2Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(cRate, i).Value) + (Val(DGVItem(cRate, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(cRate, i).Value) + (Val(DGVItem(cRate, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(cRate, i).Value) + (Val(DGVItem(cRate, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
 
                                 Case 3
 
-                                    If Val(DGVItem(17, i).Value) > 0 Then DGVItem(18, i).Value = Format(Val(DGVItem(15, i).Value) + (Val(DGVItem(15, i).Value) * Val(DGVItem(17, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(19, i).Value) > 0 Then DGVItem(20, i).Value = Format(Val(DGVItem(15, i).Value) + (Val(DGVItem(15, i).Value) * Val(DGVItem(19, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(15, i).Value) + (Val(DGVItem(15, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(15, i).Value) + (Val(DGVItem(15, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(15, i).Value) + (Val(DGVItem(15, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate1Per, i).Value) > 0 Then DGVItem(cSRate1, i).Value = Format(Val(DGVItem(cCrate, i).Value) + (Val(DGVItem(cCrate, i).Value) * Val(DGVItem(cSRate1Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate2Per, i).Value) > 0 Then DGVItem(cSRate2, i).Value = Format(Val(DGVItem(cCrate, i).Value) + (Val(DGVItem(cCrate, i).Value) * Val(DGVItem(cSRate2Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(cCrate, i).Value) + (Val(DGVItem(cCrate, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(cCrate, i).Value) + (Val(DGVItem(cCrate, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(cCrate, i).Value) + (Val(DGVItem(cCrate, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
 
 
                                 Case 2
                                     ' INCLUSIVE
-                                    If Val(DGVItem(17, i).Value) > 0 Then DGVItem(18, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(17, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(19, i).Value) > 0 Then DGVItem(20, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(19, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate1Per, i).Value) > 0 Then DGVItem(cSRate1, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(cSRate1Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate2Per, i).Value) > 0 Then DGVItem(cSRate2, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(cSRate2Per, i).Value)) / 100, DCSApp.GBizAmtClc)
                                     If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
                                     If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
                                     If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(cMRP, i).Value) - (Val(DGVItem(cMRP, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
 
                                 Case 1 ' WEIGHTED AVERAGE RATE
-                                    If Val(DGVItem(17, i).Value) > 0 Then DGVItem(18, i).Value = Format(Val(DGVItem(16, i).Value) + (Val(DGVItem(16, i).Value) * Val(DGVItem(17, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(19, i).Value) > 0 Then DGVItem(20, i).Value = Format(Val(DGVItem(16, i).Value) + (Val(DGVItem(16, i).Value) * Val(DGVItem(19, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(16, i).Value) + (Val(DGVItem(16, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(16, i).Value) + (Val(DGVItem(16, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
-                                    If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(16, i).Value) + (Val(DGVItem(16, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate1Per, i).Value) > 0 Then DGVItem(cSRate1, i).Value = Format(Val(DGVItem(cCRateWithTax, i).Value) + (Val(DGVItem(cCRateWithTax, i).Value) * Val(DGVItem(cSRate1Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate2Per, i).Value) > 0 Then DGVItem(cSRate2, i).Value = Format(Val(DGVItem(cCRateWithTax, i).Value) + (Val(DGVItem(cCRateWithTax, i).Value) * Val(DGVItem(cSRate2Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate3Per, i).Value) > 0 Then DGVItem(cSRate3, i).Value = Format(Val(DGVItem(cCRateWithTax, i).Value) + (Val(DGVItem(cCRateWithTax, i).Value) * Val(DGVItem(cSRate3Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate4Per, i).Value) > 0 Then DGVItem(cSRate4, i).Value = Format(Val(DGVItem(cCRateWithTax, i).Value) + (Val(DGVItem(cCRateWithTax, i).Value) * Val(DGVItem(cSRate4Per, i).Value)) / 100, DCSApp.GBizAmtClc)
+                                    If Val(DGVItem(cSRate5Per, i).Value) > 0 Then DGVItem(cSRate5, i).Value = Format(Val(DGVItem(cCRateWithTax, i).Value) + (Val(DGVItem(cCRateWithTax, i).Value) * Val(DGVItem(cSRate5Per, i).Value)) / 100, DCSApp.GBizAmtClc)
                             End Select
                         End If
 
@@ -551,7 +551,7 @@ Partial Public Class frmInwardtransaction
                         ' The deviation is the gap between MRP and the purchase rate over all
                         ' units. Item, bill and cash discounts are then added to it, and other
                         ' expense is taken off.
-                        mDeviation = (Val(DGVItem(cMRP, i).Value) * mRowQty) - (Val(DGVItem(9, i).Value) * mRowQty)
+                        mDeviation = (Val(DGVItem(cMRP, i).Value) * mRowQty) - (Val(DGVItem(cRate, i).Value) * mRowQty)
 
                         If mRowQty > 0 Then
                             mDeviationValue += mDeviation

@@ -261,11 +261,11 @@ Partial Public Class frmInwardtransaction
                                 rsTemp.Open("Select itemID ,dbo.GetTaxPerSlab(" & Val(rs.fields("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as slabtaxString from tblitemmaster where ItemID=" & rs.fields("ItemID"))
                                 If rsTemp.eof = False Then
                                     slabStr = rsTemp.fields("slabtaxString")
-                                    DGVItem.Item(ctaxPer, i).Value = Val(getSlabbasedTaxRate(rsTemp.fields("slabtaxString"), Val(DGVItem.Item(9, i).Value)))
+                                    DGVItem.Item(ctaxPer, i).Value = Val(getSlabbasedTaxRate(rsTemp.fields("slabtaxString"), Val(DGVItem.Item(cRate, i).Value)))
                                 End If
                             Else
                                 slabStr = rs.fields("slabtaxString")
-                                DGVItem.Item(ctaxPer, i).Value = Val(getSlabbasedTaxRate(rs.fields("slabtaxString"), Val(DGVItem.Item(9, i).Value)))
+                                DGVItem.Item(ctaxPer, i).Value = Val(getSlabbasedTaxRate(rs.fields("slabtaxString"), Val(DGVItem.Item(cRate, i).Value)))
 
                             End If
 

@@ -36,7 +36,7 @@ Partial Public Class frmInwardtransaction
         Try
             If mytrans.blnDontCloseSalesWithItems = True Then
                 For i As Integer = 0 To DGVItem.RowCount - 1
-                    If Val(DGVItem(1, i).Tag) > 0 Then
+                    If Val(DGVItem(CItemCode, i).Tag) > 0 Then
                         MsgBox("You are not able to close the window. Permission denied to close the window", MsgBoxStyle.Critical)
                         e.Cancel = True
                         Exit Sub
@@ -175,10 +175,10 @@ Partial Public Class frmInwardtransaction
             getrowIndexOnItemStockID = -1
             Dim i As Integer
             For i = 0 To DGVItem.RowCount - 1
-                If Trim(DGVItem(2, i).Value) <> "" Then
+                If Trim(DGVItem(CItemName, i).Value) <> "" Then
                     ' Both sides go through CInt, so an ID above Integer range raises an overflow
                     ' instead of matching.
-                    If CInt(Val(DGVItem(1, i).Tag.ToString)) = CInt(Val(ItemStockID)) Then
+                    If CInt(Val(DGVItem(CItemCode, i).Tag.ToString)) = CInt(Val(ItemStockID)) Then
                         getrowIndexOnItemStockID = i
                         Exit Function
                     End If

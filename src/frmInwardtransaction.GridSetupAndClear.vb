@@ -390,7 +390,7 @@ Partial Public Class frmInwardtransaction
         On Error Resume Next
         If ActiveControl.Name <> DGVItem.Name Then Exit Sub
         If e.ColumnIndex = cMRP Then
-            If DGVItem(2, e.RowIndex + 1).Value = "" Then txtSearch.Focus()
+            If DGVItem(CItemName, e.RowIndex + 1).Value = "" Then txtSearch.Focus()
         End If
 
     End Sub

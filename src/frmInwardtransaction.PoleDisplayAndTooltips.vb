@@ -341,7 +341,7 @@ Partial Public Class frmInwardtransaction
             ' ends with an empty row. AddRow raises RowsAdded again, and the chain stops at the
             ' new row whose cell is empty or Nothing; a Nothing value throws inside the Try and
             ' ends the chain.
-            If DGVItem(2, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
+            If DGVItem(CItemName, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
                 AddRow(DGVItem)
             End If
         Catch ex As Exception

@@ -246,9 +246,9 @@ Partial Public Class frmInwardtransaction
                 Me.DGVItem.Item(cSRate5Per, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).Srate5Per), "")
                 Me.DGVItem.Item(cBatchMode, intRowNo).Value = trans.transItems(lngItemstockID).Item.BatchMode
 
-                Me.DGVItem.Item(10, intRowNo).Value = trans.transItems(lngItemstockID).iRateDiscPer
+                Me.DGVItem.Item(cRateDiscPer, intRowNo).Value = trans.transItems(lngItemstockID).iRateDiscPer
 
-                Me.DGVItem.Item(12, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).ItemDiscountPer), DCSApp.Gdecimal)
+                Me.DGVItem.Item(cDiscPer, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).ItemDiscountPer), DCSApp.Gdecimal)
                 Me.DGVItem.Item(cDiscAmount, intRowNo).Value = Me.FormatAmt(Val(trans.transItems(lngItemstockID).ItemDiscount), DCSApp.Gdecimal)
                 Me.DGVItem.Item(cBillDisc, intRowNo).Value = "BillDisc"
                 Me.DGVItem.Item(ctaxable, intRowNo).Value = "dbltaxableValueAfterItemDiscount"
@@ -270,7 +270,7 @@ Partial Public Class frmInwardtransaction
                 DGVItem.Item(cPrate, intRowNo).Value = Val(trans.transItems(lngItemstockID).Prate)
 
                 DGVItem.Item(cCRate, intRowNo).Value = Val(trans.transItems(lngItemstockID).CRate)
-                DGVItem.Item(5, intRowNo).Tag = Val(trans.transItems(lngItemstockID).Unit)
+                DGVItem.Item(CUnit, intRowNo).Tag = Val(trans.transItems(lngItemstockID).Unit)
                 DGVItem.Item(cCCessPer, intRowNo).Value = Val(trans.transItems(lngItemstockID).IcessPercent)
                 DGVItem.Item(cCCompCessQty, intRowNo).Value = Val(trans.transItems(lngItemstockID).IQtyCompCessPer)
                 DGVItem.Item(cFloodCessPer, intRowNo).Value = Val(trans.transItems(lngItemstockID).iFloodCessPer)

@@ -171,10 +171,10 @@ Partial Public Class frmInwardtransaction
             Dim StrHead As String
             For i = 0 To DGVItem.RowCount - 1
                 Matched = False
-                If DGVItem(2, i).Tag Is Nothing Then DGVItem(2, i).Tag = ""
+                If DGVItem(CItemName, i).Tag Is Nothing Then DGVItem(CItemName, i).Tag = ""
                 ' Only rows whose column 2 Tag is non-zero count toward the summary; blank Tags
                 ' were set to "" just above so Val returns 0.
-                If Val(DGVItem(2, i).Tag) <> 0 Then
+                If Val(DGVItem(CItemName, i).Tag) <> 0 Then
                     dblTaxPer = Val(DGVItem(ctaxPer, i).Value.ToString)
                     ' Scans every slot, filled or not; an unfilled slot's tax % is Nothing, which
                     ' compares equal to "", so it never matches.
@@ -203,7 +203,7 @@ Partial Public Class frmInwardtransaction
                     ' A rate not seen yet opens the next slot at Pos, so lines print in the order
                     ' each rate first appears.
                     If Matched = False Then
-                        If DGVItem(2, i).Value.ToString <> "" Then
+                        If DGVItem(CItemName, i).Value.ToString <> "" Then
 
                             S(Pos, colTaxPer) = FormatAmt(dblTaxPer, "")
                             S(Pos, colTaxable) = FormatAmt(Val(S(Pos, colTaxable)) + Val(DGVItem(ctaxable, i).Value.ToString), "")

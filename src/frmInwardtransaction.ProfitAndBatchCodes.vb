@@ -220,7 +220,7 @@ Partial Public Class frmInwardtransaction
         Try
             If e.RowIndex < 0 Then Exit Try
             Dim ItemID As Integer = Val(DGVItem.Item(cItemID, e.RowIndex).Value)
-            Dim ItemStockid As Integer = Val(DGVItem.Item(1, e.RowIndex).Tag)
+            Dim ItemStockid As Integer = Val(DGVItem.Item(CItemCode, e.RowIndex).Tag)
 
             Select Case e.ColumnIndex
                 Case 1
@@ -273,11 +273,11 @@ Partial Public Class frmInwardtransaction
             ' text are ignored.
             If DGVItem.Rows.Count - 1 <= e.RowIndex Then Exit Sub
             If e.RowIndex < 0 Then Exit Sub
-            If DGVItem.Item(2, e.RowIndex).Value Is Nothing Then Exit Sub
+            If DGVItem.Item(CItemName, e.RowIndex).Value Is Nothing Then Exit Sub
             lblQoh.Text = 0
             lblQoh.BackColor = tlbgrid.BackColor
             If (Val(DGVItem.Rows.Count - 2) < e.RowIndex) Then
-                If DGVItem.Item(2, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
+                If DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Value.ToString <> "" Then
 
                     AddRow(DGVItem)
 
@@ -298,7 +298,7 @@ Partial Public Class frmInwardtransaction
             End If
             If strval = "Delete" Then
 
-                If MsgBox("Do you want to remove this item '" & DGVItem.Item(1, e.RowIndex).Value & "'", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
+                If MsgBox("Do you want to remove this item '" & DGVItem.Item(CItemCode, e.RowIndex).Value & "'", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
 
 
                     ' Totals are recalculated after removal, and in edit mode Delete and Cancel
@@ -316,25 +316,25 @@ Partial Public Class frmInwardtransaction
             ElseIf strval = "Edit" Then
                 ' Copies the row into the entry fields by fixed column index: 2 name, 7 quantity,
                 ' 8 free, 9 rate, 10 rate discount, 12 item discount.
-                txtItemName.Text = DGVItem.Item(2, e.RowIndex).Value.ToString
-                txtQty.Text = DGVItem.Item(7, e.RowIndex).Value.ToString
-                txtFree.Text = DGVItem.Item(8, e.RowIndex).Value.ToString
-                txtrate.Text = DGVItem.Item(9, e.RowIndex).Value.ToString
-                txtRateDiscPer.Text = DGVItem.Item(10, e.RowIndex).Value.ToString
+                txtItemName.Text = DGVItem.Item(CItemName, e.RowIndex).Value.ToString
+                txtQty.Text = DGVItem.Item(cQty, e.RowIndex).Value.ToString
+                txtFree.Text = DGVItem.Item(cFree, e.RowIndex).Value.ToString
+                txtrate.Text = DGVItem.Item(cRate, e.RowIndex).Value.ToString
+                txtRateDiscPer.Text = DGVItem.Item(cRateDiscPer, e.RowIndex).Value.ToString
 
-                txtItemDiscPer.Text = DGVItem.Item(12, e.RowIndex).Value.ToString
+                txtItemDiscPer.Text = DGVItem.Item(cDiscPer, e.RowIndex).Value.ToString
                 txtNetAmount.Text = DGVItem.Item(cNetAmount, e.RowIndex).Value.ToString
-                dgvItemMaster.Item(1, 2).Value = DGVItem.Item(3, e.RowIndex).Value.ToString
+                dgvItemMaster.Item(1, 2).Value = DGVItem.Item(cBarCode, e.RowIndex).Value.ToString
 
 
                 txtNetAmount.Text = DGVItem.Item(cNetAmount, e.RowIndex).Value.ToString
                 dgvItemMaster.Item(1, 11).Value = DGVItem.Item(ctaxPer, e.RowIndex).Value.ToString
-                dgvItemMaster.Item(1, 3).Value = DGVItem.Item(4, e.RowIndex).Value.ToString
+                dgvItemMaster.Item(1, 3).Value = DGVItem.Item(CExpiry, e.RowIndex).Value.ToString
                 Call CALCTOTAL()
 
             Else
 
-                If e.RowIndex >= 0 Then RefilDGVItem(Val(DGVItem.Item(1, e.RowIndex).Tag))
+                If e.RowIndex >= 0 Then RefilDGVItem(Val(DGVItem.Item(CItemCode, e.RowIndex).Tag))
 
             End If
         Catch ex As Exception

@@ -43,16 +43,16 @@ Partial Public Class frmInwardtransaction
             MRatevalue4 = 0
             MRatevalue5 = 0
             For ctr = 0 To DGVItem.Rows.Count - 1
-                dblItemQty = Val(DGVItem.Item(7, ctr).Value)
+                dblItemQty = Val(DGVItem.Item(cQty, ctr).Value)
                 ' Example: qty 10 and free 2 at an MRP of 50 adds 600 to the MRP value.
-                TotalQty = Val(DGVItem.Item(7, ctr).Value) + Val(DGVItem.Item(8, ctr).Value)
+                TotalQty = Val(DGVItem.Item(cQty, ctr).Value) + Val(DGVItem.Item(cFree, ctr).Value)
 
                 dblMrp += Val(TotalQty * Val(DGVItem.Item(cMRP, ctr).Value))
                 pRate += Val(TotalQty * Val(DGVItem.Item(cPrate, ctr).Value))
-                maRate += Val(TotalQty * Val(DGVItem.Item(16, ctr).Value))
-                dbltmpCostValue += Val(TotalQty * Val(DGVItem.Item(9, ctr).Value))
-                MRatevalue1 += Val(TotalQty * Val(DGVItem.Item(18, ctr).Value))
-                MRatevalue2 += Val(TotalQty * Val(DGVItem.Item(20, ctr).Value))
+                maRate += Val(TotalQty * Val(DGVItem.Item(cCRateWithTax, ctr).Value))
+                dbltmpCostValue += Val(TotalQty * Val(DGVItem.Item(cRate, ctr).Value))
+                MRatevalue1 += Val(TotalQty * Val(DGVItem.Item(cSRate1, ctr).Value))
+                MRatevalue2 += Val(TotalQty * Val(DGVItem.Item(cSRate2, ctr).Value))
                 MRatevalue3 += Val(TotalQty * Val(DGVItem.Item(cSRate3, ctr).Value))
                 MRatevalue4 += Val(TotalQty * Val(DGVItem.Item(cSRate4, ctr).Value))
                 MRatevalue5 += Val(TotalQty * Val(DGVItem.Item(cSRate5, ctr).Value))

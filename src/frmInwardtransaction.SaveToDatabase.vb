@@ -275,24 +275,24 @@ Partial Public Class frmInwardtransaction
                 ' Missing tag and unit values become empty strings so the ToString and Val calls
                 ' below do not fail. Rows whose column 2 tag is empty or zero are skipped as blank
                 ' lines.
-                If Me.DGVItem.Item(2, I).Tag Is Nothing Then
-                    Me.DGVItem.Item(2, I).Tag = ""
+                If Me.DGVItem.Item(CItemName, I).Tag Is Nothing Then
+                    Me.DGVItem.Item(CItemName, I).Tag = ""
                 End If
 
-                If Me.DGVItem.Item(5, I).Value Is Nothing Then
-                    Me.DGVItem.Item(5, I).Value = ""
+                If Me.DGVItem.Item(CUnit, I).Value Is Nothing Then
+                    Me.DGVItem.Item(CUnit, I).Value = ""
                 End If
-                If Val(Me.DGVItem.Item(2, I).Tag) = 0 Then
+                If Val(Me.DGVItem.Item(CItemName, I).Tag) = 0 Then
                     Continue For
                 End If
                 ' An unreadable expiry is replaced with a fixed date so the CDate calls in the
                 ' insert and update do not throw.
-                If Not IsDate(Me.DGVItem.Item(4, I).Value.ToString) Then _
-                    Me.DGVItem.Item(4, I).Value = "1-jan-2025"
+                If Not IsDate(Me.DGVItem.Item(CExpiry, I).Value.ToString) Then _
+                    Me.DGVItem.Item(CExpiry, I).Value = "1-jan-2025"
 
                 ' The raw column 3 value is used for the stock lookup and for BatchUnique. The
                 ' BatchCode column gets the value from GetbatchCodefrombatchMRP instead.
-                BatchCode = Me.DGVItem.Item(3, I).Value.ToString
+                BatchCode = Me.DGVItem.Item(cBarCode, I).Value.ToString
                 Dim oCATIon2 As String
 
                 Dim MtransalationCrate As Double
@@ -317,14 +317,14 @@ Partial Public Class frmInwardtransaction
                         If Not rsStockdaily.eof Then
                             MtransalationCrate = rsStockdaily!WACrate
                         Else
-                            MtransalationCrate = Val(Me.DGVItem.Item(15, I).Value.ToString)
+                            MtransalationCrate = Val(Me.DGVItem.Item(cCrate, I).Value.ToString)
                         End If
                         oCATIon2 = MtransalationCrate.ToString
                     Case Else
-                        MtransalationCrate = Val(Me.DGVItem.Item(15, I).Value.ToString)
-                        oCATIon2 = "dbo.getbaseCrate(" & Val(Me.DGVItem.Item(1, I).Tag.ToString) & "," & Val(Me.DGVItem.Item(15, I).Value.ToString) & ")"
+                        MtransalationCrate = Val(Me.DGVItem.Item(cCrate, I).Value.ToString)
+                        oCATIon2 = "dbo.getbaseCrate(" & Val(Me.DGVItem.Item(CItemCode, I).Tag.ToString) & "," & Val(Me.DGVItem.Item(cCrate, I).Value.ToString) & ")"
                 End Select
-                BatchCode = GetbatchCodefrombatchMRP(Me.DGVItem.Item(3, I).Value.ToString)
+                BatchCode = GetbatchCodefrombatchMRP(Me.DGVItem.Item(cBarCode, I).Value.ToString)
                 If Me.DGVItem.Item(cStrOfferDetails, I).Value Is Nothing Then
                     Me.DGVItem.Item(cStrOfferDetails, I).Value = ""
                 End If
@@ -343,19 +343,19 @@ Partial Public Class frmInwardtransaction
                                               & ",IFloodCessPer,iFloodCessAmt,srate1,srate2,srate3,srate4" _
                                               & ",srate5,CRateTaxInclusive)" _
                                             & " Values (" & ID _
-                                            & "," & Val(Me.DGVItem.Item(0, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(CSlNo, I).Value.ToString) _
                                             & ",'" & BatchCode.Replace("'", "''") & "'" _
-                                            & ",'" & Format(CDate(Me.DGVItem.Item(4, I).Value.ToString), "dd/MMM/yyyy") & "'" _
-                                            & "," & Val(Me.DGVItem.Item(5, I).Tag.ToString) _
-                                            & ",'" & Me.DGVItem.Item(6, I).Value.ToString.Replace("'", "''") & "'" _
-                                            & "," & Val(Me.DGVItem.Item(7, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(8, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(9, I).Value.ToString) _
+                                            & ",'" & Format(CDate(Me.DGVItem.Item(CExpiry, I).Value.ToString), "dd/MMM/yyyy") & "'" _
+                                            & "," & Val(Me.DGVItem.Item(CUnit, I).Tag.ToString) _
+                                            & ",'" & Me.DGVItem.Item(CSerialNo, I).Value.ToString.Replace("'", "''") & "'" _
+                                            & "," & Val(Me.DGVItem.Item(cQty, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cFree, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cRate, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cMRP, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(10, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(12, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(13, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(14, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cRateDiscPer, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cDiscPer, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cDiscAmount, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cBillDisc, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(ctaxable, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(ctaxPer, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(ctax, I).Value.ToString) _
@@ -366,11 +366,11 @@ Partial Public Class frmInwardtransaction
                                             & "," & Val(Me.DGVItem.Item(cItemID, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cRateinclusive, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cPrate, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(15, I).Value.ToString) _
-                                            & ",'" & Me.DGVItem.Item(3, I).Value.ToString.Replace("'", "''") & "'" _
+                                            & "," & Val(Me.DGVItem.Item(cCrate, I).Value.ToString) _
+                                            & ",'" & Me.DGVItem.Item(cBarCode, I).Value.ToString.Replace("'", "''") & "'" _
                                             & "," & IntQtyIN _
-                                            & ",'" & Me.DGVItem.Item(5, I).Value.ToString.Replace("'", "''") & "'" _
-                                            & "," & Val(Me.DGVItem.Item(1, I).Tag.ToString) _
+                                            & ",'" & Me.DGVItem.Item(CUnit, I).Value.ToString.Replace("'", "''") & "'" _
+                                            & "," & Val(Me.DGVItem.Item(CItemCode, I).Tag.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cCCessPer, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cCCessPer, I).Tag.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cCCompCessQty, I).Value.ToString) _
@@ -385,56 +385,56 @@ Partial Public Class frmInwardtransaction
                                             & ",'" & Me.DGVItem.Item(cStrOfferDetails, I).Value.ToString.Replace("'", "''") & "'" _
                                             & "," & Val(Me.DGVItem.Item(cBlnOfferItem, I).Value) _
                                             & ",1" _
-                                            & "," & Val(Me.DGVItem.Item(7, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(11, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cQty, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cGrossAmt, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cFloodCessPer, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cFloodCessAmt, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(18, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(20, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cSRate1, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cSRate2, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cSRate3, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cSRate4, I).Value.ToString) _
                                             & "," & Val(Me.DGVItem.Item(cSRate5, I).Value.ToString) _
-                                            & "," & Val(Me.DGVItem.Item(16, I).Value.ToString) _
+                                            & "," & Val(Me.DGVItem.Item(cCRateWithTax, I).Value.ToString) _
                                             & ")")
 
-                    rs.Execute("exec Sp_InsertItemStock " & Val(Me.DGVItem.Item(cItemID, I).Value.ToString) & "," & Val(Me.DGVItem.Item(0, I).Value.ToString) & ", " & Val(ID) & "," & mytrans.MParentVchTypeID)
+                    rs.Execute("exec Sp_InsertItemStock " & Val(Me.DGVItem.Item(cItemID, I).Value.ToString) & "," & Val(Me.DGVItem.Item(CSlNo, I).Value.ToString) & ", " & Val(ID) & "," & mytrans.MParentVchTypeID)
                 Else
 
-                    rs.Execute("Update " & StrDetailTableName & " SET SlNo =" & Val(Me.DGVItem.Item(0, I).Value.ToString) _
-                                         & " ,BatchCode ='" & BatchCode.Replace("'", "''") & "' ,Expiry='" & Format(CDate(Me.DGVItem.Item(4, I).Value.ToString), "dd/MMM/yyyy") _
-                                         & "',SerialNos = '" & Me.DGVItem.Item(6, I).Value.ToString.Replace("'", "''") & "',Qty=" & Val(Me.DGVItem.Item(7, I).Value.ToString) _
-                                         & ",Free=" & Val(Me.DGVItem.Item(8, I).Value.ToString) & ",Rate=" & Val(Me.DGVItem.Item(9, I).Value.ToString) _
-                                         & ",MRP=" & Val(Me.DGVItem.Item(cMRP, I).Value.ToString) & ",UnitId =" & Val(Me.DGVItem.Item(5, I).Tag.ToString) _
-                                         & ",IrateDiscPer=" & Val(Me.DGVItem.Item(10, I).Value.ToString) _
-                                         & ",ItemDiscountPer = " & Val(Me.DGVItem.Item(12, I).Value.ToString) & ",ItemDiscount = " & Val(Me.DGVItem.Item(13, I).Value.ToString) _
-                                         & ",Discount=" & Val(Me.DGVItem.Item(14, I).Value.ToString) & ",ITaxableAmount=" & Val(Me.DGVItem.Item(ctaxable, I).Value.ToString) _
+                    rs.Execute("Update " & StrDetailTableName & " SET SlNo =" & Val(Me.DGVItem.Item(CSlNo, I).Value.ToString) _
+                                         & " ,BatchCode ='" & BatchCode.Replace("'", "''") & "' ,Expiry='" & Format(CDate(Me.DGVItem.Item(CExpiry, I).Value.ToString), "dd/MMM/yyyy") _
+                                         & "',SerialNos = '" & Me.DGVItem.Item(CSerialNo, I).Value.ToString.Replace("'", "''") & "',Qty=" & Val(Me.DGVItem.Item(cQty, I).Value.ToString) _
+                                         & ",Free=" & Val(Me.DGVItem.Item(cFree, I).Value.ToString) & ",Rate=" & Val(Me.DGVItem.Item(cRate, I).Value.ToString) _
+                                         & ",MRP=" & Val(Me.DGVItem.Item(cMRP, I).Value.ToString) & ",UnitId =" & Val(Me.DGVItem.Item(CUnit, I).Tag.ToString) _
+                                         & ",IrateDiscPer=" & Val(Me.DGVItem.Item(cRateDiscPer, I).Value.ToString) _
+                                         & ",ItemDiscountPer = " & Val(Me.DGVItem.Item(cDiscPer, I).Value.ToString) & ",ItemDiscount = " & Val(Me.DGVItem.Item(cDiscAmount, I).Value.ToString) _
+                                         & ",Discount=" & Val(Me.DGVItem.Item(cBillDisc, I).Value.ToString) & ",ITaxableAmount=" & Val(Me.DGVItem.Item(ctaxable, I).Value.ToString) _
                                          & ",TaxPer=" & Val(Me.DGVItem.Item(ctaxPer, I).Value.ToString) & ",TaxAmount=" & Val(Me.DGVItem.Item(ctax, I).Value.ToString) _
                                          & ",IGSTTaxAmt=" & Val(Me.DGVItem.Item(cIGST, I).Value.ToString) & ",SGSTTaxAmt=" & Val(Me.DGVItem.Item(cSGST, I).Value.ToString) _
                                          & ",CGSTTaxAmt=" & Val(Me.DGVItem.Item(cCGST, I).Value.ToString) & ",INetAmount=" & Val(Me.DGVItem.Item(cNetAmount, I).Value.ToString) _
                                          & ",ItemId=" & Val(Me.DGVItem.Item(cItemID, I).Value.ToString) & ",RateInclusive=" & Val(Me.DGVItem.Item(cRateinclusive, I).Value.ToString) _
-                                         & ",Prate=" & Val(Me.DGVItem.Item(cPrate, I).Value.ToString) & ",CRate=" & Val(Me.DGVItem.Item(15, I).Value.ToString) _
-                                         & ",BatchUnique ='" & Me.DGVItem.Item(3, I).Value.ToString.Replace("'", "''") & "',blnQtyIN = " & IntQtyIN _
-                                         & ",Unit='" & Me.DGVItem.Item(5, I).Value.ToString.Replace("'", "''") & "',ItemStockID=" & Val(Me.DGVItem.Item(1, I).Tag.ToString) _
+                                         & ",Prate=" & Val(Me.DGVItem.Item(cPrate, I).Value.ToString) & ",CRate=" & Val(Me.DGVItem.Item(cCrate, I).Value.ToString) _
+                                         & ",BatchUnique ='" & Me.DGVItem.Item(cBarCode, I).Value.ToString.Replace("'", "''") & "',blnQtyIN = " & IntQtyIN _
+                                         & ",Unit='" & Me.DGVItem.Item(CUnit, I).Value.ToString.Replace("'", "''") & "',ItemStockID=" & Val(Me.DGVItem.Item(CItemCode, I).Tag.ToString) _
                                          & ",IcessPercent = " & Val(Me.DGVItem.Item(cCCessPer, I).Value.ToString) & ",IcessAmt=" & Val(Me.DGVItem.Item(cCCessPer, I).Tag.ToString) _
                                          & ",IQtyCompCessPer = " & Val(Me.DGVItem.Item(cCCompCessQty, I).Value.ToString) & ",IQtyCompCessAmt=" & Val(Me.DGVItem.Item(cCCompCessQty, I).Tag.ToString) _
                                          & ",CGSTTaxPer=" & Val(Me.DGVItem.Item(cCGST, I).Tag.ToString) & ",SGSTTaxPer=" & Val(Me.DGVItem.Item(cSGST, I).Tag.ToString) _
                                          & ",IGSTTaxPer=" & Val(Me.DGVItem.Item(cIGST, I).Tag.ToString) & ",StockMRP =" & Val(Me.DGVItem.Item(cStockMRP, I).Value.ToString) _
                                          & ",BaseCRate=" & oCATIon2 & ",InonTaxableAmount=" & Val(Me.DGVItem.Item(cNonTaxable, I).Value) & ",IAgentCommPercent=" & Val(Me.DGVItem.Item(cAgentCommPer, I).Value) _
                                          & ",StrOfferDetails='" & Me.DGVItem.Item(cStrOfferDetails, I).Value.ToString.Replace("'", "''") & "',BlnOfferItem=" & Val(Me.DGVItem.Item(cBlnOfferItem, I).Value) & " , BlnDelete = 1" _
-                                         & ",BalQty=" & Val(Me.DGVItem.Item(7, I).Value.ToString) & ",grossamount=" & Val(Me.DGVItem.Item(11, I).Value.ToString) _
+                                         & ",BalQty=" & Val(Me.DGVItem.Item(cQty, I).Value.ToString) & ",grossamount=" & Val(Me.DGVItem.Item(cGrossAmt, I).Value.ToString) _
                                          & ",IFloodCessPer=" & Val(Me.DGVItem.Item(cFloodCessPer, I).Value.ToString) & ",iFloodCessAmt=" & Val(Val(Me.DGVItem.Item(cFloodCessAmt, I).Value.ToString)) _
-                                         & ",srate1=" & Val(Me.DGVItem.Item(18, I).Value.ToString) & ",srate2=" & Val(Me.DGVItem.Item(20, I).Value.ToString) _
+                                         & ",srate1=" & Val(Me.DGVItem.Item(cSRate1, I).Value.ToString) & ",srate2=" & Val(Me.DGVItem.Item(cSRate2, I).Value.ToString) _
                                          & ",srate3=" & Val(Me.DGVItem.Item(cSRate3, I).Value.ToString) & ",srate4=" & Val(Me.DGVItem.Item(cSRate4, I).Value.ToString) _
                                          & ",srate5=" & Val(Me.DGVItem.Item(cSRate5, I).Value.ToString) _
-                                         & ",CRateTaxInclusive=" & Val(Me.DGVItem.Item(16, I).Value.ToString) _
+                                         & ",CRateTaxInclusive=" & Val(Me.DGVItem.Item(cCRateWithTax, I).Value.ToString) _
                                          & " where ID = " & Val(Me.DGVItem.Item(cItemID, I).Tag.ToString))
                     ' txtVchNo.Tag equals ID here, since both were set together before the master
                     ' write.
-                    rs.Execute("exec Sp_InsertItemStock " & Val(Me.DGVItem.Item(cItemID, I).Value.ToString) & "," & Val(Me.DGVItem.Item(0, I).Value.ToString) & ", " & Val(txtVchNo.Tag) & "," & mytrans.MParentVchTypeID)
+                    rs.Execute("exec Sp_InsertItemStock " & Val(Me.DGVItem.Item(cItemID, I).Value.ToString) & "," & Val(Me.DGVItem.Item(CSlNo, I).Value.ToString) & ", " & Val(txtVchNo.Tag) & "," & mytrans.MParentVchTypeID)
 
                 End If
 
-                frmProgress.lblStatus.Text = "Saving " & Me.DGVItem.Item(2, I).Value.ToString
+                frmProgress.lblStatus.Text = "Saving " & Me.DGVItem.Item(CItemName, I).Value.ToString
                 frmProgress.prg.Value = I
                 frmProgress.changeprgValue(I)
                 System.Windows.Forms.Application.DoEvents()

@@ -998,10 +998,10 @@ Partial Public Class frmInwardtransaction
         ' This matches the visibility set earlier from the item amount discount flag, so the
         ' label follows its input box.
         lblItemDiscAmount.Visible = mytrans.BlnItemWiseAmtDisc
-        DGVItem.Columns(3).Visible = DCSApp.blnBatchCode
-        DGVItem.Columns(5).Visible = DCSApp.blnunit
-        DGVItem.Columns(6).Visible = DCSApp.BlnSerialNo
-        DGVItem.Columns(4).Visible = DCSApp.BlnExpiry
+        DGVItem.Columns(cBarCode).Visible = DCSApp.blnBatchCode
+        DGVItem.Columns(CUnit).Visible = DCSApp.blnunit
+        DGVItem.Columns(CSerialNo).Visible = DCSApp.BlnSerialNo
+        DGVItem.Columns(CExpiry).Visible = DCSApp.BlnExpiry
         ' Automatic sizing is turned off so that the fixed widths set below, and by FILLGRIDSIZE,
         ' are not recalculated.
         DGVItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
@@ -1010,12 +1010,12 @@ Partial Public Class frmInwardtransaction
 
         DGVItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         DGVItem.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.None)
-        DGVItem.Columns(0).Width = cCCessPer
+        DGVItem.Columns(CSlNo).Width = cCCessPer
 
         DGVItem.Columns(cItemID).Visible = False
         DGVItem.Columns(cRateinclusive).Visible = False
         ' Index 15 is the cRate column in the add order above.
-        DGVItem.Columns(15).Visible = False
+        DGVItem.Columns(cCrate).Visible = False
         DGVItem.Columns(cPrate).Visible = False
 
         dgvItemMaster.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
