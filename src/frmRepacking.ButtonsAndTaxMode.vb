@@ -198,8 +198,8 @@ Partial Public Class frmRepacking
             ' are skipped.
             For m = 0 To DGVItem.RowCount - 1
 
-                If Val(DGVItem.Item(18, m).Value) > 0 Then
-                    rscmbTax.Open("Select VAT,IGSTTaxPer,CessPEr,CompCessQty,NoofTaxClass,ItemID,slabtaxString,blnSlabSystem from vwstockqty where ItemID=" & Val(DGVItem.Item(18, m).Value))
+                If Val(DGVItem.Item(cItemID, m).Value) > 0 Then
+                    rscmbTax.Open("Select VAT,IGSTTaxPer,CessPEr,CompCessQty,NoofTaxClass,ItemID,slabtaxString,blnSlabSystem from vwstockqty where ItemID=" & Val(DGVItem.Item(cItemID, m).Value))
 
                     Do While Not rscmbTax.eof()
 
@@ -208,19 +208,19 @@ Partial Public Class frmRepacking
                         ' zeroes only column 14.
                         If Val(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 0 Then
                             'Nil Tax Mode
-                            DGVItem.Item(14, m).Value = 0 'TaxPer
-                            DGVItem.Item(24, m).Value = 0 'Cess
-                            DGVItem.Item(25, m).Value = 0 'CessAmt
-                            DGVItem.Item(14, m).Value = 0 'SpecifyTax
+                            DGVItem.Item(ctaxPer, m).Value = 0 'TaxPer
+                            DGVItem.Item(cCCessPer, m).Value = 0 'Cess
+                            DGVItem.Item(cCCompCessQty, m).Value = 0 'CessAmt
+                            DGVItem.Item(ctaxPer, m).Value = 0 'SpecifyTax
 
                         ElseIf Val(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1 Then
-                            DGVItem.Item(14, m).Value = FormatAmt(Val(rscmbTax("VAT")), DCSApp.Gdecimal) 'TaxPer
-                            DGVItem.Item(24, m).Value = 0 'Cess
-                            DGVItem.Item(25, m).Value = 0 'CessAmt
+                            DGVItem.Item(ctaxPer, m).Value = FormatAmt(Val(rscmbTax("VAT")), DCSApp.Gdecimal) 'TaxPer
+                            DGVItem.Item(cCCessPer, m).Value = 0 'Cess
+                            DGVItem.Item(cCCompCessQty, m).Value = 0 'CessAmt
                         ElseIf Val(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2 Then
-                            DGVItem.Item(14, m).Value = FormatAmt(Val(rscmbTax("IGSTTaxPer")), DCSApp.Gdecimal) 'TaxPer
-                            DGVItem.Item(24, m).Value = FormatAmt(Val(rscmbTax("CessPEr")), DCSApp.Gdecimal) 'Cess
-                            DGVItem.Item(25, m).Value = FormatAmt(Val(rscmbTax("CompCessQty")), DCSApp.Gdecimal) 'CessAmt
+                            DGVItem.Item(ctaxPer, m).Value = FormatAmt(Val(rscmbTax("IGSTTaxPer")), DCSApp.Gdecimal) 'TaxPer
+                            DGVItem.Item(cCCessPer, m).Value = FormatAmt(Val(rscmbTax("CessPEr")), DCSApp.Gdecimal) 'Cess
+                            DGVItem.Item(cCCompCessQty, m).Value = FormatAmt(Val(rscmbTax("CompCessQty")), DCSApp.Gdecimal) 'CessAmt
                             Dim strslabrate As String
                             ' Items with more than one tax class use the rate from dbo.GetTaxPer
                             ' for the voucher date. If that query returns no row, the stored
@@ -229,12 +229,12 @@ Partial Public Class frmRepacking
                                 Dim rsTaxvhr As New sqlControl
                                 rsTaxvhr.Open("Select itemID ,dbo.GetTaxPer(" & Val(rscmbTax("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as " & "IGSTTaxPer" & " from tblitemmaster where ItemID=" & Val(rscmbTax("ItemID")))
                                 If rsTaxvhr.eof = False Then
-                                    DGVItem.Item(14, m).Value = FormatAmt(Val(Val(rsTaxvhr("IGSTTaxPer"))), DCSApp.Gdecimal) 'TaxPer
+                                    DGVItem.Item(ctaxPer, m).Value = FormatAmt(Val(Val(rsTaxvhr("IGSTTaxPer"))), DCSApp.Gdecimal) 'TaxPer
                                 Else
-                                    DGVItem.Item(14, m).Value = FormatAmt(Val(Val(rscmbTax("IGSTTaxPer"))), DCSApp.Gdecimal) 'TaxPer
+                                    DGVItem.Item(ctaxPer, m).Value = FormatAmt(Val(Val(rscmbTax("IGSTTaxPer"))), DCSApp.Gdecimal) 'TaxPer
                                 End If
                             Else
-                                DGVItem.Item(14, m).Value = FormatAmt(Val(Val(rscmbTax("IGSTTaxPer"))), DCSApp.Gdecimal) 'TaxPer
+                                DGVItem.Item(ctaxPer, m).Value = FormatAmt(Val(Val(rscmbTax("IGSTTaxPer"))), DCSApp.Gdecimal) 'TaxPer
                             End If
                             ' For slab items, the rate in column 14 is replaced by the slab rate
                             ' found for the value in column 10. For multi-class items this happens
@@ -248,18 +248,18 @@ Partial Public Class frmRepacking
                                     rsTaxprice.Open("Select itemID ,dbo.GetTaxPerSlab(" & Val(rscmbTax("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as " & "slabtaxString" & " from tblitemmaster where ItemID=" & Val(rscmbTax("ItemID")))
                                     If Not rsTaxprice.eof Then
                                         strslabrate = rsTaxprice("slabtaxString")
-                                        DGVItem(14, m).Value = Val(getSlabbasedTaxRate(rsTaxprice("slabtaxString"), Val(DGVItem.Item(10, m).Value)))
+                                        DGVItem(ctaxPer, m).Value = Val(getSlabbasedTaxRate(rsTaxprice("slabtaxString"), Val(DGVItem.Item(cRate, m).Value)))
                                     End If
                                 Else
                                     strslabrate = rscmbTax("slabtaxString")
-                                    DGVItem(14, m).Value = Val(getSlabbasedTaxRate(rscmbTax("slabtaxString"), Val(DGVItem.Item(10, m).Value)))
+                                    DGVItem(ctaxPer, m).Value = Val(getSlabbasedTaxRate(rscmbTax("slabtaxString"), Val(DGVItem.Item(cRate, m).Value)))
                                 End If
                             End If
 
 
 
                         Else
-                            DGVItem.Item(14, m).Value = 0 'TaxPer
+                            DGVItem.Item(ctaxPer, m).Value = 0 'TaxPer
                         End If
                         rscmbTax.MoveNext()
                     Loop

@@ -443,7 +443,7 @@ Partial Public Class frmRepacking
         ' After the description is entered, if the next row has nothing in column 2, focus returns
         ' to the search box of the current tab.
         If e.ColumnIndex = ColindexDGVDesc Then
-            If DGVItem(2, e.RowIndex + 1).Value = "" Then
+            If DGVItem(CItemName, e.RowIndex + 1).Value = "" Then
                 If tabItems.SelectedTab Is tpgFinishedProduct Then
                     If txtSearch.Enabled = True And txtSearch.Visible = True Then
                         txtSearch.Focus()

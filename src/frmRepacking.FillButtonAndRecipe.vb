@@ -52,7 +52,7 @@ Partial Public Class frmRepacking
             ' The last row must be blank before writing. A nonzero stock ID in the column 1 Tag
             ' means that row is in use, so a fresh row is appended.
             If DGVItem.Rows.Count = 0 Then Me.AddRow(DGVItem)
-            If Not Val(DGVItem.Item(1, DGVItem.RowCount - 1).Tag) = 0 Then
+            If Not Val(DGVItem.Item(CItemCode, DGVItem.RowCount - 1).Tag) = 0 Then
                 Me.AddRow(DGVItem)
             End If
 
@@ -69,68 +69,68 @@ Partial Public Class frmRepacking
                 If MParentVchTypeID = 20 Then
                     ' Type 20 accumulates the quantity. For example, 5 already in the row plus 3
                     ' entered gives 8.
-                    DGVItem.Item(9, rowindex).Value = Val(DGVItem.Item(9, rowindex).Value) + Val(txtQty.Text) 'modified for repacking
+                    DGVItem.Item(cQty, rowindex).Value = Val(DGVItem.Item(cQty, rowindex).Value) + Val(txtQty.Text) 'modified for repacking
                 Else
                     ' Other types replace the quantity. Column 9 becomes entered quantity minus
                     ' quantity on hand, e.g. 10 - 4 = 6.
-                    DGVItem.Item(8, rowindex).Value = Val(txtQty.Text) 'modified for repacking
-                    DGVItem.Item(9, rowindex).Value = Val(txtQty.Text) - Val(lblQoh.Text) 'modified for repacking
+                    DGVItem.Item(cEnteredQty, rowindex).Value = Val(txtQty.Text) 'modified for repacking
+                    DGVItem.Item(cQty, rowindex).Value = Val(txtQty.Text) - Val(lblQoh.Text) 'modified for repacking
 
                 End If
 
             End If
             If Not (modifyStock) Then
-                DGVItem.Item(0, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
-                DGVItem.Item(1, DGVItem.Rows.Count - 1).Value = txtSearch.Text.ToString
-                DGVItem.Item(1, DGVItem.Rows.Count - 1).Tag = Val(txtSearch.Tag)
-                DGVItem.Item(2, DGVItem.Rows.Count - 1).Value = txtItemName.Text.ToString
+                DGVItem.Item(CSlNo, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
+                DGVItem.Item(CItemCode, DGVItem.Rows.Count - 1).Value = txtSearch.Text.ToString
+                DGVItem.Item(CItemCode, DGVItem.Rows.Count - 1).Tag = Val(txtSearch.Tag)
+                DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Value = txtItemName.Text.ToString
 
-                DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = Convert.ToString(txtItemName.Tag)
+                DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Tag = Convert.ToString(txtItemName.Tag)
                 If Not txtItemName.Tag Is Nothing Then
-                    DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = txtItemName.Tag
+                    DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Tag = txtItemName.Tag
                 Else
-                    DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = CInt(0)
+                    DGVItem.Item(CItemName, DGVItem.Rows.Count - 1).Tag = CInt(0)
                 End If
-                DGVItem.Item(3, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 2).Value
-                DGVItem.Item(4, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 3).Value
+                DGVItem.Item(cBarCode, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 2).Value
+                DGVItem.Item(CExpiry, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 3).Value
 
 
-                DGVItem.Item(5, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 6).Value
+                DGVItem.Item(CUnit, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 6).Value
                 Dim dblGD = Val(dgvItemMaster.Item(1, 10).Value)
 
-                DGVItem.Item(6, DGVItem.Rows.Count - 1).Value = txtSerialNo.Text
+                DGVItem.Item(CSerialNo, DGVItem.Rows.Count - 1).Value = txtSerialNo.Text
                 If MParentVchTypeID = 20 Then
-                    DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text)
+                    DGVItem.Item(cQty, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text)
                 Else
 
-                    DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = Val(lblQoh.Text)
-                    DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text) 'modified for repacking
-                    DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text) - Val(lblQoh.Text) 'modified for repacking
+                    DGVItem.Item(cStockQty, DGVItem.Rows.Count - 1).Value = Val(lblQoh.Text)
+                    DGVItem.Item(cEnteredQty, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text) 'modified for repacking
+                    DGVItem.Item(cQty, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text) - Val(lblQoh.Text) 'modified for repacking
                 End If
 
-                DGVItem.Item(10, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtrate.Text), "")
+                DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtrate.Text), "")
                 ' The Tag keeps a copy of the formatted rate next to the displayed value.
-                DGVItem.Item(10, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(10, DGVItem.Rows.Count - 1).Value
-                DGVItem.Item(11, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 5).Value)), DCSApp.Gdecimal)
-                DGVItem.Item(26, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 5).Value)), DCSApp.Gdecimal)
-                DGVItem.Item(12, DGVItem.Rows.Count - 1).Value = FormatAmt((Val(dblGrossValueAfterRateDiscount)), DCSApp.Gdecimal)
-                DGVItem.Item(13, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
+                DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Tag = DGVItem.Item(cRate, DGVItem.Rows.Count - 1).Value
+                DGVItem.Item(cMRP, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 5).Value)), DCSApp.Gdecimal)
+                DGVItem.Item(cStockMRP, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 5).Value)), DCSApp.Gdecimal)
+                DGVItem.Item(cGrossAmt, DGVItem.Rows.Count - 1).Value = FormatAmt((Val(dblGrossValueAfterRateDiscount)), DCSApp.Gdecimal)
+                DGVItem.Item(ctaxable, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
 
-                DGVItem.Item(14, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 7).Value)), DCSApp.Gdecimal)
-                DGVItem.Item(14, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
-                DGVItem.Item(15, DGVItem.Rows.Count - 1).Value = FormatAmt((Val(dbltaxAmount)), DCSApp.Gdecimal)
-                DGVItem.Item(16, DGVItem.Rows.Count - 1).Value = 0
-                DGVItem.Item(17, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmount.Text.ToString), DCSApp.Gdecimal)
-                DGVItem.Item(18, DGVItem.Rows.Count - 1).Value = txtItemName.Tag
-                DGVItem.Item(19, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 8).Value    '' -----purchase rate 
-                DGVItem.Item(20, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 10).Value    '' -----MRP 
-                DGVItem.Item(21, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 9).Value   '' sales tax accountID
+                DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 7).Value)), DCSApp.Gdecimal)
+                DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
+                DGVItem.Item(ctax, DGVItem.Rows.Count - 1).Value = FormatAmt((Val(dbltaxAmount)), DCSApp.Gdecimal)
+                DGVItem.Item(cGSTTaxPer, DGVItem.Rows.Count - 1).Value = 0
+                DGVItem.Item(cNetAmount, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmount.Text.ToString), DCSApp.Gdecimal)
+                DGVItem.Item(cItemID, DGVItem.Rows.Count - 1).Value = txtItemName.Tag
+                DGVItem.Item(cRateinclusive, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 8).Value    '' -----purchase rate 
+                DGVItem.Item(cPrate, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 10).Value    '' -----MRP 
+                DGVItem.Item(cCrate, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 9).Value   '' sales tax accountID
 
-                DGVItem.Item(5, DGVItem.Rows.Count - 1).Tag = dgvItemMaster.Item(1, 11).Value
-                DGVItem.Item(24, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 12).Value
-                DGVItem.Item(25, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 13).Value
-                DGVItem.Item(27, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 14).Value '' Taxabale amount for set /kit items
-                DGVItem.Item(28, DGVItem.Rows.Count - 1).Value = 0                          '' field for purchase return
+                DGVItem.Item(CUnit, DGVItem.Rows.Count - 1).Tag = dgvItemMaster.Item(1, 11).Value
+                DGVItem.Item(cCCessPer, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 12).Value
+                DGVItem.Item(cCCompCessQty, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 13).Value
+                DGVItem.Item(cCoolie, DGVItem.Rows.Count - 1).Value = dgvItemMaster.Item(1, 14).Value '' Taxabale amount for set /kit items
+                DGVItem.Item(cGroupItemID, DGVItem.Rows.Count - 1).Value = 0                          '' field for purchase return
 
             End If
 
@@ -193,7 +193,7 @@ L0:
                     ' Columns 27 and 26 are set for each row this routine adds. Those rows are
                     ' dropped so a rerun rebuilds them without duplicates. Rows with zero in
                     ' either column stay.
-                    If Val(dgvItemRaw.Item(27, i).Value) > 0 And Val(dgvItemRaw.Item(26, i).Value) > 0 Then  'if already populated then remove
+                    If Val(dgvItemRaw.Item(cRawFinishedItemID, i).Value) > 0 And Val(dgvItemRaw.Item(cRawFinishedItemStockID, i).Value) > 0 Then  'if already populated then remove
                         dgvItemRaw.Rows.RemoveAt(i)
                         GoTo L0
                     End If
@@ -203,46 +203,46 @@ L0:
                 rs = New sqlControl
                 ' Recipe lines join the stock view on raw item and unit. Only active items with
                 ' active stock are read. A finished item with no recipe adds nothing.
-                rs.Open("Select v.*,g.ID,g.FinishedItemID,g.RawMaterialItemID,g.UnitID as grpUnitID,g.Unit as grpUnit,g.qty as grpqty,slabtaxString From vwstockQty as v, tblGroupItemMaster as g  where v.ItemID=g.RawMaterialItemID and v.unitid=g.unitid and v.activestatus=1 and v.StockActiveStatus=1 and g.FinishedItemID=" & Val(DGVItem.Item(18, j).Value) & "")
+                rs.Open("Select v.*,g.ID,g.FinishedItemID,g.RawMaterialItemID,g.UnitID as grpUnitID,g.Unit as grpUnit,g.qty as grpqty,slabtaxString From vwstockQty as v, tblGroupItemMaster as g  where v.ItemID=g.RawMaterialItemID and v.unitid=g.unitid and v.activestatus=1 and v.StockActiveStatus=1 and g.FinishedItemID=" & Val(DGVItem.Item(cItemID, j).Value) & "")
                 While Not rs.eof
                     If dgvItemRaw.Rows.Count = 0 Then Me.AddRow(dgvItemRaw)
-                    If Not Val(dgvItemRaw.Item(1, dgvItemRaw.RowCount - 1).Tag) = 0 Then
+                    If Not Val(dgvItemRaw.Item(cRawItemCode, dgvItemRaw.RowCount - 1).Tag) = 0 Then
                         Me.AddRow(dgvItemRaw)
 
                     End If
 
-                    dgvItemRaw.Item(0, dgvItemRaw.Rows.Count - 1).Value = dgvItemRaw.Rows.Count
-                    dgvItemRaw.Item(1, dgvItemRaw.Rows.Count - 1).Value = rs.Item("ItemCode")
-                    dgvItemRaw.Item(1, dgvItemRaw.Rows.Count - 1).Tag = Val(rs.Item("itemstockID"))
-                    dgvItemRaw.Item(2, dgvItemRaw.Rows.Count - 1).Value = rs.Item("ItemName")
-                    dgvItemRaw.Item(2, dgvItemRaw.Rows.Count - 1).Tag = Val(rs.Item("itemID"))
-                    dgvItemRaw.Item(2, dgvItemRaw.Rows.Count - 1).Tag = Val(rs.Item("itemStockID"))
+                    dgvItemRaw.Item(cRawSlNo, dgvItemRaw.Rows.Count - 1).Value = dgvItemRaw.Rows.Count
+                    dgvItemRaw.Item(cRawItemCode, dgvItemRaw.Rows.Count - 1).Value = rs.Item("ItemCode")
+                    dgvItemRaw.Item(cRawItemCode, dgvItemRaw.Rows.Count - 1).Tag = Val(rs.Item("itemstockID"))
+                    dgvItemRaw.Item(cRawItemName, dgvItemRaw.Rows.Count - 1).Value = rs.Item("ItemName")
+                    dgvItemRaw.Item(cRawItemName, dgvItemRaw.Rows.Count - 1).Tag = Val(rs.Item("itemID"))
+                    dgvItemRaw.Item(cRawItemName, dgvItemRaw.Rows.Count - 1).Tag = Val(rs.Item("itemStockID"))
 
-                    dgvItemRaw.Item(3, dgvItemRaw.Rows.Count - 1).Value = rs.Item("BatchUnique")
+                    dgvItemRaw.Item(cRawBarCode, dgvItemRaw.Rows.Count - 1).Value = rs.Item("BatchUnique")
                     If Val(rs.Item("BlnExpiry")) = 1 And IsDate(rs.Item("ExpiryDate")) = True Then
-                        dgvItemRaw.Item(4, dgvItemRaw.Rows.Count - 1).Value = FormatDateTime(CDate(rs.Item("ExpiryDate")), DateFormat.ShortDate)
+                        dgvItemRaw.Item(cRawExpiry, dgvItemRaw.Rows.Count - 1).Value = FormatDateTime(CDate(rs.Item("ExpiryDate")), DateFormat.ShortDate)
                     Else
-                        dgvItemRaw.Item(4, dgvItemRaw.Rows.Count - 1).Value = FormatDateTime(CDate("20-Jun-2025"), DateFormat.ShortDate)
+                        dgvItemRaw.Item(cRawExpiry, dgvItemRaw.Rows.Count - 1).Value = FormatDateTime(CDate("20-Jun-2025"), DateFormat.ShortDate)
                         End If
 
-                        dgvItemRaw.Item(5, dgvItemRaw.Rows.Count - 1).Value = rs.Item("grpUnit")
+                        dgvItemRaw.Item(cRawUnit, dgvItemRaw.Rows.Count - 1).Value = rs.Item("grpUnit")
 
-                        dgvItemRaw.Item(6, dgvItemRaw.Rows.Count - 1).Value = ""
+                        dgvItemRaw.Item(cRawSerialNo, dgvItemRaw.Rows.Count - 1).Value = ""
                         ' Raw quantity is recipe quantity per unit times column 9 of the finished
                         ' row. For example, 0.5 × 8 = 4.
-                        dgvItemRaw.Item(7, dgvItemRaw.Rows.Count - 1).Value = Val(rs.Item("grpQty")) * Val(DGVItem.Item(9, j).Value)
-                        dgvItemRaw.Item(8, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(rs.Item("Prate").ToString), "")
-                        dgvItemRaw.Item(8, dgvItemRaw.Rows.Count - 1).Tag = dgvItemRaw.Item(8, dgvItemRaw.Rows.Count - 1).Value
+                        dgvItemRaw.Item(cRawQty, dgvItemRaw.Rows.Count - 1).Value = Val(rs.Item("grpQty")) * Val(DGVItem.Item(cQty, j).Value)
+                        dgvItemRaw.Item(cRawRate, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(rs.Item("Prate").ToString), "")
+                        dgvItemRaw.Item(cRawRate, dgvItemRaw.Rows.Count - 1).Tag = dgvItemRaw.Item(cRawRate, dgvItemRaw.Rows.Count - 1).Value
                         Dim dblGrossVal As Double = rs.Item("MRP")
-                        dgvItemRaw.Item(9, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossVal), DCSApp.Gdecimal)
-                        dgvItemRaw.Item(24, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossVal), DCSApp.Gdecimal)
-                        dgvItemRaw.Item(10, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblDiscAmt), DCSApp.Gdecimal)
+                        dgvItemRaw.Item(cRawMRP, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossVal), DCSApp.Gdecimal)
+                        dgvItemRaw.Item(cRawStockMRP, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossVal), DCSApp.Gdecimal)
+                        dgvItemRaw.Item(cRawGrossAmt, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblDiscAmt), DCSApp.Gdecimal)
                         ' Tax mode 0 and unknown modes give 0%, mode 1 uses txtTaxPer, and mode 2
                         ' takes the rate per item.
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                            dgvItemRaw.Item(12, dgvItemRaw.Rows.Count - 1).Value = 0
+                            dgvItemRaw.Item(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
-                            dgvItemRaw.Item(12, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
+                            dgvItemRaw.Item(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
 
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
                             Dim dbltaxpercent As Double
@@ -265,74 +265,74 @@ L0:
 
                             End If
 
-                            dgvItemRaw.Item(12, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dbltaxpercent), DCSApp.Gdecimal)
+                            dgvItemRaw.Item(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dbltaxpercent), DCSApp.Gdecimal)
                         Else
-                            dgvItemRaw.Item(12, dgvItemRaw.Rows.Count - 1).Value = 0
+                            dgvItemRaw.Item(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value = 0
                             txtTaxPer.Text = 0
                         End If
 
 
                     Select Case mytrans.MParentVchTypeID
                             Case 20
-                                dgvItemRaw.Item(17, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("RateInclusivePurchase"))), DCSApp.Gdecimal)
+                                dgvItemRaw.Item(cRawRateinclusive, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("RateInclusivePurchase"))), DCSApp.Gdecimal)
                             Case Else
-                                dgvItemRaw.Item(17, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("RateInclusivePurchase"))), DCSApp.Gdecimal)
+                                dgvItemRaw.Item(cRawRateinclusive, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(Val(rs.Item("RateInclusivePurchase"))), DCSApp.Gdecimal)
                         End Select
 
-                        dgvItemRaw.Item(13, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossAfterItemDisc), DCSApp.Gdecimal)
-                        dgvItemRaw.Item(14, dgvItemRaw.Rows.Count - 1).Value = 0
-                        dgvItemRaw.Item(15, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblTaxAmt), DCSApp.Gdecimal)
-                        dgvItemRaw.Item(16, dgvItemRaw.Rows.Count - 1).Value = rs.Item("ItemID")
-                        dgvItemRaw.Item(18, dgvItemRaw.Rows.Count - 1).Value = rs.Item("Prate")
-                        dgvItemRaw.Item(19, dgvItemRaw.Rows.Count - 1).Value = rs.Item("Crate")
-                        dgvItemRaw.Item(5, dgvItemRaw.Rows.Count - 1).Tag = rs.Item("grpUnitID")
-                        dgvItemRaw.Item(22, dgvItemRaw.Rows.Count - 1).Value = rs.Item("CessPer")
+                        dgvItemRaw.Item(cRawtax, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblGrossAfterItemDisc), DCSApp.Gdecimal)
+                        dgvItemRaw.Item(cRawGSTTaxPer, dgvItemRaw.Rows.Count - 1).Value = 0
+                        dgvItemRaw.Item(cRawNetAmount, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dblTaxAmt), DCSApp.Gdecimal)
+                        dgvItemRaw.Item(cRawItemID, dgvItemRaw.Rows.Count - 1).Value = rs.Item("ItemID")
+                        dgvItemRaw.Item(cRawPrate, dgvItemRaw.Rows.Count - 1).Value = rs.Item("Prate")
+                        dgvItemRaw.Item(cRawCrate, dgvItemRaw.Rows.Count - 1).Value = rs.Item("Crate")
+                        dgvItemRaw.Item(cRawUnit, dgvItemRaw.Rows.Count - 1).Tag = rs.Item("grpUnitID")
+                        dgvItemRaw.Item(cRawCCessPer, dgvItemRaw.Rows.Count - 1).Value = rs.Item("CessPer")
 
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                            dgvItemRaw.Item(22, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(rs.Item("CessPer")), DCSApp.Gdecimal)
-                            dgvItemRaw.Item(23, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(rs.Item("CompCessQty")), DCSApp.Gdecimal)
+                            dgvItemRaw.Item(cRawCCessPer, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(rs.Item("CessPer")), DCSApp.Gdecimal)
+                            dgvItemRaw.Item(cRawCCompCessQty, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(rs.Item("CompCessQty")), DCSApp.Gdecimal)
                         Else
-                            dgvItemRaw.Item(22, dgvItemRaw.Rows.Count - 1).Value = 0
-                            dgvItemRaw.Item(23, dgvItemRaw.Rows.Count - 1).Value = 0
+                            dgvItemRaw.Item(cRawCCessPer, dgvItemRaw.Rows.Count - 1).Value = 0
+                            dgvItemRaw.Item(cRawCCompCessQty, dgvItemRaw.Rows.Count - 1).Value = 0
                         End If
-                        dgvItemRaw.Item(23, dgvItemRaw.Rows.Count - 1).Value = 0
-                        dgvItemRaw.Item(25, dgvItemRaw.Rows.Count - 1).Value = 0
+                        dgvItemRaw.Item(cRawCCompCessQty, dgvItemRaw.Rows.Count - 1).Value = 0
+                        dgvItemRaw.Item(cRawCoolie, dgvItemRaw.Rows.Count - 1).Value = 0
                         ' These two columns link the raw row to its finished item and batch. The
                         ' cleanup at the top of this routine relies on them.
-                        dgvItemRaw.Item(27, dgvItemRaw.Rows.Count - 1).Value = Val(DGVItem.Item(18, j).Value)
-                        dgvItemRaw.Item(26, dgvItemRaw.Rows.Count - 1).Value = Val(DGVItem.Item(1, j).Tag)
+                        dgvItemRaw.Item(cRawFinishedItemID, dgvItemRaw.Rows.Count - 1).Value = Val(DGVItem.Item(cItemID, j).Value)
+                        dgvItemRaw.Item(cRawFinishedItemStockID, dgvItemRaw.Rows.Count - 1).Value = Val(DGVItem.Item(CItemCode, j).Tag)
 
-                        dgvItemRaw.Item(28, dgvItemRaw.Rows.Count - 1).Value = Val(rs.Item("ID"))
+                        dgvItemRaw.Item(cRawGroupItemID, dgvItemRaw.Rows.Count - 1).Value = Val(rs.Item("ID"))
 
                     isItemAdded = True
                     ' These values are not declared here, so they keep the last raw row's figures
                     ' after the loop.
-                    dblTaxPer = dgvItemRaw.Item(12, dgvItemRaw.Rows.Count - 1).Value
-                        dblQty = Val(dgvItemRaw.Item(7, dgvItemRaw.Rows.Count - 1).Value) 'modified for repacking
-                        DblRate = Val(dgvItemRaw.Item(8, dgvItemRaw.Rows.Count - 1).Value)
+                    dblTaxPer = dgvItemRaw.Item(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value
+                        dblQty = Val(dgvItemRaw.Item(cRawQty, dgvItemRaw.Rows.Count - 1).Value) 'modified for repacking
+                        DblRate = Val(dgvItemRaw.Item(cRawRate, dgvItemRaw.Rows.Count - 1).Value)
                         ' Column 10 is overwritten with quantity × rate. For example, 4 × 25 =
                         ' 100.
                         dblGrossValue = Val(dblQty) * Val(DblRate)
-                        dgvItemRaw.Item(10, dgvItemRaw.Rows.Count - 1).Value = dblGrossValue
+                        dgvItemRaw.Item(cRawGrossAmt, dgvItemRaw.Rows.Count - 1).Value = dblGrossValue
                         DblRateAfterRDiscount = DblRate
 
                         ' A value of 1 in column 17 means the rate includes tax, so the exclusive
                         ' rate is backed out first. Otherwise the rate is already exclusive.
-                        If Val(dgvItemRaw.Item(17, dgvItemRaw.Rows.Count - 1).Value) = 1 Then
+                        If Val(dgvItemRaw.Item(cRawRateinclusive, dgvItemRaw.Rows.Count - 1).Value) = 1 Then
                             DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
                         Else
                             DblRateExclusive = DblRateAfterRDiscount
                         End If
                         dblGrossValueExclusive = DblRateExclusive * dblQty
                         dbltaxableValueAfterItemDiscount = dblGrossValueExclusive
-                        dgvItemRaw.Item(11, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
+                        dgvItemRaw.Item(cRawtaxable, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
                         ' Tax is added on top of the exclusive value. For example, 100 at 5% gives
                         ' 5, so 105 goes to column 15.
                         dbltaxAmount = (dbltaxableValueAfterItemDiscount * dblTaxPer / 100)
 
 
                         dblInetamount = dbltaxAmount + dbltaxableValueAfterItemDiscount
-                        dgvItemRaw.Item(15, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dblInetamount, "")
+                        dgvItemRaw.Item(cRawNetAmount, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dblInetamount, "")
 
                         Dim dblTaxperInSlaborgObject, dbllocalRateExclusive, dblInlinetaxComponent As Double
                         dbllocalRateExclusive = DblRateExclusive

@@ -78,37 +78,37 @@ Partial Public Class frmRepacking
                     ' Columns 8 and 7 both take their width from StrColWidth(7). A stored width of
                     ' 0 hides the column instead of sizing it.
                     If mytrans.StrColWidth(7) = 0 Then
-                        DGVItem.Columns(8).Visible = False
+                        DGVItem.Columns(cEnteredQty).Visible = False
                     Else
-                        DGVItem.Columns(8).Width = Val(mytrans.StrColWidth(7))
-                        DGVItem.Columns(8).Visible = True
+                        DGVItem.Columns(cEnteredQty).Width = Val(mytrans.StrColWidth(7))
+                        DGVItem.Columns(cEnteredQty).Visible = True
                     End If
                     If mytrans.StrColWidth(7) = 0 Then
-                        DGVItem.Columns(7).Visible = False
+                        DGVItem.Columns(cStockQty).Visible = False
                     Else
-                        DGVItem.Columns(7).Width = Val(mytrans.StrColWidth(7))
-                        DGVItem.Columns(7).Visible = True
+                        DGVItem.Columns(cStockQty).Width = Val(mytrans.StrColWidth(7))
+                        DGVItem.Columns(cStockQty).Visible = True
                     End If
 
 
                     ' For this voucher kind the counted and adjusted columns cannot be typed into.
-                    DGVItem.Columns(7).ReadOnly = True
-                    DGVItem.Columns(9).ReadOnly = True
-                    DGVItem.Columns(10).ReadOnly = True
-                    DGVItem.Columns(11).ReadOnly = True
+                    DGVItem.Columns(cStockQty).ReadOnly = True
+                    DGVItem.Columns(cQty).ReadOnly = True
+                    DGVItem.Columns(cRate).ReadOnly = True
+                    DGVItem.Columns(cMRP).ReadOnly = True
 
 
                     ' Name and DataPropertyName change along with the header. Lookups by column
                     ' name therefore see AdjustedQty for this voucher kind.
-                    DGVItem.Columns(9).HeaderText = "AdjustedQty"
-                    DGVItem.Columns(9).DataPropertyName = "AdjustedQty"
-                    DGVItem.Columns(9).HeaderText = "AdjustedQty"
-                    DGVItem.Columns(9).Name = "AdjustedQty"
+                    DGVItem.Columns(cQty).HeaderText = "AdjustedQty"
+                    DGVItem.Columns(cQty).DataPropertyName = "AdjustedQty"
+                    DGVItem.Columns(cQty).HeaderText = "AdjustedQty"
+                    DGVItem.Columns(cQty).Name = "AdjustedQty"
 
                 Case Else
                     tlpPhysicalStock.Visible = False
-                    DGVItem.Columns(8).Visible = False
-                    DGVItem.Columns(7).Visible = False
+                    DGVItem.Columns(cEnteredQty).Visible = False
+                    DGVItem.Columns(cStockQty).Visible = False
             End Select
 
             mblnNoStartTrans = blnNoStartTrans

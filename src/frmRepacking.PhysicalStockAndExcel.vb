@@ -49,59 +49,59 @@ Partial Public Class frmRepacking
                 If Val(drTemp("itemID")) > 0 And Val(drTemp("itemstockID")) > 0 Then
                     AddRow(DGVItem)
                     ' The serial number is 1-based, taken from the row count right after AddRow.
-                    DGVItem(0, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
-                    DGVItem(1, DGVItem.Rows.Count - 1).Value = drTemp("ItemCode")
-                    DGVItem(1, DGVItem.Rows.Count - 1).Tag = Val(drTemp("itemstockID"))
+                    DGVItem(CSlNo, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
+                    DGVItem(CItemCode, DGVItem.Rows.Count - 1).Value = drTemp("ItemCode")
+                    DGVItem(CItemCode, DGVItem.Rows.Count - 1).Tag = Val(drTemp("itemstockID"))
 
-                    DGVItem(2, DGVItem.Rows.Count - 1).Value = drTemp("ItemName")
-                    DGVItem(2, DGVItem.Rows.Count - 1).Tag = Val(drTemp("itemID"))
-                    DGVItem(2, DGVItem.Rows.Count - 1).Tag = Val(drTemp("itemStockID"))
+                    DGVItem(CItemName, DGVItem.Rows.Count - 1).Value = drTemp("ItemName")
+                    DGVItem(CItemName, DGVItem.Rows.Count - 1).Tag = Val(drTemp("itemID"))
+                    DGVItem(CItemName, DGVItem.Rows.Count - 1).Tag = Val(drTemp("itemStockID"))
 
-                    DGVItem(3, DGVItem.Rows.Count - 1).Value = drTemp("BatchUnique")
+                    DGVItem(cBarCode, DGVItem.Rows.Count - 1).Value = drTemp("BatchUnique")
                     If Val(drTemp("BlnExpiry")) = 1 And IsDate(drTemp("ExpiryDate")) = True Then
-                        DGVItem(4, DGVItem.Rows.Count - 1).Value = FormatDateTime(drTemp("ExpiryDate"), DateFormat.ShortDate)
+                        DGVItem(CExpiry, DGVItem.Rows.Count - 1).Value = FormatDateTime(drTemp("ExpiryDate"), DateFormat.ShortDate)
                     Else
-                        DGVItem(4, DGVItem.Rows.Count - 1).Value = ""
+                        DGVItem(CExpiry, DGVItem.Rows.Count - 1).Value = ""
                     End If
-                    DGVItem(5, DGVItem.Rows.Count - 1).Value = drTemp("Unitname")
+                    DGVItem(CUnit, DGVItem.Rows.Count - 1).Value = drTemp("Unitname")
 
-                    DGVItem(6, DGVItem.Rows.Count - 1).Value = ""
+                    DGVItem(CSerialNo, DGVItem.Rows.Count - 1).Value = ""
                     ' Column 7 is the book stock and column 8 the actual count. The export writes
                     ' them as StockQty and ActualQty.
-                    DGVItem(7, DGVItem.Rows.Count - 1).Value = Val(drTemp("Qty"))
-                    DGVItem(8, DGVItem.Rows.Count - 1).Value = Val(drTemp("Qty"))
+                    DGVItem(cStockQty, DGVItem.Rows.Count - 1).Value = Val(drTemp("Qty"))
+                    DGVItem(cEnteredQty, DGVItem.Rows.Count - 1).Value = Val(drTemp("Qty"))
 
                     ' Fill types 6 and above start the actual quantity at 0 instead of the book
                     ' stock, so every counted item must be entered. This includes 8, which has no
                     ' quantity filter.
                     If cmbFillType.SelectedIndex >= 6 Then
-                        DGVItem(8, DGVItem.Rows.Count - 1).Value = 0
+                        DGVItem(cEnteredQty, DGVItem.Rows.Count - 1).Value = 0
                     End If
 
                     ' The entry quantity starts at 0, so the gross, taxable and net values worked
                     ' out below are 0 for every freshly filled row. For example, 0 x rate 50 = 0.
-                    DGVItem(9, DGVItem.Rows.Count - 1).Value = Val(0)
+                    DGVItem(cQty, DGVItem.Rows.Count - 1).Value = Val(0)
 
-                    DGVItem(10, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(drTemp("Prate").ToString), "")
+                    DGVItem(cRate, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(drTemp("Prate").ToString), "")
                     ' The tag keeps the purchase rate as first loaded.
-                    DGVItem(10, DGVItem.Rows.Count - 1).Tag = DGVItem(10, DGVItem.Rows.Count - 1).Value
+                    DGVItem(cRate, DGVItem.Rows.Count - 1).Tag = DGVItem(cRate, DGVItem.Rows.Count - 1).Value
 
                     Dim DblMRP As Double
                     DblMRP = drTemp("MRP")
 
-                    DGVItem(11, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(DblMRP), DCSApp.Gdecimal)
-                    DGVItem(26, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(DblMRP), DCSApp.Gdecimal)
+                    DGVItem(cMRP, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(DblMRP), DCSApp.Gdecimal)
+                    DGVItem(cStockMRP, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(DblMRP), DCSApp.Gdecimal)
 
 
-                    DGVItem(12, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowGrossValue), DCSApp.Gdecimal)
+                    DGVItem(cGrossAmt, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowGrossValue), DCSApp.Gdecimal)
 
                     ' Tax mode 0 means no tax. Mode 1 applies the single percent typed in
                     ' txtTaxPer to every row. Mode 2 uses each item's own rate. Any other mode
                     ' gives 0 and clears txtTaxPer.
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                        DGVItem(14, DGVItem.Rows.Count - 1).Value = 0
+                        DGVItem(ctaxPer, DGVItem.Rows.Count - 1).Value = 0
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
-                        DGVItem(14, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
+                        DGVItem(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPer.Text), DCSApp.Gdecimal)
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
 
                         Dim DblIGSTTaxPer As Double
@@ -121,52 +121,52 @@ Partial Public Class frmRepacking
                         End If
 
 
-                        DGVItem(14, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(DblIGSTTaxPer), DCSApp.Gdecimal)
+                        DGVItem(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(DblIGSTTaxPer), DCSApp.Gdecimal)
                     Else
-                        DGVItem(14, DGVItem.Rows.Count - 1).Value = 0
+                        DGVItem(ctaxPer, DGVItem.Rows.Count - 1).Value = 0
                         txtTaxPer.Text = 0
                     End If
 
                     Select Case mytrans.MParentVchTypeID
                         Case 20
-                            DGVItem(19, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(drTemp("RateInclusivePurchase"))), DCSApp.Gdecimal)
+                            DGVItem(cRateinclusive, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(drTemp("RateInclusivePurchase"))), DCSApp.Gdecimal)
                         Case Else
-                            DGVItem(19, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(drTemp("RateInclusivePurchase"))), DCSApp.Gdecimal)
+                            DGVItem(cRateinclusive, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(drTemp("RateInclusivePurchase"))), DCSApp.Gdecimal)
                     End Select
 
-                    DGVItem(15, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowGrossValueExclusive), DCSApp.Gdecimal)
+                    DGVItem(ctax, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowGrossValueExclusive), DCSApp.Gdecimal)
 
-                    DGVItem(16, DGVItem.Rows.Count - 1).Value = 0
-                    DGVItem(17, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowNetAmount), DCSApp.Gdecimal)
-                    DGVItem(18, DGVItem.Rows.Count - 1).Value = drTemp("ItemID")
+                    DGVItem(cGSTTaxPer, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem(cNetAmount, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dblRowNetAmount), DCSApp.Gdecimal)
+                    DGVItem(cItemID, DGVItem.Rows.Count - 1).Value = drTemp("ItemID")
 
-                    DGVItem(20, DGVItem.Rows.Count - 1).Value = drTemp("Prate")
-                    DGVItem(21, DGVItem.Rows.Count - 1).Value = drTemp("Crate")
-                    DGVItem(5, DGVItem.Rows.Count - 1).Tag = drTemp("UnitID")
+                    DGVItem(cPrate, DGVItem.Rows.Count - 1).Value = drTemp("Prate")
+                    DGVItem(cCrate, DGVItem.Rows.Count - 1).Value = drTemp("Crate")
+                    DGVItem(CUnit, DGVItem.Rows.Count - 1).Tag = drTemp("UnitID")
 
-                    DGVItem(24, DGVItem.Rows.Count - 1).Value = drTemp("CessPer")
+                    DGVItem(cCCessPer, DGVItem.Rows.Count - 1).Value = drTemp("CessPer")
 
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                        DGVItem(24, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(drTemp("CessPer")), DCSApp.Gdecimal)
-                        DGVItem(25, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(drTemp("CompCessQty")), DCSApp.Gdecimal)
+                        DGVItem(cCCessPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(drTemp("CessPer")), DCSApp.Gdecimal)
+                        DGVItem(cCCompCessQty, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(drTemp("CompCessQty")), DCSApp.Gdecimal)
                     Else
-                        DGVItem(24, DGVItem.Rows.Count - 1).Value = 0
-                        DGVItem(25, DGVItem.Rows.Count - 1).Value = 0
+                        DGVItem(cCCessPer, DGVItem.Rows.Count - 1).Value = 0
+                        DGVItem(cCCompCessQty, DGVItem.Rows.Count - 1).Value = 0
                     End If
-                    DGVItem(27, DGVItem.Rows.Count - 1).Value = 0
+                    DGVItem(cCoolie, DGVItem.Rows.Count - 1).Value = 0
 
                     Added = True
-                    dblTaxPer = DGVItem(14, DGVItem.Rows.Count - 1).Value
-                    dblQty = Val(DGVItem(9, DGVItem.Rows.Count - 1).Value)
-                    DblRate = Val(DGVItem(10, DGVItem.Rows.Count - 1).Value)
+                    dblTaxPer = DGVItem(ctaxPer, DGVItem.Rows.Count - 1).Value
+                    dblQty = Val(DGVItem(cQty, DGVItem.Rows.Count - 1).Value)
+                    DblRate = Val(DGVItem(cRate, DGVItem.Rows.Count - 1).Value)
                     dblGrossValue = Val(dblQty) * Val(DblRate)
 
-                    DGVItem(12, DGVItem.Rows.Count - 1).Value = dblGrossValue
+                    DGVItem(cGrossAmt, DGVItem.Rows.Count - 1).Value = dblGrossValue
 
                     DblRateAfterRDiscount = DblRate
                     ' A value of 1 in column 19 means the rate includes tax, so the tax is taken
                     ' out through GetRateExclusive. Otherwise the rate is used as exclusive.
-                    If Val(DGVItem(19, DGVItem.Rows.Count - 1).Value) = 1 Then
+                    If Val(DGVItem(cRateinclusive, DGVItem.Rows.Count - 1).Value) = 1 Then
                         DblRateExclusive = GetRateExclusive(DblRateAfterRDiscount, dblTaxPer, 0, 0, 0, 0)
                     Else
                         DblRateExclusive = DblRateAfterRDiscount
@@ -174,14 +174,14 @@ Partial Public Class frmRepacking
                     dblGrossValueExclusive = DblRateExclusive * dblQty
 
                     dbltaxableValueAfterItemDiscount = dblGrossValueExclusive
-                    DGVItem(13, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
+                    DGVItem(ctaxable, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxableValueAfterItemDiscount), DCSApp.Gdecimal)
                     ' Tax is charged on the exclusive value. For example, 100 at 18% gives 18 tax
                     ' and a net of 118.
                     dbltaxAmount = dbltaxableValueAfterItemDiscount * dblTaxPer / 100
 
                     dblInetamount = dbltaxAmount + dbltaxableValueAfterItemDiscount
 
-                    DGVItem(17, DGVItem.Rows.Count - 1).Value = FormatAmt(dblInetamount, "")
+                    DGVItem(cNetAmount, DGVItem.Rows.Count - 1).Value = FormatAmt(dblInetamount, "")
 
 
                     Dim Rate As Double
@@ -261,15 +261,15 @@ Partial Public Class frmRepacking
         ' Stops at RowCount - 2 to leave out the blank entry row that the fill always appends
         ' last.
         For i = 0 To DGVItem.RowCount - 2
-            xlSheet.Cells(i + 2, 1) = DGVItem(1, i).Value.ToString
-            xlSheet.Cells(i + 2, 2) = DGVItem(2, i).Value.ToString
+            xlSheet.Cells(i + 2, 1) = DGVItem(CItemCode, i).Value.ToString
+            xlSheet.Cells(i + 2, 2) = DGVItem(CItemName, i).Value.ToString
             ' Set the barcode cell to text before writing it, so Excel keeps leading zeros and
             ' long digit strings instead of converting them to numbers.
             xlSheet.Cells(i + 2, 3).NumberFormat = "@"
-            xlSheet.Cells(i + 2, 3) = DGVItem(3, i).Value.ToString
-            xlSheet.Cells(i + 2, 4) = DGVItem(4, i).Value.ToString
-            xlSheet.Cells(i + 2, 5) = DGVItem(7, i).Value.ToString
-            xlSheet.Cells(i + 2, 6) = DGVItem(8, i).Value.ToString
+            xlSheet.Cells(i + 2, 3) = DGVItem(cBarCode, i).Value.ToString
+            xlSheet.Cells(i + 2, 4) = DGVItem(CExpiry, i).Value.ToString
+            xlSheet.Cells(i + 2, 5) = DGVItem(cStockQty, i).Value.ToString
+            xlSheet.Cells(i + 2, 6) = DGVItem(cEnteredQty, i).Value.ToString
             ' ActualQty is the only unlocked column. Once the sheet is protected, only the counted
             ' quantities can be edited.
             xlSheet.Range(xlSheet.Cells(i + 2, 6), xlSheet.Cells(i + 2, 6)).Locked = False

@@ -49,30 +49,30 @@ Partial Public Class frmRepacking
 
             totalInclusiveBillAmount = dblInetamount
             For i As Integer = 0 To DGVItem.Rows.Count - 1
-                If Not (DGVItem.Item(2, i).Value Is Nothing) Then
+                If Not (DGVItem.Item(CItemName, i).Value Is Nothing) Then
                     ' The Tag must be set whenever column 2 has a value. A Nothing Tag throws here
                     ' and stops the whole recalculation in the Catch below.
-                    If Val(DGVItem.Item(2, i).Tag.ToString) > 0 Then
-                        If IsDBNull(DGVItem.Item(9, i).Value) Then DGVItem.Item(9, i).Value = 0
+                    If Val(DGVItem.Item(CItemName, i).Tag.ToString) > 0 Then
+                        If IsDBNull(DGVItem.Item(cQty, i).Value) Then DGVItem.Item(cQty, i).Value = 0
                         If (MParentVchTypeID = 41) Then
                             ' For parent voucher type 41, the quantity is always recomputed as
                             ' column 8 minus column 7, overwriting any entered value.
-                            DGVItem.Item(9, i).Value = Val(DGVItem.Item(8, i).Value) - Val(DGVItem.Item(7, i).Value)
+                            DGVItem.Item(cQty, i).Value = Val(DGVItem.Item(cEnteredQty, i).Value) - Val(DGVItem.Item(cStockQty, i).Value)
                         End If
-                        RatePerQty = Val(DGVItem.Item(10, i).Value.ToString)
+                        RatePerQty = Val(DGVItem.Item(cRate, i).Value.ToString)
 
-                        tot_qty = Val(DGVItem.Item(9, i).Value.ToString)
+                        tot_qty = Val(DGVItem.Item(cQty, i).Value.ToString)
 
                         ' Sums row quantities from column 9. The result is shown in footer cell 1.
                         IntotalAmount = IntotalAmount + tot_qty
-                        DGVItem.Item(0, i).Value = i + 1
+                        DGVItem.Item(CSlNo, i).Value = i + 1
                         RateWithoutSchemeDiscount = RatePerQty
-                        rowSchPerc = Val(DGVItem.Item(14, i).Value.ToString)
-                        rowDisPerc = Val(DGVItem.Item(24, i).Value.ToString)
-                        rowSchRs = Val(DGVItem.Item(25, i).Value.ToString)
+                        rowSchPerc = Val(DGVItem.Item(ctaxPer, i).Value.ToString)
+                        rowDisPerc = Val(DGVItem.Item(cCCessPer, i).Value.ToString)
+                        rowSchRs = Val(DGVItem.Item(cCCompCessQty, i).Value.ToString)
                         ' Either the text YES or the number 1 in column 19 sends the rate through
                         ' GetRateExclusive with the combined percentages of columns 24 and 14.
-                        If DGVItem.Item(19, i).Value.ToString.ToUpper = "YES" Or Val(DGVItem.Item(19, i).Value.ToString) = 1 Then
+                        If DGVItem.Item(cRateinclusive, i).Value.ToString.ToUpper = "YES" Or Val(DGVItem.Item(cRateinclusive, i).Value.ToString) = 1 Then
                             RateWithoutGridDiscount = GetRateExclusive(Val(RateWithoutSchemeDiscount), Val(rowDisPerc + rowSchPerc), 0, 0, 0, 0)
                         Else
                             RateWithoutGridDiscount = Val(RateWithoutSchemeDiscount)
@@ -81,26 +81,26 @@ Partial Public Class frmRepacking
 
                         amountWithoutGridDiscount = RateWithoutGridDiscount * tot_qty
 
-                        DGVItem.Item(12, i).Value = amountWithoutGridDiscount
+                        DGVItem.Item(cGrossAmt, i).Value = amountWithoutGridDiscount
                         totalAmountWithoutGridDiscount += amountWithoutGridDiscount
 
                         ' Same product as above, so columns 12 and 22 both start as rate ×
                         ' quantity.
                         amountWithoutSchemeDiscount = tot_qty * RateWithoutGridDiscount
-                        DGVItem.Item(22, i).Value = amountWithoutSchemeDiscount
+                        DGVItem.Item(cGrossValueAfterRateDiscount, i).Value = amountWithoutSchemeDiscount
                         totalRateWithoutGridDiscount += Val(amountWithoutSchemeDiscount)
                         rowAmountWithoutSchemeDiscount = amountWithoutSchemeDiscount
                         totalAmountWithoutSchemeDiscount += rowAmountWithoutSchemeDiscount
 
 
                         rowTaxableAmount = rowAmountWithoutSchemeDiscount
-                        DGVItem.Item(22, i).Value = rowTaxableAmount
+                        DGVItem.Item(cGrossValueAfterRateDiscount, i).Value = rowTaxableAmount
                         ' Column 14 > 0 marks the row as taxable. Otherwise the whole amount is
                         ' exempt and goes to column 23.
-                        If Val(DGVItem.Item(14, i).Value.ToString) > 0 Then 'sch percent
+                        If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then 'sch percent
                             rowNonTaxableVal = 0
                             ' Example: taxable 200 at 5% gives a tax of 10.
-                            rowTxPerc = rowTaxableAmount * Val(Val(DGVItem.Item(14, i).Value.ToString)) / 100
+                            rowTxPerc = rowTaxableAmount * Val(Val(DGVItem.Item(ctaxPer, i).Value.ToString)) / 100
                             TotalSchAmount += rowTaxableAmount
                         Else
                             rowTxPerc = 0
@@ -109,47 +109,47 @@ Partial Public Class frmRepacking
                         End If
 
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                            DGVItem.Item(13, i).Value = 0 'tax mode exec
-                            DGVItem.Item(23, i).Value = rowTaxableAmount
-                            DGVItem.Item(15, i).Value = 0 ' cgst amt = 0
-                            DGVItem.Item(16, i).Value = 0
-                            DGVItem.Item(16, i).Tag = 0
+                            DGVItem.Item(ctaxable, i).Value = 0 'tax mode exec
+                            DGVItem.Item(cNonTaxable, i).Value = rowTaxableAmount
+                            DGVItem.Item(ctax, i).Value = 0 ' cgst amt = 0
+                            DGVItem.Item(cGSTTaxPer, i).Value = 0
+                            DGVItem.Item(cGSTTaxPer, i).Tag = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then 'tax mode on net amount
 
-                            If Val(DGVItem.Item(14, i).Value.ToString) > 0 Then
-                                DGVItem.Item(13, i).Value = rowTaxableAmount 'tax Appl on qty×rate - grid discount(Net Amount)
-                                DGVItem.Item(23, i).Value = 0
+                            If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
+                                DGVItem.Item(ctaxable, i).Value = rowTaxableAmount 'tax Appl on qty×rate - grid discount(Net Amount)
+                                DGVItem.Item(cNonTaxable, i).Value = 0
                             Else
-                                DGVItem.Item(23, i).Value = rowTaxableAmount 'tax Appl on qty×rate - grid discount(Net Amount)
-                                DGVItem.Item(13, i).Value = 0
+                                DGVItem.Item(cNonTaxable, i).Value = rowTaxableAmount 'tax Appl on qty×rate - grid discount(Net Amount)
+                                DGVItem.Item(ctaxable, i).Value = 0
                             End If
 
-                            DGVItem.Item(16, i).Value = 0
-                            DGVItem.Item(16, i).Tag = 0
+                            DGVItem.Item(cGSTTaxPer, i).Value = 0
+                            DGVItem.Item(cGSTTaxPer, i).Tag = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then 'tax Appl on qty×rate - grid discount(taxable Amount+tax)
-                            If Val(DGVItem.Item(14, i).Value.ToString) > 0 Then
-                                DGVItem.Item(13, i).Value = rowTaxableAmount 'tax Appl on qty×rate - grid discount(Net Amount)
-                                DGVItem.Item(23, i).Value = 0
+                            If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
+                                DGVItem.Item(ctaxable, i).Value = rowTaxableAmount 'tax Appl on qty×rate - grid discount(Net Amount)
+                                DGVItem.Item(cNonTaxable, i).Value = 0
 
                             Else
-                                DGVItem.Item(23, i).Value = rowTaxableAmount
-                                DGVItem.Item(13, i).Value = 0
+                                DGVItem.Item(cNonTaxable, i).Value = rowTaxableAmount
+                                DGVItem.Item(ctaxable, i).Value = 0
                             End If
 
-                            DGVItem.Item(15, i).Value = rowTxPerc 'cgst = rateperqty*num of tax/100 (Same rate)
-                            DGVItem.Item(16, i).Value = rowTxPerc 'igst = rateperqty*num of tax/100 (Same rate)
+                            DGVItem.Item(ctax, i).Value = rowTxPerc 'cgst = rateperqty*num of tax/100 (Same rate)
+                            DGVItem.Item(cGSTTaxPer, i).Value = rowTxPerc 'igst = rateperqty*num of tax/100 (Same rate)
                             ' The Tag keeps the tax percent next to the tax amount in column 16.
-                            DGVItem.Item(16, i).Tag = Val(DGVItem.Item(14, i).Value.ToString)
+                            DGVItem.Item(cGSTTaxPer, i).Tag = Val(DGVItem.Item(ctaxPer, i).Value.ToString)
 
 
                         End If
 
 
                         totalSGSTTaxAmount += rowTxPerc
-                        DGVItem.Item(17, i).Value = rowTaxableAmount + rowTxPerc
+                        DGVItem.Item(cNetAmount, i).Value = rowTaxableAmount + rowTxPerc
 
 
-                        totalInclusiveBillAmount = Val(totalInclusiveBillAmount) + DGVItem.Item(17, i).Value
+                        totalInclusiveBillAmount = Val(totalInclusiveBillAmount) + DGVItem.Item(cNetAmount, i).Value
                     End If
 
                 End If
@@ -171,84 +171,84 @@ Partial Public Class frmRepacking
             ' This pass does not check the Tag of column 2, so every row with a value in column 2
             ' is counted, including rows the first pass skipped.
             For i As Integer = 0 To DGVItem.Rows.Count - 1
-                If Not DGVItem.Item(2, i).Value Is Nothing Then
+                If Not DGVItem.Item(CItemName, i).Value Is Nothing Then
 
-                    rowSchPerc = Val(DGVItem.Item(14, i).Value.ToString)
-                    rowDisPerc = Val(DGVItem.Item(24, i).Value.ToString)
-                    rowSchRs = Val(DGVItem.Item(25, i).Value.ToString)
-                    rowAmountWithoutSchemeDiscount = Val(DGVItem.Item(22, i).Value)
+                    rowSchPerc = Val(DGVItem.Item(ctaxPer, i).Value.ToString)
+                    rowDisPerc = Val(DGVItem.Item(cCCessPer, i).Value.ToString)
+                    rowSchRs = Val(DGVItem.Item(cCCompCessQty, i).Value.ToString)
+                    rowAmountWithoutSchemeDiscount = Val(DGVItem.Item(cGrossValueAfterRateDiscount, i).Value)
 
                     ' Each row keeps either a taxable amount (column 13) or an exempt amount
                     ' (column 23), never both. Column 14 > 0 outside tax mode 0 decides which.
-                    If Val(DGVItem.Item(14, i).Value.ToString) > 0 And cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
-                        rowTaxableVal = Val(DGVItem.Item(13, i).Value)
+                    If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 And cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
+                        rowTaxableVal = Val(DGVItem.Item(ctaxable, i).Value)
                         rowNonTaxableVal = 0
                     Else
-                        rowNonTaxableVal = Val(DGVItem.Item(23, i).Value)
+                        rowNonTaxableVal = Val(DGVItem.Item(cNonTaxable, i).Value)
                         rowTaxableVal = 0
                     End If
 
-                    DGVItem.Item(13, i).Value = rowTaxableVal
-                    DGVItem.Item(23, i).Value = rowNonTaxableVal
+                    DGVItem.Item(ctaxable, i).Value = rowTaxableVal
+                    DGVItem.Item(cNonTaxable, i).Value = rowNonTaxableVal
 
                     ' Tax is taken from column 13 only, so exempt rows always get zero tax.
                     ' Example: 200 × 5 / 100 = 10.
-                    rowTxPerc = Val(DGVItem.Item(13, i).Value) * Val(DGVItem.Item(14, i).Value) / 100
+                    rowTxPerc = Val(DGVItem.Item(ctaxable, i).Value) * Val(DGVItem.Item(ctaxPer, i).Value) / 100
                     ' The discount percent applies only to the taxable amount.
-                    rowDisRs = Val(DGVItem.Item(13, i).Value) * Val(rowDisPerc) / 100
+                    rowDisRs = Val(DGVItem.Item(ctaxable, i).Value) * Val(rowDisPerc) / 100
                     ' The scheme amount is per unit. Example: quantity 4 × Rs 2.5 = 10.
-                    rowSchAmt = Val(DGVItem.Item(9, i).Value) * Val(rowSchRs)
+                    rowSchAmt = Val(DGVItem.Item(cQty, i).Value) * Val(rowSchRs)
 
-                    DGVItem.Item(24, i).Tag = rowDisRs
-                    DGVItem.Item(25, i).Tag = rowSchAmt
+                    DGVItem.Item(cCCessPer, i).Tag = rowDisRs
+                    DGVItem.Item(cCCompCessQty, i).Tag = rowSchAmt
 
                     taxpercval1 += rowDisRs
                     totalRowSchAmount += rowSchAmt
 
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
 
-                        DGVItem.Item(13, i).Value = 0
-                        DGVItem.Item(15, i).Value = 0
-                        DGVItem.Item(16, i).Value = 0
+                        DGVItem.Item(ctaxable, i).Value = 0
+                        DGVItem.Item(ctax, i).Value = 0
+                        DGVItem.Item(cGSTTaxPer, i).Value = 0
 
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then 'tax mode on net amount
-                        If Val(DGVItem.Item(14, i).Value.ToString) > 0 Then
-                            DGVItem.Item(13, i).Value = Val(DGVItem.Item(13, i).Value)
-                            DGVItem.Item(23, i).Value = 0
+                        If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
+                            DGVItem.Item(ctaxable, i).Value = Val(DGVItem.Item(ctaxable, i).Value)
+                            DGVItem.Item(cNonTaxable, i).Value = 0
                         Else
-                            DGVItem.Item(23, i).Value = Val(DGVItem.Item(23, i).Value)
-                            DGVItem.Item(13, i).Value = 0
+                            DGVItem.Item(cNonTaxable, i).Value = Val(DGVItem.Item(cNonTaxable, i).Value)
+                            DGVItem.Item(ctaxable, i).Value = 0
                         End If
 
-                        DGVItem.Item(15, i).Value = rowTxPerc 'cgst = rateperqty*num of tax/100 (Same rate)
-                        DGVItem.Item(16, i).Value = 0
+                        DGVItem.Item(ctax, i).Value = rowTxPerc 'cgst = rateperqty*num of tax/100 (Same rate)
+                        DGVItem.Item(cGSTTaxPer, i).Value = 0
 
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then 'tax Appl on qty×rate - grid discount(taxable Amount+tax)
-                        DGVItem.Item(15, i).Value = rowTxPerc 'cgst = rateperqty*num of tax/100 (Same rate)
-                        If Val(DGVItem.Item(14, i).Value.ToString) > 0 Then
-                            DGVItem.Item(13, i).Value = Val(DGVItem.Item(13, i).Value)
-                            DGVItem.Item(23, i).Value = 0
+                        DGVItem.Item(ctax, i).Value = rowTxPerc 'cgst = rateperqty*num of tax/100 (Same rate)
+                        If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
+                            DGVItem.Item(ctaxable, i).Value = Val(DGVItem.Item(ctaxable, i).Value)
+                            DGVItem.Item(cNonTaxable, i).Value = 0
                         Else
-                            DGVItem.Item(23, i).Value = Val(DGVItem.Item(23, i).Value)
-                            DGVItem.Item(13, i).Value = 0
+                            DGVItem.Item(cNonTaxable, i).Value = Val(DGVItem.Item(cNonTaxable, i).Value)
+                            DGVItem.Item(ctaxable, i).Value = 0
                         End If
-                        DGVItem.Item(16, i).Value = rowTxPerc
+                        DGVItem.Item(cGSTTaxPer, i).Value = rowTxPerc
                     End If
 
-                    TotaltaxValue += Val(DGVItem.Item(16, i).Value)
+                    TotaltaxValue += Val(DGVItem.Item(cGSTTaxPer, i).Value)
                     totalSGSTTaxAmount += rowTxPerc
-                    TotalSchAmount += Val(DGVItem.Item(13, i).Value)
-                    totalIGSTTaxAmount += Val(DGVItem.Item(23, i).Value)
+                    TotalSchAmount += Val(DGVItem.Item(ctaxable, i).Value)
+                    totalIGSTTaxAmount += Val(DGVItem.Item(cNonTaxable, i).Value)
                     ' Row total is taxable + exempt + tax (column 15) + discount Rs + scheme
                     ' amount. Example: 200 + 0 + 10 + 0 + 0 = 210.
-                    DGVItem.Item(17, i).Value = FormatAmt(Val(DGVItem.Item(13, i).Value) + Val(DGVItem.Item(23, i).Value) + Val(DGVItem.Item(15, i).Value) + Val(rowDisRs) + Val(rowSchAmt), "")
+                    DGVItem.Item(cNetAmount, i).Value = FormatAmt(Val(DGVItem.Item(ctaxable, i).Value) + Val(DGVItem.Item(cNonTaxable, i).Value) + Val(DGVItem.Item(ctax, i).Value) + Val(rowDisRs) + Val(rowSchAmt), "")
 
                     ' The bill total is built from the formatted column 17 text, so it must still
                     ' parse through Val.
-                    totalInclusiveBillAmount = Val(totalInclusiveBillAmount) + Val(DGVItem.Item(17, i).Value)
+                    totalInclusiveBillAmount = Val(totalInclusiveBillAmount) + Val(DGVItem.Item(cNetAmount, i).Value)
 
 
-                    tot_qty = Val(DGVItem.Item(9, i).Value.ToString)
+                    tot_qty = Val(DGVItem.Item(cQty, i).Value.ToString)
                 End If
 
             Next
@@ -282,22 +282,22 @@ Partial Public Class frmRepacking
             Dim transagstqun As Double
             ' This loop runs over every row, including rows the earlier passes skipped.
             For i As Integer = 0 To DGVItem.Rows.Count - 1
-                tottaxableAmount = Val(DGVItem.Item(13, i).Value) + Val(DGVItem.Item(23, i).Value)
+                tottaxableAmount = Val(DGVItem.Item(ctaxable, i).Value) + Val(DGVItem.Item(cNonTaxable, i).Value)
                 ratebeforescheme = 0
 
                 rateaftrscheme = 0
-                transagstqun = Val(DGVItem.Item(9, i).Value)
+                transagstqun = Val(DGVItem.Item(cQty, i).Value)
                 ' Per-unit rate = (taxable + exempt) / quantity. Example: 200 / 4 = 50. A zero
                 ' amount leaves the rate at 0. A positive amount over a zero quantity gives
                 ' Infinity in Double arithmetic rather than an exception.
-                If tottaxableAmount > 0 Then ratebeforescheme = tottaxableAmount / Val(DGVItem.Item(9, i).Value)
+                If tottaxableAmount > 0 Then ratebeforescheme = tottaxableAmount / Val(DGVItem.Item(cQty, i).Value)
 
 
                 ratebeforescheme = ratebeforescheme + rateaftrscheme
-                DGVItem.Item(21, i).Value = ratebeforescheme
+                DGVItem.Item(cCrate, i).Value = ratebeforescheme
 
 
-                Dim TotExclusiveAmount As Double = Val(DGVItem.Item(11, i).Value) * transagstqun - Val(DGVItem.Item(10, i).Value) * transagstqun
+                Dim TotExclusiveAmount As Double = Val(DGVItem.Item(cMRP, i).Value) * transagstqun - Val(DGVItem.Item(cRate, i).Value) * transagstqun
 
             Next
 

@@ -182,7 +182,7 @@ Partial Public Class frmRepacking
                 isUpdate = True
                 ' For an existing line only the quantity accumulates, for example 2 already there
                 ' plus 3 entered gives 5. Rate, serial and amounts on that line stay as they were.
-                dgvItemRaw(7, rowIndex).Value = Val(dgvItemRaw(7, rowIndex).Value) + Val(txtQtyRaw.Text)
+                dgvItemRaw(cRawQty, rowIndex).Value = Val(dgvItemRaw(cRawQty, rowIndex).Value) + Val(txtQtyRaw.Text)
             End If
 
 
@@ -193,53 +193,53 @@ Partial Public Class frmRepacking
                 End If
                 ' A last row whose column 1 Tag is 0 is treated as empty and reused. Any other
                 ' last row gets a new row appended after it.
-                If Val(dgvItemRaw(1, dgvItemRaw.RowCount - 1).Tag) <> 0 Then
+                If Val(dgvItemRaw(cRawItemCode, dgvItemRaw.RowCount - 1).Tag) <> 0 Then
                     AddRow(dgvItemRaw)
                 End If
 
 
                 ' The line number equals the row count, so lines read 1..n while rows are only
                 ' appended.
-                dgvItemRaw(0, dgvItemRaw.Rows.Count - 1).Value = dgvItemRaw.Rows.Count
-                dgvItemRaw(1, dgvItemRaw.Rows.Count - 1).Value = txtSearchRaw.Text.ToString
-                dgvItemRaw(1, dgvItemRaw.Rows.Count - 1).Tag = Val(txtSearchRaw.Tag)
-                dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Value = txtItemNameRaw.Text.ToString
-                dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Tag = txtItemNameRaw.Tag
+                dgvItemRaw(cRawSlNo, dgvItemRaw.Rows.Count - 1).Value = dgvItemRaw.Rows.Count
+                dgvItemRaw(cRawItemCode, dgvItemRaw.Rows.Count - 1).Value = txtSearchRaw.Text.ToString
+                dgvItemRaw(cRawItemCode, dgvItemRaw.Rows.Count - 1).Tag = Val(txtSearchRaw.Tag)
+                dgvItemRaw(cRawItemName, dgvItemRaw.Rows.Count - 1).Value = txtItemNameRaw.Text.ToString
+                dgvItemRaw(cRawItemName, dgvItemRaw.Rows.Count - 1).Tag = txtItemNameRaw.Tag
 
                 ' A missing item Tag is stored as 0 instead of Nothing.
                 If txtItemNameRaw.Tag IsNot Nothing Then
-                    dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Tag = txtItemNameRaw.Tag
+                    dgvItemRaw(cRawItemName, dgvItemRaw.Rows.Count - 1).Tag = txtItemNameRaw.Tag
                 Else
-                    dgvItemRaw(2, dgvItemRaw.Rows.Count - 1).Tag = 0
+                    dgvItemRaw(cRawItemName, dgvItemRaw.Rows.Count - 1).Tag = 0
                 End If
-                dgvItemRaw(3, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 2).Value
-                dgvItemRaw(4, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 3).Value
-                dgvItemRaw(5, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 6).Value
+                dgvItemRaw(cRawBarCode, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 2).Value
+                dgvItemRaw(cRawExpiry, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 3).Value
+                dgvItemRaw(cRawUnit, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 6).Value
                 Dim dblrate As Double = Val(dgvItemMasterRaw(1, 10).Value)
-                dgvItemRaw(6, dgvItemRaw.Rows.Count - 1).Value = txtSerialNoRaw.Text
-                dgvItemRaw(7, dgvItemRaw.Rows.Count - 1).Value = Val(txtQtyRaw.Text)
-                dgvItemRaw(8, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtRateRaw.Text), "")
+                dgvItemRaw(cRawSerialNo, dgvItemRaw.Rows.Count - 1).Value = txtSerialNoRaw.Text
+                dgvItemRaw(cRawQty, dgvItemRaw.Rows.Count - 1).Value = Val(txtQtyRaw.Text)
+                dgvItemRaw(cRawRate, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtRateRaw.Text), "")
                 ' The Tag keeps the formatted entered rate next to the displayed value.
-                dgvItemRaw(8, dgvItemRaw.Rows.Count - 1).Tag = dgvItemRaw(8, dgvItemRaw.Rows.Count - 1).Value
-                dgvItemRaw(9, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dgvItemMasterRaw(1, 5).Value), DCSApp.Gdecimal)
-                dgvItemRaw(24, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dgvItemMasterRaw(1, 5).Value), DCSApp.Gdecimal)
+                dgvItemRaw(cRawRate, dgvItemRaw.Rows.Count - 1).Tag = dgvItemRaw(cRawRate, dgvItemRaw.Rows.Count - 1).Value
+                dgvItemRaw(cRawMRP, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dgvItemMasterRaw(1, 5).Value), DCSApp.Gdecimal)
+                dgvItemRaw(cRawStockMRP, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dgvItemMasterRaw(1, 5).Value), DCSApp.Gdecimal)
                 ' These three amounts come from form-level fields, not from the text boxes. They
                 ' must be current for the quantity and rate at the moment the line is added.
-                dgvItemRaw(10, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dblGrossValueAfterRateDiscount, DCSApp.Gdecimal)
-                dgvItemRaw(11, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dbltaxableValueAfterItemDiscount, DCSApp.Gdecimal)
-                dgvItemRaw(12, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dgvItemMasterRaw(1, 7).Value), DCSApp.Gdecimal)
-                dgvItemRaw(12, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPerRaw.Text), DCSApp.Gdecimal)
-                dgvItemRaw(13, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dbltaxAmount, DCSApp.Gdecimal)
-                dgvItemRaw(14, dgvItemRaw.Rows.Count - 1).Value = 0
-                dgvItemRaw(15, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmountRaw.Text.ToString), DCSApp.Gdecimal)
-                dgvItemRaw(16, dgvItemRaw.Rows.Count - 1).Value = txtItemNameRaw.Tag
-                dgvItemRaw(17, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 8).Value
-                dgvItemRaw(18, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 10).Value
-                dgvItemRaw(19, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 9).Value
-                dgvItemRaw(5, dgvItemRaw.Rows.Count - 1).Tag = dgvItemMasterRaw(1, 11).Value
-                dgvItemRaw(22, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 12).Value
-                dgvItemRaw(23, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 13).Value
-                dgvItemRaw(25, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 14).Value
+                dgvItemRaw(cRawGrossAmt, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dblGrossValueAfterRateDiscount, DCSApp.Gdecimal)
+                dgvItemRaw(cRawtaxable, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dbltaxableValueAfterItemDiscount, DCSApp.Gdecimal)
+                dgvItemRaw(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(dgvItemMasterRaw(1, 7).Value), DCSApp.Gdecimal)
+                dgvItemRaw(cRawtaxPer, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPerRaw.Text), DCSApp.Gdecimal)
+                dgvItemRaw(cRawtax, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(dbltaxAmount, DCSApp.Gdecimal)
+                dgvItemRaw(cRawGSTTaxPer, dgvItemRaw.Rows.Count - 1).Value = 0
+                dgvItemRaw(cRawNetAmount, dgvItemRaw.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmountRaw.Text.ToString), DCSApp.Gdecimal)
+                dgvItemRaw(cRawItemID, dgvItemRaw.Rows.Count - 1).Value = txtItemNameRaw.Tag
+                dgvItemRaw(cRawRateinclusive, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 8).Value
+                dgvItemRaw(cRawPrate, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 10).Value
+                dgvItemRaw(cRawCrate, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 9).Value
+                dgvItemRaw(cRawUnit, dgvItemRaw.Rows.Count - 1).Tag = dgvItemMasterRaw(1, 11).Value
+                dgvItemRaw(cRawCCessPer, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 12).Value
+                dgvItemRaw(cRawCCompCessQty, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 13).Value
+                dgvItemRaw(cRawCoolie, dgvItemRaw.Rows.Count - 1).Value = dgvItemMasterRaw(1, 14).Value
             End If
 
             txtSerialNoRaw.Text = ""
@@ -259,7 +259,7 @@ Partial Public Class frmRepacking
         ' This block runs even after an error in the block above, so a blank entry row is still
         ' present at the end.
         Try
-            If dgvItemRaw.RowCount = 0 OrElse Val(dgvItemRaw(1, dgvItemRaw.RowCount - 1).Tag) <> 0 Then
+            If dgvItemRaw.RowCount = 0 OrElse Val(dgvItemRaw(cRawItemCode, dgvItemRaw.RowCount - 1).Tag) <> 0 Then
                 Call AddRow(dgvItemRaw)
             End If
         Catch ex As Exception

@@ -43,48 +43,48 @@ Partial Public Class frmRepacking
             Dim totalAmt As Double = 0.0
 
             For vcntRow As Integer = 0 To dgvItemRaw.Rows.Count - 1
-                If dgvItemRaw.Item(2, vcntRow).Value IsNot Nothing Then
+                If dgvItemRaw.Item(cRawItemName, vcntRow).Value IsNot Nothing Then
                     ' A row with a value in column 2 must also carry a Tag. A missing Tag raises
                     ' an exception that ends the whole calculation at the Catch.
-                    If Val(dgvItemRaw.Item(2, vcntRow).Tag.ToString) > 0 Then
+                    If Val(dgvItemRaw.Item(cRawItemName, vcntRow).Tag.ToString) > 0 Then
 
                         ' A DBNull quantity becomes 0 so that this read and the later reads of
                         ' column 7 see 0.
-                        If IsDBNull(dgvItemRaw.Item(7, vcntRow).Value) Then dgvItemRaw.Item(7, vcntRow).Value = 0
+                        If IsDBNull(dgvItemRaw.Item(cRawQty, vcntRow).Value) Then dgvItemRaw.Item(cRawQty, vcntRow).Value = 0
 
                         ' Val returns 0 for non-numeric text and reads only the leading number,
                         ' e.g. "12kg" gives 12.
-                        dblrate = Val(dgvItemRaw.Item(8, vcntRow).Value.ToString)
-                        dblqty = Val(dgvItemRaw.Item(7, vcntRow).Value.ToString)
+                        dblrate = Val(dgvItemRaw.Item(cRawRate, vcntRow).Value.ToString)
+                        dblqty = Val(dgvItemRaw.Item(cRawQty, vcntRow).Value.ToString)
 
                         ' Summary cell 2 shows this sum of quantities.
                         GalTotamt += dblqty
                         ' The numbering follows grid position, so skipped rows leave gaps such as
                         ' 1, 3.
-                        dgvItemRaw.Item(0, vcntRow).Value = vcntRow + 1
+                        dgvItemRaw.Item(cRawSlNo, vcntRow).Value = vcntRow + 1
 
                         'Calculations For Inclusive and Exclusive Tax
                         dblfrate = dblrate
                         'Discount Calculation
-                        dblItemDisc = Val(dgvItemRaw.Item(12, vcntRow).Value.ToString)
+                        dblItemDisc = Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString)
 
                         '''''''''''''''''''''''''''' Category Discount Calculations ''''''''''''''''''''''''''''
                         'Category Discount1 in Percentage ,catdiscount2 in flat amount
-                        catdisc1 = Val(dgvItemRaw.Item(22, vcntRow).Value.ToString)
-                        catdisc2 = Val(dgvItemRaw.Item(23, vcntRow).Value.ToString)
+                        catdisc1 = Val(dgvItemRaw.Item(cRawCCessPer, vcntRow).Value.ToString)
+                        catdisc2 = Val(dgvItemRaw.Item(cRawCCompCessQty, vcntRow).Value.ToString)
 
                         ' Column 17 counts as set for "YES" in any case or for a numeric 1. Only
                         ' then does the rate go through GetRateExclusive, with the column 22
                         ' percent plus column 12. Column 12 is used here as dblItemDisc and below
                         ' as the tax percent.
-                        If dgvItemRaw.Item(17, vcntRow).Value.ToString.ToUpper = "YES" Or Val(dgvItemRaw.Item(17, vcntRow).Value.ToString) = 1 Then   '' Checking Batch Tax is Inclue
+                        If dgvItemRaw.Item(cRawRateinclusive, vcntRow).Value.ToString.ToUpper = "YES" Or Val(dgvItemRaw.Item(cRawRateinclusive, vcntRow).Value.ToString) = 1 Then   '' Checking Batch Tax is Inclue
                             dblrate = GetRateExclusive(Val(dblfrate), Val(catdisc1 + dblItemDisc), 0, 0, 0, 0)
                         Else
                             dblrate = Val(dblfrate)
                         End If
                         'Amount Calculation
                         dblamount = dblrate * dblqty
-                        dgvItemRaw.Item(10, vcntRow).Value = dblamount
+                        dgvItemRaw.Item(cRawGrossAmt, vcntRow).Value = dblamount
 
                         'Gross Calculation
                         dblTotalAmount += dblamount
@@ -92,7 +92,7 @@ Partial Public Class frmRepacking
                         'Discount Calculation
                         discountper = dblqty * dblrate
                         dblDiscount = discountper
-                        dgvItemRaw.Item(20, vcntRow).Value = dblDiscount
+                        dgvItemRaw.Item(cRawGrossValueAfterRateDiscount, vcntRow).Value = dblDiscount
 
                         'discount in Ammount
                         dbltramount += Val(dblDiscount)
@@ -107,14 +107,14 @@ Partial Public Class frmRepacking
 
                         ' Column 20 passes the row amount to the second pass, which reads it back
                         ' at the top of that loop.
-                        dgvItemRaw.Item(20, vcntRow).Value = amount
+                        dgvItemRaw.Item(cRawGrossValueAfterRateDiscount, vcntRow).Value = amount
 
                         '=================TAXABLE or NON-TAXABLE
-                        If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 Then '''' Taxable 
+                        If Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString) > 0 Then '''' Taxable 
                             tcamount = 0
                             ' For example, an amount of 250 at 5 gives 12.5. This value also feeds
                             ' column 15 below.
-                            tvamount = (amount * CDbl(Val(dgvItemRaw.Item(12, vcntRow).Value.ToString))) / 100
+                            tvamount = (amount * CDbl(Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString))) / 100
                             tramount += amount
                         Else '''' Non- Taxable 
                             tvamount = 0
@@ -130,43 +130,43 @@ Partial Public Class frmRepacking
                             ' Mode 0 puts the whole amount in column 21 with no tax. Mode 1 splits
                             ' it between 11 (taxable) and 21 (non-taxable) and keeps column 14 at
                             ' zero. Mode 2 also fills 13 and 14 with the tax.
-                            dgvItemRaw.Item(11, vcntRow).Value = 0
-                            dgvItemRaw.Item(21, vcntRow).Value = amount
-                            dgvItemRaw.Item(13, vcntRow).Value = 0
-                            dgvItemRaw.Item(14, vcntRow).Value = 0
+                            dgvItemRaw.Item(cRawtaxable, vcntRow).Value = 0
+                            dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = amount
+                            dgvItemRaw.Item(cRawtax, vcntRow).Value = 0
+                            dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value = 0
 
-                            dgvItemRaw.Item(14, vcntRow).Tag = 0
+                            dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Tag = 0
                         ElseIf (CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1) Then
-                            If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 Then  '' Taxable 
-                                dgvItemRaw.Item(11, vcntRow).Value = amount
-                                dgvItemRaw.Item(21, vcntRow).Value = 0
+                            If Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString) > 0 Then  '' Taxable 
+                                dgvItemRaw.Item(cRawtaxable, vcntRow).Value = amount
+                                dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = 0
                             Else                                                           '' Non-Taxable 
-                                dgvItemRaw.Item(21, vcntRow).Value = amount
-                                dgvItemRaw.Item(11, vcntRow).Value = 0
+                                dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = amount
+                                dgvItemRaw.Item(cRawtaxable, vcntRow).Value = 0
                             End If
-                            dgvItemRaw.Item(14, vcntRow).Value = 0 ''sat
+                            dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value = 0 ''sat
 
-                            dgvItemRaw.Item(14, vcntRow).Tag = 0
+                            dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Tag = 0
                         ElseIf (CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2) Then
-                            If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 Then  '' Taxable 
-                                dgvItemRaw.Item(11, vcntRow).Value = amount
-                                dgvItemRaw.Item(21, vcntRow).Value = 0
+                            If Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString) > 0 Then  '' Taxable 
+                                dgvItemRaw.Item(cRawtaxable, vcntRow).Value = amount
+                                dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = 0
                             Else                                                           '' Non-Taxable 
-                                dgvItemRaw.Item(21, vcntRow).Value = amount
-                                dgvItemRaw.Item(11, vcntRow).Value = 0
+                                dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = amount
+                                dgvItemRaw.Item(cRawtaxable, vcntRow).Value = 0
                             End If
-                            dgvItemRaw.Item(13, vcntRow).Value = tvamount
-                            dgvItemRaw.Item(14, vcntRow).Value = tvamount
+                            dgvItemRaw.Item(cRawtax, vcntRow).Value = tvamount
+                            dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value = tvamount
 
                             ' In mode 2 this Tag keeps the tax percent; the other modes set it to
                             ' 0.
-                            dgvItemRaw.Item(14, vcntRow).Tag = Val(dgvItemRaw.Item(12, vcntRow).Value.ToString)
+                            dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Tag = Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString)
                         End If
 
                         dbltramount += tvamount
-                        dgvItemRaw.Item(15, vcntRow).Value = amount + tvamount
+                        dgvItemRaw.Item(cRawNetAmount, vcntRow).Value = amount + tvamount
 
-                        dblTempNetTotal += dgvItemRaw.Item(15, vcntRow).Value
+                        dblTempNetTotal += dgvItemRaw.Item(cRawNetAmount, vcntRow).Value
                     End If
                 End If
             Next
@@ -184,78 +184,78 @@ Partial Public Class frmRepacking
             For vcntRow As Integer = 0 To dgvItemRaw.Rows.Count - 1
                 ' Unlike the first pass, this loop does not test the Tag, so a row skipped above
                 ' is totalled from whatever its cells already hold.
-                If dgvItemRaw.Item(2, vcntRow).Value IsNot Nothing Then
-                    catdiscamt = Val(dgvItemRaw.Item(12, vcntRow).Value.ToString)
-                    catdisc1 = Val(dgvItemRaw.Item(22, vcntRow).Value.ToString)
-                    catdisc2 = Val(dgvItemRaw.Item(23, vcntRow).Value.ToString)
-                    amount = Val(dgvItemRaw.Item(20, vcntRow).Value)
+                If dgvItemRaw.Item(cRawItemName, vcntRow).Value IsNot Nothing Then
+                    catdiscamt = Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString)
+                    catdisc1 = Val(dgvItemRaw.Item(cRawCCessPer, vcntRow).Value.ToString)
+                    catdisc2 = Val(dgvItemRaw.Item(cRawCCompCessQty, vcntRow).Value.ToString)
+                    amount = Val(dgvItemRaw.Item(cRawGrossValueAfterRateDiscount, vcntRow).Value)
                     Dim taxable, tax As Double
                     ' If column 12 is above zero and the tax mode is not 0, the row keeps its
                     ' column 11 amount; otherwise it keeps its column 21 amount. The other column
                     ' is zeroed, so each row holds only one of the two.
-                    If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 AndAlso CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) <> 0 Then
-                        taxable = Val(dgvItemRaw.Item(11, vcntRow).Value)
+                    If Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString) > 0 AndAlso CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) <> 0 Then
+                        taxable = Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value)
                         tax = 0
                     Else
-                        tax = Val(dgvItemRaw.Item(21, vcntRow).Value)
+                        tax = Val(dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value)
                         taxable = 0
                     End If
-                    dgvItemRaw.Item(11, vcntRow).Value = taxable
-                    dgvItemRaw.Item(21, vcntRow).Value = tax
+                    dgvItemRaw.Item(cRawtaxable, vcntRow).Value = taxable
+                    dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = tax
                     ' Tax on the taxable part, e.g. 200 × 5 / 100 = 10.
-                    tvamount = Val(dgvItemRaw.Item(11, vcntRow).Value) * Val(dgvItemRaw.Item(12, vcntRow).Value) / 100
+                    tvamount = Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value) * Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value) / 100
                     ' Column 22 is a percent of the taxable part, e.g. 200 × 10 / 100 = 20.
-                    vatdiscamt = Val(dgvItemRaw.Item(11, vcntRow).Value) * catdisc1 / 100
+                    vatdiscamt = Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value) * catdisc1 / 100
                     ' Column 23 is a flat amount per unit, e.g. quantity 4 × 2.5 = 10.
-                    catdiscamt = Val(dgvItemRaw.Item(7, vcntRow).Value) * catdisc2
+                    catdiscamt = Val(dgvItemRaw.Item(cRawQty, vcntRow).Value) * catdisc2
 
                     ' The Tags of columns 22 and 23 keep this row's computed category amounts.
-                    dgvItemRaw.Item(22, vcntRow).Tag = vatdiscamt
-                    dgvItemRaw.Item(23, vcntRow).Tag = catdiscamt
+                    dgvItemRaw.Item(cRawCCessPer, vcntRow).Tag = vatdiscamt
+                    dgvItemRaw.Item(cRawCCompCessQty, vcntRow).Tag = catdiscamt
 
                     vatamount += vatdiscamt
                     tcamount += catdiscamt
                     If (CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 0) Then
-                        dgvItemRaw.Item(11, vcntRow).Value = 0
-                        dgvItemRaw.Item(13, vcntRow).Value = 0
-                        dgvItemRaw.Item(14, vcntRow).Value = 0
+                        dgvItemRaw.Item(cRawtaxable, vcntRow).Value = 0
+                        dgvItemRaw.Item(cRawtax, vcntRow).Value = 0
+                        dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value = 0
                     ElseIf (CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 1) Then
 
-                        If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 Then   '' Taxable 
-                            dgvItemRaw.Item(11, vcntRow).Value = Val(dgvItemRaw.Item(11, vcntRow).Value)
-                            dgvItemRaw.Item(21, vcntRow).Value = 0
+                        If Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString) > 0 Then   '' Taxable 
+                            dgvItemRaw.Item(cRawtaxable, vcntRow).Value = Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value)
+                            dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = 0
                         Else                                                            '' Non-Taxable 
-                            dgvItemRaw.Item(21, vcntRow).Value = Val(dgvItemRaw.Item(21, vcntRow).Value)
-                            dgvItemRaw.Item(11, vcntRow).Value = 0
+                            dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = Val(dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value)
+                            dgvItemRaw.Item(cRawtaxable, vcntRow).Value = 0
                         End If
-                        dgvItemRaw.Item(13, vcntRow).Value = tvamount
-                        dgvItemRaw.Item(14, vcntRow).Value = 0
+                        dgvItemRaw.Item(cRawtax, vcntRow).Value = tvamount
+                        dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value = 0
                     ElseIf (CDbl(cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex)) = 2) Then
-                        dgvItemRaw.Item(13, vcntRow).Value = tvamount
+                        dgvItemRaw.Item(cRawtax, vcntRow).Value = tvamount
 
-                        If Val(dgvItemRaw.Item(12, vcntRow).Value.ToString) > 0 Then   '' Taxable 
-                            dgvItemRaw.Item(11, vcntRow).Value = Val(dgvItemRaw.Item(11, vcntRow).Value)
-                            dgvItemRaw.Item(21, vcntRow).Value = 0
+                        If Val(dgvItemRaw.Item(cRawtaxPer, vcntRow).Value.ToString) > 0 Then   '' Taxable 
+                            dgvItemRaw.Item(cRawtaxable, vcntRow).Value = Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value)
+                            dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = 0
                         Else  '' Non-Taxable 
-                            dgvItemRaw.Item(21, vcntRow).Value = Val(dgvItemRaw.Item(21, vcntRow).Value)
-                            dgvItemRaw.Item(11, vcntRow).Value = 0
+                            dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value = Val(dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value)
+                            dgvItemRaw.Item(cRawtaxable, vcntRow).Value = 0
                         End If
 
-                        dgvItemRaw.Item(14, vcntRow).Value = tvamount
+                        dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value = tvamount
                     End If
 
-                    dblItax += Val(dgvItemRaw.Item(14, vcntRow).Value)
+                    dblItax += Val(dgvItemRaw.Item(cRawGSTTaxPer, vcntRow).Value)
 
                     dbltramount += tvamount
-                    tramount += Val(dgvItemRaw.Item(11, vcntRow).Value)
-                    tI += Val(dgvItemRaw.Item(21, vcntRow).Value)
+                    tramount += Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value)
+                    tI += Val(dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value)
 
                     ' The net per row adds columns 11, 21 and 13 and both category amounts, e.g.
                     ' 200 + 0 + 10 + 20 + 10 = 240.
-                    dgvItemRaw.Item(15, vcntRow).Value = FormatAmt(Val(dgvItemRaw.Item(11, vcntRow).Value) + Val(dgvItemRaw.Item(21, vcntRow).Value) + Val(dgvItemRaw.Item(13, vcntRow).Value) + Val(vatdiscamt) + Val(catdiscamt), "")
+                    dgvItemRaw.Item(cRawNetAmount, vcntRow).Value = FormatAmt(Val(dgvItemRaw.Item(cRawtaxable, vcntRow).Value) + Val(dgvItemRaw.Item(cRawNonTaxable, vcntRow).Value) + Val(dgvItemRaw.Item(cRawtax, vcntRow).Value) + Val(vatdiscamt) + Val(catdiscamt), "")
 
-                    dblTempNetTotal += Val(dgvItemRaw.Item(15, vcntRow).Value)
-                    dblqty = Val(dgvItemRaw.Item(7, vcntRow).Value.ToString)
+                    dblTempNetTotal += Val(dgvItemRaw.Item(cRawNetAmount, vcntRow).Value)
+                    dblqty = Val(dgvItemRaw.Item(cRawQty, vcntRow).Value.ToString)
                 End If
             Next
 
@@ -289,22 +289,22 @@ Partial Public Class frmRepacking
 
             ' This loop covers every row, including rows with no column 2 value.
             For vcnt As Integer = 0 To dgvItemRaw.Rows.Count - 1
-                vatTempAmt = Val(dgvItemRaw.Item(11, vcnt).Value) + Val(dgvItemRaw.Item(21, vcnt).Value)
+                vatTempAmt = Val(dgvItemRaw.Item(cRawtaxable, vcnt).Value) + Val(dgvItemRaw.Item(cRawNonTaxable, vcnt).Value)
                 satTempAmt = 0
                 vatRate = 0
-                Dim dblRowQty As Double = Val(dgvItemRaw.Item(7, vcnt).Value)
+                Dim dblRowQty As Double = Val(dgvItemRaw.Item(cRawQty, vcnt).Value)
 
                 If vatTempAmt > 0 Then
                     ' The per-unit rate is (11 + 21) / quantity, e.g. 240 / 4 = 60. A zero
                     ' quantity with a positive amount gives Double infinity, not an exception.
-                    vatRate = vatTempAmt / Val(dgvItemRaw.Item(7, vcnt).Value)
+                    vatRate = vatTempAmt / Val(dgvItemRaw.Item(cRawQty, vcnt).Value)
                 End If
 
                 vatRate = vatRate + satTempAmt
 
-                dgvItemRaw.Item(19, vcnt).Value = vatRate
+                dgvItemRaw.Item(cRawCrate, vcnt).Value = vatRate
 
-                Dim dblprofit As Double = Val(dgvItemRaw.Item(9, vcnt).Value) * dblRowQty - Val(dgvItemRaw.Item(8, vcnt).Value) * dblRowQty
+                Dim dblprofit As Double = Val(dgvItemRaw.Item(cRawMRP, vcnt).Value) * dblRowQty - Val(dgvItemRaw.Item(cRawRate, vcnt).Value) * dblRowQty
             Next
 
             ' The check uses the balance computed above rather than the label text.

@@ -48,7 +48,7 @@ Partial Public Class frmRepacking
                 blnaddlocation = False
             Else
                 blnaddlocation = True
-                dgvItemScrap.Item(7, rowindex).Value = Val(dgvItemScrap.Item(7, rowindex).Value) + Val(txtQtyScrap.Text)
+                dgvItemScrap.Item(cScrapQty, rowindex).Value = Val(dgvItemScrap.Item(cScrapQty, rowindex).Value) + Val(txtQtyScrap.Text)
             End If
             If blnaddlocation = False Then
                 If dgvItemScrap.Rows.Count = 0 Then
@@ -57,51 +57,51 @@ Partial Public Class frmRepacking
 
                 ' The last row counts as used once column 1 has a nonzero Tag. A fresh row is then
                 ' appended, so the fields below always fill an empty trailing row.
-                If Val(dgvItemScrap.Item(1, dgvItemScrap.RowCount - 1).Tag) <> 0 Then
+                If Val(dgvItemScrap.Item(cScrapItemCode, dgvItemScrap.RowCount - 1).Tag) <> 0 Then
                     Call AddRow(dgvItemScrap)
                 End If
                 ' Column 0 holds the row's 1-based position, e.g. the fourth row gets 4.
-                dgvItemScrap.Item(0, dgvItemScrap.Rows.Count - 1).Value = dgvItemScrap.Rows.Count
-                dgvItemScrap.Item(1, dgvItemScrap.Rows.Count - 1).Value = txtSearchScrap.Text.ToString
-                dgvItemScrap.Item(1, dgvItemScrap.Rows.Count - 1).Tag = Val(txtSearchScrap.Tag)
-                dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Value = txtItemNameScrap.Text.ToString
-                dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag
+                dgvItemScrap.Item(cScrapSlNo, dgvItemScrap.Rows.Count - 1).Value = dgvItemScrap.Rows.Count
+                dgvItemScrap.Item(cScrapItemCode, dgvItemScrap.Rows.Count - 1).Value = txtSearchScrap.Text.ToString
+                dgvItemScrap.Item(cScrapItemCode, dgvItemScrap.Rows.Count - 1).Tag = Val(txtSearchScrap.Tag)
+                dgvItemScrap.Item(cScrapItemName, dgvItemScrap.Rows.Count - 1).Value = txtItemNameScrap.Text.ToString
+                dgvItemScrap.Item(cScrapItemName, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag
                 If txtItemNameScrap.Tag IsNot Nothing Then
-                    dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag
+                    dgvItemScrap.Item(cScrapItemName, dgvItemScrap.Rows.Count - 1).Tag = txtItemNameScrap.Tag
                 Else
-                    dgvItemScrap.Item(2, dgvItemScrap.Rows.Count - 1).Tag = 0
+                    dgvItemScrap.Item(cScrapItemName, dgvItemScrap.Rows.Count - 1).Tag = 0
                 End If
-                dgvItemScrap.Item(3, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 2).Value
-                dgvItemScrap.Item(4, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 3).Value
-                dgvItemScrap.Item(5, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 6).Value
+                dgvItemScrap.Item(cScrapBarCode, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 2).Value
+                dgvItemScrap.Item(cScrapExpiry, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 3).Value
+                dgvItemScrap.Item(cScrapUnit, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 6).Value
                 Dim TempCostPrice As Double = Val(dgvItemMasterScrap.Item(1, 10).Value)
 
-                dgvItemScrap.Item(6, dgvItemScrap.Rows.Count - 1).Value = txtSerialNoScrap.Text
-                dgvItemScrap.Item(7, dgvItemScrap.Rows.Count - 1).Value = Val(txtQtyScrap.Text)
-                dgvItemScrap.Item(8, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(txtRateScrap.Text), "")
+                dgvItemScrap.Item(cScrapSerialNo, dgvItemScrap.Rows.Count - 1).Value = txtSerialNoScrap.Text
+                dgvItemScrap.Item(cScrapQty, dgvItemScrap.Rows.Count - 1).Value = Val(txtQtyScrap.Text)
+                dgvItemScrap.Item(cScrapRate, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(txtRateScrap.Text), "")
                 ' The Tag keeps the formatted rate exactly as entered, separate from any later
                 ' edit of the cell.
-                dgvItemScrap.Item(8, dgvItemScrap.Rows.Count - 1).Tag = dgvItemScrap.Item(8, dgvItemScrap.Rows.Count - 1).Value
-                dgvItemScrap.Item(9, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMasterScrap.Item(1, 5).Value)), DCSApp.Gdecimal)
+                dgvItemScrap.Item(cScrapRate, dgvItemScrap.Rows.Count - 1).Tag = dgvItemScrap.Item(cScrapRate, dgvItemScrap.Rows.Count - 1).Value
+                dgvItemScrap.Item(cScrapMRP, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMasterScrap.Item(1, 5).Value)), DCSApp.Gdecimal)
                 ' Column 24 is given the same value as column 9.
-                dgvItemScrap.Item(24, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMasterScrap.Item(1, 5).Value)), DCSApp.Gdecimal)
+                dgvItemScrap.Item(cScrapStockMRP, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMasterScrap.Item(1, 5).Value)), DCSApp.Gdecimal)
                 ' These three amounts come from form-level fields set elsewhere. They are written
                 ' as they stand and are not recomputed from this row's quantity or rate.
-                dgvItemScrap.Item(10, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(dblGrossValueAfterRateDiscount), DCSApp.Gdecimal) 'SET GROSSVALUEAFTERRATEDISCOUNT
-                dgvItemScrap.Item(11, dgvItemScrap.Rows.Count - 1).Value = dbltaxableValueAfterItemDiscount 'SET dbltaxableValueAfterItemDiscount
-                dgvItemScrap.Item(12, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMasterScrap.Item(1, 7).Value)), DCSApp.Gdecimal)
-                dgvItemScrap.Item(12, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPerScrap.Text), DCSApp.Gdecimal)
-                dgvItemScrap.Item(13, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(dbltaxAmount), DCSApp.Gdecimal) 'SET TAXAMOUNT
-                dgvItemScrap.Item(14, dgvItemScrap.Rows.Count - 1).Value = 0 'SET ITEMWISE DISCOUNT
-                dgvItemScrap.Item(15, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmountScrap.Text.ToString), DCSApp.Gdecimal)
-                dgvItemScrap.Item(16, dgvItemScrap.Rows.Count - 1).Value = txtItemNameScrap.Tag
-                dgvItemScrap.Item(17, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 8).Value
-                dgvItemScrap.Item(18, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 10).Value
-                dgvItemScrap.Item(19, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 9).Value 'Hsn Code
-                dgvItemScrap.Item(5, dgvItemScrap.Rows.Count - 1).Tag = dgvItemMasterScrap.Item(1, 11).Value 'avgprice
-                dgvItemScrap.Item(22, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 12).Value 'MRP
-                dgvItemScrap.Item(23, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 13).Value 'Manufacturing Date 
-                dgvItemScrap.Item(25, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 14).Value 'Expiry Date 
+                dgvItemScrap.Item(cScrapGrossAmt, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(dblGrossValueAfterRateDiscount), DCSApp.Gdecimal) 'SET GROSSVALUEAFTERRATEDISCOUNT
+                dgvItemScrap.Item(cScraptaxable, dgvItemScrap.Rows.Count - 1).Value = dbltaxableValueAfterItemDiscount 'SET dbltaxableValueAfterItemDiscount
+                dgvItemScrap.Item(cScraptaxPer, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMasterScrap.Item(1, 7).Value)), DCSApp.Gdecimal)
+                dgvItemScrap.Item(cScraptaxPer, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(txtTaxPerScrap.Text), DCSApp.Gdecimal)
+                dgvItemScrap.Item(cScraptax, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(dbltaxAmount), DCSApp.Gdecimal) 'SET TAXAMOUNT
+                dgvItemScrap.Item(cScrapGSTTaxPer, dgvItemScrap.Rows.Count - 1).Value = 0 'SET ITEMWISE DISCOUNT
+                dgvItemScrap.Item(cScrapNetAmount, dgvItemScrap.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmountScrap.Text.ToString), DCSApp.Gdecimal)
+                dgvItemScrap.Item(cScrapItemID, dgvItemScrap.Rows.Count - 1).Value = txtItemNameScrap.Tag
+                dgvItemScrap.Item(cScrapRateinclusive, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 8).Value
+                dgvItemScrap.Item(cScrapPrate, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 10).Value
+                dgvItemScrap.Item(cScrapCrate, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 9).Value 'Hsn Code
+                dgvItemScrap.Item(cScrapUnit, dgvItemScrap.Rows.Count - 1).Tag = dgvItemMasterScrap.Item(1, 11).Value 'avgprice
+                dgvItemScrap.Item(cScrapCCessPer, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 12).Value 'MRP
+                dgvItemScrap.Item(cScrapCCompCessQty, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 13).Value 'Manufacturing Date 
+                dgvItemScrap.Item(cScrapCoolie, dgvItemScrap.Rows.Count - 1).Value = dgvItemMasterScrap.Item(1, 14).Value 'Expiry Date 
 
             End If
             txtSerialNoScrap.Text = ""
@@ -197,20 +197,20 @@ Partial Public Class frmRepacking
             ElseIf strCell = "Edit" Then
                 ' Edit leaves the row in the grid. Its values are copied into the entry boxes and
                 ' into master grid rows 2, 3 and 7.
-                txtItemName.Text = dgvItemRaw.Item(2, e.RowIndex).Value.ToString
-                txtQty.Text = dgvItemRaw.Item(7, e.RowIndex).Value.ToString
-                txtrate.Text = dgvItemRaw.Item(8, e.RowIndex).Value.ToString
-                txtSerialNo.Text = dgvItemRaw.Item(6, e.RowIndex).Value.ToString
-                txtNetAmount.Text = dgvItemRaw.Item(15, e.RowIndex).Value.ToString
-                dgvItemMasterRaw.Item(1, 2).Value = dgvItemRaw.Item(3, e.RowIndex).Value.ToString ' vchtypeid
-                txtNetAmount.Text = dgvItemRaw.Item(15, e.RowIndex).Value.ToString
-                dgvItemMasterRaw.Item(1, 7).Value = dgvItemRaw.Item(12, e.RowIndex).Value.ToString  ' vchtypeid
-                dgvItemMasterRaw.Item(1, 3).Value = dgvItemRaw.Item(4, e.RowIndex).Value.ToString  ' vchtypeid
+                txtItemName.Text = dgvItemRaw.Item(cRawItemName, e.RowIndex).Value.ToString
+                txtQty.Text = dgvItemRaw.Item(cRawQty, e.RowIndex).Value.ToString
+                txtrate.Text = dgvItemRaw.Item(cRawRate, e.RowIndex).Value.ToString
+                txtSerialNo.Text = dgvItemRaw.Item(cRawSerialNo, e.RowIndex).Value.ToString
+                txtNetAmount.Text = dgvItemRaw.Item(cRawNetAmount, e.RowIndex).Value.ToString
+                dgvItemMasterRaw.Item(1, 2).Value = dgvItemRaw.Item(cRawBarCode, e.RowIndex).Value.ToString ' vchtypeid
+                txtNetAmount.Text = dgvItemRaw.Item(cRawNetAmount, e.RowIndex).Value.ToString
+                dgvItemMasterRaw.Item(1, 7).Value = dgvItemRaw.Item(cRawtaxPer, e.RowIndex).Value.ToString  ' vchtypeid
+                dgvItemMasterRaw.Item(1, 3).Value = dgvItemRaw.Item(cRawExpiry, e.RowIndex).Value.ToString  ' vchtypeid
                 CALCTOTALRaw()
             Else
                 If e.RowIndex >= 0 Then
                     ' Column 1's Tag holds the ItemStockID set when the row was filled.
-                    RefilDGVItemRaw(Val(dgvItemRaw.Item(1, e.RowIndex).Tag)) 'to fill stock locations
+                    RefilDGVItemRaw(Val(dgvItemRaw.Item(cRawItemCode, e.RowIndex).Tag)) 'to fill stock locations
                 End If
             End If
         Catch ex As Exception
@@ -227,7 +227,7 @@ Partial Public Class frmRepacking
         ' After column 11 is edited on the last filled row (the next row has no item name), focus
         ' jumps to the search box of the tab in view, if that box is usable.
         If e.ColumnIndex = 11 Then
-            If dgvItemRaw.Item(2, e.RowIndex + 1).Value = "" Then
+            If dgvItemRaw.Item(cRawItemName, e.RowIndex + 1).Value = "" Then
                 If tabItems.SelectedTab Is tpgFinishedProduct Then
 
                     If txtSearch.Enabled And txtSearch.Visible Then
@@ -308,19 +308,19 @@ Partial Public Class frmRepacking
                     btnCancel.Enabled = False
                 End If
             ElseIf strCell = "Edit" Then
-                txtItemName.Text = dgvItemScrap.Item(2, e.RowIndex).Value.ToString
-                txtQty.Text = dgvItemScrap.Item(7, e.RowIndex).Value.ToString
-                txtrate.Text = dgvItemScrap.Item(8, e.RowIndex).Value.ToString
-                txtSerialNo.Text = dgvItemScrap.Item(6, e.RowIndex).Value.ToString
-                txtNetAmount.Text = dgvItemScrap.Item(15, e.RowIndex).Value.ToString
-                dgvItemMasterScrap.Item(1, 2).Value = dgvItemScrap.Item(3, e.RowIndex).Value.ToString ' vchtypeid
-                txtNetAmount.Text = dgvItemScrap.Item(15, e.RowIndex).Value.ToString
-                dgvItemMasterScrap.Item(1, 7).Value = dgvItemScrap.Item(12, e.RowIndex).Value.ToString  ' vchtypeid
-                dgvItemMasterScrap.Item(1, 3).Value = dgvItemScrap.Item(4, e.RowIndex).Value.ToString  ' vchtypeid
+                txtItemName.Text = dgvItemScrap.Item(cScrapItemName, e.RowIndex).Value.ToString
+                txtQty.Text = dgvItemScrap.Item(cScrapQty, e.RowIndex).Value.ToString
+                txtrate.Text = dgvItemScrap.Item(cScrapRate, e.RowIndex).Value.ToString
+                txtSerialNo.Text = dgvItemScrap.Item(cScrapSerialNo, e.RowIndex).Value.ToString
+                txtNetAmount.Text = dgvItemScrap.Item(cScrapNetAmount, e.RowIndex).Value.ToString
+                dgvItemMasterScrap.Item(1, 2).Value = dgvItemScrap.Item(cScrapBarCode, e.RowIndex).Value.ToString ' vchtypeid
+                txtNetAmount.Text = dgvItemScrap.Item(cScrapNetAmount, e.RowIndex).Value.ToString
+                dgvItemMasterScrap.Item(1, 7).Value = dgvItemScrap.Item(cScraptaxPer, e.RowIndex).Value.ToString  ' vchtypeid
+                dgvItemMasterScrap.Item(1, 3).Value = dgvItemScrap.Item(cScrapExpiry, e.RowIndex).Value.ToString  ' vchtypeid
                 CALCTOTALScrap()
             Else
                 If e.RowIndex >= 0 Then
-                    RefilDGVItemScrap(Val(dgvItemScrap.Item(1, e.RowIndex).Tag)) 'to fill stock locations
+                    RefilDGVItemScrap(Val(dgvItemScrap.Item(cScrapItemCode, e.RowIndex).Tag)) 'to fill stock locations
                 End If
             End If
         Catch ex As Exception
@@ -337,7 +337,7 @@ Partial Public Class frmRepacking
         ' After column 11 is edited on the last filled row, focus returns to the search box of the
         ' tab in view, if that box is usable.
         If e.ColumnIndex = 11 Then
-            If dgvItemScrap.Item(2, e.RowIndex + 1).Value = "" Then
+            If dgvItemScrap.Item(cScrapItemName, e.RowIndex + 1).Value = "" Then
                 If tabItems.SelectedTab Is tpgFinishedProduct Then
 
                     If txtSearch.Enabled And txtSearch.Visible Then

@@ -60,38 +60,38 @@ Partial Public Class frmRepacking
 
             For grdrow As Integer = 0 To (dgvItemScrap.Rows.Count - 1)
 
-                If Not IsNothing(dgvItemScrap.Item(2, grdrow).Value) Then
+                If Not IsNothing(dgvItemScrap.Item(cScrapItemName, grdrow).Value) Then
                     ' If column 2 has a value but its Tag is Nothing, Tag.ToString throws. The
                     ' Catch then shows the message and the remaining rows and footer totals are
                     ' not computed.
-                    If (Val(dgvItemScrap.Item(2, grdrow).Tag.ToString) > 0) Then
+                    If (Val(dgvItemScrap.Item(cScrapItemName, grdrow).Tag.ToString) > 0) Then
                         'Calulation For row UnitRate
-                        If IsDBNull(dgvItemScrap.Item(7, grdrow).Value) Then
+                        If IsDBNull(dgvItemScrap.Item(cScrapQty, grdrow).Value) Then
                             ' A DBNull quantity is stored as 0, so the Val calls below read 0
                             ' instead of failing on an empty cell.
-                            dgvItemScrap.Item(7, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapQty, grdrow).Value = 0
                         End If
 
-                        _UnitRate = Val(dgvItemScrap.Item(8, grdrow).Value.ToString)
+                        _UnitRate = Val(dgvItemScrap.Item(cScrapRate, grdrow).Value.ToString)
 
-                        _TotalQty = Val(dgvItemScrap.Item(7, grdrow).Value.ToString)
+                        _TotalQty = Val(dgvItemScrap.Item(cScrapQty, grdrow).Value.ToString)
 
                         _qtyTotal = _qtyTotal + _TotalQty
 
-                        dgvItemScrap.Item(0, grdrow).Value = grdrow + 1
+                        dgvItemScrap.Item(cScrapSlNo, grdrow).Value = grdrow + 1
 
                         _RateExclusive = _UnitRate
 
-                        _itemValueExclusiveOfTax = Val(dgvItemScrap.Item(12, grdrow).Value.ToString)
+                        _itemValueExclusiveOfTax = Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString)
 
-                        _totaladditionalCharges = Val(dgvItemScrap.Item(22, grdrow).Value.ToString)
+                        _totaladditionalCharges = Val(dgvItemScrap.Item(cScrapCCessPer, grdrow).Value.ToString)
 
-                        _totalTaxableValueAfterItemDiscount = Val(dgvItemScrap.Item(23, grdrow).Value.ToString)
+                        _totalTaxableValueAfterItemDiscount = Val(dgvItemScrap.Item(cScrapCCompCessQty, grdrow).Value.ToString)
 
                         ' A row counts as tax-inclusive when column 17 reads "YES" in any case, or
                         ' reads 1. Its rate is then made exclusive, with the second argument being
                         ' column 22 plus column 12.
-                        If dgvItemScrap.Item(17, grdrow).Value.ToString.ToUpper = "YES" Or Val(dgvItemScrap.Item(17, grdrow).Value.ToString) = 1 Then
+                        If dgvItemScrap.Item(cScrapRateinclusive, grdrow).Value.ToString.ToUpper = "YES" Or Val(dgvItemScrap.Item(cScrapRateinclusive, grdrow).Value.ToString) = 1 Then
                             _AmountExclusive = GetRateExclusive(Val(_RateExclusive), Val(_totaladditionalCharges + _itemValueExclusiveOfTax), 0, 0, 0, 0)
                         Else
                             _AmountExclusive = Val(_RateExclusive)
@@ -100,12 +100,12 @@ Partial Public Class frmRepacking
                         ' For example, a rate of 100 for 3 units that is not tax-inclusive gives
                         ' 300. That 300 goes into column 10, column 20 and the grand gross total.
                         _TotalAmountExclusive = _AmountExclusive * _TotalQty
-                        dgvItemScrap.Item(10, grdrow).Value = _TotalAmountExclusive
+                        dgvItemScrap.Item(cScrapGrossAmt, grdrow).Value = _TotalAmountExclusive
 
                         _grosstotal += _TotalAmountExclusive
 
                         _grossValue = _TotalQty * _AmountExclusive
-                        dgvItemScrap.Item(20, grdrow).Value = _grossValue
+                        dgvItemScrap.Item(cScrapGrossValueAfterRateDiscount, grdrow).Value = _grossValue
 
                         _totalGrossValue += Val(_grossValue)
 
@@ -113,13 +113,13 @@ Partial Public Class frmRepacking
                         _totalGrossValueAfterItemRateDiscount += _lineValue
 
                         _TotalAmountBeforeDisc = _lineValue
-                        dgvItemScrap.Item(20, grdrow).Value = _TotalAmountBeforeDisc
+                        dgvItemScrap.Item(cScrapGrossValueAfterRateDiscount, grdrow).Value = _TotalAmountBeforeDisc
 
                         ' A positive tax% in column 12 makes the row taxable and adds its value to
                         ' _Amount. Zero or less makes it exempt.
-                        If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 Then
+                        If Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString) > 0 Then
                             _taxableAmount = 0
-                            _totalTaxAmount = _TotalAmountBeforeDisc * Val(Val(dgvItemScrap.Item(12, grdrow).Value.ToString)) / 100
+                            _totalTaxAmount = _TotalAmountBeforeDisc * Val(Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString)) / 100
                             _Amount += _TotalAmountBeforeDisc
                         Else
                             _totalTaxAmount = 0
@@ -133,45 +133,45 @@ Partial Public Class frmRepacking
                         ' column 14 at zero. Mode 2 splits it the same way and also fills columns
                         ' 13 and 14 with the tax amount.
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                            dgvItemScrap.Item(11, grdrow).Value = 0
-                            dgvItemScrap.Item(21, grdrow).Value = _TotalAmountBeforeDisc
-                            dgvItemScrap.Item(13, grdrow).Value = 0
-                            dgvItemScrap.Item(14, grdrow).Value = 0
-                            dgvItemScrap.Item(14, grdrow).Tag = 0
+                            dgvItemScrap.Item(cScraptaxable, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = _TotalAmountBeforeDisc
+                            dgvItemScrap.Item(cScraptax, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Tag = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
 
-                            If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 Then
-                                dgvItemScrap.Item(11, grdrow).Value = _TotalAmountBeforeDisc
+                            If Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString) > 0 Then
+                                dgvItemScrap.Item(cScraptaxable, grdrow).Value = _TotalAmountBeforeDisc
 
-                                dgvItemScrap.Item(21, grdrow).Value = 0
+                                dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = 0
                             Else
-                                dgvItemScrap.Item(21, grdrow).Value = _TotalAmountBeforeDisc
-                                dgvItemScrap.Item(11, grdrow).Value = 0
+                                dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = _TotalAmountBeforeDisc
+                                dgvItemScrap.Item(cScraptaxable, grdrow).Value = 0
                             End If
-                            dgvItemScrap.Item(14, grdrow).Value = 0
-                            dgvItemScrap.Item(14, grdrow).Tag = 0
+                            dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Tag = 0
 
 
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                            If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 Then
-                                dgvItemScrap.Item(11, grdrow).Value = _TotalAmountBeforeDisc
+                            If Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString) > 0 Then
+                                dgvItemScrap.Item(cScraptaxable, grdrow).Value = _TotalAmountBeforeDisc
 
-                                dgvItemScrap.Item(21, grdrow).Value = 0
+                                dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = 0
                             Else
-                                dgvItemScrap.Item(21, grdrow).Value = _TotalAmountBeforeDisc
-                                dgvItemScrap.Item(11, grdrow).Value = 0
+                                dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = _TotalAmountBeforeDisc
+                                dgvItemScrap.Item(cScraptaxable, grdrow).Value = 0
                             End If
 
-                            dgvItemScrap.Item(13, grdrow).Value = _totalTaxAmount
-                            dgvItemScrap.Item(14, grdrow).Value = _totalTaxAmount
+                            dgvItemScrap.Item(cScraptax, grdrow).Value = _totalTaxAmount
+                            dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value = _totalTaxAmount
                             ' In mode 2, the Tag of column 14 carries the row's tax% next to the
                             ' tax amount held in its Value.
-                            dgvItemScrap.Item(14, grdrow).Tag = Val(dgvItemScrap.Item(12, grdrow).Value.ToString)
+                            dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Tag = Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString)
                         End If
 
                         _sumTaxAmount += _totalTaxAmount
-                        dgvItemScrap.Item(15, grdrow).Value = _TotalAmountBeforeDisc + _totalTaxAmount
-                        _total = Val(_total) + dgvItemScrap.Item(15, grdrow).Value
+                        dgvItemScrap.Item(cScrapNetAmount, grdrow).Value = _TotalAmountBeforeDisc + _totalTaxAmount
+                        _total = Val(_total) + dgvItemScrap.Item(cScrapNetAmount, grdrow).Value
                     End If
                 End If
             Next
@@ -187,88 +187,88 @@ Partial Public Class frmRepacking
 
             'Line level calculation
             For grdrow As Integer = 0 To (dgvItemScrap.Rows.Count - 1)
-                If Not IsNothing(dgvItemScrap.Item(2, grdrow).Value) Then
-                    _itemValueExclusiveOfTax = Val(dgvItemScrap.Item(12, grdrow).Value.ToString)
-                    _totaladditionalCharges = Val(dgvItemScrap.Item(22, grdrow).Value.ToString)
-                    _totalTaxableValueAfterItemDiscount = Val(dgvItemScrap.Item(23, grdrow).Value.ToString)
+                If Not IsNothing(dgvItemScrap.Item(cScrapItemName, grdrow).Value) Then
+                    _itemValueExclusiveOfTax = Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString)
+                    _totaladditionalCharges = Val(dgvItemScrap.Item(cScrapCCessPer, grdrow).Value.ToString)
+                    _totalTaxableValueAfterItemDiscount = Val(dgvItemScrap.Item(cScrapCCompCessQty, grdrow).Value.ToString)
 
-                    _lineValue = Val(dgvItemScrap.Item(20, grdrow).Value)
+                    _lineValue = Val(dgvItemScrap.Item(cScrapGrossValueAfterRateDiscount, grdrow).Value)
 
                     ' Only one of column 11 and column 21 stays non-zero: column 11 when the row's
                     ' tax% is positive outside tax mode 0, column 21 otherwise.
-                    If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 AndAlso cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
-                        _tempTaxPer = Val(dgvItemScrap.Item(11, grdrow).Value)
+                    If Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString) > 0 AndAlso cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) <> 0 Then
+                        _tempTaxPer = Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value)
                         _taxableAmount = 0
                     Else
-                        _taxableAmount = Val(dgvItemScrap.Item(21, grdrow).Value)
+                        _taxableAmount = Val(dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value)
                         _tempTaxPer = 0
                     End If
-                    dgvItemScrap.Item(11, grdrow).Value = _tempTaxPer
-                    dgvItemScrap.Item(21, grdrow).Value = _taxableAmount
+                    dgvItemScrap.Item(cScraptaxable, grdrow).Value = _tempTaxPer
+                    dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = _taxableAmount
 
                     ' Tax is column 11 times the percentage in column 12. For example, 300 at 5
                     ' gives 15.
-                    _totalTaxAmount = Val(dgvItemScrap.Item(11, grdrow).Value) * Val(dgvItemScrap.Item(12, grdrow).Value) / 100
+                    _totalTaxAmount = Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value) * Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value) / 100
 
                     ' Column 22 is applied as a percentage of column 11. For example, 300 at 2
                     ' gives 6.
-                    _tempAdditionalCharges = Val(dgvItemScrap.Item(11, grdrow).Value) * Val(_totaladditionalCharges) / 100
+                    _tempAdditionalCharges = Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value) * Val(_totaladditionalCharges) / 100
 
                     ' Column 23 is multiplied by the quantity in column 7. For example, 3 units at
                     ' 4 give 12.
-                    _tempTaxableAmount = Val(dgvItemScrap.Item(7, grdrow).Value) * Val(_totalTaxableValueAfterItemDiscount)
+                    _tempTaxableAmount = Val(dgvItemScrap.Item(cScrapQty, grdrow).Value) * Val(_totalTaxableValueAfterItemDiscount)
 
                     ' The computed amounts go into the Tags of columns 22 and 23, while their
                     ' Values keep the inputs. A rerun therefore reads the same inputs instead of
                     ' compounding.
-                    dgvItemScrap.Item(22, grdrow).Tag = _tempAdditionalCharges
-                    dgvItemScrap.Item(23, grdrow).Tag = _tempTaxableAmount
+                    dgvItemScrap.Item(cScrapCCessPer, grdrow).Tag = _tempAdditionalCharges
+                    dgvItemScrap.Item(cScrapCCompCessQty, grdrow).Tag = _tempTaxableAmount
 
                     _sumAdditionalCharges += _tempAdditionalCharges
                     _sumTaxableAmount += _tempTaxableAmount
 
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                        dgvItemScrap.Item(11, grdrow).Value = 0
-                        dgvItemScrap.Item(13, grdrow).Value = 0
-                        dgvItemScrap.Item(14, grdrow).Value = 0
+                        dgvItemScrap.Item(cScraptaxable, grdrow).Value = 0
+                        dgvItemScrap.Item(cScraptax, grdrow).Value = 0
+                        dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value = 0
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
-                        If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 Then
-                            dgvItemScrap.Item(11, grdrow).Value = Val(dgvItemScrap.Item(11, grdrow).Value)
-                            dgvItemScrap.Item(21, grdrow).Value = 0
+                        If Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString) > 0 Then
+                            dgvItemScrap.Item(cScraptaxable, grdrow).Value = Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value)
+                            dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = 0
                         Else
-                            dgvItemScrap.Item(21, grdrow).Value = Val(dgvItemScrap.Item(21, grdrow).Value)
-                            dgvItemScrap.Item(11, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = Val(dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value)
+                            dgvItemScrap.Item(cScraptaxable, grdrow).Value = 0
                         End If
 
-                        dgvItemScrap.Item(13, grdrow).Value = _totalTaxAmount
+                        dgvItemScrap.Item(cScraptax, grdrow).Value = _totalTaxAmount
 
-                        dgvItemScrap.Item(14, grdrow).Value = 0
+                        dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value = 0
 
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                        dgvItemScrap.Item(13, grdrow).Value = _totalTaxAmount
+                        dgvItemScrap.Item(cScraptax, grdrow).Value = _totalTaxAmount
 
-                        If Val(dgvItemScrap.Item(12, grdrow).Value.ToString) > 0 Then
-                            dgvItemScrap.Item(11, grdrow).Value = Val(dgvItemScrap.Item(11, grdrow).Value)
-                            dgvItemScrap.Item(21, grdrow).Value = 0
+                        If Val(dgvItemScrap.Item(cScraptaxPer, grdrow).Value.ToString) > 0 Then
+                            dgvItemScrap.Item(cScraptaxable, grdrow).Value = Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value)
+                            dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = 0
                         Else
-                            dgvItemScrap.Item(21, grdrow).Value = Val(dgvItemScrap.Item(21, grdrow).Value)
-                            dgvItemScrap.Item(11, grdrow).Value = 0
+                            dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value = Val(dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value)
+                            dgvItemScrap.Item(cScraptaxable, grdrow).Value = 0
                         End If
 
-                        dgvItemScrap.Item(14, grdrow).Value = _totalTaxAmount
+                        dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value = _totalTaxAmount
                     End If
 
-                    _temptax += Val(dgvItemScrap.Item(14, grdrow).Value)
+                    _temptax += Val(dgvItemScrap.Item(cScrapGSTTaxPer, grdrow).Value)
 
                     _sumTaxAmount += _totalTaxAmount
-                    _Amount += Val(dgvItemScrap.Item(11, grdrow).Value)
-                    _exemptAmount += Val(dgvItemScrap.Item(21, grdrow).Value)
+                    _Amount += Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value)
+                    _exemptAmount += Val(dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value)
 
                     'DATE:20/08/2019 Changed the arithmatic calculation to watever is in DB column value, Previously when Rate was 999999.30 and Qty =100, gridvalue shows as 99999930.00 but
                     'in db it was 99999929.9 (Suppose to be )
-                    dgvItemScrap.Item(15, grdrow).Value = FormatAmt(Val(dgvItemScrap.Item(11, grdrow).Value) + Val(dgvItemScrap.Item(21, grdrow).Value) + Val(dgvItemScrap.Item(13, grdrow).Value) + Val(_tempAdditionalCharges) + Val(_tempTaxableAmount), "")
-                    _total = Val(_total) + Val(dgvItemScrap.Item(15, grdrow).Value)
-                    _TotalQty = Val(dgvItemScrap.Item(7, grdrow).Value.ToString)
+                    dgvItemScrap.Item(cScrapNetAmount, grdrow).Value = FormatAmt(Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value) + Val(dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value) + Val(dgvItemScrap.Item(cScraptax, grdrow).Value) + Val(_tempAdditionalCharges) + Val(_tempTaxableAmount), "")
+                    _total = Val(_total) + Val(dgvItemScrap.Item(cScrapNetAmount, grdrow).Value)
+                    _TotalQty = Val(dgvItemScrap.Item(cScrapQty, grdrow).Value.ToString)
                 End If
             Next
 
@@ -300,16 +300,16 @@ Partial Public Class frmRepacking
             ' This loop covers every grid row, including empty ones, and writes the per-unit value
             ' into column 19. For example, 300 over 3 units gives 100.
             For grdrow As Integer = 0 To (dgvItemScrap.Rows.Count - 1)
-                tempTotal = Val(dgvItemScrap.Item(11, grdrow).Value) + Val(dgvItemScrap.Item(21, grdrow).Value)
+                tempTotal = Val(dgvItemScrap.Item(cScraptaxable, grdrow).Value) + Val(dgvItemScrap.Item(cScrapNonTaxable, grdrow).Value)
                 tempTaxAmt = 0
                 _calcAmount = 0
-                _qty = Val(dgvItemScrap.Item(7, grdrow).Value)
+                _qty = Val(dgvItemScrap.Item(cScrapQty, grdrow).Value)
                 ' A zero quantity with a positive value gives Infinity, not an exception, because
                 ' both operands are Double.
-                If tempTotal > 0 Then tempTaxAmt = tempTotal / Val(dgvItemScrap.Item(7, grdrow).Value)
+                If tempTotal > 0 Then tempTaxAmt = tempTotal / Val(dgvItemScrap.Item(cScrapQty, grdrow).Value)
                 tempTaxAmt += _calcAmount
-                dgvItemScrap.Item(19, grdrow).Value = tempTaxAmt
-                Dim _difference As Double = Val(dgvItemScrap.Item(9, grdrow).Value) * _qty - Val(dgvItemScrap.Item(8, grdrow).Value) * _qty
+                dgvItemScrap.Item(cScrapCrate, grdrow).Value = tempTaxAmt
+                Dim _difference As Double = Val(dgvItemScrap.Item(cScrapMRP, grdrow).Value) * _qty - Val(dgvItemScrap.Item(cScrapRate, grdrow).Value) * _qty
             Next
 
             ' When the scrap net total exceeds 1,000,000,000, a notice is shown and the balance

@@ -38,7 +38,7 @@ Partial Public Class frmRepacking
             For i = 0 To DGVItem.RowCount - 1
                 ' A Tag that reads above 0 marks a row holding an item. Blank rows from AddRow
                 ' carry "", which Val reads as 0, so they never block closing.
-                If Val(DGVItem(1, i).Tag) > 0 Then
+                If Val(DGVItem(CItemCode, i).Tag) > 0 Then
                     MsgBox("You are not able to close the window. Permission denied to close the window", MsgBoxStyle.Critical)
                     e.Cancel = True
                     ' Exit For keeps the message to one showing however many item rows there are.
@@ -380,7 +380,7 @@ Delete_El:
                 For Each rw As DataGridViewRow In dgvItemRaw.Rows
                     ' Val turns blank or non-numeric cells into 0, so unfilled raw rows match only
                     ' an item whose Tag and column 18 also read as 0.
-                    If Val(rw.Cells(26).Value) = Val(DGVItem(1, e.RowIndex).Tag) And Val(rw.Cells(27).Value) = Val(DGVItem(18, e.RowIndex).Value) Then
+                    If Val(rw.Cells(26).Value) = Val(DGVItem(CItemCode, e.RowIndex).Tag) And Val(rw.Cells(27).Value) = Val(DGVItem(cItemID, e.RowIndex).Value) Then
                         dgvItemRaw.Rows.Remove(rw)
                         GoTo Delete_El
                     End If
@@ -401,22 +401,22 @@ Delete_El:
 
             ElseIf Col1Value = "Edit" Then
 
-                txtItemName.Text = DGVItem(2, e.RowIndex).Value.ToString  'Item Name
-                txtQty.Text = DGVItem(9, e.RowIndex).Value.ToString  'Qty
-                txtrate.Text = DGVItem(10, e.RowIndex).Value.ToString  'Rate
-                txtSerialNo.Text = DGVItem(6, e.RowIndex).Value.ToString  'Serial
-                txtNetAmount.Text = DGVItem(17, e.RowIndex).Value.ToString  'Amount
+                txtItemName.Text = DGVItem(CItemName, e.RowIndex).Value.ToString  'Item Name
+                txtQty.Text = DGVItem(cQty, e.RowIndex).Value.ToString  'Qty
+                txtrate.Text = DGVItem(cRate, e.RowIndex).Value.ToString  'Rate
+                txtSerialNo.Text = DGVItem(CSerialNo, e.RowIndex).Value.ToString  'Serial
+                txtNetAmount.Text = DGVItem(cNetAmount, e.RowIndex).Value.ToString  'Amount
 
-                dgvItemMaster.Item(1, 2).Value = DGVItem(3, e.RowIndex).Value.ToString
-                txtNetAmount.Text = DGVItem(17, e.RowIndex).Value.ToString 'Amount
-                dgvItemMaster.Item(1, 7).Value = DGVItem(14, e.RowIndex).Value.ToString ' DepartmentNameID
-                dgvItemMaster.Item(1, 3).Value = DGVItem(4, e.RowIndex).Value.ToString    ' ItemBatchNo
+                dgvItemMaster.Item(1, 2).Value = DGVItem(cBarCode, e.RowIndex).Value.ToString
+                txtNetAmount.Text = DGVItem(cNetAmount, e.RowIndex).Value.ToString 'Amount
+                dgvItemMaster.Item(1, 7).Value = DGVItem(ctaxPer, e.RowIndex).Value.ToString ' DepartmentNameID
+                dgvItemMaster.Item(1, 3).Value = DGVItem(CExpiry, e.RowIndex).Value.ToString    ' ItemBatchNo
                 CALCTOTAL()
 
             Else
                 If e.RowIndex >= 0 Then
                     ' Other cell clicks reload by the item stock id held in column 1's Tag.
-                    RefilDGVItem(Val(DGVItem(1, e.RowIndex).Tag))
+                    RefilDGVItem(Val(DGVItem(CItemCode, e.RowIndex).Tag))
                 End If
 
             End If

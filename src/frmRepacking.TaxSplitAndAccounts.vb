@@ -30,15 +30,15 @@ Partial Public Class frmRepacking
             For index = 0 To DGVItem.RowCount - 2 Step 1
                 Dim blGSTRegister As Boolean = False
                 Dim newPrice As Double = 0
-                newPrice = Val(DGVItem.Item(14, index).Value.ToString)
+                newPrice = Val(DGVItem.Item(ctaxPer, index).Value.ToString)
 
                 For splitIndex = 0 To UBound(TaxSplitArr) - 1
                     If (cmbTAXMode.Text = "VAT") Then
-                        If Val(DGVItem.Item(15, index).Value.ToString) > 0 Then
+                        If Val(DGVItem.Item(ctax, index).Value.ToString) > 0 Then
                             isVATRegister = True
                         End If
                     Else
-                        If Val(DGVItem.Item(16, index).Tag.ToString) > 0 Then
+                        If Val(DGVItem.Item(cGSTTaxPer, index).Tag.ToString) > 0 Then
                             isGSTRegister = True
                         End If
                     End If
@@ -46,11 +46,11 @@ Partial Public Class frmRepacking
                     ' are tested. The key was stored through FormatAmt, so this match relies on
                     ' Val reading the formatted text back to the same number.
                     If TaxSplitArr(splitIndex, PriceIndex) <> "" And (Val(TaxSplitArr(splitIndex, PriceIndex)) = newPrice) Then
-                        TaxSplitArr(splitIndex, lblTxblAmountIndex) = Val(TaxSplitArr(splitIndex, lblTxblAmountIndex)) + Val(DGVItem.Item(13, index).Value.ToString)
+                        TaxSplitArr(splitIndex, lblTxblAmountIndex) = Val(TaxSplitArr(splitIndex, lblTxblAmountIndex)) + Val(DGVItem.Item(ctaxable, index).Value.ToString)
                         If cmbTAXMode.Text = "VAT" Then
-                            TaxSplitArr(splitIndex, GSTtaxAmountindex) = Val(TaxSplitArr(splitIndex, GSTtaxAmountindex)) + Val(DGVItem.Item(15, index).Value.ToString)
+                            TaxSplitArr(splitIndex, GSTtaxAmountindex) = Val(TaxSplitArr(splitIndex, GSTtaxAmountindex)) + Val(DGVItem.Item(ctax, index).Value.ToString)
                         Else
-                            TaxSplitArr(splitIndex, taxIndex) = Val(TaxSplitArr(splitIndex, taxIndex)) + Val(DGVItem.Item(16, index).Value.ToString)
+                            TaxSplitArr(splitIndex, taxIndex) = Val(TaxSplitArr(splitIndex, taxIndex)) + Val(DGVItem.Item(cGSTTaxPer, index).Value.ToString)
                         End If
                         ' blGSTRegister only marks that this row merged into an existing group, so
                         ' no new group is opened for it.
@@ -59,14 +59,14 @@ Partial Public Class frmRepacking
                 Next
                 If blGSTRegister = False Then
                     ' Rows with an empty column 2 are not opened as new groups.
-                    If DGVItem.Item(2, index).Value.ToString <> "" Then
+                    If DGVItem.Item(CItemName, index).Value.ToString <> "" Then
 
                         TaxSplitArr(newSrno, PriceIndex) = FormatAmt(newPrice, "")
-                        TaxSplitArr(newSrno, lblTxblAmountIndex) = FormatAmt(Val(TaxSplitArr(newSrno, lblTxblAmountIndex)) + Val(DGVItem.Item(13, index).Value.ToString), "")
+                        TaxSplitArr(newSrno, lblTxblAmountIndex) = FormatAmt(Val(TaxSplitArr(newSrno, lblTxblAmountIndex)) + Val(DGVItem.Item(ctaxable, index).Value.ToString), "")
                         If cmbTAXMode.Text = "VAT" Then
-                            TaxSplitArr(newSrno, GSTtaxAmountindex) = FormatAmt(Val(TaxSplitArr(newSrno, GSTtaxAmountindex)) + Val(DGVItem.Item(15, index).Value.ToString), "")
+                            TaxSplitArr(newSrno, GSTtaxAmountindex) = FormatAmt(Val(TaxSplitArr(newSrno, GSTtaxAmountindex)) + Val(DGVItem.Item(ctax, index).Value.ToString), "")
                         Else
-                            TaxSplitArr(newSrno, taxIndex) = FormatAmt(Val(TaxSplitArr(newSrno, taxIndex)) + Val(DGVItem.Item(16, index).Value.ToString), "")
+                            TaxSplitArr(newSrno, taxIndex) = FormatAmt(Val(TaxSplitArr(newSrno, taxIndex)) + Val(DGVItem.Item(cGSTTaxPer, index).Value.ToString), "")
                         End If
                         newSrno += 1
                     End If

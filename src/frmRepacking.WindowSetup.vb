@@ -1221,38 +1221,38 @@ Partial Public Class frmRepacking
         ' These application-level switches are applied first. The width slots below then overwrite
         ' columns 3 to 6, so the voucher-type width finally decides whether each of these columns
         ' is shown.
-        DGVItem.Columns(3).Visible = DCSApp.blnBatchCode
-        DGVItem.Columns(5).Visible = DCSApp.blnunit
-        DGVItem.Columns(6).Visible = DCSApp.BlnSerialNo
-        DGVItem.Columns(4).Visible = DCSApp.BlnExpiry
+        DGVItem.Columns(cBarCode).Visible = DCSApp.blnBatchCode
+        DGVItem.Columns(CUnit).Visible = DCSApp.blnunit
+        DGVItem.Columns(CSerialNo).Visible = DCSApp.BlnSerialNo
+        DGVItem.Columns(CExpiry).Visible = DCSApp.BlnExpiry
 
         ' A width slot of 0 hides the column, and any other value shows it at that width. For
         ' example, slot 1 = "80" shows ItemCode 80 pixels wide. Slots 1 to 6 size columns 1 to 6
         ' in all three grids.
         If mytrans.StrColWidth(1) = 0 Then
-            DGVItem.Columns(1).Visible = False
+            DGVItem.Columns(CItemCode).Visible = False
         Else
-            DGVItem.Columns(1).Width = Val(mytrans.StrColWidth(1))
-            DGVItem.Columns(1).Visible = True
+            DGVItem.Columns(CItemCode).Width = Val(mytrans.StrColWidth(1))
+            DGVItem.Columns(CItemCode).Visible = True
         End If
 
         If mytrans.StrColWidth(2) = 0 Then
-            DGVItem.Columns(2).Visible = False
+            DGVItem.Columns(CItemName).Visible = False
         Else
-            DGVItem.Columns(2).Width = Val(mytrans.StrColWidth(2))
-            DGVItem.Columns(2).Visible = True
+            DGVItem.Columns(CItemName).Width = Val(mytrans.StrColWidth(2))
+            DGVItem.Columns(CItemName).Visible = True
         End If
         If mytrans.StrColWidth(3) = 0 Then
-            DGVItem.Columns(3).Visible = False
+            DGVItem.Columns(cBarCode).Visible = False
         Else
-            DGVItem.Columns(3).Width = Val(mytrans.StrColWidth(3))
-            DGVItem.Columns(3).Visible = True
+            DGVItem.Columns(cBarCode).Width = Val(mytrans.StrColWidth(3))
+            DGVItem.Columns(cBarCode).Visible = True
         End If
         If mytrans.StrColWidth(4) = 0 Then
-            DGVItem.Columns(4).Visible = False
+            DGVItem.Columns(CExpiry).Visible = False
         Else
-            DGVItem.Columns(4).Width = Val(mytrans.StrColWidth(4))
-            DGVItem.Columns(4).Visible = True
+            DGVItem.Columns(CExpiry).Width = Val(mytrans.StrColWidth(4))
+            DGVItem.Columns(CExpiry).Visible = True
         End If
 
         ' Unit is looked up by name here. It is the same column as index 5 in each grid.
@@ -1263,127 +1263,127 @@ Partial Public Class frmRepacking
             DGVItem.Columns("Unit").Visible = True
         End If
         If mytrans.StrColWidth(6) = 0 Then
-            DGVItem.Columns(6).Visible = False
+            DGVItem.Columns(CSerialNo).Visible = False
         Else
-            DGVItem.Columns(6).Width = Val(mytrans.StrColWidth(6))
-            DGVItem.Columns(6).Visible = True
+            DGVItem.Columns(CSerialNo).Width = Val(mytrans.StrColWidth(6))
+            DGVItem.Columns(CSerialNo).Visible = True
         End If
         ' From width slot 7 onward, the finished grid is offset by two because StockQty and
         ' ActualQty sit at columns 7 and 8. Slot 7 sizes Qty at column 9 and slot 15 sizes
         ' NetAmount at column 17. StockQty and ActualQty have no width slot and stay visible.
         If mytrans.StrColWidth(7) = 0 Then
-            DGVItem.Columns(9).Visible = False
+            DGVItem.Columns(cQty).Visible = False
         Else
-            DGVItem.Columns(9).Width = Val(mytrans.StrColWidth(7))
-            DGVItem.Columns(9).Visible = True
+            DGVItem.Columns(cQty).Width = Val(mytrans.StrColWidth(7))
+            DGVItem.Columns(cQty).Visible = True
         End If
 
         If mytrans.StrColWidth(8) = 0 Then
-            DGVItem.Columns(10).Visible = False
+            DGVItem.Columns(cRate).Visible = False
         Else
-            DGVItem.Columns(10).Width = Val(mytrans.StrColWidth(8))
-            DGVItem.Columns(10).Visible = True
+            DGVItem.Columns(cRate).Width = Val(mytrans.StrColWidth(8))
+            DGVItem.Columns(cRate).Visible = True
         End If
 
         If mytrans.StrColWidth(9) = 0 Then
-            DGVItem.Columns(11).Visible = False
+            DGVItem.Columns(cMRP).Visible = False
         Else
-            DGVItem.Columns(11).Width = Val(mytrans.StrColWidth(9))
-            DGVItem.Columns(11).Visible = True
+            DGVItem.Columns(cMRP).Width = Val(mytrans.StrColWidth(9))
+            DGVItem.Columns(cMRP).Visible = True
         End If
 
         If mytrans.StrColWidth(10) = 0 Then
-            DGVItem.Columns(12).Visible = False
+            DGVItem.Columns(cGrossAmt).Visible = False
         Else
-            DGVItem.Columns(12).Width = Val(mytrans.StrColWidth(10))
-            DGVItem.Columns(12).Visible = True
+            DGVItem.Columns(cGrossAmt).Width = Val(mytrans.StrColWidth(10))
+            DGVItem.Columns(cGrossAmt).Visible = True
         End If
 
         If mytrans.StrColWidth(11) = 0 Then
-            DGVItem.Columns(13).Visible = False
+            DGVItem.Columns(ctaxable).Visible = False
         Else
-            DGVItem.Columns(13).Width = Val(mytrans.StrColWidth(11))
-            DGVItem.Columns(13).Visible = True
+            DGVItem.Columns(ctaxable).Width = Val(mytrans.StrColWidth(11))
+            DGVItem.Columns(ctaxable).Visible = True
         End If
 
         If mytrans.StrColWidth(12) = 0 Then
-            DGVItem.Columns(14).Visible = False
+            DGVItem.Columns(ctaxPer).Visible = False
         Else
-            DGVItem.Columns(14).Width = Val(mytrans.StrColWidth(12))
-            DGVItem.Columns(14).Visible = True
+            DGVItem.Columns(ctaxPer).Width = Val(mytrans.StrColWidth(12))
+            DGVItem.Columns(ctaxPer).Visible = True
         End If
 
         If mytrans.StrColWidth(13) = 0 Then
-            DGVItem.Columns(15).Visible = False
+            DGVItem.Columns(ctax).Visible = False
         Else
-            DGVItem.Columns(15).Width = Val(mytrans.StrColWidth(13))
-            DGVItem.Columns(15).Visible = True
+            DGVItem.Columns(ctax).Width = Val(mytrans.StrColWidth(13))
+            DGVItem.Columns(ctax).Visible = True
         End If
 
         If mytrans.StrColWidth(14) = 0 Then
-            DGVItem.Columns(16).Visible = False
+            DGVItem.Columns(cGSTTaxPer).Visible = False
         Else
-            DGVItem.Columns(16).Width = Val(mytrans.StrColWidth(14))
-            DGVItem.Columns(16).Visible = True
+            DGVItem.Columns(cGSTTaxPer).Width = Val(mytrans.StrColWidth(14))
+            DGVItem.Columns(cGSTTaxPer).Visible = True
         End If
 
         If mytrans.StrColWidth(15) = 0 Then
-            DGVItem.Columns(17).Visible = False
+            DGVItem.Columns(cNetAmount).Visible = False
         Else
-            DGVItem.Columns(17).Width = Val(mytrans.StrColWidth(15))
-            DGVItem.Columns(17).Visible = True
+            DGVItem.Columns(cNetAmount).Width = Val(mytrans.StrColWidth(15))
+            DGVItem.Columns(cNetAmount).Visible = True
         End If
         ' Columns 18 to 28, ItemID through IColieAmount, are always hidden regardless of the width
         ' slots. RateDummy and Edit were hidden when created, so Delete is the only visible column
         ' after NetAmount.
-        DGVItem.Columns(18).Visible = False
-        DGVItem.Columns(19).Visible = False
-        DGVItem.Columns(20).Visible = False
-        DGVItem.Columns(21).Visible = False
-        DGVItem.Columns(22).Visible = False
-        DGVItem.Columns(23).Visible = False
-        DGVItem.Columns(24).Visible = False
-        DGVItem.Columns(25).Visible = False
+        DGVItem.Columns(cItemID).Visible = False
+        DGVItem.Columns(cRateinclusive).Visible = False
+        DGVItem.Columns(cPrate).Visible = False
+        DGVItem.Columns(cCrate).Visible = False
+        DGVItem.Columns(cGrossValueAfterRateDiscount).Visible = False
+        DGVItem.Columns(cNonTaxable).Visible = False
+        DGVItem.Columns(cCCessPer).Visible = False
+        DGVItem.Columns(cCCompCessQty).Visible = False
 
-        DGVItem.Columns(26).Visible = False
-        DGVItem.Columns(27).Visible = False
-        DGVItem.Columns(18).Visible = False
-        DGVItem.Columns(19).Visible = False
-        DGVItem.Columns(21).Visible = False
-        DGVItem.Columns(20).Visible = False
-        DGVItem.Columns(28).Visible = False
+        DGVItem.Columns(cStockMRP).Visible = False
+        DGVItem.Columns(cCoolie).Visible = False
+        DGVItem.Columns(cItemID).Visible = False
+        DGVItem.Columns(cRateinclusive).Visible = False
+        DGVItem.Columns(cCrate).Visible = False
+        DGVItem.Columns(cPrate).Visible = False
+        DGVItem.Columns(cGroupItemID).Visible = False
         '===================================raw item============================
-        dgvItemRaw.Columns(3).Visible = DCSApp.blnBatchCode
-        dgvItemRaw.Columns(5).Visible = DCSApp.blnunit
-        dgvItemRaw.Columns(6).Visible = DCSApp.BlnSerialNo
-        dgvItemRaw.Columns(4).Visible = DCSApp.BlnExpiry
+        dgvItemRaw.Columns(cRawBarCode).Visible = DCSApp.blnBatchCode
+        dgvItemRaw.Columns(cRawUnit).Visible = DCSApp.blnunit
+        dgvItemRaw.Columns(cRawSerialNo).Visible = DCSApp.BlnSerialNo
+        dgvItemRaw.Columns(cRawExpiry).Visible = DCSApp.BlnExpiry
 
         ' The raw grid reads the same width slots as the finished grid, so one voucher-type
         ' setting sizes both sections.
         If mytrans.StrColWidth(1) = 0 Then
-            dgvItemRaw.Columns(1).Visible = False
+            dgvItemRaw.Columns(cRawItemCode).Visible = False
         Else
-            dgvItemRaw.Columns(1).Width = Val(mytrans.StrColWidth(1))
-            dgvItemRaw.Columns(1).Visible = True
+            dgvItemRaw.Columns(cRawItemCode).Width = Val(mytrans.StrColWidth(1))
+            dgvItemRaw.Columns(cRawItemCode).Visible = True
         End If
 
         If mytrans.StrColWidth(2) = 0 Then
-            dgvItemRaw.Columns(2).Visible = False
+            dgvItemRaw.Columns(cRawItemName).Visible = False
         Else
-            dgvItemRaw.Columns(2).Width = Val(mytrans.StrColWidth(2))
-            dgvItemRaw.Columns(2).Visible = True
+            dgvItemRaw.Columns(cRawItemName).Width = Val(mytrans.StrColWidth(2))
+            dgvItemRaw.Columns(cRawItemName).Visible = True
         End If
         If mytrans.StrColWidth(3) = 0 Then
-            dgvItemRaw.Columns(3).Visible = False
+            dgvItemRaw.Columns(cRawBarCode).Visible = False
         Else
-            dgvItemRaw.Columns(3).Width = Val(mytrans.StrColWidth(3))
-            dgvItemRaw.Columns(3).Visible = True
+            dgvItemRaw.Columns(cRawBarCode).Width = Val(mytrans.StrColWidth(3))
+            dgvItemRaw.Columns(cRawBarCode).Visible = True
         End If
         If mytrans.StrColWidth(4) = 0 Then
-            dgvItemRaw.Columns(4).Visible = False
+            dgvItemRaw.Columns(cRawExpiry).Visible = False
         Else
-            dgvItemRaw.Columns(4).Width = Val(mytrans.StrColWidth(4))
-            dgvItemRaw.Columns(4).Visible = True
+            dgvItemRaw.Columns(cRawExpiry).Width = Val(mytrans.StrColWidth(4))
+            dgvItemRaw.Columns(cRawExpiry).Visible = True
         End If
 
         If mytrans.StrColWidth(5) = 0 Then
@@ -1393,128 +1393,128 @@ Partial Public Class frmRepacking
             dgvItemRaw.Columns("Unit").Visible = True
         End If
         If mytrans.StrColWidth(6) = 0 Then
-            dgvItemRaw.Columns(6).Visible = False
+            dgvItemRaw.Columns(cRawSerialNo).Visible = False
         Else
-            dgvItemRaw.Columns(6).Width = Val(mytrans.StrColWidth(6))
-            dgvItemRaw.Columns(6).Visible = True
+            dgvItemRaw.Columns(cRawSerialNo).Width = Val(mytrans.StrColWidth(6))
+            dgvItemRaw.Columns(cRawSerialNo).Visible = True
         End If
 
         ' The raw grid has no stock columns, so its width slots map one-to-one: slot 7 sizes Qty
         ' at column 7 and slot 15 sizes NetAmount at column 15.
         If mytrans.StrColWidth(7) = 0 Then
-            dgvItemRaw.Columns(7).Visible = False
+            dgvItemRaw.Columns(cRawQty).Visible = False
         Else
-            dgvItemRaw.Columns(7).Width = Val(mytrans.StrColWidth(7))
-            dgvItemRaw.Columns(7).Visible = True
+            dgvItemRaw.Columns(cRawQty).Width = Val(mytrans.StrColWidth(7))
+            dgvItemRaw.Columns(cRawQty).Visible = True
         End If
 
         If mytrans.StrColWidth(8) = 0 Then
-            dgvItemRaw.Columns(8).Visible = False
+            dgvItemRaw.Columns(cRawRate).Visible = False
         Else
-            dgvItemRaw.Columns(8).Width = Val(mytrans.StrColWidth(8))
-            dgvItemRaw.Columns(8).Visible = True
+            dgvItemRaw.Columns(cRawRate).Width = Val(mytrans.StrColWidth(8))
+            dgvItemRaw.Columns(cRawRate).Visible = True
         End If
 
         If mytrans.StrColWidth(9) = 0 Then
-            dgvItemRaw.Columns(9).Visible = False
+            dgvItemRaw.Columns(cRawMRP).Visible = False
         Else
-            dgvItemRaw.Columns(9).Width = Val(mytrans.StrColWidth(9))
-            dgvItemRaw.Columns(9).Visible = True
+            dgvItemRaw.Columns(cRawMRP).Width = Val(mytrans.StrColWidth(9))
+            dgvItemRaw.Columns(cRawMRP).Visible = True
         End If
 
         If mytrans.StrColWidth(10) = 0 Then
-            dgvItemRaw.Columns(10).Visible = False
+            dgvItemRaw.Columns(cRawGrossAmt).Visible = False
         Else
-            dgvItemRaw.Columns(10).Width = Val(mytrans.StrColWidth(10))
-            dgvItemRaw.Columns(10).Visible = True
+            dgvItemRaw.Columns(cRawGrossAmt).Width = Val(mytrans.StrColWidth(10))
+            dgvItemRaw.Columns(cRawGrossAmt).Visible = True
         End If
 
         If mytrans.StrColWidth(11) = 0 Then
-            dgvItemRaw.Columns(11).Visible = False
+            dgvItemRaw.Columns(cRawtaxable).Visible = False
         Else
-            dgvItemRaw.Columns(11).Width = Val(mytrans.StrColWidth(11))
-            dgvItemRaw.Columns(11).Visible = True
+            dgvItemRaw.Columns(cRawtaxable).Width = Val(mytrans.StrColWidth(11))
+            dgvItemRaw.Columns(cRawtaxable).Visible = True
         End If
 
         If mytrans.StrColWidth(12) = 0 Then
-            dgvItemRaw.Columns(12).Visible = False
+            dgvItemRaw.Columns(cRawtaxPer).Visible = False
         Else
-            dgvItemRaw.Columns(12).Width = Val(mytrans.StrColWidth(12))
-            dgvItemRaw.Columns(12).Visible = True
+            dgvItemRaw.Columns(cRawtaxPer).Width = Val(mytrans.StrColWidth(12))
+            dgvItemRaw.Columns(cRawtaxPer).Visible = True
         End If
 
         If mytrans.StrColWidth(13) = 0 Then
-            dgvItemRaw.Columns(13).Visible = False
+            dgvItemRaw.Columns(cRawtax).Visible = False
         Else
-            dgvItemRaw.Columns(13).Width = Val(mytrans.StrColWidth(13))
-            dgvItemRaw.Columns(13).Visible = True
+            dgvItemRaw.Columns(cRawtax).Width = Val(mytrans.StrColWidth(13))
+            dgvItemRaw.Columns(cRawtax).Visible = True
         End If
 
         If mytrans.StrColWidth(14) = 0 Then
-            dgvItemRaw.Columns(14).Visible = False
+            dgvItemRaw.Columns(cRawGSTTaxPer).Visible = False
         Else
-            dgvItemRaw.Columns(14).Width = Val(mytrans.StrColWidth(14))
-            dgvItemRaw.Columns(14).Visible = True
+            dgvItemRaw.Columns(cRawGSTTaxPer).Width = Val(mytrans.StrColWidth(14))
+            dgvItemRaw.Columns(cRawGSTTaxPer).Visible = True
         End If
 
         If mytrans.StrColWidth(15) = 0 Then
-            dgvItemRaw.Columns(15).Visible = False
+            dgvItemRaw.Columns(cRawNetAmount).Visible = False
         Else
-            dgvItemRaw.Columns(15).Width = Val(mytrans.StrColWidth(15))
-            dgvItemRaw.Columns(15).Visible = True
+            dgvItemRaw.Columns(cRawNetAmount).Width = Val(mytrans.StrColWidth(15))
+            dgvItemRaw.Columns(cRawNetAmount).Visible = True
         End If
         ' Raw columns 16 to 25, ItemID through IagentCommPer, are always hidden whatever the width
         ' slots say. Columns 26 onward were hidden when created, so Delete is the only visible
         ' column after NetAmount.
-        dgvItemRaw.Columns(16).Visible = False
-        dgvItemRaw.Columns(17).Visible = False
-        dgvItemRaw.Columns(18).Visible = False
-        dgvItemRaw.Columns(19).Visible = False
-        dgvItemRaw.Columns(20).Visible = False
-        dgvItemRaw.Columns(21).Visible = False
-        dgvItemRaw.Columns(22).Visible = False
-        dgvItemRaw.Columns(23).Visible = False
-        dgvItemRaw.Columns(24).Visible = False
-        dgvItemRaw.Columns(25).Visible = False
+        dgvItemRaw.Columns(cRawItemID).Visible = False
+        dgvItemRaw.Columns(cRawRateinclusive).Visible = False
+        dgvItemRaw.Columns(cRawPrate).Visible = False
+        dgvItemRaw.Columns(cRawCrate).Visible = False
+        dgvItemRaw.Columns(cRawGrossValueAfterRateDiscount).Visible = False
+        dgvItemRaw.Columns(cRawNonTaxable).Visible = False
+        dgvItemRaw.Columns(cRawCCessPer).Visible = False
+        dgvItemRaw.Columns(cRawCCompCessQty).Visible = False
+        dgvItemRaw.Columns(cRawStockMRP).Visible = False
+        dgvItemRaw.Columns(cRawCoolie).Visible = False
 
-        dgvItemRaw.Columns(16).Visible = False
-        dgvItemRaw.Columns(17).Visible = False
-        dgvItemRaw.Columns(19).Visible = False
-        dgvItemRaw.Columns(18).Visible = False
+        dgvItemRaw.Columns(cRawItemID).Visible = False
+        dgvItemRaw.Columns(cRawRateinclusive).Visible = False
+        dgvItemRaw.Columns(cRawCrate).Visible = False
+        dgvItemRaw.Columns(cRawPrate).Visible = False
 
         ' The scrap layout matches the raw grid for positions 0 to 27, so the same one-to-one slot
         ' mapping and the same forced hiding of 16 to 25 apply.
         If mytrans.blnshowscrap = True Then
             '===================================scrap item============================
-            dgvItemScrap.Columns(3).Visible = DCSApp.blnBatchCode
-            dgvItemScrap.Columns(5).Visible = DCSApp.blnunit
-            dgvItemScrap.Columns(6).Visible = DCSApp.BlnSerialNo
-            dgvItemScrap.Columns(4).Visible = DCSApp.BlnExpiry
+            dgvItemScrap.Columns(cScrapBarCode).Visible = DCSApp.blnBatchCode
+            dgvItemScrap.Columns(cScrapUnit).Visible = DCSApp.blnunit
+            dgvItemScrap.Columns(cScrapSerialNo).Visible = DCSApp.BlnSerialNo
+            dgvItemScrap.Columns(cScrapExpiry).Visible = DCSApp.BlnExpiry
 
             If mytrans.StrColWidth(1) = 0 Then
-                dgvItemScrap.Columns(1).Visible = False
+                dgvItemScrap.Columns(cScrapItemCode).Visible = False
             Else
-                dgvItemScrap.Columns(1).Width = Val(mytrans.StrColWidth(1))
-                dgvItemScrap.Columns(1).Visible = True
+                dgvItemScrap.Columns(cScrapItemCode).Width = Val(mytrans.StrColWidth(1))
+                dgvItemScrap.Columns(cScrapItemCode).Visible = True
             End If
 
             If mytrans.StrColWidth(2) = 0 Then
-                dgvItemScrap.Columns(2).Visible = False
+                dgvItemScrap.Columns(cScrapItemName).Visible = False
             Else
-                dgvItemScrap.Columns(2).Width = Val(mytrans.StrColWidth(2))
-                dgvItemScrap.Columns(2).Visible = True
+                dgvItemScrap.Columns(cScrapItemName).Width = Val(mytrans.StrColWidth(2))
+                dgvItemScrap.Columns(cScrapItemName).Visible = True
             End If
             If mytrans.StrColWidth(3) = 0 Then
-                dgvItemScrap.Columns(3).Visible = False
+                dgvItemScrap.Columns(cScrapBarCode).Visible = False
             Else
-                dgvItemScrap.Columns(3).Width = Val(mytrans.StrColWidth(3))
-                dgvItemScrap.Columns(3).Visible = True
+                dgvItemScrap.Columns(cScrapBarCode).Width = Val(mytrans.StrColWidth(3))
+                dgvItemScrap.Columns(cScrapBarCode).Visible = True
             End If
             If mytrans.StrColWidth(4) = 0 Then
-                dgvItemScrap.Columns(4).Visible = False
+                dgvItemScrap.Columns(cScrapExpiry).Visible = False
             Else
-                dgvItemScrap.Columns(4).Width = Val(mytrans.StrColWidth(4))
-                dgvItemScrap.Columns(4).Visible = True
+                dgvItemScrap.Columns(cScrapExpiry).Width = Val(mytrans.StrColWidth(4))
+                dgvItemScrap.Columns(cScrapExpiry).Visible = True
             End If
 
             If mytrans.StrColWidth(5) = 0 Then
@@ -1524,89 +1524,89 @@ Partial Public Class frmRepacking
                 dgvItemScrap.Columns("Unit").Visible = True
             End If
             If mytrans.StrColWidth(6) = 0 Then
-                dgvItemScrap.Columns(6).Visible = False
+                dgvItemScrap.Columns(cScrapSerialNo).Visible = False
             Else
-                dgvItemScrap.Columns(6).Width = Val(mytrans.StrColWidth(6))
-                dgvItemScrap.Columns(6).Visible = True
+                dgvItemScrap.Columns(cScrapSerialNo).Width = Val(mytrans.StrColWidth(6))
+                dgvItemScrap.Columns(cScrapSerialNo).Visible = True
             End If
 
             If mytrans.StrColWidth(7) = 0 Then
-                dgvItemScrap.Columns(7).Visible = False
+                dgvItemScrap.Columns(cScrapQty).Visible = False
             Else
-                dgvItemScrap.Columns(7).Width = Val(mytrans.StrColWidth(7))
-                dgvItemScrap.Columns(7).Visible = True
+                dgvItemScrap.Columns(cScrapQty).Width = Val(mytrans.StrColWidth(7))
+                dgvItemScrap.Columns(cScrapQty).Visible = True
             End If
 
             If mytrans.StrColWidth(8) = 0 Then
-                dgvItemScrap.Columns(8).Visible = False
+                dgvItemScrap.Columns(cScrapRate).Visible = False
             Else
-                dgvItemScrap.Columns(8).Width = Val(mytrans.StrColWidth(8))
-                dgvItemScrap.Columns(8).Visible = True
+                dgvItemScrap.Columns(cScrapRate).Width = Val(mytrans.StrColWidth(8))
+                dgvItemScrap.Columns(cScrapRate).Visible = True
             End If
 
             If mytrans.StrColWidth(9) = 0 Then
-                dgvItemScrap.Columns(9).Visible = False
+                dgvItemScrap.Columns(cScrapMRP).Visible = False
             Else
-                dgvItemScrap.Columns(9).Width = Val(mytrans.StrColWidth(9))
-                dgvItemScrap.Columns(9).Visible = True
+                dgvItemScrap.Columns(cScrapMRP).Width = Val(mytrans.StrColWidth(9))
+                dgvItemScrap.Columns(cScrapMRP).Visible = True
             End If
 
             If mytrans.StrColWidth(10) = 0 Then
-                dgvItemScrap.Columns(10).Visible = False
+                dgvItemScrap.Columns(cScrapGrossAmt).Visible = False
             Else
-                dgvItemScrap.Columns(10).Width = Val(mytrans.StrColWidth(10))
-                dgvItemScrap.Columns(10).Visible = True
+                dgvItemScrap.Columns(cScrapGrossAmt).Width = Val(mytrans.StrColWidth(10))
+                dgvItemScrap.Columns(cScrapGrossAmt).Visible = True
             End If
 
             If mytrans.StrColWidth(11) = 0 Then
-                dgvItemScrap.Columns(11).Visible = False
+                dgvItemScrap.Columns(cScraptaxable).Visible = False
             Else
-                dgvItemScrap.Columns(11).Width = Val(mytrans.StrColWidth(11))
-                dgvItemScrap.Columns(11).Visible = True
+                dgvItemScrap.Columns(cScraptaxable).Width = Val(mytrans.StrColWidth(11))
+                dgvItemScrap.Columns(cScraptaxable).Visible = True
             End If
 
             If mytrans.StrColWidth(12) = 0 Then
-                dgvItemScrap.Columns(12).Visible = False
+                dgvItemScrap.Columns(cScraptaxPer).Visible = False
             Else
-                dgvItemScrap.Columns(12).Width = Val(mytrans.StrColWidth(12))
-                dgvItemScrap.Columns(12).Visible = True
+                dgvItemScrap.Columns(cScraptaxPer).Width = Val(mytrans.StrColWidth(12))
+                dgvItemScrap.Columns(cScraptaxPer).Visible = True
             End If
 
             If mytrans.StrColWidth(13) = 0 Then
-                dgvItemScrap.Columns(13).Visible = False
+                dgvItemScrap.Columns(cScraptax).Visible = False
             Else
-                dgvItemScrap.Columns(13).Width = Val(mytrans.StrColWidth(13))
-                dgvItemScrap.Columns(13).Visible = True
+                dgvItemScrap.Columns(cScraptax).Width = Val(mytrans.StrColWidth(13))
+                dgvItemScrap.Columns(cScraptax).Visible = True
             End If
 
             If mytrans.StrColWidth(14) = 0 Then
-                dgvItemScrap.Columns(14).Visible = False
+                dgvItemScrap.Columns(cScrapGSTTaxPer).Visible = False
             Else
-                dgvItemScrap.Columns(14).Width = Val(mytrans.StrColWidth(14))
-                dgvItemScrap.Columns(14).Visible = True
+                dgvItemScrap.Columns(cScrapGSTTaxPer).Width = Val(mytrans.StrColWidth(14))
+                dgvItemScrap.Columns(cScrapGSTTaxPer).Visible = True
             End If
 
             If mytrans.StrColWidth(15) = 0 Then
-                dgvItemScrap.Columns(15).Visible = False
+                dgvItemScrap.Columns(cScrapNetAmount).Visible = False
             Else
-                dgvItemScrap.Columns(15).Width = Val(mytrans.StrColWidth(15))
-                dgvItemScrap.Columns(15).Visible = True
+                dgvItemScrap.Columns(cScrapNetAmount).Width = Val(mytrans.StrColWidth(15))
+                dgvItemScrap.Columns(cScrapNetAmount).Visible = True
             End If
-            dgvItemScrap.Columns(16).Visible = False
-            dgvItemScrap.Columns(17).Visible = False
-            dgvItemScrap.Columns(18).Visible = False
-            dgvItemScrap.Columns(19).Visible = False
-            dgvItemScrap.Columns(20).Visible = False
-            dgvItemScrap.Columns(21).Visible = False
-            dgvItemScrap.Columns(22).Visible = False
-            dgvItemScrap.Columns(23).Visible = False
-            dgvItemScrap.Columns(24).Visible = False
-            dgvItemScrap.Columns(25).Visible = False
+            dgvItemScrap.Columns(cScrapItemID).Visible = False
+            dgvItemScrap.Columns(cScrapRateinclusive).Visible = False
+            dgvItemScrap.Columns(cScrapPrate).Visible = False
+            dgvItemScrap.Columns(cScrapCrate).Visible = False
+            dgvItemScrap.Columns(cScrapGrossValueAfterRateDiscount).Visible = False
+            dgvItemScrap.Columns(cScrapNonTaxable).Visible = False
+            dgvItemScrap.Columns(cScrapCCessPer).Visible = False
+            dgvItemScrap.Columns(cScrapCCompCessQty).Visible = False
+            dgvItemScrap.Columns(cScrapStockMRP).Visible = False
+            dgvItemScrap.Columns(cScrapCoolie).Visible = False
 
-            dgvItemScrap.Columns(16).Visible = False
-            dgvItemScrap.Columns(17).Visible = False
-            dgvItemScrap.Columns(19).Visible = False
-            dgvItemScrap.Columns(18).Visible = False
+            dgvItemScrap.Columns(cScrapItemID).Visible = False
+            dgvItemScrap.Columns(cScrapRateinclusive).Visible = False
+            dgvItemScrap.Columns(cScrapCrate).Visible = False
+            dgvItemScrap.Columns(cScrapPrate).Visible = False
         End If
 
         ' Columns without their own AutoSizeMode are stretched to fill each grid's width. Edit and
