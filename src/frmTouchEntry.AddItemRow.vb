@@ -38,7 +38,7 @@ Partial Public Class frmTouchEntry
                         ' Quantity and free quantity already on the bill both count against stock,
                         ' so 3 billed plus 1 free, with 2 more entered and 5 on hand, gives 6 and
                         ' triggers the warning.
-                        dblQtyInList = dblQtyInList + Val(dgvItem(7, intIndex).Value) + Val(dgvItem(8, intIndex).Value)
+                        dblQtyInList = dblQtyInList + Val(dgvItem(cQty, intIndex).Value) + Val(dgvItem(cFree, intIndex).Value)
                     End If
                 Next
                 If Val(TXTqTY.Text) + Val(txtFree.Text) + dblQtyInList > Val(lblQoh.Tag) Then
@@ -68,7 +68,7 @@ Partial Public Class frmTouchEntry
             ' The last row must be a blank one; a row whose column 1 Tag is nonzero already holds
             ' an item, so a fresh row is appended.
             If dgvItem.Rows.Count = 0 Then AddRow(dgvItem)
-            If Val(dgvItem(1, dgvItem.RowCount - 1).Tag) <> 0 Then AddRow(dgvItem)
+            If Val(dgvItem(CItemCode, dgvItem.RowCount - 1).Tag) <> 0 Then AddRow(dgvItem)
             If dgvItem.Rows.Count = 0 Then AddRow(dgvItem)
 
             Dim intRowIndex As Integer
@@ -84,8 +84,8 @@ Partial Public Class frmTouchEntry
                         blnSummarised = False
                     Else
                         blnSummarised = True
-                        dgvItem(7, intRowIndex).Value = Val(dgvItem(7, intRowIndex).Value) + Val(TXTqTY.Text)
-                        dgvItem(8, intRowIndex).Value = Val(dgvItem(8, intRowIndex).Value) + Val(txtFree.Text)
+                        dgvItem(cQty, intRowIndex).Value = Val(dgvItem(cQty, intRowIndex).Value) + Val(TXTqTY.Text)
+                        dgvItem(cFree, intRowIndex).Value = Val(dgvItem(cFree, intRowIndex).Value) + Val(txtFree.Text)
                     End If
                 Else
                     intRowIndex = dgvItem.RowCount - 1
@@ -97,41 +97,41 @@ Partial Public Class frmTouchEntry
             End If
 
             If Not blnSummarised Then
-                If Val(dgvItem(1, intRowIndex).Tag) <> 0 Then AddRow(dgvItem)
+                If Val(dgvItem(CItemCode, intRowIndex).Tag) <> 0 Then AddRow(dgvItem)
                 ' Column 0 shows the row index as the line number.
-                dgvItem(0, intRowIndex).Value = intRowIndex
-                dgvItem(1, intRowIndex).Value = txtSearch.Text.ToString()
-                dgvItem(1, intRowIndex).Tag = Val(txtSearch.Tag)
-                dgvItem(2, intRowIndex).Value = txtItemName.Text.ToString()
+                dgvItem(CSlNo, intRowIndex).Value = intRowIndex
+                dgvItem(CItemCode, intRowIndex).Value = txtSearch.Text.ToString()
+                dgvItem(CItemCode, intRowIndex).Tag = Val(txtSearch.Tag)
+                dgvItem(CItemName, intRowIndex).Value = txtItemName.Text.ToString()
                 StrLastAddeddItemForPOleDisplay = txtItemName.Text.ToString()
-                dgvItem(2, intRowIndex).Tag = Convert.ToString(txtItemName.Tag)
+                dgvItem(CItemName, intRowIndex).Tag = Convert.ToString(txtItemName.Tag)
                 dgvItem(cItemID, intRowIndex).Value = Val(txtItemName.Tag)
                 dgvItem(cItemID, intRowIndex).Tag = 0
                 If txtItemName.Tag IsNot Nothing Then
-                    dgvItem(2, intRowIndex).Tag = txtItemName.Tag
+                    dgvItem(CItemName, intRowIndex).Tag = txtItemName.Tag
                 Else
-                    dgvItem(2, intRowIndex).Tag = 0
+                    dgvItem(CItemName, intRowIndex).Tag = 0
                 End If
                 ' Item master values are read from column 1 by row position, so the row order in
                 ' dgvItemMaster must stay fixed for these assignments.
-                dgvItem(3, intRowIndex).Value = dgvItemMaster(1, 2).Value
-                dgvItem(4, intRowIndex).Value = dgvItemMaster(1, 3).Value
-                dgvItem(5, intRowIndex).Value = dgvItemMaster(1, 6).Value
+                dgvItem(cBarCode, intRowIndex).Value = dgvItemMaster(1, 2).Value
+                dgvItem(CExpiry, intRowIndex).Value = dgvItemMaster(1, 3).Value
+                dgvItem(CUnit, intRowIndex).Value = dgvItemMaster(1, 6).Value
                 Dim dblPurchaseRate As Double = Val(dgvItemMaster(1, 10).Value)
-                dgvItem(6, intRowIndex).Value = txtSerialNo.Text
-                dgvItem(7, intRowIndex).Value = Val(TXTqTY.Text)
-                dgvItem(8, intRowIndex).Value = Val(txtFree.Text)
-                dgvItem(9, intRowIndex).Value = mdlMain.FormatAmt(Val(txtRate.Text), "")
+                dgvItem(CSerialNo, intRowIndex).Value = txtSerialNo.Text
+                dgvItem(cQty, intRowIndex).Value = Val(TXTqTY.Text)
+                dgvItem(cFree, intRowIndex).Value = Val(txtFree.Text)
+                dgvItem(cRate, intRowIndex).Value = mdlMain.FormatAmt(Val(txtRate.Text), "")
                 ' The Tag keeps the formatted rate as it was entered.
-                dgvItem(9, intRowIndex).Tag = dgvItem(9, intRowIndex).Value
-                dgvItem(11, intRowIndex).Value = mdlMain.FormatAmt(Val(Val(dgvItemMaster(1, 5).Value)), mdlMain.DCSApp.Gdecimal)
+                dgvItem(cRate, intRowIndex).Tag = dgvItem(cRate, intRowIndex).Value
+                dgvItem(cMRP, intRowIndex).Value = mdlMain.FormatAmt(Val(Val(dgvItemMaster(1, 5).Value)), mdlMain.DCSApp.Gdecimal)
                 dgvItem(cStockMRP, intRowIndex).Value = mdlMain.FormatAmt(Val(Val(dgvItemMaster(1, 5).Value)), mdlMain.DCSApp.Gdecimal)
-                dgvItem(12, intRowIndex).Value = txtRateDiscPer.Text
-                dgvItem(13, intRowIndex).Value = mdlMain.FormatAmt(Val(dblGrossValueAfterRateDiscount), mdlMain.DCSApp.Gdecimal)
-                dgvItem(14, intRowIndex).Value = mdlMain.FormatAmt(Val(txtItemDiscPer.Text), mdlMain.DCSApp.Gdecimal)
-                dgvItem(15, intRowIndex).Value = mdlMain.FormatAmt(Val(txtItemDiscAmount.Text), mdlMain.DCSApp.Gdecimal)
-                dgvItem(16, intRowIndex).Value = "BillDisc"
-                dgvItem(17, intRowIndex).Value = "dbltaxableValueAfterItemDiscount"
+                dgvItem(cRateDiscPer, intRowIndex).Value = txtRateDiscPer.Text
+                dgvItem(cGrossAmt, intRowIndex).Value = mdlMain.FormatAmt(Val(dblGrossValueAfterRateDiscount), mdlMain.DCSApp.Gdecimal)
+                dgvItem(cDiscPer, intRowIndex).Value = mdlMain.FormatAmt(Val(txtItemDiscPer.Text), mdlMain.DCSApp.Gdecimal)
+                dgvItem(cDiscAmount, intRowIndex).Value = mdlMain.FormatAmt(Val(txtItemDiscAmount.Text), mdlMain.DCSApp.Gdecimal)
+                dgvItem(cBillDisc, intRowIndex).Value = "BillDisc"
+                dgvItem(ctaxable, intRowIndex).Value = "dbltaxableValueAfterItemDiscount"
                 dgvItem(ctaxPer, intRowIndex).Value = mdlMain.FormatAmt(Val(Val(dgvItemMaster(1, 7).Value)), mdlMain.DCSApp.Gdecimal)
                 dgvItem(ctaxPer, intRowIndex).Value = mdlMain.FormatAmt(Val(txttaxper.Text), mdlMain.DCSApp.Gdecimal)
                 dgvItem(ctax, intRowIndex).Value = mdlMain.FormatAmt(Val(dbltaxAmount), mdlMain.DCSApp.Gdecimal)
@@ -141,8 +141,8 @@ Partial Public Class frmTouchEntry
                 dgvItem(cNetAmount, intRowIndex).Value = mdlMain.FormatAmt(Val(txtNetAmount.Text.ToString()), mdlMain.DCSApp.Gdecimal)
                 dgvItem(cRateinclusive, intRowIndex).Value = dgvItemMaster(1, 8).Value
                 dgvItem(cPrate, intRowIndex).Value = dgvItemMaster(1, 10).Value
-                dgvItem(10, intRowIndex).Value = dgvItemMaster(1, 9).Value
-                dgvItem(5, intRowIndex).Tag = dgvItemMaster(1, 11).Value
+                dgvItem(cCrate, intRowIndex).Value = dgvItemMaster(1, 9).Value
+                dgvItem(CUnit, intRowIndex).Tag = dgvItemMaster(1, 11).Value
                 dgvItem(cCCessPer, intRowIndex).Value = dgvItemMaster(1, 12).Value
                 dgvItem(cFloodCessPer, intRowIndex).Value = dgvItemMaster(1, 16).Value
                 dgvItem(cCCompCessQty, intRowIndex).Value = dgvItemMaster(1, 13).Value
@@ -193,7 +193,7 @@ Partial Public Class frmTouchEntry
                     If blnOfferValid Then
                         ' Only the first valid offer row is applied; the loop exits right after
                         ' it.
-                        dgvItem(cStrOfferDetails, intRowIndex).Value = generateOfferText(sqlOffer("OfferType"), sqlOffer("BuyQty"), sqlOffer("FreeQty"), sqlOffer("RateDisPer"), sqlOffer("FixedRate"), sqlOffer("OfferItemCode"), CStr(dgvItem(2, intRowIndex).Value), CInt(Val(sqlOffer("MaxRationing"))), dtFromTime, dtToTime, blnTimeBoundary, dblMinBillAmt)
+                        dgvItem(cStrOfferDetails, intRowIndex).Value = generateOfferText(sqlOffer("OfferType"), sqlOffer("BuyQty"), sqlOffer("FreeQty"), sqlOffer("RateDisPer"), sqlOffer("FixedRate"), sqlOffer("OfferItemCode"), CStr(dgvItem(CItemName, intRowIndex).Value), CInt(Val(sqlOffer("MaxRationing"))), dtFromTime, dtToTime, blnTimeBoundary, dblMinBillAmt)
                         If mytrans.blnShowOfferinPopup Then
                             mdlMain.ShowMessage("Offer For this Item ", CStr(dgvItem(cStrOfferDetails, intRowIndex).Value), MsgBoxStyle.OkCancel)
                         Else

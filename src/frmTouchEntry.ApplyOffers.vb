@@ -98,7 +98,7 @@ Partial Public Class frmTouchEntry
                 For i As Integer = 0 To dgvItem.RowCount - 1
                     ' A row with an item ID in the column 1 Tag but 0 in COldItem was added in
                     ' this session and is not saved yet. VB And evaluates both sides.
-                    If Val(dgvItem.Item(1, i).Tag) > 0 And Val(dgvItem.Item(COldItem, i).Value) = 0 Then
+                    If Val(dgvItem.Item(CItemCode, i).Tag) > 0 And Val(dgvItem.Item(COldItem, i).Value) = 0 Then
                         MsgBox("You are not able to close the window. Permission denied to close the window without saving new items", MsgBoxStyle.Critical)
                         e.Cancel = True
                         Exit Sub
@@ -210,7 +210,7 @@ Partial Public Class frmTouchEntry
                     irow = Val(getrowIndexOnItemStockID(sellingstockid))
 
                     DblReqRateDisone = Val(rtOffer.Item("RateDisPer")) ' rate disc%
-                    dblReqQty = Val(dgvItem.Item(7, irow).Value)
+                    dblReqQty = Val(dgvItem.Item(cQty, irow).Value)
                     dblBuyQty = Val(rtOffer.Item("BuyQty"))
                     dblFixedRate = Val(rtOffer.Item("FixedRate")) ' fixed Rate
                     dblFreeQty = Val(rtOffer.Item("freeqty")) '  total free qty
@@ -224,7 +224,7 @@ Partial Public Class frmTouchEntry
                     ' Column 8 is cleared once per stock, so when one stock has several offers, a
                     ' later tier that is not reached keeps the free quantity already earned.
                     If Not clearedStockIDs.Contains(sellingstockid) Then
-                        dgvItem.Item(8, irow).Value = 0
+                        dgvItem.Item(cFree, irow).Value = 0
                         clearedStockIDs.Add(sellingstockid)
                     End If
                     ' A threshold of 0 means the offer has no bill-amount condition. Otherwise the
@@ -248,12 +248,12 @@ Partial Public Class frmTouchEntry
                                 ' proportional share. Below it leaves column 8 at 0, so no free
                                 ' quantity.
                                 If dblReqQty = dblBuyQty Then
-                                    dgvItem.Item(8, irow).Value = dblFreeQty
+                                    dgvItem.Item(cFree, irow).Value = dblFreeQty
                                     StyleGridRow(dgvItem, irow, 4)
                                 ElseIf dblReqQty > dblBuyQty Then
                                     ' 4 buy for rate 50 free ration 2  . 8 buy. 3 ration
                                     Dim intFreeQty As Integer = Val(Math.Truncate(Val(dblReqQty * dblFreeForOne)).ToString)
-                                    dgvItem.Item(8, irow).Value = intFreeQty
+                                    dgvItem.Item(cFree, irow).Value = intFreeQty
                                     StyleGridRow(dgvItem, irow, 4)
                                 End If
                                 ' The ration cap overrides the amount set above. Free quantity is
@@ -262,7 +262,7 @@ Partial Public Class frmTouchEntry
                                 ' 10.
                                 If dblMaxRationQty > 0 And dblReqQty > dblMaxRationQty Then
                                     Dim intFreeQty As Integer = Val(Math.Truncate(Val(dblMaxRationQty * dblFreeForOne)).ToString)
-                                    dgvItem.Item(8, irow).Value = intFreeQty
+                                    dgvItem.Item(cFree, irow).Value = intFreeQty
                                     StyleGridRow(dgvItem, irow, 4)
                                 End If
                             End If
@@ -275,14 +275,14 @@ Partial Public Class frmTouchEntry
                                     ' discount. Example: quantity 10 with cap 4 leaves 6 here and
                                     ' puts 4 on the offer row.
                                     If dblMaxRationQty > 0 And dblReqQty > dblMaxRationQty Then
-                                        dgvItem.Item(8, irow).Tag = Val(dgvItem.Item(7, irow).Value)
-                                        dgvItem.Item(7, irow).Value = (Val(dgvItem.Item(7, irow).Value) - dblMaxRationQty)
-                                        createNewRowForOffer(irow, rtOffer.Item("OfferType").ToUpper, dblMaxRationQty, Val(dgvItem.Item(9, irow).Value), DblReqRateDisone)
+                                        dgvItem.Item(cFree, irow).Tag = Val(dgvItem.Item(cQty, irow).Value)
+                                        dgvItem.Item(cQty, irow).Value = (Val(dgvItem.Item(cQty, irow).Value) - dblMaxRationQty)
+                                        createNewRowForOffer(irow, rtOffer.Item("OfferType").ToUpper, dblMaxRationQty, Val(dgvItem.Item(cRate, irow).Value), DblReqRateDisone)
                                         StyleGridRow(dgvItem, irow, 4)
                                     Else
                                         ' Within the cap, the discount percent goes straight into
                                         ' column 12 of the same row.
-                                        dgvItem.Item(12, irow).Value = DblReqRateDisone
+                                        dgvItem.Item(cRateDiscPer, irow).Value = DblReqRateDisone
                                         StyleGridRow(dgvItem, irow, 4)
                                     End If
                                 End If
@@ -293,14 +293,14 @@ Partial Public Class frmTouchEntry
                                     ' This is the same split as the rate discount. Here the offer
                                     ' row is created before this row's quantity is reduced.
                                     If dblMaxRationQty > 0 And dblReqQty > dblMaxRationQty Then
-                                        dgvItem.Item(8, irow).Tag = Val(dgvItem.Item(7, irow).Value)
+                                        dgvItem.Item(cFree, irow).Tag = Val(dgvItem.Item(cQty, irow).Value)
                                         createNewRowForOffer(irow, rtOffer.Item("OfferType").ToUpper, dblMaxRationQty, dblFixedRate, 0)
-                                        dgvItem.Item(7, irow).Value = (Val(dgvItem.Item(7, irow).Value) - dblMaxRationQty)
+                                        dgvItem.Item(cQty, irow).Value = (Val(dgvItem.Item(cQty, irow).Value) - dblMaxRationQty)
                                         StyleGridRow(dgvItem, irow, 4)
                                     Else
-                                        Dim holdrate As Double = Val(dgvItem.Item(9, irow).Value)
+                                        Dim holdrate As Double = Val(dgvItem.Item(cRate, irow).Value)
                                         ' The fixed rate replaces the row's rate in column 9.
-                                        dgvItem.Item(9, irow).Value = dblFixedRate
+                                        dgvItem.Item(cRate, irow).Value = dblFixedRate
                                         StyleGridRow(dgvItem, irow, 4)
                                     End If
                                 End If
@@ -317,39 +317,39 @@ Partial Public Class frmTouchEntry
                                         If dgvItem.Rows.Count = 0 Then
                                             AddRow(dgvItem)
                                         End If
-                                        If Val(dgvItem.Item(1, dgvItem.RowCount - 1).Tag) <> 0 Then
+                                        If Val(dgvItem.Item(CItemCode, dgvItem.RowCount - 1).Tag) <> 0 Then
                                             AddRow(dgvItem)
                                         End If
                                         ' Column 0 holds the serial number, which is the row's
                                         ' position counted from 1.
-                                        dgvItem.Item(0, dgvItem.Rows.Count - 1).Value = dgvItem.Rows.Count
-                                        dgvItem.Item(1, dgvItem.Rows.Count - 1).Value = rs("itemcode")
-                                        dgvItem.Item(1, dgvItem.Rows.Count - 1).Tag = rs("ItemID")
-                                        dgvItem.Item(2, dgvItem.Rows.Count - 1).Value = rs("ItemName")
-                                        dgvItem.Item(2, dgvItem.Rows.Count - 1).Tag = rs("ItemStockID")
+                                        dgvItem.Item(CSlNo, dgvItem.Rows.Count - 1).Value = dgvItem.Rows.Count
+                                        dgvItem.Item(CItemCode, dgvItem.Rows.Count - 1).Value = rs("itemcode")
+                                        dgvItem.Item(CItemCode, dgvItem.Rows.Count - 1).Tag = rs("ItemID")
+                                        dgvItem.Item(CItemName, dgvItem.Rows.Count - 1).Value = rs("ItemName")
+                                        dgvItem.Item(CItemName, dgvItem.Rows.Count - 1).Tag = rs("ItemStockID")
 
-                                        dgvItem.Item(3, dgvItem.Rows.Count - 1).Value = rs("BatchUnique")
-                                        dgvItem.Item(4, dgvItem.Rows.Count - 1).Value = rs("ExpiryDate")
-                                        dgvItem.Item(7, dgvItem.Rows.Count - 1).Value = 0
+                                        dgvItem.Item(cBarCode, dgvItem.Rows.Count - 1).Value = rs("BatchUnique")
+                                        dgvItem.Item(CExpiry, dgvItem.Rows.Count - 1).Value = rs("ExpiryDate")
+                                        dgvItem.Item(cQty, dgvItem.Rows.Count - 1).Value = 0
                                         Dim cmbRate As Double = Val(rs("Prate")) 'this rate stored to avoid error because does not update when populating cmbrate 
-                                        dgvItem.Item(6, dgvItem.Rows.Count - 1).Value = ""
+                                        dgvItem.Item(CSerialNo, dgvItem.Rows.Count - 1).Value = ""
                                         If dblReqQty = dblBuyQty Then
-                                            dgvItem.Item(8, dgvItem.Rows.Count - 1).Value = dblFreeQty
+                                            dgvItem.Item(cFree, dgvItem.Rows.Count - 1).Value = dblFreeQty
                                         ElseIf dblReqQty > dblBuyQty Then
                                             Dim intFreeQty As Integer = Val(Math.Truncate(Val(dblReqQty * dblFreeForOne)).ToString)
-                                            dgvItem.Item(8, dgvItem.Rows.Count - 1).Value = intFreeQty
+                                            dgvItem.Item(cFree, dgvItem.Rows.Count - 1).Value = intFreeQty
                                         End If
 
-                                        dgvItem.Item(9, dgvItem.Rows.Count - 1).Value = 0
-                                        dgvItem.Item(11, dgvItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs("MRP"))), DCSApp.Gdecimal)
+                                        dgvItem.Item(cRate, dgvItem.Rows.Count - 1).Value = 0
+                                        dgvItem.Item(cMRP, dgvItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs("MRP"))), DCSApp.Gdecimal)
                                         dgvItem.Item(cStockMRP, dgvItem.Rows.Count - 1).Value = FormatAmt(Val(Val(rs("MRP"))), DCSApp.Gdecimal)
-                                        dgvItem.Item(12, dgvItem.Rows.Count - 1).Value = 0
-                                        dgvItem.Item(13, dgvItem.Rows.Count - 1).Value = 0
-                                        dgvItem.Item(14, dgvItem.Rows.Count - 1).Value = 0
-                                        dgvItem.Item(15, dgvItem.Rows.Count - 1).Value = 0
+                                        dgvItem.Item(cRateDiscPer, dgvItem.Rows.Count - 1).Value = 0
+                                        dgvItem.Item(cGrossAmt, dgvItem.Rows.Count - 1).Value = 0
+                                        dgvItem.Item(cDiscPer, dgvItem.Rows.Count - 1).Value = 0
+                                        dgvItem.Item(cDiscAmount, dgvItem.Rows.Count - 1).Value = 0
 
-                                        dgvItem.Item(16, dgvItem.Rows.Count - 1).Value = "BillDisc"
-                                        dgvItem.Item(17, dgvItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
+                                        dgvItem.Item(cBillDisc, dgvItem.Rows.Count - 1).Value = "BillDisc"
+                                        dgvItem.Item(ctaxable, dgvItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
                                         ' The tax mode picks the tax percent: 0 is none, 1 is VAT
                                         ' and 2 is IGST.
                                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
@@ -372,8 +372,8 @@ Partial Public Class frmTouchEntry
                                         dgvItem.Item(cItemID, dgvItem.Rows.Count - 1).Tag = 0
                                         dgvItem(cRateinclusive, dgvItem.Rows.Count - 1).Value = dgvItem(cRateinclusive, dgvItem.Rows.Count - 1).Value
                                         dgvItem(cPrate, dgvItem.Rows.Count - 1).Value = cmbRate
-                                        dgvItem(10, dgvItem.Rows.Count - 1).Value = dgvItem(10, dgvItem.Rows.Count - 1).Value
-                                        dgvItem(5, dgvItem.Rows.Count - 1).Tag = dgvItem(5, dgvItem.Rows.Count - 1).Tag
+                                        dgvItem(cCrate, dgvItem.Rows.Count - 1).Value = dgvItem(cCrate, dgvItem.Rows.Count - 1).Value
+                                        dgvItem(CUnit, dgvItem.Rows.Count - 1).Tag = dgvItem(CUnit, dgvItem.Rows.Count - 1).Tag
                                         dgvItem(cCCessPer, dgvItem.Rows.Count - 1).Value = dgvItem(cCCessPer, dgvItem.Rows.Count - 1).Value
                                         dgvItem(cCCompCessQty, dgvItem.Rows.Count - 1).Value = dgvItem(cCCompCessQty, dgvItem.Rows.Count - 1).Value
 

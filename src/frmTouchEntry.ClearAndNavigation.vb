@@ -316,7 +316,7 @@ Partial Public Class frmTouchEntry
                 For I = 0 To dgvItem.RowCount - 1
                     ' Same unsaved-item test as invoice navigation. Any exception in this check is
                     ' swallowed and the search still opens.
-                    If Val(dgvItem(1, I).Tag) > 0 And Val(dgvItem(COldItem, I).Value) = 0 Then
+                    If Val(dgvItem(CItemCode, I).Tag) > 0 And Val(dgvItem(COldItem, I).Value) = 0 Then
                         MsgBox("You are not able to change the transaction. Permission denied to search without saving new items", MsgBoxStyle.Critical)
                         Me.Cursor = Cursors.Default
                         Exit Sub
@@ -372,7 +372,7 @@ Partial Public Class frmTouchEntry
                 For I = 0 To dgvItem.RowCount - 1
                     ' A row counts as a new, unsaved item when column 1 carries a positive Tag and
                     ' COldItem is 0. Such rows block navigation.
-                    If Val(dgvItem(1, I).Tag) > 0 And Val(dgvItem(COldItem, I).Value) = 0 Then
+                    If Val(dgvItem(CItemCode, I).Tag) > 0 And Val(dgvItem(COldItem, I).Value) = 0 Then
                         MsgBox("You are not able to change the transaction. Permission denied to close the window without saving new items.", MsgBoxStyle.Critical)
                         Exit Sub
                     End If

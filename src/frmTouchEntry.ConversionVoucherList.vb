@@ -383,16 +383,16 @@ Partial Public Class frmTouchEntry
             ' leading comma, for example ",12,15". The same pass resets the column 12 buy
             ' quantities before offers are applied again.
             For i As Integer = 0 To dgvItem.RowCount() - 1 Step 1
-                If Trim(dgvItem.Item(2, i).Value) <> "" Then
-                    offerItemID = offerItemID & "," & (dgvItem.Item(1, i).Tag.ToString)
+                If Trim(dgvItem.Item(CItemName, i).Value) <> "" Then
+                    offerItemID = offerItemID & "," & (dgvItem.Item(CItemCode, i).Tag.ToString)
                 End If
                 ' The original rate is stored in the column 9 Tag only the first time, so repeated
                 ' offer runs restore the pre-offer rate instead of a discounted one. A real rate
                 ' of 0 is captured again on every run.
-                If Val(dgvItem.Item(9, i).Tag) = 0 Then
-                    dgvItem.Item(9, i).Tag = Val(dgvItem.Item(9, i).Value)
+                If Val(dgvItem.Item(cRate, i).Tag) = 0 Then
+                    dgvItem.Item(cRate, i).Tag = Val(dgvItem.Item(cRate, i).Value)
                 End If
-                dgvItem.Item(12, i).Value = 0 'releasing buy quantities
+                dgvItem.Item(cRateDiscPer, i).Value = 0 'releasing buy quantities
             Next
 ' Removing a row shifts every later index and shortens RowCount, so the scan restarts from the top
 ' after each removal. Offer-generated rows are dropped, and the rest are put back to their
@@ -406,10 +406,10 @@ lklk:
                     If dgvItem.Item(cStrOfferDetails, i).Value <> "" Then
 
                         ' Release rateDiscount
-                        dgvItem.Item(9, i).Value = Val(dgvItem.Item(9, i).Tag) ' setting back to original rate. does not involve rate discount
+                        dgvItem.Item(cRate, i).Value = Val(dgvItem.Item(cRate, i).Tag) ' setting back to original rate. does not involve rate discount
                         ' release freeQty
-                        If Val(dgvItem.Item(8, i).Tag) > 0 Then
-                            dgvItem.Item(7, i).Value = Val(dgvItem.Item(8, i).Tag)
+                        If Val(dgvItem.Item(cFree, i).Tag) > 0 Then
+                            dgvItem.Item(cQty, i).Value = Val(dgvItem.Item(cFree, i).Tag)
                         End If
 
                     End If

@@ -111,22 +111,22 @@ Partial Public Class frmTouchEntry
                 ' The cells below replace what btnFill_Click wrote, so the imported quantities,
                 ' rates, discounts and taxes take the place of the values loaded from the item
                 ' master.
-                dgvItem.Item(6, sPos).Value = ""
-                dgvItem.Item(7, sPos).Value = Val(trans.transItems(rowID).Qty)
-                dgvItem.Item(8, sPos).Value = Val(trans.transItems(rowID).Free)
-                dgvItem.Item(3, sPos).Value = trans.transItems(rowID).BatchUnique
-                dgvItem.Item(9, sPos).Value = mdlMain.FormatAmt(Val(trans.transItems(rowID).Rate), "")
+                dgvItem.Item(CSerialNo, sPos).Value = ""
+                dgvItem.Item(cQty, sPos).Value = Val(trans.transItems(rowID).Qty)
+                dgvItem.Item(cFree, sPos).Value = Val(trans.transItems(rowID).Free)
+                dgvItem.Item(cBarCode, sPos).Value = trans.transItems(rowID).BatchUnique
+                dgvItem.Item(cRate, sPos).Value = mdlMain.FormatAmt(Val(trans.transItems(rowID).Rate), "")
                 ' The Tag keeps the unformatted rate, while the cell shows the value formatted for
                 ' display.
-                dgvItem.Item(9, sPos).Tag = trans.transItems(rowID).Rate
-                dgvItem.Item(10, sPos).Value = trans.transItems(rowID).CRate
+                dgvItem.Item(cRate, sPos).Tag = trans.transItems(rowID).Rate
+                dgvItem.Item(cCrate, sPos).Value = trans.transItems(rowID).CRate
 
-                dgvItem.Item(12, sPos).Value = trans.transItems(rowID).iRateDiscPer
+                dgvItem.Item(cRateDiscPer, sPos).Value = trans.transItems(rowID).iRateDiscPer
 
-                dgvItem.Item(14, sPos).Value = FormatAmt(Val(trans.transItems(rowID).ItemDiscountPer), DCSApp.Gdecimal)
-                dgvItem.Item(15, sPos).Value = FormatAmt(Val(trans.transItems(rowID).ItemDiscount), DCSApp.Gdecimal)
-                dgvItem.Item(16, sPos).Value = "BillDisc"
-                dgvItem.Item(17, sPos).Value = "dbltaxableValueAfterItemDiscount"
+                dgvItem.Item(cDiscPer, sPos).Value = FormatAmt(Val(trans.transItems(rowID).ItemDiscountPer), DCSApp.Gdecimal)
+                dgvItem.Item(cDiscAmount, sPos).Value = FormatAmt(Val(trans.transItems(rowID).ItemDiscount), DCSApp.Gdecimal)
+                dgvItem.Item(cBillDisc, sPos).Value = "BillDisc"
+                dgvItem.Item(ctaxable, sPos).Value = "dbltaxableValueAfterItemDiscount"
                 dgvItem.Item(ctaxPer, sPos).Value = FormatAmt(Val(Val(trans.transItems(rowID).TaxPer)), DCSApp.Gdecimal)
                 dgvItem.Item(ctaxPer, sPos).Value = FormatAmt(Val(trans.transItems(rowID).TaxPer), DCSApp.Gdecimal)
                 dgvItem.Item(ctax, sPos).Value = FormatAmt(Val(trans.transItems(rowID).TaxAmount), DCSApp.Gdecimal)
@@ -139,11 +139,11 @@ Partial Public Class frmTouchEntry
                 ' Only a RateInclusive of exactly 1 is stored as 1. Any other value is stored as
                 ' 0.
                 dgvItem.Item(cRateinclusive, sPos).Value = IIf(trans.transItems(rowID).RateInclusive = 1, 1, 0)
-                dgvItem.Item(11, sPos).Value = Val(trans.transItems(rowID).MRP)
+                dgvItem.Item(cMRP, sPos).Value = Val(trans.transItems(rowID).MRP)
                 dgvItem.Item(cStockMRP, sPos).Value = Val(trans.transItems(rowID).StockMRP)
                 dgvItem.Item(cPrate, sPos).Value = Val(trans.transItems(rowID).Prate)
-                dgvItem.Item(10, sPos).Value = Val(trans.transItems(rowID).CRate)
-                dgvItem.Item(5, sPos).Tag = Val(trans.transItems(rowID).Unit)
+                dgvItem.Item(cCrate, sPos).Value = Val(trans.transItems(rowID).CRate)
+                dgvItem.Item(CUnit, sPos).Tag = Val(trans.transItems(rowID).Unit)
 
 
                 dgvItem.Item(cCCessPer, sPos).Value = Val(trans.transItems(rowID).IcessPercent)

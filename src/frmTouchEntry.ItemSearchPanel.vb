@@ -90,11 +90,11 @@ Partial Public Class frmTouchEntry
                                 sqlIGSTTaxPer.Open("Select itemID ,dbo.GetTaxPerSlab(" & Val(sql("ItemID")) & ",'" & Format(dtpVchDate.Value, "dd/MMM/yyy") & "') as slabtaxString from tblitemmaster where ItemID=" & sql("ItemID"))
                                 If sqlIGSTTaxPer.eof = False Then
                                     Slabbasedtax = sqlIGSTTaxPer("slabtaxString")
-                                    dgvItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sqlIGSTTaxPer("slabtaxString"), Val(dgvItem(9, i).Value)))
+                                    dgvItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sqlIGSTTaxPer("slabtaxString"), Val(dgvItem(cRate, i).Value)))
                                 End If
                             Else
                                 Slabbasedtax = sql("slabtaxString")
-                                dgvItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sql("slabtaxString"), Val(dgvItem(9, i).Value)))
+                                dgvItem(ctaxPer, i).Value = Val(getSlabbasedTaxRate(sql("slabtaxString"), Val(dgvItem(cRate, i).Value)))
                             End If
                         End If
                     Else 'no tax

@@ -157,7 +157,7 @@ Partial Public Class frmTouchEntry
 
         For i As Integer = 0 To dgvItem.RowCount - 1
             'ITEMSTOCKID
-            ItemStockID = Val(dgvItem.Item(1, i).Tag)
+            ItemStockID = Val(dgvItem.Item(CItemCode, i).Tag)
             ' Rows whose column 1 Tag is empty or non-numeric give 0 and are skipped.
             If ItemStockID > 0 Then
                 rs.Open("Select Srate1,Srate2,Srate3,Srate4,Srate5,pRATE,batchmode,ItemStockID from tblItemstock,TBLitemmaster where tblItemstock.itemID=TBLitemmaster.itemID and ItemStockID=" & Val(ItemStockID))
@@ -194,30 +194,30 @@ Partial Public Class frmTouchEntry
                                             ' Column 9 holds the rate. Values are formatted with
                                             ' GBizAmt so the grid shows the same decimals as
                                             ' elsewhere.
-                                            dgvItem.Item(9, i).Value = Format(Val(rss("Srate1")), DCSApp.GBizAmt)
+                                            dgvItem.Item(cRate, i).Value = Format(Val(rss("Srate1")), DCSApp.GBizAmt)
                                         Case 2
-                                            dgvItem.Item(9, i).Value = Format(Val(rss("Srate2")), DCSApp.GBizAmt)
+                                            dgvItem.Item(cRate, i).Value = Format(Val(rss("Srate2")), DCSApp.GBizAmt)
                                         Case 3
-                                            dgvItem.Item(9, i).Value = Format(Val(rss("Srate3")), DCSApp.GBizAmt)
+                                            dgvItem.Item(cRate, i).Value = Format(Val(rss("Srate3")), DCSApp.GBizAmt)
                                         Case 4
-                                            dgvItem.Item(9, i).Value = Format(Val(rss("Srate4")), DCSApp.GBizAmt)
+                                            dgvItem.Item(cRate, i).Value = Format(Val(rss("Srate4")), DCSApp.GBizAmt)
                                         Case 5
-                                            dgvItem.Item(9, i).Value = Format(Val(rss("Srate5")), DCSApp.GBizAmt)
+                                            dgvItem.Item(cRate, i).Value = Format(Val(rss("Srate5")), DCSApp.GBizAmt)
                                     End Select
                                 End If
 
                             Else
                                 Select Case cmbPriceList.ItemData(cmbPriceList.SelectedIndex).ToString
                                     Case 1
-                                        dgvItem.Item(9, i).Value = Format(Val(rs("Srate1")), DCSApp.GBizAmt)
+                                        dgvItem.Item(cRate, i).Value = Format(Val(rs("Srate1")), DCSApp.GBizAmt)
                                     Case 2
-                                        dgvItem.Item(9, i).Value = Format(Val(rs("Srate2")), DCSApp.GBizAmt)
+                                        dgvItem.Item(cRate, i).Value = Format(Val(rs("Srate2")), DCSApp.GBizAmt)
                                     Case 3
-                                        dgvItem.Item(9, i).Value = Format(Val(rs("Srate3")), DCSApp.GBizAmt)
+                                        dgvItem.Item(cRate, i).Value = Format(Val(rs("Srate3")), DCSApp.GBizAmt)
                                     Case 4
-                                        dgvItem.Item(9, i).Value = Format(Val(rs("Srate4")), DCSApp.GBizAmt)
+                                        dgvItem.Item(cRate, i).Value = Format(Val(rs("Srate4")), DCSApp.GBizAmt)
                                     Case 5
-                                        dgvItem.Item(9, i).Value = Format(Val(rs("Srate5")), DCSApp.GBizAmt)
+                                        dgvItem.Item(cRate, i).Value = Format(Val(rs("Srate5")), DCSApp.GBizAmt)
                                 End Select
                             End If
 

@@ -30,18 +30,18 @@ Partial Public Class frmTouchEntry
             ' A row whose column 1 tag holds an item is taken, so a new row is appended. The blank
             ' trailing row has a "" tag, which VB treats as equal to Nothing, so it is reused
             ' instead.
-            If dgvItem.Item(1, dgvItem.RowCount - 1).Tag <> Nothing Then
+            If dgvItem.Item(CItemCode, dgvItem.RowCount - 1).Tag <> Nothing Then
                 AddRow(dgvItem)
             End If
 
             ' The serial number is 1-based: the third row gets 3.
-            dgvItem.Item(0, dgvItem.Rows.Count - 1).Value = dgvItem.Rows.Count
-            dgvItem.Item(1, dgvItem.Rows.Count - 1).Value = dgvItem.Item(1, SourceRowIndex).Value
-            dgvItem.Item(1, dgvItem.Rows.Count - 1).Tag = dgvItem.Item(1, SourceRowIndex).Tag
-            dgvItem.Item(2, dgvItem.Rows.Count - 1).Value = dgvItem.Item(2, SourceRowIndex).Value
-            dgvItem.Item(2, dgvItem.Rows.Count - 1).Tag = dgvItem.Item(2, SourceRowIndex).Tag
-            dgvItem.Item(3, dgvItem.Rows.Count - 1).Value = dgvItem.Item(3, SourceRowIndex).Value
-            dgvItem.Item(4, dgvItem.Rows.Count - 1).Value = dgvItem.Item(4, SourceRowIndex).Value
+            dgvItem.Item(CSlNo, dgvItem.Rows.Count - 1).Value = dgvItem.Rows.Count
+            dgvItem.Item(CItemCode, dgvItem.Rows.Count - 1).Value = dgvItem.Item(CItemCode, SourceRowIndex).Value
+            dgvItem.Item(CItemCode, dgvItem.Rows.Count - 1).Tag = dgvItem.Item(CItemCode, SourceRowIndex).Tag
+            dgvItem.Item(CItemName, dgvItem.Rows.Count - 1).Value = dgvItem.Item(CItemName, SourceRowIndex).Value
+            dgvItem.Item(CItemName, dgvItem.Rows.Count - 1).Tag = dgvItem.Item(CItemName, SourceRowIndex).Tag
+            dgvItem.Item(cBarCode, dgvItem.Rows.Count - 1).Value = dgvItem.Item(cBarCode, SourceRowIndex).Value
+            dgvItem.Item(CExpiry, dgvItem.Rows.Count - 1).Value = dgvItem.Item(CExpiry, SourceRowIndex).Value
 
             Dim rValue As String = OfferType
 
@@ -49,29 +49,29 @@ Partial Public Class frmTouchEntry
             ' other type adds a line with zero quantity and rate.
             Select Case rValue
                 Case "Fixed Rate".ToUpper
-                    dgvItem.Item(7, dgvItem.Rows.Count - 1).Value = Qty
-                    dgvItem.Item(8, dgvItem.Rows.Count - 1).Value = 0
-                    dgvItem.Item(9, dgvItem.Rows.Count - 1).Value = Rate
-                    dgvItem.Item(12, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cQty, dgvItem.Rows.Count - 1).Value = Qty
+                    dgvItem.Item(cFree, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cRate, dgvItem.Rows.Count - 1).Value = Rate
+                    dgvItem.Item(cRateDiscPer, dgvItem.Rows.Count - 1).Value = 0
                 Case "RATE DISCOUNT %".ToUpper
-                    dgvItem.Item(7, dgvItem.Rows.Count - 1).Value = Qty
-                    dgvItem.Item(8, dgvItem.Rows.Count - 1).Value = 0
-                    dgvItem.Item(9, dgvItem.Rows.Count - 1).Value = Rate
-                    dgvItem.Item(12, dgvItem.Rows.Count - 1).Value = RateDiscPer
+                    dgvItem.Item(cQty, dgvItem.Rows.Count - 1).Value = Qty
+                    dgvItem.Item(cFree, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cRate, dgvItem.Rows.Count - 1).Value = Rate
+                    dgvItem.Item(cRateDiscPer, dgvItem.Rows.Count - 1).Value = RateDiscPer
                 Case Else
-                    dgvItem.Item(7, dgvItem.Rows.Count - 1).Value = 0
-                    dgvItem.Item(8, dgvItem.Rows.Count - 1).Value = 0
-                    dgvItem.Item(9, dgvItem.Rows.Count - 1).Value = 0
-                    dgvItem.Item(12, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cQty, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cFree, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cRate, dgvItem.Rows.Count - 1).Value = 0
+                    dgvItem.Item(cRateDiscPer, dgvItem.Rows.Count - 1).Value = 0
             End Select
 
-            dgvItem.Item(11, dgvItem.Rows.Count - 1).Value = dgvItem.Item(11, SourceRowIndex).Value
+            dgvItem.Item(cMRP, dgvItem.Rows.Count - 1).Value = dgvItem.Item(cMRP, SourceRowIndex).Value
             dgvItem.Item(cStockMRP, dgvItem.Rows.Count - 1).Value = dgvItem.Item(cStockMRP, SourceRowIndex).Value
-            dgvItem.Item(13, dgvItem.Rows.Count - 1).Value = 0
-            dgvItem.Item(14, dgvItem.Rows.Count - 1).Value = 0
-            dgvItem.Item(15, dgvItem.Rows.Count - 1).Value = 0
-            dgvItem.Item(16, dgvItem.Rows.Count - 1).Value = "BillDisc"
-            dgvItem.Item(17, dgvItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
+            dgvItem.Item(cGrossAmt, dgvItem.Rows.Count - 1).Value = 0
+            dgvItem.Item(cDiscPer, dgvItem.Rows.Count - 1).Value = 0
+            dgvItem.Item(cDiscAmount, dgvItem.Rows.Count - 1).Value = 0
+            dgvItem.Item(cBillDisc, dgvItem.Rows.Count - 1).Value = "BillDisc"
+            dgvItem.Item(ctaxable, dgvItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
             ' Tax mode 0 zeroes the tax percent. Modes 1 and 2 copy it from the source row.
             If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
                 dgvItem.Item(ctaxPer, dgvItem.Rows.Count - 1).Value = 0
@@ -95,8 +95,8 @@ Partial Public Class frmTouchEntry
 
             dgvItem.Item(cRateinclusive, dgvItem.Rows.Count - 1).Value = dgvItem.Item(cRateinclusive, SourceRowIndex).Value
             dgvItem.Item(cPrate, dgvItem.Rows.Count - 1).Value = rs("Prate")
-            dgvItem.Item(10, dgvItem.Rows.Count - 1).Value = rs("Crate")
-            dgvItem.Item(5, dgvItem.Rows.Count - 1).Tag = rs("Unit1")
+            dgvItem.Item(cCrate, dgvItem.Rows.Count - 1).Value = rs("Crate")
+            dgvItem.Item(CUnit, dgvItem.Rows.Count - 1).Tag = rs("Unit1")
 
             dgvItem.Item(cCCessPer, dgvItem.Rows.Count - 1).Value = rs("CessPer")
             dgvItem.Item(cCCompCessQty, dgvItem.Rows.Count - 1).Value = rs("CompCessQty")
@@ -181,7 +181,7 @@ Partial Public Class frmTouchEntry
     ''' </summary>
     Private Sub DGVItem_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvItem.RowsAdded
         Try
-            If dgvItem.Item(2, dgvItem.Rows.Count - 1).Value.ToString <> "" Then
+            If dgvItem.Item(CItemName, dgvItem.Rows.Count - 1).Value.ToString <> "" Then
                 AddRow(dgvItem)
             End If
         Catch ex As Exception
@@ -333,18 +333,18 @@ Exitsub:
                         ' Quantity never drops below 0. Convert.ToInt32 rounds to even before
                         ' subtracting, so 2.5 becomes 2 and then 1. "+" keeps the fraction, so 2.5
                         ' becomes 3.5.
-                        If Val(dgvItem.Item(7, e.RowIndex).Value) > 0 Then
-                            dgvItem.Item(7, e.RowIndex).Value = Math.Max(0, Convert.ToInt32(Val(dgvItem.Item(7, e.RowIndex).Value)) - 1)
+                        If Val(dgvItem.Item(cQty, e.RowIndex).Value) > 0 Then
+                            dgvItem.Item(cQty, e.RowIndex).Value = Math.Max(0, Convert.ToInt32(Val(dgvItem.Item(cQty, e.RowIndex).Value)) - 1)
                         End If
                         CALCTOTAL()
                         txtSearch.Focus()
                     Case "+"
-                        dgvItem.Item(7, e.RowIndex).Value = Val(dgvItem.Item(7, e.RowIndex).Value) + 1
+                        dgvItem.Item(cQty, e.RowIndex).Value = Val(dgvItem.Item(cQty, e.RowIndex).Value) + 1
                         CALCTOTAL()
                         txtSearch.Focus()
                     Case "*"
                         ' The default button is No, so an accidental Enter keeps the item.
-                        If MsgBox("Do you want to remove this item '" & dgvItem.Item(1, e.RowIndex).Value & "'", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
+                        If MsgBox("Do you want to remove this item '" & dgvItem.Item(CItemCode, e.RowIndex).Value & "'", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
                             dgvItem.Rows.RemoveAt(e.RowIndex)
                             CALCTOTAL()
                             ' After removal, the next row moves into e.RowIndex. The earlier check
@@ -390,8 +390,8 @@ Exitsub:
     Private Function getrowIndexOnItemStockID(ByRef ItemStockID As Long) As Int32
         Dim myRow As Int32 = -1
         For i As Integer = 0 To dgvItem.RowCount - 1
-            If Trim(dgvItem.Item(2, i).Value) <> "" Then
-                If CInt(Val(dgvItem.Item(1, i).Tag.ToString)) = CInt(Val(ItemStockID)) Then
+            If Trim(dgvItem.Item(CItemName, i).Value) <> "" Then
+                If CInt(Val(dgvItem.Item(CItemCode, i).Tag.ToString)) = CInt(Val(ItemStockID)) Then
                     myRow = i
                     Exit For
                 End If

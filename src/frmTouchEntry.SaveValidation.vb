@@ -204,8 +204,8 @@ Partial Public Class frmTouchEntry
                                     ' = 6 against QOH 5 is flagged.
                                     If Val(MyconStock.Item("QOH")) < Val(Val(.Item(7, i).Value) + Val(.Item(8, i).Value)) Then
                                         .Item(7, i).ToolTipText = "Stock Qty is low " & MyconStock.Item("QOH")
-                                        NotifyIcon("Negativestock ", "The item " & dgvItem.Item(1, i).Value & " stock is not available ", 5000)
-                                        strStockError = strStockError & dgvItem.Item(1, i).Value.ToString & " QOH= " & MyconStock.Item("QOH") & ",BILLQty= " & Val(Val(.Item(7, i).Value) + Val(.Item(8, i).Value)).ToString & vbCrLf
+                                        NotifyIcon("Negativestock ", "The item " & dgvItem.Item(CItemCode, i).Value & " stock is not available ", 5000)
+                                        strStockError = strStockError & dgvItem.Item(CItemCode, i).Value.ToString & " QOH= " & MyconStock.Item("QOH") & ",BILLQty= " & Val(Val(.Item(7, i).Value) + Val(.Item(8, i).Value)).ToString & vbCrLf
                                     End If
                                 End If
                             End If
@@ -226,7 +226,7 @@ removeoffer:
                     If dgvItem.Item(cStrOfferDetails, i).Value <> "" Then
                         ' Puts back the rate saved in the column 9 Tag, so offers reapplied below
                         ' start again from the undiscounted rate.
-                        dgvItem.Item(9, i).Value = Val(dgvItem.Item(9, i).Tag)
+                        dgvItem.Item(cRate, i).Value = Val(dgvItem.Item(cRate, i).Tag)
                     End If
                 End If
             Next
@@ -237,25 +237,25 @@ removeoffer:
             For i As Integer = 0 To dgvItem.RowCount - 1
                 ' A row with any of these cells set to Nothing is skipped and has no effect on
                 ' blnValidItems.
-                If dgvItem.Item(2, i).Value IsNot Nothing And dgvItem.Item(cItemID, i).Value IsNot Nothing And dgvItem.Item(7, i).Value IsNot Nothing And dgvItem.Item(8, i).Value IsNot Nothing And dgvItem.Item(cNetAmount, i).Value IsNot Nothing Then
-                    If Trim(dgvItem.Item(2, i).Value) <> "" Then
+                If dgvItem.Item(CItemName, i).Value IsNot Nothing And dgvItem.Item(cItemID, i).Value IsNot Nothing And dgvItem.Item(cQty, i).Value IsNot Nothing And dgvItem.Item(cFree, i).Value IsNot Nothing And dgvItem.Item(cNetAmount, i).Value IsNot Nothing Then
+                    If Trim(dgvItem.Item(CItemName, i).Value) <> "" Then
                         ' there are valid rows 
                         If Val(dgvItem.Item(cItemID, i).Value) > 0 Then
-                            If Val(dgvItem.Item(7, i).Value) + Val(dgvItem.Item(8, i).Value) <> 0 Then
+                            If Val(dgvItem.Item(cQty, i).Value) + Val(dgvItem.Item(cFree, i).Value) <> 0 Then
                                 blnValidItems = True
                             Else
                                 blnValidItems = False
-                                MsgBox("Invalid qty for the item " & Trim(dgvItem.Item(2, i).Value) & ". Please correct the entry and try again.", MsgBoxStyle.Critical)
+                                MsgBox("Invalid qty for the item " & Trim(dgvItem.Item(CItemName, i).Value) & ". Please correct the entry and try again.", MsgBoxStyle.Critical)
                                 Return False
                             End If
 
-                        ElseIf Val(dgvItem.Item(7, i).Value) + Val(dgvItem.Item(8, i).Value) <> 0 Then
+                        ElseIf Val(dgvItem.Item(cQty, i).Value) + Val(dgvItem.Item(cFree, i).Value) <> 0 Then
                             blnValidItems = False
                             MsgBox("Invalid item on the row " & i & ". Please correct the entry and try again.", MsgBoxStyle.Critical)
                             Return False
                         Else
                             blnValidItems = False
-                            MsgBox("Selected item " & Trim(dgvItem.Item(2, i).Value) & " seems to be invalid. Please correct the entry and try again. Remove item from the list and select again.", MsgBoxStyle.Critical)
+                            MsgBox("Selected item " & Trim(dgvItem.Item(CItemName, i).Value) & " seems to be invalid. Please correct the entry and try again. Remove item from the list and select again.", MsgBoxStyle.Critical)
                             blnInvalidItem = True
                         End If
                     End If

@@ -38,13 +38,13 @@ Partial Public Class frmTouchEntry
 
             For LCntr1 = 0 To dgvItem.RowCount - 1
                 bFound = False
-                If dgvItem.Item(2, LCntr1).Tag Is Nothing Then dgvItem.Item(2, LCntr1).Tag = ""
+                If dgvItem.Item(CItemName, LCntr1).Tag Is Nothing Then dgvItem.Item(CItemName, LCntr1).Tag = ""
                 ' A blank tag was set to "" just above, so Val gives 0 and the row is skipped.
-                If Val(dgvItem.Item(2, LCntr1).Tag) = 0 Then
+                If Val(dgvItem.Item(CItemName, LCntr1).Tag) = 0 Then
                 Else
 
                     ' Column 18 is the ctaxPer column. This percent is the grouping key.
-                    PrevTotal = Val(dgvItem.Item(18, LCntr1).Value)
+                    PrevTotal = Val(dgvItem.Item(ctaxPer, LCntr1).Value)
                     For lCntr2 = 0 To UBound(TaxSplit) - 1
                         If cmbTaxMode.Text = "VAT" Then
                             If Val(dgvItem.Item(ctax, LCntr1).Value) > 0 Then
@@ -69,7 +69,7 @@ Partial Public Class frmTouchEntry
                             If Val(PrevTotal) = 0 Then
                                 TaxSplit(lCntr2, CtaxableVal) = FormatAmt(Val(TaxSplit(lCntr2, CtaxableVal)) + Val(dgvItem.Item(cNonTaxable, LCntr1).Value), "")
                             Else
-                                TaxSplit(lCntr2, CtaxableVal) = FormatAmt(Val(TaxSplit(lCntr2, CtaxableVal)) + Val(dgvItem.Item(17, LCntr1).Value), "")
+                                TaxSplit(lCntr2, CtaxableVal) = FormatAmt(Val(TaxSplit(lCntr2, CtaxableVal)) + Val(dgvItem.Item(ctaxable, LCntr1).Value), "")
                             End If
                             If cmbTaxMode.Text = "VAT" Then
                                 TaxSplit(lCntr2, ctaxVat) = Val(TaxSplit(lCntr2, ctaxVat)) + (Val(dgvItem.Item(ctax, LCntr1).Value))
@@ -82,12 +82,12 @@ Partial Public Class frmTouchEntry
                         End If
                     Next
                     If Not bFound Then
-                        If dgvItem.Item(2, LCntr1).Value <> "" Then
+                        If dgvItem.Item(CItemName, LCntr1).Value <> "" Then
                             TaxSplit(lngRowcnt, ctaxperc) = FormatAmt(PrevTotal, "")
                             If Val(PrevTotal) = 0 Then
                                 TaxSplit(lngRowcnt, CtaxableVal) = FormatAmt(Val(TaxSplit(lngRowcnt, CtaxableVal)) + Val(dgvItem.Item(cNonTaxable, LCntr1).Value), "")
                             Else
-                                TaxSplit(lngRowcnt, CtaxableVal) = FormatAmt(Val(TaxSplit(lngRowcnt, CtaxableVal)) + Val(dgvItem.Item(17, LCntr1).Value), "")
+                                TaxSplit(lngRowcnt, CtaxableVal) = FormatAmt(Val(TaxSplit(lngRowcnt, CtaxableVal)) + Val(dgvItem.Item(ctaxable, LCntr1).Value), "")
                             End If
                             If cmbTaxMode.Text = "VAT" Then
                                 TaxSplit(lngRowcnt, ctaxVat) = FormatAmt(Val(TaxSplit(lngRowcnt, ctaxVat)) + Val(dgvItem.Item(ctax, LCntr1).Value), "")

@@ -68,42 +68,42 @@ Partial Public Class frmTouchEntry
             ' Empty and DBNull cells become 0 and are normalised through Val. This is needed
             ' because later lines call .ToString on these cells.
             For col = 0 To dgvItem.Rows.Count - 1
-                If dgvItem.Item(14, col).Value Is Nothing Then dgvItem.Item(14, col).Value = 0
-                If dgvItem.Item(15, col).Value Is Nothing Then dgvItem.Item(15, col).Value = 0
-                If dgvItem.Item(12, col).Value Is Nothing Then dgvItem.Item(12, col).Value = 0
-                If dgvItem.Item(7, col).Value Is Nothing Then dgvItem.Item(7, col).Value = 0
-                If dgvItem.Item(9, col).Value Is Nothing Then dgvItem.Item(9, col).Value = 0
-                If dgvItem.Item(11, col).Value Is Nothing Then dgvItem.Item(11, col).Value = 0
-                If IsDBNull(dgvItem.Item(14, col).Value) Then dgvItem.Item(14, col).Value = 0
-                If IsDBNull(dgvItem.Item(15, col).Value) Then dgvItem.Item(15, col).Value = 0
-                If IsDBNull(dgvItem.Item(12, col).Value) Then dgvItem.Item(12, col).Value = 0
-                If IsDBNull(dgvItem.Item(7, col).Value) Then dgvItem.Item(7, col).Value = 0
-                If IsDBNull(dgvItem.Item(9, col).Value) Then dgvItem.Item(9, col).Value = 0
-                If IsDBNull(dgvItem.Item(11, col).Value) Then dgvItem.Item(11, col).Value = 0
+                If dgvItem.Item(cDiscPer, col).Value Is Nothing Then dgvItem.Item(cDiscPer, col).Value = 0
+                If dgvItem.Item(cDiscAmount, col).Value Is Nothing Then dgvItem.Item(cDiscAmount, col).Value = 0
+                If dgvItem.Item(cRateDiscPer, col).Value Is Nothing Then dgvItem.Item(cRateDiscPer, col).Value = 0
+                If dgvItem.Item(cQty, col).Value Is Nothing Then dgvItem.Item(cQty, col).Value = 0
+                If dgvItem.Item(cRate, col).Value Is Nothing Then dgvItem.Item(cRate, col).Value = 0
+                If dgvItem.Item(cMRP, col).Value Is Nothing Then dgvItem.Item(cMRP, col).Value = 0
+                If IsDBNull(dgvItem.Item(cDiscPer, col).Value) Then dgvItem.Item(cDiscPer, col).Value = 0
+                If IsDBNull(dgvItem.Item(cDiscAmount, col).Value) Then dgvItem.Item(cDiscAmount, col).Value = 0
+                If IsDBNull(dgvItem.Item(cRateDiscPer, col).Value) Then dgvItem.Item(cRateDiscPer, col).Value = 0
+                If IsDBNull(dgvItem.Item(cQty, col).Value) Then dgvItem.Item(cQty, col).Value = 0
+                If IsDBNull(dgvItem.Item(cRate, col).Value) Then dgvItem.Item(cRate, col).Value = 0
+                If IsDBNull(dgvItem.Item(cMRP, col).Value) Then dgvItem.Item(cMRP, col).Value = 0
 
-                dgvItem.Item(14, col).Value = Val(dgvItem.Item(14, col).Value)
-                dgvItem.Item(15, col).Value = Val(dgvItem.Item(15, col).Value)
-                dgvItem.Item(12, col).Value = Val(dgvItem.Item(12, col).Value)
-                dgvItem.Item(7, col).Value = Val(dgvItem.Item(7, col).Value)
-                dgvItem.Item(9, col).Value = Val(dgvItem.Item(9, col).Value)
-                dgvItem.Item(11, col).Value = Val(dgvItem.Item(11, col).Value)
+                dgvItem.Item(cDiscPer, col).Value = Val(dgvItem.Item(cDiscPer, col).Value)
+                dgvItem.Item(cDiscAmount, col).Value = Val(dgvItem.Item(cDiscAmount, col).Value)
+                dgvItem.Item(cRateDiscPer, col).Value = Val(dgvItem.Item(cRateDiscPer, col).Value)
+                dgvItem.Item(cQty, col).Value = Val(dgvItem.Item(cQty, col).Value)
+                dgvItem.Item(cRate, col).Value = Val(dgvItem.Item(cRate, col).Value)
+                dgvItem.Item(cMRP, col).Value = Val(dgvItem.Item(cMRP, col).Value)
                 ' A row counts only when column 2 has a value and the column 1 tag is positive.
-                If Not dgvItem.Item(2, col).Value Is Nothing And Val(dgvItem(1, col).Tag) > 0 Then
+                If Not dgvItem.Item(CItemName, col).Value Is Nothing And Val(dgvItem(CItemCode, col).Tag) > 0 Then
                     If Val(dgvItem.Item(cItemID, col).Value) = 0 Then
                         ' A row with no item id is still totalled; only its colour marks it.
                         dgvItem.Item(cItemID, col).Style.BackColor = Color.Beige
                     End If
-                    If Val(dgvItem.Item(2, col).Tag.ToString) > 0 Then
-                        If IsDBNull(dgvItem.Item(7, col).Value) Then dgvItem.Item(7, col).Value = 0
+                    If Val(dgvItem.Item(CItemName, col).Tag.ToString) > 0 Then
+                        If IsDBNull(dgvItem.Item(cQty, col).Value) Then dgvItem.Item(cQty, col).Value = 0
                         If dgvItem.Item(cFloodCessPer, col).Value Is Nothing Then dgvItem.Item(cFloodCessPer, col).Value = 0
                         If IsDBNull(dgvItem.Item(cFloodCessPer, col).Value) Then dgvItem.Item(cFloodCessPer, col).Value = 0
-                        dblrate1 = Val(dgvItem.Item(9, col).Value.ToString)
-                        dblFreeQty = Val(dgvItem.Item(7, col).Value.ToString)
-                        dblTotalQty += dblFreeQty + Val(dgvItem.Item(8, col).Value.ToString)
-                        dblTotalNetFreeQty += dblFreeQty * Val(dgvItem.Item(11, col).Value.ToString)
-                        dgvItem.Item(0, col).Value = col + 1
+                        dblrate1 = Val(dgvItem.Item(cRate, col).Value.ToString)
+                        dblFreeQty = Val(dgvItem.Item(cQty, col).Value.ToString)
+                        dblTotalQty += dblFreeQty + Val(dgvItem.Item(cFree, col).Value.ToString)
+                        dblTotalNetFreeQty += dblFreeQty * Val(dgvItem.Item(cMRP, col).Value.ToString)
+                        dgvItem.Item(CSlNo, col).Value = col + 1
                         If dgvItem.Item(cCCessPer, col).Value Is Nothing Then dgvItem.Item(cCCessPer, col).Value = 0
-                        dblDiscount = Val(dgvItem.Item(12, col).Value.ToString)
+                        dblDiscount = Val(dgvItem.Item(cRateDiscPer, col).Value.ToString)
                         ' A rate of 200 with a 10 percent discount gives 180.
                         dblGrossAmt = dblrate1 - (dblrate1 * dblDiscount / 100)
                         dblTaxper = Val(dgvItem.Item(ctaxPer, col).Value.ToString)
@@ -126,7 +126,7 @@ Partial Public Class frmTouchEntry
                         ' The value is the column 7 quantity times the rate after discount, with
                         ' tax removed when the rate is inclusive.
                         dblblrate = dblblrate3 * dblFreeQty
-                        dgvItem.Item(13, col).Value = Format(dblblrate, DCSApp.GBizAmt)
+                        dgvItem.Item(cGrossAmt, col).Value = Format(dblblrate, DCSApp.GBizAmt)
 
                         dblTotalSalesAmt += dblblrate
 
@@ -137,23 +137,23 @@ Partial Public Class frmTouchEntry
                         ' conversion. For example, quantity 3 at 200 with 10 percent gives 3 * 20
                         ' = 60.
                         dblGrossRateAfterDisc = dblFreeQty * (dblrate1 - dblGrossAmt)
-                        dgvItem.Item(12, col).Tag = Format(dblGrossRateAfterDisc, DCSApp.GBizAmt)
+                        dgvItem.Item(cRateDiscPer, col).Tag = Format(dblGrossRateAfterDisc, DCSApp.GBizAmt)
                         dblDiscount1 += dblGrossRateAfterDisc
 
                         dblTotalRateDiscount += Val(dblTaxSubTotal1) 'GrossValue after Rate discount
 
                         ' A percentage in column 14 wins over an amount typed in column 15, and it
                         ' overwrites column 15. For example, 5 percent of 540 stores 27.
-                        If Val(dgvItem.Item(14, col).Value.ToString) > 0 Then
-                            dgvItem.Item(15, col).Value = Format((dblTaxSubTotal1 * Val(Val(dgvItem.Item(14, col).Value.ToString))) / 100, DCSApp.GBizAmt)
-                            dblAddlessBalance += Val(dgvItem.Item(15, col).Value)
-                        ElseIf Val(dgvItem.Item(15, col).Value.ToString) > 0 Then
-                            dgvItem.Item(15, col).Value = Format(Val(dgvItem.Item(15, col).Value.ToString), DCSApp.GBizAmt)
-                            dblAddlessBalance += Val(dgvItem.Item(15, col).Value)
+                        If Val(dgvItem.Item(cDiscPer, col).Value.ToString) > 0 Then
+                            dgvItem.Item(cDiscAmount, col).Value = Format((dblTaxSubTotal1 * Val(Val(dgvItem.Item(cDiscPer, col).Value.ToString))) / 100, DCSApp.GBizAmt)
+                            dblAddlessBalance += Val(dgvItem.Item(cDiscAmount, col).Value)
+                        ElseIf Val(dgvItem.Item(cDiscAmount, col).Value.ToString) > 0 Then
+                            dgvItem.Item(cDiscAmount, col).Value = Format(Val(dgvItem.Item(cDiscAmount, col).Value.ToString), DCSApp.GBizAmt)
+                            dblAddlessBalance += Val(dgvItem.Item(cDiscAmount, col).Value)
                         End If
 
                         '5.3.0_20170816
-                        dblGrossAfterCashDisc = dblTaxSubTotal1 - Val(dgvItem.Item(15, col).Value)
+                        dblGrossAfterCashDisc = dblTaxSubTotal1 - Val(dgvItem.Item(cDiscAmount, col).Value)
                         ' This bill-wide sum is the base for the bill discount and for its
                         ' percent/amount conversion.
                         dblGrossValueAfterRateDisc += dblGrossAfterCashDisc
@@ -175,7 +175,7 @@ Partial Public Class frmTouchEntry
                         ' separates taxable from non-taxable but leaves the GST columns at 0. Mode
                         ' 2 also splits the tax by state.
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                            dgvItem.Item(17, col).Value = 0
+                            dgvItem.Item(ctaxable, col).Value = 0
                             dgvItem.Item(cNonTaxable, col).Value = Format(dblGrossValueAfterRateDiscount, DCSApp.GBizAmt)
                             dgvItem.Item(ctax, col).Value = 0
                             dgvItem.Item(cCGST, col).Value = 0
@@ -186,11 +186,11 @@ Partial Public Class frmTouchEntry
                             dgvItem(cIGST, col).Tag = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
                             If Val(dgvItem.Item(ctaxPer, col).Value.ToString) > 0 Then
-                                dgvItem.Item(17, col).Value = dblGrossValueAfterRateDiscount
+                                dgvItem.Item(ctaxable, col).Value = dblGrossValueAfterRateDiscount
                                 dgvItem.Item(cNonTaxable, col).Value = 0
                             Else
                                 dgvItem.Item(cNonTaxable, col).Value = Format(dblGrossValueAfterRateDiscount, DCSApp.GBizAmt)
-                                dgvItem.Item(17, col).Value = 0
+                                dgvItem.Item(ctaxable, col).Value = 0
                             End If
                             dgvItem.Item(cCGST, col).Value = 0
                             dgvItem.Item(cSGST, col).Value = 0
@@ -200,11 +200,11 @@ Partial Public Class frmTouchEntry
                             dgvItem(cIGST, col).Tag = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
                             If Val(dgvItem.Item(ctaxPer, col).Value.ToString) > 0 Then
-                                dgvItem.Item(17, col).Value = Format(dblGrossValueAfterRateDiscount, DCSApp.GBizAmt)
+                                dgvItem.Item(ctaxable, col).Value = Format(dblGrossValueAfterRateDiscount, DCSApp.GBizAmt)
                                 dgvItem.Item(cNonTaxable, col).Value = 0
                             Else
                                 dgvItem.Item(cNonTaxable, col).Value = Format(dblGrossValueAfterRateDiscount, DCSApp.GBizAmt)
-                                dgvItem.Item(17, col).Value = 0
+                                dgvItem.Item(ctaxable, col).Value = 0
                             End If
                             dgvItem.Item(ctax, col).Value = Format(dblTaxAmt, DCSApp.GBizAmt)
                             If dgv.GetValue(cCGST).ToString = "INTERSTATE" Then
@@ -260,43 +260,43 @@ Partial Public Class frmTouchEntry
             Dim totDiscAmount As Double = 0, dbltaxableperitem As Double = 0
             dbladdless = ((Val(txtOtherExpense.Text) - Val(txtCashDiscount.Text)) - Val(txtDiscAmount.Text))
             For col = 0 To dgvItem.Rows.Count - 1
-                If Not dgvItem.Item(2, col).Value Is Nothing And Val(dgvItem(1, col).Tag) > 0 Then
+                If Not dgvItem.Item(CItemName, col).Value Is Nothing And Val(dgvItem(CItemCode, col).Tag) > 0 Then
                     dblTaxper = Val(dgvItem.Item(ctaxPer, col).Value.ToString)
                     dblcessper = Val(dgvItem.Item(cCCessPer, col).Value.ToString)
                     dblAddlCessQty = Val(dgvItem.Item(cCCompCessQty, col).Value.ToString)
                     dblFloodCessPer = Val(dgvItem.Item(cFloodCessPer, col).Value.ToString)
 
-                    dgvItem.Item(16, col).Value = 0
+                    dgvItem.Item(cBillDisc, col).Value = 0
                     dblGrossAfterCashDisc = Val(dgvItem.Item(cGrossValueAfterRateDiscount, col).Value)
                     If dblGrossValueAfterRateDisc > 0 Then
                         ' The bill discount is spread over rows in proportion to each row's value
                         ' after item discounts. For example, a discount of 50 on a bill base of
                         ' 1000 gives a row worth 400 a share of 20. The guard leaves the share at
                         ' 0 when the bill base is zero.
-                        dgvItem.Item(16, col).Value = Format(((dblDiscountP / dblGrossValueAfterRateDisc) * dblGrossAfterCashDisc), DCSApp.GBizAmt)
+                        dgvItem.Item(cBillDisc, col).Value = Format(((dblDiscountP / dblGrossValueAfterRateDisc) * dblGrossAfterCashDisc), DCSApp.GBizAmt)
                     End If
 
                     If Val(dgvItem.Item(ctaxPer, col).Value.ToString) > 0 Then
-                        dbltaxableperitem = Val(dgvItem.Item(17, col).Value) - Val(dgvItem.Item(16, col).Value)
+                        dbltaxableperitem = Val(dgvItem.Item(ctaxable, col).Value) - Val(dgvItem.Item(cBillDisc, col).Value)
                         dblNonTaxable = 0
                     Else
-                        dblNonTaxable = Val(dgvItem.Item(cNonTaxable, col).Value) - Val(dgvItem.Item(16, col).Value)
+                        dblNonTaxable = Val(dgvItem.Item(cNonTaxable, col).Value) - Val(dgvItem.Item(cBillDisc, col).Value)
                         dbltaxableperitem = 0
                     End If
 
-                    dgvItem.Item(17, col).Value = Format(dbltaxableperitem, DCSApp.GBizAmt)
+                    dgvItem.Item(ctaxable, col).Value = Format(dbltaxableperitem, DCSApp.GBizAmt)
                     dgvItem.Item(cNonTaxable, col).Value = Format(dblNonTaxable, DCSApp.GBizAmt)
 
-                    dblTaxAmt = Val(dgvItem.Item(17, col).Value) * Val(dgvItem.Item(ctaxPer, col).Value) / 100
-                    dblcessamt = Val(dgvItem.Item(17, col).Value) * Val(dblcessper) / 100
+                    dblTaxAmt = Val(dgvItem.Item(ctaxable, col).Value) * Val(dgvItem.Item(ctaxPer, col).Value) / 100
+                    dblcessamt = Val(dgvItem.Item(ctaxable, col).Value) * Val(dblcessper) / 100
 
                     ' Additional cess is a fixed amount per unit: the column 7 quantity times the
                     ' per-quantity value.
-                    dblAddlCessAmt = Val(dgvItem.Item(7, col).Value) * Val(dblAddlCessQty)
+                    dblAddlCessAmt = Val(dgvItem.Item(cQty, col).Value) * Val(dblAddlCessQty)
                     ' Flood cess is computed only in tax mode 2 when no GST number is entered.
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
                         If txtGSTNo.Text = "" Then
-                            dblFloodCessAmt = Val(dgvItem.Item(17, col).Value) * Val(dblFloodCessPer) / 100
+                            dblFloodCessAmt = Val(dgvItem.Item(ctaxable, col).Value) * Val(dblFloodCessPer) / 100
                         End If
                     Else
                         dblFloodCessAmt = 0
@@ -314,18 +314,18 @@ Partial Public Class frmTouchEntry
                     dblcessamttotal += dblAddlCessAmt
 
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 0 Then
-                        dgvItem.Item(17, col).Value = 0
+                        dgvItem.Item(ctaxable, col).Value = 0
                         dgvItem.Item(ctax, col).Value = 0
                         dgvItem.Item(cCGST, col).Value = 0
                         dgvItem.Item(cSGST, col).Value = 0
                         dgvItem.Item(cIGST, col).Value = 0
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 1 Then
                         If Val(dgvItem.Item(ctaxPer, col).Value.ToString) > 0 Then
-                            dgvItem.Item(17, col).Value = Format(Val(dgvItem.Item(17, col).Value), DCSApp.GBizAmt)
+                            dgvItem.Item(ctaxable, col).Value = Format(Val(dgvItem.Item(ctaxable, col).Value), DCSApp.GBizAmt)
                             dgvItem.Item(cNonTaxable, col).Value = 0
                         Else
                             dgvItem.Item(cNonTaxable, col).Value = Format(Val(dgvItem.Item(cNonTaxable, col).Value), DCSApp.GBizAmt)
-                            dgvItem.Item(17, col).Value = 0
+                            dgvItem.Item(ctaxable, col).Value = 0
                         End If
                         dgvItem.Item(ctax, col).Value = Format(dblTaxAmt, DCSApp.GBizAmt)
                         dgvItem.Item(cCGST, col).Value = 0
@@ -334,11 +334,11 @@ Partial Public Class frmTouchEntry
                     ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
                         dgvItem.Item(ctax, col).Value = Format(dblTaxAmt, DCSApp.GBizAmt)
                         If Val(dgvItem.Item(ctaxPer, col).Value.ToString) > 0 Then
-                            dgvItem.Item(17, col).Value = Format(Val(dgvItem.Item(17, col).Value), DCSApp.GBizAmt)
+                            dgvItem.Item(ctaxable, col).Value = Format(Val(dgvItem.Item(ctaxable, col).Value), DCSApp.GBizAmt)
                             dgvItem.Item(cNonTaxable, col).Value = 0
                         Else
                             dgvItem.Item(cNonTaxable, col).Value = Format(Val(dgvItem.Item(cNonTaxable, col).Value), DCSApp.GBizAmt)
-                            dgvItem.Item(17, col).Value = 0
+                            dgvItem.Item(ctaxable, col).Value = 0
                         End If
                         If dgv.GetValue(cCGST).ToString = "INTERSTATE" Then
                             dgvItem.Item(cCGST, col).Value = 0
@@ -356,25 +356,25 @@ Partial Public Class frmTouchEntry
                     dblCGSTAmount += Val(dgvItem.Item(cCGST, col).Value)
 
                     dblTotalNetAmount += FormatAmt(dblTaxAmt, "")
-                    dblTaxSubTotal2 += Val(dgvItem.Item(17, col).Value)
+                    dblTaxSubTotal2 += Val(dgvItem.Item(ctaxable, col).Value)
                     dblTaxSubTotal3 += Val(dgvItem.Item(cNonTaxable, col).Value)
                     ' The row net is taxable plus non-taxable plus tax plus cess plus flood cess
                     ' plus additional cess.
-                    dgvItem.Item(cNetAmount, col).Value = Format(Val(dgvItem.Item(17, col).Value) + Val(dgvItem.Item(cNonTaxable, col).Value) + Val(dgvItem.Item(ctax, col).Value) + Val(dblcessamt) + Val(dblFloodCessAmt) + Val(dblAddlCessAmt), DCSApp.GBizAmt)
+                    dgvItem.Item(cNetAmount, col).Value = Format(Val(dgvItem.Item(ctaxable, col).Value) + Val(dgvItem.Item(cNonTaxable, col).Value) + Val(dgvItem.Item(ctax, col).Value) + Val(dblcessamt) + Val(dblFloodCessAmt) + Val(dblAddlCessAmt), DCSApp.GBizAmt)
 
                     dblNetAmount1 = Val(dblNetAmount1) + Val(dgvItem.Item(cNetAmount, col).Value)
 
-                    dblFreeQty = Val(dgvItem.Item(7, col).Value.ToString)
+                    dblFreeQty = Val(dgvItem.Item(cQty, col).Value.ToString)
 
-                    If Val(dgvItem.Item(8, col).Value) > 0 Then
+                    If Val(dgvItem.Item(cFree, col).Value) > 0 Then
                         Dim dblPerItemPriceRtnDisc As Double = 0
                         dblPerItemPriceRtnDisc = (Val(dgvItem.Item(cNetAmount, col).Value.ToString) - Val(dgvItem.Item(ctax, col).Value.ToString)) / dblFreeQty
-                        dblGVTaxAmt += dblPerItemPriceRtnDisc * Val(dgvItem.Item(8, col).Value)
+                        dblGVTaxAmt += dblPerItemPriceRtnDisc * Val(dgvItem.Item(cFree, col).Value)
                     End If
-                    dgvItem.Item(15, col).Value = Format(Val(dgvItem.Item(15, col).Value), DCSApp.GBizAmt)
-                    dgvItem.Item(16, col).Value = Format(Val(dgvItem.Item(16, col).Value), DCSApp.GBizAmt)
-                    dgvItem.Item(17, col).Tag = Format(Val(dgvItem.Item(17, col).Value), DCSApp.GBizAmt)
-                    dgvItem.Item(17, col).Value = Format(Val(dgvItem.Item(17, col).Value), DCSApp.GBizAmt)
+                    dgvItem.Item(cDiscAmount, col).Value = Format(Val(dgvItem.Item(cDiscAmount, col).Value), DCSApp.GBizAmt)
+                    dgvItem.Item(cBillDisc, col).Value = Format(Val(dgvItem.Item(cBillDisc, col).Value), DCSApp.GBizAmt)
+                    dgvItem.Item(ctaxable, col).Tag = Format(Val(dgvItem.Item(ctaxable, col).Value), DCSApp.GBizAmt)
+                    dgvItem.Item(ctaxable, col).Value = Format(Val(dgvItem.Item(ctaxable, col).Value), DCSApp.GBizAmt)
                     dgvItem.Item(ctax, col).Tag = Format(Val(dgvItem.Item(ctax, col).Value), DCSApp.GBizAmt)
                     dgvItem.Item(ctax, col).Value = Format(Val(dgvItem.Item(ctax, col).Value), DCSApp.GBizAmt)
                     dgvItem.Item(cIGST, col).Value = Format(Val(dgvItem.Item(cIGST, col).Value), DCSApp.GBizAmt)
@@ -457,35 +457,35 @@ Partial Public Class frmTouchEntry
             ' column 10.
             dblBalanceDiscount = Val(txtOtherExpense.Text) - Val(txtCashDiscount.Text) + Val(txtRoundOff.Text)
             For col = 0 To dgvItem.Rows.Count - 1
-                If Not dgvItem.Item(2, col).Value Is Nothing Then
-                    If Val(dgvItem.Item(2, col).Tag.ToString) > 0 Then
-                        If IsDBNull(dgvItem.Item(7, col).Value) Then dgvItem.Item(7, col).Value = 0
-                        If IsDBNull(dgvItem.Item(8, col).Value) Then dgvItem.Item(8, col).Value = 0
-                        If IsDBNull(dgvItem.Item(7, col).Value) Then dgvItem.Item(7, col).Value = 0
+                If Not dgvItem.Item(CItemName, col).Value Is Nothing Then
+                    If Val(dgvItem.Item(CItemName, col).Tag.ToString) > 0 Then
+                        If IsDBNull(dgvItem.Item(cQty, col).Value) Then dgvItem.Item(cQty, col).Value = 0
+                        If IsDBNull(dgvItem.Item(cFree, col).Value) Then dgvItem.Item(cFree, col).Value = 0
+                        If IsDBNull(dgvItem.Item(cQty, col).Value) Then dgvItem.Item(cQty, col).Value = 0
 
-                        dblTaxableAfterDiscount = Val(dgvItem.Item(17, col).Value) + Val(dgvItem.Item(cNonTaxable, col).Value)
+                        dblTaxableAfterDiscount = Val(dgvItem.Item(ctaxable, col).Value) + Val(dgvItem.Item(cNonTaxable, col).Value)
                         dblNetAmountAfterDiscount = 0
                         dblBilledValueAfterDisc = 0
 
                         Dim dblTotalItemQty As Double = 0
-                        dblTotalItemQty = Val(dgvItem.Item(7, col).Value) + Val(dgvItem.Item(8, col).Value)
-                        If Val(dgvItem.Item(7, col).Value) > 0 Then
+                        dblTotalItemQty = Val(dgvItem.Item(cQty, col).Value) + Val(dgvItem.Item(cFree, col).Value)
+                        If Val(dgvItem.Item(cQty, col).Value) > 0 Then
                             ' The share is divided by the column 7 quantity, so the guard above
                             ' tests column 7. For example, a balance of 10, bill
                             ' base 1000, row 400 and quantity 4 gives 1 per unit.
-                            dblBilledValueAfterDisc = dblBalanceDiscount / (dblTaxSubTotal2 + dblTaxSubTotal3) * dblTaxableAfterDiscount / Val(dgvItem.Item(7, col).Value)
+                            dblBilledValueAfterDisc = dblBalanceDiscount / (dblTaxSubTotal2 + dblTaxSubTotal3) * dblTaxableAfterDiscount / Val(dgvItem.Item(cQty, col).Value)
                         End If
                         If dblTaxableAfterDiscount > 0 Then
-                            dblNetAmountAfterDiscount = dblTaxableAfterDiscount / (Val(dgvItem.Item(7, col).Value) + Val(dgvItem.Item(8, col).Value))
+                            dblNetAmountAfterDiscount = dblTaxableAfterDiscount / (Val(dgvItem.Item(cQty, col).Value) + Val(dgvItem.Item(cFree, col).Value))
                         End If
                         dblNetAmountAfterDiscount += dblBilledValueAfterDisc
-                        dgvItem.Item(10, col).Value = dblNetAmountAfterDiscount
+                        dgvItem.Item(cCrate, col).Value = dblNetAmountAfterDiscount
 
                         Dim dblItemDiscount As Double = 0
                         ' A discount is counted only when column 11 exceeds the column 9 rate,
                         ' taken over the quantity in columns 7 and 8.
-                        If Val(dgvItem.Item(11, col).Value) > Val(dgvItem.Item(9, col).Value) Then
-                            dblItemDiscount = Val(dgvItem.Item(11, col).Value) * dblTotalItemQty - Val(dgvItem.Item(9, col).Value) * dblTotalItemQty
+                        If Val(dgvItem.Item(cMRP, col).Value) > Val(dgvItem.Item(cRate, col).Value) Then
+                            dblItemDiscount = Val(dgvItem.Item(cMRP, col).Value) * dblTotalItemQty - Val(dgvItem.Item(cRate, col).Value) * dblTotalItemQty
                         End If
                         If dblTotalItemQty > 0 Then
                             totDiscAmount += dblItemDiscount

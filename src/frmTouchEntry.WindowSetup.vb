@@ -820,28 +820,28 @@ Partial Public Class frmTouchEntry
         ' Indices 3 to 6 are Barcode, Expiry, Unit and SerialNo, in the order they are added
         ' above. Expiry finally follows BlnExpiry rather than the batch code flag that was set
         ' while building. Inserting a column ahead of them shifts all four.
-        dgvItem.Columns(3).Visible = DCSApp.blnBatchCode
-        dgvItem.Columns(5).Visible = DCSApp.blnunit  'unit
-        dgvItem.Columns(6).Visible = DCSApp.BlnSerialNo
-        dgvItem.Columns(4).Visible = DCSApp.BlnExpiry  'Expiry
+        dgvItem.Columns(cBarCode).Visible = DCSApp.blnBatchCode
+        dgvItem.Columns(CUnit).Visible = DCSApp.blnunit  'unit
+        dgvItem.Columns(CSerialNo).Visible = DCSApp.BlnSerialNo
+        dgvItem.Columns(CExpiry).Visible = DCSApp.BlnExpiry  'Expiry
         ' The flag works in reverse: the delete button column is hidden when blnButtonDeleteColumn
         ' is True.
         dgvItem.Columns("ButtonDeleteColumn").Visible = Not mytrans.blnButtonDeleteColumn
-        dgvItem.Columns(0).MinimumWidth = 50
-        dgvItem.Columns(0).Width = 2
-        dgvItem.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-        dgvItem.Columns(0).Resizable = DataGridViewTriState.[False]
-        dgvItem.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(2).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(3).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(4).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(CSlNo).MinimumWidth = 50
+        dgvItem.Columns(CSlNo).Width = 2
+        dgvItem.Columns(CSlNo).AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        dgvItem.Columns(CSlNo).Resizable = DataGridViewTriState.[False]
+        dgvItem.Columns(CItemCode).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(CItemName).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(cBarCode).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(CExpiry).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns("Unit").AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(6).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(7).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(9).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(11).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(14).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(17).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(CSerialNo).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(cQty).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(cRate).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(cMRP).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(cDiscPer).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(ctaxable).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns(ctaxPer).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns(ctax).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns(cIGST).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
@@ -850,7 +850,7 @@ Partial Public Class frmTouchEntry
         dgvItem.Columns(cNetAmount).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns(cItemID).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns(cRateinclusive).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
-        dgvItem.Columns(10).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
+        dgvItem.Columns(cCrate).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         dgvItem.Columns(cPrate).AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet
         ' Auto-sizing is turned off so that the widths set above are not recalculated.
         dgvItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
