@@ -183,25 +183,25 @@ Partial Public Class frmReceiptGST
 
 
             For i = 0 To DGVItem.Rows.Count - 1
-                If DGVItem.Item(2, i).Value IsNot Nothing Then
+                If DGVItem.Item(CLedgerName, i).Value IsNot Nothing Then
                     ' Only rows whose column 2 has a value and a positive Tag are totalled. Other
                     ' rows are skipped and keep their old cells.
-                    If Val(DGVItem.Item(2, i).Tag.ToString) > 0 Then
+                    If Val(DGVItem.Item(CLedgerName, i).Tag.ToString) > 0 Then
                         ' DBNull becomes 0 so the ToString and Val below do not fail.
-                        If IsDBNull(DGVItem.Item(3, i).Value) Then DGVItem.Item(3, i).Value = 0
-                        dblDisamt = Val(DGVItem.Item(4, i).Value.ToString)
-                        dblTAxexamt = Val(DGVItem.Item(3, i).Value.ToString)
+                        If IsDBNull(DGVItem.Item(CQty, i).Value) Then DGVItem.Item(CQty, i).Value = 0
+                        dblDisamt = Val(DGVItem.Item(cAmount, i).Value.ToString)
+                        dblTAxexamt = Val(DGVItem.Item(CQty, i).Value.ToString)
                         dBlGrossAmt = dBlGrossAmt + dblTAxexamt
                         ' Serial numbers are rewritten on every pass, counting from 1 by grid row.
-                        DGVItem.Item(0, i).Value = i + 1
-                        dblRDPer = Val(DGVItem.Item(6, i).Value.ToString)
+                        DGVItem.Item(CSlNo, i).Value = i + 1
+                        dblRDPer = Val(DGVItem.Item(ctaxPer, i).Value.ToString)
                         dblBeforetaxamt = dblDisamt
                         dblTotalDiscount = dblTotalDiscount + dblBeforetaxamt
-                        If Val(DGVItem.Item(6, i).Value.ToString) > 0 Then
+                        If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
                             dblCESS = 0
                             ' Column 6 is the rate and column 4 the taxable amount. 1000 at 18
                             ' gives 180.
-                            dblTaxAmt = dblDisamt * Val(Val(DGVItem.Item(6, i).Value.ToString)) / 100
+                            dblTaxAmt = dblDisamt * Val(Val(DGVItem.Item(ctaxPer, i).Value.ToString)) / 100
                             dblExcemptAmount = dblExcemptAmount + dblBeforetaxamt
 
                         Else
@@ -217,43 +217,43 @@ Partial Public Class frmReceiptGST
                         ' row net or the tax total.
                         If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = TaxModes.NoTax Then
                             dblTaxAmt = 0
-                            DGVItem.Item(5, i).Value = dblCESS
-                            DGVItem.Item(7, i).Value = 0
+                            DGVItem.Item(ctaxable, i).Value = dblCESS
+                            DGVItem.Item(ctax, i).Value = 0
                             DGVItem.Item(cCGST, i).Value = 0
-                            DGVItem.Item(9, i).Value = 0
-                            DGVItem.Item(8, i).Value = 0
+                            DGVItem.Item(cSGST, i).Value = 0
+                            DGVItem.Item(cIGST, i).Value = 0
 
                             DGVItem.Item(cCGST, i).Tag = 0
-                            DGVItem.Item(9, i).Tag = 0
-                            DGVItem.Item(8, i).Tag = 0
+                            DGVItem.Item(cSGST, i).Tag = 0
+                            DGVItem.Item(cIGST, i).Tag = 0
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = TaxModes.ExcemptTax Then
 
-                            If Val(DGVItem.Item(6, i).Value.ToString) > 0 Then
+                            If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
 
-                                DGVItem.Item(5, i).Value = dblDisamt
-                                DGVItem.Item(7, i).Value = dblTaxAmt
+                                DGVItem.Item(ctaxable, i).Value = dblDisamt
+                                DGVItem.Item(ctax, i).Value = dblTaxAmt
                             Else
-                                DGVItem.Item(5, i).Value = dblDisamt
+                                DGVItem.Item(ctaxable, i).Value = dblDisamt
 
-                                DGVItem.Item(7, i).Value = dblTaxAmt
+                                DGVItem.Item(ctax, i).Value = dblTaxAmt
                             End If
                             DGVItem.Item(cCGST, i).Value = 0
-                            DGVItem.Item(9, i).Value = 0
-                            DGVItem.Item(8, i).Value = 0
+                            DGVItem.Item(cSGST, i).Value = 0
+                            DGVItem.Item(cIGST, i).Value = 0
 
                             DGVItem.Item(cCGST, i).Tag = 0
-                            DGVItem.Item(9, i).Tag = 0
-                            DGVItem.Item(8, i).Tag = 0
+                            DGVItem.Item(cSGST, i).Tag = 0
+                            DGVItem.Item(cIGST, i).Tag = 0
 
                         ElseIf cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = TaxModes.SGST Then
 
-                            If Val(DGVItem.Item(6, i).Value.ToString) > 0 Then
+                            If Val(DGVItem.Item(ctaxPer, i).Value.ToString) > 0 Then
 
-                                DGVItem.Item(5, i).Value = dblDisamt
+                                DGVItem.Item(ctaxable, i).Value = dblDisamt
                             Else
-                                DGVItem.Item(5, i).Value = dblDisamt
+                                DGVItem.Item(ctaxable, i).Value = dblDisamt
                             End If
-                            DGVItem.Item(7, i).Value = dblTaxAmt
+                            DGVItem.Item(ctax, i).Value = dblTaxAmt
 
 
                             If dgv.GetValue(14).ToString = "INTERSTATE" Then
@@ -261,31 +261,31 @@ Partial Public Class frmReceiptGST
                                 ' Interstate puts the whole tax in column 8, and its Tag holds the
                                 ' full rate.
                                 DGVItem.Item(cCGST, i).Value = 0
-                                DGVItem.Item(9, i).Value = 0
-                                DGVItem.Item(8, i).Value = dblTaxAmt
+                                DGVItem.Item(cSGST, i).Value = 0
+                                DGVItem.Item(cIGST, i).Value = dblTaxAmt
 
 
                                 DGVItem.Item(cCGST, i).Tag = 0
-                                DGVItem.Item(9, i).Tag = 0
-                                DGVItem.Item(8, i).Tag = Val(DGVItem.Item(6, i).Value.ToString)
+                                DGVItem.Item(cSGST, i).Tag = 0
+                                DGVItem.Item(cIGST, i).Tag = Val(DGVItem.Item(ctaxPer, i).Value.ToString)
                             Else
                                 ' Intrastate tax is split evenly. 180 on a row becomes 90 in
                                 ' column 10 and 90 in column 9, and the Tags hold half the rate, 9
                                 ' and 9 for 18%.
                                 DGVItem.Item(cCGST, i).Value = dblTaxAmt * 0.5
-                                DGVItem.Item(9, i).Value = dblTaxAmt * 0.5
-                                DGVItem.Item(8, i).Value = 0
+                                DGVItem.Item(cSGST, i).Value = dblTaxAmt * 0.5
+                                DGVItem.Item(cIGST, i).Value = 0
 
-                                DGVItem.Item(cCGST, i).Tag = Val(DGVItem.Item(6, i).Value.ToString) * 0.5
-                                DGVItem.Item(9, i).Tag = Val(DGVItem.Item(6, i).Value.ToString) * 0.5
-                                DGVItem.Item(8, i).Tag = 0
+                                DGVItem.Item(cCGST, i).Tag = Val(DGVItem.Item(ctaxPer, i).Value.ToString) * 0.5
+                                DGVItem.Item(cSGST, i).Tag = Val(DGVItem.Item(ctaxPer, i).Value.ToString) * 0.5
+                                DGVItem.Item(cIGST, i).Tag = 0
                             End If
                         End If
 
                         dblAftertaxamt = dblTaxAmt + dblBeforetaxamt
                         dblCGSTSGST = dblCGSTSGST + Val(DGVItem.Item(cCGST, i).Value)
-                        dblSgstSuppliedAmt = dblSgstSuppliedAmt + Val(DGVItem.Item(9, i).Value)
-                        dblIGSTSuppliedAmt = dblIGSTSuppliedAmt + Val(DGVItem.Item(8, i).Value)
+                        dblSgstSuppliedAmt = dblSgstSuppliedAmt + Val(DGVItem.Item(cSGST, i).Value)
+                        dblIGSTSuppliedAmt = dblIGSTSuppliedAmt + Val(DGVItem.Item(cIGST, i).Value)
 
                         dblIGSTTOTAMt = dblIGSTTOTAMt + dblTaxAmt
 

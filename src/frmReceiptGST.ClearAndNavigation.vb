@@ -308,7 +308,7 @@ Partial Public Class frmReceiptGST
         ' After column 4 is edited, focus returns to the item search box when the next row has no
         ' value in column 2.
         If e.ColumnIndex = 4 Then
-            If DGVItem.Item(2, e.RowIndex + 1).Value = "" Then
+            If DGVItem.Item(CLedgerName, e.RowIndex + 1).Value = "" Then
                 txtSearch.Focus()
             End If
 

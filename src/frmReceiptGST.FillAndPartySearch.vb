@@ -23,29 +23,29 @@ Partial Public Class frmReceiptGST
             End If
             ' A row whose column 1 Tag is nonzero already holds a line, so a new row is appended.
             ' Otherwise the trailing blank row is reused. Val of an empty or missing Tag gives 0.
-            If Val(DGVItem.Item(1, DGVItem.RowCount - 1).Tag) <> 0 Then
+            If Val(DGVItem.Item(CLedgerCode, DGVItem.RowCount - 1).Tag) <> 0 Then
                 AddRow()
             End If
             ' Serial number is the 1-based row position, e.g. the third row shows 3.
-            DGVItem.Item(0, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
-            DGVItem.Item(1, DGVItem.Rows.Count - 1).Value = txtSearch.Text.ToString
-            DGVItem.Item(1, DGVItem.Rows.Count - 1).Tag = Val(txtSearch.Tag)
-            DGVItem.Item(2, DGVItem.Rows.Count - 1).Value = txtLedgerName.Text.ToString
-            DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = Convert.ToString(txtLedgerName.Tag)
+            DGVItem.Item(CSlNo, DGVItem.Rows.Count - 1).Value = DGVItem.Rows.Count
+            DGVItem.Item(CLedgerCode, DGVItem.Rows.Count - 1).Value = txtSearch.Text.ToString
+            DGVItem.Item(CLedgerCode, DGVItem.Rows.Count - 1).Tag = Val(txtSearch.Tag)
+            DGVItem.Item(CLedgerName, DGVItem.Rows.Count - 1).Value = txtLedgerName.Text.ToString
+            DGVItem.Item(CLedgerName, DGVItem.Rows.Count - 1).Tag = Convert.ToString(txtLedgerName.Tag)
             If txtLedgerName.Tag IsNot Nothing Then
-                DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = txtLedgerName.Tag
+                DGVItem.Item(CLedgerName, DGVItem.Rows.Count - 1).Tag = txtLedgerName.Tag
             Else
-                DGVItem.Item(2, DGVItem.Rows.Count - 1).Tag = 0
+                DGVItem.Item(CLedgerName, DGVItem.Rows.Count - 1).Tag = 0
             End If
-            DGVItem.Item(3, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text)
+            DGVItem.Item(CQty, DGVItem.Rows.Count - 1).Value = Val(txtQty.Text)
 
-            DGVItem.Item(4, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtAmount.Text), "")
-            DGVItem.Item(5, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
-            DGVItem.Item(6, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 3).Value)), DCSApp.Gdecimal)
+            DGVItem.Item(cAmount, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtAmount.Text), "")
+            DGVItem.Item(ctaxable, DGVItem.Rows.Count - 1).Value = "dbltaxableValueAfterItemDiscount"
+            DGVItem.Item(ctaxPer, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(Val(dgvItemMaster.Item(1, 3).Value)), DCSApp.Gdecimal)
 
-            DGVItem.Item(7, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxAmount), DCSApp.Gdecimal)
-            DGVItem.Item(8, DGVItem.Rows.Count - 1).Value = 0
-            DGVItem.Item(9, DGVItem.Rows.Count - 1).Value = 0
+            DGVItem.Item(ctax, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(dbltaxAmount), DCSApp.Gdecimal)
+            DGVItem.Item(cIGST, DGVItem.Rows.Count - 1).Value = 0
+            DGVItem.Item(cSGST, DGVItem.Rows.Count - 1).Value = 0
             DGVItem.Item(cCGST, DGVItem.Rows.Count - 1).Value = 0
             DGVItem.Item(cNetAmount, DGVItem.Rows.Count - 1).Value = FormatAmt(Val(txtNetAmount.Text.ToString()), DCSApp.Gdecimal)
             DGVItem.Item(CledgerID, DGVItem.Rows.Count - 1).Value = txtLedgerName.Tag

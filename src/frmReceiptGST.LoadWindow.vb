@@ -438,14 +438,14 @@ Partial Public Class frmReceiptGST
 
             ElseIf c = "Edit" Then
 
-                txtLedgerName.Text = DGVItem.Item(2, e.RowIndex).Value.ToString
-                txtQty.Text = DGVItem.Item(3, e.RowIndex).Value.ToString
-                txtAmount.Text = DGVItem.Item(4, e.RowIndex).Value.ToString
+                txtLedgerName.Text = DGVItem.Item(CLedgerName, e.RowIndex).Value.ToString
+                txtQty.Text = DGVItem.Item(CQty, e.RowIndex).Value.ToString
+                txtAmount.Text = DGVItem.Item(cAmount, e.RowIndex).Value.ToString
 
                 txtNetAmount.Text = DGVItem.Item(cNetAmount, e.RowIndex).Value.ToString
                 txtNetAmount.Text = DGVItem.Item(cNetAmount, e.RowIndex).Value.ToString
                 ' The line's tax percentage is copied into row 3, column 1 of dgvItemMaster.
-                dgvItemMaster.Item(1, 3).Value = DGVItem.Item(6, e.RowIndex).Value.ToString
+                dgvItemMaster.Item(1, 3).Value = DGVItem.Item(ctaxPer, e.RowIndex).Value.ToString
                 CALCTOTAL()
 
             End If

@@ -158,12 +158,12 @@ Partial Public Class frmReceiptGST
                         Me.DGVItem.Item(6, i).Value = 0
                         Me.DGVItem.Item(6, i).Value = 0
                     ElseIf cmbTaxMode.ItemDataString(Me.cmbTaxMode.SelectedIndex) = 1 Then
-                        DGVItem.Item(6, i).Value = FormatAmt(Val(rs("IGSTTaxPer")), DCSApp.Gdecimal)
+                        DGVItem.Item(ctaxPer, i).Value = FormatAmt(Val(rs("IGSTTaxPer")), DCSApp.Gdecimal)
                     ElseIf cmbTaxMode.ItemDataString(Me.cmbTaxMode.SelectedIndex) = 2 Then
-                        DGVItem.Item(6, i).Value = FormatAmt(Val(rs("IGSTTaxPer")), DCSApp.Gdecimal)
+                        DGVItem.Item(ctaxPer, i).Value = FormatAmt(Val(rs("IGSTTaxPer")), DCSApp.Gdecimal)
 
                     Else
-                        DGVItem.Item(6, i).Value = 0
+                        DGVItem.Item(ctaxPer, i).Value = 0
                     End If
                     rs.MoveNext()
                 Loop

@@ -102,12 +102,12 @@ Partial Public Class frmReceiptGST
                 Return False
             End If
             For cur = 0 To DGVItem.RowCount - 1
-                If DGVItem.Item(2, cur).Tag Is Nothing Then DGVItem.Item(2, cur).Tag = ""
-                If Val(DGVItem.Item(2, cur).Tag) <> 0 Then
+                If DGVItem.Item(CLedgerName, cur).Tag Is Nothing Then DGVItem.Item(CLedgerName, cur).Tag = ""
+                If Val(DGVItem.Item(CLedgerName, cur).Tag) <> 0 Then
 
                     '!---- gst----
                     If cmbTaxMode.ItemDataString(cmbTaxMode.SelectedIndex) = 2 Then
-                        cIGSTAmt = Val(DGVItem.Item(6, cur).Value.ToString)
+                        cIGSTAmt = Val(DGVItem.Item(ctaxPer, cur).Value.ToString)
 
                         cCGSTAmt = cIGSTAmt * 0.5
                         cSGSTAmt = cIGSTAmt * 0.5
@@ -121,11 +121,11 @@ Partial Public Class frmReceiptGST
 
                     ' insert in to details
                     rs.Execute("Insert into " & StrDetailTableName & " (InvID,LID,Qty,Amount,TaxPer,TaxAmount,SLNo,ITaxableAmount,INetAmount,CGSTTaxPer,CGSTTaxAmt,SGSTTaxPer,SGSTTaxAmt,IGSTTaxPer,IGSTTaxAmt) " &
-                              "Values (" & VchID & "," & Val(DGVItem.Item(cLedgerid, cur).Value.ToString) & "," & Val(DGVItem.Item(3, cur).Value.ToString) & "," & _
-                              Val(DGVItem.Item(4, cur).Value.ToString) & "," & Val(DGVItem.Item(6, cur).Value.ToString) & "," & _
-                              Val(DGVItem.Item(7, cur).Value.ToString) & "," & Val(DGVItem.Item(0, cur).Value.ToString) & "," & _
-                              Val(DGVItem.Item(5, cur).Value.ToString) & "," & Val(DGVItem.Item(cNetamount, cur).Value.ToString) & "," & _
-                              Val(cSGSTAmt) & "," & Val(DGVItem.Item(cCgst, cur).Value.ToString) & "," & Val(cCGSTAmt) & "," & Val(DGVItem.Item(9, cur).Value.ToString) & "," & Val(cIGSTAmt) & "," & Val(DGVItem.Item(8, cur).Value.ToString) & ")")
+                              "Values (" & VchID & "," & Val(DGVItem.Item(cLedgerid, cur).Value.ToString) & "," & Val(DGVItem.Item(CQty, cur).Value.ToString) & "," & _
+                              Val(DGVItem.Item(cAmount, cur).Value.ToString) & "," & Val(DGVItem.Item(ctaxPer, cur).Value.ToString) & "," & _
+                              Val(DGVItem.Item(ctax, cur).Value.ToString) & "," & Val(DGVItem.Item(CSlNo, cur).Value.ToString) & "," & _
+                              Val(DGVItem.Item(ctaxable, cur).Value.ToString) & "," & Val(DGVItem.Item(cNetamount, cur).Value.ToString) & "," & _
+                              Val(cSGSTAmt) & "," & Val(DGVItem.Item(cCgst, cur).Value.ToString) & "," & Val(cCGSTAmt) & "," & Val(DGVItem.Item(cSGST, cur).Value.ToString) & "," & Val(cIGSTAmt) & "," & Val(DGVItem.Item(cIGST, cur).Value.ToString) & ")")
 
 
                     If (rs.RecordCount = 0) Then

@@ -366,54 +366,54 @@ Partial Public Class frmReceiptGST
         ' A stored width of 0 hides the column. Any other value becomes its minimum width, so 80
         ' lets the column shrink no narrower than 80 pixels. Column 0 (SlNo) is not changed here.
         If mytrans.StrColWidth(1) = 0 Then
-            DGVItem.Columns(1).Visible = False
+            DGVItem.Columns(CLedgerCode).Visible = False
         Else
-            DGVItem.Columns(1).MinimumWidth = mytrans.StrColWidth(1)
+            DGVItem.Columns(CLedgerCode).MinimumWidth = mytrans.StrColWidth(1)
         End If
         If mytrans.StrColWidth(2) = 0 Then
-            DGVItem.Columns(2).Visible = False
+            DGVItem.Columns(CLedgerName).Visible = False
 
         Else
-            DGVItem.Columns(2).MinimumWidth = mytrans.StrColWidth(2)
+            DGVItem.Columns(CLedgerName).MinimumWidth = mytrans.StrColWidth(2)
         End If
         If mytrans.StrColWidth(3) = 0 Then
-            DGVItem.Columns(3).Visible = False
+            DGVItem.Columns(CQty).Visible = False
 
         Else
-            DGVItem.Columns(3).MinimumWidth = mytrans.StrColWidth(3)
+            DGVItem.Columns(CQty).MinimumWidth = mytrans.StrColWidth(3)
         End If
         If mytrans.StrColWidth(4) = 0 Then
-            DGVItem.Columns(4).Visible = False
+            DGVItem.Columns(cAmount).Visible = False
 
         Else
-            DGVItem.Columns(4).MinimumWidth = mytrans.StrColWidth(4)
+            DGVItem.Columns(cAmount).MinimumWidth = mytrans.StrColWidth(4)
         End If
         If mytrans.StrColWidth(5) = 0 Then
-            DGVItem.Columns(5).Visible = False
+            DGVItem.Columns(ctaxable).Visible = False
 
         Else
-            DGVItem.Columns(5).MinimumWidth = mytrans.StrColWidth(5)
+            DGVItem.Columns(ctaxable).MinimumWidth = mytrans.StrColWidth(5)
         End If
         If mytrans.StrColWidth(6) = 0 Then
-            DGVItem.Columns(6).Visible = False
+            DGVItem.Columns(ctaxPer).Visible = False
 
         Else
-            DGVItem.Columns(6).MinimumWidth = mytrans.StrColWidth(6)
+            DGVItem.Columns(ctaxPer).MinimumWidth = mytrans.StrColWidth(6)
         End If
         If mytrans.StrColWidth(7) = 0 Then
-            DGVItem.Columns(7).Visible = False
+            DGVItem.Columns(ctax).Visible = False
         Else
-            DGVItem.Columns(7).MinimumWidth = mytrans.StrColWidth(7)
+            DGVItem.Columns(ctax).MinimumWidth = mytrans.StrColWidth(7)
         End If
         If mytrans.StrColWidth(8) = 0 Then
-            DGVItem.Columns(8).Visible = False
+            DGVItem.Columns(cIGST).Visible = False
         Else
-            DGVItem.Columns(8).MinimumWidth = mytrans.StrColWidth(8)
+            DGVItem.Columns(cIGST).MinimumWidth = mytrans.StrColWidth(8)
         End If
         If mytrans.StrColWidth(9) = 0 Then
-            DGVItem.Columns(9).Visible = False
+            DGVItem.Columns(cSGST).Visible = False
         Else
-            DGVItem.Columns(9).MinimumWidth = mytrans.StrColWidth(9)
+            DGVItem.Columns(cSGST).MinimumWidth = mytrans.StrColWidth(9)
         End If
         If mytrans.StrColWidth(cCGST) = 0 Then
             DGVItem.Columns(cCGST).Visible = False

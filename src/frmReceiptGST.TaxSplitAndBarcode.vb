@@ -19,32 +19,32 @@ Partial Public Class frmReceiptGST
             ' Stops before the last grid row, so that row never enters the totals.
             For i = 0 To DGVItem.RowCount - 2
                 exist = False
-                retrate = Val(DGVItem.Item(6, i).Value.ToString) 'IGST RATE
+                retrate = Val(DGVItem.Item(ctaxPer, i).Value.ToString) 'IGST RATE
                 ' Scans every slot for a matching rate, but only the first Count slots are ever
                 ' filled.
                 For j = 0 To UBound(arrSplit, 1) - 1
                     ' A tax column gets a heading only if at least one row has a nonzero amount in
                     ' it.
                     If cmbTaxMode.Text = "VAT" Then
-                        If Val(DGVItem.Item(7, i).Value.ToString) > 0 Then blnVAT = True
+                        If Val(DGVItem.Item(ctax, i).Value.ToString) > 0 Then blnVAT = True
                     Else
-                        If Val(DGVItem.Item(9, i).Tag.ToString) > 0 Then blnSGST = True
+                        If Val(DGVItem.Item(cSGST, i).Tag.ToString) > 0 Then blnSGST = True
                         If Val(DGVItem.Item(cCGST, i).Tag.ToString) > 0 Then blnCGST = True
-                        If Val(DGVItem.Item(8, i).Tag.ToString) > 0 Then blnIGST = True
+                        If Val(DGVItem.Item(cIGST, i).Tag.ToString) > 0 Then blnIGST = True
                     End If
 
                     ' Unfilled slots compare equal to "", so they never match. Rates are stored
                     ' formatted, so Val is used to compare them as numbers.
                     If arrSplit(j, RATE) <> "" And Val(arrSplit(j, RATE)) = retrate Then
                         'TOTALS
-                        arrSplit(j, TAXABLE) = Val(arrSplit(j, TAXABLE)) + Val(DGVItem.Item(5, i).Value.ToString)
+                        arrSplit(j, TAXABLE) = Val(arrSplit(j, TAXABLE)) + Val(DGVItem.Item(ctaxable, i).Value.ToString)
 
                         If cmbTaxMode.Text = "VAT" Then
-                            arrSplit(j, VAT) = Val(arrSplit(j, VAT)) + Val(DGVItem.Item(7, i).Value.ToString)
+                            arrSplit(j, VAT) = Val(arrSplit(j, VAT)) + Val(DGVItem.Item(ctax, i).Value.ToString)
                         Else
-                            arrSplit(j, CGST) = Val(arrSplit(j, CGST)) + Val(DGVItem.Item(9, i).Value.ToString)
+                            arrSplit(j, CGST) = Val(arrSplit(j, CGST)) + Val(DGVItem.Item(cSGST, i).Value.ToString)
                             arrSplit(j, SGST) = Val(arrSplit(j, SGST)) + Val(DGVItem.Item(cCGST, i).Value.ToString)
-                            arrSplit(j, IGST) = Val(arrSplit(j, IGST)) + Val(DGVItem.Item(8, i).Value.ToString)
+                            arrSplit(j, IGST) = Val(arrSplit(j, IGST)) + Val(DGVItem.Item(cIGST, i).Value.ToString)
                         End If
                         exist = True
                     End If
@@ -54,16 +54,16 @@ Partial Public Class frmReceiptGST
 
                 If exist = False Then
                     ' Rows with an empty column 2 never start a new rate group.
-                    If DGVItem.Item(2, i).Value.ToString <> "" Then
+                    If DGVItem.Item(CLedgerName, i).Value.ToString <> "" Then
                         arrSplit(Count, RATE) = FormatAmt(retrate, "")
-                        arrSplit(Count, TAXABLE) = FormatAmt(Val(arrSplit(Count, TAXABLE)) + Val(DGVItem.Item(5, i).Value.ToString), "")
+                        arrSplit(Count, TAXABLE) = FormatAmt(Val(arrSplit(Count, TAXABLE)) + Val(DGVItem.Item(ctaxable, i).Value.ToString), "")
 
                         If cmbTaxMode.Text = "VAT" Then
-                            arrSplit(Count, VAT) = FormatAmt(Val(arrSplit(Count, VAT)) + Val(DGVItem.Item(7, i).Value.ToString), "")
+                            arrSplit(Count, VAT) = FormatAmt(Val(arrSplit(Count, VAT)) + Val(DGVItem.Item(ctax, i).Value.ToString), "")
                         Else
-                            arrSplit(Count, CGST) = FormatAmt(Val(arrSplit(Count, CGST)) + Val(DGVItem.Item(9, i).Value.ToString), "")
+                            arrSplit(Count, CGST) = FormatAmt(Val(arrSplit(Count, CGST)) + Val(DGVItem.Item(cSGST, i).Value.ToString), "")
                             arrSplit(Count, SGST) = FormatAmt(Val(arrSplit(Count, SGST)) + Val(DGVItem.Item(cCGST, i).Value.ToString), "")
-                            arrSplit(Count, IGST) = FormatAmt(Val(arrSplit(Count, IGST)) + Val(DGVItem.Item(8, i).Value.ToString), "")
+                            arrSplit(Count, IGST) = FormatAmt(Val(arrSplit(Count, IGST)) + Val(DGVItem.Item(cIGST, i).Value.ToString), "")
                         End If
                         Count = Count + 1
                     End If
@@ -223,7 +223,7 @@ err_:
             If mytrans.blnDontCloseSalesWithItems Then
                 Dim i As Integer
                 For i = 0 To DGVItem.RowCount - 1
-                    If Val(DGVItem.Item(1, i).Tag) > 0 Then
+                    If Val(DGVItem.Item(CLedgerCode, i).Tag) > 0 Then
                         MsgBox("You are not able to close the window. Permission denied to close the window", MsgBoxStyle.Critical)
                         e.Cancel = True
                         Exit Sub
