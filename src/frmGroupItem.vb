@@ -104,7 +104,7 @@ Public Class frmGroupItem
                 ' stays "2.5". Single quotes in text values are doubled to keep the literal
                 ' intact.
                 sSQL = "Insert Into tblGroupItemMaster (ID,FinishedItemID,RawMaterialItemID,UnitID,Unit,Qty,UserID,SystemName,LastUpdateDate,LastUpdateTime)" & _
-                       "    values (" & iRecID & "," & Val(txtFinishedItem.Tag) & "," & Val(DvgRawMaterial.Item(0, i).Tag.ToString) & "," & Val(DvgRawMaterial.Item(1, i).Tag.ToString) & ",'" & DvgRawMaterial.Item(1, i).Value.ToString.Replace("'", "''") & "'," & Val(DvgRawMaterial.Item(2, i).Value.ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
+                       "    values (" & iRecID & "," & Val(txtFinishedItem.Tag) & "," & Val(DvgRawMaterial.Item(CItemName, i).Tag.ToString) & "," & Val(DvgRawMaterial.Item(CUnit, i).Tag.ToString) & ",'" & DvgRawMaterial.Item(CUnit, i).Value.ToString.Replace("'", "''") & "'," & Val(DvgRawMaterial.Item(CQty, i).Value.ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DCSApp.strUserID & " , '" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
                 cn.Execute(sSQL)
             Next
             If cn.RecordCount = 0 Then
@@ -280,7 +280,7 @@ Public Class frmGroupItem
             DvgRawMaterial.Item(CUnit, CurRowPos).Tag = Val(cboUnit.ItemData(cboUnit.SelectedIndex))
             DvgRawMaterial.Item(CQty, CurRowPos).Value = txtQty.Text
             Dim ButtonCell As New DataGridViewButtonCell
-            ButtonCell = DvgRawMaterial.Rows(CurRowPos).Cells(3)
+            ButtonCell = DvgRawMaterial.Rows(CurRowPos).Cells(Cdelete)
             ButtonCell.Value = "Delete"
             ' Clearing the entry fields and unit list after each add means the next material needs
             ' a fresh lookup.
