@@ -204,7 +204,7 @@ Partial Public Class frmInwardtransaction
             btn.HeaderText = "Enter"
             ' The button width and the row height reuse the constants cStrOfferDetails (48) and
             ' cSRate5Per (25).
-            btn.Width = cStrOfferDetails
+            btn.Width = 48
             btn.Name = "ButtonColumn"
             btn.UseColumnTextForButtonValue = True
             btn.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells

@@ -1010,7 +1010,7 @@ Partial Public Class frmInwardtransaction
 
         DGVItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         DGVItem.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.None)
-        DGVItem.Columns(CSlNo).Width = cCCessPer
+        DGVItem.Columns(CSlNo).Width = 40
 
         DGVItem.Columns(cItemID).Visible = False
         DGVItem.Columns(cRateinclusive).Visible = False

@@ -321,7 +321,7 @@ Partial Public Class frmReceiptGST
 
 
             Dim BtnEditColumn As New DataGridViewButtonColumn
-            BtnEditColumn.Width = cCGST
+            BtnEditColumn.Width = 10
             BtnEditColumn.UseColumnTextForButtonValue = True
             BtnEditColumn.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
             BtnEditColumn.FlatStyle = FlatStyle.Standard
@@ -333,7 +333,7 @@ Partial Public Class frmReceiptGST
             BtnEditColumn.Visible = False
 
             Dim BtnDeleteColumn As New DataGridViewButtonColumn
-            BtnDeleteColumn.Width = cCGST
+            BtnDeleteColumn.Width = 10
             BtnDeleteColumn.UseColumnTextForButtonValue = True
             BtnDeleteColumn.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
             BtnDeleteColumn.FlatStyle = FlatStyle.Standard

@@ -70,10 +70,10 @@ Partial Public Class frmTouchEntry
                 ' The posting loop reads the sign to choose debit or credit, so the sign and the
                 ' slot order must change together.
                 If Val(sql("RoundOff")) < 0 Then
-                    Dim row() As String = {"RoundOff", 0, Val(sql("RoundOff")), DrLid, "DrLID", cIGST, "RoundOff"}
+                    Dim row() As String = {"RoundOff", 0, Val(sql("RoundOff")), DrLid, "DrLID", 20, "RoundOff"}
                     dgvAccounts.Rows.Add(row)
                 Else
-                    Dim row() As String = {"RoundOff", 0, Abs(Val(sql("RoundOff"))), cIGST, "RoundOff", DrLid, "DrLID"}
+                    Dim row() As String = {"RoundOff", 0, Abs(Val(sql("RoundOff"))), 20, "RoundOff", DrLid, "DrLID"}
                     dgvAccounts.Rows.Add(row)
                 End If
                 Select Case mytrans.MParentVchTypeID

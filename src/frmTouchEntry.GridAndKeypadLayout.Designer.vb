@@ -383,7 +383,7 @@ Partial Class frmTouchEntry
         Me.BtnReset.Margin = New System.Windows.Forms.Padding(1)
         Me.BtnReset.Name = "BtnReset"
         Me.BtnReset.Size = New System.Drawing.Size(49, 62)
-        Me.BtnReset.TabIndex = COldItem
+        Me.BtnReset.TabIndex = 41
         Me.BtnReset.Text = "New"
         Me.BtnReset.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.BtnReset.UseVisualStyleBackColor = True

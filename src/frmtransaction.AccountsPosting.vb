@@ -58,10 +58,10 @@ Partial Public Class frmtransaction
             ' slot. Otherwise the ledger pairs are swapped and the amount is made positive, which
             ' gives the posting loop the opposite direction.
             If Val(rsGST.Item("RoundOff")) < 0 Then
-                Dim str As String() = {"RoundOff", 0, Val(rsGST.Item("RoundOff")), LID, "DrLID", cIGST, "RoundOff"}
+                Dim str As String() = {"RoundOff", 0, Val(rsGST.Item("RoundOff")), LID, "DrLID", 20, "RoundOff"}
                 Me.dgvAccounts.Rows.Add(str)
             Else
-                Dim str1 As String() = {"RoundOff", 0, Math.Abs(Val(rsGST.Item("RoundOff"))), cIGST, "RoundOff", LID, "DrLID"}
+                Dim str1 As String() = {"RoundOff", 0, Math.Abs(Val(rsGST.Item("RoundOff"))), 20, "RoundOff", LID, "DrLID"}
                 Me.dgvAccounts.Rows.Add(str1)
             End If
 

@@ -722,7 +722,7 @@ Partial Class frmtransaction
         Me.txtCashDiscount.ShowSearchButton = False
         Me.txtCashDiscount.Size = New System.Drawing.Size(111, cRateinclusive)
         Me.txtCashDiscount.SuppressNavigation = False
-        Me.txtCashDiscount.TabIndex = COldItem
+        Me.txtCashDiscount.TabIndex = 41
         Me.txtCashDiscount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtCashDiscount.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Normal
         '
@@ -735,7 +735,7 @@ Partial Class frmtransaction
         Me.lblcashDiscount.Name = "lblcashDiscount"
         Me.lblcashDiscount.SecondaryText = Nothing
         Me.lblcashDiscount.Size = New System.Drawing.Size(111, 18)
-        Me.lblcashDiscount.TabIndex = CCategoryID
+        Me.lblcashDiscount.TabIndex = 40
         Me.lblcashDiscount.Text = "Cash Discount"
         '
         'tlpGiftVoucher
