@@ -399,41 +399,41 @@ Partial Public Class frmtransaction
 
                             .Rows.Add()
 
-                            .Item(0, .RowCount - 1).Value = cnn("SlNo")
-                            .Item(1, .RowCount - 1).Tag = cnn("ItemStockID") ' stockid
-                            .Item(1, .RowCount - 1).Value = cnn("ItemCode")
+                            .Item(CSlNo, .RowCount - 1).Value = cnn("SlNo")
+                            .Item(CItemCode, .RowCount - 1).Tag = cnn("ItemStockID") ' stockid
+                            .Item(CItemCode, .RowCount - 1).Value = cnn("ItemCode")
 
-                            .Item(2, .RowCount - 1).Value = cnn("ItemName")
-                            .Item(2, .RowCount - 1).Tag = cnn("ItemStockID") ' stockid
+                            .Item(CItemName, .RowCount - 1).Value = cnn("ItemName")
+                            .Item(CItemName, .RowCount - 1).Tag = cnn("ItemStockID") ' stockid
 
-                            .Item(3, .RowCount - 1).Tag = cnn("BatchUnique")
+                            .Item(cBarCode, .RowCount - 1).Tag = cnn("BatchUnique")
 
-                            .Item(3, .RowCount - 1).Value = cnn("BatchUnique")
-                            .Item(4, .RowCount - 1).Value = cnn("Expiry")
-                            .Item(5, .RowCount - 1).Tag = cnn("UnitId") 'unit ID
+                            .Item(cBarCode, .RowCount - 1).Value = cnn("BatchUnique")
+                            .Item(CExpiry, .RowCount - 1).Value = cnn("Expiry")
+                            .Item(CUnit, .RowCount - 1).Tag = cnn("UnitId") 'unit ID
                             .Item(cCategoryID, .RowCount - 1).Value = cnn("categoryID")
-                            .Item(5, .RowCount - 1).Value = cnn("Unit")
-                            .Item(6, .RowCount - 1).Value = cnn("SerialNos")
+                            .Item(CUnit, .RowCount - 1).Value = cnn("Unit")
+                            .Item(CSerialNo, .RowCount - 1).Value = cnn("SerialNos")
 
 
-                            .Item(7, .RowCount - 1).Value = Format(Val(cnn("Qty")), DCSApp.GBizQty) 'qty
+                            .Item(cQty, .RowCount - 1).Value = Format(Val(cnn("Qty")), DCSApp.GBizQty) 'qty
                             ' Qty and Rate also keep the loaded figure in Tag, next to the
                             ' editable Value.
-                            .Item(7, .RowCount - 1).Tag = Format(Val(cnn("Qty")), DCSApp.GBizQty) 'qty
+                            .Item(cQty, .RowCount - 1).Tag = Format(Val(cnn("Qty")), DCSApp.GBizQty) 'qty
 
-                            .Item(8, .RowCount - 1).Value = Format(Val(cnn("Free")), DCSApp.GBizQty) 'free
-                            .Item(9, .RowCount - 1).Value = FormatAmt(Val(cnn("Rate")), DCSApp.Gdecimal)
-                            .Item(9, .RowCount - 1).Tag = FormatAmt(Val(cnn("Rate")), DCSApp.Gdecimal)
-                            .Item(11, .RowCount - 1).Value = FormatAmt(Val(cnn("MRP")), DCSApp.Gdecimal)
+                            .Item(cFree, .RowCount - 1).Value = Format(Val(cnn("Free")), DCSApp.GBizQty) 'free
+                            .Item(cRate, .RowCount - 1).Value = FormatAmt(Val(cnn("Rate")), DCSApp.Gdecimal)
+                            .Item(cRate, .RowCount - 1).Tag = FormatAmt(Val(cnn("Rate")), DCSApp.Gdecimal)
+                            .Item(cMRP, .RowCount - 1).Value = FormatAmt(Val(cnn("MRP")), DCSApp.Gdecimal)
                             .Item(cStockMRP, .RowCount - 1).Value = FormatAmt(Val(cnn("MRP")), DCSApp.Gdecimal)
-                            .Item(12, .RowCount - 1).Value = FormatAmt(Val(cnn("iRateDiscper")), DCSApp.Gdecimal)
-                            .Item(14, .RowCount - 1).Value = FormatAmt(Val(cnn("ItemDiscountPer")), DCSApp.Gdecimal)
-                            .Item(15, .RowCount - 1).Value = FormatAmt(Val(cnn("ItemDiscount")), DCSApp.Gdecimal)
-                            .Item(16, .RowCount - 1).Value = FormatAmt(Val(cnn("Discount")), DCSApp.Gdecimal)
-                            .Item(17, .RowCount - 1).Value = FormatAmt(Val(cnn("ITaxableAmount")), DCSApp.Gdecimal)
+                            .Item(cRateDiscPer, .RowCount - 1).Value = FormatAmt(Val(cnn("iRateDiscper")), DCSApp.Gdecimal)
+                            .Item(cDiscPer, .RowCount - 1).Value = FormatAmt(Val(cnn("ItemDiscountPer")), DCSApp.Gdecimal)
+                            .Item(cDiscAmount, .RowCount - 1).Value = FormatAmt(Val(cnn("ItemDiscount")), DCSApp.Gdecimal)
+                            .Item(cBillDisc, .RowCount - 1).Value = FormatAmt(Val(cnn("Discount")), DCSApp.Gdecimal)
+                            .Item(ctaxable, .RowCount - 1).Value = FormatAmt(Val(cnn("ITaxableAmount")), DCSApp.Gdecimal)
                             .Item(cNonTaxable, .RowCount - 1).Value = FormatAmt(Val(cnn("INonTaxableAmount")), DCSApp.Gdecimal)
 
-                            .Item(18, .RowCount - 1).Value = FormatAmt(Val(cnn("TaxPer")), DCSApp.Gdecimal)
+                            .Item(ctaxPer, .RowCount - 1).Value = FormatAmt(Val(cnn("TaxPer")), DCSApp.Gdecimal)
                             .Item(ctax, .RowCount - 1).Value = FormatAmt(Val(cnn("TaxAmount")), DCSApp.Gdecimal)
 
                             .Item(cCGST, .RowCount - 1).Value = FormatAmt(Val(cnn("CGSTTaxAmt")), DCSApp.Gdecimal)
@@ -454,7 +454,7 @@ Partial Public Class frmtransaction
 
                             .Item(cRateinclusive, .RowCount - 1).Value = cnn("RateInclusive")
 
-                            .Item(10, .RowCount - 1).Value = cnn("BaseCRate")
+                            .Item(cCrate, .RowCount - 1).Value = cnn("BaseCRate")
                             .Item(cPrate, .RowCount - 1).Value = cnn("Prate")
 
                             ' The cess column is the other way round: Value holds the percentage
@@ -474,7 +474,7 @@ Partial Public Class frmtransaction
                                 ' The ItemID argument is matched against the stock ID kept in
                                 ' column 1's Tag, not against the item ID in cItemID. The row that
                                 ' matches gets its ItemName cell styled.
-                                If Val(.Item(1, .RowCount - 1).Tag) = ItemID Then
+                                If Val(.Item(CItemCode, .RowCount - 1).Tag) = ItemID Then
                                     StyleGridCell(DGVItem, "ItemName", .RowCount - 1, 2)
                                 End If
                             End If

@@ -290,50 +290,50 @@ Partial Public Class frmtransaction
         With DGVItem
 
             .Rows.Add()
-            .Item(0, .RowCount - 1).Value = .RowCount - 1
+            .Item(CSlNo, .RowCount - 1).Value = .RowCount - 1
 
-            .Item(1, .RowCount - 1).Value = rs("ItemCode")
+            .Item(CItemCode, .RowCount - 1).Value = rs("ItemCode")
             ' The ItemID cell's tag is reset to 0 for every converted line, while its value
             ' receives the real ItemID further down.
             .Item(cItemID, .RowCount - 1).Tag = 0
-            .Item(1, .RowCount - 1).Tag = rs("ItemStockID")
-            .Item(2, .RowCount - 1).Value = rs("ItemName")
-            .Item(2, .RowCount - 1).Tag = rs("ItemStockID")
-            .Item(3, .RowCount - 1).Tag = rs("BatchUnique")
-            .Item(3, .RowCount - 1).Value = rs("BatchUnique")
-            .Item(4, .RowCount - 1).Value = rs("Expiry")
-            .Item(5, .RowCount - 1).Tag = rs("UnitId")
-            .Item(5, .RowCount - 1).Value = rs("Unit")
-            .Item(6, .RowCount - 1).Value = rs("SerialNos")
-            .Item(7, .RowCount - 1).Value = FormatAmt(Val(rs("Qty")), DCSApp.Gdecimal)
-            .Item(7, .RowCount - 1).Tag = FormatAmt(Val(rs("Qty")), DCSApp.Gdecimal)
+            .Item(CItemCode, .RowCount - 1).Tag = rs("ItemStockID")
+            .Item(CItemName, .RowCount - 1).Value = rs("ItemName")
+            .Item(CItemName, .RowCount - 1).Tag = rs("ItemStockID")
+            .Item(cBarCode, .RowCount - 1).Tag = rs("BatchUnique")
+            .Item(cBarCode, .RowCount - 1).Value = rs("BatchUnique")
+            .Item(CExpiry, .RowCount - 1).Value = rs("Expiry")
+            .Item(CUnit, .RowCount - 1).Tag = rs("UnitId")
+            .Item(CUnit, .RowCount - 1).Value = rs("Unit")
+            .Item(CSerialNo, .RowCount - 1).Value = rs("SerialNos")
+            .Item(cQty, .RowCount - 1).Value = FormatAmt(Val(rs("Qty")), DCSApp.Gdecimal)
+            .Item(cQty, .RowCount - 1).Tag = FormatAmt(Val(rs("Qty")), DCSApp.Gdecimal)
             ' For ORDER, the pending balance replaces the ordered quantity in both the value and
             ' the tag.
             If SourceVchTYpe = "ORDER" Then
-                .Item(7, .RowCount - 1).Value = FormatAmt(Val(rs("balQty")), DCSApp.Gdecimal)
-                .Item(7, .RowCount - 1).Tag = FormatAmt(Val(rs("balQty")), DCSApp.Gdecimal)
+                .Item(cQty, .RowCount - 1).Value = FormatAmt(Val(rs("balQty")), DCSApp.Gdecimal)
+                .Item(cQty, .RowCount - 1).Tag = FormatAmt(Val(rs("balQty")), DCSApp.Gdecimal)
             End If
 
-            .Item(8, .RowCount - 1).Value = FormatAmt(Val(rs("Free")), DCSApp.Gdecimal)
-            .Item(9, .RowCount - 1).Value = FormatAmt(Val(rs("Rate")), DCSApp.Gdecimal)
+            .Item(cFree, .RowCount - 1).Value = FormatAmt(Val(rs("Free")), DCSApp.Gdecimal)
+            .Item(cRate, .RowCount - 1).Value = FormatAmt(Val(rs("Rate")), DCSApp.Gdecimal)
             ' MRP is written both to the visible MRP column and to cStockMRP.
-            .Item(11, .RowCount - 1).Value = FormatAmt(Val(rs("MRP")), DCSApp.Gdecimal)
+            .Item(cMRP, .RowCount - 1).Value = FormatAmt(Val(rs("MRP")), DCSApp.Gdecimal)
             .Item(cStockMRP, .RowCount - 1).Value = FormatAmt(Val(rs("MRP")), DCSApp.Gdecimal)
-            .Item(12, .RowCount - 1).Value = FormatAmt(Val(rs("iRateDiscount")), DCSApp.Gdecimal)
-            .Item(14, .RowCount - 1).Value = FormatAmt(Val(rs("ItemDiscountPer")), DCSApp.Gdecimal)
-            .Item(15, .RowCount - 1).Value = FormatAmt(Val(rs("ItemDiscount")), DCSApp.Gdecimal)
-            .Item(16, .RowCount - 1).Value = FormatAmt(Val(rs("Discount")), DCSApp.Gdecimal)
+            .Item(cRateDiscPer, .RowCount - 1).Value = FormatAmt(Val(rs("iRateDiscount")), DCSApp.Gdecimal)
+            .Item(cDiscPer, .RowCount - 1).Value = FormatAmt(Val(rs("ItemDiscountPer")), DCSApp.Gdecimal)
+            .Item(cDiscAmount, .RowCount - 1).Value = FormatAmt(Val(rs("ItemDiscount")), DCSApp.Gdecimal)
+            .Item(cBillDisc, .RowCount - 1).Value = FormatAmt(Val(rs("Discount")), DCSApp.Gdecimal)
             ' Tax amounts go into cell values and tax percentages into the tags of the same
             ' columns 20 to 22. Code reading these cells must take the percentage from the tag.
-            .Item(17, .RowCount - 1).Value = FormatAmt(Val(rs("ITaxableAmount")), DCSApp.Gdecimal)
-            .Item(18, .RowCount - 1).Value = FormatAmt(Val(rs("TaxPer")), DCSApp.Gdecimal)
-            .Item(19, .RowCount - 1).Value = FormatAmt(Val(rs("TaxAmount")), DCSApp.Gdecimal)
-            .Item(22, .RowCount - 1).Value = FormatAmt(Val(rs("CGSTTaxAmt")), DCSApp.Gdecimal)
-            .Item(21, .RowCount - 1).Value = FormatAmt(Val(rs("SGSTTaxAmt")), DCSApp.Gdecimal)
-            .Item(20, .RowCount - 1).Value = FormatAmt(Val(rs("IGSTTaxAmt")), DCSApp.Gdecimal)
-            .Item(22, .RowCount - 1).Tag = FormatAmt(Val(rs("CGSTTaxPer")), DCSApp.Gdecimal)
-            .Item(21, .RowCount - 1).Tag = FormatAmt(Val(rs("SGSTTaxPer")), DCSApp.Gdecimal)
-            .Item(20, .RowCount - 1).Tag = FormatAmt(Val(rs("IGSTTaxper")), DCSApp.Gdecimal)
+            .Item(ctaxable, .RowCount - 1).Value = FormatAmt(Val(rs("ITaxableAmount")), DCSApp.Gdecimal)
+            .Item(ctaxPer, .RowCount - 1).Value = FormatAmt(Val(rs("TaxPer")), DCSApp.Gdecimal)
+            .Item(ctax, .RowCount - 1).Value = FormatAmt(Val(rs("TaxAmount")), DCSApp.Gdecimal)
+            .Item(cCGST, .RowCount - 1).Value = FormatAmt(Val(rs("CGSTTaxAmt")), DCSApp.Gdecimal)
+            .Item(cSGST, .RowCount - 1).Value = FormatAmt(Val(rs("SGSTTaxAmt")), DCSApp.Gdecimal)
+            .Item(cIGST, .RowCount - 1).Value = FormatAmt(Val(rs("IGSTTaxAmt")), DCSApp.Gdecimal)
+            .Item(cCGST, .RowCount - 1).Tag = FormatAmt(Val(rs("CGSTTaxPer")), DCSApp.Gdecimal)
+            .Item(cSGST, .RowCount - 1).Tag = FormatAmt(Val(rs("SGSTTaxPer")), DCSApp.Gdecimal)
+            .Item(cIGST, .RowCount - 1).Tag = FormatAmt(Val(rs("IGSTTaxper")), DCSApp.Gdecimal)
             ' The flood cess values are stored as read, without FormatAmt, unlike the other
             ' amounts.
             .Item(cFloodCessAmt, .RowCount - 1).Value = (rs("iFloodCessAmt"))
@@ -341,7 +341,7 @@ Partial Public Class frmtransaction
             .Item(cNetAmount, .RowCount - 1).Value = FormatAmt(Val(rs("INetAmount")), DCSApp.Gdecimal)
             .Item(cItemID, .RowCount - 1).Value = rs("ItemID")
             .Item(cRateinclusive, .RowCount - 1).Value = rs("RateInclusive")
-            .Item(10, .RowCount - 1).Value = rs("BaseCRate")
+            .Item(cCrate, .RowCount - 1).Value = rs("BaseCRate")
             .Item(cPrate, .RowCount - 1).Value = rs("Prate")
             ' In each cess column the percentage is the value and the amount is the tag.
             .Item(cCCessPer, .RowCount - 1).Value = rs("IcessPercent")
