@@ -265,26 +265,26 @@ Partial Public Class frmInwardtransaction
                         DGVItem.Rows.Clear()
                         Do While Not Sc.eof
                             .Rows.Add()
-                            .Item(0, .RowCount - 1).Value = Sc("SlNo")
-                            .Item(1, .RowCount - 1).Tag = Sc("ItemStockID")
+                            .Item(CSlNo, .RowCount - 1).Value = Sc("SlNo")
+                            .Item(CItemCode, .RowCount - 1).Tag = Sc("ItemStockID")
                             ' Every loaded row gets a batch-mode Tag of "1", whatever
                             ' BatchMode value goes in the cell.
                             .Item(cBatchMode, .RowCount - 1).Tag = "1"
-                            .Item(1, .RowCount - 1).Value = Sc("ItemCode")
-                            .Item(2, .RowCount - 1).Value = Sc("ItemName")
+                            .Item(CItemCode, .RowCount - 1).Value = Sc("ItemCode")
+                            .Item(CItemName, .RowCount - 1).Value = Sc("ItemName")
                             frmPrg.lblStatus.Text = "loading items." & Sc("ItemName") & " Please wait... "
                             frmPrg.changeprgValue(Val(.RowCount - 1))
-                            .Item(2, .RowCount - 1).Tag = Sc("ItemID")
-                            .Item(3, .RowCount - 1).Tag = Sc("BatchUnique")
-                            .Item(3, .RowCount - 1).Value = Sc("BatchUnique")
-                            .Item(4, .RowCount - 1).Value = Sc("Expiry")
-                            .Item(5, .RowCount - 1).Tag = Sc("UnitId")
-                            .Item(5, .RowCount - 1).Value = Sc("Unit")
-                            .Item(6, .RowCount - 1).Value = Sc("SerialNos")
-                            .Item(7, .RowCount - 1).Value = Format(Val(Sc("Qty")), DCSApp.GBizQty)
+                            .Item(CItemName, .RowCount - 1).Tag = Sc("ItemID")
+                            .Item(cBarCode, .RowCount - 1).Tag = Sc("BatchUnique")
+                            .Item(cBarCode, .RowCount - 1).Value = Sc("BatchUnique")
+                            .Item(CExpiry, .RowCount - 1).Value = Sc("Expiry")
+                            .Item(CUnit, .RowCount - 1).Tag = Sc("UnitId")
+                            .Item(CUnit, .RowCount - 1).Value = Sc("Unit")
+                            .Item(CSerialNo, .RowCount - 1).Value = Sc("SerialNos")
+                            .Item(cQty, .RowCount - 1).Value = Format(Val(Sc("Qty")), DCSApp.GBizQty)
                             ' The Tag keeps a copy of the loaded quantity next to the
                             ' displayed value. Rate does the same below.
-                            .Item(7, .RowCount - 1).Tag = Format(Val(Sc("Qty")), DCSApp.GBizQty)
+                            .Item(cQty, .RowCount - 1).Tag = Format(Val(Sc("Qty")), DCSApp.GBizQty)
                             ' For parent types 14 and 15, one line whose Qty differs from
                             ' BalQty locks save, cancel, hold and delete. Later rows never
                             ' turn them back on.
@@ -296,17 +296,17 @@ Partial Public Class frmInwardtransaction
                                     btnDelete.Enabled = False
                                 End If
                             End If
-                            .Item(8, .RowCount - 1).Value = Format(Val(Sc("Free")), DCSApp.GBizQty)
-                            .Item(9, .RowCount - 1).Value = (FormatAmt(Val(Sc("Rate")), DCSApp.Gdecimal))
-                            .Item(9, .RowCount - 1).Tag = FormatAmt(Val(Sc("Rate")), DCSApp.Gdecimal)
+                            .Item(cFree, .RowCount - 1).Value = Format(Val(Sc("Free")), DCSApp.GBizQty)
+                            .Item(cRate, .RowCount - 1).Value = (FormatAmt(Val(Sc("Rate")), DCSApp.Gdecimal))
+                            .Item(cRate, .RowCount - 1).Tag = FormatAmt(Val(Sc("Rate")), DCSApp.Gdecimal)
                             .Item(cMRP, .RowCount - 1).Value = (FormatAmt(Val(Sc("MRP")), DCSApp.Gdecimal))
                             ' MRP goes into both the MRP and the stock MRP columns.
                             .Item(cStockMRP, .RowCount - 1).Value = (FormatAmt(Val(Sc("MRP")), DCSApp.Gdecimal))
                             .Item(cBatchMode, .RowCount - 1).Value = (Sc("BatchMode"))
-                            .Item(10, .RowCount - 1).Value = (FormatAmt(Val(Sc("iRateDiscper")), DCSApp.Gdecimal))
-                            .Item(12, .RowCount - 1).Value = FormatAmt(Val(Sc("ItemDiscountPer")), DCSApp.Gdecimal)
-                            .Item(13, .RowCount - 1).Value = (FormatAmt(Val(Sc("ItemDiscount")), DCSApp.Gdecimal))
-                            .Item(14, .RowCount - 1).Value = (FormatAmt(Val(Sc("Discount")), DCSApp.Gdecimal))
+                            .Item(cRateDiscPer, .RowCount - 1).Value = (FormatAmt(Val(Sc("iRateDiscper")), DCSApp.Gdecimal))
+                            .Item(cDiscPer, .RowCount - 1).Value = FormatAmt(Val(Sc("ItemDiscountPer")), DCSApp.Gdecimal)
+                            .Item(cDiscAmount, .RowCount - 1).Value = (FormatAmt(Val(Sc("ItemDiscount")), DCSApp.Gdecimal))
+                            .Item(cBillDisc, .RowCount - 1).Value = (FormatAmt(Val(Sc("Discount")), DCSApp.Gdecimal))
                             .Item(ctaxable, .RowCount - 1).Value = (FormatAmt(Val(Sc("ITaxableAmount")), DCSApp.Gdecimal))
                             .Item(cNonTaxable, .RowCount - 1).Value = (FormatAmt(Val(Sc("INonTaxableAmount")), DCSApp.Gdecimal))
                             .Item(ctaxPer, .RowCount - 1).Value = (FormatAmt(Val(Sc("TaxPer")), DCSApp.Gdecimal))
@@ -325,19 +325,19 @@ Partial Public Class frmInwardtransaction
                             ' row ID as its Tag.
                             .Item(cItemID, .RowCount - 1).Tag = (Sc("ID"))
                             .Item(cRateinclusive, .RowCount - 1).Value = (Sc("RateInclusive"))
-                            .Item(15, .RowCount - 1).Value = (Format(Val(Sc("BaseCRate")), DCSApp.GBizAmtClc))
-                            .Item(16, .RowCount - 1).Value = (Format(Val(Sc("CRateTaxInclusive")), DCSApp.GBizAmtClc))
+                            .Item(cCrate, .RowCount - 1).Value = (Format(Val(Sc("BaseCRate")), DCSApp.GBizAmtClc))
+                            .Item(cCRateWithTax, .RowCount - 1).Value = (Format(Val(Sc("CRateTaxInclusive")), DCSApp.GBizAmtClc))
                             .Item(cPrate, .RowCount - 1).Value = (Format(Val(Sc("Prate")), DCSApp.GBizAmtClc))
-                            .Item(18, .RowCount - 1).Value = (Format(Val(Sc("Srate1")), DCSApp.GBizAmtClc))
-                            .Item(20, .RowCount - 1).Value = (Format(Val(Sc("Srate2")), DCSApp.GBizAmtClc))
+                            .Item(cSRate1, .RowCount - 1).Value = (Format(Val(Sc("Srate1")), DCSApp.GBizAmtClc))
+                            .Item(cSRate2, .RowCount - 1).Value = (Format(Val(Sc("Srate2")), DCSApp.GBizAmtClc))
                             .Item(cSRate3, .RowCount - 1).Value = (Format(Val(Sc("Srate3")), DCSApp.GBizAmtClc))
                             .Item(cSRate4, .RowCount - 1).Value = (Format(Val(Sc("Srate4")), DCSApp.GBizAmtClc))
                             .Item(cSRate5, .RowCount - 1).Value = (Format(Val(Sc("Srate5")), DCSApp.GBizAmtClc))
                             ' DiscMode is kept in the Tag of column 17. The value holds
                             ' Srate1Per.
-                            .Item(17, .RowCount - 1).Tag = (Format(Val(Sc("DiscMode")), DCSApp.GBizAmtClc))
-                            .Item(17, .RowCount - 1).Value = (Format(Val(Sc("Srate1Per")), DCSApp.GBizAmtClc))
-                            .Item(19, .RowCount - 1).Value = (Format(Val(Sc("Srate2per")), DCSApp.GBizAmtClc))
+                            .Item(cSRate1Per, .RowCount - 1).Tag = (Format(Val(Sc("DiscMode")), DCSApp.GBizAmtClc))
+                            .Item(cSRate1Per, .RowCount - 1).Value = (Format(Val(Sc("Srate1Per")), DCSApp.GBizAmtClc))
+                            .Item(cSRate2Per, .RowCount - 1).Value = (Format(Val(Sc("Srate2per")), DCSApp.GBizAmtClc))
                             .Item(cSRate3Per, .RowCount - 1).Value = (Format(Val(Sc("Srate3per")), DCSApp.GBizAmtClc))
                             .Item(cSRate4Per, .RowCount - 1).Value = (Format(Val(Sc("Srate4per")), DCSApp.GBizAmtClc))
                             .Item(cSRate5Per, .RowCount - 1).Value = (Format(Val(Sc("Srate5per")), DCSApp.GBizAmtClc))
@@ -356,7 +356,7 @@ Partial Public Class frmInwardtransaction
                             ' This compares the Tag of column 2, which holds ItemID, with
                             ' ItemID. With the default ItemID of -1 no row is styled.
                             If ItemID > 0 Then
-                                If Val(.Item(2, .RowCount - 1).Tag) = ItemID Then StyleGridCell(DGVItem, "ItemName", .RowCount - 1, 2)
+                                If Val(.Item(CItemName, .RowCount - 1).Tag) = ItemID Then StyleGridCell(DGVItem, "ItemName", .RowCount - 1, 2)
                             End If
                             Sc.MoveNext()
                         Loop

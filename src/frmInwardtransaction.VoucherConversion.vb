@@ -121,42 +121,42 @@ Partial Public Class frmInwardtransaction
 
                         .Rows.Add()
                         ' Column 0 takes the index of the row just added.
-                        .Item(0, .RowCount - 1).Value = .RowCount - 1
-                        .Item(1, .RowCount - 1).Value = cn("ItemCode")
+                        .Item(CSlNo, .RowCount - 1).Value = .RowCount - 1
+                        .Item(CItemCode, .RowCount - 1).Value = cn("ItemCode")
                         .Item(cItemID, .RowCount - 1).Tag = cn("ItemID")
-                        .Item(1, .RowCount - 1).Tag = cn("ItemStockID")
+                        .Item(CItemCode, .RowCount - 1).Tag = cn("ItemStockID")
                         .Item(cBatchMode, .RowCount - 1).Value = cn("batchMode")
-                        .Item(2, .RowCount - 1).Value = cn("ItemName")
-                        .Item(2, .RowCount - 1).Tag = cn("ItemStockID")
-                        .Item(3, .RowCount - 1).Tag = cn("BatchUnique")
-                        .Item(3, .RowCount - 1).Value = cn("BatchUnique")
-                        .Item(4, .RowCount - 1).Value = cn("Expiry")
+                        .Item(CItemName, .RowCount - 1).Value = cn("ItemName")
+                        .Item(CItemName, .RowCount - 1).Tag = cn("ItemStockID")
+                        .Item(cBarCode, .RowCount - 1).Tag = cn("BatchUnique")
+                        .Item(cBarCode, .RowCount - 1).Value = cn("BatchUnique")
+                        .Item(CExpiry, .RowCount - 1).Value = cn("Expiry")
 
-                        .Item(5, .RowCount - 1).Tag = cn("UnitId")
-                        .Item(5, .RowCount - 1).Value = cn("Unit")
-                        .Item(6, .RowCount - 1).Value = cn("SerialNos")
-                        .Item(7, .RowCount - 1).Value = FormatAmt(Val(cn("Qty")), DCSApp.Gdecimal)
+                        .Item(CUnit, .RowCount - 1).Tag = cn("UnitId")
+                        .Item(CUnit, .RowCount - 1).Value = cn("Unit")
+                        .Item(CSerialNo, .RowCount - 1).Value = cn("SerialNos")
+                        .Item(cQty, .RowCount - 1).Value = FormatAmt(Val(cn("Qty")), DCSApp.Gdecimal)
                         ' The Tag keeps a copy of the loaded quantity alongside the displayed
                         ' value. For orders, both are replaced by the balance below.
-                        .Item(7, .RowCount - 1).Tag = FormatAmt(Val(cn("Qty")), DCSApp.Gdecimal)
+                        .Item(cQty, .RowCount - 1).Tag = FormatAmt(Val(cn("Qty")), DCSApp.Gdecimal)
                         If SourceVchTYpe = "ORDER" Then
-                            .Item(7, .RowCount - 1).Value = FormatAmt(Val(cn("balQty")), DCSApp.Gdecimal)
-                            .Item(7, .RowCount - 1).Tag = FormatAmt(Val(cn("balQty")), DCSApp.Gdecimal)
+                            .Item(cQty, .RowCount - 1).Value = FormatAmt(Val(cn("balQty")), DCSApp.Gdecimal)
+                            .Item(cQty, .RowCount - 1).Tag = FormatAmt(Val(cn("balQty")), DCSApp.Gdecimal)
                         End If
-                        .Item(8, .RowCount - 1).Value = FormatAmt(Val(cn("Free")), DCSApp.Gdecimal)
-                        .Item(9, .RowCount - 1).Value = FormatAmt(Val(cn("Rate")), DCSApp.Gdecimal)
-                        .Item(18, .RowCount - 1).Value = FormatAmt(Val(cn("SRate1")), DCSApp.Gdecimal)
-                        .Item(20, .RowCount - 1).Value = FormatAmt(Val(cn("SRate2")), DCSApp.Gdecimal)
+                        .Item(cFree, .RowCount - 1).Value = FormatAmt(Val(cn("Free")), DCSApp.Gdecimal)
+                        .Item(cRate, .RowCount - 1).Value = FormatAmt(Val(cn("Rate")), DCSApp.Gdecimal)
+                        .Item(cSRate1, .RowCount - 1).Value = FormatAmt(Val(cn("SRate1")), DCSApp.Gdecimal)
+                        .Item(cSRate2, .RowCount - 1).Value = FormatAmt(Val(cn("SRate2")), DCSApp.Gdecimal)
                         .Item(cSRate3, .RowCount - 1).Value = FormatAmt(Val(cn("SRate3")), DCSApp.Gdecimal)
                         .Item(cSRate4, .RowCount - 1).Value = FormatAmt(Val(cn("SRate4")), DCSApp.Gdecimal)
                         .Item(cSRate5, .RowCount - 1).Value = FormatAmt(Val(cn("SRate5")), DCSApp.Gdecimal)
                         .Item(cMRP, .RowCount - 1).Value = FormatAmt(Val(cn("MRP")), DCSApp.Gdecimal)
                         .Item(cStockMRP, .RowCount - 1).Value = FormatAmt(Val(cn("MRP")), DCSApp.Gdecimal)
 
-                        .Item(10, .RowCount - 1).Value = FormatAmt(Val(cn("iRateDiscount")), DCSApp.Gdecimal)
-                        .Item(12, .RowCount - 1).Value = FormatAmt(Val(cn("ItemDiscountPer")), DCSApp.Gdecimal)
-                        .Item(13, .RowCount - 1).Value = FormatAmt(Val(cn("ItemDiscount")), DCSApp.Gdecimal)
-                        .Item(14, .RowCount - 1).Value = FormatAmt(Val(cn("Discount")), DCSApp.Gdecimal)
+                        .Item(cRateDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn("iRateDiscount")), DCSApp.Gdecimal)
+                        .Item(cDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn("ItemDiscountPer")), DCSApp.Gdecimal)
+                        .Item(cDiscAmount, .RowCount - 1).Value = FormatAmt(Val(cn("ItemDiscount")), DCSApp.Gdecimal)
+                        .Item(cBillDisc, .RowCount - 1).Value = FormatAmt(Val(cn("Discount")), DCSApp.Gdecimal)
 
                         .Item(ctaxable, .RowCount - 1).Value = FormatAmt(Val(cn("ITaxableAmount")), DCSApp.Gdecimal)
 
@@ -175,7 +175,7 @@ Partial Public Class frmInwardtransaction
                         .Item(cNetAmount, .RowCount - 1).Value = FormatAmt(Val(cn("INetAmount")), DCSApp.Gdecimal)
                         .Item(cItemID, .RowCount - 1).Value = cn("ItemID")
                         .Item(cRateinclusive, .RowCount - 1).Value = cn("RateInclusive")
-                        .Item(15, .RowCount - 1).Value = cn("BaseCRate")
+                        .Item(cCrate, .RowCount - 1).Value = cn("BaseCRate")
                         .Item(cPrate, .RowCount - 1).Value = cn("Prate")
 
                         .Item(cCCessPer, .RowCount - 1).Value = cn("IcessPercent")
