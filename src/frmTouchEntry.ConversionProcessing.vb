@@ -199,39 +199,39 @@ Partial Public Class frmTouchEntry
                     End If
                     If includeOnly = True Then
                         .Rows.Add()
-                        .Item(0, .RowCount - 1).Value = .RowCount - 1
-                        .Item(1, .RowCount - 1).Value = cn!ItemCode
+                        .Item(CSlNo, .RowCount - 1).Value = .RowCount - 1
+                        .Item(CItemCode, .RowCount - 1).Value = cn!ItemCode
                         ' The item id cell's tag is always reset to 0 for copied lines.
                         .Item(cItemID, .RowCount - 1).Tag = 0
                         ' The item stock id is kept in the tags of both the code and name cells.
-                        .Item(1, .RowCount - 1).Tag = cn!ItemStockID
-                        .Item(2, .RowCount - 1).Value = cn!ItemName
-                        .Item(2, .RowCount - 1).Tag = cn!ItemStockID
-                        .Item(3, .RowCount - 1).Tag = cn!BatchUnique
-                        .Item(3, .RowCount - 1).Value = cn!BatchUnique
-                        .Item(4, .RowCount - 1).Value = cn!Expiry
-                        .Item(5, .RowCount - 1).Tag = cn!UnitId
-                        .Item(5, .RowCount - 1).Value = cn!Unit
-                        .Item(6, .RowCount - 1).Value = cn!SerialNos
-                        .Item(7, .RowCount - 1).Value = FormatAmt(Val(cn!Qty), DCSApp.Gdecimal)
-                        .Item(7, .RowCount - 1).Tag = FormatAmt(Val(cn!Qty), DCSApp.Gdecimal)
+                        .Item(CItemCode, .RowCount - 1).Tag = cn!ItemStockID
+                        .Item(CItemName, .RowCount - 1).Value = cn!ItemName
+                        .Item(CItemName, .RowCount - 1).Tag = cn!ItemStockID
+                        .Item(cBarCode, .RowCount - 1).Tag = cn!BatchUnique
+                        .Item(cBarCode, .RowCount - 1).Value = cn!BatchUnique
+                        .Item(CExpiry, .RowCount - 1).Value = cn!Expiry
+                        .Item(CUnit, .RowCount - 1).Tag = cn!UnitId
+                        .Item(CUnit, .RowCount - 1).Value = cn!Unit
+                        .Item(CSerialNo, .RowCount - 1).Value = cn!SerialNos
+                        .Item(cQty, .RowCount - 1).Value = FormatAmt(Val(cn!Qty), DCSApp.Gdecimal)
+                        .Item(cQty, .RowCount - 1).Tag = FormatAmt(Val(cn!Qty), DCSApp.Gdecimal)
                         ' For orders the quantity shown and kept in the tag is the balance, not
                         ' the ordered quantity.
                         If SourceVchTYpe = "ORDER" Then
-                            .Item(7, .RowCount - 1).Value = FormatAmt(Val(cn!balQty), DCSApp.Gdecimal)
-                            .Item(7, .RowCount - 1).Tag = FormatAmt(Val(cn!balQty), DCSApp.Gdecimal)
+                            .Item(cQty, .RowCount - 1).Value = FormatAmt(Val(cn!balQty), DCSApp.Gdecimal)
+                            .Item(cQty, .RowCount - 1).Tag = FormatAmt(Val(cn!balQty), DCSApp.Gdecimal)
                         End If
-                        .Item(8, .RowCount - 1).Value = FormatAmt(Val(cn!Free), DCSApp.Gdecimal)
-                        .Item(9, .RowCount - 1).Value = FormatAmt(Val(cn!Rate), DCSApp.Gdecimal)
-                        .Item(11, .RowCount - 1).Value = FormatAmt(Val(cn!MRP), DCSApp.Gdecimal)
+                        .Item(cFree, .RowCount - 1).Value = FormatAmt(Val(cn!Free), DCSApp.Gdecimal)
+                        .Item(cRate, .RowCount - 1).Value = FormatAmt(Val(cn!Rate), DCSApp.Gdecimal)
+                        .Item(cMRP, .RowCount - 1).Value = FormatAmt(Val(cn!MRP), DCSApp.Gdecimal)
                         .Item(cStockMRP, .RowCount - 1).Value = FormatAmt(Val(cn!MRP), DCSApp.Gdecimal)
 
-                        .Item(12, .RowCount - 1).Value = FormatAmt(Val(cn!iRateDiscount), DCSApp.Gdecimal)
-                        .Item(14, .RowCount - 1).Value = FormatAmt(Val(cn!ItemDiscountPer), DCSApp.Gdecimal)
+                        .Item(cRateDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn!iRateDiscount), DCSApp.Gdecimal)
+                        .Item(cDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn!ItemDiscountPer), DCSApp.Gdecimal)
 
-                        .Item(15, .RowCount - 1).Value = FormatAmt(Val(cn!ItemDiscount), DCSApp.Gdecimal)
-                        .Item(16, .RowCount - 1).Value = FormatAmt(Val(cn!Discount), DCSApp.Gdecimal)
-                        .Item(17, .RowCount - 1).Value = FormatAmt(Val(cn!ITaxableAmount), DCSApp.Gdecimal)
+                        .Item(cDiscAmount, .RowCount - 1).Value = FormatAmt(Val(cn!ItemDiscount), DCSApp.Gdecimal)
+                        .Item(cBillDisc, .RowCount - 1).Value = FormatAmt(Val(cn!Discount), DCSApp.Gdecimal)
+                        .Item(ctaxable, .RowCount - 1).Value = FormatAmt(Val(cn!ITaxableAmount), DCSApp.Gdecimal)
                         .Item(ctaxPer, .RowCount - 1).Value = FormatAmt(Val(cn!TaxPer), DCSApp.Gdecimal)
                         .Item(ctax, .RowCount - 1).Value = FormatAmt(Val(cn!TaxAmount), DCSApp.Gdecimal)
                         .Item(cCGST, .RowCount - 1).Value = FormatAmt(Val(cn!CGSTTaxAmt), DCSApp.Gdecimal)
@@ -245,7 +245,7 @@ Partial Public Class frmTouchEntry
                         .Item(cNetAmount, .RowCount - 1).Value = FormatAmt(Val(cn!INetAmount), DCSApp.Gdecimal)
                         .Item(cItemID, .RowCount - 1).Value = cn!ItemID
                         .Item(cRateinclusive, .RowCount - 1).Value = cn!RateInclusive
-                        .Item(10, .RowCount - 1).Value = cn!BaseCRate
+                        .Item(cCrate, .RowCount - 1).Value = cn!BaseCRate
                         .Item(cPrate, .RowCount - 1).Value = cn!Prate
                         .Item(cCCessPer, .RowCount - 1).Value = cn!IcessPercent
                         .Item(cCCessPer, .RowCount - 1).Tag = cn!IcessAmt

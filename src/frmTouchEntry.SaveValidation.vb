@@ -158,21 +158,21 @@ Partial Public Class frmTouchEntry
             ' This pass runs while offer rows added earlier are still in the grid.
             For i As Integer = 0 To dgvItem.RowCount - 1
                 With dgvItem
-                    If Trim(.Item(2, i).Value) <> "" Then
+                    If Trim(.Item(CItemName, i).Value) <> "" Then
 
-                        If Val(.Item(7, i).Value) + Val(.Item(8, i).Value) = 0 Then
+                        If Val(.Item(cQty, i).Value) + Val(.Item(cFree, i).Value) = 0 Then
                             blnZeroQty = True
                         End If
                         ' Builds a string with a leading comma, e.g. Tags 15 and 22 give ",15,22".
                         ' It runs before the offer rows are removed, so it can include their Tags.
-                        strOfferItemIDS = strOfferItemIDS & "," & .Item(1, i).Tag.ToString
+                        strOfferItemIDS = strOfferItemIDS & "," & .Item(CItemCode, i).Tag.ToString
                         If mytrans.blnRejectZeroValueItem Then
-                            If Val(.Item(9, i).Value) = 0 Then
-                                MsgBox("Please enter rate for Item " & .Item(2, i).Value, MsgBoxStyle.Critical)
+                            If Val(.Item(cRate, i).Value) = 0 Then
+                                MsgBox("Please enter rate for Item " & .Item(CItemName, i).Value, MsgBoxStyle.Critical)
                                 Return False
                             End If
                             If Val(.Item(cNetAmount, i).Value) = 0 Then
-                                MsgBox("Unable to save Zero Item value .Reject Zero Item rates is activated." & .Item(2, i).Value, MsgBoxStyle.Critical)
+                                MsgBox("Unable to save Zero Item value .Reject Zero Item rates is activated." & .Item(CItemName, i).Value, MsgBoxStyle.Critical)
                                 Return False
 
                             End If
@@ -180,10 +180,10 @@ Partial Public Class frmTouchEntry
                         If mytrans.BLNAPPLYOFFER Then
                             ' Saves the rate only while the Tag is still zero, so a rate already
                             ' lowered by an earlier offer does not overwrite the stored original.
-                            If Val(.Item(9, i).Tag) = 0 Then
-                                .Item(9, i).Tag = Val(.Item(9, i).Value)
+                            If Val(.Item(cRate, i).Tag) = 0 Then
+                                .Item(cRate, i).Tag = Val(.Item(cRate, i).Value)
                             End If
-                            .Item(12, i).Value = 0
+                            .Item(cRateDiscPer, i).Value = 0
                         End If
 
                         ' Check stock qty
@@ -202,10 +202,10 @@ Partial Public Class frmTouchEntry
                                 If Not MyconStock.eof Then
                                     ' Bill quantity is column 7 plus column 8. For example, 4 + 2
                                     ' = 6 against QOH 5 is flagged.
-                                    If Val(MyconStock.Item("QOH")) < Val(Val(.Item(7, i).Value) + Val(.Item(8, i).Value)) Then
-                                        .Item(7, i).ToolTipText = "Stock Qty is low " & MyconStock.Item("QOH")
+                                    If Val(MyconStock.Item("QOH")) < Val(Val(.Item(cQty, i).Value) + Val(.Item(cFree, i).Value)) Then
+                                        .Item(cQty, i).ToolTipText = "Stock Qty is low " & MyconStock.Item("QOH")
                                         NotifyIcon("Negativestock ", "The item " & dgvItem.Item(CItemCode, i).Value & " stock is not available ", 5000)
-                                        strStockError = strStockError & dgvItem.Item(CItemCode, i).Value.ToString & " QOH= " & MyconStock.Item("QOH") & ",BILLQty= " & Val(Val(.Item(7, i).Value) + Val(.Item(8, i).Value)).ToString & vbCrLf
+                                        strStockError = strStockError & dgvItem.Item(CItemCode, i).Value.ToString & " QOH= " & MyconStock.Item("QOH") & ",BILLQty= " & Val(Val(.Item(cQty, i).Value) + Val(.Item(cFree, i).Value)).ToString & vbCrLf
                                     End If
                                 End If
                             End If
