@@ -129,28 +129,28 @@ Partial Public Class frmReceiptGST
 
                         While Not mysql.eof
                             .Rows.Add()
-                            .Item(0, .RowCount - 1).Value = mysql.RecordSet("SlNo")
-                            .Item(1, .RowCount - 1).Value = mysql.RecordSet("LedgerCode")
-                            .Item(1, .RowCount - 1).Tag = mysql.RecordSet("LID")
-                            .Item(2, .RowCount - 1).Value = mysql.RecordSet("LedgerName")
-                            .Item(2, .RowCount - 1).Tag = mysql.RecordSet("LID")
-                            .Item(3, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("Qty")), DCSApp.Gdecimal)
+                            .Item(CSlNo, .RowCount - 1).Value = mysql.RecordSet("SlNo")
+                            .Item(CLedgerCode, .RowCount - 1).Value = mysql.RecordSet("LedgerCode")
+                            .Item(CLedgerCode, .RowCount - 1).Tag = mysql.RecordSet("LID")
+                            .Item(CLedgerName, .RowCount - 1).Value = mysql.RecordSet("LedgerName")
+                            .Item(CLedgerName, .RowCount - 1).Tag = mysql.RecordSet("LID")
+                            .Item(CQty, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("Qty")), DCSApp.Gdecimal)
                             ' Qty is also kept in the Tag, so the loaded quantity is still
                             ' available after the cell is edited.
-                            .Item(3, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("Qty")), DCSApp.Gdecimal)
-                            .Item(4, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("Amount")), DCSApp.Gdecimal)
-                            .Item(5, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("ITaxableAmount")), DCSApp.Gdecimal)
-                            .Item(6, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("TaxPer")), DCSApp.Gdecimal)
-                            .Item(7, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("TaxAmount")), DCSApp.Gdecimal)
+                            .Item(CQty, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("Qty")), DCSApp.Gdecimal)
+                            .Item(cAmount, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("Amount")), DCSApp.Gdecimal)
+                            .Item(ctaxable, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("ITaxableAmount")), DCSApp.Gdecimal)
+                            .Item(ctaxPer, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("TaxPer")), DCSApp.Gdecimal)
+                            .Item(ctax, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("TaxAmount")), DCSApp.Gdecimal)
                             .Item(cCGST, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("CGSTTaxAmt")), DCSApp.Gdecimal)
-                            .Item(9, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("SGSTTaxAmt")), DCSApp.Gdecimal)
-                            .Item(8, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("IGSTTaxAmt")), DCSApp.Gdecimal)
+                            .Item(cSGST, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("SGSTTaxAmt")), DCSApp.Gdecimal)
+                            .Item(cIGST, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("IGSTTaxAmt")), DCSApp.Gdecimal)
                             ' Tax percentages are kept in the Tag of each tax amount cell. Column
                             ' 8 is IGST, column 9 is SGST and cCGST is CGST, and the Value of the
                             ' same cell holds the amount.
                             .Item(cCGST, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("CGSTTaxPer")), DCSApp.Gdecimal)
-                            .Item(9, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("SGSTTaxPer")), DCSApp.Gdecimal)
-                            .Item(8, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("IGSTTaxper")), DCSApp.Gdecimal)
+                            .Item(cSGST, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("SGSTTaxPer")), DCSApp.Gdecimal)
+                            .Item(cIGST, .RowCount - 1).Tag = FormatAmt(Val(mysql.RecordSet("IGSTTaxper")), DCSApp.Gdecimal)
                             .Item(cNetAmount, .RowCount - 1).Value = FormatAmt(Val(mysql.RecordSet("INetAmount")), DCSApp.Gdecimal)
                             .Item(cLedgerID, .RowCount - 1).Value = mysql.RecordSet("LID")
                             mysql.MoveNext()
