@@ -155,8 +155,8 @@ Partial Public Class frmReceiptGST
                 rs.Open("Select IGSTTaxPer from VwLedgerBalance where LedgerID=" & Val(DGVItem.Item(CledgerID, i).Value))
                 Do Until rs.eof
                     If cmbTaxMode.ItemDataString(Me.cmbTaxMode.SelectedIndex) = 0 Then
-                        Me.DGVItem.Item(6, i).Value = 0
-                        Me.DGVItem.Item(6, i).Value = 0
+                        Me.DGVItem.Item(ctaxPer, i).Value = 0
+                        Me.DGVItem.Item(ctaxPer, i).Value = 0
                     ElseIf cmbTaxMode.ItemDataString(Me.cmbTaxMode.SelectedIndex) = 1 Then
                         DGVItem.Item(ctaxPer, i).Value = FormatAmt(Val(rs("IGSTTaxPer")), DCSApp.Gdecimal)
                     ElseIf cmbTaxMode.ItemDataString(Me.cmbTaxMode.SelectedIndex) = 2 Then

@@ -196,7 +196,7 @@ Partial Public Class frmTouchEntry
                                 MyconStock.Open("Select case WHEN ProductTypeID = 0 THEN ISNULL(tblItemStock.QtyUnitWise , 0) " &
                                                 "ELSE 100000 END AS QOH, dbo.tblItemMaster.ProductTypeID FROM          tblItemStockCostCentre as  " &
                                                 "tblItemStock INNER JOIN dbo.tblItemMaster ON tblItemStock.ItemID = dbo.tblItemMaster.ItemID WHERE(tblItemStock.ItemStockID =" &
-                                                CStr(Val(Me.dgvItem.Item(1, i).Tag.ToString)) & " And ccid=" & CStr(cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex)) & ")")
+                                                CStr(Val(Me.dgvItem.Item(CItemCode, i).Tag.ToString)) & " And ccid=" & CStr(cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex)) & ")")
                                 ' If there is no stock row for the item and cost centre, nothing
                                 ' is recorded for that row.
                                 If Not MyconStock.eof Then
