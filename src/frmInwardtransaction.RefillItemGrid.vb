@@ -220,7 +220,7 @@ Partial Public Class frmInwardtransaction
             DGVBatch.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             DGVBatch.Focus()
             ' RowTemplate affects only rows created after this point.
-            DGVBatch.RowTemplate.MinimumHeight = cSRate5Per
+            DGVBatch.RowTemplate.MinimumHeight = 25
             DGVBatch.Columns(1).Visible = False
             batchDisplay.BringToFront()
 

@@ -1021,7 +1021,7 @@ Partial Class frmReceiptGST
         Me.tlpEffectiveDate.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpEffectiveDate.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpEffectiveDate.Size = New System.Drawing.Size(160, 50)
-        Me.tlpEffectiveDate.TabIndex = cCGST
+        Me.tlpEffectiveDate.TabIndex = 10
         '
         'lblEffectivedate
         '
@@ -1044,7 +1044,7 @@ Partial Class frmReceiptGST
         Me.DtpEffectiveDate.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.DtpEffectiveDate.Name = "DtpEffectiveDate"
         Me.DtpEffectiveDate.Size = New System.Drawing.Size(154, 25)
-        Me.DtpEffectiveDate.TabIndex = CledgerID
+        Me.DtpEffectiveDate.TabIndex = 12
         '
         'tlpRefNo
         '
@@ -1058,7 +1058,7 @@ Partial Class frmReceiptGST
         Me.tlpRefNo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpRefNo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpRefNo.Size = New System.Drawing.Size(160, 50)
-        Me.tlpRefNo.TabIndex = cNetAmount
+        Me.tlpRefNo.TabIndex = 11
         '
         'LabelDCS5
         '
@@ -1120,7 +1120,7 @@ Partial Class frmReceiptGST
         Me.lblCostcentre.Name = "lblCostcentre"
         Me.lblCostcentre.SecondaryText = Nothing
         Me.lblCostcentre.Size = New System.Drawing.Size(154, 17)
-        Me.lblCostcentre.TabIndex = CledgerID
+        Me.lblCostcentre.TabIndex = 12
         Me.lblCostcentre.Text = "Cost Centre"
         '
         'cmbCostCentre
@@ -1136,7 +1136,7 @@ Partial Class frmReceiptGST
         Me.cmbCostCentre.Size = New System.Drawing.Size(154, 25)
         Me.cmbCostCentre.StrictItemSelect = False
         Me.cmbCostCentre.SuppressNavigation = False
-        Me.cmbCostCentre.TabIndex = CledgerID
+        Me.cmbCostCentre.TabIndex = 12
         '
         'TableLayoutPanelDCS23
         '
@@ -1150,7 +1150,7 @@ Partial Class frmReceiptGST
         Me.TableLayoutPanelDCS23.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.TableLayoutPanelDCS23.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.TableLayoutPanelDCS23.Size = New System.Drawing.Size(160, 50)
-        Me.TableLayoutPanelDCS23.TabIndex = CledgerID
+        Me.TableLayoutPanelDCS23.TabIndex = 12
         '
         'cmbStaff
         '
@@ -1617,7 +1617,7 @@ Partial Class frmReceiptGST
         Me.lblBillType.Name = "lblBillType"
         Me.lblBillType.SecondaryText = Nothing
         Me.lblBillType.Size = New System.Drawing.Size(124, 17)
-        Me.lblBillType.TabIndex = cCGST
+        Me.lblBillType.TabIndex = 10
         Me.lblBillType.Text = "Bill Type:"
         '
         'cmbBillType
@@ -1761,7 +1761,7 @@ Partial Class frmReceiptGST
         Me.txtGSTNo.ShowSearchButton = False
         Me.txtGSTNo.Size = New System.Drawing.Size(148, 25)
         Me.txtGSTNo.SuppressNavigation = False
-        Me.txtGSTNo.TabIndex = cNetAmount
+        Me.txtGSTNo.TabIndex = 11
         Me.txtGSTNo.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Anything
         '
         'TableLayoutPanelDCS3
@@ -1776,7 +1776,7 @@ Partial Class frmReceiptGST
         Me.TableLayoutPanelDCS3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.TableLayoutPanelDCS3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.TableLayoutPanelDCS3.Size = New System.Drawing.Size(38, 50)
-        Me.TableLayoutPanelDCS3.TabIndex = cCGST
+        Me.TableLayoutPanelDCS3.TabIndex = 10
         Me.TableLayoutPanelDCS3.Visible = False
         '
         'Label11
@@ -1929,7 +1929,7 @@ Partial Class frmReceiptGST
         Me.Label3.Name = "Label3"
         Me.Label3.SecondaryText = Nothing
         Me.Label3.Size = New System.Drawing.Size(507, 30)
-        Me.Label3.TabIndex = cNetAmount
+        Me.Label3.TabIndex = 11
         Me.Label3.Tag = "New(F3) Edit(F4), Toggle  Search (Insert Key), Close [Escape Key]"
         Me.Label3.Text = "New(F3) Edit(F4), Toggle  Search (Insert Key), Close [Escape Key]"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -1994,7 +1994,7 @@ Partial Class frmReceiptGST
         Me.cboSearchType.Size = New System.Drawing.Size(131, 25)
         Me.cboSearchType.StrictItemSelect = False
         Me.cboSearchType.SuppressNavigation = False
-        Me.cboSearchType.TabIndex = cCGST
+        Me.cboSearchType.TabIndex = 10
         '
         'BTNrEFRESHsUBWINDOW
         '
@@ -2004,7 +2004,7 @@ Partial Class frmReceiptGST
         Me.BTNrEFRESHsUBWINDOW.Location = New System.Drawing.Point(356, 3)
         Me.BTNrEFRESHsUBWINDOW.Name = "BTNrEFRESHsUBWINDOW"
         Me.BTNrEFRESHsUBWINDOW.Size = New System.Drawing.Size(34, 25)
-        Me.BTNrEFRESHsUBWINDOW.TabIndex = CledgerID
+        Me.BTNrEFRESHsUBWINDOW.TabIndex = 12
         Me.BTNrEFRESHsUBWINDOW.UseVisualStyleBackColor = True
         '
         'panelPrintSettings
@@ -2181,7 +2181,7 @@ Partial Class frmReceiptGST
         Me.btnAccounts.Location = New System.Drawing.Point(3, 352)
         Me.btnAccounts.Name = "btnAccounts"
         Me.btnAccounts.Size = New System.Drawing.Size(232, 34)
-        Me.btnAccounts.TabIndex = CledgerID
+        Me.btnAccounts.TabIndex = 12
         Me.btnAccounts.Text = "btnAccounts"
         Me.btnAccounts.UseVisualStyleBackColor = True
         '
@@ -2194,7 +2194,7 @@ Partial Class frmReceiptGST
         Me.dgvAccounts.Location = New System.Drawing.Point(3, 29)
         Me.dgvAccounts.Name = "dgvAccounts"
         Me.dgvAccounts.Size = New System.Drawing.Size(471, 317)
-        Me.dgvAccounts.TabIndex = cNetAmount
+        Me.dgvAccounts.TabIndex = 11
         '
         'DESC
         '

@@ -74,7 +74,7 @@ Partial Class frmTouchEntry
         Me.tlpTopRight.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 27.0!))
         Me.tlpTopRight.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 13.0!))
         Me.tlpTopRight.Size = New System.Drawing.Size(285, 51)
-        Me.tlpTopRight.TabIndex = ctax
+        Me.tlpTopRight.TabIndex = 19
         Me.tlpMOP.ColumnCount = 2
         Me.tlpMOP.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.tlpMOP.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
@@ -252,7 +252,7 @@ Partial Class frmTouchEntry
         Me.lbltax.Name = "lbltax"
         Me.lbltax.SecondaryText = Nothing
         Me.lbltax.Size = New System.Drawing.Size(71, 17)
-        Me.lbltax.TabIndex = cNetAmount
+        Me.lbltax.TabIndex = 23
         Me.lbltax.Text = "00"
         Me.lbltax.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lbltaxable.AutoSize = True
@@ -262,7 +262,7 @@ Partial Class frmTouchEntry
         Me.lbltaxable.Name = "lbltaxable"
         Me.lbltaxable.SecondaryText = Nothing
         Me.lbltaxable.Size = New System.Drawing.Size(71, 17)
-        Me.lbltaxable.TabIndex = cCGST
+        Me.lbltaxable.TabIndex = 22
         Me.lbltaxable.Text = "00"
         Me.lbltaxable.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Label1.AutoSize = True
@@ -282,7 +282,7 @@ Partial Class frmTouchEntry
         Me.Label2.Name = "Label2"
         Me.Label2.SecondaryText = Nothing
         Me.Label2.Size = New System.Drawing.Size(52, ctaxPer)
-        Me.Label2.TabIndex = ctaxPer
+        Me.Label2.TabIndex = 18
         Me.Label2.Text = "Taxable"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Label4.AutoSize = True
@@ -292,7 +292,7 @@ Partial Class frmTouchEntry
         Me.Label4.Name = "Label4"
         Me.Label4.SecondaryText = Nothing
         Me.Label4.Size = New System.Drawing.Size(cGrossValueAfterRateDiscount, ctaxPer)
-        Me.Label4.TabIndex = ctax
+        Me.Label4.TabIndex = 19
         Me.Label4.Text = "Tax"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Label5.AutoSize = True
@@ -302,7 +302,7 @@ Partial Class frmTouchEntry
         Me.Label5.Name = "Label5"
         Me.Label5.SecondaryText = Nothing
         Me.Label5.Size = New System.Drawing.Size(cCCessPer, cIGST)
-        Me.Label5.TabIndex = cIGST
+        Me.Label5.TabIndex = 20
         Me.Label5.Text = "Net"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblGross.AutoSize = True
@@ -312,7 +312,7 @@ Partial Class frmTouchEntry
         Me.lblGross.Name = "lblGross"
         Me.lblGross.SecondaryText = Nothing
         Me.lblGross.Size = New System.Drawing.Size(71, 17)
-        Me.lblGross.TabIndex = cSGST
+        Me.lblGross.TabIndex = 21
         Me.lblGross.Text = "00"
         Me.lblGross.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblNet.AutoSize = True
@@ -322,7 +322,7 @@ Partial Class frmTouchEntry
         Me.lblNet.Name = "lblNet"
         Me.lblNet.SecondaryText = Nothing
         Me.lblNet.Size = New System.Drawing.Size(71, 17)
-        Me.lblNet.TabIndex = cItemID
+        Me.lblNet.TabIndex = 24
         Me.lblNet.Text = "00"
         Me.lblNet.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblOffer.AutoSize = True
@@ -369,7 +369,7 @@ Partial Class frmTouchEntry
         Me.btnPrint.Margin = New System.Windows.Forms.Padding(1)
         Me.btnPrint.Name = "btnPrint"
         Me.btnPrint.Size = New System.Drawing.Size(60, 62)
-        Me.btnPrint.TabIndex = cCoolie
+        Me.btnPrint.TabIndex = 35
         Me.btnPrint.Text = "Print"
         Me.btnPrint.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnPrint.UseVisualStyleBackColor = True
@@ -411,7 +411,7 @@ Partial Class frmTouchEntry
         Me.btnSave.Margin = New System.Windows.Forms.Padding(1)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(72, 62)
-        Me.btnSave.TabIndex = cAgentCommPer
+        Me.btnSave.TabIndex = 34
         Me.btnSave.Text = "Save"
         Me.btnSave.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnSave.UseVisualStyleBackColor = True
@@ -549,7 +549,7 @@ Partial Class frmTouchEntry
         Me.dot.Name = "dot"
         Me.dot.SecondaryText = Nothing
         Me.dot.Size = New System.Drawing.Size(66, 50)
-        Me.dot.TabIndex = cNonTaxable
+        Me.dot.TabIndex = 28
         Me.dot.Tag = "."
         Me.dot.Text = "."
         Me.dot.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -563,7 +563,7 @@ Partial Class frmTouchEntry
         Me.Clear.Name = "Clear"
         Me.Clear.SecondaryText = Nothing
         Me.Clear.Size = New System.Drawing.Size(61, 42)
-        Me.Clear.TabIndex = cGrossValueAfterRateDiscount
+        Me.Clear.TabIndex = 27
         Me.Clear.Tag = "C"
         Me.Clear.Text = "Clear"
         Me.Clear.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -576,7 +576,7 @@ Partial Class frmTouchEntry
         Me.Zero.Name = "Zero"
         Me.Zero.SecondaryText = Nothing
         Me.Zero.Size = New System.Drawing.Size(63, 50)
-        Me.Zero.TabIndex = cItemID
+        Me.Zero.TabIndex = 24
         Me.Zero.Tag = "0"
         Me.Zero.Text = "0"
         Me.Zero.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -589,7 +589,7 @@ Partial Class frmTouchEntry
         Me.Nine.Name = "Nine"
         Me.Nine.SecondaryText = Nothing
         Me.Nine.Size = New System.Drawing.Size(63, 50)
-        Me.Nine.TabIndex = cNetAmount
+        Me.Nine.TabIndex = 23
         Me.Nine.Tag = "9"
         Me.Nine.Text = "9"
         Me.Nine.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -602,7 +602,7 @@ Partial Class frmTouchEntry
         Me.Eight.Name = "Eight"
         Me.Eight.SecondaryText = Nothing
         Me.Eight.Size = New System.Drawing.Size(66, 50)
-        Me.Eight.TabIndex = cCGST
+        Me.Eight.TabIndex = 22
         Me.Eight.Tag = "8"
         Me.Eight.Text = "8"
         Me.Eight.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -612,7 +612,7 @@ Partial Class frmTouchEntry
         Me.btnOSK.Location = New System.Drawing.Point(3, 153)
         Me.btnOSK.Name = "btnOSK"
         Me.btnOSK.Size = New System.Drawing.Size(63, 42)
-        Me.btnOSK.TabIndex = cCCessPer
+        Me.btnOSK.TabIndex = 29
         Me.btnOSK.TabStop = False
         Me.Seven.BackColor = System.Drawing.Color.Transparent
         Me.Seven.DisableRightButtonSwap = False
@@ -623,7 +623,7 @@ Partial Class frmTouchEntry
         Me.Seven.Name = "Seven"
         Me.Seven.SecondaryText = Nothing
         Me.Seven.Size = New System.Drawing.Size(63, 50)
-        Me.Seven.TabIndex = cSGST
+        Me.Seven.TabIndex = 21
         Me.Seven.Tag = "7"
         Me.Seven.Text = "7"
         Me.Seven.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -636,7 +636,7 @@ Partial Class frmTouchEntry
         Me.Six.Name = "Six"
         Me.Six.SecondaryText = Nothing
         Me.Six.Size = New System.Drawing.Size(63, 50)
-        Me.Six.TabIndex = cIGST
+        Me.Six.TabIndex = 20
         Me.Six.Tag = "6"
         Me.Six.Text = "6"
         Me.Six.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -649,7 +649,7 @@ Partial Class frmTouchEntry
         Me.Five.Name = "Five"
         Me.Five.SecondaryText = Nothing
         Me.Five.Size = New System.Drawing.Size(63, 50)
-        Me.Five.TabIndex = ctax
+        Me.Five.TabIndex = 19
         Me.Five.Tag = "5"
         Me.Five.Text = "5"
         Me.Five.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -662,7 +662,7 @@ Partial Class frmTouchEntry
         Me.Four.Name = "Four"
         Me.Four.SecondaryText = Nothing
         Me.Four.Size = New System.Drawing.Size(66, 50)
-        Me.Four.TabIndex = ctaxPer
+        Me.Four.TabIndex = 18
         Me.Four.Tag = "4"
         Me.Four.Text = "4"
         Me.Four.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -716,7 +716,7 @@ Partial Class frmTouchEntry
         Me.btnEnter.Name = "btnEnter"
         Me.btnEnter.SecondaryText = Nothing
         Me.btnEnter.Size = New System.Drawing.Size(133, 40)
-        Me.btnEnter.TabIndex = cPrate
+        Me.btnEnter.TabIndex = 26
         Me.btnEnter.Tag = "Enter"
         Me.btnEnter.Text = "Enter"
         Me.btnEnter.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

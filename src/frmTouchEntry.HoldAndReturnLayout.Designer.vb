@@ -335,7 +335,7 @@ Partial Class frmTouchEntry
         Me.DGVBillSearch.Name = "DGVBillSearch"
         Me.TableLayoutPanelDCS8.SetRowSpan(Me.DGVBillSearch, 2)
         Me.DGVBillSearch.Size = New System.Drawing.Size(669, 405)
-        Me.DGVBillSearch.TabIndex = ctaxPer
+        Me.DGVBillSearch.TabIndex = 18
         '
         'panelAccounts
         '
@@ -541,7 +541,7 @@ Partial Class frmTouchEntry
         Me.LabelDCS4.Name = "LabelDCS4"
         Me.LabelDCS4.SecondaryText = Nothing
         Me.LabelDCS4.Size = New System.Drawing.Size(348, 17)
-        Me.LabelDCS4.TabIndex = ctaxPer
+        Me.LabelDCS4.TabIndex = 18
         Me.LabelDCS4.Text = "Return Voucher Details"
         '
         'txtSearchReturn
@@ -606,7 +606,7 @@ Partial Class frmTouchEntry
         Me.LabelDCS5.Name = "LabelDCS5"
         Me.LabelDCS5.SecondaryText = Nothing
         Me.LabelDCS5.Size = New System.Drawing.Size(347, 17)
-        Me.LabelDCS5.TabIndex = ctax
+        Me.LabelDCS5.TabIndex = 19
         Me.LabelDCS5.Text = "Bill Amount"
         '
         'LabelDCS8
@@ -618,7 +618,7 @@ Partial Class frmTouchEntry
         Me.LabelDCS8.Name = "LabelDCS8"
         Me.LabelDCS8.SecondaryText = Nothing
         Me.LabelDCS8.Size = New System.Drawing.Size(347, 17)
-        Me.LabelDCS8.TabIndex = cIGST
+        Me.LabelDCS8.TabIndex = 20
         Me.LabelDCS8.Text = "Return Amount"
         '
         'panelSettings

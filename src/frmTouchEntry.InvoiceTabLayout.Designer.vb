@@ -17,7 +17,7 @@ Partial Class frmTouchEntry
         Me.flpButtons.Margin = New System.Windows.Forms.Padding(0)
         Me.flpButtons.Name = "flpButtons"
         Me.flpButtons.Size = New System.Drawing.Size(279, 109)
-        Me.flpButtons.TabIndex = cCCessPer
+        Me.flpButtons.TabIndex = 29
         '
         'btnParty
         '
@@ -106,7 +106,7 @@ Partial Class frmTouchEntry
         Me.BackSpace.Name = "BackSpace"
         Me.BackSpace.SecondaryText = Nothing
         Me.BackSpace.Size = New System.Drawing.Size(61, 40)
-        Me.BackSpace.TabIndex = cRateinclusive
+        Me.BackSpace.TabIndex = 25
         Me.BackSpace.Tag = "Back"
         Me.BackSpace.Text = "Back"
         Me.BackSpace.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -256,7 +256,7 @@ Partial Class frmTouchEntry
         Me.lblPaymentMode.Name = "lblPaymentMode"
         Me.lblPaymentMode.SecondaryText = Nothing
         Me.lblPaymentMode.Size = New System.Drawing.Size(61, cStockMRP)
-        Me.lblPaymentMode.TabIndex = cItemID
+        Me.lblPaymentMode.TabIndex = 24
         Me.lblPaymentMode.Text = "Payment Mode"
         '
         'cmbMOP
@@ -522,7 +522,7 @@ Partial Class frmTouchEntry
         Me.txtRefNo.ShowSearchButton = False
         Me.txtRefNo.Size = New System.Drawing.Size(86, cRateinclusive)
         Me.txtRefNo.SuppressNavigation = False
-        Me.txtRefNo.TabIndex = cCCompCessQty
+        Me.txtRefNo.TabIndex = 30
         Me.txtRefNo.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.IndianCurrency
         Me.txtRefNo.Visible = False
         '
@@ -534,7 +534,7 @@ Partial Class frmTouchEntry
         Me.lblRefNo.Name = "lblRefNo"
         Me.lblRefNo.SecondaryText = Nothing
         Me.lblRefNo.Size = New System.Drawing.Size(70, cStockMRP)
-        Me.lblRefNo.TabIndex = cFloodCessPer
+        Me.lblRefNo.TabIndex = 31
         Me.lblRefNo.Text = "Reference No"
         Me.lblRefNo.Visible = False
         '
@@ -547,7 +547,7 @@ Partial Class frmTouchEntry
         Me.lblInvoiceTime.Name = "lblInvoiceTime"
         Me.lblInvoiceTime.SecondaryText = Nothing
         Me.lblInvoiceTime.Size = New System.Drawing.Size(87, 17)
-        Me.lblInvoiceTime.TabIndex = cRateinclusive
+        Me.lblInvoiceTime.TabIndex = 25
         Me.lblInvoiceTime.Text = "Invoice Time"
         '
         'dtpVchTime
@@ -603,7 +603,7 @@ Partial Class frmTouchEntry
         Me.cmbTaxMode.Size = New System.Drawing.Size(86, cRateinclusive)
         Me.cmbTaxMode.StrictItemSelect = False
         Me.cmbTaxMode.SuppressNavigation = False
-        Me.cmbTaxMode.TabIndex = ctaxPer
+        Me.cmbTaxMode.TabIndex = 18
         '
         'lblBillType
         '
@@ -698,7 +698,7 @@ Partial Class frmTouchEntry
         Me.lblTaxmode.Name = "lblTaxmode"
         Me.lblTaxmode.SecondaryText = Nothing
         Me.lblTaxmode.Size = New System.Drawing.Size(86, 17)
-        Me.lblTaxmode.TabIndex = cCCessPer
+        Me.lblTaxmode.TabIndex = 29
         Me.lblTaxmode.Text = "TaxMode"
         '
         'TXTqTY
@@ -780,7 +780,7 @@ Partial Class frmTouchEntry
         Me.Label8.Location = New System.Drawing.Point(7, 0)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(546, 335)
-        Me.Label8.TabIndex = cFloodCessAmt
+        Me.Label8.TabIndex = 32
         '
         'TabPage6
         '
@@ -867,7 +867,7 @@ Partial Class frmTouchEntry
         Me.Label9.Location = New System.Drawing.Point(6, 3)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(546, 335)
-        Me.Label9.TabIndex = cStockMRP
+        Me.Label9.TabIndex = 33
         '
         'lblBalanceAfterReturn
         '
@@ -882,7 +882,7 @@ Partial Class frmTouchEntry
         Me.lblBalanceAfterReturn.Name = "lblBalanceAfterReturn"
         Me.lblBalanceAfterReturn.SecondaryText = Nothing
         Me.lblBalanceAfterReturn.Size = New System.Drawing.Size(285, 42)
-        Me.lblBalanceAfterReturn.TabIndex = cRateinclusive
+        Me.lblBalanceAfterReturn.TabIndex = 25
         Me.lblBalanceAfterReturn.Text = "123456789"
         Me.lblBalanceAfterReturn.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '

@@ -31,7 +31,7 @@ Partial Class frmTouchEntry
         Me.cmbStaff.Size = New System.Drawing.Size(207, cRateinclusive)
         Me.cmbStaff.StrictItemSelect = False
         Me.cmbStaff.SuppressNavigation = False
-        Me.cmbStaff.TabIndex = cFloodCessAmt
+        Me.cmbStaff.TabIndex = 32
         Me.lblStaff.AutoSize = True
         Me.lblStaff.DisableRightButtonSwap = False
         Me.lblStaff.Dock = System.Windows.Forms.DockStyle.Fill
@@ -39,7 +39,7 @@ Partial Class frmTouchEntry
         Me.lblStaff.Name = "lblStaff"
         Me.lblStaff.SecondaryText = Nothing
         Me.lblStaff.Size = New System.Drawing.Size(206, 40)
-        Me.lblStaff.TabIndex = cGrossValueAfterRateDiscount
+        Me.lblStaff.TabIndex = 27
         Me.lblStaff.Text = "Staff"
         Me.lblStaff.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnExcel.BackColor = System.Drawing.Color.Transparent
@@ -144,7 +144,7 @@ Partial Class frmTouchEntry
         Me.btnCancel.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(207, cFloodCessAmt)
-        Me.btnCancel.TabIndex = cStrOfferDetails
+        Me.btnCancel.TabIndex = 37
         Me.btnCancel.Text = "Cancel"
         Me.btnCancel.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnCancel.UseVisualStyleBackColor = False

@@ -383,7 +383,7 @@ Partial Class frmTouchEntry
         Me.SubPanel.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 35.61644!))
         Me.SubPanel.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 64.38356!))
         Me.SubPanel.Size = New System.Drawing.Size(725, 52)
-        Me.SubPanel.TabIndex = cIGST
+        Me.SubPanel.TabIndex = 20
         '
         'lblPartyDetails
         '

@@ -44,7 +44,7 @@ Partial Class frmtransaction
         Me.cmbStaff.Size = New System.Drawing.Size(111, cRateinclusive)
         Me.cmbStaff.StrictItemSelect = False
         Me.cmbStaff.SuppressNavigation = False
-        Me.cmbStaff.TabIndex = cIGST
+        Me.cmbStaff.TabIndex = 20
         '
         'lblStaff
         '
@@ -55,7 +55,7 @@ Partial Class frmtransaction
         Me.lblStaff.Name = "lblStaff"
         Me.lblStaff.SecondaryText = Nothing
         Me.lblStaff.Size = New System.Drawing.Size(111, 17)
-        Me.lblStaff.TabIndex = cGrossValueAfterRateDiscount
+        Me.lblStaff.TabIndex = 27
         Me.lblStaff.Text = "Staff"
         '
         'tlpEffectiveDate
@@ -83,7 +83,7 @@ Partial Class frmtransaction
         Me.lblEffectivedate.Name = "lblEffectivedate"
         Me.lblEffectivedate.SecondaryText = Nothing
         Me.lblEffectivedate.Size = New System.Drawing.Size(111, 17)
-        Me.lblEffectivedate.TabIndex = ctax
+        Me.lblEffectivedate.TabIndex = 19
         Me.lblEffectivedate.Text = "Effective date"
         '
         'DtpEffectiveDate
@@ -95,7 +95,7 @@ Partial Class frmtransaction
         Me.DtpEffectiveDate.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.DtpEffectiveDate.Name = "DtpEffectiveDate"
         Me.DtpEffectiveDate.Size = New System.Drawing.Size(111, cRateinclusive)
-        Me.DtpEffectiveDate.TabIndex = cIGST
+        Me.DtpEffectiveDate.TabIndex = 20
         '
         'tlpRefNo
         '
@@ -122,7 +122,7 @@ Partial Class frmtransaction
         Me.LabelDCS5.Name = "LabelDCS5"
         Me.LabelDCS5.SecondaryText = Nothing
         Me.LabelDCS5.Size = New System.Drawing.Size(111, 17)
-        Me.LabelDCS5.TabIndex = cFloodCessPer
+        Me.LabelDCS5.TabIndex = 31
         Me.LabelDCS5.Text = "Reference No"
         '
         'txtRefNo
@@ -173,7 +173,7 @@ Partial Class frmtransaction
         Me.Label11.Name = "Label11"
         Me.Label11.SecondaryText = Nothing
         Me.Label11.Size = New System.Drawing.Size(111, 17)
-        Me.Label11.TabIndex = cRateinclusive
+        Me.Label11.TabIndex = 25
         Me.Label11.Text = "Time"
         '
         'dtpVchTime
@@ -188,7 +188,7 @@ Partial Class frmtransaction
         Me.dtpVchTime.Name = "dtpVchTime"
         Me.dtpVchTime.ShowUpDown = True
         Me.dtpVchTime.Size = New System.Drawing.Size(111, cNetAmount)
-        Me.dtpVchTime.TabIndex = ctax
+        Me.dtpVchTime.TabIndex = 19
         Me.dtpVchTime.Value = New Date(2017, 2, 2, 0, 0, 0, 0)
         Me.dtpVchTime.ValueFormatted = New Date(2017, 2, 2, 0, 0, 0, 0)
         '
@@ -326,7 +326,7 @@ Partial Class frmtransaction
         Me.cboDestCostCentre.Size = New System.Drawing.Size(111, cRateinclusive)
         Me.cboDestCostCentre.StrictItemSelect = False
         Me.cboDestCostCentre.SuppressNavigation = False
-        Me.cboDestCostCentre.TabIndex = cCGST
+        Me.cboDestCostCentre.TabIndex = 22
         '
         'tlpCustomerPoints
         '
@@ -340,7 +340,7 @@ Partial Class frmtransaction
         Me.tlpCustomerPoints.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpCustomerPoints.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpCustomerPoints.Size = New System.Drawing.Size(117, 47)
-        Me.tlpCustomerPoints.TabIndex = ctax
+        Me.tlpCustomerPoints.TabIndex = 19
         '
         'lblCustomerPoints
         '
@@ -367,7 +367,7 @@ Partial Class frmtransaction
         Me.tlpPartyname.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpPartyname.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.tlpPartyname.Size = New System.Drawing.Size(147, 47)
-        Me.tlpPartyname.TabIndex = cIGST
+        Me.tlpPartyname.TabIndex = 20
         Me.tlpPartyname.Visible = False
         '
         'txtpartyName
@@ -458,7 +458,7 @@ Partial Class frmtransaction
         Me.txtNarration.ShowSearchButton = False
         Me.txtNarration.Size = New System.Drawing.Size(114, cRateinclusive)
         Me.txtNarration.SuppressNavigation = False
-        Me.txtNarration.TabIndex = cFloodCessPer
+        Me.txtNarration.TabIndex = 31
         Me.txtNarration.Text = " "
         Me.txtNarration.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Normal
         '
@@ -498,7 +498,7 @@ Partial Class frmtransaction
         Me.lblDiscountPer.Name = "lblDiscountPer"
         Me.lblDiscountPer.SecondaryText = Nothing
         Me.lblDiscountPer.Size = New System.Drawing.Size(102, 18)
-        Me.lblDiscountPer.TabIndex = cFloodCessAmt
+        Me.lblDiscountPer.TabIndex = 32
         Me.lblDiscountPer.Text = "Discount %"
         '
         'txtDiscper
@@ -523,7 +523,7 @@ Partial Class frmtransaction
         Me.txtDiscper.ShowSearchButton = False
         Me.txtDiscper.Size = New System.Drawing.Size(102, cRateinclusive)
         Me.txtDiscper.SuppressNavigation = False
-        Me.txtDiscper.TabIndex = cStockMRP
+        Me.txtDiscper.TabIndex = 33
         Me.txtDiscper.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtDiscper.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Normal
         '
@@ -551,7 +551,7 @@ Partial Class frmtransaction
         Me.lblDiscountAmount.Name = "lblDiscountAmount"
         Me.lblDiscountAmount.SecondaryText = Nothing
         Me.lblDiscountAmount.Size = New System.Drawing.Size(94, 18)
-        Me.lblDiscountAmount.TabIndex = cAgentCommPer
+        Me.lblDiscountAmount.TabIndex = 34
         Me.lblDiscountAmount.Text = "Discount Amount"
         '
         'txtDiscAmount
@@ -576,7 +576,7 @@ Partial Class frmtransaction
         Me.txtDiscAmount.ShowSearchButton = False
         Me.txtDiscAmount.Size = New System.Drawing.Size(94, cRateinclusive)
         Me.txtDiscAmount.SuppressNavigation = False
-        Me.txtDiscAmount.TabIndex = cCoolie
+        Me.txtDiscAmount.TabIndex = 35
         Me.txtDiscAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtDiscAmount.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Normal
         '
@@ -604,7 +604,7 @@ Partial Class frmtransaction
         Me.lblRoundOff.Name = "lblRoundOff"
         Me.lblRoundOff.SecondaryText = Nothing
         Me.lblRoundOff.Size = New System.Drawing.Size(100, 18)
-        Me.lblRoundOff.TabIndex = cBlnOfferItem
+        Me.lblRoundOff.TabIndex = 36
         Me.lblRoundOff.Text = "RoundOff"
         '
         'txtRoundOff
@@ -629,7 +629,7 @@ Partial Class frmtransaction
         Me.txtRoundOff.ShowSearchButton = False
         Me.txtRoundOff.Size = New System.Drawing.Size(100, cRateinclusive)
         Me.txtRoundOff.SuppressNavigation = False
-        Me.txtRoundOff.TabIndex = cStrOfferDetails
+        Me.txtRoundOff.TabIndex = 37
         Me.txtRoundOff.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtRoundOff.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Normal
         '
@@ -657,7 +657,7 @@ Partial Class frmtransaction
         Me.lblOtherexpense.Name = "lblOtherexpense"
         Me.lblOtherexpense.SecondaryText = Nothing
         Me.lblOtherexpense.Size = New System.Drawing.Size(124, 18)
-        Me.lblOtherexpense.TabIndex = cCostRate
+        Me.lblOtherexpense.TabIndex = 38
         Me.lblOtherexpense.Text = "Other Expense"
         '
         'txtOtherExpense
@@ -682,7 +682,7 @@ Partial Class frmtransaction
         Me.txtOtherExpense.ShowSearchButton = False
         Me.txtOtherExpense.Size = New System.Drawing.Size(124, cRateinclusive)
         Me.txtOtherExpense.SuppressNavigation = False
-        Me.txtOtherExpense.TabIndex = cCostRate
+        Me.txtOtherExpense.TabIndex = 38
         Me.txtOtherExpense.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtOtherExpense.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.Normal
         '
@@ -816,7 +816,7 @@ Partial Class frmtransaction
         Me.btnSave.Location = New System.Drawing.Point(153, 3)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(71, cBlnOfferItem)
-        Me.btnSave.TabIndex = cCostValue
+        Me.btnSave.TabIndex = 39
         Me.btnSave.Text = "Save F5"
         Me.btnSave.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnSave.UseVisualStyleBackColor = True
@@ -831,7 +831,7 @@ Partial Class frmtransaction
         Me.btnHold.Location = New System.Drawing.Point(78, 3)
         Me.btnHold.Name = "btnHold"
         Me.btnHold.Size = New System.Drawing.Size(69, cBlnOfferItem)
-        Me.btnHold.TabIndex = cCostRate
+        Me.btnHold.TabIndex = 38
         Me.btnHold.Text = "Hold"
         Me.btnHold.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnHold.UseVisualStyleBackColor = True
@@ -846,7 +846,7 @@ Partial Class frmtransaction
         Me.btnPrint.Location = New System.Drawing.Point(3, 3)
         Me.btnPrint.Name = "btnPrint"
         Me.btnPrint.Size = New System.Drawing.Size(69, cBlnOfferItem)
-        Me.btnPrint.TabIndex = cStrOfferDetails
+        Me.btnPrint.TabIndex = 37
         Me.btnPrint.Text = "Print F6"
         Me.btnPrint.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnPrint.UseVisualStyleBackColor = True
@@ -901,7 +901,7 @@ Partial Class frmtransaction
         Me.btnmyreport.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.btnmyreport.Name = "btnmyreport"
         Me.btnmyreport.Size = New System.Drawing.Size(299, cAgentCommPer)
-        Me.btnmyreport.TabIndex = cIGST
+        Me.btnmyreport.TabIndex = 20
         Me.btnmyreport.Text = "Counter Closing"
         Me.btnmyreport.UseVisualStyleBackColor = False
         '
@@ -918,7 +918,7 @@ Partial Class frmtransaction
         Me.btnLandingCost.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.btnLandingCost.Name = "btnLandingCost"
         Me.btnLandingCost.Size = New System.Drawing.Size(299, cAgentCommPer)
-        Me.btnLandingCost.TabIndex = cSGST
+        Me.btnLandingCost.TabIndex = 21
         Me.btnLandingCost.Text = "Landing Cost"
         Me.btnLandingCost.UseVisualStyleBackColor = False
         '

@@ -25,7 +25,7 @@ Partial Class frmtransaction
         Me.txtItemDiscPer.ShowSearchButton = False
         Me.txtItemDiscPer.Size = New System.Drawing.Size(80, cRateinclusive)
         Me.txtItemDiscPer.SuppressNavigation = False
-        Me.txtItemDiscPer.TabIndex = cCCompCessQty
+        Me.txtItemDiscPer.TabIndex = 30
         Me.txtItemDiscPer.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtItemDiscPer.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.TwoDecimals
         '
@@ -78,7 +78,7 @@ Partial Class frmtransaction
         Me.txtItemDiscAmount.ShowSearchButton = False
         Me.txtItemDiscAmount.Size = New System.Drawing.Size(62, cRateinclusive)
         Me.txtItemDiscAmount.SuppressNavigation = False
-        Me.txtItemDiscAmount.TabIndex = cFloodCessAmt
+        Me.txtItemDiscAmount.TabIndex = 32
         Me.txtItemDiscAmount.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.TwoDecimals
         '
         'tlpNetAmt
@@ -120,7 +120,7 @@ Partial Class frmtransaction
         Me.txtNetAmount.Name = "txtNetAmount"
         Me.txtNetAmount.SecondaryText = Nothing
         Me.txtNetAmount.Size = New System.Drawing.Size(92, cItemID)
-        Me.txtNetAmount.TabIndex = cCCompCessQty
+        Me.txtNetAmount.TabIndex = 30
         Me.txtNetAmount.Text = "NetAmount"
         '
         'tlpBtnFill
@@ -148,7 +148,7 @@ Partial Class frmtransaction
         Me.btnFill.Name = "btnFill"
         Me.tlpBtnFill.SetRowSpan(Me.btnFill, 2)
         Me.btnFill.Size = New System.Drawing.Size(77, 46)
-        Me.btnFill.TabIndex = cAgentCommPer
+        Me.btnFill.TabIndex = 34
         Me.btnFill.UseVisualStyleBackColor = True
         '
         'flpItem2
@@ -188,7 +188,7 @@ Partial Class frmtransaction
         Me.txtItemName.Name = "txtItemName"
         Me.txtItemName.SecondaryText = Nothing
         Me.txtItemName.Size = New System.Drawing.Size(539, cRateinclusive)
-        Me.txtItemName.TabIndex = cIGST
+        Me.txtItemName.TabIndex = 20
         Me.txtItemName.Text = "000"
         '
         'tlpTaxPer
@@ -225,7 +225,7 @@ Partial Class frmtransaction
         Me.txtTaxPer.ShowSearchButton = False
         Me.txtTaxPer.Size = New System.Drawing.Size(62, cRateinclusive)
         Me.txtTaxPer.SuppressNavigation = False
-        Me.txtTaxPer.TabIndex = cFloodCessPer
+        Me.txtTaxPer.TabIndex = 31
         Me.txtTaxPer.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.TwoDecimals
         '
         'tlpSerialNo
@@ -262,7 +262,7 @@ Partial Class frmtransaction
         Me.txtSerialNo.ShowSearchButton = False
         Me.txtSerialNo.Size = New System.Drawing.Size(62, cRateinclusive)
         Me.txtSerialNo.SuppressNavigation = False
-        Me.txtSerialNo.TabIndex = cStockMRP
+        Me.txtSerialNo.TabIndex = 33
         Me.txtSerialNo.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.TwoDecimals
         '
         'tlpTaxInclusive
@@ -292,7 +292,7 @@ Partial Class frmtransaction
         Me.cboTaxInclusive.Size = New System.Drawing.Size(62, cRateinclusive)
         Me.cboTaxInclusive.StrictItemSelect = False
         Me.cboTaxInclusive.SuppressNavigation = False
-        Me.cboTaxInclusive.TabIndex = cCCessPer
+        Me.cboTaxInclusive.TabIndex = 29
         '
         'FlowLayoutPanel1
         '
@@ -476,7 +476,7 @@ Partial Class frmtransaction
         Me.Label14.Name = "Label14"
         Me.Label14.SecondaryText = Nothing
         Me.Label14.Size = New System.Drawing.Size(117, 17)
-        Me.Label14.TabIndex = cItemID
+        Me.Label14.TabIndex = 24
         Me.Label14.Text = "Payment Mode"
         '
         'cmbMOP
@@ -521,7 +521,7 @@ Partial Class frmtransaction
         Me.lblTaxmode.Name = "lblTaxmode"
         Me.lblTaxmode.SecondaryText = Nothing
         Me.lblTaxmode.Size = New System.Drawing.Size(117, 17)
-        Me.lblTaxmode.TabIndex = cCCessPer
+        Me.lblTaxmode.TabIndex = 29
         Me.lblTaxmode.Text = "TaxMode"
         '
         'cmbTaxMode

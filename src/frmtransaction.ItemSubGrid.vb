@@ -273,7 +273,7 @@ Partial Public Class frmtransaction
         Me.DGVBatch.Focus()
 
         With Me.DGVBatch.RowTemplate
-            .MinimumHeight = cRateinclusive
+            .MinimumHeight = 25
         End With
         Me.DGVBatch.Columns(1).Visible = False
 

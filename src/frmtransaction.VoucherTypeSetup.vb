@@ -972,7 +972,7 @@ Partial Public Class frmtransaction
         DGVItem.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         DGVItem.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.None)
 
-        DGVItem.Columns(CSlNo).Width = CCategoryID
+        DGVItem.Columns(CSlNo).Width = 40
         DGVItem.Columns(cItemID).Visible = False
 
         DGVItem.Columns(cRateinclusive).Visible = False

@@ -577,7 +577,7 @@ Partial Class frmtransaction
         Me.LabelDCS3.Name = "LabelDCS3"
         Me.LabelDCS3.SecondaryText = Nothing
         Me.LabelDCS3.Size = New System.Drawing.Size(260, cIGST)
-        Me.LabelDCS3.TabIndex = cNetAmount
+        Me.LabelDCS3.TabIndex = 23
         Me.LabelDCS3.Text = "Item Search [F9]"
         '
         'txtSearch
@@ -587,7 +587,7 @@ Partial Class frmtransaction
         Me.txtSearch.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.txtSearch.Name = "txtSearch"
         Me.txtSearch.Size = New System.Drawing.Size(260, cRateinclusive)
-        Me.txtSearch.TabIndex = cItemID
+        Me.txtSearch.TabIndex = 24
         '
         'TableLayoutPanelDCS4
         '
@@ -643,7 +643,7 @@ Partial Class frmtransaction
         Me.LabelDCS1.Name = "LabelDCS1"
         Me.LabelDCS1.SecondaryText = Nothing
         Me.LabelDCS1.Size = New System.Drawing.Size(86, cIGST)
-        Me.LabelDCS1.TabIndex = cRateinclusive
+        Me.LabelDCS1.TabIndex = 25
         Me.LabelDCS1.Text = "Quantity"
         Me.LabelDCS1.TextAlign = System.Drawing.ContentAlignment.BottomLeft
         '
@@ -669,7 +669,7 @@ Partial Class frmtransaction
         Me.txtQty.ShowSearchButton = False
         Me.txtQty.Size = New System.Drawing.Size(86, cRateinclusive)
         Me.txtQty.SuppressNavigation = False
-        Me.txtQty.TabIndex = cPrate
+        Me.txtQty.TabIndex = 26
         Me.txtQty.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtQty.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.ThreeDecimal
         '
@@ -722,7 +722,7 @@ Partial Class frmtransaction
         Me.txtrate.ShowSearchButton = False
         Me.txtrate.Size = New System.Drawing.Size(71, cRateinclusive)
         Me.txtrate.SuppressNavigation = True
-        Me.txtrate.TabIndex = cNonTaxable
+        Me.txtrate.TabIndex = 28
         Me.txtrate.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.ThreeDecimal
         '
         'tlpFRee
@@ -761,7 +761,7 @@ Partial Class frmtransaction
         Me.txtFree.ShowSearchButton = False
         Me.txtFree.Size = New System.Drawing.Size(81, cRateinclusive)
         Me.txtFree.SuppressNavigation = False
-        Me.txtFree.TabIndex = cGrossValueAfterRateDiscount
+        Me.txtFree.TabIndex = 27
         Me.txtFree.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtFree.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.ThreeDecimal
         '
@@ -774,7 +774,7 @@ Partial Class frmtransaction
         Me.LabelDCS24.Name = "LabelDCS24"
         Me.LabelDCS24.SecondaryText = Nothing
         Me.LabelDCS24.Size = New System.Drawing.Size(81, cIGST)
-        Me.LabelDCS24.TabIndex = cNonTaxable
+        Me.LabelDCS24.TabIndex = 28
         Me.LabelDCS24.Text = "Free"
         '
         'tlprateDiscPer
@@ -813,7 +813,7 @@ Partial Class frmtransaction
         Me.txtRateDiscPer.ShowSearchButton = False
         Me.txtRateDiscPer.Size = New System.Drawing.Size(81, cRateinclusive)
         Me.txtRateDiscPer.SuppressNavigation = False
-        Me.txtRateDiscPer.TabIndex = cCCessPer
+        Me.txtRateDiscPer.TabIndex = 29
         Me.txtRateDiscPer.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtRateDiscPer.TextFormat = DCSCustomControls.TextBoxDCS.mTextFormat.ThreeDecimal
         '
@@ -825,7 +825,7 @@ Partial Class frmtransaction
         Me.LabelDCS25.Name = "LabelDCS25"
         Me.LabelDCS25.SecondaryText = Nothing
         Me.LabelDCS25.Size = New System.Drawing.Size(69, 17)
-        Me.LabelDCS25.TabIndex = cCCompCessQty
+        Me.LabelDCS25.TabIndex = 30
         Me.LabelDCS25.Text = "RateDisc%"
         '
         'tlpItemDiscPer
