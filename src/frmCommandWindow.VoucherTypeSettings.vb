@@ -284,7 +284,7 @@ Partial Public Class frmCommandWindow
             Dim query As String
             Me.Cursor = Cursors.WaitCursor
 
-            Dim [cstr] As String = "Data Source=" & My.Settings.ReportServerIP & ";Initial Catalog=DB_SolbedexConnectStartup;User ID=sa;Password=YOUR_PASSWORD"
+            Dim [cstr] As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.ReportServerIP, .InitialCatalog = "DB_SolbedexConnectStartup"}).ConnectionString
             Dim CN As New sqlControl(CStr([cstr]))
 
             ' The primary key is CDkey, not the identity ID, so each CDkey can appear only once.

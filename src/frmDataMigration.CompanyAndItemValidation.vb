@@ -50,7 +50,7 @@ Partial Public Class frmDataMigration
             ' With no selection, the status stays "Connecting to Company" and OldConnectionString
             ' stays empty.
             If cmbCompany.SelectedIndex >= 0 Then
-                OldConnectionString = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & cmbCompany.ItemDataString(cmbCompany.SelectedIndex) & ";User ID=sa;Password=<password>"
+                OldConnectionString = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = cmbServer.Text, .InitialCatalog = cmbCompany.ItemDataString(cmbCompany.SelectedIndex)}).ConnectionString
                 OldCn = New sqlControl(OldConnectionString)
                 ' Only an open connection counts as success. Otherwise the string is emptied
                 ' again, as in ClearCompany, to mark that no company is connected.

@@ -8,7 +8,7 @@
 Public Class frmErpConnect
 
     Private Function ConnectString() As String
-        Return "Data Source=" & Trim(txtServer.Text) & ";Initial Catalog=DB_NexeraConnectStartup;User ID=sa;Password=YOUR_PASSWORD"
+        Return (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = Trim(txtServer.Text), .InitialCatalog = "DB_NexeraConnectStartup"}).ConnectionString
     End Function
 
     Private Function HasCDKey() As Boolean
