@@ -34,7 +34,7 @@ Partial Public Class frmHsnCode
             ' The last grid row is never read. This loop and the save loop both stop one row
             ' short, so the count check above needs at least one row before it.
             For I = 0 To dgvTaxDetails.Rows.Count - 2
-                If dgvTaxDetails.Item("SlabSystem", I).Value = True And Not checkSlabValues(I) Then
+                If dgvTaxDetails.Item("SlabSystem", I).Value = 1 And Not checkSlabValues(I) Then
                     Me.Cursor = Cursors.Default
                     ' The row position is shown 1-based, so the first row reads as 1.
                     MessageBox.Show("Slab System is Active Please enter Tax Slab range. Row Possition: " & I + 1)

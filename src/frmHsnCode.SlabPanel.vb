@@ -124,7 +124,7 @@ Partial Public Class frmHsnCode
             ' Clicking column 2 marks the row as slab based (cell 1) and opens the slab panel over
             ' the form with the row's values.
             If e.ColumnIndex = 2 Then
-                dgvTaxDetails.Rows(e.RowIndex).Cells(1).Value = True
+                dgvTaxDetails.Rows(e.RowIndex).Cells(1).Value = 1
                 tlpSlab.BackColor = My.Settings.MyContrastColor
                 tlpSlab.Visible = True
                 tlpSlab.BringToFront()

@@ -237,6 +237,28 @@ Public Class MastersTests
         Assert.Equal(rows(0), rows(1))
     End Sub
 
+    <Fact>
+    Public Sub HSN_Row_Marked_Slab_From_Its_Edit_Slab_Cell_Saves_Its_Slab_Range()
+        Session.Login()
+        Dim code = CStr(Now.Ticks Mod 100000000)
+        Dim f = Open(Of frmHsnCode)("HSNCode")
+        UI.Run(Sub()
+                   f.txtHSNCode.Text = code
+                   f.txtHSNDescription.Text = "Slab"
+                   f.cboTaxClass.SelectedIndex = 1
+                   f.btnaddtoGrid.PerformClick()
+                   ' The row's Edit Slab Rates cell marks it slab based and opens the slab panel, whose range goes back to the row.
+                   f.dgvTaxDetails.CurrentCell = f.dgvTaxDetails(0, 0)
+                   GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgvTaxDetails, {New DataGridViewCellEventArgs(2, 0)})
+                   f.txtValueEndSB1.Text = "1000"
+                   f.btnOK.PerformClick()
+                   f.cmdSave.PerformClick()
+               End Sub)
+        Assert.Equal("", UI.TakeMessages())
+        Dim id = Session.Scalar("select HSNID from tblHsnCode where HSNCodeUnique='" & code & " - Slab'")
+        Assert.Equal(1000.0, CDbl(Session.Scalar("select ValueENDSB1 from tblHSNCodeDetail where blnSlabSystem=1 and HSNID=" & CLng(id))))
+    End Sub
+
     ''' <summary>An item with one stock row (as the item master leaves it), code and name alike; gives its ItemID.</summary>
     Private Shared Function NewItem(code As String) As Long
         Dim id = CLng(Session.Scalar("select isnull(max(ItemID),0)+1 from tblItemMaster"))
