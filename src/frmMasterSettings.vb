@@ -164,7 +164,7 @@ Public Class frmMasterSettings
                     lstFeatures.AddItem("BreakFast", 1, "blnShowBreakFast")
                     lstFeatures.AddItem("Lunch", 2, "blnShowLunch")
                     lstFeatures.AddItem("Dinner", 3, "blnShowDinner")
-                Case "HSNCode"
+                Case "HSNCODE"
                     lstFeatures.AddItem("Description", 1, "blnShowDescription")
                     lstFeatures.AddItem("CATEGORY", 2, "blnShowRoomCategory")
                     lstFeatures.AddItem("Location", 3, "blnShowLocation")

@@ -442,4 +442,14 @@ Public Class MastersTests
                End Sub)
         Assert.Equal("", UI.TakeMessages())
     End Sub
+
+    <Fact>
+    Public Sub Master_Settings_Of_The_HSN_Code_Master_Lists_Its_Features()
+        Session.Login()
+        UI.TakeMessages()
+        Dim f = Open(Of frmMasterSettings)("MasterSettings", 516)
+        Assert.Equal(9, UI.Run(Function() f.lstFeatures.Items.Count))
+        UI.Run(Sub() f.Close())
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
 End Class
