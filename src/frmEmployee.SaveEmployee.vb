@@ -101,7 +101,7 @@ Partial Public Class frmEmployee
                         Val(txtSortID.Text.ToString()) & ",'" &
                         Replace(txtpwd.Text.ToString(), "'", "''") & "'," &
                         Val(txtEnrollment.Text.ToString()) & "," &
-                        IIf(tgsSpouseEmployed.Checked = 1, 1, 0) & ",'" &
+                        IIf(tgsSpouseEmployed.Checked, 1, 0) & ",'" &
                         Replace(txtPermissibleHolidays.Text.ToString(), "'", "''") & "'," &
                         Val(txtSalaryPerMonth.Text) & "," &
                         LedgerID & "," &

@@ -323,6 +323,27 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub Employee_Saved_With_Spouse_Employed_Stores_Its_Status()
+        Session.Login()
+        Dim code = "S" & Now.Ticks Mod 100000000
+        ' An employee needs a category; a new company has none.
+        Dim c = Open(Of frmEmployeeCategory)("EmployeeCategory")
+        UI.Run(Sub()
+                   c.txtCategory.Text = code
+                   c.btnSave.PerformClick()
+               End Sub)
+        Dim f = Open(Of frmEmployee)("Employee")
+        UI.Run(Sub()
+                   f.txtName.Text = "Spouse " & code
+                   f.txtEmpCode.Text = code
+                   f.tgsSpouseEmployed.Checked = True
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(1, CInt(Session.Scalar("select blnStatus from tblEmployee where EmpCode='" & code & "'")))
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
     Public Sub Employee_Photo_Is_Stored_Only_Once_One_Is_Chosen()
         Session.Login()
         Dim code = "P" & Now.Ticks Mod 100000000
