@@ -115,11 +115,13 @@ Partial Public Class frmOffers
             End If
 
             ' Edit mode deletes the offer's child rows first, then the loops below insert them
-            ' again from the grids. After a save, the tables match what the grids show.
+            ' again from the grids, in one transaction that any failed statement rolls back.
+            ' After a save, the tables match what the grids show.
+            cn.BeginTrans = True
             If MblnEditMode = True Then
-                rs.Execute("delete from tblofferItems where ID =" & Val(txtOfferName.Tag.ToString))
-                rs.Execute("delete from tblOfferCumilativeItems where ID =" & Val(txtOfferName.Tag.ToString))
-                rs.Execute("delete from tblOfferGift where ID =" & Val(txtOfferName.Tag.ToString))
+                cn.Execute("delete from tblofferItems where ID =" & Val(txtOfferName.Tag.ToString))
+                cn.Execute("delete from tblOfferCumilativeItems where ID =" & Val(txtOfferName.Tag.ToString))
+                cn.Execute("delete from tblOfferGift where ID =" & Val(txtOfferName.Tag.ToString))
                 ' Quotes in the offer name are removed rather than doubled. Offer dates use the
                 ' fixed dd-MMM-yyyy format.
                 SaveString = " Update tbloffer set vchno ='" & Replace(txtvchNo.Text, "'", "''") & "', [OfferName]='" & Replace(txtOfferName.Text, "'", "") & "',[OfferStartDate]='" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "',[OfferEndDate]='" & Format(dtpto.Value, "dd-MMM-yyyy") & "',[blnPoints]=" & PblnPoints & ",[SalesValue]=" & Val(txtsalesvalue.Text) & ",[POintsperSalesValue]=" & Val(txtpoints.Text) & ",[TargetPoints]=" & Val(txttargetpoint.Text) & ",PointsValue=" & Val(txtPointsValue.Text) & ",[DiscountAmount]=" & Val(txtDiscount.Text) & ",Discountpercentage=" & Val(txtDiscountPer.Text) & ",[WhatToDoOntarget]='" & Replace(cboreachingTarget.Text, "'", "''") & "',ActiveStatus=" & IIf(tgsActive.Checked = True, 1, 0) & ",CCID ='" & lstCostCentre.GetCheckedItemdata() & "',UserID =" & DCSApp.strUserID & ",SystemName ='" & DCSApp.StrComputerName & "',LastUpdateDate ='" & Format(Now, "dd/MMM/yyyy") & "' ,LastUpdateTime ='" & Format(Now, "HH:mm:ss") & "' ,SetTimeBoundary = " & IIf(chkSetTimeBoundary.Checked = True, 1, 0) & " ,BoundaryFromTime= '" & Format(dtpBoundaryFromTime.Value, "HH:mm:ss") & "',BoundaryToTime = '" & Format(dtpBoundaryToTime.Value, "HH:mm:ss") & "',DayBoundary='" & StrDayBoundary & "', blnSaleCateWise= " & PbnlCriteria & ", BlnDefaultOffer  = " & IIf(ChkDefaultOffer.Checked = True, 1, 0) & ",RedeemableCategoryID='" & chkCategory.GetCheckedItemdata() & "',MaxRedeemablePoints=" & Val(txtMaxRedeemablePoints.Text) & "  where ID = " & Mid
@@ -127,6 +129,7 @@ Partial Public Class frmOffers
                 SaveString = "Insert Into tbloffer (vchno,[ID],[OfferName],[OfferStartDate],[OfferEndDate],[blnPoints],[SalesValue],[POintsperSalesValue],[TargetPoints],PointsValue,[DiscountAmount],[WhatToDoOntarget],ActiveStatus,CCID,UserID,SystemName,LastUpdateDate,LastUpdateTime,SetTimeBoundary ,BoundaryFromTime ,BoundaryToTime ,DayBoundary,blnSaleCateWise,BlnDefaultOffer,Discountpercentage,RedeemableCategoryID,MaxRedeemablePoints) values ('" & Replace(txtvchNo.Text, "'", "''") & "'," & Mid & " , '" & Replace(txtOfferName.Text, "'", "") & "', '" & Format(dtpFrom.Value, "dd-MMM-yyyy") & "', '" & Format(dtpto.Value, "dd-MMM-yyyy") & "'," & PblnPoints & " , " & Val(txtsalesvalue.Text) & ", " & Val(txtpoints.Text) & ", " & Val(txttargetpoint.Text) & "," & Val(txtPointsValue.Text) & "," & Val(txtDiscount.Text) & ",'" & Replace(cboreachingTarget.Text, "'", "''") & "'," & IIf(tgsActive.Checked = True, 1, 0) & ",'" & lstCostCentre.GetCheckedItemdata() & "'," & DCSApp.strUserID & " ,'" & DCSApp.StrComputerName & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "'," & IIf(chkSetTimeBoundary.Checked = True, 1, 0) & " , '" & Format(dtpBoundaryFromTime.Value, "HH:mm:ss") & "','" & Format(dtpBoundaryToTime.Value, "HH:mm:ss") & "','" & StrDayBoundary & "'," & PbnlCriteria & "," & IIf(ChkDefaultOffer.Checked = True, 1, 0) & "," & Val(txtDiscountPer.Text) & ",'" & chkCategory.GetCheckedItemdata() & "'," & Val(txtMaxRedeemablePoints.Text) & ")"
             End If
             cn.Execute(SaveString)
+            If cn.RecordCount = 0 Then Throw New Exception("Unable to update to Message tables" & cn.Exception)
             Dim i As Integer
             Dim j As Integer
             ' The condition needs at least one row besides the placeholder. For example, three
@@ -138,6 +141,7 @@ Partial Public Class frmOffers
                     If dvgData.Item("SellingItem", i).Value <> "" Then
                         SaveString = "Insert Into tblOfferItems ([ID],[BuyQty],[MaxRationing],[OfferType],[FreeQty],[RateDisPer],[FixedRate] ,SellingItemId,OfferItemId,SellingStockID,OfferStockID,WhenBillAmtGreaterThan) values (" & Mid & " , " & Val(dvgData.Item("NoofQtyBuy", i).Value) & "," & Val(dvgData.Item("Rationing", i).Value) & ",'" & Replace(dvgData.Item("TypeOfOffer", i).Value & "", "'", "''") & "'," & Val(dvgData.Item("NoofFree", i).Value) & "," & Val(dvgData.Item("RateDiscountPer", i).Value) & "," & Val(dvgData.Item("RateAmount", i).Value) & "," & Val(dvgData.Item("SellingItemId", i).Value) & ", " & Val(dvgData.Item("OfferItemId", i).Value) & "," & Val(dvgData.Item("SellingItemStockId", i).Value) & ", " & Val(dvgData.Item("OfferStockID", i).Value) & "," & Val(dvgData.Item("BillAmt", i).Value) & ")"
                         cn.Execute(SaveString)
+                        If cn.RecordCount = 0 Then Throw New Exception("Unable to update to Message tables" & cn.Exception)
                     End If
                 Next
             End If
@@ -148,12 +152,14 @@ Partial Public Class frmOffers
                 If DGVItemWiseLaw.Item("ItemName", j).Value <> "" Then
                     SaveString = "Insert Into tblOfferCumilativeItems ([ID],[TypeID],[ItemCategoryID],[Prate],[MRP],[SalesValue],[SaleQty],[PointPerSaleValueQty] ) values (" & Mid & " ,'ItemWise', " & Val(DGVItemWiseLaw.Item("ItemName", j).Tag) & "," & Val(DGVItemWiseLaw.Item("Prate", j).Value) & "," & Val(DGVItemWiseLaw.Item("MRP", j).Value) & "," & Val(DGVItemWiseLaw.Item("OnSalesValue", j).Value) & "," & Val(DGVItemWiseLaw.Item("OnQty", j).Value) & "," & Val(DGVItemWiseLaw.Item("Points", j).Value) & ")"
                     cn.Execute(SaveString)
+                    If cn.RecordCount = 0 Then Throw New Exception("Unable to update to Message tables" & cn.Exception)
                 End If
             Next
             For j = 0 To DGVCategoryWiseLaw.Rows.Count - 1
                 If DGVCategoryWiseLaw.Item("CateName", j).Value <> "" Then
                     SaveString = "Insert Into tblOfferCumilativeItems ([ID],[TypeID],[ItemCategoryID],[SalesValue],[SaleQty],[PointPerSaleValueQty] ) values (" & Mid & " ,'CategoryWise', " & Val(DGVCategoryWiseLaw.Item("CateName", j).Tag) & "," & Val(DGVCategoryWiseLaw.Item("CateSaleValue", j).Value) & "," & Val(DGVCategoryWiseLaw.Item("CateQty", j).Value) & "," & Val(DGVCategoryWiseLaw.Item("CatePoint", j).Value) & ")"
                     cn.Execute(SaveString)
+                    If cn.RecordCount = 0 Then Throw New Exception("Unable to update to Message tables" & cn.Exception)
                 End If
             Next
             ' Writes one gift row per category row. They all repeat the same voucher header fields
@@ -165,6 +171,7 @@ Partial Public Class frmOffers
                         ' format, not the fixed format used for the offer dates.
                         SaveString = "Insert Into tblOfferGift ([ID],[GiftVoucherName],[GiftWhenBillAmtGreater],[GiftVchAmt],[EligibilityBillAmount],[ValidityStartDate],ValidityEndDate,GiftCategoryWise,GiftCategoryID,GiftEligibilityBuyAmt,GiftVoucherDiscountAmt,GiftVoucherDiscountPer , GiftDescription,OfferGroup,OfferStartDaysFromInvdate, OfferEndDaysFromInvdate,VchNoPrefix,GiftVoucherDiscPer,OfferGiftID ) values (" & Mid & " ,'" & Replace(txtGiftVoucherName.Text, "'", "''") & "', " & Val(TxtGiftWhenBillAmtGreater.Text) & " ," & Val(txtGiftVchAmt.Text) & " ," & Val(txtEligibilityBillAmount.Text) & ",'" & dtpValidityStartDate.Value & "','" & dtpValidityEndDate.Value & "' , " & IIf(chkGiftCategoryWise.Checked = True, 1, 0) & " , " & Val(DGVGiftVoucher.Item("CategoryName", j).Tag) & "," & Val(DGVGiftVoucher.Item("EligibilityBuyAmount", j).Value) & "," & Val(DGVGiftVoucher.Item("GiftVoucherDiscountAmount", j).Value) & "," & Val(DGVGiftVoucher.Item("GiftVoucherDiscountPer", j).Value) & ", '" & Replace(txtGiftDescription.Text, "'", "") & "','" & Replace(UCase(DGVGiftVoucher.Item("OfferGroup", j).Value), "'", "''") & "'," & Val(txtOfferStartDaysFromInvdate.Text) & "," & Val(txtOfferEndDaysFromInvdate.Text) & ",'" & Replace(txtVchNoPrefix.Text, "'", "''") & "'," & Val(txtGiftVchPer.Text) & ", " & Val(txtGiftVoucherName.Tag) & " )"
                         cn.Execute(SaveString)
+                        If cn.RecordCount = 0 Then Throw New Exception("Unable to update to Message tables" & cn.Exception)
                     End If
                 Next j
             ElseIf chkGiftCategoryWise.Checked = False And DGVGiftVoucher.Rows.Count = 1 Then
@@ -179,6 +186,7 @@ Partial Public Class frmOffers
                 MsgBox("Unable to update to Message table" & cn.Exception)
                 Throw New Exception("Unable to update to Message tables")
             End If
+            cn.CommitTrans = True
             Me.Cursor = Cursors.Default
             If BlnrefreshItemSearchWindow Then
                 BindSubwindow()
@@ -192,6 +200,7 @@ Partial Public Class frmOffers
             LoadWindow(0, False, -1, "", False, 1, 1, -1, False)
             txtOfferName.Focus()
         Catch ex As Exception
+            cn.RollbackTrans = True
             MsgBox(ex.Message)
         End Try
     End Sub

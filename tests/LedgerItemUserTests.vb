@@ -231,6 +231,29 @@ Public Class LedgerItemUserTests
         Assert.True(m = "", m)
     End Sub
 
+    ''' <summary>An edit the server refuses (a gift voucher prefix longer than its column) keeps the offer's rules and gift as saved.</summary>
+    <Fact>
+    Public Sub Offer_Edit_Refused_By_The_Server_Keeps_Its_Saved_Rules()
+        Session.Login()
+        Dim code = "OE" & Now.Ticks Mod 100000000
+        Dim item = NewItem(code, "30")
+        WithCustomerOffers(Sub() UI.Run(Sub()
+                                            Dim f = OpenItemOffer(code, item)
+                                            f.txtsaleQty.Text = "2"
+                                            f.txtPointSales.Text = "5"
+                                            f.btnAddCum.PerformClick()
+                                            f.btnSave.PerformClick()
+                                            LoadForm("", True, CLng(Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")), False, 77)
+                                            f = Opened(Of frmOffers)()
+                                            f.txtVchNoPrefix.Text = "FESTIVE2026"
+                                            f.btnSave.PerformClick()
+                                        End Sub))
+        Assert.Contains("truncated", UI.TakeMessages())
+        Dim id = Session.Scalar("select ID from tblOffer where OfferName='" & code & "'")
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblOfferCumilativeItems where ID=" & id)))
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblOfferGift where ID=" & id)))
+    End Sub
+
     <Fact>
     Public Sub Price_List_Updated_And_Seen_In_The_Items_Rates()
         Session.Login()
