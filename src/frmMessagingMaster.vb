@@ -372,8 +372,9 @@ Public Class frmMessagingMaster
                 Exit Sub
 
             End If
+            cn.BeginTrans = True
             If MblnEditMode = True Then
-                rs.Execute("delete from tblMessagingMaster where UniQueID =" & Val(rbtnWhatsapp.Tag.ToString))
+                cn.Execute("delete from tblMessagingMaster where UniQueID =" & Val(rbtnWhatsapp.Tag.ToString))
 
             End If
             Dim strSQL As String
@@ -402,17 +403,20 @@ Public Class frmMessagingMaster
                 strSQL = "Insert Into tblMessagingMaster (UniQueID,MessagingAppName,API,UserName,password,SendingScenarios,vchtypeids,MessageSubject,MessageBody,ActiveStatus,ExportFileType) values (" & UniQueID & ",'" & Replace(StrMessageappname, "'", "") & "','" & Replace(txtSMSAPI.Text, "'", "") & "' ,'" & Replace(txtUserName.Text, "'", "") & "','" & Replace(txtpassword.Text, "'", "") & "','" & Replace(dgvSMSTemplates.Item(0, i).Value, "'", "") & "','" & Replace(dgvSMSTemplates.Item(1, i).Value, "'", "") & "','" & Replace(dgvSMSTemplates.Item(2, i).Value, "'", "") & "','" & Replace(dgvSMSTemplates.Item(3, i).Value, "'", "") & "'," & IIf(TgsActive.Checked = True, 1, 0) & ",'" & Replace(cboExportFileType.Text, "'", "") & "')"
 
                 cn.Execute(strSQL)
+                If cn.RecordCount = 0 Then Exit For
             Next
             If cn.RecordCount = 0 Then
                 MsgBox("Unable to update to Message table" & cn.Exception)
                 Throw New Exception("Unable to update to Message tables")
             End If
+            cn.CommitTrans = True
 
             Me.Cursor = Cursors.Default
 
             Loadwindow(False)
             rbtnWhatsapp.Focus()
         Catch ex As Exception
+            cn.RollbackTrans = True
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message)
         End Try

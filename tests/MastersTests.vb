@@ -410,6 +410,28 @@ Public Class MastersTests
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
+    ''' <summary>A save the server refuses (an API address longer than its column) keeps the templates stored before.</summary>
+    <Fact>
+    Public Sub Messaging_Save_Refused_By_The_Server_Keeps_The_Stored_Templates()
+        Session.Login()
+        Dim body = "Keep " & Now.Ticks Mod 100000000
+        Dim f = Open(Of frmMessagingMaster)("MessagingMaster")
+        UI.Run(Sub()
+                   f.cbowhentosendsms.SelectedIndex = 0
+                   f.lstVchtypes.SetItemChecked(1, True)
+                   f.txtTemplate.Text = body
+                   f.btnaddSMStoGrid.PerformClick()
+                   f.btnSave.PerformClick()
+               End Sub)
+        f = Open(Of frmMessagingMaster)("MessagingMaster")
+        UI.Run(Sub()
+                   f.txtSMSAPI.Text = "https://api.example.com/send?token=" & New String("x"c, 600)
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Contains("truncated", UI.TakeMessages())
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblMessagingMaster where UniQueID=1 and MessageBody='" & body & "'")))
+    End Sub
+
     <Fact>
     Public Sub Currency_Exchange_Rate_Saves_For_Its_Currency()
         Session.Login()
