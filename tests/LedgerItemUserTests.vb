@@ -254,6 +254,30 @@ Public Class LedgerItemUserTests
         Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblOfferGift where ID=" & id)))
     End Sub
 
+    ''' <summary>On a day-first workstation the gift voucher's validity date is saved as the date picked.</summary>
+    <Fact>
+    Public Sub Offer_Gift_Validity_Date_Saved_On_A_Day_First_Workstation()
+        Session.Login()
+        Dim code = "OV" & Now.Ticks Mod 100000000
+        WithCustomerOffers(Sub() UI.Run(Sub()
+                                            Dim culture = Thread.CurrentThread.CurrentCulture
+                                            Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                                            Try
+                                                LoadForm("", False, 0, False, 77)
+                                                Dim o = Opened(Of frmOffers)()
+                                                o.txtOfferName.Text = code
+                                                o.txtGiftVoucherName.Text = code
+                                                o.TxtGiftWhenBillAmtGreater.Text = "300"
+                                                o.txtGiftVchAmt.Text = "50"
+                                                o.dtpValidityEndDate.Value = New Date(2030, 12, 25)
+                                                o.btnSave.PerformClick()
+                                            Finally
+                                                Thread.CurrentThread.CurrentCulture = culture
+                                            End Try
+                                        End Sub))
+        Assert.Equal(New Date(2030, 12, 25), CDate(Session.Scalar("select ValidityEndDate from tblOfferGift where GiftVoucherName='" & code & "'")))
+    End Sub
+
     <Fact>
     Public Sub Price_List_Updated_And_Seen_In_The_Items_Rates()
         Session.Login()
