@@ -286,7 +286,7 @@ Partial Public Class frmReceiptGST
                                     decRnd = 50
                                 ElseIf rest < 25 Then
                                     decRnd = 0
-                                ElseIf rest > 50 Then
+                                ElseIf rest > 75 Then
                                     decRnd = 0
                                 ElseIf rest < 75 Then
                                     decRnd = 75
@@ -298,7 +298,7 @@ Partial Public Class frmReceiptGST
                                 If rest > 75 Then
                                     fullpart = fullpart + 100
                                 End If
-                                RoundOffAmount = fixPart & "." & CDbl(fullpart + RoundOffAmount)
+                                RoundOffAmount = Format(fixPart + (fullpart + RoundOffAmount) / 10 ^ DecPlc, Roundstyle)
                             Else
                                 'return original
                                 RoundOffAmount = Amount
