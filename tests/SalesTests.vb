@@ -94,6 +94,41 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Sale_Whose_Line_A_Stock_Journal_Line_Shares_Moves_The_Stock_Of_Its_Own_Batch()
+        Session.Login()
+        Dim code = "SJ" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        UI.TakeMessages()
+        Save(UI.Run(Function()
+                        LoadForm("", False, 0, False, 1, 1)
+                        Dim w = Opened(Of frmtransaction)()
+                        Enter(w, code, "2")
+                        Return w
+                    End Function))
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id))
+        ' A stock journal line of another batch with the same number, serial and item.
+        Session.Scalar("insert into tblStockJournalItem (InvID, SlNo, ItemId, BatchUnique, BatchCode) select InvID, SlNo, ItemId, 'OTHER', 'OTHER' from tblSalesItem where ItemID=" & id)
+        Try
+            ' Edited, then deleted, the sale moves its own batch.
+            Save(UI.Run(Function()
+                            LoadForm("", True, inv, False, 1, 1)
+                            Dim w = Opened(Of frmtransaction)()
+                            w.DGVItem.Item(7, 0).Value = 3
+                            Return w
+                        End Function))
+            Assert.Equal(-3D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+            UI.Answers.Enqueue(DialogResult.Yes)
+            UI.Run(Sub()
+                       LoadForm("", True, inv, False, 1, 1)
+                       Opened(Of frmtransaction)().btnDelete.PerformClick()
+                   End Sub)
+            Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+            Assert.Equal("Are you sure you want to delete this Voucher", UI.TakeMessages())
+        Finally
+            Session.Scalar("delete from tblStockJournalItem where ItemID=" & id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Held_Bill_Reopens_From_The_Hold_List_By_Its_Selected_Row()
         Session.Login()
         Dim code = "SH" & Now.Ticks Mod 100000000 : NewItem(code, "40")
