@@ -155,6 +155,14 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub The_Database_Update_Makes_The_Purchase_Item_Search_View()
+        Session.Login()
+        Dim code = "VP" & Now.Ticks Mod 100000000
+        NewItem(code, "100")
+        Assert.Equal(code & " ITEM", Session.Scalar("select ItemName from vwSmartSearchPurchase where ItemCode='" & code & "'"))
+    End Sub
+
+    <Fact>
     Public Sub End_Of_Year_Moves_The_Year_And_Carries_The_Balances()
         Session.Login()
         Dim home = DCSApp.CompanyCode
