@@ -325,9 +325,9 @@ Partial Public Class frmBatchShifting
 
                                 mval = Format(0 + sign, "0#")
                                 ' Above 75 the fraction carries a whole 100 into the upper decimal
-                                ' part.
+                                ' part; with two decimals that is the next whole number.
                                 If m > 75 Then UDVal = UDVal + 100
-                                RoundOffAmount = IntVal & "." & UDVal + mval
+                                RoundOffAmount = Format(IntVal + (UDVal + mval) / 10 ^ DecPlc, RoundOffPattern)
 
 
                                 End If
