@@ -315,7 +315,7 @@ Partial Public Class frmBatchShifting
                                     sign = 50
                                 ElseIf m < 25 Then
                                     sign = 0
-                                ElseIf m > 50 Then
+                                ElseIf m > 75 Then
                                     sign = 0
                                 ElseIf m < 75 Then
                                     sign = 75 ' can be changed to 7 or 8 or 9 or 10 according to Min diplay 
