@@ -330,6 +330,8 @@ Partial Public Class frmBatchShifting
                                 RoundOffAmount = Format(IntVal + (UDVal + mval) / 10 ^ DecPlc, RoundOffPattern)
 
 
+                            Else
+                                RoundOffAmount = Amount
                                 End If
                             End If
                     End If
