@@ -207,15 +207,17 @@ L0:
             End If
             ' InputBox returns "" both on Cancel and on blank input, and either ends the send
             ' here.
-            If InputBox("Enter mobile number", "SMS to owners", "") = "" Then
+            Dim strMobile As String = InputBox("Enter mobile number", "SMS to owners", "")
+            If strMobile = "" Then
                 MessageBox.Show("Cant send SMS now .Enter a mobile no.", "Counter Closing SMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             strMessage = txtPrintData.Text
 
-            ' The SMS body is the report text exactly as shown in txtPrintData.
-            SendSMSWHATSAPP("SMS", strMessage, "", "", "", "")
+            ' The SMS body is the report text exactly as shown in txtPrintData, put with the
+            ' number entered into the SMS API's address, as the sales window fills it.
+            SendSMSWHATSAPP("SMS", StrApi.Replace("<UserName>", EmailID).Replace("<PASSWORD>", EmailPassword).Replace("<MOBNO>", strMobile).Replace("<MESSAGE>", strMessage), "", "", "", "")
             Me.Cursor = Cursors.Default
 
 
