@@ -114,9 +114,10 @@ Partial Public Class frmCommandWindow
         cn.Execute("Drop Procedure  [dbo].[Sp_DeleteItemStock]")
         ' This runs the same steps as Sp_InsertItemStock, in the same order, and the rule that the
         ' unit-0 UPDATE comes last holds here too. Every history sum and the outer MRP lookup skip
-        ' any row whose refid equals @InvId or whose vchtypeid equals @VCHTYPEID. Rows with NULL
-        ' in either column are skipped as well, since a comparison with NULL is never true. The
-        ' subquery that finds the latest inward date does not apply this filter.
+        ' the voucher's own rows, those whose refid equals @InvId and whose vchtypeid equals
+        ' @VCHTYPEID. A row with NULL in either column is skipped as well unless its other column
+        ' differs, since a comparison with NULL is never true. The subquery that finds the latest
+        ' inward date does not apply this filter.
         cn.Execute("create PROCEDURE [dbo].[Sp_deleteitemstock]" & vbCrLf & _
                    "@ItemId   INT," & vbCrLf & _
                    "@SlNo     INT," & vbCrLf & _
@@ -208,14 +209,14 @@ Partial Public Class frmCommandWindow
                    "       SELECT @QTYI = Sum(Isnull(totalpieceqtyin, 0)) - Sum(Isnull(totalpieceqtyout, 0))" & vbCrLf & _
                    "       FROM   tblitemhistory" & vbCrLf & _
                    "       WHERE  itemid = @itemid" & vbCrLf & _
-                   "              AND Isnull(blncancel, 0) = 0 and refid <> @InvId and vchtypeid <> @VCHTYPEID" & vbCrLf & _
+                   "              AND Isnull(blncancel, 0) = 0 and not (refid = @InvId and vchtypeid = @VCHTYPEID)" & vbCrLf & _
                    "       " & vbCrLf & _
                    "       SELECT @QTYIM = Sum(Isnull(qtyin, 0)) - Sum(Isnull(qtyout, 0))," & vbCrLf & _
                    "              @QTYBASE = Sum(Isnull(totalpieceqtyin, 0)) - Sum(Isnull(totalpieceqtyout, 0))" & vbCrLf & _
                    "       FROM   tblitemhistory" & vbCrLf & _
                    "       WHERE  itemid = @itemid" & vbCrLf & _
                    "              AND batchunique = @batchunique" & vbCrLf & _
-                   "              AND Isnull(blncancel, 0) = 0  and refid <> @InvId  and vchtypeid <> @VCHTYPEID" & vbCrLf & _
+                   "              AND Isnull(blncancel, 0) = 0  and not (refid = @InvId and vchtypeid = @VCHTYPEID)" & vbCrLf & _
                    "      " & vbCrLf & _
                    "       SELECT @ItemStockgroupId = itemstockgroupid," & vbCrLf & _
                    "              @UNITID = unitid," & vbCrLf & _
@@ -240,7 +241,7 @@ Partial Public Class frmCommandWindow
                    "             FROM   tblitemhistory" & vbCrLf & _
                    "             WHERE  itemid = @itemid" & vbCrLf & _
                    "                    AND basebatchunique = @Basebatchunique" & vbCrLf & _
-                   "                    AND Isnull(blncancel, 0) = 0  and refid <> @InvId  and vchtypeid <> @VCHTYPEID" & vbCrLf & _
+                   "                    AND Isnull(blncancel, 0) = 0  and not (refid = @InvId and vchtypeid = @VCHTYPEID)" & vbCrLf & _
                    "         END" & vbCrLf & _
                    "       " & vbCrLf & _
                    "       SELECT @MRP = mrp " & vbCrLf & _
@@ -250,7 +251,7 @@ Partial Public Class frmCommandWindow
                    "                             FROM   tblitemhistory D" & vbCrLf & _
                    "                             WHERE  itemid = @itemId" & vbCrLf & _
                    "                                    AND Isnull(qtyin, 0) <> 0)" & vbCrLf & _
-                   "              AND Isnull(blncancel, 0) = 0 and refid <> @InvId and vchtypeid <> @VCHTYPEID" & vbCrLf & _
+                   "              AND Isnull(blncancel, 0) = 0 and not (refid = @InvId and vchtypeid = @VCHTYPEID)" & vbCrLf & _
                    "      " & vbCrLf & _
                    "       UPDATE tblitemmaster" & vbCrLf & _
                    "       SET    qty = Isnull(@QTYI, 0)," & vbCrLf & _

@@ -341,6 +341,27 @@ Public Class PurchaseStockTests
         Assert.True(m = "", m)
     End Sub
     <Fact>
+    Public Sub Purchase_Deleted_Leaves_The_Item_The_MRP_Of_Another_Purchase()
+        Session.Login()
+        Dim c = Code("PM")
+        Dim id = NewItem(c, "100")
+        For Each q In {10, 5}
+            Dim w = OpenInward(2)
+            UI.Run(Sub()
+                       AddLine(w, c, q, 80)
+                       w.btnSave.PerformClick()
+                   End Sub)
+        Next
+        Assert.Equal(100.0, Num("select MRP from tblItemMaster where ItemID=" & id))
+        ' The second deleted, the item keeps the first one's MRP.
+        Dim d = OpenInward(2, True, CLng(Num("select max(InvId) from tblPurchaseItem where ItemId=" & id)))
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub() d.btnDelete.PerformClick())
+        Assert.Equal(10.0, Num("select Qty from tblItemStock where ItemID=" & id))
+        Assert.Equal(100.0, Num("select MRP from tblItemMaster where ItemID=" & id))
+        Assert.Equal("Are you sure you want to delete this Voucher", UI.TakeMessages())
+    End Sub
+    <Fact>
     Public Sub Purchase_Return_Sends_Stock_Back_To_The_Supplier()
         Session.Login()
         Dim c = Code("PT")
