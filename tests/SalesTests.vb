@@ -661,4 +661,31 @@ Public Class SalesTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Sale_Of_A_Type_Whose_Prefix_Has_A_Quote_Is_Saved_And_Saved_Again()
+        Session.Login()
+        Dim code = "SP" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim vt = NewSalesType(False, 0)
+        Call New sqlControl().Execute("update tblVchType set Prefix='D''' where VchTypeID=" & vt)
+        UI.TakeMessages()
+        Save(UI.Run(Function()
+                        LoadForm("", False, 0, False, vt, 1)
+                        Dim w = Opened(Of frmtransaction)()
+                        Enter(w, code, "1")
+                        Return w
+                    End Function))
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal("D'", Session.Scalar("select Prefix from tblSales where InvID=" & inv))
+        ' Reopened with 2, it is saved over itself.
+        Save(UI.Run(Function()
+                        LoadForm("", True, CLng(inv), False, vt, 1)
+                        Dim w = Opened(Of frmtransaction)()
+                        w.DGVItem.Item(7, 0).Value = 2
+                        Return w
+                    End Function))
+        Assert.Equal("D'|200", Session.Scalar("select Prefix + '|' + cast(BillAmt as varchar(20)) from tblSales where InvID=" & inv))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class
