@@ -73,7 +73,7 @@ Partial Public Class frmCashCounter
                 End If
             End If
             If Val(txtDiscountAmount.Text) <> 0 Then
-                VoucherInsert(cboCostCentre.ItemData(cboCostCentre.SelectedIndex), mytrans.MVchTypeID, dtpVchDate.Value, dtpVchDate.Value, 100, 3, Val(MlngVochID), txtVchNo.Text, "Centralised Cash Counter", 0, Val(txtCashAmount.Text), 0, cboSalesMan.ItemData(cboSalesMan.SelectedIndex), 0, 0, False, "")
+                VoucherInsert(cboCostCentre.ItemData(cboCostCentre.SelectedIndex), mytrans.MVchTypeID, dtpVchDate.Value, dtpVchDate.Value, 100, 3, Val(MlngVochID), txtVchNo.Text, "Centralised Cash Counter", 0, Val(txtDiscountAmount.Text), 0, cboSalesMan.ItemData(cboSalesMan.SelectedIndex), 0, 0, False, "")
             End If
             Await btnPrint_Click(Nothing, Nothing)
 

@@ -409,4 +409,40 @@ Public Class AccountsTests
         Dim said = UI.TakeMessages()
         Assert.True(said = "", said)
     End Sub
+
+    <Fact>
+    Public Sub Counter_Bill_Settled_With_A_Discount_Posts_The_Discount_Not_The_Cash_Again()
+        Session.Login()
+        Dim code = "CD" & Now.Ticks Mod 100000000, item = NewItem(code, "120")
+        Dim bill = UI.Run(Function()
+                              LoadForm("", False, 0, False, 1, 1)
+                              Dim w = Application.OpenForms.OfType(Of frmtransaction).Last
+                              Enter(w, code, "2")
+                              w.cmbMOP.SelectedIndex = 3
+                              Return w.SaveThisTransaction()
+                          End Function)
+        Assert.True(bill.Wait(60000) AndAlso bill.Result = "", UI.TakeMessages())
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & item))
+        ' The bill of 240 is settled with 40 off and 200 in cash.
+        Dim settled = UI.Run(Function()
+                                 LoadForm("", False, 0, False, 102, 102)
+                                 Dim c = Application.OpenForms.OfType(Of frmCashCounter).Last
+                                 Dim no = CLng(c.txtVchNo.Tag)
+                                 c.cmbPrintScheme1.SelectedIndex = 0
+                                 c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
+                                 c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+                                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+                                 c.ActiveControl = c.txtDiscountAmount
+                                 c.txtDiscountAmount.Text = "40"
+                                 c.ActiveControl = c.txtCashAmount
+                                 c.txtCashAmount.Text = "200"
+                                 c.btnSave.PerformClick()
+                                 Return no
+                             End Function)
+        ' Cash and discount together post the bill's 240.
+        Assert.Equal(240.0, CDbl(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=102 and RefID=" & settled)))
+        UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).ToList.ForEach(Sub(c) c.Close()))
+        Dim said = UI.TakeMessages()
+        Assert.True(said = "", said)
+    End Sub
 End Class
