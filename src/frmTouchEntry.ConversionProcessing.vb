@@ -183,7 +183,7 @@ Partial Public Class frmTouchEntry
             ' merge. Two orders each holding 3 of one item at the same rate and tax become one row
             ' of 6. The amount columns are grouped, not summed, so a merged row carries one source
             ' line's amounts.
-            cn.Open("SELECT        TOP (100) PERCENT i.ItemName, i.ItemCode, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, SUM(s.balQty) AS BAlQty, SUM(s.Qty) AS Qty, SUM(s.Free) AS Free, s.Rate, s.MRP, s.iRateDiscount, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt  FROM  " + RsDetail + "  AS s INNER JOIN dbo.tblItemMaster AS i ON s.ItemId = i.ItemID WHERE        (s.InvID in(" + InvIDs.Trim + ") ) GROUP BY i.ItemName, i.ItemCode, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, s.Rate, s.MRP, s.iRateDiscount, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt ORDER BY i.ItemCode")
+            cn.Open("SELECT        TOP (100) PERCENT i.ItemName, i.ItemCode, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, SUM(s.balQty) AS BAlQty, SUM(s.Qty) AS Qty, SUM(s.Free) AS Free, s.Rate, s.MRP, s.iRateDiscPer, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt  FROM  " + RsDetail + "  AS s INNER JOIN dbo.tblItemMaster AS i ON s.ItemId = i.ItemID WHERE        (s.InvID in(" + InvIDs.Trim + ") ) GROUP BY i.ItemName, i.ItemCode, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, s.Rate, s.MRP, s.iRateDiscPer, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt ORDER BY i.ItemCode")
             With dgvItem
                 ' Loaded lines replace whatever was in the grid; they are not appended.
                 dgvItem.Rows.Clear()
@@ -226,7 +226,7 @@ Partial Public Class frmTouchEntry
                         .Item(cMRP, .RowCount - 1).Value = FormatAmt(Val(cn!MRP), DCSApp.Gdecimal)
                         .Item(cStockMRP, .RowCount - 1).Value = FormatAmt(Val(cn!MRP), DCSApp.Gdecimal)
 
-                        .Item(cRateDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn!iRateDiscount), DCSApp.Gdecimal)
+                        .Item(cRateDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn!iRateDiscPer), DCSApp.Gdecimal)
                         .Item(cDiscPer, .RowCount - 1).Value = FormatAmt(Val(cn!ItemDiscountPer), DCSApp.Gdecimal)
 
                         .Item(cDiscAmount, .RowCount - 1).Value = FormatAmt(Val(cn!ItemDiscount), DCSApp.Gdecimal)

@@ -15,12 +15,13 @@ Public Class PurchaseStockTests
     End Function
 
     ''' <summary>Types the item code in the search box, presses Enter, fills quantity and rate, and adds the line.</summary>
-    Private Shared Sub AddLine(w As frmInwardtransaction, itemCode As String, qty As Double, rate As Double, Optional mrp As Double = 0)
+    Private Shared Sub AddLine(w As frmInwardtransaction, itemCode As String, qty As Double, rate As Double, Optional mrp As Double = 0, Optional disc As Double = 0)
         w.txtSearch.Text = itemCode
         w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Enter))
         w.txtQty.Text = qty.ToString
         w.txtrate.Text = rate.ToString
         If mrp > 0 Then w.txtMRP.Text = mrp.ToString
+        If disc > 0 Then w.txtItemDiscAmount.Text = disc.ToString
         w.btnFill.PerformClick()
     End Sub
 
@@ -340,6 +341,45 @@ Public Class PurchaseStockTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    ''' <summary>Saves n receipt notes of 1 x 100 less 10, pulls them into a purchase and gives the line's quantity, item discount and amount, and the messages.</summary>
+    Private Shared Function PullNotes(n As Integer) As String
+        Dim c = Code("PN")
+        Dim id = NewItem(c, "100")
+        For i = 1 To n
+            Dim w = OpenInward(6)
+            UI.Run(Sub()
+                       AddLine(w, c, 1, 100, disc:=10)
+                       w.btnSave.PerformClick()
+                   End Sub)
+        Next
+        Dim notes = CStr(Session.Scalar("select cast(min(InvId) as varchar) + ',' + cast(max(InvId) as varchar) from tblStockJournalItem where ItemId=" & id)).Split(","c)
+        ' The purchase lists the receipt notes to pull in; they are ticked.
+        Dim keep = Session.Scalar("select isnull(NoteVchTypeIds, '') from tblVchType where VchTypeID=2")
+        Call New sqlControl().Execute("update tblVchType set NoteVchTypeIds='6' where VchTypeID=2")
+        UI.TakeMessages()
+        Try
+            Dim p = OpenInward(2)
+            Return UI.Run(Function()
+                              p.btnConvert.PerformClick()
+                              p.btnNotesProcessing.PerformClick()
+                              For Each r As DataGridViewRow In p.DGVBillSearch.Rows
+                                  If notes.Contains(r.Cells(0).Value & "") Then r.Cells("Processed").Value = True : p.DGVBillSearch.CurrentCell = r.Cells(1)
+                              Next
+                              p.btnOKHold.PerformClick()
+                              Return Val(p.DGVItem(7, 0).Value) & "|" & Val(p.DGVItem(13, 0).Value) & "|" & Val(p.DGVItem(34, 0).Value) & UI.TakeMessages()
+                          End Function)
+        Finally
+            Call New sqlControl().Execute("update tblVchType set NoteVchTypeIds='" & keep.ToString & "' where VchTypeID=2")
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Receipt_Note_Pulled_Into_A_Purchase_Brings_Its_Line()
+        Session.Login()
+        Assert.Equal("1|10|90", PullNotes(1))
+    End Sub
+
     <Fact>
     Public Sub Purchase_Deleted_Leaves_The_Item_The_MRP_Of_Another_Purchase()
         Session.Login()
