@@ -92,13 +92,13 @@ Partial Public Class frmInwardtransaction
             cn = New sqlControl
             BlnOrder = True
             Dim sql As String = ""
-            ' Quantities, balance, free and flood cess are summed across all selected vouchers;
-            ' every other listed column is grouped. Identical lines from several vouchers merge
-            ' into one row, but lines that differ in any rate, tax or discount column stay
-            ' separate. The inner join on ItemId and BatchUnique drops lines whose batch is not in
-            ' vwstockqty.
-            sql = "SELECT        TOP (100) PERCENT sum(S.ifloodCessPer) as ifloodCessPer,sum(S.iFloodCessAmt) as iFloodCessAmt, i.ItemName, i.ItemCode, i.batchMode, i.srate1, i.srate2, i.srate3, i.srate4, i.srate5, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, SUM(s.balQty) AS BAlQty, SUM(s.Qty) AS Qty, SUM(s.Free) AS Free, s.Rate, s.MRP, s.iRateDiscPer, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt  FROM  " & sTableItem & "  AS s INNER JOIN dbo.vwstockqty AS i ON s.ItemId = i.ItemID WHERE        (s.InvID in(" & safeIDs & ") and (s.batchunique=i.batchunique) )" &
-          " GROUP BY i.ItemName, i.ItemCode, i.batchMode, i.srate1, i.srate2, i.srate3, i.srate4, i.srate5, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, s.Rate, s.MRP, s.iRateDiscPer, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt ORDER BY i.ItemCode"
+            ' Quantities, balance, free and the line amounts (discounts, taxable, tax, cess, flood
+            ' cess and net) are summed across all selected vouchers; every other listed column is
+            ' grouped. Identical lines from several vouchers merge into one row, but lines that
+            ' differ in any rate, tax or discount column stay separate. The inner join on ItemId and
+            ' BatchUnique drops lines whose batch is not in vwstockqty.
+            sql = "SELECT        TOP (100) PERCENT S.ifloodCessPer,sum(S.iFloodCessAmt) as iFloodCessAmt, i.ItemName, i.ItemCode, i.batchMode, i.srate1, i.srate2, i.srate3, i.srate4, i.srate5, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, SUM(s.ItemDiscount) AS ItemDiscount, s.UnitId, s.Unit, s.SerialNos, SUM(s.balQty) AS BAlQty, SUM(s.Qty) AS Qty, SUM(s.Free) AS Free, s.Rate, s.MRP, s.iRateDiscPer, s.ItemDiscountPer, SUM(s.Discount) AS Discount, SUM(s.ITaxableAmount) AS ITaxableAmount, s.TaxPer, SUM(s.TaxAmount) AS TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, SUM(s.IGSTTaxAmt) AS IGSTTaxAmt, SUM(s.SGSTTaxAmt) AS SGSTTaxAmt, SUM(s.CGSTTaxAmt) AS CGSTTaxAmt, SUM(s.INetAmount) AS INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, SUM(s.IcessAmt) AS IcessAmt, s.IQtyCompCessPer, SUM(s.IQtyCompCessAmt) AS IQtyCompCessAmt  FROM  " & sTableItem & "  AS s INNER JOIN dbo.vwstockqty AS i ON s.ItemId = i.ItemID WHERE        (s.InvID in(" & safeIDs & ") and (s.batchunique=i.batchunique) )" &
+          " GROUP BY S.ifloodCessPer, i.ItemName, i.ItemCode, i.batchMode, i.srate1, i.srate2, i.srate3, i.srate4, i.srate5, s.BatchUnique, s.Expiry, s.BaseCRate, s.ItemStockID, s.ItemDiscount, s.UnitId, s.Unit, s.SerialNos, s.Rate, s.MRP, s.iRateDiscPer, s.ItemDiscountPer, s.Discount, s.ITaxableAmount, s.TaxPer, s.TaxAmount, s.IGSTTaxPer, s.SGSTTaxPer, s.CGSTTaxPer, s.IGSTTaxAmt, s.SGSTTaxAmt, s.CGSTTaxAmt, s.INetAmount, s.ItemId, s.RateInclusive, s.CRate, s.Prate, s.IcessPercent, s.IcessAmt, s.IQtyCompCessPer, s.IQtyCompCessAmt ORDER BY i.ItemCode"
             cn.Open(sql)
             With DGVItem
                 DGVItem.Rows.Clear()
@@ -168,7 +168,7 @@ Partial Public Class frmInwardtransaction
                         .Item(cCGST, .RowCount - 1).Tag = FormatAmt(Val(cn("CGSTTaxPer")), DCSApp.Gdecimal)
                         .Item(cSGST, .RowCount - 1).Tag = FormatAmt(Val(cn("SGSTTaxPer")), DCSApp.Gdecimal)
                         .Item(cIGST, .RowCount - 1).Tag = FormatAmt(Val(cn("IGSTTaxper")), DCSApp.Gdecimal)
-                        ' The flood cess values are copied unformatted, as summed by the query.
+                        ' The flood cess values are copied unformatted, as the query gives them.
                         .Item(cFloodCessAmt, .RowCount - 1).Value = cn("iFloodCessAmt")
                         .Item(cFloodCessPer, .RowCount - 1).Value = cn("iFloodCessPer")
 

@@ -402,6 +402,12 @@ Public Class PurchaseStockTests
         Assert.Equal("Are you sure you want to delete this Voucher", UI.TakeMessages())
     End Sub
     <Fact>
+    Public Sub Receipt_Notes_With_The_Same_Line_Pulled_Into_A_Purchase_Add_Up_Their_Item_Discounts()
+        Session.Login()
+        Assert.Equal("2|20|180", PullNotes(2))
+    End Sub
+
+    <Fact>
     Public Sub Purchase_Return_Sends_Stock_Back_To_The_Supplier()
         Session.Login()
         Dim c = Code("PT")

@@ -688,4 +688,40 @@ Public Class SalesTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Orders_With_The_Same_Line_Pulled_Into_A_Touch_Bill_Add_Up_Their_Item_Discounts()
+        Session.Login()
+        Dim code = "SO" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim vt = NewSalesType(True, 0)
+        Call New sqlControl().Execute("update tblVchType set OrderVchTypeIds='14' where VchTypeID=" & vt)
+        ' Two sales orders of 1 x 100 less 10.
+        For n = 1 To 2
+            Save(UI.Run(Function()
+                            LoadForm("", False, 0, False, 14, 14)
+                            Dim w = Opened(Of frmtransaction)()
+                            w.txtSearch.Text = code
+                            w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                            w.txtQty.Text = "1" : w.txtItemDiscAmount.Text = "10"
+                            w.btnFill.PerformClick()
+                            Return w
+                        End Function))
+        Next
+        Dim orders = CStr(Session.Scalar("select cast(min(InvId) as varchar) + ',' + cast(max(InvId) as varchar) from tblOrderItem where ItemId=" & id)).Split(","c)
+        UI.TakeMessages()
+        ' The touch bill's settings panel opens its list of the orders to pull in; both are ticked.
+        Dim line = UI.Run(Function()
+                              LoadForm("", False, 0, False, vt, 1)
+                              Dim w = Opened(Of frmTouchEntry)()
+                              w.Button1.PerformClick()
+                              w.btnConvert.PerformClick()
+                              w.btnOrder.Checked = True
+                              For Each r As DataGridViewRow In w.DGVBillSearch.Rows
+                                  If orders.Contains(r.Cells(0).Value & "") Then r.Cells("Processed").Value = True : w.DGVBillSearch.CurrentCell = r.Cells(1)
+                              Next
+                              w.btnOKHold.PerformClick()
+                              Return Val(w.dgvItem(7, 0).Value) & "|" & Val(w.dgvItem(15, 0).Value) & UI.TakeMessages()
+                          End Function)
+        Assert.Equal("2|20", line)
+    End Sub
 End Class
