@@ -173,7 +173,7 @@ Public Class frmBackupManager
             dgvSettings.Columns(4).HeaderText = "Active"
             dgvSettings.Columns(4).ReadOnly = False
 
-            con = New SqlConnection((New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = "DCSStartup"}).ConnectionString)
+            con = New SqlConnection(SettingsConnectionString(My.Settings.SQLServerName, "DCSStartup"))
             con.Open()
             ' Null Active values are stored as 1 before reading, so every row shows a definite
             ' state and the Val test below never sees DBNull.
@@ -412,7 +412,7 @@ Public Class frmBackupManager
                         Progress(True, 100)
                         blnRestoreStatus = True
                         Dim newid = 0
-                        Dim conStr = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = "dcsStartup"}).ConnectionString
+                        Dim conStr = SettingsConnectionString(My.Settings.SQLServerName, "dcsStartup")
                         Dim cnt As New sqlControl(conStr)
                         ' A company is registered only when no tblCompany row has this code.
                         ' Restoring over an existing company keeps its row.
@@ -567,7 +567,7 @@ Public Class frmBackupManager
                 ' The database is dropped before its tblCompany row is deleted. If the drop
                 ' throws, the row stays and the grid is not reloaded.
                 cnt.Execute("Drop DATABASE  " + SqlName(strcompanyCode))
-                Dim conStr = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = "dcsStartup"}).ConnectionString
+                Dim conStr = SettingsConnectionString(My.Settings.SQLServerName, "dcsStartup")
                 Dim cnt1 As New sqlControl(conStr)
                 ' Matches both code and id, so only the clicked row is removed.
                 cnt1.Execute("Delete from tblcompany where companyCode = '" & SqlText(strcompanyCode) & "' and companyId = " & IntCompanyId)

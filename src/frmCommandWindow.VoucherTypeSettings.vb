@@ -284,7 +284,7 @@ Partial Public Class frmCommandWindow
             Dim query As String
             Me.Cursor = Cursors.WaitCursor
 
-            Dim [cstr] As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.ReportServerIP, .InitialCatalog = "DB_SolbedexConnectStartup"}).ConnectionString
+            Dim [cstr] As String = SettingsConnectionString(My.Settings.ReportServerIP, "DB_SolbedexConnectStartup")
             Dim CN As New sqlControl(CStr([cstr]))
 
             ' The primary key is CDkey, not the identity ID, so each CDkey can appear only once.

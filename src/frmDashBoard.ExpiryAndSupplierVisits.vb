@@ -10,7 +10,7 @@ Partial Public Class frmDashBoard
         Dim sqlquery = "select  a.ItemCode,a.ItemName,b.BatchCode,b.Expirydate,b.ActiveStatus,b.Qty from tblItemMaster a,tblItemStock b where a.ItemID=b.ItemID and DATEDIFF(day, @nowdate, b.Expirydate) < 62 and a.blnExpiry=1 and b.qty <> 0"
 
 
-        Dim connectionstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = DCSApp.CompanyCode}).ConnectionString
+        Dim connectionstring As String = SettingsConnectionString(My.Settings.SQLServerName, DCSApp.CompanyCode)
         Using con = New SqlClient.SqlConnection(connectionstring)
             Using cmd = New SqlClient.SqlCommand(sqlquery, con)
                 cmd.Parameters.Add("@nowdate", SqlDbType.DateTime).Value = nowdate
@@ -24,7 +24,7 @@ Partial Public Class frmDashBoard
     End Function
     Private Sub countexpiryitemshow()
         Dim nowdate = DCSApp.AppDate
-        Dim connectionstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = DCSApp.CompanyCode}).ConnectionString
+        Dim connectionstring As String = SettingsConnectionString(My.Settings.SQLServerName, DCSApp.CompanyCode)
         Try
             Dim dt = New DataTable
             Using con = New SqlClient.SqlConnection(connectionstring)
@@ -52,7 +52,7 @@ Partial Public Class frmDashBoard
 
     Private Sub countsuppliervisited()
         nowdate = DCSApp.AppDate
-        Dim connectionstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = DCSApp.CompanyCode}).ConnectionString
+        Dim connectionstring As String = SettingsConnectionString(My.Settings.SQLServerName, DCSApp.CompanyCode)
         Try
             Dim dt = New DataTable
             Using con = New SqlClient.SqlConnection(connectionstring)
@@ -95,7 +95,7 @@ Partial Public Class frmDashBoard
         ' matching the label count.
         Dim sqlquery = "Select b.LName, b.LAliasName, b.Address, b.Email, b.MobileNo, b.Area, b.Phone from tblPurchase a, " _
                                 & "tblLedger b where a.LedgerId=b.LID And CAST( a.InvDate As Date ) =cast(@nowdate As Date);"
-        Dim connectionstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = DCSApp.CompanyCode}).ConnectionString
+        Dim connectionstring As String = SettingsConnectionString(My.Settings.SQLServerName, DCSApp.CompanyCode)
         Using con = New SqlClient.SqlConnection(connectionstring)
             Using cmd = New SqlClient.SqlCommand(sqlquery, con)
                 cmd.Parameters.Add("@nowdate", SqlDbType.DateTime).Value = nowdate

@@ -50,7 +50,7 @@ Partial Public Class frmDataMigration
             ' With no selection, the status stays "Connecting to Company" and OldConnectionString
             ' stays empty.
             If cmbCompany.SelectedIndex >= 0 Then
-                OldConnectionString = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = cmbServer.Text, .InitialCatalog = cmbCompany.ItemDataString(cmbCompany.SelectedIndex)}).ConnectionString
+                OldConnectionString = SettingsConnectionString(cmbServer.Text, cmbCompany.ItemDataString(cmbCompany.SelectedIndex))
                 OldCn = New sqlControl(OldConnectionString)
                 ' Only an open connection counts as success. Otherwise the string is emptied
                 ' again, as in ClearCompany, to mark that no company is connected.

@@ -5,7 +5,7 @@ Partial Public Class frmDataMigration
         ' Clears companies listed earlier so that reconnecting does not add them a second time.
         Await ClearCompany()
 
-        Dim mConnectionString As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = cmbServer.Text, .InitialCatalog = "DCSSTARTUP"}).ConnectionString
+        Dim mConnectionString As String = SettingsConnectionString(cmbServer.Text, "DCSSTARTUP")
         Dim mServerDB As New sqlControl(mConnectionString)
         Try
             ' Quotes in the client ID are doubled so it stays inside the SQL string literal. The

@@ -8,7 +8,7 @@
 Public Class frmErpConnect
 
     Private Function ConnectString() As String
-        Return (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = Trim(txtServer.Text), .InitialCatalog = "DB_NexeraConnectStartup"}).ConnectionString
+        Return SettingsConnectionString(Trim(txtServer.Text), "DB_NexeraConnectStartup")
     End Function
 
     Private Function HasCDKey() As Boolean

@@ -31,7 +31,7 @@ Partial Public Class frmInwardtransaction
     ''' SQLServerName setting must already be set when the form is created. The company code is used
     ''' as the database name.
     ''' </summary>
-    Dim bsdata As sqlControl = New sqlControl((New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = mdlMain.DCSApp.CompanyCode}).ConnectionString)
+    Dim bsdata As sqlControl = New sqlControl(SettingsConnectionString(My.Settings.SQLServerName, mdlMain.DCSApp.CompanyCode))
     Dim BlnHeldBillForSave As Boolean = False
     Private mConvertionTYpe As String = ""
     Private SaveCount As Integer = 0

@@ -96,7 +96,7 @@ Public Class frmdataImport
                 Return False
             End If
             Dim SqlCnstring As String
-            SqlCnstring = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = cmbServer.Text, .InitialCatalog = cmbCompany.ItemDataString(cmbCompany.SelectedIndex)}).ConnectionString
+            SqlCnstring = SettingsConnectionString(cmbServer.Text, cmbCompany.ItemDataString(cmbCompany.SelectedIndex))
 
             Dim cnHO As New sqlControl(SqlCnstring)
             cnHO.Open(" SELECT ItemCode,ItemName,isnull(Category,'') as Category,isnull(Manufacturer,'') as MnfName,isnull(Description,'') as Description,'No' AS BlnExpiry,isnull(PLUNo,tblitemmaster.itemid) as PLUNo,'' as HSNCODE,isnull(gstper,0) as VAT,isnull(gstper,0)/2 as CGSTTaxPer,isnull(gstper,0)/2 as SGSTTaxPer,isnull(gstper,0) as IGSTTaxPer,isnull(itemcessper,0) as CessPer,isnull(BatchCode,'') as BatchCode,'31-Dec-2050' as Expirydate,case when isnull(RateInclusive,0)=1 then 'Yes' else 'No' end as RateInclusive,case when isnull(RateInclusivePurchase,0)=1 then 'Yes' else 'No' end as RateInclusivePurchase,isnull(Qty,0) as QOH,isnull(tblstock.MRP,0) as MRP,	isnull(tblstock.Prate,0) as Prate,isnull(Crate,0) as Crate,isnull(tblstock.srate,0) as Srate1,isnull(tblstock.srate,0) as Srate2,isnull(tblstock.MRP,0) as Srate3,isnull(tblstock.MRP,0) as Srate4,isnull(tblstock.MRP,0) as Srate5 FROM tblCategories , tblItemMaster left outer join tblstock on tblitemmaster.itemid=tblstock.itemid where tblItemMaster.CategoryID = tblCategories.CategoryID ORDER BY ItemCode ")
@@ -724,7 +724,7 @@ Public Class frmdataImport
         Try
             ClearCompany()
             Dim StartupSqlCnstring As String
-            StartupSqlCnstring = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = cmbServer.Text, .InitialCatalog = "DCSSTARTUP"}).ConnectionString
+            StartupSqlCnstring = SettingsConnectionString(cmbServer.Text, "DCSSTARTUP")
             Dim cnStart As New sqlControl(StartupSqlCnstring)
             cnStart.Open("Select companyid,companycode,companyname From tblCompany where applicationid=" & Val(cboMigrationTYpe.ItemData(cboMigrationTYpe.SelectedIndex)) & " and clientid='" & txtClientID.Text.Replace("'", "''").ToString & "'")
             While Not cnStart.eof

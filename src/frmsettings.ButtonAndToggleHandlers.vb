@@ -168,7 +168,7 @@ Partial Public Class frmsettings
         Try
             ' The device list comes from the central registration database on ReportServerIP, not
             ' from the company database.
-            Dim cnstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.ReportServerIP, .InitialCatalog = "DB_NexeraConnectStartup"}).ConnectionString
+            Dim cnstring As String = SettingsConnectionString(My.Settings.ReportServerIP, "DB_NexeraConnectStartup")
             Dim rs As New sqlControl(cnstring)
             ' Quotes are doubled so the key and number stay inside their SQL literals. A
             ' blnauthorised of 0 is shown as WAITING, and any other value as REGD.
@@ -262,7 +262,7 @@ MyErrorHandler:
         ' identifier. String comparisons and file names use the quote-doubled literal above
         ' instead.
         Dim dbnameIdentifier As String = "[" & dbname.Replace("]", "]]") & "]"
-        Dim cnstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.ReportServerIP, .InitialCatalog = "DB_NexeraConnectStartup"}).ConnectionString
+        Dim cnstring As String = SettingsConnectionString(My.Settings.ReportServerIP, "DB_NexeraConnectStartup")
         Dim rs2 As New sqlControl(cnstring)
         Dim ID As Integer
         If tgsCloudSettings.Checked = True Then '' check mobile regd mobile number registerd for that cdkey or not
@@ -336,7 +336,7 @@ MyErrorHandler:
     Private Sub lstMobiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstMobiles.SelectedIndexChanged
         Dim uniqueIds As String = ""
         uniqueIds = lstMobiles.GetCheckedItemdata()
-        Dim cnstring As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.ReportServerIP, .InitialCatalog = "DB_NexeraConnectStartup"}).ConnectionString
+        Dim cnstring As String = SettingsConnectionString(My.Settings.ReportServerIP, "DB_NexeraConnectStartup")
         Dim rs1 As New sqlControl(cnstring)
         Dim i As Integer
         For i = 0 To lstMobiles.Items.Count - 1

@@ -31,7 +31,7 @@ Partial Public Class frmtransaction
     ''' Field initializers run when the form is constructed, so the company code and server name are
     ''' read once per form instance; later changes reach only forms created afterwards.
     ''' </summary>
-    Dim bsdata As New sqlControl((New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = mdlMain.DCSApp.CompanyCode}).ConnectionString)
+    Dim bsdata As New sqlControl(SettingsConnectionString(My.Settings.SQLServerName, mdlMain.DCSApp.CompanyCode))
     Dim BlnHeldBillForSave As Boolean = False
     Dim mConvertionTYpe As String = ""
     Dim SaveCount As Integer = 0

@@ -24,4 +24,11 @@ Partial Module mdlMain
         Return ""
     End Function
 
+    ''' <summary>
+    ''' The program's connection string, and so its login, for the given server and database.
+    ''' </summary>
+    Public Function SettingsConnectionString(ByVal strServer As String, ByVal strDatabase As String) As String
+        Return (New SqlClient.SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = strServer, .InitialCatalog = strDatabase}).ConnectionString
+    End Function
+
 End Module

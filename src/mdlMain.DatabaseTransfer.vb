@@ -85,7 +85,7 @@ Partial Module mdlMain
     ''' </summary>
     Public Sub Transferdatabase(ByVal cn As sqlControl, ByVal SRCDbName As String, ByVal DestDbName As String, ByVal DestDbpath As String)
         On Error GoTo l1
-        Dim str As String = (New SqlConnectionStringBuilder(My.Settings.ConnectionString) With {.DataSource = My.Settings.SQLServerName, .InitialCatalog = "dcsStartup"}).ConnectionString
+        Dim str As String = SettingsConnectionString(My.Settings.SQLServerName, "dcsStartup")
         Dim cnSource As New sqlControl(str)
         If DestDbpath = "" Then
             Dim sqlname As String = Replace(DCSApp.SqlServerName, "\\", "\")
