@@ -411,7 +411,7 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
-    Public Sub Counter_Bill_Settled_With_A_Discount_Posts_The_Discount_Not_The_Cash_Again()
+    Public Sub Counter_Bill_Settled_With_A_Discount_Posts_The_Discount_And_Stores_The_Bill_Total()
         Session.Login()
         Dim code = "CD" & Now.Ticks Mod 100000000, item = NewItem(code, "120")
         Dim bill = UI.Run(Function()
@@ -441,6 +441,18 @@ Public Class AccountsTests
                              End Function)
         ' Cash and discount together post the bill's 240.
         Assert.Equal(240.0, CDbl(Session.Scalar("select sum(AmountD) from tblVoucher where VchTypeID=102 and RefID=" & settled)))
+        ' The settlement stores the bill's total of 200, not the balance left.
+        Assert.Equal(200.0, CDbl(Session.Scalar("select TotalAmount from tblCashPaymentCounter where InvID=" & settled)))
+        ' Reopened, the cash typed again and saved, the settlement keeps its total.
+        UI.Run(Sub()
+                   LoadForm("", True, settled, False, 102, 102)
+                   Dim c = Application.OpenForms.OfType(Of frmCashCounter).Last
+                   c.ActiveControl = c.txtCashAmount
+                   c.txtCashAmount.Text = ""
+                   c.txtCashAmount.Text = "200"
+                   c.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal(200.0, CDbl(Session.Scalar("select TotalAmount from tblCashPaymentCounter where InvID=" & settled)))
         UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).ToList.ForEach(Sub(c) c.Close()))
         Dim said = UI.TakeMessages()
         Assert.True(said = "", said)
