@@ -17,8 +17,8 @@ Partial Public Class frmtransaction
                 MSTRhold = "Hold"
                 If CheckUserPermission(UserActivity.new_Entry, CStr(MVchTypeID) + "Key", False, "") = False Then MSTRhold = "NoSave"
             ElseIf InStr(MSTRhold, "Cancel", CompareMethod.Text) > 0 Then
-                ' A cancelled bill is stored as "Hold" without any permission check.
-                MSTRhold = "Hold"
+                ' A cancelled bill is stored as "Cancel" without any permission check.
+                MSTRhold = "Cancel"
             Else
                 MSTRhold = ""
                 ' Any other value clears the status. The permission checked is update in edit mode

@@ -724,4 +724,35 @@ Public Class SalesTests
                           End Function)
         Assert.Equal("2|20", line)
     End Sub
+
+    <Fact>
+    Public Sub Sale_Cancelled_In_Its_Window_Is_Stored_Cancelled_And_Gives_Its_Stock_Back()
+        Session.Login()
+        Dim code = "SX" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        UI.TakeMessages()
+        Save(UI.Run(Function()
+                        LoadForm("", False, 0, False, 1, 1)
+                        Dim w = Opened(Of frmtransaction)()
+                        Enter(w, code, "2")
+                        Return w
+                    End Function))
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id))
+        ' Reopened, it is cancelled with its Cancel button and the question answered Yes; the window then turns to a new bill.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        Dim f = UI.Run(Function()
+                           LoadForm("", True, inv, False, 1, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           w.btnCancel.PerformClick()
+                           Return w
+                       End Function)
+        For i = 1 To 120
+            If Val(UI.Run(Function() f.lblBalance.Text)) = 0 Then Exit For
+            Thread.Sleep(500)
+        Next
+        Assert.Equal("Are you sure you want to cancel this Voucher", UI.TakeMessages())
+        ' Stored cancelled, not held; its stock and accounts are gone.
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblSales where cancelled=1 and blnHold=0 and InvID=" & inv)))
+        Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+    End Sub
 End Class
