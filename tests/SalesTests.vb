@@ -14,7 +14,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
-    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False, Optional editTaxPer As Boolean = False) As Long
+    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False, Optional editTaxPer As Boolean = False, Optional partyDetails As Boolean = False) As Long
         Dim name = "ST " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
@@ -31,6 +31,7 @@ Public Class SalesTests
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYOFFER").Cells(admin).Value = offer
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BLNAPPLYGIFTVOUCHER").Cells(admin).Value = gift
                    v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnEditTaxPer").Cells(admin).Value = editTaxPer
+                   v.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "blnpartydetails").Cells(admin).Value = partyDetails
                    v.btnSave.Focus()
                    v.btnSave.PerformClick()
                End Sub)
@@ -754,5 +755,30 @@ Public Class SalesTests
         Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblSales where cancelled=1 and blnHold=0 and InvID=" & inv)))
         Assert.Equal(0D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
         Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblVoucher where VchTypeID=1 and RefID=" & inv)))
+    End Sub
+
+    <Fact>
+    Public Sub Customer_Created_From_The_Mobile_Number_Is_Entered_On_The_Application_Date()
+        Session.Login()
+        ' A sales type that shows the party details, the mobile number among them.
+        Dim vt = NewSalesType(False, 0, partyDetails:=True)
+        Dim mobile = "9" & (Now.Ticks Mod 1000000000).ToString("000000000")
+        UI.TakeMessages()
+        ' The general customer is chosen, a mobile number typed for it and the box left; the new customer is created.
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Run(Sub()
+                   LoadForm("", False, 0, False, vt, 1)
+                   Dim w = Opened(Of frmtransaction)()
+                   FocusTests.ClickAndType(w.txtpartySearch, "<GENERAL CUSTOMER>" & vbCr)
+                   FocusTests.ClickAndType(w.txtMobileNo, mobile)
+                   FocusTests.ClickAndType(w.txtSearch, "")
+               End Sub)
+        Try
+            Assert.Equal("This is a new customer do you want to create this customer now? ", UI.TakeMessages())
+            Assert.Equal(DCSApp.AppDate.Date, CDate(Session.Scalar("select Entrydate from tblLedger where MobileNo='" & mobile & "'")))
+        Finally
+            ' The new customer shares the general customer's alias, which other tests look up.
+            Session.Scalar("delete from tblLedger where MobileNo='" & mobile & "'")
+        End Try
     End Sub
 End Class
