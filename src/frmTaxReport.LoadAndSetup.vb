@@ -153,13 +153,12 @@ L0:
             VchtypeStr = " and vchTypeID in(" & VchtypeID & ") "
         End If
 
-        ' The branch depends on the text of StartDate. An omitted StartDate is the default Date,
-        ' whose text holds "00", so only the AsOnDate upper bound applies. Otherwise the range
-        ' runs from AsOnDate to StartDate in that order, formatted as dd/MMM/yyyy.
-        If InStr(1, StartDate.ToString, "00") > 1 Then
+        ' An omitted StartDate (the default Date) applies only the AsOnDate upper bound.
+        ' Otherwise the range runs from StartDate to AsOnDate, formatted as dd/MMM/yyyy.
+        If StartDate = Nothing Then
             DateCriteria = " and vchDate <='" & Format(AsOnDate, "dd/MMM/yyyy") & "'"
         Else
-            DateCriteria = " and vchDate between '" & Format(AsOnDate, "dd/MMM/yyyy") & "' and '" & Format(StartDate, "dd/MMM/yyyy") & "'"
+            DateCriteria = " and vchDate between '" & Format(StartDate, "dd/MMM/yyyy") & "' and '" & Format(AsOnDate, "dd/MMM/yyyy") & "'"
         End If
         ' Every lowercase "and" in strCCIDsql is removed so the fragment can follow WHERE
         ' directly. " AND " is then added to join it to the next condition.
