@@ -546,13 +546,13 @@ Partial Public Class frmTaxReport
 
                 R11 = Nothing
                 R11 = New sqlControl
-                ' Second loop: one "Credit Note" row per return voucher type. The notes are
-                ' counted in this loop without the cancelled ones, which are counted separately
-                ' below.
+                ' Second loop: one "Credit Note" row per return voucher type. As in the first
+                ' loop, the notes are counted once each, cancelled ones included, and the
+                ' cancelled ones are then counted on their own into the Cancelled column.
                 R11.Open("Select ParentID,VchtypeID From tblVchtype as s Where parentid=3 " & chkVchtype)
                 While Not R11.eof
                     If R11("ParentID") = 3 Then
-                        Str = "Select Count(s.invno) as invcount,min(s.invid) as mininvid,max(s.invid) as maxinvid From tblsales as sales, tblSales as s, tblSalesItem as si, tblStates as st, tblLedger as l, tblVchtype as v Where v.vchtypeid=s.vchtypeid and s.invid=si.invid and s.stateid=st.stateid and s.LedgerId=l.lid and v.ParentID=3 and s.Vchtypeid=" & R11("VchtypeID") & ChkCostCentre & " and s.InvID=sales.invid and isnull(s.cancelled,0)=0 and s.InvDate Between '" & Format(dtpfrom.Value, "dd-MMM-yyyy") & "' and '" & Format(dtpto.Value, "dd-MMM-yyyy") & "' "
+                        Str = "Select Count(distinct s.invid) as invcount,min(s.invid) as mininvid,max(s.invid) as maxinvid From tblsales as sales, tblSales as s, tblSalesItem as si, tblStates as st, tblLedger as l, tblVchtype as v Where v.vchtypeid=s.vchtypeid and s.invid=si.invid and s.stateid=st.stateid and s.LedgerId=l.lid and v.ParentID=3 and s.Vchtypeid=" & R11("VchtypeID") & ChkCostCentre & " and s.InvID=sales.invid and s.InvDate Between '" & Format(dtpfrom.Value, "dd-MMM-yyyy") & "' and '" & Format(dtpto.Value, "dd-MMM-yyyy") & "' "
                         R = Nothing
                         R = New sqlControl
                         R.Open(Str)
@@ -566,7 +566,7 @@ Partial Public Class frmTaxReport
                             End If
                         End If
 
-                        Str = "Select Count(s.invno) as CancelledInvCount From tblsales as sales, tblSales as s, tblSalesItem as si, tblStates as st, tblLedger as l, tblVchtype as v Where v.vchtypeid=s.vchtypeid and s.invid=si.invid and s.stateid=st.stateid and s.LedgerId=l.lid and v.ParentID=3 and s.Vchtypeid=" & R11("VchtypeID") & ChkCostCentre & " and s.InvID=sales.invid and isnull(s.cancelled,0)=1 and s.InvDate Between '" & Format(dtpfrom.Value, "dd-MMM-yyyy") & "' and '" & Format(dtpto.Value, "dd-MMM-yyyy") & "' "
+                        Str = "Select Count(distinct s.invid) as CancelledInvCount From tblsales as sales, tblSales as s, tblSalesItem as si, tblStates as st, tblLedger as l, tblVchtype as v Where v.vchtypeid=s.vchtypeid and s.invid=si.invid and s.stateid=st.stateid and s.LedgerId=l.lid and v.ParentID=3 and s.Vchtypeid=" & R11("VchtypeID") & ChkCostCentre & " and s.InvID=sales.invid and isnull(s.cancelled,0)=1 and s.InvDate Between '" & Format(dtpfrom.Value, "dd-MMM-yyyy") & "' and '" & Format(dtpto.Value, "dd-MMM-yyyy") & "' "
                         R = Nothing
                         R = New sqlControl
                         R.Open(Str)

@@ -111,6 +111,81 @@ Public Class ReportsTests
         Assert.Contains(grids("TaxSplitHSN"), Function(r) r("InvNo") & "" = mInvNo)
     End Sub
 
+    ' A sales return (credit note) type of its own in touch mode (whose window's F7 marks a note cancelled), made in the Voucher Type window; its id.
+    Private Shared Function NewReturnType() As Long
+        Dim name = "CN " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim v = Mdi.MdiChildren.OfType(Of frmVouchertype).Last
+                   v.txtVchType.Text = name
+                   v.cboParentVchType.Focus()
+                   v.cboParentVchType.SelectItem(3)
+                   v.chkTouchMode.Checked = True
+                   v.cboTaxMode.SelectItem(1)
+                   v.btnSave.Focus()
+                   v.btnSave.PerformClick()
+               End Sub)
+        Return CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
+    End Function
+
+    ' A credit note of that type on the day, one line of each item code, saved; its InvID. Cancelled (reopened, Cancel) when asked.
+    Private Shared Function CreditNote(type As Long, day As Date, codes As String(), cancel As Boolean) As Long
+        UI.OnDialog = Sub(d) CType(d, frmcashDesk).btnSave.PerformClick()
+        Dim t = UI.Run(Function()
+                           LoadForm("", False, 0, False, type, 3)
+                           Dim w = Mdi.MdiChildren.OfType(Of frmTouchEntry).Last
+                           w.dtpVchDate.Value = day
+                           For Each c In codes
+                               w.txtSearch.Text = c
+                               w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           Next
+                           Return w.SaveThisTransaction()
+                       End Function)
+        Assert.True(t.Wait(60000) AndAlso t.Result = "", "save: " & UI.TakeMessages())
+        Dim inv = CLng(Session.Scalar("select max(InvID) from tblSales where VchTypeID=" & type))
+        If cancel Then
+            UI.Answers.Enqueue(DialogResult.Yes)
+            UI.Run(Sub()
+                       LoadForm("", True, inv, False, type, 3)
+                       ' F7, as the cashier cancels.
+                       GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Mdi.MdiChildren.OfType(Of frmTouchEntry).Last, {New KeyEventArgs(Keys.F7)})
+                   End Sub)
+            Assert.Equal("Are you sure you want to cancel this Voucher", UI.TakeMessages())
+            Assert.Equal("1 " & codes.Length, CStr(Session.Scalar("select cast(Cancelled as varchar) + ' ' + (select cast(count(*) as varchar) from tblSalesItem where InvID=" & inv & ") from tblSales where InvID=" & inv)))
+        End If
+        Return inv
+    End Function
+
+    <Fact>
+    Public Sub Gstr1_Document_Summary_Counts_Credit_Notes_Once_Each_With_Their_Cancelled_Ones()
+        Session.Login()
+        Dim code = "CN" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        NewItem(code & "A", "100")
+        NewItem(code & "B", "100")
+        Dim day = RunDay(13)
+        ' One return type with a credit note of two lines, another with only a cancelled note.
+        Dim kept = NewReturnType(), gone = NewReturnType()
+        Dim two = CreditNote(kept, day, {code & "A", code & "B"}, False)
+        Dim cancelled = CreditNote(gone, day, {code & "A"}, True)
+        UI.TakeMessages()
+        Dim docs = UI.Run(Function()
+                              LoadForm("GSTREPORT", False, 0)
+                              Dim t = Mdi.MdiChildren.OfType(Of frmTaxReport).Last
+                              t.dtpfrom.Value = day : t.dtpto.Value = day
+                              For i = 0 To t.LstVchtype.Items.Count - 1
+                                  t.LstVchtype.SetItemChecked(i, {kept, gone}.Contains(t.LstVchtype.ItemData(i)))
+                              Next
+                              t.RefreshAccountingVoucher("GSTR1 REPORT")
+                              Dim got = Rows(t.dvgDocs)
+                              t.Close()
+                              Return got
+                          End Function)
+        Assert.Equal("", UI.TakeMessages())
+        Dim no = Function(inv As Long) CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+        Dim shown = docs.Select(Function(r) String.Join("|", r("Nature of Document"), r("Sr. No. From"), r("Sr. No. To"), r("Total Number"), r("Cancelled")))
+        Assert.Equal({"Credit Note|" & no(two) & "|" & no(two) & "|1|0", "Credit Note|" & no(cancelled) & "|" & no(cancelled) & "|1|1"}, shown)
+    End Sub
+
     ' The report as plain paper: the designer opens when it has no layout yet, else the viewer.
     Private Shared Function PlainPaper(report As String) As Form
         Return UI.Run(Function()
