@@ -186,6 +186,26 @@ Public Class ReportsTests
         Assert.Equal({"Credit Note|" & no(two) & "|" & no(two) & "|1|0", "Credit Note|" & no(cancelled) & "|" & no(cancelled) & "|1|1"}, shown)
     End Sub
 
+    <Fact>
+    Public Sub Integrity_Check_Finds_A_Sale_Whose_Stock_History_Differs_From_Its_Lines()
+        Session.Login()
+        Dim code = "IC" & Guid.NewGuid.ToString("N").Substring(0, 8), id = NewItem(code, "100")
+        Dim t = UI.Run(Function()
+                           LoadForm("", False, 0, False, 1, 1)
+                           Dim w = Mdi.MdiChildren.OfType(Of frmtransaction).Last
+                           Enter(w, code, "2")
+                           Return w.SaveThisTransaction()
+                       End Function)
+        Assert.True(t.Wait(60000) AndAlso t.Result = "", "save: " & UI.TakeMessages())
+        Dim inv = CInt(Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id))
+        Dim check = Function() UI.Run(Function() {CheckIntegrityofInvAmount(inv, 1, 1, "Stock"), CheckIntegrityofInvAmount(inv, 1, 1, "Both")})
+        Assert.Equal({1, 1}, check())
+        ' The history takes 5 out where the bill's line sold 2.
+        Call New sqlControl().Execute("update tblItemHistory set QtyOut=5 where VchTypeID=1 and RefId=" & inv)
+        Assert.Equal({0, 0}, check())
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
     ' The report as plain paper: the designer opens when it has no layout yet, else the viewer.
     Private Shared Function PlainPaper(report As String) As Form
         Return UI.Run(Function()
