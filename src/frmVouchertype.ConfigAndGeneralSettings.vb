@@ -263,9 +263,9 @@ Partial Public Class frmVouchertype
                 DvgGeneralSetting.Rows.Add(RsGeneralSettings("SettingsName"), RsGeneralSettings("SettingsDescription"))
                 RsGeneralSettings.MoveNext()
             Loop
-            ' RowCount - 2 leaves out the last row, the new-row placeholder that exists while
-            ' AllowUserToAddRows is on; adding is turned off only after this loop.
-            For i = 0 To DvgGeneralSetting.RowCount - 2
+            ' The last row is left out only while AllowUserToAddRows is on (the first load; adding
+            ' is turned off after this loop): it is then the new-row placeholder, not a setting.
+            For i = 0 To DvgGeneralSetting.RowCount - If(DvgGeneralSetting.AllowUserToAddRows, 2, 1)
                 For j = 2 To DvgGeneralSetting.ColumnCount - 1
                     Dim UserID As Integer = DvgGeneralSetting.Columns(j).Tag.ToString
                     ' One query runs per cell, so round trips grow as setting rows times group

@@ -62,4 +62,31 @@ Public Class VoucherTypeTests
             cn.Execute("Delete From tblSales Where VchTypeID=" & id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Voucher_Type_Whose_Parent_Is_Picked_Again_Keeps_The_Parents_Last_Setting()
+        Session.Login()
+        UI.TakeMessages()
+        Dim name = "VT " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        ' Sales' last setting by description, as the window lists them; the demo data has it on for the admin group.
+        Dim last = CStr(Session.Scalar("Select Top 1 SettingsName From tblvchtypeGenSettings Where VchTypeID=1 And UserID=1 Order By SettingsDescription Desc"))
+        Assert.True(CBool(Session.Scalar("Select blnEnabled From tblvchtypeGenSettings Where VchTypeID=1 And UserID=1 And SettingsName='" & last & "'")))
+        Dim shown = UI.Run(Function()
+                               LoadForm("VOUCHERTYPE", False, 0)
+                               Dim w = Window()
+                               w.txtVchType.Text = name
+                               ' Purchase first, then Sales: the settings are loaded again for Sales.
+                               w.cboParentVchType.Focus()
+                               w.cboParentVchType.SelectItem(2)
+                               w.cboParentVchType.SelectItem(1)
+                               Dim admin = w.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = 1).Index
+                               Dim v = w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = last).Cells(admin).Value
+                               w.btnSave.Focus()
+                               w.btnSave.PerformClick()
+                               Return CBool(If(v, False))
+                           End Function)
+        Assert.True(shown)
+        Dim id = CInt(Session.Scalar("Select VchTypeID From tblVchType Where VchType='" & name & "'"))
+        Assert.True(CBool(Session.Scalar("Select blnEnabled From tblvchtypeGenSettings Where VchTypeID=" & id & " And UserID=1 And SettingsName='" & last & "'")))
+    End Sub
 End Class
