@@ -353,7 +353,7 @@ Partial Public Class frmExplorer
                 gStrAnalysisMenu(3) = Trim("Item Analysis")
             End If
             If CheckUserPermission(UserActivity.DisplayWindow, "GiftVoucherView", True, "") And SoftwareFEatures.CustomerOffer Then
-                gStrAnalysisMenu(8) = Trim("GiftVoucherView")
+                gStrAnalysisMenu(9) = Trim("GiftVoucherView")
             End If
             If CheckUserPermission(UserActivity.DisplayWindow, "Item View", True, "") Then
                 gStrAnalysisMenu(4) = Trim("Item View")

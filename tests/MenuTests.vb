@@ -172,4 +172,14 @@ Public Class MenuTests
                End Sub)
         Assert.Equal(before + 1, CInt(Session.Scalar("select count(*) from tblCurrencyDetail where CurrencyID=2 and Conversion=22.5")))
     End Sub
+
+    <Fact>
+    Public Sub Analysis_Menu_Lists_The_Gift_Voucher_View_Beside_The_DashBoard()
+        Session.Login()
+        ' Admin may open both; the gift voucher view needs the customer offers of the software version.
+        Assert.True(SoftwareFEatures.CustomerOffer)
+        Dim items = UI.Run(Function() MainMenu("Analysis").DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text).ToList)
+        Assert.Contains("DashBoard", items)
+        Assert.Contains("GiftVoucherView", items)
+    End Sub
 End Class
