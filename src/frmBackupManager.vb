@@ -149,6 +149,8 @@ Public Class frmBackupManager
             dgvSettings.DataBindings.Clear()
             dgvSettings.DataSource = Nothing
             dgvSettings.Rows.Clear()
+            cmbBackupDatabase.Items.Clear()
+            cmbRestoreDatabase.Items.Clear()
 
             dgvSettings.AllowUserToAddRows = False
             dgvSettings.ReadOnly = False

@@ -99,6 +99,21 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub The_Backup_Window_Opened_Again_Lists_Each_Company_Once()
+        Session.Login()
+        Dim lists = UI.Run(Function()
+                               ' The Tools menu's Backup Database loads its window each time it opens it; here twice.
+                               Using b As New frmBackupManager
+                                   b.LoadWindow(frmBackupManager.BackupRestore.Backup, DCSApp.CompanyCode)
+                                   b.LoadWindow(frmBackupManager.BackupRestore.Backup, DCSApp.CompanyCode)
+                                   Return {b.cmbBackupDatabase.Items.Count, b.cmbRestoreDatabase.Items.Count}
+                               End Using
+                           End Function)
+        Dim companies = CInt(Session.Scalar("Select Count(*) From dcsStartup.dbo.tblCompany Where ApplicationID=101 And CompanyCode<>''"))
+        Assert.Equal({companies, companies}, lists)
+    End Sub
+
+    <Fact>
     Public Sub A_Company_Created_Is_Listed_And_Opens_And_A_Taken_Code_Is_Refused()
         Session.Login()
         Dim home = DCSApp.CompanyCode
