@@ -111,23 +111,6 @@ Public Class ReportsTests
         Assert.Contains(grids("TaxSplitHSN"), Function(r) r("InvNo") & "" = mInvNo)
     End Sub
 
-    ' A sales return (credit note) type of its own in touch mode (whose window's F7 marks a note cancelled), made in the Voucher Type window; its id.
-    Private Shared Function NewReturnType() As Long
-        Dim name = "CN " & Guid.NewGuid.ToString("N").Substring(0, 8)
-        UI.Run(Sub()
-                   LoadForm("VOUCHERTYPE", False, 0)
-                   Dim v = Mdi.MdiChildren.OfType(Of frmVouchertype).Last
-                   v.txtVchType.Text = name
-                   v.cboParentVchType.Focus()
-                   v.cboParentVchType.SelectItem(3)
-                   v.chkTouchMode.Checked = True
-                   v.cboTaxMode.SelectItem(1)
-                   v.btnSave.Focus()
-                   v.btnSave.PerformClick()
-               End Sub)
-        Return CLng(Session.Scalar("select VchTypeID from tblVchType where VchType='" & name & "'"))
-    End Function
-
     ' A credit note of that type on the day, one line of each item code, saved; its InvID. Cancelled (reopened, Cancel) when asked.
     Private Shared Function CreditNote(type As Long, day As Date, codes As String(), cancel As Boolean) As Long
         UI.OnDialog = Sub(d) CType(d, frmcashDesk).btnSave.PerformClick()
@@ -163,8 +146,8 @@ Public Class ReportsTests
         NewItem(code & "A", "100")
         NewItem(code & "B", "100")
         Dim day = RunDay(13)
-        ' One return type with a credit note of two lines, another with only a cancelled note.
-        Dim kept = NewReturnType(), gone = NewReturnType()
+        ' One return type with a credit note of two lines, another with only a cancelled note; touch-mode types, whose window's F7 marks a note cancelled.
+        Dim kept = SalesTests.NewSalesType(True, 0, parent:=3), gone = SalesTests.NewSalesType(True, 0, parent:=3)
         Dim two = CreditNote(kept, day, {code & "A", code & "B"}, False)
         Dim cancelled = CreditNote(gone, day, {code & "A"}, True)
         UI.TakeMessages()

@@ -13,15 +13,15 @@ Public Class SalesTests
         Assert.Equal("", t.Result)
     End Sub
 
-    ''' <summary>A sales voucher type made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
-    Private Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False, Optional editTaxPer As Boolean = False, Optional partyDetails As Boolean = False) As Long
+    ''' <summary>A sales voucher type (or, with parent 3, a sales return type) made in the Voucher Type window, in touch mode or not, with a round-off mode; its id.</summary>
+    Friend Shared Function NewSalesType(touch As Boolean, roundOff As Integer, Optional preview As Boolean = False, Optional offer As Boolean = False, Optional gift As Boolean = False, Optional editTaxPer As Boolean = False, Optional partyDetails As Boolean = False, Optional parent As Integer = 1) As Long
         Dim name = "ST " & Now.Ticks Mod 100000000
         UI.Run(Sub()
                    LoadForm("VOUCHERTYPE", False, 0)
                    Dim v = Opened(Of frmVouchertype)()
                    v.txtVchType.Text = name
                    v.cboParentVchType.Focus()
-                   v.cboParentVchType.SelectItem(1)
+                   v.cboParentVchType.SelectItem(parent)
                    v.chkTouchMode.Checked = touch
                    v.cboRoundoff.SelectedIndex = roundOff
                    ' GST (tax mode 1): the window offers the tax modes by their sort order, where another test's new mode may come first.
