@@ -32,6 +32,11 @@ Partial Public Class frmVouchertype
 
             ' Each linked list is loaded from tblVchType by ParentID; type 1, for example, takes
             ' delivery notes from 5, quotations from 18, orders from 14 and returns from 3.
+            ' The lists are reset to visible before the Select below hides some of them, so a
+            ' list hidden for an earlier parent type does not stay hidden.
+            LstDeliveryNote.Visible = True
+            LstQuotationVoucherType.Visible = True
+            LstOrderVoucherType.Visible = True
             Select Case IntPVchTypeId
                 Case 1
                     loadcontrol(LstDeliveryNote, "Select VCHTYPEid,vCHTYPE from tblVchType  where  ParentID  in (5)   order  by VchType", False, False, True, False)
@@ -45,8 +50,8 @@ Partial Public Class frmVouchertype
                     ' For type 2 the quotation list is emptied rather than loaded.
                     LstQuotationVoucherType.Items.Clear()
                 Case 5
-                    ' The cases here only hide the linked lists; none of them sets a list visible
-                    ' again.
+                    ' The cases here only hide the linked lists; they are set visible again above
+                    ' the Select.
                     LstDeliveryNote.Visible = False
                     loadcontrol(LstQuotationVoucherType, "Select VCHTYPEid,vCHTYPE from tblVchType  where  ParentID  in (18)   order  by VchType", False, False, True, False)
                     loadcontrol(LstOrderVoucherType, "Select VCHTYPEid,vCHTYPE from tblVchType  where  ParentID  in (14)   order  by VchType", False, False, True, False)

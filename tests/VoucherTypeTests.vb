@@ -75,10 +75,14 @@ Public Class VoucherTypeTests
                                LoadForm("VOUCHERTYPE", False, 0)
                                Dim w = Window()
                                w.txtVchType.Text = name
-                               ' Purchase first, then Sales: the settings are loaded again for Sales.
+                               ' Delivery note and Purchase first, then Sales: the settings are loaded again for Sales.
                                w.cboParentVchType.Focus()
+                               w.cboParentVchType.SelectItem(5)
                                w.cboParentVchType.SelectItem(2)
                                w.cboParentVchType.SelectItem(1)
+                               ' The delivery note list the delivery note type hid is shown again for Sales.
+                               w.btnConnectedVouchers.PerformClick()
+                               Assert.True(w.LstDeliveryNote.Visible)
                                Dim admin = w.DvgGeneralSetting.Columns.Cast(Of DataGridViewColumn).First(Function(c) Val(c.Tag & "") = 1).Index
                                Dim v = w.DvgGeneralSetting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = last).Cells(admin).Value
                                w.btnSave.Focus()
