@@ -41,6 +41,14 @@ Partial Public Class frmHsnCode
                     dgvTaxDetails.Focus()
                     Exit Sub
                 End If
+                ' A clash is refused here, before the old details are deleted and the code is
+                ' written, so a refused save leaves the stored code as it was.
+                If CheckDuplicateHSNTAXCLASS(Val(txtHSNCode.Tag.ToString), Replace(txtHSNCode.Text.ToString, "'", "''") & Replace(txtHSNDescription.Text.ToString, "'", "''"), Val(dgvTaxDetails.Item("TaxClass", I).Tag), MblnEditMode) = True Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox("Hsncode and Taxclass is exists.[" & Replace(txtHSNCode.Text.ToString, "'", "''") & " and " & dgvTaxDetails.Item("TaxClass", I).Value & " ] " & cn.Exception)
+                    cboTaxClass.Focus()
+                    Exit Sub
+                End If
             Next
             If MblnEditMode = True Then
                 ''<<Save Mode>> 

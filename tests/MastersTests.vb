@@ -215,6 +215,18 @@ Public Class MastersTests
         Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblHSNCodeDetail where HSNID=" & CLng(id))))
         Assert.Equal(code & " - Paddy", Session.Scalar("select HSNCodeUnique from tblHsnCode where HSNID=" & CLng(id)))
         Assert.Equal("", UI.TakeMessages())
+        ' An older code with the same tax class on its header: renamed to it, the code is refused and keeps what it had.
+        Dim other = CLng(Session.Scalar("select isnull(max(HSNID),0)+1 from tblHsnCode"))
+        Dim cn As New sqlControl
+        cn.Execute("insert into tblHsnCode (HSNID,HSNCODE,HSNDECRIPTION,HSNCodeUnique,TaxClassID,StockOrService) values (" & other & ",'" & code & "','Bran','" & code & " - Bran'," & CLng(Session.Scalar("select TaxClassID from tblHSNCodeDetail where HSNID=" & CLng(id))) & ",'Stock')")
+        f = Open(Of frmHsnCode)("HSNCode", CLng(id))
+        UI.Run(Sub()
+                   f.txtHSNDescription.Text = "Bran"
+                   f.cmdSave.PerformClick()
+               End Sub)
+        Assert.StartsWith("Hsncode and Taxclass is exists.", UI.TakeMessages())
+        Assert.Equal(1, CInt(Session.Scalar("select count(*) from tblHSNCodeDetail where HSNID=" & CLng(id))))
+        Assert.Equal(code & " - Paddy", Session.Scalar("select HSNCodeUnique from tblHsnCode where HSNID=" & CLng(id)))
     End Sub
 
     <Fact>
