@@ -275,7 +275,7 @@ Partial Public Class frmEmployee
                     txtEnrollment.Text = rs.fields("EnrollNo")
                     txtFathersName.Text = rs.fields("NameOfFather")
                     txtGpfAccNo.Text = rs.fields("GPFAccNo")
-                    txtGroupInsSchedNo.Text = rs.fields("GSLIAccNo")
+                    txtGroupInsSchedNo.Text = rs.fields("GISAccNo")
                     txtGSLIAccNo.Text = rs.fields("GSLIAccNo")
                     txtIncentives.Text = rs.fields("IncentivePer")
                     txtInsuranceCompany.Text = rs.fields("InsCompany")

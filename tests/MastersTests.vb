@@ -308,11 +308,19 @@ Public Class MastersTests
     Public Sub Employee_Saves_And_Its_Code_Is_Unique()
         Session.Login()
         Dim code = "E" & Now.Ticks Mod 100000000
+        ' An employee needs a category; a new company has none.
+        Dim c = Open(Of frmEmployeeCategory)("EmployeeCategory")
+        UI.Run(Sub()
+                   c.txtCategory.Text = code
+                   c.btnSave.PerformClick()
+               End Sub)
         Dim f = Open(Of frmEmployee)("Employee")
         UI.Run(Sub()
                    f.txtName.Text = "Ravi " & code
                    f.txtEmpCode.Text = code
                    f.tgsSalesMan.Checked = True
+                   f.txtGroupInsSchedNo.Text = "4411"
+                   f.txtGSLIAccNo.Text = "7722"
                    f.btnSave.PerformClick()
                End Sub)
         Dim id = Session.Scalar("select EmpID from tblEmployee where blnSalesStaff=1 and EmpCode='" & code & "'")
@@ -327,10 +335,12 @@ Public Class MastersTests
         UI.Run(Sub()
                    Assert.Equal("Ravi " & code, f.txtName.Text)
                    Assert.True(f.tgsSalesMan.Checked)
+                   Assert.Equal("4411", f.txtGroupInsSchedNo.Text)
                    f.txtPhone.Text = "98470"
                    f.btnSave.PerformClick()
                End Sub)
         Assert.Equal("98470", Session.Scalar("select PhNo from tblEmployee where EmpID=" & CLng(id)))
+        Assert.Equal("4411", Session.Scalar("select GISAccNo from tblEmployee where EmpID=" & CLng(id)))
         Assert.Equal("", UI.TakeMessages())
     End Sub
 
