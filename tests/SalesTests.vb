@@ -206,6 +206,8 @@ Public Class SalesTests
         Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
         Assert.Equal(vt, CLng(Session.Scalar("select VchTypeID from tblSales where InvID=" & inv)))
         Assert.Equal(120D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        ' The bill type the window starts with (its first) is stored with the bill.
+        Assert.Equal("Regular Sales", CStr(Session.Scalar("select BillType from tblSales where InvID=" & inv)))
         Assert.Equal(-2D, CDec(Session.Scalar("select Qty from tblItemStock where ItemID=" & id)))
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
