@@ -357,6 +357,9 @@ Partial Public Class frmCashCounter
                 Call GetInvidsandInvNos(strInvoiceIDs, strInvoice)
                 rs.Execute("Delete from tblvoucher where refid=" & LngID & " and vchtypeID=" & mytrans.MVchTypeID)
                 rs.Execute("Update tblsales set blnCashpaid = 0 where cast(Invid as Varchar(100)) in (" & strInvoiceIDs & ")")
+                rs.AddParam("@InvID", LngID)
+                rs.Execute("Delete from tblCashPaymentCounter where InvID=@InvID")
+                LoadWindow(False, 0, MVchTypeID, MParentVchTypeID)
             End If
         Catch ex As Exception
 

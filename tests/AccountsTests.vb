@@ -404,6 +404,7 @@ Public Class AccountsTests
         Assert.Equal("Are you sure you want to delete this voucher", UI.TakeMessages())
         Assert.Equal(0.0, Posted(settled, 102, Cash))
         Assert.Equal("0", Session.Scalar("select cast(blnCashPaid as varchar(5)) from tblSales where InvID=" & inv))
+        Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblCashPaymentCounter where InvID=" & settled)))
         ' Closed apart from its opening: Mono sends a window closed in the turn that showed it that turn's pending messages.
         UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).ToList.ForEach(Sub(c) c.Close()))
         Dim said = UI.TakeMessages()
