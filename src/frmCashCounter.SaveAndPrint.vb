@@ -39,6 +39,7 @@ Partial Public Class frmCashCounter
                 If MlngVochID = 0 Then
                     MlngVochID = GetMaxID("tblCashPaymentCounter", "InvID", "")
                     txtVchNo.Tag = MlngVochID
+                    MblnEditMode = False
                 End If
             Else
                 MlngVochID = GetMaxID("tblCashPaymentCounter", "InvID", "")

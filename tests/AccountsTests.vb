@@ -405,6 +405,31 @@ Public Class AccountsTests
         Assert.Equal(0.0, Posted(settled, 102, Cash))
         Assert.Equal("0", Session.Scalar("select cast(blnCashPaid as varchar(5)) from tblSales where InvID=" & inv))
         Assert.Equal(0, CInt(Session.Scalar("select count(*) from tblCashPaymentCounter where InvID=" & settled)))
+        ' Reopened by its number once it is gone, nothing loads and the settlement has no id. The day set and the bill's cost centre
+        ' picked again after another (one made in the Cost Centre window) list the bill; chosen and settled, it is stored as a settlement of its own.
+        UI.Run(Sub()
+                   LoadForm("CostCentre", False, 0)
+                   Dim k = Opened(Of frmCostCentre)()
+                   k.TxtCostCentre.Text = code & "K"
+                   k.cmdSave.PerformClick()
+               End Sub)
+        Dim other = Session.Scalar("select CCID from tblCostCentre where CCName='" & code & "K'")
+        UI.Run(Sub()
+                   LoadForm("", True, settled, False, 102, 102)
+                   Dim c = Application.OpenForms.OfType(Of frmCashCounter).Last
+                   c.cmbPrintScheme1.SelectedIndex = 0
+                   c.dtpVchDate.Value = DCSApp.AppDate
+                   c.cboCostCentre.SelectItem(other)
+                   c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
+                   c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+                   GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+                   Assert.Equal("240", c.lblTotalAmount.Text)
+                   c.ActiveControl = c.txtCashAmount
+                   c.txtCashAmount.Text = "240"
+                   c.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal("1", Session.Scalar("select cast(blnCashPaid as varchar(5)) from tblSales where InvID=" & inv))
+        Assert.Equal("240|240", Session.Scalar("select cast(SalesTotal as varchar(20)) + '|' + cast(CashAmount as varchar(20)) from tblCashPaymentCounter where InvIDs='" & inv & "'"))
         ' Closed apart from its opening: Mono sends a window closed in the turn that showed it that turn's pending messages.
         UI.Run(Sub() Application.OpenForms.OfType(Of frmCashCounter).ToList.ForEach(Sub(c) c.Close()))
         Dim said = UI.TakeMessages()
