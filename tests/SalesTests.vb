@@ -729,6 +729,43 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Order_With_The_Same_Line_Twice_Pulled_Into_A_Sale_Keeps_Its_Flood_Cess_Percent()
+        Session.Login()
+        Dim code = "SF" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim vt = NewSalesType(False, 0)
+        Call New sqlControl().Execute("update tblVchType set OrderVchTypeIds='14' where VchTypeID=" & vt)
+        ' One sales order holding the line 1 x 100 less 10 twice, each at 1% flood cess.
+        Save(UI.Run(Function()
+                        LoadForm("", False, 0, False, 14, 14)
+                        Dim w = Opened(Of frmtransaction)()
+                        For n = 1 To 2
+                            w.txtSearch.Text = code
+                            w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                            w.txtQty.Text = "1" : w.txtItemDiscAmount.Text = "10"
+                            w.btnFill.PerformClick()
+                        Next
+                        Return w
+                    End Function))
+        Dim order = CStr(Session.Scalar("select max(InvId) from tblOrderItem where ItemId=" & id))
+        Call New sqlControl().Execute("update tblOrderItem set IFloodCessPer=1 where InvId=" & order)
+        UI.TakeMessages()
+        ' The sale's settings panel opens its list of the orders to pull in; this one is ticked.
+        Dim line = UI.Run(Function()
+                              LoadForm("", False, 0, False, vt, 1)
+                              Dim w = Opened(Of frmtransaction)()
+                              w.btnsettings.PerformClick()
+                              w.btnConvert.PerformClick()
+                              w.btnOrder.PerformClick()
+                              For Each r As DataGridViewRow In w.DGVBillSearch.Rows
+                                  If r.Cells(0).Value & "" = order Then r.Cells("Processed").Value = True : w.DGVBillSearch.CurrentCell = r.Cells(1)
+                              Next
+                              w.btnOKHold.PerformClick()
+                              Return Val(w.DGVItem(7, 0).Value) & "|" & Val(w.DGVItem(31, 0).Value) & UI.TakeMessages()
+                          End Function)
+        Assert.Equal("2|1", line)
+    End Sub
+
+    <Fact>
     Public Sub Sale_Cancelled_In_Its_Window_Is_Stored_Cancelled_And_Gives_Its_Stock_Back()
         Session.Login()
         Dim code = "SX" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
