@@ -729,7 +729,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub Order_With_The_Same_Line_Twice_Pulled_Into_A_Sale_Keeps_Its_Flood_Cess_Percent()
+    Public Sub Order_With_The_Same_Line_Twice_Pulled_Into_A_Sale_Adds_Up_Its_Item_Discounts_At_One_Flood_Cess_Percent()
         Session.Login()
         Dim code = "SF" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
         Dim vt = NewSalesType(False, 0)
@@ -760,9 +760,9 @@ Public Class SalesTests
                                   If r.Cells(0).Value & "" = order Then r.Cells("Processed").Value = True : w.DGVBillSearch.CurrentCell = r.Cells(1)
                               Next
                               w.btnOKHold.PerformClick()
-                              Return Val(w.DGVItem(7, 0).Value) & "|" & Val(w.DGVItem(31, 0).Value) & UI.TakeMessages()
+                              Return Val(w.DGVItem(7, 0).Value) & "|" & Val(w.DGVItem(15, 0).Value) & "|" & Val(w.DGVItem(31, 0).Value) & UI.TakeMessages()
                           End Function)
-        Assert.Equal("2|1", line)
+        Assert.Equal("2|20|1", line)
     End Sub
 
     <Fact>
