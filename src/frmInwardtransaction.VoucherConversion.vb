@@ -78,14 +78,14 @@ Partial Public Class frmInwardtransaction
                 dgv.SetValue(14, IIf(IsDBNull(cn("SGSTTotal")), "0.00", cn("SGSTTotal")))
                 dgv.SetValue(15, IIf(IsDBNull(cn("IGSTTotal")), "0.00", cn("IGSTTotal")))
                 dgv.SetValue(20, IIf(IsDBNull(cn("NetAmount")), "0.00", cn("NetAmount")))
-                txtOtherExpense.Text = cn("OtherExpense")
-                txtNarration.Text = cn("UserNarration")
-                txtDiscper.Text = cn("DiscPer")
-                txtDiscAmount.Text = cn("Discount")
-                txtCashDiscount.Text = cn("CashDiscount")
-                txtRoundOff.Text = cn("RoundOFF")
-                lblBalance.Text = cn("NetAmount")
-                txtCashDiscount.Text = cn("CashDiscount")
+                txtOtherExpense.Text = IIf(IsDBNull(cn("OtherExpense")), "0.00", cn("OtherExpense"))
+                txtNarration.Text = IIf(IsDBNull(cn("UserNarration")), "", cn("UserNarration"))
+                txtDiscper.Text = IIf(IsDBNull(cn("DiscPer")), "0.00", cn("DiscPer"))
+                txtDiscAmount.Text = IIf(IsDBNull(cn("Discount")), "0.00", cn("Discount"))
+                txtCashDiscount.Text = IIf(IsDBNull(cn("CashDiscount")), "0.00", cn("CashDiscount"))
+                txtRoundOff.Text = IIf(IsDBNull(cn("RoundOFF")), "0.00", cn("RoundOFF"))
+                lblBalance.Text = IIf(IsDBNull(cn("NetAmount")), "0.00", cn("NetAmount"))
+                txtCashDiscount.Text = IIf(IsDBNull(cn("CashDiscount")), "0.00", cn("CashDiscount"))
 
             End If
             cn = Nothing

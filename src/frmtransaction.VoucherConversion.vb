@@ -169,16 +169,16 @@ Partial Public Class frmtransaction
                 dgv.SetValue(cIGST, IIf(IsDBNull(rs("NetAmount")), "0.00", rs("NetAmount")))
 
 
-                txtOtherExpense.Text = rs("OtherExpense")
-                txtNarration.Text = rs("UserNarration")
-                txtDiscper.Text = rs("DiscPer")
-                txtDiscAmount.Text = rs("Discount")
-                txtCashDiscount.Text = rs("CashDiscount")
-                txtRoundOff.Text = rs("RoundOFF")
+                txtOtherExpense.Text = IIf(IsDBNull(rs("OtherExpense")), "0.00", rs("OtherExpense"))
+                txtNarration.Text = IIf(IsDBNull(rs("UserNarration")), "", rs("UserNarration"))
+                txtDiscper.Text = IIf(IsDBNull(rs("DiscPer")), "0.00", rs("DiscPer"))
+                txtDiscAmount.Text = IIf(IsDBNull(rs("Discount")), "0.00", rs("Discount"))
+                txtCashDiscount.Text = IIf(IsDBNull(rs("CashDiscount")), "0.00", rs("CashDiscount"))
+                txtRoundOff.Text = IIf(IsDBNull(rs("RoundOFF")), "0.00", rs("RoundOFF"))
 
-                lblBalance.Text = rs("NetAmount")
+                lblBalance.Text = IIf(IsDBNull(rs("NetAmount")), "0.00", rs("NetAmount"))
 
-                txtCashDiscount.Text = rs("CashDiscount")
+                txtCashDiscount.Text = IIf(IsDBNull(rs("CashDiscount")), "0.00", rs("CashDiscount"))
             End If
             rs = Nothing
 

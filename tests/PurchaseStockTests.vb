@@ -342,8 +342,8 @@ Public Class PurchaseStockTests
         Assert.True(m = "", m)
     End Sub
 
-    ''' <summary>Saves n receipt notes of 1 x 100 less 10, pulls them into a purchase and gives the line's quantity, item discount and amount, and the messages.</summary>
-    Private Shared Function PullNotes(n As Integer) As String
+    ''' <summary>Saves n receipt notes of 1 x 100 less 10 (bare: their headers hold no narration, other expense or net amount), pulls them into a purchase and gives the line's quantity, item discount and amount, and the messages.</summary>
+    Private Shared Function PullNotes(n As Integer, Optional bare As Boolean = False) As String
         Dim c = Code("PN")
         Dim id = NewItem(c, "100")
         For i = 1 To n
@@ -354,6 +354,7 @@ Public Class PurchaseStockTests
                    End Sub)
         Next
         Dim notes = CStr(Session.Scalar("select cast(min(InvId) as varchar) + ',' + cast(max(InvId) as varchar) from tblStockJournalItem where ItemId=" & id)).Split(","c)
+        If bare Then Call New sqlControl().Execute("update tblStockJournal set UserNarration=null, OtherExpense=null, NetAmount=null where InvId in (" & String.Join(",", notes) & ")")
         ' The purchase lists the receipt notes to pull in; they are ticked.
         Dim keep = Session.Scalar("select isnull(NoteVchTypeIds, '') from tblVchType where VchTypeID=2")
         Call New sqlControl().Execute("update tblVchType set NoteVchTypeIds='6' where VchTypeID=2")
@@ -377,7 +378,8 @@ Public Class PurchaseStockTests
     <Fact>
     Public Sub Receipt_Note_Pulled_Into_A_Purchase_Brings_Its_Line()
         Session.Login()
-        Assert.Equal("1|10|90", PullNotes(1))
+        ' The note's header holds no narration, other expense or net amount.
+        Assert.Equal("1|10|90", PullNotes(1, True))
     End Sub
 
     <Fact>

@@ -734,7 +734,7 @@ Public Class SalesTests
         Dim code = "SF" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
         Dim vt = NewSalesType(False, 0)
         Call New sqlControl().Execute("update tblVchType set OrderVchTypeIds='14' where VchTypeID=" & vt)
-        ' One sales order holding the line 1 x 100 less 10 twice, each at 1% flood cess.
+        ' One sales order holding the line 1 x 100 less 10 twice, each at 1% flood cess; its header holds no narration, other expense or net amount.
         Save(UI.Run(Function()
                         LoadForm("", False, 0, False, 14, 14)
                         Dim w = Opened(Of frmtransaction)()
@@ -748,6 +748,7 @@ Public Class SalesTests
                     End Function))
         Dim order = CStr(Session.Scalar("select max(InvId) from tblOrderItem where ItemId=" & id))
         Call New sqlControl().Execute("update tblOrderItem set IFloodCessPer=1 where InvId=" & order)
+        Call New sqlControl().Execute("update tblOrder set UserNarration=null, OtherExpense=null, NetAmount=null where InvId=" & order)
         UI.TakeMessages()
         ' The sale's settings panel opens its list of the orders to pull in; this one is ticked.
         Dim line = UI.Run(Function()
