@@ -131,13 +131,13 @@ Partial Public Class frmtransaction
                 If Not CheckUserPermission(UserActivity.CancelEntry, MVchTypeID & "Key", False, "") Then Exit Sub
                 If MsgBox("Are you sure you want to cancel this Voucher", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Try
-                        ' Order matters. The master row is marked cancelled first, then the
-                        ' voucher is saved with Hold set to "Cancel". Its voucher rows are
-                        ' removed, any redeemed gift voucher is released, and a fresh window is
-                        ' loaded.
-                        rs.Execute("Update " & StrMastertableName & " set cancelled=1 where InvID=" & Val(txtVchNo.Tag))
+                        ' Order matters. The voucher is saved with Hold set to "Cancel" first, and
+                        ' only once that save has gone through is the master row marked
+                        ' cancelled. Its voucher rows are removed, any redeemed gift voucher is
+                        ' released, and a fresh window is loaded.
                         Me.Hold = "Cancel"
                         If Not Await SaveToDatabase(False) Then Exit Sub
+                        rs.Execute("Update " & StrMastertableName & " set cancelled=1 where InvID=" & Val(txtVchNo.Tag))
                         rs.Execute("Delete from tblvoucher where refid=" & Val(txtVchNo.Tag) & " and vchtypeID=" & mytrans.MVchTypeID)
                         If Val(txtGiftVoucherNo.Text) > 0 Then
                             rs.Execute("Update tblGiftVoucher Set STATUS='BILLCANCELLED',RedeemSalesID=0 where GiftVoucherNo=" & Val(txtGiftVoucherNo.Text) & " ")
