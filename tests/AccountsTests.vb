@@ -265,6 +265,13 @@ Public Class AccountsTests
         Return 91
     End Function
 
+    ''' <summary>Picks a pending bill in the cash counter: its cost centre chosen, its number typed and Enter pressed.</summary>
+    Private Shared Sub PickBill(c As frmCashCounter, inv As Long)
+        c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
+        c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     ''' <summary>Answers the program's dialogs: counts cash as 2 x 500 and 3 x 100, takes the first button of its message window.</summary>
     Private Shared Sub Dialogs(d As Form)
         If TypeOf d Is frmDenomination Then
@@ -379,9 +386,7 @@ Public Class AccountsTests
                                  ' The counter's print scheme (none is the voucher type's default) is picked in its print settings.
                                  c.cmbPrintScheme1.SelectedIndex = 0
                                  ' The counter lists the pending bills of its cost centre (the first by name until one is chosen): the bill's.
-                                 c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
-                                 c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
-                                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+                                 PickBill(c, inv)
                                  Assert.Equal("240", c.lblTotalAmount.Text)
                                  c.ActiveControl = c.txtCashAmount
                                  c.txtCashAmount.Text = "240"
@@ -420,9 +425,7 @@ Public Class AccountsTests
                    c.cmbPrintScheme1.SelectedIndex = 0
                    c.dtpVchDate.Value = DCSApp.AppDate
                    c.cboCostCentre.SelectItem(other)
-                   c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
-                   c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
-                   GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+                   PickBill(c, inv)
                    Assert.Equal("240", c.lblTotalAmount.Text)
                    c.ActiveControl = c.txtCashAmount
                    c.txtCashAmount.Text = "240"
@@ -455,9 +458,7 @@ Public Class AccountsTests
                                  Dim c = Application.OpenForms.OfType(Of frmCashCounter).Last
                                  Dim no = CLng(c.txtVchNo.Tag)
                                  c.cmbPrintScheme1.SelectedIndex = 0
-                                 c.cboCostCentre.SelectItem(Session.Scalar("select CCID from tblSales where InvID=" & inv))
-                                 c.txtBillNo.Text = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
-                                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtBillNo, {New KeyEventArgs(Keys.Enter)})
+                                 PickBill(c, inv)
                                  c.ActiveControl = c.txtDiscountAmount
                                  c.txtDiscountAmount.Text = "40"
                                  c.ActiveControl = c.txtCashAmount

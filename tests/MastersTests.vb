@@ -271,6 +271,15 @@ Public Class MastersTests
         Assert.Equal(1000.0, CDbl(Session.Scalar("select ValueENDSB1 from tblHSNCodeDetail where blnSlabSystem=1 and HSNID=" & CLng(id))))
     End Sub
 
+    ''' <summary>An employee category made in its own window.</summary>
+    Private Shared Sub NewEmployeeCategory(name As String)
+        Dim c = Open(Of frmEmployeeCategory)("EmployeeCategory")
+        UI.Run(Sub()
+                   c.txtCategory.Text = name
+                   c.btnSave.PerformClick()
+               End Sub)
+    End Sub
+
     ''' <summary>An item with one stock row (as the item master leaves it), code and name alike; gives its ItemID.</summary>
     Private Shared Function NewItem(code As String) As Long
         Dim id = CLng(Session.Scalar("select isnull(max(ItemID),0)+1 from tblItemMaster"))
@@ -309,11 +318,7 @@ Public Class MastersTests
         Session.Login()
         Dim code = "E" & Now.Ticks Mod 100000000
         ' An employee needs a category; a new company has none.
-        Dim c = Open(Of frmEmployeeCategory)("EmployeeCategory")
-        UI.Run(Sub()
-                   c.txtCategory.Text = code
-                   c.btnSave.PerformClick()
-               End Sub)
+        NewEmployeeCategory(code)
         Dim f = Open(Of frmEmployee)("Employee")
         UI.Run(Sub()
                    f.txtName.Text = "Ravi " & code
@@ -349,11 +354,7 @@ Public Class MastersTests
         Session.Login()
         Dim code = "S" & Now.Ticks Mod 100000000
         ' An employee needs a category; a new company has none.
-        Dim c = Open(Of frmEmployeeCategory)("EmployeeCategory")
-        UI.Run(Sub()
-                   c.txtCategory.Text = code
-                   c.btnSave.PerformClick()
-               End Sub)
+        NewEmployeeCategory(code)
         Dim f = Open(Of frmEmployee)("Employee")
         UI.Run(Sub()
                    f.txtName.Text = "Spouse " & code
