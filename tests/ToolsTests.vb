@@ -554,10 +554,19 @@ Public Class ToolsTests
         ' A sale of 2 (type 1) to a customer and a purchase of 5 (type 2) from a supplier of the item, each exported in its own file.
         Dim files = {1, 2}.Select(Function(t) Exported(t, item, id)).ToList
         Dim sent = {"tblSales", "tblPurchase"}.ToDictionary(Function(m) m, Function(m) Voucher(m, item))
+        Dim groupOf = "select s.ItemStockGroupId from tblItemStock s inner join tblItemMaster i on i.ItemID=s.ItemID where i.ItemCode='" & item & "'"
+        Dim mine = CLng(Session.Scalar(groupOf))
         Try
             OpenCompany(code)
+            ' Items of its own there take batch groups first, till the next is not the item's group here; the imported item's batch takes that next one.
+            Dim group As Long
+            Do
+                NewItem(item & "L" & group, "100")
+                group = CLng(Session.Scalar("select max(ItemStockGroupId)+1 from tblItemStock"))
+            Loop While group = mine
             UI.Run(Sub() ImportAll(files))
             Assert.Equal("Done" & vbLf & "Done", UI.TakeMessages())
+            Assert.Equal(group, CLng(Session.Scalar(groupOf)))
             ' Each arrives with its type, party, amounts and line.
             For Each m In {"tblSales", "tblPurchase"}
                 Assert.Equal(sent(m), Voucher(m, item))
