@@ -104,10 +104,10 @@ Partial Module mdlMain
 
 
                 If SumFields <> "" Then
-                    ' The match is a case-insensitive substring test: field "QTY" is chosen by
-                    ' SumFields "TotalQty,Price", and so is any field whose name is part of
-                    ' another listed name.
-                    If (InStr(1, SumFields.ToUpper, CStr(rs.FieldName(intJ)).ToString.ToUpper) > 0) Then
+                    ' The match is a case-insensitive test on whole names in the comma list, spaces
+                    ' ignored: field "QTY" is chosen by SumFields "Qty, Price" but not by
+                    ' "TotalQty,Price".
+                    If (InStr(1, "," & SumFields.ToUpper.Replace(" ", "") & ",", "," & CStr(rs.FieldName(intJ)).ToString.ToUpper & ",") > 0) Then
 
                         ' Stores "0" in a String array. Columns not chosen stay Nothing, and VB
                         ' compares Nothing equal to "", so the check below skips them.

@@ -300,6 +300,21 @@ Public Class ReportsTests
             Assert.Equal(name, row(Array.IndexOf(head, "ItemName")))
             Assert.Equal(2, Val(row(Array.IndexOf(head, "Qty"))))
         End Using
+        ' The Sales Detail export totals its amounts, not the line's rate, whose name is part of iRateDiscount.
+        before = IO.Directory.GetFiles(folder, "*.csv")
+        ShowReport("SALESREPORTS", "Sales Detail", day, day, prepare:=Sub(f) f.cboReportType.SelectedIndex = 2)
+        UI.TakeMessages()
+        file = IO.Directory.GetFiles(folder, "*.csv").Except(before).Single()
+        Using p As New Microsoft.VisualBasic.FileIO.TextFieldParser(file)
+            p.SetDelimiters(",")
+            p.HasFieldsEnclosedInQuotes = True
+            Dim head = p.ReadFields()
+            Do Until p.EndOfData
+                row = p.ReadFields()
+            Loop
+            Assert.Equal(2, Val(row(Array.IndexOf(head, "Qty"))))
+            Assert.Equal("", row(Array.IndexOf(head, "Rate")))
+        End Using
     End Sub
 
     Private Shared Function Rows(g As DataGridView) As List(Of Dictionary(Of String, Object))
