@@ -232,14 +232,14 @@ Partial Public Class frmInwardtransaction
             End If
         End Try
 
-        ' Runs on every key in the box while cost centres are on. It uses the item id in the first
-        ' cell of the last list row and the selected cost centre.
+        ' Runs on every key in the box while cost centres are on. It uses the stock id in the first
+        ' cell of the selected list row and the selected cost centre.
         If DCSApp.BlnCostCentre = True Then
             Dim strQty As String = ""
             Try
-                If Me.dgvSubMenu.Rows.Count - 1 >= 0 Then
-                    If Me.dgvSubMenu.Rows(Me.dgvSubMenu.Rows.Count - 1).Cells(0).Value IsNot Nothing Then
-                    strQty = getQtyCCIDwise(CLng(Val(Me.dgvSubMenu.Rows(Me.dgvSubMenu.Rows.Count - 1).Cells(0).Value)), CLng(Val(Me.cmbCostCentre.ItemData(Me.cmbCostCentre.SelectedIndex))))
+                If Me.dgvSubMenu.SelectedRows.Count > 0 Then
+                    If Me.dgvSubMenu.SelectedRows(0).Cells(0).Value IsNot Nothing Then
+                    strQty = getQtyCCIDwise(CLng(Val(Me.dgvSubMenu.SelectedRows(0).Cells(0).Value)), CLng(Val(Me.cmbCostCentre.ItemData(Me.cmbCostCentre.SelectedIndex))))
                     End If
                 End If
 

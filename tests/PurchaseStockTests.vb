@@ -324,6 +324,35 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub With_Cost_Centres_The_Search_List_Shows_The_Stock_Of_The_Selected_Item()
+        Session.Login()
+        Dim c = Code("CQ")
+        NewItem(c & "A", "100") : NewItem(c & "B", "100")
+        Dim before = DCSApp.BlnCostCentre
+        Try
+            DCSApp.BlnCostCentre = True
+            Dim w = OpenInward(2)
+            UI.Run(Sub()
+                       AddLine(w, c & "A", 3, 80)
+                       AddLine(w, c & "B", 7, 80)
+                       w.btnSave.PerformClick()
+                   End Sub)
+            w = OpenInward(2)
+            ' The list holds A then B; down to B and up again to A.
+            Dim qoh = UI.Run(Function()
+                                 w.txtSearch.Text = c
+                                 w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Down))
+                                 w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Up))
+                                 Return {CStr(w.dgvSubMenu.SelectedRows(0).Cells(1).Value), w.lblQoh.Text}
+                             End Function)
+            Assert.Equal(c & "A", qoh(0))
+            Assert.Equal(3.0, Val(qoh(1)))
+        Finally
+            DCSApp.BlnCostCentre = before
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Receipt_Note_Adds_And_Delivery_Note_Takes_Stock_In_The_Same_Window()
         Session.Login()
         Dim c = Code("PR")
