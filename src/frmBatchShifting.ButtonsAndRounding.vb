@@ -363,7 +363,7 @@ Partial Public Class frmBatchShifting
                         mval = Format(Amount / MinRndLimit, RoundOffPattern)
                         IntDecVal = "0." & Mid(Val(mval), InStr(Val(mval), ".") + 1, Len(mval) - InStr(Val(mval), "."))
                         If InStr(1, mval, ".", CompareMethod.Text) > 0 Then
-                            RoundOffAmount = Format(IntVal + IIf("0." & StrDecVal < MinRndLimit, MinRndLimit, MinRndLimit * 2), RoundOffPattern)
+                            RoundOffAmount = Format(IntVal + IIf(StrDecVal / 10 ^ DecPlc < MinRndLimit, MinRndLimit, MinRndLimit * 2), RoundOffPattern)
                         End If
                     End If
                 Case 3  'Round down

@@ -324,6 +324,16 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
+    Public Sub Batch_Shifting_Rounds_Six_Hundredths_Up_To_The_Half()
+        Dim r = UI.Run(Function()
+                           Using b As New frmBatchShifting
+                               Return {b.RoundOffAmount(12.06, 2)}
+                           End Using
+                       End Function)
+        Assert.Equal({"12.50"}, r)
+    End Sub
+
+    <Fact>
     Public Sub With_Cost_Centres_The_Search_List_Shows_The_Stock_Of_The_Selected_Item()
         Session.Login()
         Dim c = Code("CQ")
