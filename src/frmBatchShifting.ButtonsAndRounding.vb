@@ -399,7 +399,7 @@ Partial Public Class frmBatchShifting
                         mval = Format(Amount / MinRndLimit, RoundOffPattern)
                         IntDecVal = "0." & Mid(Val(mval), InStr(Val(mval), ".") + 1, Len(mval) - InStr(Val(mval), "."))
                         If InStr(1, mval, ".", CompareMethod.Text) > 0 Then
-                            RoundOffAmount = Format((IntVal) - IIf(Val("0." & StrDecVal) <= MinRndLimit, 0, -MinRndLimit), RoundOffPattern)
+                            RoundOffAmount = Format((IntVal) - IIf(StrDecVal / 10 ^ DecPlc <= MinRndLimit, 0, -MinRndLimit), RoundOffPattern)
                         End If
                     End If
                 Case 4

@@ -324,13 +324,13 @@ Public Class PurchaseStockTests
     End Sub
 
     <Fact>
-    Public Sub Batch_Shifting_Rounds_Six_Hundredths_Up_To_The_Half()
+    Public Sub Batch_Shifting_Rounds_Six_Hundredths_Up_To_The_Half_And_Down_To_The_Whole()
         Dim r = UI.Run(Function()
                            Using b As New frmBatchShifting
-                               Return {b.RoundOffAmount(12.06, 2)}
+                               Return {b.RoundOffAmount(12.06, 2), b.RoundOffAmount(12.06, 3)}
                            End Using
                        End Function)
-        Assert.Equal({"12.50"}, r)
+        Assert.Equal({"12.50", "12.00"}, r)
     End Sub
 
     <Fact>
