@@ -206,9 +206,9 @@ Partial Public Class frmInwardtransaction
                 ' rows.
                 CALCTOTAL()
             Catch ex As Exception
-                ' An error here is only shown. Execution still falls through to add a row and
-                ' return True.
+                ' An error here is shown, and no new row follows: the entry stays in the editor.
                 MsgBox(Err.Description, MsgBoxStyle.Information)
+                Return False
             End Try
             Try
                 ' A new blank row follows only a newly added item. A merge leaves the grid size
