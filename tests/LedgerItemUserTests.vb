@@ -30,6 +30,32 @@ Public Class LedgerItemUserTests
         Assert.True(m = "", m)
     End Sub
 
+    ''' <summary>A bank account number is kept as typed, leading zeros and all its digits, on save and on edit.</summary>
+    <Fact>
+    Public Sub Ledger_Bank_Account_Number_Kept_As_Typed()
+        Session.Login()
+        Dim name = "LBAN" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   LoadForm("LEDGER", False, 0)
+                   Dim f = Opened(Of frmLedger)()
+                   f.txtName.Text = name
+                   f.txtAliasName.Text = name
+                   f.txtBankAccountNo.Text = "001234567890123456"
+                   f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                   f.btnSave.PerformClick()
+               End Sub)
+        Dim lid = Session.Scalar("select LID from tblLedger where LName='" & name & "'")
+        Assert.True(lid IsNot Nothing, UI.TakeMessages())
+        Assert.Equal("001234567890123456", CStr(Session.Scalar("select BankAccountNo from tblLedger where LID=" & lid)))
+        UI.Run(Sub()
+                   LoadForm("LEDGER", True, CLng(lid))
+                   Dim f = Opened(Of frmLedger)()
+                   f.txtBankAccountNo.Text = "0098765432109876543"
+                   f.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal("0098765432109876543", CStr(Session.Scalar("select BankAccountNo from tblLedger where LID=" & lid)))
+    End Sub
+
     ''' <summary>With cost centres on, an opening-balance row that names a cost centre but has no amount posts no voucher.</summary>
     <Fact>
     Public Sub Cost_Centre_Opening_Row_Without_An_Amount_Posts_No_Voucher()
