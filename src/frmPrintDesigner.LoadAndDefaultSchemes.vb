@@ -213,9 +213,7 @@ Partial Public Class frmPrintDesigner
                         ' Only a numeric 1 checks the box. Val of "True" or "False" is 0.
                         chkShowDescription.Checked = IIf(Val(linedata(1)) = 1, True, False)
                     Case "BLNSLNOUNDER"
-                        ' This writes the same checkbox as BLNDescription, so whichever key comes
-                        ' later in the string wins.
-                        chkShowDescription.Checked = IIf(Val(linedata(1)) = 1, True, False)
+                        chkShowSerialNo.Checked = IIf(Val(linedata(1)) = 1, True, False)
                     Case "LeftMargin"
                         ' Val keeps only the leading number, so "12mm" gives 12 and an empty value
                         ' gives 0.
