@@ -210,10 +210,10 @@ Partial Public Class frmPrintDesigner
 
                 Select Case linedata(0)
                     Case "BLNDescription"
-                        ' Only a numeric 1 checks the box. Val of "True" or "False" is 0.
-                        chkShowDescription.Checked = IIf(Val(linedata(1)) = 1, True, False)
+                        ' The save writes True or False; a numeric 1 also checks the box.
+                        chkShowDescription.Checked = IIf(Val(linedata(1)) = 1 Or linedata(1) = "True", True, False)
                     Case "BLNSLNOUNDER"
-                        chkShowSerialNo.Checked = IIf(Val(linedata(1)) = 1, True, False)
+                        chkShowSerialNo.Checked = IIf(Val(linedata(1)) = 1 Or linedata(1) = "True", True, False)
                     Case "LeftMargin"
                         ' Val keeps only the leading number, so "12mm" gives 12 and an empty value
                         ' gives 0.

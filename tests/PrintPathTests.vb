@@ -264,4 +264,33 @@ Public Class PrintPathTests
             Call New sqlControl().Execute("delete from tblReportXML where ReportID=" & id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_Dos_Print_Schemes_Serial_Number_And_Description_Options_Open_As_Saved()
+        Session.Login()
+        Dim code = "SN" & Now.Ticks Mod 100000000
+        Call New sqlControl().Execute("insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData) values ('DOS',-7,2,'','<TABLE> " & code & "')")
+        Dim id = CLng(Session.Scalar("select ReportID from tblReportXML where DesignData='<TABLE> " & code & "'"))
+        Try
+            ' Each option saved on its own, then the scheme opened again.
+            For Each serialNo In {True, False}
+                Dim shown = UI.Run(Function()
+                                       Dim d As New frmPrintDesigner
+                                       d.SetformType(1, id, -7, code, False, False)
+                                       d.chkShowSerialNo.Checked = serialNo
+                                       d.chkShowDescription.Checked = Not serialNo
+                                       d.btnSave.PerformClick()
+                                       d.Dispose()
+                                       d = New frmPrintDesigner
+                                       d.SetformType(1, id, -7, code, False, False)
+                                       Dim r = d.chkShowSerialNo.Checked & "|" & d.chkShowDescription.Checked
+                                       d.Dispose()
+                                       Return r
+                                   End Function)
+                Assert.Equal(serialNo & "|" & Not serialNo, shown)
+            Next
+        Finally
+            Call New sqlControl().Execute("delete from tblReportXML where ReportID=" & id)
+        End Try
+    End Sub
 End Class
