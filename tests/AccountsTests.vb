@@ -363,6 +363,31 @@ Public Class AccountsTests
         Assert.Equal("0|1300|1000|300|500x2,100x3", Session.Scalar("select cast(BLNOpen as varchar(5)) + '|' + cast(ReceiptAmount as varchar(20)) + '|' + cast(SwCash as varchar(20)) + '|' + cast(ExcessShort as varchar(20)) + '|' + ReceiptDenominations from tblCounterMaster where CounterID=" & counter))
     End Sub
 
+    ''' <summary>On a day-first workstation the counter history lists and totals the closed sessions of the dates picked.</summary>
+    <Fact>
+    Public Sub Counter_History_Of_A_Date_On_A_Day_First_Workstation()
+        Session.Login()
+        Dim user = Cashier(), sys = "DF" & Now.Ticks Mod 100000000
+        Call New sqlControl().Execute("insert into tblCounterMaster (SystemName, UserID, IssueDate, IssueTime, IssueAmount, BLNOpen) values ('" & sys & "', " & user & ", '02-Jan-2025', '10:00:00', 700, 0)")
+        Dim counter = CLng(Session.Scalar("select CounterID from tblCounterMaster where SystemName='" & sys & "'"))
+        Dim shown = UI.Run(Function()
+                               Dim culture = Thread.CurrentThread.CurrentCulture
+                               Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                               Try
+                                   LoadForm("", False, 0, False, 89, 89)
+                                   Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
+                                   f.dtpfrom.Value = New Date(2025, 1, 2)
+                                   f.dtpTo.Value = New Date(2025, 1, 2)
+                                   Dim r = f.dgvCounterHistory.Rows.Cast(Of DataGridViewRow).Count(Function(x) Val(x.Cells("CounterID").Value & "") = counter) & "|" & Val(f.txtTotalCashIssued.Text)
+                                   f.Close()
+                                   Return r
+                               Finally
+                                   Thread.CurrentThread.CurrentCulture = culture
+                               End Try
+                           End Function)
+        Assert.Equal("1|700", shown)
+    End Sub
+
     <Fact>
     Public Sub Counter_Bill_Is_Settled_In_The_Cash_Counter()
         Session.Login()
