@@ -47,9 +47,9 @@ Partial Public Class frmCommandWindow
         Dim countryName As String = String.Empty
         For Each CI As System.Globalization.CultureInfo In
            System.Globalization.CultureInfo.GetCultures(System.Globalization.CultureTypes.SpecificCultures)
-            ' RegionInfo throws for a neutral culture's LCID. The SpecificCultures filter above is
+            ' RegionInfo throws for a neutral culture's name. The SpecificCultures filter above is
             ' what keeps this constructor from failing.
-            Dim ri As New System.Globalization.RegionInfo(CI.LCID)
+            Dim ri As New System.Globalization.RegionInfo(CI.Name)
             ' Several specific cultures share one region; en-US and es-US both give United States.
             ' Without this check a country would be inserted once per culture.
             If lst.Contains(ri.EnglishName) = False Then
