@@ -166,7 +166,7 @@ Partial Public Class frmLedger
                     ",'" & Replace(cboAccountGroup.Text.ToString().ToUpper, "'", "''") & "','" & Replace(trvAccountGroup.SelectedNode.Name.ToUpper(), "KEY", "") & "'," & IIf(tgsblnBillWise.Checked = True, 1, 0) & ",N'" & _
                     Replace(txtLedgerNameUnicode.Text.ToString(), "'", "''") & "',N'" & Replace(txtLedgerAliasNameUnicode.Text.ToString(), "'", "''") & "','" & Replace(txtContactPerson.Text.ToString(), "'", "''") & _
                     "'," & cmbState.ItemData(cmbState.SelectedIndex) & ",'" & Replace(cboHNSCODE.Text.ToString(), "'", "''") & "'," & Val(txtCGSTPer.Text) & "," & Val(txtSGSTPer.Text) & "," & Val(txtIGSTPer.Text) & ",'" & Replace(cboTaxParameter.Text, "'", "''") & "','" & Replace(cboTaxParameterType.Text, "'", "''") & "'," & cboHNSCODE.ItemData(cboHNSCODE.SelectedIndex) & " , '" & Replace(txtBankAccountNo.Text.ToString(), "'", "''") & "' , '" & Replace(txtBankIFSCCode.Text.ToString(), "'", "''") & "', '" & Replace(txtBankNote.Text.ToString(), "'", "''") & "'," & Val(txtWhatsAppNo.Text.ToString()) & _
-                    ",'" & DCSApp.AppDate & "'," & cboCustomerCard.ItemData(cboCustomerCard.SelectedIndex) & "," & DCSApp.strUserID & " , '" & Replace(DCSApp.StrComputerName, "'", "''") & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
+                    ",'" & Format(DCSApp.AppDate, "dd/MMM/yyyy") & "'," & cboCustomerCard.ItemData(cboCustomerCard.SelectedIndex) & "," & DCSApp.strUserID & " , '" & Replace(DCSApp.StrComputerName, "'", "''") & "' , '" & Format(Now, "dd/MMM/yyyy") & "','" & Format(Now, "HH:mm:ss") & "')"
 
                 cn.Execute(StrSQL)
 

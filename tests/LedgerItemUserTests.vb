@@ -56,6 +56,30 @@ Public Class LedgerItemUserTests
         Assert.Equal("0098765432109876543", CStr(Session.Scalar("select BankAccountNo from tblLedger where LID=" & lid)))
     End Sub
 
+    ''' <summary>On a day-first workstation a new ledger is saved, dated the program's date.</summary>
+    <Fact>
+    Public Sub Ledger_Saved_On_A_Day_First_Workstation()
+        Session.Login()
+        Dim name = "LDF" & Now.Ticks Mod 100000000
+        UI.Run(Sub()
+                   Dim culture = Thread.CurrentThread.CurrentCulture
+                   Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                   Try
+                       LoadForm("LEDGER", False, 0)
+                       Dim f = Opened(Of frmLedger)()
+                       f.txtName.Text = name
+                       f.txtAliasName.Text = name
+                       f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                       f.btnSave.PerformClick()
+                   Finally
+                       Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+               End Sub)
+        Dim entry = Session.Scalar("select Entrydate from tblLedger where LName='" & name & "'")
+        Assert.True(entry IsNot Nothing, UI.TakeMessages())
+        Assert.Equal(DCSApp.AppDate.Date, CDate(entry).Date)
+    End Sub
+
     ''' <summary>With cost centres on, an opening-balance row that names a cost centre but has no amount posts no voucher.</summary>
     <Fact>
     Public Sub Cost_Centre_Opening_Row_Without_An_Amount_Posts_No_Voucher()
