@@ -215,7 +215,7 @@ TryagainforMax:
 
 
 
-                    If rs.RecordCount <= 0 And (mytrans.BLNCASHDESK = True Or cmbMOP.Text.ToUpper = "MIXED") And cmbMOP.Text.ToUpper <> "CREDIT" Then
+                    If rs.Exception <> "" And (mytrans.BLNCASHDESK = True Or cmbMOP.Text.ToUpper = "MIXED") And cmbMOP.Text.ToUpper <> "CREDIT" Then
 
                         MsgBox("Unable to update to  Database tables" & rs.Exception)
                         If rs.BeginTrans = True Then

@@ -237,6 +237,28 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Touch_Entry_Counter_Bill_Saved_With_The_Cash_Desk_On()
+        Session.Login()
+        Dim code = "SK" & Now.Ticks Mod 100000000, id = NewItem(code, "60")
+        Dim vt = NewSalesType(True, 0)
+        Call New sqlControl().Execute("update tblvchtypeGenSettings set BlnEnabled=1 where SettingsName='blnCashDesk' and VchTypeID=" & vt)
+        UI.TakeMessages()
+        ' A bill paid at the cash counter opens no cash desk: it has no cash desk row, and is saved.
+        Dim t = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmTouchEntry)()
+                           w.txtSearch.Text = code
+                           w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                           w.cmbMOP.SelectedIndex = 3
+                           Return w.SaveThisTransaction()
+                       End Function)
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+        Assert.Equal("Counter", Session.Scalar("select MOP from tblSales where InvID=(select max(InvID) from tblSalesItem where ItemID=" & id & ")"))
+    End Sub
+
+    <Fact>
     Public Sub Card_Customer_Whose_Offer_Has_No_Gift_Is_Found()
         Session.Login()
         Dim code = "SC" & Now.Ticks Mod 100000000
