@@ -65,7 +65,7 @@ Partial Public Class frmTouchEntry
                          dbo.JHMA_Logs.Qty, dbo.JHMA_Logs.Price, dbo.JHMA_Logs.Total, dbo.JHMA_Logs.InvNo, dbo.tblItemStock.ItemStockID, dbo.tblItemMaster.ItemID, dbo.tblItemMaster.ItemCode , dbo.tblItemMaster.ItemName, dbo.tblItemMaster.ItemID,tblItemStock.BatchUnique
 FROM            dbo.JHMA_Logs INNER JOIN
                          dbo.tblItemMaster ON CAST(dbo.JHMA_Logs.PluNo AS varchar(50)) = dbo.tblItemMaster.PLUNo INNER JOIN
-                         dbo.tblItemStock ON dbo.tblItemMaster.ItemID = dbo.tblItemStock.ItemID where MachineNo='" & Replace(MachineNumber, "'", "''") & "' AND BillNo=" & Val(billNumber) & " AND day(BillDate)='" & CDate(billdate).Day & "' and Month(BillDate)='" & Month(CDate(billdate)) & "' and Year(BillDate)='" & Year(CDate(billdate)) & "'  ")
+                         dbo.tblItemStock ON dbo.tblItemStock.ItemStockID = (SELECT MIN(s.ItemStockID) FROM dbo.tblItemStock s WHERE s.ItemID = dbo.tblItemMaster.ItemID AND s.ActiveStatus = 1) where MachineNo='" & Replace(MachineNumber, "'", "''") & "' AND BillNo=" & Val(billNumber) & " AND day(BillDate)='" & CDate(billdate).Day & "' and Month(BillDate)='" & Month(CDate(billdate)) & "' and Year(BillDate)='" & Year(CDate(billdate)) & "'  ")
         While Not rsTmp.eof
 
             ' Each log row fills the qty, item and rate boxes, then btnFill_Click adds the line.

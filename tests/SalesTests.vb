@@ -259,6 +259,35 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Touch_Entry_Scale_Bill_Adds_Each_Weighed_Item_Once()
+        Session.Login()
+        Dim n = Now.Ticks Mod 100000000, code = "SL" & n, id = NewItem(code, "60")
+        Dim vt = NewSalesType(True, 0)
+        Dim cn As New sqlControl
+        ' The item has a second batch, and the scale knows it by its PLU number.
+        cn.Execute("update tblItemMaster set PLUNo='" & n & "' where ItemID=" & id)
+        cn.Execute("insert into tblItemStock (ItemID,BatchUnique,BatchCode,MRP,Prate,Crate,Srate1,UnitID,Unit1,Unit1Conv,itemStockGroupId,ActiveStatus) select ItemID,BatchUnique+'B',BatchCode+'B',MRP,Prate,Crate,Srate1,UnitID,Unit1,Unit1Conv,(select max(itemStockGroupId)+1 from tblItemStock),ActiveStatus from tblItemStock where ItemID=" & id)
+        Assert.Equal("1", cn.Exception & cn.RecordCount)
+        ' The bill's scale labels start "ZZ", then machine (2), bill number (4) and date (6): scale 01's bill weighed 1.5 of it on 5 March 2024.
+        cn.Execute("insert into tblDeviceConfig (VchTypeID,ComputerName,blnInvoice,INcheckDigit,InString) values (" & vt & ",'',1,'ZZ','s=2,m=2,b=4,d=6')")
+        cn.Execute("insert into JHMA_Logs (ID,MachineNo,BillNo,BillDate,Itemcode,PluNo,Qty,Price) values (" & n & ",'01'," & n Mod 10000 & ",'05/Mar/2024','" & code & "','" & n & "',1.5,60)")
+        UI.TakeMessages()
+        Dim lines = UI.Run(Function()
+                               LoadForm("", False, 0, False, vt, 1)
+                               Dim w = Opened(Of frmTouchEntry)()
+                               ' Codes are looked up as batch codes, as the program's setting makes it.
+                               DCSApp.blnBatchCode = True
+                               w.btnBatchCode.PerformClick()
+                               DCSApp.blnBatchCode = False
+                               w.txtSearch.Text = "ZZ01" & Format(n Mod 10000, "0000") & "050324"
+                               w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                               Return UI.TakeMessages() & w.dgvItem.Rows.Cast(Of DataGridViewRow).Sum(Function(r) Val(r.Cells(7).Value))
+                           End Function)
+        ' One line of 1.5, though the item has two batches.
+        Assert.Equal("1.5", lines)
+    End Sub
+
+    <Fact>
     Public Sub Card_Customer_Whose_Offer_Has_No_Gift_Is_Found()
         Session.Login()
         Dim code = "SC" & Now.Ticks Mod 100000000
