@@ -287,7 +287,8 @@ TryagainforMax:
                             Await AddLog("Check Stock Average Perday for weighted average Cost rate", False)
                             Dim rswaCRate As New sqlControl
 
-                            rswaCRate.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit2Batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & Batchuni.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItem(cItemID, n).Value.ToString).ToString & " order by vchdate desc")
+                            rswaCRate.AddParam("@CCID", cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex))
+                            rswaCRate.Open("select WACrate from tblStockAvgPerday where vchdate < = '" & Format(dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique in (select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit2Batchunique ='" & Batchuni.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & Batchuni.Replace("'", "''") & "' )  and Itemid = " & Val(dgvItem(cItemID, n).Value.ToString).ToString & " and CCID = @CCID order by vchdate desc")
 
                             If Not rswaCRate.eof Then
 
