@@ -131,8 +131,8 @@ Partial Public Class frmTouchEntry
                                     If ValidateForSave(True).Result = False Then
                                         If rs.BeginTrans = True Then
                                             rs.RollbackTrans = True
-                                            Return False
                                         End If
+                                        Return False
                                     End If
                                 End If
                             End If
@@ -151,8 +151,8 @@ Partial Public Class frmTouchEntry
                                 If clspointsSettlement.SaveGiftVoucher(rs) = False Then
                                     If rs.BeginTrans = True Then
                                         rs.RollbackTrans = True
-                                        Return False
                                     End If
+                                    Return False
                                 End If
                             End If
                         End If
@@ -171,8 +171,8 @@ Partial Public Class frmTouchEntry
                     If cashdesk = Windows.Forms.DialogResult.Abort Then
                         If rs.BeginTrans = True Then
                             rs.RollbackTrans = True
-                            Return False
                         End If
+                        Return False
                     Else
                         Dim mid As Long = 0
 
