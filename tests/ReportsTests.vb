@@ -170,6 +170,33 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub Gstr1_Lists_An_Interstate_Credit_Note_Above_The_Limit_Whose_Party_Gstin_Is_Null_As_Unregistered()
+        Session.Login()
+        Dim code = "CU" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        NewItem(code, "100")
+        Dim day = RunDay(17), type = SalesTests.NewSalesType(True, 0, parent:=3)
+        Dim inv = CreditNote(type, day, {code}, False)
+        UI.TakeMessages()
+        ' The note as stored for a party of another state with no GSTIN, above 250000.
+        Call New sqlControl().Execute("update tblSales set PartyGSTIN=NULL, BillAmt=300000, StateID=(select min(StateID) from tblStates where StateID<>" & DCSApp.stateID & ") where InvID=" & inv)
+        Dim notes = UI.Run(Function()
+                               LoadForm("GSTREPORT", False, 0)
+                               Dim t = Mdi.MdiChildren.OfType(Of frmTaxReport).Last
+                               t.dtpfrom.Value = day : t.dtpto.Value = day
+                               For i = 0 To t.LstVchtype.Items.Count - 1
+                                   t.LstVchtype.SetItemChecked(i, t.LstVchtype.ItemData(i) = type)
+                               Next
+                               t.RefreshAccountingVoucher("GSTR1 REPORT")
+                               Dim got = Rows(t.dvgCDNUR)
+                               t.Close()
+                               Return got
+                           End Function)
+        Assert.Equal("", UI.TakeMessages())
+        Dim no = CStr(Session.Scalar("select InvNo from tblSales where InvID=" & inv))
+        Assert.Equal({"B2CL|" & no}, notes.Select(Function(r) r("UR Type") & "|" & r("Note/Refund Voucher Number")))
+    End Sub
+
+    <Fact>
     Public Sub Integrity_Check_Finds_A_Sale_Whose_Stock_History_Differs_From_Its_Lines()
         Session.Login()
         Dim code = "IC" & Guid.NewGuid.ToString("N").Substring(0, 8), id = NewItem(code, "100")
