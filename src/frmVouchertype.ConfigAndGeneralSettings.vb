@@ -331,8 +331,7 @@ RetryLoadVchTypeStuffs:
     ''' <summary>
     ''' Makes sure tblReportXML holds the standard print formats for a voucher type, one row per
     ''' isBarcode code: 0 Windows, 1 BarCode, 2 DOS, 3 FlexiPrint. ParentID picks which set applies.
-    ''' Returns True only when the Case Else branch inserted a row, which tells the caller to reload
-    ''' its lists.
+    ''' Returns True when a row was inserted, which tells the caller to reload its lists.
     ''' </summary>
     Private Function CheckNCreateprintFormatsReturntrueifneedsRefill(ByVal vchtypeID As Integer, ByVal ParentID As Integer) As Boolean
         Try
@@ -350,15 +349,18 @@ RetryLoadVchTypeStuffs:
                     ' code such as 10 would also match "0" and "1".
                     If InStr(Csv, "0") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('Windows'," & vchtypeID & ",0,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                     If InStr(Csv, "2") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('DOS'," & vchtypeID & ",2,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                     ' ChequePrint shares code 3 with FlexiPrint, so both are added together, and
                     ' ChequePrint is not added if any code 3 row already exists.
                     If InStr(Csv, "3") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('FlexiPrint'," & vchtypeID & ",3,'','',0,0,0)")
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('ChequePrint'," & vchtypeID & ",3,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                     ' This delete runs on every call, so code 1 rows for these types are removed
                     ' however they were added. Only parents 2, 20 and 1005 keep code 1.
@@ -370,15 +372,19 @@ RetryLoadVchTypeStuffs:
                     End If
                     If InStr(Csv, "0") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('Windows'," & vchtypeID & ",0,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                     If InStr(Csv, "1") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('BarCode'," & vchtypeID & ",1,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                     If InStr(Csv, "2") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('DOS'," & vchtypeID & ",2,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                     If InStr(Csv, "3") = 0 Then
                         cn.Execute(" Insert into tblReportXML(ReportName,VchtypeID,isBarcode,ReportData,DesignData,CharWidthSerialNo, BlnShowSerialNo,blnShowDescription) Values ('FlexiPrint'," & vchtypeID & ",3,'','',0,0,0)")
+                        blnNeedWindowsEntry = True
                     End If
                 Case Else
                     Rs.Open("SELECT SUBSTRING(( Select  distinct ',' + CAST(isBarcode AS VARCHAR) FROM tblReportXML where isBarcode in(0,2,3) and VchtypeID=" & vchtypeID & " FOR XML PATH('')), 2,10000)  AS Csv ")

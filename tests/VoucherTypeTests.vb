@@ -64,6 +64,30 @@ Public Class VoucherTypeTests
     End Sub
 
     <Fact>
+    Public Sub Purchase_Type_Without_Print_Formats_Lists_Its_Standard_Ones_When_Opened()
+        Session.Login()
+        UI.TakeMessages()
+        Dim name = "VT " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        UI.Run(Sub()
+                   LoadForm("VOUCHERTYPE", False, 0)
+                   Dim w = Window()
+                   w.txtVchType.Text = name
+                   w.cboParentVchType.Focus()
+                   w.cboParentVchType.SelectItem(2)
+                   w.btnSave.Focus()
+                   w.btnSave.PerformClick()
+               End Sub)
+        Dim id = CInt(Session.Scalar("Select VchTypeID From tblVchType Where VchType='" & name & "'"))
+        Call New sqlControl().Execute("Delete From tblReportXML Where VchTypeID=" & id)
+        Dim schemes = UI.Run(Function()
+                                 LoadForm("VOUCHERTYPE", True, id)
+                                 Return Window().cboPrintScheme.Items.Cast(Of Object).Select(Function(i) i.ToString).ToList
+                             End Function)
+        Assert.Equal({"<None>", "BarCode", "DOS", "FlexiPrint", "Windows"}, schemes)
+        Assert.Equal("", UI.TakeMessages())
+    End Sub
+
+    <Fact>
     Public Sub Voucher_Type_Whose_Parent_Is_Picked_Again_Keeps_The_Parents_Last_Setting()
         Session.Login()
         UI.TakeMessages()
