@@ -84,14 +84,14 @@ Public Class frmuserActivity
             ' Deleted value is not 'Deleted'.
             If DCSApp.UserName.ToUpper = "DCS" Then
                 ' Column order is relied on elsewhere: 0 RefID, 1 VchtypeID, 2 ParentVchTypeID,
-                ' second-last windowname, last Anywhere. The + concatenation gives a NULL Anywhere
-                ' if any of its parts is NULL, and such a row never matches the search box.
+                ' second-last windowname, last Anywhere. Each part of Anywhere is taken as '' when
+                ' NULL, so that one NULL part does not make the whole search column NULL.
                 qry = "select RefID,tbluserLog.VchtypeID,ParentVchTypeID,DateOf,format(TimeOf,'HH:mm.ttt'),tbluserLog.systemName as SystemName,Username,Action," &
-                          "ActionDescription,NewData as Data,UniqueFiledValue as UniqueData,vchtype as Voucher,windowname,tbluserlog.SystemName+tbluserlog.userName +action+actiondescription+NewData+UniqueFiledValue+Vchtype as Anywhere" & _
+                          "ActionDescription,NewData as Data,UniqueFiledValue as UniqueData,vchtype as Voucher,windowname,isnull(tbluserlog.SystemName,'')+isnull(tbluserlog.userName,'') +isnull(action,'')+isnull(actiondescription,'')+isnull(NewData,'')+isnull(UniqueFiledValue,'')+isnull(Vchtype,'') as Anywhere" & _
                           " from tbluserLog left outer join tblvchtype on tbluserlog.VchTypeId=tblvchtype.vchtypeid where Id is not null " & strUsers & strActions & strSystemName & strVouchers & strDate & strTime & ""
             Else
                 qry = "select RefID,tbluserLog.VchtypeID,ParentVchTypeID,DateOf,format(TimeOf,'HH:mm.ttt'),tbluserLog.systemName as SystemName,Username,Action," &
-                          "ActionDescription,NewData as Data,UniqueFiledValue as UniqueData,vchtype as Voucher,windowname,tbluserlog.SystemName+tbluserlog.userName +action+actiondescription+NewData+UniqueFiledValue+Vchtype as Anywhere" & _
+                          "ActionDescription,NewData as Data,UniqueFiledValue as UniqueData,vchtype as Voucher,windowname,isnull(tbluserlog.SystemName,'')+isnull(tbluserlog.userName,'') +isnull(action,'')+isnull(actiondescription,'')+isnull(NewData,'')+isnull(UniqueFiledValue,'')+isnull(Vchtype,'') as Anywhere" & _
                           " from tbluserLog left outer join tblvchtype on tbluserlog.VchTypeId=tblvchtype.vchtypeid where isnull(Deleted ,'')<> 'Deleted' " & strUsers & strActions & strSystemName & strVouchers & strDate & strTime & ""
             End If
             rsbind.Open(qry)

@@ -15,6 +15,9 @@ Public Class ChartTests
                                         End Function), StringComparer.OrdinalIgnoreCase)
         UI.Run(Sub() f.tabGraph.SelectedIndex = 1)
         Assert.True(UI.Run(Function() f.DGVsearch.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Action").Value) = "LoggedIn" AndAlso CStr(r.Cells("windowname").Value) = "LogIn")))
+        ' The search box finds the login row too, which has no voucher type.
+        UI.Run(Sub() f.txtSearch.Text = "has logged in")
+        Assert.True(UI.Run(Function() f.DGVsearch.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("Action").Value) = "LoggedIn")))
         Assert.Equal("", UI.TakeMessages())
     End Sub
 End Class
