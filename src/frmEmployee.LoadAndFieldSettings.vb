@@ -304,9 +304,9 @@ Partial Public Class frmEmployee
                         cmbEmployeeLedger.Enabled = True
                     End If
                     cmbEmployeeLedger.Tag = rs("LID")
-                    ' The Tag holds the raw stored LID. A stored "0" is not empty, so it still
-                    ' switches the staff ledger toggle on.
-                    If cmbEmployeeLedger.Tag.ToString <> "" Then tgsStaffLedger.Checked = True
+                    ' The Tag holds the raw stored LID. Like the ledger list above, an empty or "0"
+                    ' LID (no ledger) leaves the staff ledger toggle off.
+                    If cmbEmployeeLedger.Tag.ToString <> "" And cmbEmployeeLedger.Tag.ToString <> "0" Then tgsStaffLedger.Checked = True
 
                     ' Only the exact stored text "Married" checks the toggle. This method never
                     ' unchecks it, so it keeps whatever state it had before.

@@ -340,6 +340,8 @@ Public Class MastersTests
         UI.Run(Sub()
                    Assert.Equal("Ravi " & code, f.txtName.Text)
                    Assert.True(f.tgsSalesMan.Checked)
+                   ' Saved without a staff ledger (stored ledger id 0), it shows none.
+                   Assert.False(f.tgsStaffLedger.Checked)
                    Assert.Equal("4411", f.txtGroupInsSchedNo.Text)
                    f.txtPhone.Text = "98470"
                    f.btnSave.PerformClick()
