@@ -105,9 +105,9 @@ Partial Module mdlMain
 
                 If SumFields <> "" Then
                     ' The match is a case-insensitive test on whole names in the comma list, spaces
-                    ' ignored: field "QTY" is chosen by SumFields "Qty, Price" but not by
+                    ' and brackets ignored: field "QTY" is chosen by SumFields "Qty, Price" but not by
                     ' "TotalQty,Price".
-                    If (InStr(1, "," & SumFields.ToUpper.Replace(" ", "") & ",", "," & CStr(rs.FieldName(intJ)).ToString.ToUpper & ",") > 0) Then
+                    If (InStr(1, "," & SumFields.ToUpper.Replace(" ", "").Replace("[", "").Replace("]", "") & ",", "," & CStr(rs.FieldName(intJ)).ToString.ToUpper & ",") > 0) Then
 
                         ' Stores "0" in a String array. Columns not chosen stay Nothing, and VB
                         ' compares Nothing equal to "", so the check below skips them.
