@@ -114,7 +114,7 @@ Tryagain:
                 End If
 
             Case 2 'Decimal Up Down the nearest Integer
-                ' CInt makes D a whole number of hundredths, so "0." & D below reads as the
+                ' CInt makes D a whole number of hundredths, so D / 10 ^ DecPlc below is the
                 ' fraction.
                 D = CInt(((Val(Amount) - Int(Val(Amount))) * (10 ^ DecPlc))) ' You can also use VAL() function instead of CInt.
                 If D = 0 Then
@@ -149,7 +149,7 @@ Tryagain:
                     W = Format(Amount / MinRndLimit, Frmt)
                     AR = Mid(Val(W), InStr(Val(W), ".") + 1, Len(W) - InStr(Val(W), ".")) <> 0
                     If InStr(1, W, ".", CompareMethod.Text) > 0 Then
-                        RoundOffAmount = Format(L + IIf(("0." & D) < MinRndLimit, MinRndLimit, MinRndLimit * 2), Frmt)
+                        RoundOffAmount = Format(L + IIf(D / 10 ^ DecPlc < MinRndLimit, MinRndLimit, MinRndLimit * 2), Frmt)
                     End If
                 End If
 
@@ -193,7 +193,7 @@ GoToDecimalDown:
                     W = Format(Amount / MinRndLimit, Frmt)
                     AR = Mid(Val(W), InStr(Val(W), ".") + 1, Len(W) - InStr(Val(W), ".")) <> 0
                     If InStr(1, W, ".", CompareMethod.Text) > 0 Then
-                        RoundOffAmount = Format((L) - IIf(Val("0." & D) <= MinRndLimit, 0, -MinRndLimit), Frmt)
+                        RoundOffAmount = Format((L) - IIf(D / 10 ^ DecPlc <= MinRndLimit, 0, -MinRndLimit), Frmt)
                     End If
 
                 End If
