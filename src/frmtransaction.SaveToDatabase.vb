@@ -263,7 +263,8 @@ UpdateCashDeskLabel:
                                    "CardAmount=0,CardLID=0,CardNotes='',CardCommision=0,WalletsAmount=0,WalletsLID=0,WalletsNotes='0',WalletsCommision=0," &
                                    "CouponsAmount=0,CouponsLID=0,CouponsNotes='',ChequeAmount=0,ChequeLID=0 ,ChequeNotes='',ChequeDate= '',BankTransferAmount=0," &
                                    "BankTransferLID=0,BankTransfernotes='',BanktransferCommision=0,Billamount=0,Cash=0,BalanceAmount=0  where VchTypeID=" & mytrans.MVchTypeID & " and INVID=" & Val(VchID))
-                        If rs.RecordCount <= 0 And (mytrans.BLNCASHDESK = True Or cmbMOP.Text.ToUpper = "MIXED") And cmbMOP.Text.ToUpper <> "CREDIT" Then
+                        ' A bill paid other than by cash has no cash desk row to clear: only a failed update stops the save.
+                        If rs.Exception <> "" And (mytrans.BLNCASHDESK = True Or cmbMOP.Text.ToUpper = "MIXED") And cmbMOP.Text.ToUpper <> "CREDIT" Then
 
                             MsgBox("Unable to update to  Database tables" & rs.Exception)
                             If rs.BeginTrans = True Then

@@ -895,4 +895,24 @@ Public Class SalesTests
             Session.Scalar("delete from tblLedger where MobileNo='" & mobile & "'")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Counter_Sale_Of_A_Type_With_The_Cash_Desk_Is_Saved()
+        Session.Login()
+        Dim code = "SK" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim vt = NewSalesType(False, 0)
+        Call New sqlControl().Execute("update tblvchtypeGenSettings set BlnEnabled=1 where SettingsName='blnCashDesk' and VchTypeID=" & vt)
+        UI.TakeMessages()
+        ' Paid at the counter: the cash desk does not open and the bill has no cash desk row.
+        Save(UI.Run(Function()
+                        LoadForm("", False, 0, False, vt, 1)
+                        Dim w = Opened(Of frmtransaction)()
+                        Enter(w, code, "1")
+                        w.cmbMOP.SelectedIndex = 3
+                        Return w
+                    End Function))
+        Assert.Equal(100D, CDec(Session.Scalar("select BillAmt from tblSales where VchTypeID=" & vt)))
+        Dim m = UI.TakeMessages()
+        Assert.True(m = "", m)
+    End Sub
 End Class
