@@ -83,9 +83,9 @@ Partial Public Class frmtransaction
             txtItemName.Text = rs("ItemName")
 
 
-            ' The price carries the whole part and the rate the decimals, so price 12 with rate 50
-            ' gives 12.50; this applies only when the barcode gave a nonzero price.
-            If tempPrice <> 0 Then txtrate.Text = Val(tempPrice & "." & tempRate)
+            ' The price carries the whole part and the rate the decimals, so price 12 with rate 0.05
+            ' gives 12.05; this applies only when the barcode gave a nonzero price.
+            If tempPrice <> 0 Then txtrate.Text = tempPrice + tempRate
             ' A quantity from the barcode overrides the scale reading or the default of 1 set
             ' above.
             If tempQty <> 0 Then txtQty.Text = tempQty

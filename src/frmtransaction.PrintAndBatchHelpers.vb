@@ -305,7 +305,7 @@ Partial Public Class frmtransaction
     ''' decimals, in that order. The pattern is comma separated: part 0 holds the identifiers split
     ''' by "/", and parts 1 to 4 hold "name=length" pairs. Example: identifiers of length 2 with
     ''' lengths 5, 5, 4 and 2 turn "CD" + "12345" + "01250" + "0120" + "50" into item code "12345",
-    ''' weight 1.25, rate 120 and decimals 50. If an error occurs, a message is shown and the
+    ''' weight 1.25, rate 120 and decimals 0.50. If an error occurs, a message is shown and the
     ''' function returns Nothing.
     ''' </summary>
     Function getBatchCodeFromWeighingMachine(ByVal batchcode As String, ByRef retWeight As Double, ByRef retrate As Double, ByVal mStrbarCodePattern As String, ByVal MDBlFactor As Double, ByRef retRateDecimal As Double) As String
@@ -395,7 +395,7 @@ Partial Public Class frmtransaction
             getBatchCodeFromWeighingMachine = final2Index
             retWeight = CDbl(strWeight)
             retrate = Val(strRate)
-            retRateDecimal = Val(Mid(batchcode, Lenstr1 + pos2 + lenstr3 + pos3 + 1, lenstr4))
+            retRateDecimal = Val("." & Mid(batchcode, Lenstr1 + pos2 + lenstr3 + pos3 + 1, lenstr4))
 
         Catch ex As Exception
             MsgBox(Err.Description, vbExclamation)

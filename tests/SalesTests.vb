@@ -915,4 +915,25 @@ Public Class SalesTests
         Dim m = UI.TakeMessages()
         Assert.True(m = "", m)
     End Sub
+
+    <Fact>
+    Public Sub Weighing_Barcode_Rate_Keeps_The_Leading_Zero_Of_Its_Decimals()
+        Session.Login()
+        Dim code = "SW" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim batch = CStr(Session.Scalar("select BatchCode from tblItemStock where ItemID=" & id))
+        Dim vt = NewSalesType(False, 0)
+        ' The item box reads barcodes; the type's scale labels start with 21 or 22, then the batch, weight, rate and rate decimals.
+        Call New sqlControl().Execute("update tblVchType set SmartSearchBehavourMode=2 where VchTypeID=" & vt)
+        Call New sqlControl().Execute("insert into tblDeviceConfig (VchTypeID,BlnBarcode,BCString,ComputerName) values (" & vt & ",1,'21/22,Batch=" & batch.Length & ",Weight=5,Rate=4,RateDecimal=2','')")
+        UI.TakeMessages()
+        ' A label of 1.000 kg at 12.05.
+        Dim rate = UI.Run(Function()
+                              LoadForm("", False, 0, False, vt, 1)
+                              Dim w = Opened(Of frmtransaction)()
+                              w.txtSearch.Text = "22" & batch & "01000" & "0012" & "05"
+                              w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                              Return Val(w.txtrate.Text) & UI.TakeMessages()
+                          End Function)
+        Assert.Equal("12.05", rate)
+    End Sub
 End Class
