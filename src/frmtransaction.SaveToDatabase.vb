@@ -537,14 +537,14 @@ EndofInsertLineHeader: ' no insertion/updation required
                 rs.Execute("exec Sp_setOrderQtyPurchase " & Val(txtVchNo.Tag.ToString()) & " , " & mytrans.MVchTypeID)
             End If
 
-            If BlockMessages = True Then GoTo EndOfSaveToDatabase
-
             If Val(txtGiftVoucherNo.Text) > 0 Then
 
                 rs.Execute("Update tblGiftVoucher Set STATUS='REDEEMED',RedeemSalesID=" & Val(txtVchNo.Tag.ToString()) & " where GiftVoucherNo=" & Val(txtGiftVoucherNo.Text) & "")
 
 
             End If
+
+            If BlockMessages = True Then GoTo EndOfSaveToDatabase
 
             blnIsWindowDirty = False
             frm.lblStatus.Text = "Print Start"

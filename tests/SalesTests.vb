@@ -936,4 +936,30 @@ Public Class SalesTests
                           End Function)
         Assert.Equal("12.05", rate)
     End Sub
+
+    <Fact>
+    Public Sub Gift_Voucher_Of_A_Sale_Saved_Without_Messages_Is_Redeemed()
+        Session.Login()
+        Dim code = "SV" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
+        Dim vt = NewSalesType(False, 0, gift:=True)
+        ' An active voucher of 10 off any bill.
+        Dim gift = CLng(Session.Scalar("select isnull(max(ID),0)+1 from tblOfferGift"))
+        Dim no = CLng(Session.Scalar("select isnull(max(GiftVoucherNo),0)+1 from tblGiftVoucher"))
+        Session.Scalar("insert into tblOfferGift (ID,GiftCategoryWise,EligibilityBillAmount) values (" & gift & ",0,0)")
+        Session.Scalar("insert into tblGiftVoucher (GIftVoucherID,GiftVoucherNo,GiftVchAmount,GiftVchStartDate,GiftVchEndDate,OfferGiftID,STATUS) select isnull(max(GIftVoucherID),0)+1," & no & ",10,'01-Jan-2000','31-Dec-2099'," & gift & ",'ACTIVE' from tblGiftVoucher")
+        UI.TakeMessages()
+        ' The bill takes the voucher off and is saved as an import saves it, without messages.
+        Dim t = UI.Run(Function()
+                           LoadForm("", False, 0, False, vt, 1)
+                           Dim w = Opened(Of frmtransaction)()
+                           Enter(w, code, "1")
+                           FocusTests.ClickAndType(w.txtGiftVoucherNo, no & vbCr)
+                           Return w.SaveThisTransaction(True)
+                       End Function)
+        Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
+        Assert.Equal("", t.Result)
+        Dim inv = Session.Scalar("select max(InvID) from tblSalesItem where ItemID=" & id)
+        Assert.Equal(90D, CDec(Session.Scalar("select BillAmt from tblSales where InvID=" & inv)))
+        Assert.Equal("REDEEMED|" & inv, Session.Scalar("select STATUS + '|' + cast(RedeemSalesID as varchar(20)) from tblGiftVoucher where GiftVoucherNo=" & no))
+    End Sub
 End Class
