@@ -514,6 +514,8 @@ EndofInsertLineHeader: ' no insertion/updation required
                         If rs.BeginTrans = True Then
                             rs.RollbackTrans = True
                         End If
+                        ' The voucher is already committed: trying again saves over it instead of adding it once more.
+                        mytrans.BlnEditMode = True
                         Return False
                     End If
                 End If
