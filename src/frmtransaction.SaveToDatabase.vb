@@ -161,8 +161,8 @@ Partial Public Class frmtransaction
                                     If Me.ValidateForSave(True) = False Then
                                         If rs.BeginTrans = True Then
                                             rs.RollbackTrans = True
-                                            Return False
                                         End If
+                                        Return False
                                     End If
 
                                 End If
@@ -186,8 +186,8 @@ Partial Public Class frmtransaction
                                 If objClsPointExchange.SaveGiftVoucher(rs) = False Then
                                     If rs.BeginTrans = True Then
                                         rs.RollbackTrans = True
-                                        Return False
                                     End If
+                                    Return False
                                 End If
                             End If
 
@@ -214,8 +214,8 @@ Partial Public Class frmtransaction
                         If result = DialogResult.Abort Then
                             If rs.BeginTrans = True Then
                                 rs.RollbackTrans = True
-                                Return False
                             End If
+                            Return False
                         Else
                             Dim MaxID As Long = 0
                             If mytrans.BlnEditMode = True Then
