@@ -49,7 +49,7 @@ Partial Public Class frmtransaction
                             scanedBatchCode = getBatchCodeFromWeighingMachine(Trim(b(k)), tempQty, tempPrice, Replace(mytrans.QRCodeString, mytrans.QRCodeSplitChar & ",", ""), qtyDividingFactor, tempRate)
                             IsWeighingQtyFromBarcode = (tempQty > 0)
                             If fillItemSub(SearchStringItemCode, ItemID, Itemstockid, BatchCode, IsWeighingQtyFromBarcode, scanedBatchCode) = False OrElse rs.eof Then Continue For
-                            If tempPrice <> 0 Then txtrate.Text = tempPrice
+                            If tempPrice <> 0 Then txtrate.Text = tempPrice + tempRate
                             If tempQty <> 0 Then txtQty.Text = tempQty
                             txtItemName.Text = rs("ItemName")
                             btnFill_Click(Nothing, Nothing)

@@ -917,24 +917,29 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub Weighing_Barcode_Rate_Keeps_The_Leading_Zero_Of_Its_Decimals()
+    Public Sub Weighing_Barcode_And_QR_Code_Rates_Keep_Their_Decimals()
         Session.Login()
         Dim code = "SW" & Now.Ticks Mod 100000000, id = NewItem(code, "100")
         Dim batch = CStr(Session.Scalar("select BatchCode from tblItemStock where ItemID=" & id))
         Dim vt = NewSalesType(False, 0)
         ' The item box reads barcodes; the type's scale labels start with 21 or 22, then the batch, weight, rate and rate decimals.
         Call New sqlControl().Execute("update tblVchType set SmartSearchBehavourMode=2 where VchTypeID=" & vt)
-        Call New sqlControl().Execute("insert into tblDeviceConfig (VchTypeID,BlnBarcode,BCString,ComputerName) values (" & vt & ",1,'21/22,Batch=" & batch.Length & ",Weight=5,Rate=4,RateDecimal=2','')")
+        ' QR codes, after a $, have the same layout; each adds its line.
+        Dim layout = "21/22,Batch=" & batch.Length & ",Weight=5,Rate=4,RateDecimal=2"
+        Call New sqlControl().Execute("insert into tblDeviceConfig (VchTypeID,BlnBarcode,BCString,BlnQRcode,QRCodeIdentify,QRCodeString,ComputerName) values (" & vt & ",1,'" & layout & "',1,'$','$," & layout & "','')")
         UI.TakeMessages()
-        ' A label of 1.000 kg at 12.05.
+        ' A label of 1.000 kg at 12.05, then a QR code of the same.
         Dim rate = UI.Run(Function()
                               LoadForm("", False, 0, False, vt, 1)
                               Dim w = Opened(Of frmtransaction)()
                               w.txtSearch.Text = "22" & batch & "01000" & "0012" & "05"
                               w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
-                              Return Val(w.txtrate.Text) & UI.TakeMessages()
+                              Dim label = Val(w.txtrate.Text)
+                              w.txtSearch.Text = "$22" & batch & "01000" & "0012" & "05"
+                              w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
+                              Return label & "|" & Val(w.DGVItem(9, 0).Value) & UI.TakeMessages()
                           End Function)
-        Assert.Equal("12.05", rate)
+        Assert.Equal("12.05|12.05", rate)
     End Sub
 
     <Fact>
