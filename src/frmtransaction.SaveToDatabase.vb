@@ -359,8 +359,9 @@ UpdateCashDeskLabel:
                     Case VchTypes.VchSales, VchTypes.VchSalesRET
                         Dim rsWaCrate As sqlControl
                         Dim strWaSql As String
-                        strWaSql = "select WACrate from tblStockAvgPerday where vchdate < = '" & Format(Me.dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique =(select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strBatchCode.Replace("'", "''") & "' )  and Itemid = " & Val(DGVItem(cItemID, prgBarvalue).Value.ToString()).ToString & " order by vchdate desc"
+                        strWaSql = "select WACrate from tblStockAvgPerday where vchdate < = '" & Format(Me.dtpVchDate.Value, "dd/MMM/yyyy") & "' and batchunique in (select m.batchunique from tblitemstock M where m.Unitid = 0 and m.batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit2Batchunique ='" & strBatchCode.Replace("'", "''") & "' or m.Unit3BatchUnique = '" & strBatchCode.Replace("'", "''") & "' )  and Itemid = " & Val(DGVItem(cItemID, prgBarvalue).Value.ToString()).ToString & " and CCID = @CCID order by vchdate desc"
                         rsWaCrate = New sqlControl
+                        rsWaCrate.AddParam("@CCID", cmbCostCentre.ItemData(cmbCostCentre.SelectedIndex))
                         rsWaCrate.Open(strWaSql)
                         If Not rsWaCrate.eof() Then
                             DecBaseCrate = rsWaCrate("WACrate")

@@ -297,10 +297,7 @@ Public Class SalesTests
         Dim t = UI.Run(Function()
                            LoadForm("", False, 0, False, vt, 1)
                            Dim w = Opened(Of frmTouchEntry)()
-                           ' The batch's average cost is 40 in the bill's cost centre since yesterday, and 50 in another since today.
-                           Dim cc = w.cmbCostCentre.ItemData(w.cmbCostCentre.SelectedIndex)
-                           Call New sqlControl().Execute("insert into tblStockAvgPerday (id,itemId,BatchUnique,CCID,vchdate,WACrate) values (-1," & id & ",'" & batch & "'," & cc & ",'" & Format(Today.AddDays(-1), "dd/MMM/yyyy") & "',40)")
-                           Call New sqlControl().Execute("insert into tblStockAvgPerday (id,itemId,BatchUnique,CCID,vchdate,WACrate) values (-2," & id & ",'" & batch & "'," & cc + 1000 & ",'" & Format(Today, "dd/MMM/yyyy") & "',50)")
+                           AverageCosts(id, batch, w.cmbCostCentre.ItemData(w.cmbCostCentre.SelectedIndex))
                            w.txtSearch.Text = code
                            w.txtSearch_KeyDown(w.txtSearch, New KeyEventArgs(Keys.Return))
                            w.cmbMOP.SelectedIndex = 1
@@ -308,6 +305,29 @@ Public Class SalesTests
                        End Function)
         Assert.True(t.Wait(60000), "save hangs: " & UI.TakeMessages())
         Assert.Equal(40.0, CDbl(Session.Scalar("select BaseCRate from tblSalesItem where ItemID=" & id)))
+    End Sub
+
+    <Fact>
+    Public Sub Sale_Line_Costs_Its_Cost_Centres_Average_Rate()
+        Session.Login()
+        Dim code = "SV" & Now.Ticks Mod 100000000, id = NewItem(code, "60")
+        Dim vt = NewSalesType(False, 0)
+        Dim batch = Session.Scalar("select BatchUnique from tblItemStock where ItemID=" & id)
+        UI.TakeMessages()
+        Save(UI.Run(Function()
+                        LoadForm("", False, 0, False, vt, 1)
+                        Dim w = Opened(Of frmtransaction)()
+                        AverageCosts(id, batch, w.cmbCostCentre.ItemData(w.cmbCostCentre.SelectedIndex))
+                        Enter(w, code, "1")
+                        Return w
+                    End Function))
+        Assert.Equal(40.0, CDbl(Session.Scalar("select BaseCRate from tblSalesItem where ItemID=" & id)))
+    End Sub
+
+    ''' <summary>The batch's average cost is 40 in cost centre cc since yesterday, and 50 in another since today.</summary>
+    Private Shared Sub AverageCosts(id As Long, batch As Object, cc As Object)
+        Call New sqlControl().Execute("insert into tblStockAvgPerday (id,itemId,BatchUnique,CCID,vchdate,WACrate) values (-1," & id & ",'" & batch & "'," & cc & ",'" & Format(Today.AddDays(-1), "dd/MMM/yyyy") & "',40)")
+        Call New sqlControl().Execute("insert into tblStockAvgPerday (id,itemId,BatchUnique,CCID,vchdate,WACrate) values (-2," & id & ",'" & batch & "'," & cc + 1000 & ",'" & Format(Today, "dd/MMM/yyyy") & "',50)")
     End Sub
 
     <Fact>
