@@ -224,7 +224,7 @@ Partial Public Class frmtransaction
                          dbo.JHMA_Logs.Qty, dbo.JHMA_Logs.Price, dbo.JHMA_Logs.Total, dbo.JHMA_Logs.InvNo, dbo.tblItemStock.ItemStockID, dbo.tblItemMaster.ItemID, dbo.tblItemMaster.ItemCode , dbo.tblItemMaster.ItemName, dbo.tblItemMaster.ItemID,tblItemStock.BatchUnique
 FROM            dbo.JHMA_Logs INNER JOIN
                          dbo.tblItemMaster ON CAST(dbo.JHMA_Logs.PluNo AS varchar(50)) = dbo.tblItemMaster.PLUNo INNER JOIN
-                         dbo.tblItemStock ON dbo.tblItemMaster.ItemID = dbo.tblItemStock.ItemID where MachineNo='" & Replace(strMachineNo, "'", "''") & "' AND BillNo=" & Val(strBillNo) & _
+                         dbo.tblItemStock ON dbo.tblItemStock.ItemStockID = (SELECT MIN(s.ItemStockID) FROM dbo.tblItemStock s WHERE s.ItemID = dbo.tblItemMaster.ItemID AND s.ActiveStatus = 1) where MachineNo='" & Replace(strMachineNo, "'", "''") & "' AND BillNo=" & Val(strBillNo) & _
                            " AND day(BillDate)='" & CDate(strDate).Day & "' and Month(BillDate)='" & Month(CDate(strDate)) & "' and Year(BillDate)='" & Year(CDate(strDate)) & "'  ")
         ' Each matching log row fills the quantity and rate boxes and then runs the fill handler,
         ' so each row becomes its own bill line.
