@@ -283,9 +283,11 @@ Public Class MastersTests
     ''' <summary>An item with one stock row (as the item master leaves it), code and name alike; gives its ItemID.</summary>
     Private Shared Function NewItem(code As String) As Long
         Dim id = CLng(Session.Scalar("select isnull(max(ItemID),0)+1 from tblItemMaster"))
+        ' A batch group of its own: another item's batches may already use the number of its id.
+        Dim group = CLng(Session.Scalar("select isnull(max(itemStockGroupId),0)+1 from tblItemStock"))
         Dim cn As New sqlControl
         cn.Execute("insert into tblItemMaster (ItemID,ItemCode,ItemName,ActiveStatus,CategoryID,UNITID,Unit) values (" & id & ",'" & code & "','" & code & "',1,1,1,'NOS')")
-        cn.Execute("insert into tblItemStock (ItemID,BatchUnique,BatchCode,UnitID,Unit1,itemStockGroupId,ActiveStatus) values (" & id & ",'" & code & "','" & code & "',1,'NOS'," & id & ",1)")
+        cn.Execute("insert into tblItemStock (ItemID,BatchUnique,BatchCode,UnitID,Unit1,itemStockGroupId,ActiveStatus) values (" & id & ",'" & code & "','" & code & "',1,'NOS'," & group & ",1)")
         Return id
     End Function
 
