@@ -370,21 +370,15 @@ Public Class AccountsTests
         Dim user = Cashier(), sys = "DF" & Now.Ticks Mod 100000000
         Call New sqlControl().Execute("insert into tblCounterMaster (SystemName, UserID, IssueDate, IssueTime, IssueAmount, BLNOpen) values ('" & sys & "', " & user & ", '02-Jan-2025', '10:00:00', 700, 0)")
         Dim counter = CLng(Session.Scalar("select CounterID from tblCounterMaster where SystemName='" & sys & "'"))
-        Dim shown = UI.Run(Function()
-                               Dim culture = Thread.CurrentThread.CurrentCulture
-                               Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
-                               Try
+        Dim shown = ""
+        OnADayFirstWorkstation(Sub()
                                    LoadForm("", False, 0, False, 89, 89)
                                    Dim f = Application.OpenForms.OfType(Of frmCounterMaster).Last
                                    f.dtpfrom.Value = New Date(2025, 1, 2)
                                    f.dtpTo.Value = New Date(2025, 1, 2)
-                                   Dim r = f.dgvCounterHistory.Rows.Cast(Of DataGridViewRow).Count(Function(x) Val(x.Cells("CounterID").Value & "") = counter) & "|" & Val(f.txtTotalCashIssued.Text)
+                                   shown = f.dgvCounterHistory.Rows.Cast(Of DataGridViewRow).Count(Function(x) Val(x.Cells("CounterID").Value & "") = counter) & "|" & Val(f.txtTotalCashIssued.Text)
                                    f.Close()
-                                   Return r
-                               Finally
-                                   Thread.CurrentThread.CurrentCulture = culture
-                               End Try
-                           End Function)
+                               End Sub)
         Assert.Equal("1|700", shown)
     End Sub
 

@@ -61,20 +61,14 @@ Public Class LedgerItemUserTests
     Public Sub Ledger_Saved_On_A_Day_First_Workstation()
         Session.Login()
         Dim name = "LDF" & Now.Ticks Mod 100000000
-        UI.Run(Sub()
-                   Dim culture = Thread.CurrentThread.CurrentCulture
-                   Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
-                   Try
-                       LoadForm("LEDGER", False, 0)
-                       Dim f = Opened(Of frmLedger)()
-                       f.txtName.Text = name
-                       f.txtAliasName.Text = name
-                       f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
-                       f.btnSave.PerformClick()
-                   Finally
-                       Thread.CurrentThread.CurrentCulture = culture
-                   End Try
-               End Sub)
+        OnADayFirstWorkstation(Sub()
+                                   LoadForm("LEDGER", False, 0)
+                                   Dim f = Opened(Of frmLedger)()
+                                   f.txtName.Text = name
+                                   f.txtAliasName.Text = name
+                                   f.trvAccountGroup.SelectedNode = f.trvAccountGroup.Nodes.Find("9KEY", True)(0)
+                                   f.btnSave.PerformClick()
+                               End Sub)
         Dim entry = Session.Scalar("select Entrydate from tblLedger where LName='" & name & "'")
         Assert.True(entry IsNot Nothing, UI.TakeMessages())
         Assert.Equal(DCSApp.AppDate.Date, CDate(entry).Date)
@@ -309,22 +303,16 @@ Public Class LedgerItemUserTests
     Public Sub Offer_Gift_Validity_Date_Saved_On_A_Day_First_Workstation()
         Session.Login()
         Dim code = "OV" & Now.Ticks Mod 100000000
-        WithCustomerOffers(Sub() UI.Run(Sub()
-                                            Dim culture = Thread.CurrentThread.CurrentCulture
-                                            Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
-                                            Try
-                                                LoadForm("", False, 0, False, 77)
-                                                Dim o = Opened(Of frmOffers)()
-                                                o.txtOfferName.Text = code
-                                                o.txtGiftVoucherName.Text = code
-                                                o.TxtGiftWhenBillAmtGreater.Text = "300"
-                                                o.txtGiftVchAmt.Text = "50"
-                                                o.dtpValidityEndDate.Value = New Date(2030, 12, 25)
-                                                o.btnSave.PerformClick()
-                                            Finally
-                                                Thread.CurrentThread.CurrentCulture = culture
-                                            End Try
-                                        End Sub))
+        WithCustomerOffers(Sub() OnADayFirstWorkstation(Sub()
+                                                            LoadForm("", False, 0, False, 77)
+                                                            Dim o = Opened(Of frmOffers)()
+                                                            o.txtOfferName.Text = code
+                                                            o.txtGiftVoucherName.Text = code
+                                                            o.TxtGiftWhenBillAmtGreater.Text = "300"
+                                                            o.txtGiftVchAmt.Text = "50"
+                                                            o.dtpValidityEndDate.Value = New Date(2030, 12, 25)
+                                                            o.btnSave.PerformClick()
+                                                        End Sub))
         Assert.Equal(New Date(2030, 12, 25), CDate(Session.Scalar("select ValidityEndDate from tblOfferGift where GiftVoucherName='" & code & "'")))
     End Sub
 

@@ -106,6 +106,19 @@ Public Module Session
         Return f
     End Function
 
+    ''' <summary>Runs work on the UI thread as a day-first (en-GB) workstation would, then puts the culture back.</summary>
+    Public Sub OnADayFirstWorkstation(work As Action)
+        UI.Run(Sub()
+                   Dim culture = Thread.CurrentThread.CurrentCulture
+                   Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                   Try
+                       work()
+                   Finally
+                       Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+               End Sub)
+    End Sub
+
     ''' <summary>The window of that type the program opened last.</summary>
     Public Function Opened(Of T As Form)() As T
         Return Global.ZensaNo.My.MyProject.Forms.frmMDIParent.MdiChildren.OfType(Of T).Last
